@@ -1,0 +1,169 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmAVISO_ANIVERSARIANTES
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAVISO_ANIVERSARIANTES))
+        Me.btnFECHAR = New Galnelia.ControlsNet.secBOTAO()
+        Me.SecPANEL1 = New Galnelia.ControlsNet.secPANEL()
+        Me.cboORDEM = New Galnelia.ControlsNet.secCOMBOBOX()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.chkIDADE = New System.Windows.Forms.CheckBox()
+        Me.lblFrase = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.btnIMPRIMIR = New Galnelia.ControlsNet.secBOTAO()
+        Me.SecPANEL1.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'btnFECHAR
+        '
+        Me.btnFECHAR.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnFECHAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnFECHAR.Location = New System.Drawing.Point(272, 176)
+        Me.btnFECHAR.Name = "btnFECHAR"
+        Me.btnFECHAR.Size = New System.Drawing.Size(84, 20)
+        Me.btnFECHAR.TabIndex = 0
+        Me.btnFECHAR.Text = "Fechar"
+        Me.btnFECHAR.UseVisualStyleBackColor = True
+        '
+        'SecPANEL1
+        '
+        Me.SecPANEL1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.SecPANEL1.BackColor = System.Drawing.Color.White
+        Me.SecPANEL1.Controls.Add(Me.cboORDEM)
+        Me.SecPANEL1.Controls.Add(Me.Label2)
+        Me.SecPANEL1.Controls.Add(Me.chkIDADE)
+        Me.SecPANEL1.Controls.Add(Me.lblFrase)
+        Me.SecPANEL1.Controls.Add(Me.Label1)
+        Me.SecPANEL1.Controls.Add(Me.PictureBox1)
+        Me.SecPANEL1.Location = New System.Drawing.Point(12, 12)
+        Me.SecPANEL1.Name = "SecPANEL1"
+        Me.SecPANEL1.Size = New System.Drawing.Size(344, 158)
+        Me.SecPANEL1.TabIndex = 10
+        '
+        'cboORDEM
+        '
+        Me.cboORDEM.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboORDEM.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
+        Me.cboORDEM.FormattingEnabled = True
+        Me.cboORDEM.Location = New System.Drawing.Point(83, 89)
+        Me.cboORDEM.Name = "cboORDEM"
+        Me.cboORDEM.Size = New System.Drawing.Size(148, 21)
+        Me.cboORDEM.TabIndex = 9
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(8, 97)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(69, 13)
+        Me.Label2.TabIndex = 8
+        Me.Label2.Text = "Ordenação"
+        '
+        'chkIDADE
+        '
+        Me.chkIDADE.AutoSize = True
+        Me.chkIDADE.Location = New System.Drawing.Point(83, 120)
+        Me.chkIDADE.Name = "chkIDADE"
+        Me.chkIDADE.Size = New System.Drawing.Size(93, 17)
+        Me.chkIDADE.TabIndex = 7
+        Me.chkIDADE.Text = "Exibir idade"
+        Me.chkIDADE.UseVisualStyleBackColor = True
+        '
+        'lblFrase
+        '
+        Me.lblFrase.AutoSize = True
+        Me.lblFrase.Location = New System.Drawing.Point(8, 54)
+        Me.lblFrase.Name = "lblFrase"
+        Me.lblFrase.Size = New System.Drawing.Size(302, 13)
+        Me.lblFrase.TabIndex = 6
+        Me.lblFrase.Text = "Existem {0} aniversariantes nos próximos {1} dias"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(49, 24)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(171, 13)
+        Me.Label1.TabIndex = 5
+        Me.Label1.Text = "Aviso de Aniversariantes"
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.BackColor = System.Drawing.Color.Transparent
+        Me.PictureBox1.Image = My.Resources.Resources.iAVISO_ANIVER
+        Me.PictureBox1.Location = New System.Drawing.Point(11, 12)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(32, 32)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBox1.TabIndex = 4
+        Me.PictureBox1.TabStop = False
+        '
+        'btnIMPRIMIR
+        '
+        Me.btnIMPRIMIR.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnIMPRIMIR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnIMPRIMIR.Location = New System.Drawing.Point(182, 176)
+        Me.btnIMPRIMIR.Name = "btnIMPRIMIR"
+        Me.btnIMPRIMIR.Size = New System.Drawing.Size(84, 20)
+        Me.btnIMPRIMIR.TabIndex = 1
+        Me.btnIMPRIMIR.Text = "Imprimir"
+        Me.btnIMPRIMIR.UseVisualStyleBackColor = True
+        '
+        'frmAVISO_ANIVERSARIANTES
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(246, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(368, 208)
+        Me.Controls.Add(Me.btnIMPRIMIR)
+        Me.Controls.Add(Me.btnFECHAR)
+        Me.Controls.Add(Me.SecPANEL1)
+        Me.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmAVISO_ANIVERSARIANTES"
+        Me.Text = "Aviso de Aniversariantes"
+        Me.SecPANEL1.ResumeLayout(False)
+        Me.SecPANEL1.PerformLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents btnFECHAR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents SecPANEL1 As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents lblFrase As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents btnIMPRIMIR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents cboORDEM As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents chkIDADE As System.Windows.Forms.CheckBox
+End Class

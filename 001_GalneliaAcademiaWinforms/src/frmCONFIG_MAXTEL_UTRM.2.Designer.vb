@@ -1,0 +1,56 @@
+Partial Class frmCONFIG_MAXTEL_UTRM
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents btnABRIR As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents btnENVIAR As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents btnCANCELAR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents btnCONCLUIR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents txtIP_SERVIDOR As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtGATEWAY As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtMASCARA_REDE As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtFILTRO_IP5 As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents txtFILTRO_IP4 As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtFILTRO_IP3 As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtFILTRO_IP2 As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtFILTRO_IP1 As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents txtMENSAGEM_INICIAL As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cboAPLICATIVO As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cboLEITORA1 As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents cboLEITORA2 As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents cboPORTA_CONFIG As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents nudTEMPO_PORTA As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cboCATRACA_FLUXO_SAIDA As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents cboCATRACA_FLUXO_ENTRADA As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents cboCATRACA_POSICAO As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents nudANTI_PASSBACK As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents nudTEMPO_PASSAGEM As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents cboPORTA_FLUXO As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents pnlCOPIAR_ABRIR As Galnelia.ControlsNet.secPANEL
+End Class

@@ -1,0 +1,67 @@
+Partial Class frmCONTAS_PAGAR
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SecPANEL1 As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents mskDATA_FIM As Galnelia.ControlsNet.secMASKED
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents mskDATA_INI As Galnelia.ControlsNet.secMASKED
+    Friend WithEvents cboNOME As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents btnATUALIZAR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents btnIMPRIMIR As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents dgvGRADE As System.Windows.Forms.DataGridView
+    Friend WithEvents pnlVAZIO As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lnkCONSULTA_CADASTRO As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblPREV_NUM As System.Windows.Forms.Label
+    Friend WithEvents lblREAL_NUM As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents mc As System.Windows.Forms.MonthCalendar
+    Friend WithEvents pnlCONTA As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents btnREG_OK As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents btnREG_CANCELAR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents cboEMPRESA As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents mskDATA As Galnelia.ControlsNet.secMASKED
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtOBS As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents btnDATA_INI As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents btnDATA_FIM As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents btnDATA As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents lblREAL_VALOR As System.Windows.Forms.Label
+    Friend WithEvents lblPREV_VALOR As System.Windows.Forms.Label
+    Friend WithEvents lnkEXCLUIR As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkALTERAR As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkINCLUIR As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkCOPIAR_CONTAS As System.Windows.Forms.LinkLabel
+    Friend WithEvents txtVALOR As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents txtALTERACAO As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents pnlPARCELAMENTOS As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents lblPARCELA_TOTAL As System.Windows.Forms.Label
+    Friend WithEvents btnPARCELA_EXCLUIR As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents btnPARCELA_INCLUIR As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents dgvPARCELAS As System.Windows.Forms.DataGridView
+    Friend WithEvents lnkPREVER_PARCELAS As System.Windows.Forms.LinkLabel
+    Friend WithEvents txtPARCELA_NUMERO As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents txtPARCELA_DIA_VENCTO As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents cboPARCELA_SERVICO As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents btnPARCELA_OK As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents btnPARCELA_CANCELAR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents pnlPARCELAMENTO_INCLUIR As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents txtVALOR_PARCELA As Galnelia.ControlsNet.secTEXT
+
+End Class

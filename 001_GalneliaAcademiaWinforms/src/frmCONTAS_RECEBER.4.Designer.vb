@@ -1,0 +1,56 @@
+Partial Class frmCONTAS_RECEBER
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnDATA_PARCELA As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents mskDATA_PARCELA As Galnelia.ControlsNet.secMASKED
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents btnINCLUIR_PARCELA_OK As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents btnINCLUIR_PARCELA_CANCELAR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents pnlVISITANTE As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents lblVISITANTE As System.Windows.Forms.Label
+    Friend WithEvents pnlIMPRIMIR As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents cboTIPO_IMPRESSAO As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents lstCONTAS As System.Windows.Forms.ListBox
+    Friend WithEvents rdbESCOLHER_CONTA As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbTODAS_CONTAS As System.Windows.Forms.RadioButton
+    Friend WithEvents btnOK_IMPRIMIR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents btnCANCELAR_IMPRIMIR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents txtBOLETO As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents lnkGERAR_BOLETOS As System.Windows.Forms.LinkLabel
+    Friend WithEvents pnlCONTA_GERACAO As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents cboCONTA_GERACAO As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents btnOK_GERACAO As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents btnCANCELAR_GERACAO As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents btnIMPRIMIR_RELATORIO As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents lnkDESQUITAR As System.Windows.Forms.LinkLabel
+    Friend WithEvents cboJUROS_TIPO As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents txtJUROS_TAXA As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents chkCALC_JUROS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPARCELAS_ARREDONDAR As System.Windows.Forms.CheckBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents cboVIAS As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents lblN_IDENTIFICADOR As System.Windows.Forms.Label
+    Friend WithEvents txtN_IDENTIFICADOR As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents lnkPARCELAR_CONTA As LinkLabel
+    Friend WithEvents pnlTEXT As Panel
+    Friend WithEvents txtSERVICO_DATA_VALOR As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents pnlCOMBO As Panel
+    Friend WithEvents lblVALOR_SERVICO As Label
+    Friend WithEvents Label46 As Label
+    Friend WithEvents cboPARCELA_SERVICO As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents lblLINK_PROPAGANDA As Label
+    Friend WithEvents cboTIPO_CONTA As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label36 As Label
+    Friend WithEvents cboPRODUTO As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents txtPRODUTO_QUANTIDADE As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents lblPRODUTO_QUANTIDADE As Label
+End Class

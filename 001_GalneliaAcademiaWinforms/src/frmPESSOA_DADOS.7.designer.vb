@@ -1,0 +1,57 @@
+Partial Class frmPESSOA_DADOS
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lnkCOBRANCA As System.Windows.Forms.LinkLabel
+    Friend WithEvents pnlCOBRANCA As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents txtCOBRANCA_CEP As Galnelia.ControlsNet.secMASKED
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents txtCOBRANCA_ESTADO As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents txtCOBRANCA_CIDADE As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents txtCOBRANCA_BAIRRO As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents txtCOBRANCA_ENDERECO As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents chkUSAR_ENDERECO_COBRANCA As System.Windows.Forms.CheckBox
+    Friend WithEvents cboCONTA_BOLETO As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnFECHAR_COBRANCA As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents chkGERAR_AUTO_COBRANCA As System.Windows.Forms.CheckBox
+    Friend WithEvents lnkTURMAS As System.Windows.Forms.LinkLabel
+    Friend WithEvents pnlTURMA As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents pnlTURMA_ADD As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents btnADD_TURMA_OK As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents cboTURMA As Galnelia.ControlsNet.secCOMBOBOX
+    Friend WithEvents btnADD_TURMA_FECHAR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents btnTURMA_FECHAR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents btnREM_TURMA As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents btnADD_TURMA As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents lstTURMA As System.Windows.Forms.ListBox
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents lnkVER_CONTAS As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblTURMA_QTD_MAXIMA As System.Windows.Forms.Label
+    Friend WithEvents lblTURMA_QTD_ATUAL As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents lnkCONSUMO As System.Windows.Forms.LinkLabel
+    Friend WithEvents pnlCONSUMO As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents txtSENHA_CONSUMO As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents txtREPETIR_SENHA_CONSUMO As Galnelia.ControlsNet.secTEXT
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents chkEXIGIR_SENHA_CONSUMO As System.Windows.Forms.CheckBox
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents cmdCC_FECHAR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents lnkFichas As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkExtras As System.Windows.Forms.LinkLabel
+    Friend WithEvents pnlFICHAS As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents lnkFICHA_ANAMNESE As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkREL_FICHA_INSCRICAO As System.Windows.Forms.LinkLabel
+    Friend WithEvents btnFECHARFICHAS As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents pnlEXTRAS As Galnelia.ControlsNet.secPANEL
+    Friend WithEvents lnkBLOQUEIOS_EXTRAS As System.Windows.Forms.LinkLabel
+End Class

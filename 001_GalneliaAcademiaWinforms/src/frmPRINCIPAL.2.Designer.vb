@@ -1,0 +1,54 @@
+Partial Class frmPRINCIPAL
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlBOTOES As System.Windows.Forms.Panel
+    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnu1CADASTRO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2EMPRESA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu1MOVIMENTACOES As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu1MANUTENCAO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu1RELATORIO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2PESSOA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2CLASSIFICACAO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu2ESTADOCIVIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu2USUARIOS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2EQUIPAMENTOS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu2NUMESP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2PERGUNTAS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2TIPOFOTO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu3CADUSU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu3MENUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu3LOG As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2ACESSOS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu2HISTORICO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2LIBEXTRAS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu3ACESSOPESSOAL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu3ACESSODIARIO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu3ACESSOEQUIP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu3RESUMOACESSO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2RELPESSOAS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ApplicationTitle As System.Windows.Forms.Label
+    Friend WithEvents imgLOGO As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents cmdPESSOAS As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents cmdHORARIOS As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents cmdCONTAS_RECEBER As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents cmdACESSO As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents cmdTROCA As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents cmdFECHAR As Galnelia.ControlsNet.secFLATBOTAO
+    Friend WithEvents mnu2FERIADOS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu3CONTROLES_DE_ACESSO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu4CADEQUIP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu4AGENDA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu3CAMERAS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu3EQUIP_ESP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2MOV_ACESSO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2ARQUIVO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2ONLINE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2ENVIARRECEBER As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,222 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmRESPOSTAS_ANAMNESE
+    Inherits System.Windows.Forms.Form
+
+    'Descartar substituições de formulário para limpar a lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Exigido pelo Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'OBSERVAÇÃO: o procedimento a seguir é exigido pelo Windows Form Designer
+    'Pode ser modificado usando o Windows Form Designer.  
+    'Não o modifique usando o editor de códigos.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmRESPOSTAS_ANAMNESE))
+        Me.lblNOME = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.dgvGRADE = New System.Windows.Forms.DataGridView()
+        Me.btnINCLUIR = New Galnelia.ControlsNet.secBOTAO()
+        Me.btnFECHAR = New Galnelia.ControlsNet.secBOTAO()
+        Me.btnALTERAR = New Galnelia.ControlsNet.secBOTAO()
+        Me.btnEXCLUIR = New Galnelia.ControlsNet.secBOTAO()
+        Me.btnCONFIGURAR = New Galnelia.ControlsNet.secBOTAO()
+        Me.btnIMPRIMIR = New Galnelia.ControlsNet.secBOTAO()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgvGRADE, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'lblNOME
+        '
+        Me.lblNOME.AutoSize = True
+        Me.lblNOME.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNOME.Location = New System.Drawing.Point(245, 31)
+        Me.lblNOME.Name = "lblNOME"
+        Me.lblNOME.Size = New System.Drawing.Size(16, 13)
+        Me.lblNOME.TabIndex = 8
+        Me.lblNOME.Text = "#"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(50, 26)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(189, 18)
+        Me.Label1.TabIndex = 7
+        Me.Label1.Text = "Fichas de Anamnese |"
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.BackColor = System.Drawing.Color.Transparent
+        Me.PictureBox1.Image = My.Resources.Resources.iANAMNESE
+        Me.PictureBox1.Location = New System.Drawing.Point(12, 12)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(32, 32)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBox1.TabIndex = 6
+        Me.PictureBox1.TabStop = False
+        '
+        'dgvGRADE
+        '
+        Me.dgvGRADE.AllowUserToAddRows = False
+        Me.dgvGRADE.AllowUserToDeleteRows = False
+        Me.dgvGRADE.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dgvGRADE.BackgroundColor = System.Drawing.Color.White
+        Me.dgvGRADE.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.dgvGRADE.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.SingleHorizontal
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.Navy
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.White
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvGRADE.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvGRADE.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvGRADE.Cursor = System.Windows.Forms.Cursors.Default
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(201, Byte), Integer), CType(CType(214, Byte), Integer), CType(CType(231, Byte), Integer))
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvGRADE.DefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvGRADE.GridColor = System.Drawing.Color.FromArgb(CType(CType(201, Byte), Integer), CType(CType(214, Byte), Integer), CType(CType(231, Byte), Integer))
+        Me.dgvGRADE.Location = New System.Drawing.Point(99, 59)
+        Me.dgvGRADE.Name = "dgvGRADE"
+        Me.dgvGRADE.ReadOnly = True
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvGRADE.RowHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvGRADE.RowHeadersVisible = False
+        DataGridViewCellStyle4.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
+        Me.dgvGRADE.RowsDefaultCellStyle = DataGridViewCellStyle4
+        Me.dgvGRADE.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dgvGRADE.RowTemplate.DefaultCellStyle.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
+        Me.dgvGRADE.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvGRADE.Size = New System.Drawing.Size(549, 380)
+        Me.dgvGRADE.TabIndex = 16
+        '
+        'btnINCLUIR
+        '
+        Me.btnINCLUIR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnINCLUIR.Location = New System.Drawing.Point(12, 59)
+        Me.btnINCLUIR.Name = "btnINCLUIR"
+        Me.btnINCLUIR.Size = New System.Drawing.Size(81, 20)
+        Me.btnINCLUIR.TabIndex = 17
+        Me.btnINCLUIR.Text = "Incluir"
+        Me.btnINCLUIR.UseVisualStyleBackColor = True
+        '
+        'btnFECHAR
+        '
+        Me.btnFECHAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnFECHAR.Location = New System.Drawing.Point(12, 189)
+        Me.btnFECHAR.Name = "btnFECHAR"
+        Me.btnFECHAR.Size = New System.Drawing.Size(81, 20)
+        Me.btnFECHAR.TabIndex = 23
+        Me.btnFECHAR.Text = "Fechar"
+        Me.btnFECHAR.UseVisualStyleBackColor = True
+        '
+        'btnALTERAR
+        '
+        Me.btnALTERAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnALTERAR.Location = New System.Drawing.Point(12, 85)
+        Me.btnALTERAR.Name = "btnALTERAR"
+        Me.btnALTERAR.Size = New System.Drawing.Size(81, 20)
+        Me.btnALTERAR.TabIndex = 21
+        Me.btnALTERAR.Text = "Alterar"
+        Me.btnALTERAR.UseVisualStyleBackColor = True
+        '
+        'btnEXCLUIR
+        '
+        Me.btnEXCLUIR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnEXCLUIR.Location = New System.Drawing.Point(12, 111)
+        Me.btnEXCLUIR.Name = "btnEXCLUIR"
+        Me.btnEXCLUIR.Size = New System.Drawing.Size(81, 20)
+        Me.btnEXCLUIR.TabIndex = 22
+        Me.btnEXCLUIR.Text = "Excluir"
+        Me.btnEXCLUIR.UseVisualStyleBackColor = True
+        '
+        'btnCONFIGURAR
+        '
+        Me.btnCONFIGURAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnCONFIGURAR.Location = New System.Drawing.Point(12, 163)
+        Me.btnCONFIGURAR.Name = "btnCONFIGURAR"
+        Me.btnCONFIGURAR.Size = New System.Drawing.Size(81, 20)
+        Me.btnCONFIGURAR.TabIndex = 24
+        Me.btnCONFIGURAR.Text = "Configurar"
+        Me.btnCONFIGURAR.UseVisualStyleBackColor = True
+        '
+        'btnIMPRIMIR
+        '
+        Me.btnIMPRIMIR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnIMPRIMIR.Location = New System.Drawing.Point(12, 137)
+        Me.btnIMPRIMIR.Name = "btnIMPRIMIR"
+        Me.btnIMPRIMIR.Size = New System.Drawing.Size(81, 20)
+        Me.btnIMPRIMIR.TabIndex = 25
+        Me.btnIMPRIMIR.Text = "Imprimir"
+        Me.btnIMPRIMIR.UseVisualStyleBackColor = True
+        '
+        'frmRESPOSTAS_ANAMNESE
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(246, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(660, 451)
+        Me.Controls.Add(Me.btnIMPRIMIR)
+        Me.Controls.Add(Me.btnCONFIGURAR)
+        Me.Controls.Add(Me.btnFECHAR)
+        Me.Controls.Add(Me.btnALTERAR)
+        Me.Controls.Add(Me.btnEXCLUIR)
+        Me.Controls.Add(Me.dgvGRADE)
+        Me.Controls.Add(Me.btnINCLUIR)
+        Me.Controls.Add(Me.lblNOME)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.PictureBox1)
+        Me.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "frmRESPOSTAS_ANAMNESE"
+        Me.Text = "Fichas de Anamnese"
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgvGRADE, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents lblNOME As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents dgvGRADE As System.Windows.Forms.DataGridView
+    Friend WithEvents btnINCLUIR As ControlsNet.secBOTAO
+    Friend WithEvents btnFECHAR As ControlsNet.secBOTAO
+    Friend WithEvents btnALTERAR As ControlsNet.secBOTAO
+    Friend WithEvents btnEXCLUIR As ControlsNet.secBOTAO
+    Friend WithEvents btnCONFIGURAR As ControlsNet.secBOTAO
+    Friend WithEvents btnIMPRIMIR As ControlsNet.secBOTAO
+End Class
