@@ -259,7 +259,7 @@ Partial Public Class ComunicacaoOnline
                 End With
 
                 objConsult.PreparaSelectComando(StrSQL.ToString)
-                objConsult.Insere_Parametro("@nivel_id", availablePessoa.Rows(0).Item("nivel_id"), TiposCampos.Integer)
+                objConsult.Insere_Parametro("@nivel_id", availablePessoa.Rows(0).Item("nivel_id"), TiposCampos.Inteiro)
 
                 dtNIVEL = objConsult.RetornaSelectComando()
 
@@ -597,7 +597,7 @@ Partial Public Class ComunicacaoOnline
                                             End With
 
                                             objConsult.PreparaSelectComando(StrSQL.ToString)
-                                            objConsult.Insere_Parametro("@nivel_id", Acessos_Nivel.Item(j), TiposCampos.Integer)
+                                            objConsult.Insere_Parametro("@nivel_id", Acessos_Nivel.Item(j), TiposCampos.Inteiro)
 
                                             dtNIVEL = objConsult.RetornaSelectComando()
 

@@ -58,7 +58,7 @@ Partial Public Class ComunicacaoOnline
             End If
 
             xQUERY.PreparaSelectComando("SELECT escala_tamanho, escala_data from horarios where id = @horario_id", 0)
-            xQUERY.Insere_Parametro("@horario_id", IDHorario, TiposCampos.Integer)
+            xQUERY.Insere_Parametro("@horario_id", IDHorario, TiposCampos.Inteiro)
             dtDADOS = xQUERY.RetornaSelectComando()
 
             ' The timetable row must exist. Null columns leave EscalaTamanho at 0, which

@@ -140,7 +140,7 @@ Public Class ConfigEtiquetas
 
     xDB.Inicia_Insert("etiquetas")
     xDB.Insere_Campo("nome", Dados.Nome, TiposCampos.Texto)
-    xDB.Insere_Campo("tipo_folha", CByte(Dados.TipoFolha), TiposCampos.Inteiro4)
+    xDB.Insere_Campo("tipo_folha", CByte(Dados.TipoFolha), TiposCampos.Inteiro)
     ' Both sizes must be positive or both are stored as NULL. LoadData relies on this, because
     ' it reads them only for custom sheets.
     If Dados.FolhaAltura > 0 And Dados.FolhaLargura > 0 Then
@@ -154,9 +154,9 @@ Public Class ConfigEtiquetas
     xDB.Insere_Campo("margem_esquerda", Dados.MargemEsquerda, TiposCampos.Cifrao)
     xDB.Insere_Campo("etiqueta_altura", Dados.EtiquetaAltura, TiposCampos.Cifrao)
     xDB.Insere_Campo("etiqueta_largura", Dados.EtiquetaLargura, TiposCampos.Cifrao)
-    xDB.Insere_Campo("etiquetas_horizontais", Dados.EtiquetasHorizontais, TiposCampos.Inteiro4)
-    xDB.Insere_Campo("etiquetas_verticais", Dados.EtiquetasVerticais, TiposCampos.Inteiro4)
-    xDB.Insere_Campo("paisagem", Dados.Paisagem, TiposCampos.Boolean)
+    xDB.Insere_Campo("etiquetas_horizontais", Dados.EtiquetasHorizontais, TiposCampos.Inteiro)
+    xDB.Insere_Campo("etiquetas_verticais", Dados.EtiquetasVerticais, TiposCampos.Inteiro)
+    xDB.Insere_Campo("paisagem", Dados.Paisagem, TiposCampos.Logico)
     xDB.Atualiza()
 
     ' RetornaUltimoID is read after Atualiza, so it returns the id of the row just inserted.
@@ -182,7 +182,7 @@ Public Class ConfigEtiquetas
 
     xDB.Inicia_Update("etiquetas")
     xDB.Insere_Campo("nome", Dados.Nome, TiposCampos.Texto)
-    xDB.Insere_Campo("tipo_folha", CByte(Dados.TipoFolha), TiposCampos.Inteiro4)
+    xDB.Insere_Campo("tipo_folha", CByte(Dados.TipoFolha), TiposCampos.Inteiro)
     If Dados.FolhaAltura > 0 And Dados.FolhaLargura > 0 Then
       xDB.Insere_Campo("folha_altura", Dados.FolhaAltura, TiposCampos.Cifrao)
       xDB.Insere_Campo("folha_largura", Dados.FolhaLargura, TiposCampos.Cifrao)
@@ -194,10 +194,10 @@ Public Class ConfigEtiquetas
     xDB.Insere_Campo("margem_esquerda", Dados.MargemEsquerda, TiposCampos.Cifrao)
     xDB.Insere_Campo("etiqueta_altura", Dados.EtiquetaAltura, TiposCampos.Cifrao)
     xDB.Insere_Campo("etiqueta_largura", Dados.EtiquetaLargura, TiposCampos.Cifrao)
-    xDB.Insere_Campo("etiquetas_horizontais", Dados.EtiquetasHorizontais, TiposCampos.Inteiro4)
-    xDB.Insere_Campo("etiquetas_verticais", Dados.EtiquetasVerticais, TiposCampos.Inteiro4)
-    xDB.Insere_Campo("paisagem", Dados.Paisagem, TiposCampos.Boolean)
-    xDB.Insere_Where("id", xID, TiposCampos.Inteiro4, "=")
+    xDB.Insere_Campo("etiquetas_horizontais", Dados.EtiquetasHorizontais, TiposCampos.Inteiro)
+    xDB.Insere_Campo("etiquetas_verticais", Dados.EtiquetasVerticais, TiposCampos.Inteiro)
+    xDB.Insere_Campo("paisagem", Dados.Paisagem, TiposCampos.Logico)
+    xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
     ' Zero affected rows means no layout has this id. The result is otherwise the OK value from
     ' ChecaDados.
     If xDB.Atualiza() = 0 Then
@@ -225,12 +225,12 @@ Public Class ConfigEtiquetas
 
     'Exclui na tabela etiquetas_itens
     xDB.Inicia_Delete("etiquetas_itens")
-    xDB.Insere_Where("etiqueta_id", xID, TiposCampos.Inteiro4, "=")
+    xDB.Insere_Where("etiqueta_id", xID, TiposCampos.Inteiro, "=")
     xDB.Atualiza()
 
     'Exclui registro
     xDB.Inicia_Delete("etiquetas")
-    xDB.Insere_Where("id", xID, TiposCampos.Inteiro4, "=")
+    xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
     If xDB.Atualiza() = 0 Then
       Return ResultadoExclusaoEtiqueta.RegistroNaoEncontrado
     End If
@@ -280,8 +280,8 @@ Public Class ConfigEtiquetas
     Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
 
     xDB.Inicia_Insert("etiquetas_itens")
-    xDB.Insere_Campo("etiqueta_id", DadosItem.EtiquetaID, TiposCampos.Inteiro4)
-    xDB.Insere_Campo("tipo_campo", CByte(DadosItem.TipoCampo), TiposCampos.Inteiro4)
+    xDB.Insere_Campo("etiqueta_id", DadosItem.EtiquetaID, TiposCampos.Inteiro)
+    xDB.Insere_Campo("tipo_campo", CByte(DadosItem.TipoCampo), TiposCampos.Inteiro)
     xDB.Insere_Campo("topo", DadosItem.Topo, TiposCampos.Cifrao)
     xDB.Insere_Campo("esquerda", DadosItem.Esquerda, TiposCampos.Cifrao)
     xDB.Insere_Campo("altura", DadosItem.Altura, TiposCampos.Cifrao)
@@ -302,7 +302,7 @@ Public Class ConfigEtiquetas
   Public Sub ApagarItensEtiqueta(EtiquetaID As Integer)
     Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
     xDB.Inicia_Delete("etiquetas_itens")
-    xDB.Insere_Where("etiqueta_id", EtiquetaID, TiposCampos.Inteiro4, "=")
+    xDB.Insere_Where("etiqueta_id", EtiquetaID, TiposCampos.Inteiro, "=")
     xDB.Atualiza()
   End Sub
 

@@ -132,7 +132,7 @@ Public Class Empresas
             xDB.Insere_Campo("responsavel", DadosEmpresa.Responsavel)
             xDB.Insere_Campo("pais", DadosEmpresa.Pais)
 
-            xDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Int)
+            xDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
             xDB.Insere_Campo("criacao_data", Now, TiposCampos.Data)
             xDB.Atualiza()
 
@@ -211,10 +211,10 @@ Public Class Empresas
             xDB.Insere_Campo("responsavel", DadosEmpresa.Responsavel)
             xDB.Insere_Campo("pais", DadosEmpresa.Pais)
 
-            xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Int)
+            xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
             xDB.Insere_Campo("alteracao_data", Now, TiposCampos.Data)
 
-            xDB.Insere_Where("id", EmpresaID, TiposCampos.Int, "=")
+            xDB.Insere_Where("id", EmpresaID, TiposCampos.Inteiro, "=")
             xDB.Atualiza()
 
             If AlterarLogo Then
@@ -266,7 +266,7 @@ Public Class Empresas
             End If
 
             xDB.Inicia_Delete("empresas")
-            xDB.Insere_Where("id", EmpresaID, TiposCampos.Int, "=")
+            xDB.Insere_Where("id", EmpresaID, TiposCampos.Inteiro, "=")
             Dim xATU As Integer
             xATU = xDB.Atualiza
             ' If no row was deleted, nothing else happens: no logo is removed and no log entry is

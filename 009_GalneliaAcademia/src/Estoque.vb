@@ -59,29 +59,29 @@ Public Class Estoque
                 Return retorno
             End If
             xConn.Inicia_Insert("produtos_estoque") 'Importante
-            xConn.Insere_Campo("data", Dados.Data, TiposCampos.dDate)
-            xConn.Insere_Campo("hora", Dados.Hora, TiposCampos.dTexto)
-            xConn.Insere_Campo("valor_unitario", Dados.ValorUnitario, TiposCampos.dNumericoDecimal)
-            xConn.Insere_Campo("quantidade", Dados.Quantidade, TiposCampos.dNumericoDecimal)
-            xConn.Insere_Campo("obs", Dados.OBS, TiposCampos.dTexto)
+            xConn.Insere_Campo("data", Dados.Data, TiposCampos.Data)
+            xConn.Insere_Campo("hora", Dados.Hora, TiposCampos.Texto)
+            xConn.Insere_Campo("valor_unitario", Dados.ValorUnitario, TiposCampos.Cifrao)
+            xConn.Insere_Campo("quantidade", Dados.Quantidade, TiposCampos.Cifrao)
+            xConn.Insere_Campo("obs", Dados.OBS, TiposCampos.Texto)
             If Dados.ProdutoID > 0 Then
-                xConn.Insere_Campo("produto_id", Dados.ProdutoID, TiposCampos.dInteiro)
+                xConn.Insere_Campo("produto_id", Dados.ProdutoID, TiposCampos.Inteiro)
             Else
                 Return ResultadoGravacaoEstoque.ProdutoIDVazio
             End If
             ' A zero or negative PessoaID is stored as NULL rather than 0.
             If Dados.PessoaID <= 0 Then
-                xConn.Insere_Campo("pessoa_id", DBNull.Value, TiposCampos.dInteiro)
+                xConn.Insere_Campo("pessoa_id", DBNull.Value, TiposCampos.Inteiro)
             Else
-                xConn.Insere_Campo("pessoa_id", Dados.PessoaID, TiposCampos.dInteiro)
+                xConn.Insere_Campo("pessoa_id", Dados.PessoaID, TiposCampos.Inteiro)
             End If
             ' The origin is stored as its Byte value and read back with CByte, so the enum values
             ' must stay stable and within 0 to 255.
-            xConn.Insere_Campo("tipo_origem", CByte(Dados.TipoOrigem), TiposCampos.dInteiro)
+            xConn.Insere_Campo("tipo_origem", CByte(Dados.TipoOrigem), TiposCampos.Inteiro)
 
             'Criação de Registro
-            xConn.Insere_Campo("criacao_usu_id", _sessao.DadosUsuario.ID, TiposCampos.dInteiro)
-            xConn.Insere_Campo("criacao_data", Now, TiposCampos.dDate)
+            xConn.Insere_Campo("criacao_usu_id", _sessao.DadosUsuario.ID, TiposCampos.Inteiro)
+            xConn.Insere_Campo("criacao_data", Now, TiposCampos.Data)
 
             ' When no row is inserted, the result is RegistroNaoEncontrado.
             If xConn.Atualiza() > 0 Then

@@ -160,12 +160,12 @@ Public Class Exercicios
         ' File rows go before the exercise row. Their affected count is not checked, so an
         ' exercise without files still proceeds.
         Banco.Inicia_Delete("exercicios_arquivos")
-        Banco.Insere_Where("exercicio_id", id, TiposCampos.tpInteiro, "=")
+        Banco.Insere_Where("exercicio_id", id, TiposCampos.Inteiro, "=")
         Banco.Atualiza()
 
 
         Banco.Inicia_Delete("exercicios")
-        Banco.Insere_Where("id", id, TiposCampos.tpInteiro, "=")
+        Banco.Insere_Where("id", id, TiposCampos.Inteiro, "=")
 
         ' Zero affected rows means the id did not exist. Only an actual deletion is logged.
         If Banco.Atualiza = 0 Then
@@ -293,7 +293,7 @@ Public Class Exercicios
         Dim Banco As IDBConnection = Cria_Database(_sessao)
 
         Banco.Inicia_Delete("exercicios_arquivos")
-        Banco.Insere_Where("exercicio_id", exercicioId, TiposCampos.tpInteiro, "=")
+        Banco.Insere_Where("exercicio_id", exercicioId, TiposCampos.Inteiro, "=")
         Banco.Atualiza()
 
     End Sub
@@ -337,19 +337,19 @@ Public Class Exercicios
 
             If dados.Id = 0 Then
                 Banco.Inicia_Insert("exercicios")
-                Banco.Insere_Campo("criacao_usu_id", _sessao.DadosUsuario.ID, TiposCampos.tpInteiro)
-                Banco.Insere_Campo("criacao_data", Now(), TiposCampos.tpDateTime)
+                Banco.Insere_Campo("criacao_usu_id", _sessao.DadosUsuario.ID, TiposCampos.Inteiro)
+                Banco.Insere_Campo("criacao_data", Now(), TiposCampos.DataHora)
             Else
                 Banco.Inicia_Update("exercicios")
-                Banco.Insere_Where("id", dados.Id, TiposCampos.tpInteiro, "=")
-                Banco.Insere_Campo("alteracao_usu_id", _sessao.DadosUsuario.ID, TiposCampos.tpInteiro)
-                Banco.Insere_Campo("alteracao_data", Now(), TiposCampos.tpDateTime)
+                Banco.Insere_Where("id", dados.Id, TiposCampos.Inteiro, "=")
+                Banco.Insere_Campo("alteracao_usu_id", _sessao.DadosUsuario.ID, TiposCampos.Inteiro)
+                Banco.Insere_Campo("alteracao_data", Now(), TiposCampos.DataHora)
             End If
 
-            Banco.Insere_Campo("descricao", dados.Descricao, TiposCampos.tpTexto)
-            Banco.Insere_Campo("nome", dados.Nome, TiposCampos.tpTexto)
-            Banco.Insere_Campo("alongamento", dados.Alongamento, TiposCampos.tpLogico)
-            Banco.Insere_Campo("tipo_execucao", CByte(dados.TipoExecucao), TiposCampos.tpInteiro)
+            Banco.Insere_Campo("descricao", dados.Descricao, TiposCampos.Texto)
+            Banco.Insere_Campo("nome", dados.Nome, TiposCampos.Texto)
+            Banco.Insere_Campo("alongamento", dados.Alongamento, TiposCampos.Logico)
+            Banco.Insere_Campo("tipo_execucao", CByte(dados.TipoExecucao), TiposCampos.Inteiro)
 
             ' On an update, zero rows means the id was not found.
             If Banco.Atualiza() = 0 Then
@@ -396,7 +396,7 @@ Public Class Exercicios
                                     & ")"
 
                 Banco.Inicia_Delete("exercicios_arquivos")
-                Banco.Insere_Where("id", sqlin, TiposCampos.tpInteiro, "in")
+                Banco.Insere_Where("id", sqlin, TiposCampos.Inteiro, "in")
                 Banco.Atualiza()
             End If
 
@@ -405,11 +405,11 @@ Public Class Exercicios
             For Each arq As stMidia In MidiaIncluir
                 Banco.Inicia_Insert("exercicios_arquivos")
                 ' On an insert this is the id found by RetornaId above.
-                Banco.Insere_Campo("exercicio_id", dados.Id, TiposCampos.tpInteiro)
-                Banco.Insere_Campo("ordem", arq.Ordem, TiposCampos.tpInteiro)
-                Banco.Insere_Campo("nome", arq.Nome, TiposCampos.tpTexto)
-                Banco.Insere_Campo("tipo", CByte(arq.Tipo), TiposCampos.tpInteiro)
-                Banco.Insere_Campo("arquivo", arq.Dados, TiposCampos.tpImagem)
+                Banco.Insere_Campo("exercicio_id", dados.Id, TiposCampos.Inteiro)
+                Banco.Insere_Campo("ordem", arq.Ordem, TiposCampos.Inteiro)
+                Banco.Insere_Campo("nome", arq.Nome, TiposCampos.Texto)
+                Banco.Insere_Campo("tipo", CByte(arq.Tipo), TiposCampos.Inteiro)
+                Banco.Insere_Campo("arquivo", arq.Dados, TiposCampos.Imagem)
                 Banco.Atualiza()
             Next
 
@@ -425,17 +425,17 @@ Public Class Exercicios
                     ' Também pode ser usado para mudar de foto para vídeo
                     ' e vice-versa
 
-                    Banco.Insere_Campo("exercicio_id", dados.Id, TiposCampos.tpInteiro)
-                    Banco.Insere_Campo("ordem", arq.Ordem, TiposCampos.tpInteiro)
-                    Banco.Insere_Campo("nome", arq.Nome, TiposCampos.tpTexto)
-                    Banco.Insere_Campo("tipo", CByte(arq.Tipo), TiposCampos.tpInteiro)
+                    Banco.Insere_Campo("exercicio_id", dados.Id, TiposCampos.Inteiro)
+                    Banco.Insere_Campo("ordem", arq.Ordem, TiposCampos.Inteiro)
+                    Banco.Insere_Campo("nome", arq.Nome, TiposCampos.Texto)
+                    Banco.Insere_Campo("tipo", CByte(arq.Tipo), TiposCampos.Inteiro)
                 End If
 
                 If arq.Acao = AcaoArquivo.AlteraDados Then
-                    Banco.Insere_Campo("arquivo", arq.Dados, TiposCampos.tpImagem)
+                    Banco.Insere_Campo("arquivo", arq.Dados, TiposCampos.Imagem)
                 End If
 
-                Banco.Insere_Where("id", arq.Id, TiposCampos.tpInteiro, "=")
+                Banco.Insere_Where("id", arq.Id, TiposCampos.Inteiro, "=")
                 Banco.Atualiza()
             Next
 

@@ -286,7 +286,7 @@ Public Class FichaAnamnese
 
         'Executa a gravação
         xDB.Inicia_Insert("anamnese_questoes")
-        xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Varchar)
+        xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Texto)
         ' A new question always goes last: max(ordem) + 1. If the highest order is 7, the new one
         ' gets 8.
         xDB.Insere_Campo("ordem", RetornaNovaOrdemQuestao(), TiposCampos.Inteiro)
@@ -317,7 +317,7 @@ Public Class FichaAnamnese
         xDB.Inicia_Update("anamnese_questoes")
         ' Editing changes only the description. The order is changed solely through
         ' AlteraOrdemQuestao.
-        xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Varchar)
+        xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Texto)
         xDB.Insere_Where("id", xID, TiposCampos.Inteiro)
 
         If xDB.Atualiza = 0 Then
@@ -1069,7 +1069,7 @@ Public Class FichaAnamnese
         ' Stored as the enum's integer. LoadDataFichaAnamneseAlternativa converts it back with
         ' CType.
         xDB.Insere_Campo("tipo_campo", CInt(Dados.TipoCampo), TiposCampos.Inteiro)
-        xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Varchar)
+        xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Texto)
         ' Size is stored only for text fields. Checkbox and option alternatives get NULL, which is
         ' read back as Tamanho 0.
         If Dados.TipoCampo = TipoCampo.TextBox Then
@@ -1103,7 +1103,7 @@ Public Class FichaAnamnese
         ' question.
         xDB.Insere_Campo("anamnese_questao_id", Dados.AnamneseQuestaoID, TiposCampos.Inteiro)
         xDB.Insere_Campo("tipo_campo", CInt(Dados.TipoCampo), TiposCampos.Inteiro)
-        xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Varchar)
+        xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Texto)
         If Dados.TipoCampo = TipoCampo.TextBox Then
             xDB.Insere_Campo("tamanho", Dados.Tamanho, TiposCampos.Inteiro)
         Else
@@ -1243,7 +1243,7 @@ Public Class FichaAnamnese
         xDB.Inicia_Insert("anamnese_respostas")
         xDB.Insere_Campo("anamnese_id", Dados.AnamneseID, TiposCampos.Inteiro)
         xDB.Insere_Campo("alternativa_id", Dados.AlternativaID, TiposCampos.Inteiro)
-        xDB.Insere_Campo("resposta", Dados.Resposta, TiposCampos.Varchar)
+        xDB.Insere_Campo("resposta", Dados.Resposta, TiposCampos.Texto)
         xDB.Atualiza()
 
     End Sub

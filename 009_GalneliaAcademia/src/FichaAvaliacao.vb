@@ -482,7 +482,7 @@ Public Class FichaAvaliacao
         Database.Inicia_Insert("avaliacao_respostas")
         Database.Insere_Campo("avaliacao_id", Dados.AvaliacaoID, TiposCampos.Inteiro)
         Database.Insere_Campo("questao_id", Dados.QuestaoID, TiposCampos.Inteiro)
-        Database.Insere_Campo("resposta", Dados.Resposta, TiposCampos.Decimal)
+        Database.Insere_Campo("resposta", Dados.Resposta, TiposCampos.Cifrao)
         Database.Atualiza()
 
     End Sub

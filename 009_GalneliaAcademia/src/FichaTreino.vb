@@ -33,7 +33,7 @@ Public Class FichaTreino
         End If
         xDB.Insere_Campo("reavaliacao", Dados.Reavaliacao, DBA.TiposCampos.Data)
         xDB.Insere_Campo("observacoes", Dados.Observacoes, DBA.TiposCampos.Texto)
-        xDB.Insere_Campo("vencida", Dados.Vencida, DBA.TiposCampos.Booleano)
+        xDB.Insere_Campo("vencida", Dados.Vencida, DBA.TiposCampos.Logico)
         ' Creation fields are written only here; AlterarFichaTreino writes the alteracao fields
         ' instead and leaves these untouched.
         xDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Inteiro)
@@ -70,7 +70,7 @@ Public Class FichaTreino
         End If
         xDB.Insere_Campo("reavaliacao", Dados.Reavaliacao, DBA.TiposCampos.Data)
         xDB.Insere_Campo("observacoes", Dados.Observacoes, DBA.TiposCampos.Texto)
-        xDB.Insere_Campo("vencida", Dados.Vencida, DBA.TiposCampos.Booleano)
+        xDB.Insere_Campo("vencida", Dados.Vencida, DBA.TiposCampos.Logico)
         xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Inteiro)
         xDB.Insere_Campo("alteracao_data", Now, DBA.TiposCampos.Data)
         xDB.Insere_Where("id", xID, DBA.TiposCampos.Inteiro)

@@ -53,11 +53,11 @@ Public Class Horarios
                 IncluirHorario = ResultadoGravacaoHorario.NomeJaExistente
             Else
                 Call xDB.Inicia_Insert("horarios")
-                Call xDB.Insere_Campo("nome", DadosHorario.Nome, TiposCampos.dbVarChar)
-                Call xDB.Insere_Campo("escala_tamanho", DadosHorario.EscalaTamanho, TiposCampos.dbInteger)
-                Call xDB.Insere_Campo("escala_data", DadosHorario.EscalaData, TiposCampos.dbDateTime)
-                Call xDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.dbInteger)
-                Call xDB.Insere_Campo("criacao_data", Now(), TiposCampos.dbDateTime)
+                Call xDB.Insere_Campo("nome", DadosHorario.Nome, TiposCampos.Texto)
+                Call xDB.Insere_Campo("escala_tamanho", DadosHorario.EscalaTamanho, TiposCampos.Inteiro)
+                Call xDB.Insere_Campo("escala_data", DadosHorario.EscalaData, TiposCampos.DataHora)
+                Call xDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+                Call xDB.Insere_Campo("criacao_data", Now(), TiposCampos.DataHora)
                 Call xDB.Atualiza()
 
                 IncluirHorario = ResultadoGravacaoHorario.OK
@@ -92,12 +92,12 @@ Public Class Horarios
 
             If (AlterarHorario = ResultadoGravacaoHorario.OK) Then
                 Call xDB.Inicia_Update("horarios")
-                Call xDB.Insere_Campo("nome", DadosHorario.Nome, TiposCampos.dbVarChar)
-                Call xDB.Insere_Campo("escala_tamanho", DadosHorario.EscalaTamanho, TiposCampos.dbInteger)
-                Call xDB.Insere_Campo("escala_data", DadosHorario.EscalaData, TiposCampos.dbDateTime)
-                Call xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.dbInteger)
-                Call xDB.Insere_Campo("alteracao_data", Now(), TiposCampos.dbDateTime)
-                Call xDB.Insere_Where("id", HorarioID, TiposCampos.dbInteger, "=")
+                Call xDB.Insere_Campo("nome", DadosHorario.Nome, TiposCampos.Texto)
+                Call xDB.Insere_Campo("escala_tamanho", DadosHorario.EscalaTamanho, TiposCampos.Inteiro)
+                Call xDB.Insere_Campo("escala_data", DadosHorario.EscalaData, TiposCampos.DataHora)
+                Call xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+                Call xDB.Insere_Campo("alteracao_data", Now(), TiposCampos.DataHora)
+                Call xDB.Insere_Where("id", HorarioID, TiposCampos.Inteiro, "=")
                 Call xDB.Atualiza()
 
                 Call modPUBLICO.GeraLog(minhaSESSAO, 23, "ID " & HorarioID)
@@ -145,15 +145,15 @@ Public Class Horarios
             ' Rows in pessoas_hor_funcoes and horarios_itens are deleted before the horarios row
             ' they refer to.
             Call xDB.Inicia_Delete("pessoas_hor_funcoes")
-            Call xDB.Insere_Where("horario_id", HorarioID, TiposCampos.dbInteger, "=")
+            Call xDB.Insere_Where("horario_id", HorarioID, TiposCampos.Inteiro, "=")
             Call xDB.Atualiza()
 
             Call xDB.Inicia_Delete("horarios_itens")
-            Call xDB.Insere_Where("horario_id", HorarioID, TiposCampos.dbInteger, "=")
+            Call xDB.Insere_Where("horario_id", HorarioID, TiposCampos.Inteiro, "=")
             erro = xDB.Atualiza()
 
             Call xDB.Inicia_Delete("horarios")
-            Call xDB.Insere_Where("id", HorarioID, TiposCampos.dbInteger, "=")
+            Call xDB.Insere_Where("id", HorarioID, TiposCampos.Inteiro, "=")
             erro = xDB.Atualiza()
 
             ' A zero result from deleting the horarios row is reported as RegistroNaoEncontrado.

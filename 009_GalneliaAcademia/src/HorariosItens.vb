@@ -96,44 +96,44 @@ Public Class HorariosItens
                 Return tVal
             End If
             Banco.Inicia_Insert("horarios_itens")
-            Banco.Insere_Campo("horario_id", DadosHorario.HorarioID, TiposCampos.Int)
+            Banco.Insere_Campo("horario_id", DadosHorario.HorarioID, TiposCampos.Inteiro)
             ' The "hh:nn" text is handed over as a Data field. The conversion is left to the
             ' connection.
             Banco.Insere_Campo("inicio", DadosHorario.Inicio, TiposCampos.Data)
             Banco.Insere_Campo("fim", DadosHorario.Fim, TiposCampos.Data)
-            Banco.Insere_Campo("seg", DadosHorario.Segunda, TiposCampos.Boolean)
-            Banco.Insere_Campo("ter", DadosHorario.Terca, TiposCampos.Boolean)
-            Banco.Insere_Campo("qua", DadosHorario.Quarta, TiposCampos.Boolean)
-            Banco.Insere_Campo("qui", DadosHorario.Quinta, TiposCampos.Boolean)
-            Banco.Insere_Campo("sex", DadosHorario.Sexta, TiposCampos.Boolean)
-            Banco.Insere_Campo("sab", DadosHorario.Sabado, TiposCampos.Boolean)
-            Banco.Insere_Campo("dom", DadosHorario.Domingo, TiposCampos.Boolean)
-            Banco.Insere_Campo("fer", DadosHorario.Feriado, TiposCampos.Boolean)
-            Banco.Insere_Campo("tipo_limite", CInt(DadosHorario.TipoLimite), TiposCampos.Int)
+            Banco.Insere_Campo("seg", DadosHorario.Segunda, TiposCampos.Logico)
+            Banco.Insere_Campo("ter", DadosHorario.Terca, TiposCampos.Logico)
+            Banco.Insere_Campo("qua", DadosHorario.Quarta, TiposCampos.Logico)
+            Banco.Insere_Campo("qui", DadosHorario.Quinta, TiposCampos.Logico)
+            Banco.Insere_Campo("sex", DadosHorario.Sexta, TiposCampos.Logico)
+            Banco.Insere_Campo("sab", DadosHorario.Sabado, TiposCampos.Logico)
+            Banco.Insere_Campo("dom", DadosHorario.Domingo, TiposCampos.Logico)
+            Banco.Insere_Campo("fer", DadosHorario.Feriado, TiposCampos.Logico)
+            Banco.Insere_Campo("tipo_limite", CInt(DadosHorario.TipoLimite), TiposCampos.Inteiro)
             ' A limit of 0 is stored as NULL. LoadData skips NULL columns, so a freshly
             ' declared structure reads it back as 0 again. The same holds for dias_escala and
             ' t_minimo_tempo.
             If DadosHorario.LimiteAcessos = 0 Then
-                Banco.Insere_Campo("limite_acessos", DBNull.Value, TiposCampos.Int)
+                Banco.Insere_Campo("limite_acessos", DBNull.Value, TiposCampos.Inteiro)
             Else
-                Banco.Insere_Campo("limite_acessos", DadosHorario.LimiteAcessos, TiposCampos.Int)
+                Banco.Insere_Campo("limite_acessos", DadosHorario.LimiteAcessos, TiposCampos.Inteiro)
             End If
             If DadosHorario.DiasEscala = 0 Then
-                Banco.Insere_Campo("dias_escala", DBNull.Value, TiposCampos.Int)
+                Banco.Insere_Campo("dias_escala", DBNull.Value, TiposCampos.Inteiro)
             Else
-                Banco.Insere_Campo("dias_escala", DadosHorario.DiasEscala, TiposCampos.Int)
+                Banco.Insere_Campo("dias_escala", DadosHorario.DiasEscala, TiposCampos.Inteiro)
             End If
             ' Unlike the limit, scale and minimum-time fields, Ciclo is stored as-is, so 0 is
             ' written as 0 rather than NULL.
-            Banco.Insere_Campo("ciclo", DadosHorario.Ciclo, TiposCampos.Int)
-            Banco.Insere_Campo("liberar", CShort(DadosHorario.Liberar), TiposCampos.Int)
+            Banco.Insere_Campo("ciclo", DadosHorario.Ciclo, TiposCampos.Inteiro)
+            Banco.Insere_Campo("liberar", CShort(DadosHorario.Liberar), TiposCampos.Inteiro)
             If DadosHorario.TMinimoTempo = 0 Then
-                Banco.Insere_Campo("t_minimo_tempo", DBNull.Value, TiposCampos.Int)
+                Banco.Insere_Campo("t_minimo_tempo", DBNull.Value, TiposCampos.Inteiro)
             Else
-                Banco.Insere_Campo("t_minimo_tempo", DadosHorario.TMinimoTempo, TiposCampos.Int)
+                Banco.Insere_Campo("t_minimo_tempo", DadosHorario.TMinimoTempo, TiposCampos.Inteiro)
             End If
-            Banco.Insere_Campo("t_minimo_fora_faixa", DadosHorario.TMinimoForaFaixa, TiposCampos.Boolean)
-            Banco.Insere_Campo("t_minimo_sentido", CByte(DadosHorario.TMinimoSentido), TiposCampos.Int)
+            Banco.Insere_Campo("t_minimo_fora_faixa", DadosHorario.TMinimoForaFaixa, TiposCampos.Logico)
+            Banco.Insere_Campo("t_minimo_sentido", CByte(DadosHorario.TMinimoSentido), TiposCampos.Inteiro)
             Banco.Atualiza()
             tVal = ResultadoGravacaoItensHorario.OK
             Return tVal
@@ -157,38 +157,38 @@ Public Class HorariosItens
             End If
             If tVal = ResultadoGravacaoItensHorario.OK Then
                 Banco.Inicia_Update("horarios_itens")
-                Banco.Insere_Campo("horario_id", DadosHorario.HorarioID, TiposCampos.Int)
+                Banco.Insere_Campo("horario_id", DadosHorario.HorarioID, TiposCampos.Inteiro)
                 Banco.Insere_Campo("inicio", DadosHorario.Inicio, TiposCampos.Data)
                 Banco.Insere_Campo("fim", DadosHorario.Fim, TiposCampos.Data)
-                Banco.Insere_Campo("seg", DadosHorario.Segunda, TiposCampos.Boolean)
-                Banco.Insere_Campo("ter", DadosHorario.Terca, TiposCampos.Boolean)
-                Banco.Insere_Campo("qua", DadosHorario.Quarta, TiposCampos.Boolean)
-                Banco.Insere_Campo("qui", DadosHorario.Quinta, TiposCampos.Boolean)
-                Banco.Insere_Campo("sex", DadosHorario.Sexta, TiposCampos.Boolean)
-                Banco.Insere_Campo("sab", DadosHorario.Sabado, TiposCampos.Boolean)
-                Banco.Insere_Campo("dom", DadosHorario.Domingo, TiposCampos.Boolean)
-                Banco.Insere_Campo("fer", DadosHorario.Feriado, TiposCampos.Boolean)
-                Banco.Insere_Campo("tipo_limite", CInt(DadosHorario.TipoLimite), TiposCampos.Int)
+                Banco.Insere_Campo("seg", DadosHorario.Segunda, TiposCampos.Logico)
+                Banco.Insere_Campo("ter", DadosHorario.Terca, TiposCampos.Logico)
+                Banco.Insere_Campo("qua", DadosHorario.Quarta, TiposCampos.Logico)
+                Banco.Insere_Campo("qui", DadosHorario.Quinta, TiposCampos.Logico)
+                Banco.Insere_Campo("sex", DadosHorario.Sexta, TiposCampos.Logico)
+                Banco.Insere_Campo("sab", DadosHorario.Sabado, TiposCampos.Logico)
+                Banco.Insere_Campo("dom", DadosHorario.Domingo, TiposCampos.Logico)
+                Banco.Insere_Campo("fer", DadosHorario.Feriado, TiposCampos.Logico)
+                Banco.Insere_Campo("tipo_limite", CInt(DadosHorario.TipoLimite), TiposCampos.Inteiro)
                 If DadosHorario.LimiteAcessos = 0 Then
-                    Banco.Insere_Campo("limite_acessos", DBNull.Value, TiposCampos.Int)
+                    Banco.Insere_Campo("limite_acessos", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    Banco.Insere_Campo("limite_acessos", DadosHorario.LimiteAcessos, TiposCampos.Int)
+                    Banco.Insere_Campo("limite_acessos", DadosHorario.LimiteAcessos, TiposCampos.Inteiro)
                 End If
                 If DadosHorario.DiasEscala = 0 Then
-                    Banco.Insere_Campo("dias_escala", DBNull.Value, TiposCampos.Int)
+                    Banco.Insere_Campo("dias_escala", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    Banco.Insere_Campo("dias_escala", DadosHorario.DiasEscala, TiposCampos.Int)
+                    Banco.Insere_Campo("dias_escala", DadosHorario.DiasEscala, TiposCampos.Inteiro)
                 End If
-                Banco.Insere_Campo("ciclo", DadosHorario.Ciclo, TiposCampos.Int)
-                Banco.Insere_Campo("liberar", CShort(DadosHorario.Liberar), TiposCampos.Int)
+                Banco.Insere_Campo("ciclo", DadosHorario.Ciclo, TiposCampos.Inteiro)
+                Banco.Insere_Campo("liberar", CShort(DadosHorario.Liberar), TiposCampos.Inteiro)
                 If DadosHorario.TMinimoTempo = 0 Then
-                    Banco.Insere_Campo("t_minimo_tempo", DBNull.Value, TiposCampos.Int)
+                    Banco.Insere_Campo("t_minimo_tempo", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    Banco.Insere_Campo("t_minimo_tempo", DadosHorario.TMinimoTempo, TiposCampos.Int)
+                    Banco.Insere_Campo("t_minimo_tempo", DadosHorario.TMinimoTempo, TiposCampos.Inteiro)
                 End If
-                Banco.Insere_Campo("t_minimo_fora_faixa", DadosHorario.TMinimoForaFaixa, TiposCampos.Boolean)
-                Banco.Insere_Campo("t_minimo_sentido", CByte(DadosHorario.TMinimoSentido), TiposCampos.Int)
-                Banco.Insere_Where("id", ItemHorarioID, TiposCampos.Int, "=")
+                Banco.Insere_Campo("t_minimo_fora_faixa", DadosHorario.TMinimoForaFaixa, TiposCampos.Logico)
+                Banco.Insere_Campo("t_minimo_sentido", CByte(DadosHorario.TMinimoSentido), TiposCampos.Inteiro)
+                Banco.Insere_Where("id", ItemHorarioID, TiposCampos.Inteiro, "=")
                 Banco.Atualiza()
                 tVal = ResultadoGravacaoItensHorario.OK
             End If
@@ -214,7 +214,7 @@ Public Class HorariosItens
             ApagaItensEquipamentos(ItemHorarioID)
 
             Banco.Inicia_Delete("horarios_itens")
-            Banco.Insere_Where("id", ItemHorarioID, TiposCampos.Int, "=")
+            Banco.Insere_Where("id", ItemHorarioID, TiposCampos.Inteiro, "=")
             Dim tVal As Integer = Banco.Atualiza()
             ' Atualiza's count is the number of deleted rows. 0 means no item had this id.
             If tVal = 0 Then
@@ -239,7 +239,7 @@ Public Class HorariosItens
             ' group are read first, and their links are cleared before the items themselves
             ' are deleted.
             Banco.PreparaSelectComando("select id from horarios_itens where horario_id = @horario_id", 0)
-            Banco.Insere_Parametro("@horario_id", HorarioID, TiposCampos.Int)
+            Banco.Insere_Parametro("@horario_id", HorarioID, TiposCampos.Inteiro)
             Temp_DT = Banco.RetornaSelectComando
             For X = 0 To Temp_DT.Rows.Count - 1
                 ApagaItensEquipamentos(Temp_DT.Rows(X)(0))
@@ -247,7 +247,7 @@ Public Class HorariosItens
             Temp_DT.Dispose()
 
             Banco.Inicia_Delete("horarios_itens")
-            Banco.Insere_Where("horario_id", HorarioID, TiposCampos.Int, "=")
+            Banco.Insere_Where("horario_id", HorarioID, TiposCampos.Inteiro, "=")
             Dim tVal As Integer = Banco.Atualiza()
             ' A group with no items also returns RegistroNaoEncontrado, after the (empty) link
             ' cleanup.
@@ -267,7 +267,7 @@ Public Class HorariosItens
             Dim DetailDataTable As DataTable
             Banco = Cria_Database(minhaSESSAO)
             Banco.PreparaSelectComando("SELECT * FROM horarios_itens WHERE ID = @id", 0)
-            Banco.Insere_Parametro("@id", ItemHorarioID, TiposCampos.Int)
+            Banco.Insere_Parametro("@id", ItemHorarioID, TiposCampos.Inteiro)
             DetailDataTable = Banco.RetornaSelectComando
             ' When no row matches, the result is False and DadosHorario is left untouched.
             If DetailDataTable.Rows.Count <> 0 Then
@@ -290,8 +290,8 @@ Public Class HorariosItens
     Function IncluiItensEquipamentos(ByVal HorarioItemID As Integer, ByVal EquipamentoID As Integer) As Boolean
         Dim banco As IDBConnection = Cria_Database(minhaSESSAO)
         banco.Inicia_Insert("horarios_itens_equips")
-        banco.Insere_Campo("horario_item_id", HorarioItemID, TiposCampos.Int)
-        banco.Insere_Campo("equipamento_id", EquipamentoID, TiposCampos.Int)
+        banco.Insere_Campo("horario_item_id", HorarioItemID, TiposCampos.Inteiro)
+        banco.Insere_Campo("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
         Dim Val As Integer = banco.Atualiza()
         If Val = 0 Then Return True
         Return False
@@ -301,8 +301,8 @@ Public Class HorariosItens
         Dim banco As IDBConnection = Cria_Database(minhaSESSAO)
 
         banco.Inicia_Delete("horarios_itens_equips")
-        banco.Insere_Where("horario_item_id", HorarioItemID, TiposCampos.Int, "=")
-        banco.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Int, "=")
+        banco.Insere_Where("horario_item_id", HorarioItemID, TiposCampos.Inteiro, "=")
+        banco.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Inteiro, "=")
         Dim Val As Integer = banco.Atualiza()
 
         If Val = 0 Then Return True
@@ -317,7 +317,7 @@ Public Class HorariosItens
         Dim banco As IDBConnection = Cria_Database(minhaSESSAO)
 
         banco.Inicia_Delete("horarios_itens_equips")
-        banco.Insere_Where("horario_item_id", HorarioItemID, TiposCampos.Int, "=")
+        banco.Insere_Where("horario_item_id", HorarioItemID, TiposCampos.Inteiro, "=")
         Dim Val As Integer = banco.Atualiza()
 
         If Val = 0 Then Return True
@@ -333,7 +333,7 @@ Public Class HorariosItens
         Dim Val As Integer
         Dim Banco As IDBConnection = Cria_Database(minhaSESSAO)
         Banco.PreparaSelectComando("SELECT equipamento_id FROM horarios_itens_equips WHERE horario_item_id = @item_id", 0)
-        Banco.Insere_Parametro("@item_id", HorarioItemID, TiposCampos.Int)
+        Banco.Insere_Parametro("@item_id", HorarioItemID, TiposCampos.Inteiro)
         Dim Temp_DT As DataTable = Banco.RetornaSelectComando
         If Temp_DT.Rows.Count <> 0 Then
             valLigacoes.Append("(")

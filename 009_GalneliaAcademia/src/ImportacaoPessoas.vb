@@ -67,9 +67,9 @@ Public Class ImportacaoPessoas
             If Resp <> ResultadoGravacaoLayout.OK Then Return Resp
 
             bCliente.Inicia_Insert("Layout_Importacao_Pessoa")
-            bCliente.Insere_Campo("Campo", DadosLayout.Campo, TiposCampos.Numerico)
-            bCliente.Insere_Campo("Posicao", DadosLayout.Posicao, TiposCampos.Numerico)
-            bCliente.Insere_Campo("Tamanho", DadosLayout.Tamanho, TiposCampos.Numerico)
+            bCliente.Insere_Campo("Campo", DadosLayout.Campo, TiposCampos.Inteiro)
+            bCliente.Insere_Campo("Posicao", DadosLayout.Posicao, TiposCampos.Inteiro)
+            bCliente.Insere_Campo("Tamanho", DadosLayout.Tamanho, TiposCampos.Inteiro)
 
             bCliente.Atualiza()
             Resp = ResultadoGravacaoLayout.OK
@@ -98,9 +98,9 @@ Public Class ImportacaoPessoas
 
             If Resp = ResultadoGravacaoLayout.OK Then
                 bCliente.Inicia_Update("Layout_Importacao_Pessoa")
-                bCliente.Insere_Campo("Posicao", DadosLayout.Posicao, TiposCampos.Numerico)
-                bCliente.Insere_Campo("Tamanho", DadosLayout.Tamanho, TiposCampos.Numerico)
-                bCliente.Insere_Where("campo", Campo, TiposCampos.Numerico, "=")
+                bCliente.Insere_Campo("Posicao", DadosLayout.Posicao, TiposCampos.Inteiro)
+                bCliente.Insere_Campo("Tamanho", DadosLayout.Tamanho, TiposCampos.Inteiro)
+                bCliente.Insere_Where("campo", Campo, TiposCampos.Inteiro, "=")
 
                 bCliente.Atualiza()
                 Resp = ResultadoGravacaoLayout.OK
@@ -125,7 +125,7 @@ Public Class ImportacaoPessoas
             If minhaSESSAO.DadosUsuario.ID = 0 Then Return False
 
             bCliente.Inicia_Delete("Layout_Importacao_Pessoa")
-            bCliente.Insere_Where("Campo", Campo, TiposCampos.Numerico, "=")
+            bCliente.Insere_Where("Campo", Campo, TiposCampos.Inteiro, "=")
 
             ResAlteracao = bCliente.Atualiza()
 

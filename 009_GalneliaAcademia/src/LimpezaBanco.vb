@@ -65,8 +65,8 @@ Public Class LimpezaBanco
                   pess.AlterarNumero(CInt(dt.Rows(i)("id")), Comum.TiposNumero.NCracha, "", Nothing, Nothing, True)
 
                   db.Inicia_Update("pessoas")
-                  db.Insere_Campo("estado", Pessoas.EstadosCatraca.DESLIGADO, DBA.TiposCampos.Numero)
-                  db.Insere_Where("id", CInt(dt.Rows(i)("id")), DBA.TiposCampos.Numero, "=")
+                  db.Insere_Campo("estado", Pessoas.EstadosCatraca.DESLIGADO, DBA.TiposCampos.Inteiro)
+                  db.Insere_Where("id", CInt(dt.Rows(i)("id")), DBA.TiposCampos.Inteiro, "=")
                   db.Atualiza()
                Next
             End Using

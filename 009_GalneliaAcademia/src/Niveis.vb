@@ -51,22 +51,22 @@ Public Class Niveis
             Else
                 db.Inicia_Insert("niveis")
                 db.Insere_Campo("descricao", DadosNivel.Descricao, 0)
-                db.Insere_Campo("usar_rota", DadosNivel.UsarRota, TiposCampos.Boleano)
+                db.Insere_Campo("usar_rota", DadosNivel.UsarRota, TiposCampos.Logico)
 
                 If DadosNivel.TempoMaximo > 0 Then
-                    db.Insere_Campo("tempo_maximo", DadosNivel.TempoMaximo, TiposCampos.Numero)
+                    db.Insere_Campo("tempo_maximo", DadosNivel.TempoMaximo, TiposCampos.Inteiro)
                 Else
-                    db.Insere_Campo("tempo_maximo", DBNull.Value, TiposCampos.Numero)
+                    db.Insere_Campo("tempo_maximo", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
                 If DadosNivel.FechamentoRota >= 0 Then
-                    db.Insere_Campo("fechamento_rota", DadosNivel.FechamentoRota, TiposCampos.Numero)
+                    db.Insere_Campo("fechamento_rota", DadosNivel.FechamentoRota, TiposCampos.Inteiro)
                 Else
-                    db.Insere_Campo("fechamento_rota", DBNull.Value, TiposCampos.Numero)
+                    db.Insere_Campo("fechamento_rota", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
-                db.Insere_Campo("rota_sem_funcao", DadosNivel.RotaSemFuncao, TiposCampos.Boleano)
-                db.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Numero)
+                db.Insere_Campo("rota_sem_funcao", DadosNivel.RotaSemFuncao, TiposCampos.Logico)
+                db.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
                 db.Insere_Campo("criacao_data", Now, TiposCampos.DataHora)
 
                 db.Atualiza()
@@ -113,24 +113,24 @@ Public Class Niveis
             If resultado = ResultadoGravacaoNivelDeAcesso.OK Then
                 db.Inicia_Update("niveis")
                 db.Insere_Campo("descricao", DadosNivel.Descricao, 0)
-                db.Insere_Campo("usar_rota", DadosNivel.UsarRota, TiposCampos.Boleano)
+                db.Insere_Campo("usar_rota", DadosNivel.UsarRota, TiposCampos.Logico)
 
                 If DadosNivel.TempoMaximo > 0 Then
-                    db.Insere_Campo("tempo_maximo", DadosNivel.TempoMaximo, TiposCampos.Numero)
+                    db.Insere_Campo("tempo_maximo", DadosNivel.TempoMaximo, TiposCampos.Inteiro)
                 Else
-                    db.Insere_Campo("tempo_maximo", DBNull.Value, TiposCampos.Numero)
+                    db.Insere_Campo("tempo_maximo", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
                 If DadosNivel.FechamentoRota >= 0 Then
-                    db.Insere_Campo("fechamento_rota", DadosNivel.FechamentoRota, TiposCampos.Numero)
+                    db.Insere_Campo("fechamento_rota", DadosNivel.FechamentoRota, TiposCampos.Inteiro)
                 Else
-                    db.Insere_Campo("fechamento_rota", DBNull.Value, TiposCampos.Numero)
+                    db.Insere_Campo("fechamento_rota", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
-                db.Insere_Campo("rota_sem_funcao", DadosNivel.RotaSemFuncao, TiposCampos.Boleano)
-                db.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Numero)
+                db.Insere_Campo("rota_sem_funcao", DadosNivel.RotaSemFuncao, TiposCampos.Logico)
+                db.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
                 db.Insere_Campo("alteracao_data", Now, TiposCampos.DataHora)
-                db.Insere_Where("id", NivelID, TiposCampos.Numero, "=")
+                db.Insere_Where("id", NivelID, TiposCampos.Inteiro, "=")
                 db.Atualiza()
 
                 GeraLog(minhaSESSAO, 26, "ID " & NivelID)
@@ -177,12 +177,12 @@ Public Class Niveis
 
             'Se não existir, remove o que estiver ligado a ele
             db.Inicia_Delete("niveis_itens")
-            db.Insere_Where("nivel_id", NivelID, TiposCampos.Numero, "=")
+            db.Insere_Where("nivel_id", NivelID, TiposCampos.Inteiro, "=")
             apagados = db.Atualiza()
 
             'E depois remove o próprio nível de acesso
             db.Inicia_Delete("niveis")
-            db.Insere_Where("id", NivelID, TiposCampos.Numero, "=")
+            db.Insere_Where("id", NivelID, TiposCampos.Inteiro, "=")
             apagados = db.Atualiza()
 
             If apagados = 0 Then

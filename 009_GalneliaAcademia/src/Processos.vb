@@ -153,7 +153,7 @@ Public Class Processos
                 DB.Inicia_Insert("processos")
 
                 DB.Insere_Campo("descricao", DadosProcesso.Descricao, TiposCampos.Texto)
-                DB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Numerico)
+                DB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
                 DB.Insere_Campo("criacao_data", Now, TiposCampos.Data)
 
                 DB.Atualiza()
@@ -210,10 +210,10 @@ Public Class Processos
                 DB.Inicia_Update("processos")
 
                 DB.Insere_Campo("descricao", DadosProcesso.Descricao, TiposCampos.Texto)
-                DB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Numerico)
+                DB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
                 DB.Insere_Campo("alteracao_data", Now, TiposCampos.Data)
 
-                DB.Insere_Where("id", ProcessoID, TiposCampos.Numerico, "=")
+                DB.Insere_Where("id", ProcessoID, TiposCampos.Inteiro, "=")
                 DB.Atualiza()
 
                 Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.AcoesLog.AlterarProcesso, "ID " & ProcessoID)
@@ -319,14 +319,14 @@ Public Class Processos
 
             'Removendo os itens do processo
             DB.Inicia_Delete("processos_itens")
-            DB.Insere_Where("processo_id", ProcessoID, TiposCampos.Numerico, "=")
+            DB.Insere_Where("processo_id", ProcessoID, TiposCampos.Inteiro, "=")
             ' Items are deleted before the process row, and they are deleted even when the process
             ' row does not exist.
             intAfetados = DB.Atualiza()
 
             'Removendo o processo
             DB.Inicia_Delete("processos")
-            DB.Insere_Where("id", ProcessoID, TiposCampos.Numerico, "=")
+            DB.Insere_Where("id", ProcessoID, TiposCampos.Inteiro, "=")
             intAfetados = DB.Atualiza()
 
             ' Only the count from the process delete decides RegistroNaoEncontrado; the item count
@@ -448,7 +448,7 @@ Public Class Processos
         Dim DB As IDBConnection
         DB = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
         DB.Inicia_Delete("processos_itens")
-        DB.Insere_Where("processo_id", ProcessoID, TiposCampos.Numerico, "=")
+        DB.Insere_Where("processo_id", ProcessoID, TiposCampos.Inteiro, "=")
         intAfetados = DB.Atualiza()
 
         If intAfetados = 0 Then Return True
@@ -469,14 +469,14 @@ Public Class Processos
         Dim DB As IDBConnection
         DB = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
         DB.Inicia_Insert("processos_itens")
-        DB.Insere_Campo("processo_id", DadoItem.ProcessoID, TiposCampos.Numerico)
-        DB.Insere_Campo("numero", DadoItem.Numero, TiposCampos.Numerico)
-        DB.Insere_Campo("tipo", CInt(DadoItem.Tipo), TiposCampos.Numerico)
+        DB.Insere_Campo("processo_id", DadoItem.ProcessoID, TiposCampos.Inteiro)
+        DB.Insere_Campo("numero", DadoItem.Numero, TiposCampos.Inteiro)
+        DB.Insere_Campo("tipo", CInt(DadoItem.Tipo), TiposCampos.Inteiro)
         DB.Insere_Campo("config", DadoItem.Config, TiposCampos.Texto)
-        DB.Insere_Campo("proximo", DadoItem.Proximo, TiposCampos.Numerico)
-        DB.Insere_Campo("proximo_alt", DadoItem.ProximoAlternativo, TiposCampos.Numerico)
-        DB.Insere_Campo("esquerda", DadoItem.Esquerda, TiposCampos.Numerico)
-        DB.Insere_Campo("topo", DadoItem.Topo, TiposCampos.Numerico)
+        DB.Insere_Campo("proximo", DadoItem.Proximo, TiposCampos.Inteiro)
+        DB.Insere_Campo("proximo_alt", DadoItem.ProximoAlternativo, TiposCampos.Inteiro)
+        DB.Insere_Campo("esquerda", DadoItem.Esquerda, TiposCampos.Inteiro)
+        DB.Insere_Campo("topo", DadoItem.Topo, TiposCampos.Inteiro)
         intAfetados = DB.Atualiza()
 
         If intAfetados = 0 Then Return True

@@ -26,16 +26,16 @@ Public Class Produtos
 
         If xResult = ResultadoGravacaoProduto.OK Then
             xDB.Inicia_Insert("produtos")
-            xDB.Insere_Campo("codigo", Dados.Codigo, DBA.TiposCampos.Caracter)
-            xDB.Insere_Campo("descricao", Dados.Descricao, DBA.TiposCampos.Caracter)
-            xDB.Insere_Campo("tipo_produto_id", Dados.TipoProdutoID, DBA.TiposCampos.Numero)
-            xDB.Insere_Campo("valor_venda", Dados.Valor, DBA.TiposCampos.Moeda)
-            xDB.Insere_Campo("qt_disponivel", Dados.EstoqueAtual, DBA.TiposCampos.Moeda)
-            xDB.Insere_Campo("qt_minimo", Dados.EstoqueMinimo, DBA.TiposCampos.Moeda)
+            xDB.Insere_Campo("codigo", Dados.Codigo, DBA.TiposCampos.Texto)
+            xDB.Insere_Campo("descricao", Dados.Descricao, DBA.TiposCampos.Texto)
+            xDB.Insere_Campo("tipo_produto_id", Dados.TipoProdutoID, DBA.TiposCampos.Inteiro)
+            xDB.Insere_Campo("valor_venda", Dados.Valor, DBA.TiposCampos.Cifrao)
+            xDB.Insere_Campo("qt_disponivel", Dados.EstoqueAtual, DBA.TiposCampos.Cifrao)
+            xDB.Insere_Campo("qt_minimo", Dados.EstoqueMinimo, DBA.TiposCampos.Cifrao)
             xDB.Insere_Campo("bloquear_acesso", Dados.BloquearAcesso, DBA.TiposCampos.Logico)
-            xDB.Insere_Campo("bloquear_tolerancia", Dados.BloquearTolerancia, DBA.TiposCampos.Numero)
-            xDB.Insere_Campo("criacao_usu_id", Me.minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Numero)
-            xDB.Insere_Campo("criacao_data", Now, DBA.TiposCampos.Data_Hora)
+            xDB.Insere_Campo("bloquear_tolerancia", Dados.BloquearTolerancia, DBA.TiposCampos.Inteiro)
+            xDB.Insere_Campo("criacao_usu_id", Me.minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Inteiro)
+            xDB.Insere_Campo("criacao_data", Now, DBA.TiposCampos.DataHora)
 
             If xDB.Atualiza > 0 Then
                 Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.Enumeracoes.TiposLogsSistema.lgCadastroProduto, "ID " & Me.RetornaID(Dados.Codigo).ToString)
@@ -70,16 +70,16 @@ Public Class Produtos
 
         If xResult = ResultadoGravacaoProduto.OK Then
             xDB.Inicia_Update("produtos")
-            xDB.Insere_Campo("codigo", Dados.Codigo, DBA.TiposCampos.Caracter)
-            xDB.Insere_Campo("descricao", Dados.Descricao, DBA.TiposCampos.Caracter)
-            xDB.Insere_Campo("tipo_produto_id", Dados.TipoProdutoID, DBA.TiposCampos.Numero)
-            xDB.Insere_Campo("valor_venda", Dados.Valor, DBA.TiposCampos.Moeda)
-            xDB.Insere_Campo("qt_minimo", Dados.EstoqueMinimo, DBA.TiposCampos.Moeda)
+            xDB.Insere_Campo("codigo", Dados.Codigo, DBA.TiposCampos.Texto)
+            xDB.Insere_Campo("descricao", Dados.Descricao, DBA.TiposCampos.Texto)
+            xDB.Insere_Campo("tipo_produto_id", Dados.TipoProdutoID, DBA.TiposCampos.Inteiro)
+            xDB.Insere_Campo("valor_venda", Dados.Valor, DBA.TiposCampos.Cifrao)
+            xDB.Insere_Campo("qt_minimo", Dados.EstoqueMinimo, DBA.TiposCampos.Cifrao)
             xDB.Insere_Campo("bloquear_acesso", Dados.BloquearAcesso, DBA.TiposCampos.Logico)
-            xDB.Insere_Campo("bloquear_tolerancia", Dados.BloquearTolerancia, DBA.TiposCampos.Numero)
-            xDB.Insere_Campo("alteracao_usu_id", Me.minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Numero)
-            xDB.Insere_Campo("alteracao_data", Now, DBA.TiposCampos.Data_Hora)
-            xDB.Insere_Where("id", xID, DBA.TiposCampos.Numero, "=")
+            xDB.Insere_Campo("bloquear_tolerancia", Dados.BloquearTolerancia, DBA.TiposCampos.Inteiro)
+            xDB.Insere_Campo("alteracao_usu_id", Me.minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Inteiro)
+            xDB.Insere_Campo("alteracao_data", Now, DBA.TiposCampos.DataHora)
+            xDB.Insere_Where("id", xID, DBA.TiposCampos.Inteiro, "=")
 
             If xDB.Atualiza > 0 Then
                 Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.Enumeracoes.TiposLogsSistema.lgEdicaoProduto, "ID " & xID.ToString)
@@ -108,7 +108,7 @@ Public Class Produtos
         End If
 
         xDB.Inicia_Delete("produtos")
-        xDB.Insere_Where("id", xID, DBA.TiposCampos.Numero, "=")
+        xDB.Insere_Where("id", xID, DBA.TiposCampos.Inteiro, "=")
 
         If xDB.Atualiza > 0 Then
             Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.Enumeracoes.TiposLogsSistema.lgExclusaoProduto, "ID " & xID.ToString)
@@ -165,8 +165,8 @@ Public Class Produtos
                 xDB = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
                 xDB.Inicia_Update("produtos")
-                xDB.Insere_Campo("qt_disponivel", Quantidade, DBA.TiposCampos.Moeda)
-                xDB.Insere_Where("id", ProdutoID, DBA.TiposCampos.Numero, "=")
+                xDB.Insere_Campo("qt_disponivel", Quantidade, DBA.TiposCampos.Cifrao)
+                xDB.Insere_Where("id", ProdutoID, DBA.TiposCampos.Inteiro, "=")
                 xDB.Atualiza()
 
                 Return ResultadoAlteracaoQtdEstoque.Ok

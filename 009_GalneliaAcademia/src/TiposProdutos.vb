@@ -75,7 +75,7 @@ Public Class TiposProdutos
         Else
             xSql.Inicia_Update("produtos_tipos")
             xSql.Insere_Campo("descricao", Dados.Descricao, Galnelia.DBA.TiposCampos.Texto)
-            xSql.Insere_Where("id", xID, Galnelia.DBA.TiposCampos.Numero, "=")
+            xSql.Insere_Where("id", xID, Galnelia.DBA.TiposCampos.Inteiro, "=")
 
             If xSql.Atualiza() > 0 Then
                 GeraLog(minhaSESSAO, 133, "ID " & xID.ToString)
@@ -98,7 +98,7 @@ Public Class TiposProdutos
             Return ResultadoExclusaoTipoProduto.RegistrosEmProdutos
         Else
             xSql.Inicia_Delete("produtos_tipos")
-            xSql.Insere_Where("id", xID, Galnelia.DBA.TiposCampos.Numero, "=")
+            xSql.Insere_Where("id", xID, Galnelia.DBA.TiposCampos.Inteiro, "=")
             If xSql.Atualiza() > 0 Then
                 GeraLog(minhaSESSAO, 134, "ID " & xID.ToString)
                 Return ResultadoExclusaoTipoProduto.OK

@@ -74,13 +74,13 @@ Public Class Agenda
         End If
 
         DB.Inicia_Insert("agenda")
-        DB.Insere_Campo("data", DadosAgenda.[Data], TiposCampos.Data_e_Hora)
+        DB.Insere_Campo("data", DadosAgenda.[Data], TiposCampos.DataHora)
         DB.Insere_Campo("hora", DadosAgenda.Hora, TiposCampos.Inteiro)
         DB.Insere_Campo("assunto", DadosAgenda.Assunto, TiposCampos.Texto)
         ' CDate(Nothing) is Date.MinValue. When Concluido holds it, the column is left out of
         ' the insert.
         If (DadosAgenda.Concluido <> CDate(Nothing)) Then
-            DB.Insere_Campo("concluido", DadosAgenda.Concluido, TiposCampos.Data_e_Hora)
+            DB.Insere_Campo("concluido", DadosAgenda.Concluido, TiposCampos.DataHora)
         End If
 
         ' An empty Texto is stored as a database null rather than as an empty string.
@@ -91,7 +91,7 @@ Public Class Agenda
         End If
 
         DB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
-        DB.Insere_Campo("criacao_data", Now, TiposCampos.Data_e_Hora)
+        DB.Insere_Campo("criacao_data", Now, TiposCampos.DataHora)
         DB.Atualiza()
 
         GeraLog(minhaSESSAO, 178, "Data " & DadosAgenda.Data.ToString("dd/MM/yyyy"))
@@ -122,13 +122,13 @@ Public Class Agenda
 
         DB.Inicia_Update("agenda")
         DB.Insere_Where("ID", ID, TiposCampos.Inteiro, "=")
-        DB.Insere_Campo("data", DadosAgenda.[Data], TiposCampos.Data_e_Hora)
+        DB.Insere_Campo("data", DadosAgenda.[Data], TiposCampos.DataHora)
         DB.Insere_Campo("hora", DadosAgenda.Hora, TiposCampos.Inteiro)
         DB.Insere_Campo("assunto", DadosAgenda.Assunto, TiposCampos.Texto)
         ' When Concluido is the default Date, the column is left out of the update, so any
         ' completion date already stored stays unchanged.
         If (DadosAgenda.Concluido <> CDate(Nothing)) Then
-            DB.Insere_Campo("concluido", DadosAgenda.Concluido, TiposCampos.Data_e_Hora)
+            DB.Insere_Campo("concluido", DadosAgenda.Concluido, TiposCampos.DataHora)
         End If
 
         ' An empty Texto is written as a database null, which clears any text already stored.
@@ -139,7 +139,7 @@ Public Class Agenda
         End If
 
         DB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
-        DB.Insere_Campo("alteracao_data", Now, TiposCampos.Data_e_Hora)
+        DB.Insere_Campo("alteracao_data", Now, TiposCampos.DataHora)
         DB.Atualiza()
 
         GeraLog(minhaSESSAO, 180, "Data " & DadosAgenda.Data.ToString("dd/MM/yyyy"))

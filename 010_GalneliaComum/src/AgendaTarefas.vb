@@ -104,8 +104,8 @@ Public Class AgendaTarefas
                 ' The ID field of the structure is not written here; only the listed columns are
                 ' inserted.
                 MeuDB.Inicia_Insert("agenda_tarefas")
-                MeuDB.Insere_Campo("tipo_tarefa", CInt(DadosAgenda.TipoTarefa), TiposCampos.Int32)
-                MeuDB.Insere_Campo("tipo_momento", CInt(DadosAgenda.TipoMomento), TiposCampos.Int32)
+                MeuDB.Insere_Campo("tipo_tarefa", CInt(DadosAgenda.TipoTarefa), TiposCampos.Inteiro)
+                MeuDB.Insere_Campo("tipo_momento", CInt(DadosAgenda.TipoMomento), TiposCampos.Inteiro)
                 MeuDB.Insere_Campo("data", DadosAgenda.Data, TiposCampos.Data)
                 MeuDB.Insere_Campo("hora", DadosAgenda.Hora, TiposCampos.Texto)
                 MeuDB.Insere_Campo("obs", DadosAgenda.Obs, TiposCampos.Texto)
@@ -160,14 +160,14 @@ Public Class AgendaTarefas
 
             If iResult = ResultadoGravacaoAgenda.OK Then
                 MeuDB.Inicia_Update("agenda_tarefas")
-                MeuDB.Insere_Campo("tipo_tarefa", CInt(DadosAgenda.TipoTarefa), TiposCampos.Int32)
-                MeuDB.Insere_Campo("tipo_momento", CInt(DadosAgenda.TipoMomento), TiposCampos.Int32)
+                MeuDB.Insere_Campo("tipo_tarefa", CInt(DadosAgenda.TipoTarefa), TiposCampos.Inteiro)
+                MeuDB.Insere_Campo("tipo_momento", CInt(DadosAgenda.TipoMomento), TiposCampos.Inteiro)
                 MeuDB.Insere_Campo("data", DadosAgenda.Data, TiposCampos.Data)
                 MeuDB.Insere_Campo("hora", DadosAgenda.Hora, TiposCampos.Texto)
                 MeuDB.Insere_Campo("obs", DadosAgenda.Obs, TiposCampos.Texto)
                 MeuDB.Insere_Campo("ultima_execucao", DadosAgenda.UltimaExecucao, TiposCampos.Data)
                 MeuDB.Insere_Campo("backup_remoto", DadosAgenda.BackupRemoto, TiposCampos.Logico)
-                MeuDB.Insere_Where("id", AgendaID, TiposCampos.Int32, "=")
+                MeuDB.Insere_Where("id", AgendaID, TiposCampos.Inteiro, "=")
                 MeuDB.Atualiza()
 
                 iResult = ResultadoGravacaoAgenda.OK
@@ -223,7 +223,7 @@ Public Class AgendaTarefas
             End If
 
             MeuDB.Inicia_Delete("agenda_tarefas")
-            MeuDB.Insere_Where("id", AgendaID, TiposCampos.Int32, "=")
+            MeuDB.Insere_Where("id", AgendaID, TiposCampos.Inteiro, "=")
             Dim retorno As Integer = MeuDB.Atualiza()
 
             If retorno = 0 Then
@@ -265,7 +265,7 @@ Public Class AgendaTarefas
             MeuDB.Inicia_Update("agenda_tarefas")
             ' Stamps local time from Now; no permission or user check is made before the update.
             MeuDB.Insere_Campo("ultima_execucao", Now, TiposCampos.Data)
-            MeuDB.Insere_Where("id", AgendaID, TiposCampos.Int32, "=")
+            MeuDB.Insere_Where("id", AgendaID, TiposCampos.Inteiro, "=")
             Dim retorno As Integer = MeuDB.Atualiza()
 
             ' Parsed as (retorno = 0) = False: 1 updated row gives True, 0 rows gives False.

@@ -224,7 +224,7 @@ Public Class AlphaDigi
 
             ODATA.Inicia_Update("cameras")
             ODATA.Insere_Campo("configs", ConfigToString(Configs), Galnelia.DBA.TiposCampos.Texto)
-            ODATA.Insere_Where("id", CameraID, Galnelia.DBA.TiposCampos.Numero, "=")
+            ODATA.Insere_Where("id", CameraID, Galnelia.DBA.TiposCampos.Inteiro, "=")
 
             ' No updated rows means no camera has this ID.
             If ODATA.Atualiza() > 0 Then

@@ -65,28 +65,28 @@ Public Class Ambientes
                 resultado = ResultadoGravacaoAmbientes.DescricaoJaExistente
             Else
                 xDB.Inicia_Insert("ambientes")
-                xDB.Insere_Campo("descricao", DadosAmbiente.Descricao, TiposCampos.String)
+                xDB.Insere_Campo("descricao", DadosAmbiente.Descricao, TiposCampos.Texto)
 
                 If DadosAmbiente.LotacaoMaxima = 0 Then
-                    xDB.Insere_Campo("lotacao_maxima", DBNull.Value, TiposCampos.Numerico)
+                    xDB.Insere_Campo("lotacao_maxima", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("lotacao_maxima", DadosAmbiente.LotacaoMaxima, TiposCampos.Numerico)
+                    xDB.Insere_Campo("lotacao_maxima", DadosAmbiente.LotacaoMaxima, TiposCampos.Inteiro)
                 End If
 
                 ' A current count of 0 is stored as NULL, and LoadData reads NULL back as 0, so
                 ' both mean an empty area.
                 If DadosAmbiente.QuantidadeAtual = 0 Then
-                    xDB.Insere_Campo("quantidade_atual", DBNull.Value, TiposCampos.Numerico)
+                    xDB.Insere_Campo("quantidade_atual", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("quantidade_atual", DadosAmbiente.QuantidadeAtual, TiposCampos.Numerico)
+                    xDB.Insere_Campo("quantidade_atual", DadosAmbiente.QuantidadeAtual, TiposCampos.Inteiro)
                 End If
 
                 If minhaSESSAO.TipoSistema = TiposSistema.SistemaPrincipal Then
-                    xDB.Insere_Campo("amb_controle_est", DadosAmbiente.AmbienteControleEstacionamento, TiposCampos.Boolean)
-                    xDB.Insere_Campo("bloq_acesso_veiculos", DadosAmbiente.BloqueiaAcessoSemVeiculosCadastrado, TiposCampos.Boolean)
+                    xDB.Insere_Campo("amb_controle_est", DadosAmbiente.AmbienteControleEstacionamento, TiposCampos.Logico)
+                    xDB.Insere_Campo("bloq_acesso_veiculos", DadosAmbiente.BloqueiaAcessoSemVeiculosCadastrado, TiposCampos.Logico)
                 End If
 
-                xDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Numerico)
+                xDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
                 xDB.Insere_Campo("criacao_data", Now, TiposCampos.Data)
 
                 xDB.Atualiza()
@@ -133,28 +133,28 @@ Public Class Ambientes
 
             If resultado = ResultadoGravacaoAmbientes.OK Then
                 xDB.Inicia_Update("ambientes")
-                xDB.Insere_Campo("descricao", DadosAmbiente.Descricao, TiposCampos.String)
+                xDB.Insere_Campo("descricao", DadosAmbiente.Descricao, TiposCampos.Texto)
 
                 If DadosAmbiente.LotacaoMaxima = 0 Then
-                    xDB.Insere_Campo("lotacao_maxima", DBNull.Value, TiposCampos.Numerico)
+                    xDB.Insere_Campo("lotacao_maxima", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("lotacao_maxima", DadosAmbiente.LotacaoMaxima, TiposCampos.Numerico)
+                    xDB.Insere_Campo("lotacao_maxima", DadosAmbiente.LotacaoMaxima, TiposCampos.Inteiro)
                 End If
 
                 If DadosAmbiente.QuantidadeAtual = 0 Then
-                    xDB.Insere_Campo("quantidade_atual", DBNull.Value, TiposCampos.Numerico)
+                    xDB.Insere_Campo("quantidade_atual", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("quantidade_atual", DadosAmbiente.QuantidadeAtual, TiposCampos.Numerico)
+                    xDB.Insere_Campo("quantidade_atual", DadosAmbiente.QuantidadeAtual, TiposCampos.Inteiro)
                 End If
 
                 If minhaSESSAO.TipoSistema = TiposSistema.SistemaPrincipal Then
-                    xDB.Insere_Campo("amb_controle_est", DadosAmbiente.AmbienteControleEstacionamento, TiposCampos.Boolean)
-                    xDB.Insere_Campo("bloq_acesso_veiculos", DadosAmbiente.BloqueiaAcessoSemVeiculosCadastrado, TiposCampos.Boolean)
+                    xDB.Insere_Campo("amb_controle_est", DadosAmbiente.AmbienteControleEstacionamento, TiposCampos.Logico)
+                    xDB.Insere_Campo("bloq_acesso_veiculos", DadosAmbiente.BloqueiaAcessoSemVeiculosCadastrado, TiposCampos.Logico)
                 End If
 
-                xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Numerico)
+                xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
                 xDB.Insere_Campo("alteracao_data", Now, TiposCampos.Data)
-                xDB.Insere_Where("id", AmbienteID, TiposCampos.Numerico, "=")
+                xDB.Insere_Where("id", AmbienteID, TiposCampos.Inteiro, "=")
                 xDB.Atualiza()
 
                 GeraLog(minhaSESSAO, TiposLogs.AlteracaoAmbientes, "ID " & AmbienteID)
@@ -191,12 +191,12 @@ Public Class Ambientes
             ' sets the final reg, so RegistroNaoEncontrado reflects just that table.
             If minhaSESSAO.TipoSistema = TiposSistema.SistemaPrincipal Then
                 xDB.Inicia_Delete("ambientes_empresas")
-                xDB.Insere_Where("ambiente_id", AmbienteID, TiposCampos.Numerico, "=")
+                xDB.Insere_Where("ambiente_id", AmbienteID, TiposCampos.Inteiro, "=")
                 reg = xDB.Atualiza
             End If
 
             xDB.Inicia_Delete("ambientes")
-            xDB.Insere_Where("id", AmbienteID, TiposCampos.Numerico, "=")
+            xDB.Insere_Where("id", AmbienteID, TiposCampos.Inteiro, "=")
             reg = xDB.Atualiza
 
             If reg = 0 Then
@@ -303,8 +303,8 @@ Public Class Ambientes
             Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
 
             xDB.Inicia_Update("ambientes")
-            xDB.Insere_Campo("quantidade_atual", NovaQuantidade, TiposCampos.Numerico)
-            xDB.Insere_Where("id", AmbienteID, TiposCampos.Numerico, "=")
+            xDB.Insere_Campo("quantidade_atual", NovaQuantidade, TiposCampos.Inteiro)
+            xDB.Insere_Where("id", AmbienteID, TiposCampos.Inteiro, "=")
 
             Reg = xDB.Atualiza()
             If Reg <> 0 Then Return True
@@ -316,7 +316,7 @@ Public Class Ambientes
     Public Sub ApagarEmpresasAmbiente(ByVal ambienteId As Integer)
         Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
         xDB.Inicia_Delete("ambientes_empresas")
-        xDB.Insere_Where("ambiente_id", ambienteId, TiposCampos.Numerico, "=")
+        xDB.Insere_Where("ambiente_id", ambienteId, TiposCampos.Inteiro, "=")
         xDB.Atualiza()
     End Sub
 
@@ -327,10 +327,10 @@ Public Class Ambientes
     Public Sub InserirEmpresaAmbiente(ByVal ambienteId As Integer, ByVal empresaId As Integer, ByVal lotacaoMaxima As Integer, ByVal quantidadeAtual As Integer)
         Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
         xDB.Inicia_Insert("ambientes_empresas")
-        xDB.Insere_Campo("ambiente_id", ambienteId, TiposCampos.Numerico)
-        xDB.Insere_Campo("empresa_id", empresaId, TiposCampos.Numerico)
-        xDB.Insere_Campo("lotacao_maxima", lotacaoMaxima, TiposCampos.Numerico)
-        xDB.Insere_Campo("quantidade_atual", quantidadeAtual, TiposCampos.Numerico)
+        xDB.Insere_Campo("ambiente_id", ambienteId, TiposCampos.Inteiro)
+        xDB.Insere_Campo("empresa_id", empresaId, TiposCampos.Inteiro)
+        xDB.Insere_Campo("lotacao_maxima", lotacaoMaxima, TiposCampos.Inteiro)
+        xDB.Insere_Campo("quantidade_atual", quantidadeAtual, TiposCampos.Inteiro)
         xDB.Atualiza()
     End Sub
 
@@ -353,9 +353,9 @@ Public Class Ambientes
     Public Sub AlterarQuantidadeAtualEmpresa(ByVal ambienteId As Integer, ByVal empresaId As Integer, ByVal quantidadeAtual As Integer)
         Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
         xDB.Inicia_Update("ambientes_empresas")
-        xDB.Insere_Campo("quantidade_atual", quantidadeAtual, TiposCampos.Numerico)
-        xDB.Insere_Where("ambiente_id", ambienteId, TiposCampos.Numerico, "=")
-        xDB.Insere_Where("empresa_id", empresaId, TiposCampos.Numerico, "=")
+        xDB.Insere_Campo("quantidade_atual", quantidadeAtual, TiposCampos.Inteiro)
+        xDB.Insere_Where("ambiente_id", ambienteId, TiposCampos.Inteiro, "=")
+        xDB.Insere_Where("empresa_id", empresaId, TiposCampos.Inteiro, "=")
         xDB.Atualiza()
     End Sub
 

@@ -56,8 +56,8 @@ Public Class Bancos
       End If
 
       db.Inicia_Insert("bancos")
-      db.Insere_Campo("descricao", Dados.Descricao, DBA.TiposCampos.STRING)
-      db.Insere_Campo("numero", Dados.Numero, DBA.TiposCampos.STRING)
+      db.Insere_Campo("descricao", Dados.Descricao, DBA.TiposCampos.Texto)
+      db.Insere_Campo("numero", Dados.Numero, DBA.TiposCampos.Texto)
 
       If db.Atualiza() > 0 Then
          ' The new ID is looked up again by the stored description, which the duplicate check
@@ -93,8 +93,8 @@ Public Class Bancos
       End If
 
       db.Inicia_Update("bancos")
-      db.Insere_Campo("descricao", Dados.Descricao, DBA.TiposCampos.STRING)
-      db.Insere_Campo("numero", Dados.Numero, DBA.TiposCampos.STRING)
+      db.Insere_Campo("descricao", Dados.Descricao, DBA.TiposCampos.Texto)
+      db.Insere_Campo("numero", Dados.Numero, DBA.TiposCampos.Texto)
 
       db.Insere_Where("id", xID, DBA.TiposCampos.INTEIRO, "=")
 
@@ -153,11 +153,11 @@ Public Class Bancos
       Dim dbConsulta As DBA.IDBConnection = Cria_Database(minhaSESSAO)
       If IgnorarID.HasValue Then
          dbConsulta.PreparaSelectComando("select id from bancos where ucase(descricao) = @descricao and id <> @id", DBA.DBAbstractions.ConexaoDB.Principal)
-         dbConsulta.Insere_Parametro("@descricao", Descricao.ToUpper, DBA.TiposCampos.STRING)
+         dbConsulta.Insere_Parametro("@descricao", Descricao.ToUpper, DBA.TiposCampos.Texto)
          dbConsulta.Insere_Parametro("@id", IgnorarID.Value, DBA.TiposCampos.INTEIRO)
       Else
          dbConsulta.PreparaSelectComando("select id from bancos where ucase(descricao) = @descricao", DBA.DBAbstractions.ConexaoDB.Principal)
-         dbConsulta.Insere_Parametro("@descricao", Descricao.ToUpper, DBA.TiposCampos.STRING)
+         dbConsulta.Insere_Parametro("@descricao", Descricao.ToUpper, DBA.TiposCampos.Texto)
       End If
 
       Dim Dt As DataTable = dbConsulta.RetornaSelectComando()
@@ -240,7 +240,7 @@ Public Class Bancos
       End If
 
       db.PreparaSelectComando("select id from bancos where descricao = @descricao", DBA.DBAbstractions.ConexaoDB.Principal)
-      db.Insere_Parametro("@descricao", Descricao, DBA.TiposCampos.STRING)
+      db.Insere_Parametro("@descricao", Descricao, DBA.TiposCampos.Texto)
       Dim Dt As DataTable = db.RetornaSelectComando()
 
       Try
@@ -264,7 +264,7 @@ Public Class Bancos
 
          Dim db As DBA.IDBConnection = Cria_Database(minhaSESSAO)
          db.PreparaSelectComando("SELECT descricao FROM bancos WHERE id = @id", DBA.DBAbstractions.ConexaoDB.Principal)
-         db.Insere_Parametro("@id", BancoID, DBA.TiposCampos.STRING)
+         db.Insere_Parametro("@id", BancoID, DBA.TiposCampos.Texto)
 
          Dim dt As DataTable = db.RetornaSelectComando()
          If dt.Rows.Count <> 0 Then

@@ -71,42 +71,42 @@ Public Class BloqueiosExtras
             DBCx.Inicia_Insert("bloqueios_extras")
 
             'Pessoa
-            DBCx.Insere_Campo("pessoa_id", DadosBloqueioExtra.PessoaID, DBA.TiposCampos.Integer)
+            DBCx.Insere_Campo("pessoa_id", DadosBloqueioExtra.PessoaID, DBA.TiposCampos.Inteiro)
 
             'Tipo
-            DBCx.Insere_Campo("tipo", CByte(DadosBloqueioExtra.Tipo), DBA.TiposCampos.Integer)
+            DBCx.Insere_Campo("tipo", CByte(DadosBloqueioExtra.Tipo), DBA.TiposCampos.Inteiro)
 
             'Data/hora Inicio
             DBCx.Insere_Campo("data_inicio", DadosBloqueioExtra.DataInicio, DBA.TiposCampos.Data)
-            DBCx.Insere_Campo("hora_inicio", DadosBloqueioExtra.HoraInicio, DBA.TiposCampos.String)
+            DBCx.Insere_Campo("hora_inicio", DadosBloqueioExtra.HoraInicio, DBA.TiposCampos.Texto)
 
             'Data/hora Fim
             If DadosBloqueioExtra.Tipo = BloqueiosExtras.TiposBloqueiosExtras.Periodo Then
                 'So grava se o tipo for Periodo
                 DBCx.Insere_Campo("data_fim", DadosBloqueioExtra.DataFim, DBA.TiposCampos.Data)
-                DBCx.Insere_Campo("hora_fim", DadosBloqueioExtra.HoraFim, DBA.TiposCampos.String)
+                DBCx.Insere_Campo("hora_fim", DadosBloqueioExtra.HoraFim, DBA.TiposCampos.Texto)
             Else
                 DBCx.Insere_Campo("data_fim", DBNull.Value, DBA.TiposCampos.Data)
-                DBCx.Insere_Campo("hora_fim", DBNull.Value, DBA.TiposCampos.String)
+                DBCx.Insere_Campo("hora_fim", DBNull.Value, DBA.TiposCampos.Texto)
             End If
 
             'Observacao
-            DBCx.Insere_Campo("obs", DadosBloqueioExtra.Obs, DBA.TiposCampos.String)
+            DBCx.Insere_Campo("obs", DadosBloqueioExtra.Obs, DBA.TiposCampos.Texto)
 
             'Mensagem de Display
-            DBCx.Insere_Campo("msg_display", DadosBloqueioExtra.MsgDisplay, DBA.TiposCampos.String)
+            DBCx.Insere_Campo("msg_display", DadosBloqueioExtra.MsgDisplay, DBA.TiposCampos.Texto)
 
             'Equipamentos.
-            DBCx.Insere_Campo("equipamentos", DadosBloqueioExtra.Equipamentos, DBA.TiposCampos.String)
+            DBCx.Insere_Campo("equipamentos", DadosBloqueioExtra.Equipamentos, DBA.TiposCampos.Texto)
 
             If DadosBloqueioExtra.GrupoBloqueioID = 0 Then
                 'protecao para o caso de nao estar preenchido o grupo de bloqueio. NAO deverá ser necessário, porém...
-                DBCx.Insere_Campo("grupo_bloqueio_id", DBNull.Value, DBA.TiposCampos.Integer)
+                DBCx.Insere_Campo("grupo_bloqueio_id", DBNull.Value, DBA.TiposCampos.Inteiro)
             Else
-                DBCx.Insere_Campo("grupo_bloqueio_id", DadosBloqueioExtra.GrupoBloqueioID, DBA.TiposCampos.Integer)
+                DBCx.Insere_Campo("grupo_bloqueio_id", DadosBloqueioExtra.GrupoBloqueioID, DBA.TiposCampos.Inteiro)
             End If
 
-            DBCx.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Integer)
+            DBCx.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Inteiro)
             DBCx.Insere_Campo("criacao_data", Now(), DBA.TiposCampos.Data)
 
             DBCx.Atualiza()
@@ -143,46 +143,46 @@ Public Class BloqueiosExtras
                 DBCx.Inicia_Update("bloqueios_extras")
 
                 'Pessoa
-                DBCx.Insere_Campo("pessoa_id", DadosBloqueioExtra.PessoaID, DBA.TiposCampos.Integer)
+                DBCx.Insere_Campo("pessoa_id", DadosBloqueioExtra.PessoaID, DBA.TiposCampos.Inteiro)
 
                 'Tipo
-                DBCx.Insere_Campo("tipo", CByte(DadosBloqueioExtra.Tipo), DBA.TiposCampos.Integer)
+                DBCx.Insere_Campo("tipo", CByte(DadosBloqueioExtra.Tipo), DBA.TiposCampos.Inteiro)
 
                 'Data/hora Inicio
                 DBCx.Insere_Campo("data_inicio", DadosBloqueioExtra.DataInicio, DBA.TiposCampos.Data)
-                DBCx.Insere_Campo("hora_inicio", DadosBloqueioExtra.HoraInicio, DBA.TiposCampos.String)
+                DBCx.Insere_Campo("hora_inicio", DadosBloqueioExtra.HoraInicio, DBA.TiposCampos.Texto)
 
                 'Data/hora Fim
                 If DadosBloqueioExtra.Tipo = BloqueiosExtras.TiposBloqueiosExtras.Periodo Then
                     'So grava se o tipo for Periodo
                     DBCx.Insere_Campo("data_fim", DadosBloqueioExtra.DataFim, DBA.TiposCampos.Data)
-                    DBCx.Insere_Campo("hora_fim", DadosBloqueioExtra.HoraFim, DBA.TiposCampos.String)
+                    DBCx.Insere_Campo("hora_fim", DadosBloqueioExtra.HoraFim, DBA.TiposCampos.Texto)
                 Else
                     'Caso o tipo seja Vencimento, o Update deve atualizar estes campos para nulos.
                     DBCx.Insere_Campo("data_fim", DBNull.Value, DBA.TiposCampos.Data)
-                    DBCx.Insere_Campo("hora_fim", DBNull.Value, DBA.TiposCampos.String)
+                    DBCx.Insere_Campo("hora_fim", DBNull.Value, DBA.TiposCampos.Texto)
                 End If
 
                 'Observacao
-                DBCx.Insere_Campo("obs", DadosBloqueioExtra.Obs, DBA.TiposCampos.String)
+                DBCx.Insere_Campo("obs", DadosBloqueioExtra.Obs, DBA.TiposCampos.Texto)
 
                 'Mensagem de Display
-                DBCx.Insere_Campo("msg_display", DadosBloqueioExtra.MsgDisplay, DBA.TiposCampos.String)
+                DBCx.Insere_Campo("msg_display", DadosBloqueioExtra.MsgDisplay, DBA.TiposCampos.Texto)
 
                 'Equipamentos
-                DBCx.Insere_Campo("equipamentos", DadosBloqueioExtra.Equipamentos, DBA.TiposCampos.String)
+                DBCx.Insere_Campo("equipamentos", DadosBloqueioExtra.Equipamentos, DBA.TiposCampos.Texto)
 
                 If DadosBloqueioExtra.GrupoBloqueioID = 0 Then
                     'protecao para o caso de nao estar preenchido o grupo de bloqueio. NAO deverá ser necessário, porém...
-                    DBCx.Insere_Campo("grupo_bloqueio_id", DBNull.Value, DBA.TiposCampos.Integer)
+                    DBCx.Insere_Campo("grupo_bloqueio_id", DBNull.Value, DBA.TiposCampos.Inteiro)
                 Else
-                    DBCx.Insere_Campo("grupo_bloqueio_id", DadosBloqueioExtra.GrupoBloqueioID, DBA.TiposCampos.Integer)
+                    DBCx.Insere_Campo("grupo_bloqueio_id", DadosBloqueioExtra.GrupoBloqueioID, DBA.TiposCampos.Inteiro)
                 End If
 
-                DBCx.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Integer)
+                DBCx.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Inteiro)
                 DBCx.Insere_Campo("alteracao_data", Now(), DBA.TiposCampos.Data)
 
-                DBCx.Insere_Where("id", BloqueioExtraID, DBA.TiposCampos.Integer, "=")
+                DBCx.Insere_Where("id", BloqueioExtraID, DBA.TiposCampos.Inteiro, "=")
 
                 DBCx.Atualiza()
 
@@ -209,7 +209,7 @@ Public Class BloqueiosExtras
 
             DBCx.Inicia_Delete("bloqueios_extras")
 
-            DBCx.Insere_Where("id", BloqueioExtraID, DBA.TiposCampos.Integer, "=")
+            DBCx.Insere_Where("id", BloqueioExtraID, DBA.TiposCampos.Inteiro, "=")
 
             AFETADOS = DBCx.Atualiza
 

@@ -295,11 +295,11 @@ Public Class Boletos
         Dim banco As IDBConnection = Cria_Database(minhaSESSAO)
         banco.Inicia_Insert("boletos_historico")
         banco.Insere_Campo("data_hora", hist.DataHora, TiposCampos.DataHora)
-        banco.Insere_Campo("usuario_id", hist.UsuarioID, TiposCampos.Numerico)
-        banco.Insere_Campo("valor_total", hist.ValorTotal, TiposCampos.Moeda)
-        banco.Insere_Campo("quantidade", hist.Quantidade, TiposCampos.Numerico)
+        banco.Insere_Campo("usuario_id", hist.UsuarioID, TiposCampos.Inteiro)
+        banco.Insere_Campo("valor_total", hist.ValorTotal, TiposCampos.Cifrao)
+        banco.Insere_Campo("quantidade", hist.Quantidade, TiposCampos.Inteiro)
         banco.Insere_Campo("local_arquivo", hist.LocalArquivo, TiposCampos.Texto)
-        banco.Insere_Campo("arquivo", Encoding.ASCII.GetBytes(hist.Arquivo), TiposCampos.Binario)
+        banco.Insere_Campo("arquivo", Encoding.ASCII.GetBytes(hist.Arquivo), TiposCampos.Imagem)
         banco.Atualiza()
     End Sub
 
@@ -336,10 +336,10 @@ Public Class Boletos
 
         Dim banco As IDBConnection = Cria_Database(minhaSESSAO)
         banco.Inicia_Insert("boletos")
-        banco.Insere_Campo("conta_corrente_id", Dados.ContaCorrenteID, TiposCampos.Numerico)
+        banco.Insere_Campo("conta_corrente_id", Dados.ContaCorrenteID, TiposCampos.Inteiro)
         banco.Insere_Campo("data", Dados.Data, TiposCampos.DataHora)
-        banco.Insere_Campo("valor", Dados.Valor, TiposCampos.Moeda)
-        banco.Insere_Campo("status", Dados.Status, TiposCampos.Numerico)
+        banco.Insere_Campo("valor", Dados.Valor, TiposCampos.Cifrao)
+        banco.Insere_Campo("status", Dados.Status, TiposCampos.Inteiro)
 
         ' RegistroNaoEncontrado here means the insert affected no rows.
         If banco.Atualiza > 0 Then
@@ -356,8 +356,8 @@ Public Class Boletos
     Public Function AlteraStatus(BoletoID As Integer, Status As TipoStatus) As Boolean
         Dim banco As IDBConnection = Cria_Database(minhaSESSAO)
         banco.Inicia_Update("boletos")
-        banco.Insere_Campo("status", CByte(Status), TiposCampos.Numerico)
-        banco.Insere_Where("id", BoletoID, TiposCampos.Numerico, "=")
+        banco.Insere_Campo("status", CByte(Status), TiposCampos.Inteiro)
+        banco.Insere_Where("id", BoletoID, TiposCampos.Inteiro, "=")
 
         ' True only when a slip with that id was updated.
         If banco.Atualiza > 0 Then

@@ -129,11 +129,11 @@ Public Class BoletosLayouts
 			' Insere o registro
 			xDB.Inicia_Insert("boletos_layouts")
 			xDB.Insere_Campo("nome", Dados.Nome, TiposCampos.Texto)
-			xDB.Insere_Campo("comando", CInt(Dados.Campo), TiposCampos.Numero)
+			xDB.Insere_Campo("comando", CInt(Dados.Campo), TiposCampos.Inteiro)
 			xDB.Insere_Campo("valor", Dados.Valor, TiposCampos.Texto)
-			xDB.Insere_Campo("ordem", Dados.Ordem, TiposCampos.Numero)
-			xDB.Insere_Campo("secao", CByte(Dados.Secao), TiposCampos.Numero)
-			xDB.Insere_Campo("textos_maiusculo", Dados.TextosEmMaiusculo, TiposCampos.Booleano)
+			xDB.Insere_Campo("ordem", Dados.Ordem, TiposCampos.Inteiro)
+			xDB.Insere_Campo("secao", CByte(Dados.Secao), TiposCampos.Inteiro)
+			xDB.Insere_Campo("textos_maiusculo", Dados.TextosEmMaiusculo, TiposCampos.Logico)
 			' The log reads the last id of boletos_layouts right after this insert.
 			xDB.Atualiza()
 
@@ -155,12 +155,12 @@ Public Class BoletosLayouts
 			' Altera o registro
 			xDB.Inicia_Update("boletos_layouts")
 			xDB.Insere_Campo("nome", Dados.Nome, TiposCampos.Texto)
-			xDB.Insere_Campo("comando", CInt(Dados.Campo), TiposCampos.Numero)
+			xDB.Insere_Campo("comando", CInt(Dados.Campo), TiposCampos.Inteiro)
 			xDB.Insere_Campo("valor", Dados.Valor, TiposCampos.Texto)
-			xDB.Insere_Campo("ordem", Dados.Ordem, TiposCampos.Numero)
-			xDB.Insere_Campo("secao", CByte(Dados.Secao), TiposCampos.Numero)
-			xDB.Insere_Campo("textos_maiusculo", Dados.TextosEmMaiusculo, TiposCampos.Booleano)
-			xDB.Insere_Where("id", xID, TiposCampos.Numero, "=")
+			xDB.Insere_Campo("ordem", Dados.Ordem, TiposCampos.Inteiro)
+			xDB.Insere_Campo("secao", CByte(Dados.Secao), TiposCampos.Inteiro)
+			xDB.Insere_Campo("textos_maiusculo", Dados.TextosEmMaiusculo, TiposCampos.Logico)
+			xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 
 			' A count of 0 is taken as no row with this id, and nothing is logged then.
 			If xDB.Atualiza = 0 Then
@@ -191,7 +191,7 @@ Public Class BoletosLayouts
 		If ExcluirLayout = ResultadoExclusaoLayout.Ok Then
 			xDB = Cria_Database(minhaSESSAO)
 			xDB.Inicia_Delete("boletos_layouts")
-			xDB.Insere_Where("id", xID, TiposCampos.Numero, "=")
+			xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 			If xDB.Atualiza = 0 Then
 				Return ResultadoExclusaoLayout.RegistroNaoEncontrado
 			Else
@@ -242,7 +242,7 @@ Public Class BoletosLayouts
 		Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
 
 		xDB.Inicia_Update("boletos_layouts")
-		xDB.Insere_Campo("textos_maiusculo", TextosMaiusculo, TiposCampos.Booleano)
+		xDB.Insere_Campo("textos_maiusculo", TextosMaiusculo, TiposCampos.Logico)
 		xDB.Insere_Where("nome", NomeLayout, TiposCampos.Texto, "=")
 		xDB.Atualiza()
 	End Sub
@@ -653,11 +653,11 @@ Public Class BoletosLayouts
 						' Inicia a inserção
 						xDB.Inicia_Insert("boletos_layouts")
 						xDB.Insere_Campo("nome", Nome, TiposCampos.Texto)
-						xDB.Insere_Campo("textos_maiusculo", TextosMaiusculo, TiposCampos.Booleano)
+						xDB.Insere_Campo("textos_maiusculo", TextosMaiusculo, TiposCampos.Logico)
 						' Only the first character is read as the section. A non-digit makes CByte
 						' throw and ends the import with False.
-						xDB.Insere_Campo("secao", CByte(Linha.Substring(0, 1)), TiposCampos.Numero)
-						xDB.Insere_Campo("ordem", Ordem, TiposCampos.Numero)
+						xDB.Insere_Campo("secao", CByte(Linha.Substring(0, 1)), TiposCampos.Inteiro)
+						xDB.Insere_Campo("ordem", Ordem, TiposCampos.Inteiro)
 
 						' Separa as duas partes da linha
 						Linha = Linha.Substring(1)
@@ -668,7 +668,7 @@ Public Class BoletosLayouts
 						' The label is translated first and then compared with the translated
 						' labels of CampoEnumToString, so the file must use label texts in the
 						' session's language. An unmatched label is stored as GeralTextoFixo.
-						xDB.Insere_Campo("comando", CInt(RetornaCampoPorNome(minhaSESSAO.TraduzPalavra(Partes(0), False, False))), TiposCampos.Numero)
+						xDB.Insere_Campo("comando", CInt(RetornaCampoPorNome(minhaSESSAO.TraduzPalavra(Partes(0), False, False))), TiposCampos.Inteiro)
 						xDB.Insere_Campo("valor", Partes(1), TiposCampos.Texto)
 						xDB.Atualiza()
 

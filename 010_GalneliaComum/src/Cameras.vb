@@ -43,14 +43,14 @@ Public Class Cameras
             End If
 
             db.Inicia_Insert("cameras")
-            db.Insere_Campo("descricao", DadosCamera.Descricao, TiposCampos.vbTexto)
-            db.Insere_Campo("numero", DadosCamera.Numero, TiposCampos.vbNumero)
+            db.Insere_Campo("descricao", DadosCamera.Descricao, TiposCampos.Texto)
+            db.Insere_Campo("numero", DadosCamera.Numero, TiposCampos.Inteiro)
             ' The manufacturer is stored as its Byte value, and LoadData reads it back the same
             ' way. The order of TipoFabricante members therefore fixes the meaning of existing
             ' rows.
-            db.Insere_Campo("marca_modelo", CByte(DadosCamera.Fabricante), TiposCampos.vbNumero)
-            db.Insere_Campo("ip", DadosCamera.IP, TiposCampos.vbTexto)
-            db.Insere_Campo("porta", DadosCamera.Porta, TiposCampos.vbNumero)
+            db.Insere_Campo("marca_modelo", CByte(DadosCamera.Fabricante), TiposCampos.Inteiro)
+            db.Insere_Campo("ip", DadosCamera.IP, TiposCampos.Texto)
+            db.Insere_Campo("porta", DadosCamera.Porta, TiposCampos.Inteiro)
             db.Atualiza()
 
             ' The new ID is found again by description, which works only because duplicates were
@@ -97,11 +97,11 @@ Public Class Cameras
 
             If ResultadoChecagem = ResultadoGravacaoCamera.OK Then
                 db.Inicia_Update("cameras")
-                db.Insere_Campo("numero", DadosCamera.Numero, TiposCampos.vbNumero)
-                db.Insere_Campo("descricao", DadosCamera.Descricao, TiposCampos.vbTexto)
-                db.Insere_Campo("marca_modelo", CByte(DadosCamera.Fabricante), TiposCampos.vbNumero)
-                db.Insere_Campo("ip", DadosCamera.IP, TiposCampos.vbTexto)
-                db.Insere_Campo("porta", DadosCamera.Porta, TiposCampos.vbNumero)
+                db.Insere_Campo("numero", DadosCamera.Numero, TiposCampos.Inteiro)
+                db.Insere_Campo("descricao", DadosCamera.Descricao, TiposCampos.Texto)
+                db.Insere_Campo("marca_modelo", CByte(DadosCamera.Fabricante), TiposCampos.Inteiro)
+                db.Insere_Campo("ip", DadosCamera.IP, TiposCampos.Texto)
+                db.Insere_Campo("porta", DadosCamera.Porta, TiposCampos.Inteiro)
 
                 ' This reads the row as stored, before Atualiza applies the new values, so the old
                 ' manufacturer can be compared with the new one.
@@ -111,10 +111,10 @@ Public Class Cameras
                 ' Stored configs were written for the old manufacturer's integration. Clearing
                 ' them keeps them from being read by the new one.
                 If CameraAtual.Fabricante <> DadosCamera.Fabricante Then
-                    db.Insere_Campo("configs", DBNull.Value, TiposCampos.vbTexto)
+                    db.Insere_Campo("configs", DBNull.Value, TiposCampos.Texto)
                 End If
 
-                db.Insere_Where("id", CameraID, TiposCampos.vbNumero, "=")
+                db.Insere_Where("id", CameraID, TiposCampos.Inteiro, "=")
 
                 db.Atualiza()
 
@@ -163,7 +163,7 @@ Public Class Cameras
             End If
 
             db.Inicia_Delete("cameras")
-            db.Insere_Where("id", CameraID, TiposCampos.vbNumero, "=")
+            db.Insere_Where("id", CameraID, TiposCampos.Inteiro, "=")
 
             ' Atualiza returns the affected row count here. A count of 0 means no camera had this
             ' ID.
@@ -381,8 +381,8 @@ Public Class Cameras
         End If
 
         db.Inicia_Update("cameras")
-        db.Insere_Campo("configs", Configs, TiposCampos.vbTexto)
-        db.Insere_Where("id", CameraID, TiposCampos.vbNumero, "=")
+        db.Insere_Campo("configs", Configs, TiposCampos.Texto)
+        db.Insere_Where("id", CameraID, TiposCampos.Inteiro, "=")
         db.Atualiza()
 
     End Sub

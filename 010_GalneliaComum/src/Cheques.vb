@@ -61,29 +61,29 @@ Public Class Cheques
             End If
 
             banco.Inicia_Insert("cheques")
-            banco.Insere_Campo("n_cheque", DadosCheque.n_cheque, Galnelia.DBA.TiposCampos.CampoString)
-            banco.Insere_Campo("titular", DadosCheque.titular, Galnelia.DBA.TiposCampos.CampoString)
-            banco.Insere_Campo("banco_id", DadosCheque.banco_id, Galnelia.DBA.TiposCampos.CampoInteger)
-            banco.Insere_Campo("agencia", DadosCheque.agencia, Galnelia.DBA.TiposCampos.CampoString)
-            banco.Insere_Campo("n_conta_corrente", DadosCheque.n_conta_corrente, Galnelia.DBA.TiposCampos.CampoString)
-            banco.Insere_Campo("valor", DadosCheque.valor, Galnelia.DBA.TiposCampos.CampoFloat)
+            banco.Insere_Campo("n_cheque", DadosCheque.n_cheque, Galnelia.DBA.TiposCampos.Texto)
+            banco.Insere_Campo("titular", DadosCheque.titular, Galnelia.DBA.TiposCampos.Texto)
+            banco.Insere_Campo("banco_id", DadosCheque.banco_id, Galnelia.DBA.TiposCampos.Inteiro)
+            banco.Insere_Campo("agencia", DadosCheque.agencia, Galnelia.DBA.TiposCampos.Texto)
+            banco.Insere_Campo("n_conta_corrente", DadosCheque.n_conta_corrente, Galnelia.DBA.TiposCampos.Texto)
+            banco.Insere_Campo("valor", DadosCheque.valor, Galnelia.DBA.TiposCampos.Cifrao)
 
 
             ' Optional fields are left out of the insert when empty, so those columns keep their
             ' database default.
             If Not String.IsNullOrEmpty(DadosCheque.praca) Then
-                banco.Insere_Campo("praca", DadosCheque.praca, Galnelia.DBA.TiposCampos.CampoString)
+                banco.Insere_Campo("praca", DadosCheque.praca, Galnelia.DBA.TiposCampos.Texto)
             End If
 
             ' Nothing compared with a Date means the default Date value, which is taken as no date
             ' set.
             If (DadosCheque.bom_para <> Nothing) Then
-                banco.Insere_Campo("bom_para", DadosCheque.bom_para, Galnelia.DBA.TiposCampos.CampoData)
+                banco.Insere_Campo("bom_para", DadosCheque.bom_para, Galnelia.DBA.TiposCampos.Data)
             End If
 
 
             If Not String.IsNullOrEmpty(DadosCheque.motivo_devolucao) Then
-                banco.Insere_Campo("motivo_devolucao", DadosCheque.motivo_devolucao, Galnelia.DBA.TiposCampos.CampoString)
+                banco.Insere_Campo("motivo_devolucao", DadosCheque.motivo_devolucao, Galnelia.DBA.TiposCampos.Texto)
             End If
 
             banco.Atualiza()
@@ -123,17 +123,17 @@ Public Class Cheques
             ' Every column is written here, so an empty praca or motivo_devolucao, or an unset
             ' bom_para, overwrites what the row held.
             banco.Inicia_Update("cheques")
-            banco.Insere_Campo("n_cheque", DadosCheque.n_cheque, Galnelia.DBA.TiposCampos.CampoString)
-            banco.Insere_Campo("titular", DadosCheque.titular, Galnelia.DBA.TiposCampos.CampoString)
-            banco.Insere_Campo("banco_id", DadosCheque.banco_id, Galnelia.DBA.TiposCampos.CampoInteger)
-            banco.Insere_Campo("agencia", DadosCheque.agencia, Galnelia.DBA.TiposCampos.CampoString)
-            banco.Insere_Campo("n_conta_corrente", DadosCheque.n_conta_corrente, Galnelia.DBA.TiposCampos.CampoString)
-            banco.Insere_Campo("valor", DadosCheque.valor, Galnelia.DBA.TiposCampos.CampoFloat)
-            banco.Insere_Campo("praca", DadosCheque.praca, Galnelia.DBA.TiposCampos.CampoString)
-            banco.Insere_Campo("bom_para", DadosCheque.bom_para, Galnelia.DBA.TiposCampos.CampoData)
-            banco.Insere_Campo("motivo_devolucao", DadosCheque.motivo_devolucao, Galnelia.DBA.TiposCampos.CampoString)
+            banco.Insere_Campo("n_cheque", DadosCheque.n_cheque, Galnelia.DBA.TiposCampos.Texto)
+            banco.Insere_Campo("titular", DadosCheque.titular, Galnelia.DBA.TiposCampos.Texto)
+            banco.Insere_Campo("banco_id", DadosCheque.banco_id, Galnelia.DBA.TiposCampos.Inteiro)
+            banco.Insere_Campo("agencia", DadosCheque.agencia, Galnelia.DBA.TiposCampos.Texto)
+            banco.Insere_Campo("n_conta_corrente", DadosCheque.n_conta_corrente, Galnelia.DBA.TiposCampos.Texto)
+            banco.Insere_Campo("valor", DadosCheque.valor, Galnelia.DBA.TiposCampos.Cifrao)
+            banco.Insere_Campo("praca", DadosCheque.praca, Galnelia.DBA.TiposCampos.Texto)
+            banco.Insere_Campo("bom_para", DadosCheque.bom_para, Galnelia.DBA.TiposCampos.Data)
+            banco.Insere_Campo("motivo_devolucao", DadosCheque.motivo_devolucao, Galnelia.DBA.TiposCampos.Texto)
 
-            banco.Insere_Where("id", ChequeID, Galnelia.DBA.TiposCampos.CampoInteger, "=")
+            banco.Insere_Where("id", ChequeID, Galnelia.DBA.TiposCampos.Inteiro, "=")
             banco.Atualiza()
 
             If minhaSESSAO.TipoSistema = TiposSistema.AcademiaNet Then
@@ -163,7 +163,7 @@ Public Class Cheques
 
             banco.Inicia_Delete("cheques")
 
-            banco.Insere_Where("id", ChequeID, Galnelia.DBA.TiposCampos.CampoInteger, "=")
+            banco.Insere_Where("id", ChequeID, Galnelia.DBA.TiposCampos.Inteiro, "=")
 
             Dim afetados As Integer
 

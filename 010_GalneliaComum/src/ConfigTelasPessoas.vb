@@ -24,11 +24,11 @@ Public Class ConfigTelasPessoas
         xDB.Inicia_Insert("telas_pessoas")
         xDB.Insere_Campo("classificacao_id", Dados.ClassificacaoID, TiposCampos.Inteiro)
         xDB.Insere_Campo("cor_fundo_tela", Dados.CorFundoTela.ToArgb, TiposCampos.Inteiro)
-        xDB.Insere_Campo("bloqueia_filtro1", Dados.BloqueiaFiltro1, TiposCampos.Boolean)
-        xDB.Insere_Campo("bloqueia_filtro2", Dados.BloqueiaFiltro2, TiposCampos.Boolean)
-        xDB.Insere_Campo("bloqueia_filtro3", Dados.BloqueiaFiltro3, TiposCampos.Boolean)
-        xDB.Insere_Campo("bloqueia_filtro4", Dados.BloqueiaFiltro4, TiposCampos.Boolean)
-        xDB.Insere_Campo("bloqueia_filtro5", Dados.BloqueiaFiltro5, TiposCampos.Boolean)
+        xDB.Insere_Campo("bloqueia_filtro1", Dados.BloqueiaFiltro1, TiposCampos.Logico)
+        xDB.Insere_Campo("bloqueia_filtro2", Dados.BloqueiaFiltro2, TiposCampos.Logico)
+        xDB.Insere_Campo("bloqueia_filtro3", Dados.BloqueiaFiltro3, TiposCampos.Logico)
+        xDB.Insere_Campo("bloqueia_filtro4", Dados.BloqueiaFiltro4, TiposCampos.Logico)
+        xDB.Insere_Campo("bloqueia_filtro5", Dados.BloqueiaFiltro5, TiposCampos.Logico)
         If xDB.Atualiza > 0 Then
             Return True
         End If

@@ -149,8 +149,8 @@ Public Class ContasCorrentes
                 conect.Insere_Campo("data_abertura", DBNull.Value, TiposCampos.DataHora)
             End If
 
-            conect.Insere_Campo("saldo_inicial", Dados.SaldoInicial, TiposCampos.Moeda)
-            conect.Insere_Campo("gera_boletos", Dados.GeraBoletos, TiposCampos.Boleano)
+            conect.Insere_Campo("saldo_inicial", Dados.SaldoInicial, TiposCampos.Cifrao)
+            conect.Insere_Campo("gera_boletos", Dados.GeraBoletos, TiposCampos.Logico)
             ' The digits are passed through as they are, without the NULL substitution used for
             ' agencia. ChecaDados guarantees they are filled whenever the matching number is.
             conect.Insere_Campo("agencia_digito", Dados.AgenciaDigito, TiposCampos.texto)
@@ -229,8 +229,8 @@ Public Class ContasCorrentes
                 conect.Insere_Campo("data_abertura", DBNull.Value, TiposCampos.DataHora)
             End If
 
-            conect.Insere_Campo("saldo_inicial", Dados.SaldoInicial, TiposCampos.Moeda)
-            conect.Insere_Campo("gera_boletos", Dados.GeraBoletos, TiposCampos.Boleano)
+            conect.Insere_Campo("saldo_inicial", Dados.SaldoInicial, TiposCampos.Cifrao)
+            conect.Insere_Campo("gera_boletos", Dados.GeraBoletos, TiposCampos.Logico)
             conect.Insere_Campo("agencia_digito", Dados.AgenciaDigito, TiposCampos.texto)
             conect.Insere_Campo("conta_corrente_digito", Dados.ContaCorrenteDigito, TiposCampos.texto)
             ' Unlike the insert, these are written whether or not GeraBoletos is set. ChecaDados

@@ -96,7 +96,7 @@ Public Class ContasPagar
 
         Banco.Insere_Campo("observacao", Dados.Observacao, Galnelia.DBA.TiposCampos.Texto)
         Banco.Insere_Campo("previsao_data", Dados.PrevisaoData, Galnelia.DBA.TiposCampos.Data)
-        Banco.Insere_Campo("previsao_valor", Dados.PrevisaoValor, Galnelia.DBA.TiposCampos.Numero)
+        Banco.Insere_Campo("previsao_valor", Dados.PrevisaoValor, Galnelia.DBA.TiposCampos.Inteiro)
         ' CByte throws OverflowException if the payment type value is outside 0 to 255.
         Banco.Insere_Campo("pagto_tipo", CByte(Dados.PagamentoTipo), Galnelia.DBA.TiposCampos.Inteiro)
 
@@ -110,27 +110,27 @@ Public Class ContasPagar
 
         ' Zero is written as NULL, and LoadData turns NULL back into 0.
         If Dados.ValorTotal = 0 Then
-            Banco.Insere_Campo("valor_total", DBNull.Value, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("valor_total", DBNull.Value, Galnelia.DBA.TiposCampos.Inteiro)
         Else
-            Banco.Insere_Campo("valor_total", Dados.ValorTotal, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("valor_total", Dados.ValorTotal, Galnelia.DBA.TiposCampos.Inteiro)
         End If
 
         If Dados.Multa = 0 Then
-            Banco.Insere_Campo("multa", DBNull.Value, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("multa", DBNull.Value, Galnelia.DBA.TiposCampos.Inteiro)
         Else
-            Banco.Insere_Campo("multa", Dados.Multa, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("multa", Dados.Multa, Galnelia.DBA.TiposCampos.Inteiro)
         End If
 
         If Dados.Juros = 0 Then
-            Banco.Insere_Campo("juros", DBNull.Value, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("juros", DBNull.Value, Galnelia.DBA.TiposCampos.Inteiro)
         Else
-            Banco.Insere_Campo("juros", Dados.Juros, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("juros", Dados.Juros, Galnelia.DBA.TiposCampos.Inteiro)
         End If
 
         If Dados.Desconto = 0 Then
-            Banco.Insere_Campo("desconto", DBNull.Value, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("desconto", DBNull.Value, Galnelia.DBA.TiposCampos.Inteiro)
         Else
-            Banco.Insere_Campo("desconto", Dados.Desconto, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("desconto", Dados.Desconto, Galnelia.DBA.TiposCampos.Inteiro)
         End If
 
         Banco.Insere_Campo("conta_corrente_id", Dados.ContaCorrenteID, Galnelia.DBA.TiposCampos.Inteiro)
@@ -176,7 +176,7 @@ Public Class ContasPagar
 
         Banco.Insere_Campo("observacao", Dados.Observacao, Galnelia.DBA.TiposCampos.Texto)
         Banco.Insere_Campo("previsao_data", Dados.PrevisaoData, Galnelia.DBA.TiposCampos.Data)
-        Banco.Insere_Campo("previsao_valor", Dados.PrevisaoValor, Galnelia.DBA.TiposCampos.Numero)
+        Banco.Insere_Campo("previsao_valor", Dados.PrevisaoValor, Galnelia.DBA.TiposCampos.Inteiro)
         Banco.Insere_Campo("pagto_tipo", CByte(Dados.PagamentoTipo), Galnelia.DBA.TiposCampos.Inteiro)
 
         If Dados.Vencimento.Year < 1990 Then
@@ -186,27 +186,27 @@ Public Class ContasPagar
         End If
 
         If Dados.ValorTotal = 0 Then
-            Banco.Insere_Campo("valor_total", DBNull.Value, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("valor_total", DBNull.Value, Galnelia.DBA.TiposCampos.Inteiro)
         Else
-            Banco.Insere_Campo("valor_total", Dados.ValorTotal, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("valor_total", Dados.ValorTotal, Galnelia.DBA.TiposCampos.Inteiro)
         End If
 
         If Dados.Multa = 0 Then
-            Banco.Insere_Campo("multa", DBNull.Value, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("multa", DBNull.Value, Galnelia.DBA.TiposCampos.Inteiro)
         Else
-            Banco.Insere_Campo("multa", Dados.Multa, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("multa", Dados.Multa, Galnelia.DBA.TiposCampos.Inteiro)
         End If
 
         If Dados.Juros = 0 Then
-            Banco.Insere_Campo("juros", DBNull.Value, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("juros", DBNull.Value, Galnelia.DBA.TiposCampos.Inteiro)
         Else
-            Banco.Insere_Campo("juros", Dados.Juros, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("juros", Dados.Juros, Galnelia.DBA.TiposCampos.Inteiro)
         End If
 
         If Dados.Desconto = 0 Then
-            Banco.Insere_Campo("desconto", DBNull.Value, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("desconto", DBNull.Value, Galnelia.DBA.TiposCampos.Inteiro)
         Else
-            Banco.Insere_Campo("desconto", Dados.Desconto, Galnelia.DBA.TiposCampos.Numero)
+            Banco.Insere_Campo("desconto", Dados.Desconto, Galnelia.DBA.TiposCampos.Inteiro)
         End If
 
         Banco.Insere_Campo("conta_corrente_id", Dados.ContaCorrenteID, Galnelia.DBA.TiposCampos.Inteiro)

@@ -81,7 +81,7 @@ Public Class ContasReceber
         And minhaSESSAO.TipoSistema <> TiposSistema.ServicodeComunicacaoOnlineAcademiaNet Then
             strSQL.Append("select pessoa_id from pessoas_dependentes where dependente_id = @dependente_id")
             Consultas.PreparaSelectComando(strSQL.ToString, 0)
-            Consultas.Insere_Parametro("@dependente_id", PessoaID, TiposCampos.Int)
+            Consultas.Insere_Parametro("@dependente_id", PessoaID, TiposCampos.Inteiro)
 
             Using Tabela As DataTable = Consultas.RetornaSelectComando()
                 If Tabela.Rows.Count > 0 Then PessoaID = CInt(Tabela.Rows(0)("pessoa_id"))
@@ -98,8 +98,8 @@ Public Class ContasReceber
         strSQL.Append("where cr.pessoa_id = @pessoa_id and cr.quitado = @quitado")
         Consultas.PreparaSelectComando(strSQL.ToString(), 0)
 
-        Consultas.Insere_Parametro("@pessoa_id", PessoaID, TiposCampos.Int)
-        Consultas.Insere_Parametro("@quitado", False, TiposCampos.Boolean)
+        Consultas.Insere_Parametro("@pessoa_id", PessoaID, TiposCampos.Inteiro)
+        Consultas.Insere_Parametro("@quitado", False, TiposCampos.Logico)
 
         Dim vencimento As Date
         Using Tabela As DataTable = Consultas.RetornaSelectComando
@@ -137,8 +137,8 @@ Public Class ContasReceber
         strSQL.Append("where cr.pessoa_id = @pessoa_id and cr.quitado = @quitado")
         Consultas.PreparaSelectComando(strSQL.ToString(), 0)
 
-        Consultas.Insere_Parametro("@pessoa_id", PessoaID, TiposCampos.Int)
-        Consultas.Insere_Parametro("@quitado", False, TiposCampos.Boolean)
+        Consultas.Insere_Parametro("@pessoa_id", PessoaID, TiposCampos.Inteiro)
+        Consultas.Insere_Parametro("@quitado", False, TiposCampos.Logico)
 
         Using Tabela As DataTable = Consultas.RetornaSelectComando
             For Each DR As DataRow In Tabela.Rows
@@ -504,8 +504,8 @@ Public Class ContasReceber
         Dim BD As IDBConnection = Cria_Database(minhaSESSAO)
 
         BD.Inicia_Update("contas_receber")
-        BD.Insere_Campo("quitado", True, TiposCampos.Boolean)
-        BD.Insere_Where("id", xCONTA_ID, TiposCampos.Int, "=")
+        BD.Insere_Campo("quitado", True, TiposCampos.Logico)
+        BD.Insere_Where("id", xCONTA_ID, TiposCampos.Inteiro, "=")
 
         If BD.Atualiza > 0 Then
             Return True
@@ -538,97 +538,97 @@ Public Class ContasReceber
                 BD.Inicia_StoredProcedure("spo_incluir_conta")
 
                 If Dados.ServicoID > 0 Then
-                    BD.Insere_Parametro("@Vservico_id", Dados.ServicoID, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vservico_id", Dados.ServicoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Parametro("@Vservico_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vservico_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
                 If Dados.ProdutoID > 0 Then
-                    BD.Insere_Parametro("@Vproduto_id", Dados.ProdutoID, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vproduto_id", Dados.ProdutoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Parametro("@Vproduto_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vproduto_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
-                BD.Insere_Parametro("@Vpessoa_id", Dados.PessoaID, TiposCampos.Int)
-                BD.Insere_Parametro("@Vvencimento", Dados.Vencimento, TiposCampos.Date)
-                BD.Insere_Parametro("@Vvalor", Dados.Valor, TiposCampos.Double)
+                BD.Insere_Parametro("@Vpessoa_id", Dados.PessoaID, TiposCampos.Inteiro)
+                BD.Insere_Parametro("@Vvencimento", Dados.Vencimento, TiposCampos.Data)
+                BD.Insere_Parametro("@Vvalor", Dados.Valor, TiposCampos.Cifrao)
 
                 If Dados.ValorUnitario > 0 Then
-                    BD.Insere_Parametro("@Vvalor_unitario", Dados.ValorUnitario, TiposCampos.Double)
+                    BD.Insere_Parametro("@Vvalor_unitario", Dados.ValorUnitario, TiposCampos.Cifrao)
                 Else
-                    BD.Insere_Parametro("@Vvalor_unitario", DBNull.Value, TiposCampos.Double)
+                    BD.Insere_Parametro("@Vvalor_unitario", DBNull.Value, TiposCampos.Cifrao)
                 End If
 
                 If Dados.Quantidade > 0 Then
-                    BD.Insere_Parametro("@Vquantidade", Dados.Quantidade, TiposCampos.Double)
+                    BD.Insere_Parametro("@Vquantidade", Dados.Quantidade, TiposCampos.Cifrao)
                 Else
-                    BD.Insere_Parametro("@Vquantidade", DBNull.Value, TiposCampos.Double)
+                    BD.Insere_Parametro("@Vquantidade", DBNull.Value, TiposCampos.Cifrao)
                 End If
 
                 If Not String.IsNullOrEmpty(Dados.Observacao) Then
-                    BD.Insere_Parametro("@Vobservacao", Dados.Observacao, TiposCampos.String)
+                    BD.Insere_Parametro("@Vobservacao", Dados.Observacao, TiposCampos.Texto)
                 Else
-                    BD.Insere_Parametro("@Vobservacao", DBNull.Value, TiposCampos.String)
+                    BD.Insere_Parametro("@Vobservacao", DBNull.Value, TiposCampos.Texto)
                 End If
 
-                BD.Insere_Parametro("@Vquitado", Dados.Quitado, TiposCampos.Boolean)
+                BD.Insere_Parametro("@Vquitado", Dados.Quitado, TiposCampos.Logico)
 
                 If Dados.BoletoID > 0 Then
-                    BD.Insere_Parametro("@Vboleto_id", Dados.BoletoID, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vboleto_id", Dados.BoletoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Parametro("@Vboleto_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vboleto_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
-                BD.Insere_Parametro("@Valteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Int)
-                BD.Insere_Parametro("@Valteracao_data", Now, TiposCampos.Date)
+                BD.Insere_Parametro("@Valteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+                BD.Insere_Parametro("@Valteracao_data", Now, TiposCampos.Data)
 
             Else
 
                 BD.Inicia_Insert("contas_receber")
 
                 If Dados.ServicoID > 0 Then
-                    BD.Insere_Campo("servico_id", Dados.ServicoID, TiposCampos.Int)
+                    BD.Insere_Campo("servico_id", Dados.ServicoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Campo("servico_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Campo("servico_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
                 If Dados.ProdutoID > 0 Then
-                    BD.Insere_Campo("produto_id", Dados.ProdutoID, TiposCampos.Int)
+                    BD.Insere_Campo("produto_id", Dados.ProdutoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Campo("produto_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Campo("produto_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
-                BD.Insere_Campo("pessoa_id", Dados.PessoaID, TiposCampos.Int)
-                BD.Insere_Campo("vencimento", Dados.Vencimento, TiposCampos.Date)
-                BD.Insere_Campo("valor", Dados.Valor, TiposCampos.Double)
+                BD.Insere_Campo("pessoa_id", Dados.PessoaID, TiposCampos.Inteiro)
+                BD.Insere_Campo("vencimento", Dados.Vencimento, TiposCampos.Data)
+                BD.Insere_Campo("valor", Dados.Valor, TiposCampos.Cifrao)
 
                 If Dados.ValorUnitario > 0 Then
-                    BD.Insere_Campo("valor_unitario", Dados.ValorUnitario, TiposCampos.Double)
+                    BD.Insere_Campo("valor_unitario", Dados.ValorUnitario, TiposCampos.Cifrao)
                 Else
-                    BD.Insere_Campo("valor_unitario", DBNull.Value, TiposCampos.Double)
+                    BD.Insere_Campo("valor_unitario", DBNull.Value, TiposCampos.Cifrao)
                 End If
 
                 If Dados.Quantidade > 0 Then
-                    BD.Insere_Campo("quantidade", Dados.Quantidade, TiposCampos.Double)
+                    BD.Insere_Campo("quantidade", Dados.Quantidade, TiposCampos.Cifrao)
                 Else
-                    BD.Insere_Campo("quantidade", DBNull.Value, TiposCampos.Double)
+                    BD.Insere_Campo("quantidade", DBNull.Value, TiposCampos.Cifrao)
                 End If
 
                 If Not String.IsNullOrEmpty(Dados.Observacao) Then
-                    BD.Insere_Campo("observacao", Dados.Observacao, TiposCampos.String)
+                    BD.Insere_Campo("observacao", Dados.Observacao, TiposCampos.Texto)
                 Else
-                    BD.Insere_Campo("observacao", DBNull.Value, TiposCampos.String)
+                    BD.Insere_Campo("observacao", DBNull.Value, TiposCampos.Texto)
                 End If
 
-                BD.Insere_Campo("quitado", Dados.Quitado, TiposCampos.Boolean)
+                BD.Insere_Campo("quitado", Dados.Quitado, TiposCampos.Logico)
 
                 If Dados.BoletoID > 0 Then
-                    BD.Insere_Campo("boleto_id", Dados.BoletoID, TiposCampos.Int)
+                    BD.Insere_Campo("boleto_id", Dados.BoletoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Campo("boleto_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Campo("boleto_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
-                BD.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Int)
-                BD.Insere_Campo("alteracao_data", Now, TiposCampos.Date)
+                BD.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+                BD.Insere_Campo("alteracao_data", Now, TiposCampos.Data)
 
             End If
             BD.Atualiza()
@@ -665,100 +665,100 @@ Public Class ContasReceber
                 BD.Inicia_StoredProcedure("spo_atualizar_conta")
 
                 If Dados.ServicoID > 0 Then
-                    BD.Insere_Parametro("@Vservico_id", Dados.ServicoID, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vservico_id", Dados.ServicoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Parametro("@Vservico_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vservico_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
                 If Dados.ProdutoID > 0 Then
-                    BD.Insere_Parametro("@Vproduto_id", Dados.ProdutoID, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vproduto_id", Dados.ProdutoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Parametro("@Vproduto_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vproduto_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
-                BD.Insere_Parametro("@Vpessoa_id", Dados.PessoaID, TiposCampos.Int)
-                BD.Insere_Parametro("@Vvencimento", Dados.Vencimento, TiposCampos.Date)
-                BD.Insere_Parametro("@Vvalor", Dados.Valor, TiposCampos.Double)
+                BD.Insere_Parametro("@Vpessoa_id", Dados.PessoaID, TiposCampos.Inteiro)
+                BD.Insere_Parametro("@Vvencimento", Dados.Vencimento, TiposCampos.Data)
+                BD.Insere_Parametro("@Vvalor", Dados.Valor, TiposCampos.Cifrao)
 
                 If Dados.ValorUnitario > 0 Then
-                    BD.Insere_Parametro("@Vvalor_unitario", Dados.ValorUnitario, TiposCampos.Double)
+                    BD.Insere_Parametro("@Vvalor_unitario", Dados.ValorUnitario, TiposCampos.Cifrao)
                 Else
-                    BD.Insere_Parametro("@Vvalor_unitario", DBNull.Value, TiposCampos.Double)
+                    BD.Insere_Parametro("@Vvalor_unitario", DBNull.Value, TiposCampos.Cifrao)
                 End If
 
                 If Dados.Quantidade > 0 Then
-                    BD.Insere_Parametro("@Vquantidade", Dados.Quantidade, TiposCampos.Double)
+                    BD.Insere_Parametro("@Vquantidade", Dados.Quantidade, TiposCampos.Cifrao)
                 Else
-                    BD.Insere_Parametro("@Vquantidade", DBNull.Value, TiposCampos.Double)
+                    BD.Insere_Parametro("@Vquantidade", DBNull.Value, TiposCampos.Cifrao)
                 End If
 
                 If Not String.IsNullOrEmpty(Dados.Observacao) Then
-                    BD.Insere_Parametro("@Vobservacao", Dados.Observacao, TiposCampos.String)
+                    BD.Insere_Parametro("@Vobservacao", Dados.Observacao, TiposCampos.Texto)
                 Else
-                    BD.Insere_Parametro("@Vobservacao", DBNull.Value, TiposCampos.String)
+                    BD.Insere_Parametro("@Vobservacao", DBNull.Value, TiposCampos.Texto)
                 End If
 
-                BD.Insere_Parametro("@Vquitado", Dados.Quitado, TiposCampos.Boolean)
+                BD.Insere_Parametro("@Vquitado", Dados.Quitado, TiposCampos.Logico)
 
                 If Dados.BoletoID > 0 Then
-                    BD.Insere_Parametro("@Vboleto_id", Dados.BoletoID, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vboleto_id", Dados.BoletoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Parametro("@Vboleto_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Parametro("@Vboleto_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
-                BD.Insere_Parametro("@Valteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Int)
-                BD.Insere_Parametro("@Valteracao_data", Now, TiposCampos.Date)
-                BD.Insere_Parametro("@Vid", xID, TiposCampos.Int)
+                BD.Insere_Parametro("@Valteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+                BD.Insere_Parametro("@Valteracao_data", Now, TiposCampos.Data)
+                BD.Insere_Parametro("@Vid", xID, TiposCampos.Inteiro)
 
             Else
 
                 BD.Inicia_Update("contas_receber")
 
                 If Dados.ServicoID > 0 Then
-                    BD.Insere_Campo("servico_id", Dados.ServicoID, TiposCampos.Int)
+                    BD.Insere_Campo("servico_id", Dados.ServicoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Campo("servico_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Campo("servico_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
                 If Dados.ProdutoID > 0 Then
-                    BD.Insere_Campo("produto_id", Dados.ProdutoID, TiposCampos.Int)
+                    BD.Insere_Campo("produto_id", Dados.ProdutoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Campo("produto_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Campo("produto_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
-                BD.Insere_Campo("pessoa_id", Dados.PessoaID, TiposCampos.Int)
-                BD.Insere_Campo("vencimento", Dados.Vencimento, TiposCampos.Date)
-                BD.Insere_Campo("valor", Dados.Valor, TiposCampos.Double)
+                BD.Insere_Campo("pessoa_id", Dados.PessoaID, TiposCampos.Inteiro)
+                BD.Insere_Campo("vencimento", Dados.Vencimento, TiposCampos.Data)
+                BD.Insere_Campo("valor", Dados.Valor, TiposCampos.Cifrao)
 
                 If Dados.ValorUnitario > 0 Then
-                    BD.Insere_Campo("valor_unitario", Dados.ValorUnitario, TiposCampos.Double)
+                    BD.Insere_Campo("valor_unitario", Dados.ValorUnitario, TiposCampos.Cifrao)
                 Else
-                    BD.Insere_Campo("valor_unitario", DBNull.Value, TiposCampos.Double)
+                    BD.Insere_Campo("valor_unitario", DBNull.Value, TiposCampos.Cifrao)
                 End If
 
                 If Dados.Quantidade > 0 Then
-                    BD.Insere_Campo("quantidade", Dados.Quantidade, TiposCampos.Double)
+                    BD.Insere_Campo("quantidade", Dados.Quantidade, TiposCampos.Cifrao)
                 Else
-                    BD.Insere_Campo("quantidade", DBNull.Value, TiposCampos.Double)
+                    BD.Insere_Campo("quantidade", DBNull.Value, TiposCampos.Cifrao)
                 End If
 
                 If Not String.IsNullOrEmpty(Dados.Observacao) Then
-                    BD.Insere_Campo("observacao", Dados.Observacao, TiposCampos.String)
+                    BD.Insere_Campo("observacao", Dados.Observacao, TiposCampos.Texto)
                 Else
-                    BD.Insere_Campo("observacao", DBNull.Value, TiposCampos.String)
+                    BD.Insere_Campo("observacao", DBNull.Value, TiposCampos.Texto)
                 End If
 
-                BD.Insere_Campo("quitado", Dados.Quitado, TiposCampos.Boolean)
+                BD.Insere_Campo("quitado", Dados.Quitado, TiposCampos.Logico)
 
                 If Dados.BoletoID > 0 Then
-                    BD.Insere_Campo("boleto_id", Dados.BoletoID, TiposCampos.Int)
+                    BD.Insere_Campo("boleto_id", Dados.BoletoID, TiposCampos.Inteiro)
                 Else
-                    BD.Insere_Campo("boleto_id", DBNull.Value, TiposCampos.Int)
+                    BD.Insere_Campo("boleto_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
-                BD.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Int)
-                BD.Insere_Campo("alteracao_data", Now, TiposCampos.Date)
+                BD.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+                BD.Insere_Campo("alteracao_data", Now, TiposCampos.Data)
 
-                BD.Insere_Where("id", xID, TiposCampos.Int, "=")
+                BD.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 
             End If
             BD.Atualiza()
@@ -797,7 +797,7 @@ Public Class ContasReceber
                 ' rows are deleted.
                 Dim Cheques_IDs As List(Of Integer) = RetornaIDsDosChequesDaConta(xID)
                 BD.Inicia_Delete("contas_receber_pagtos")
-                BD.Insere_Where("conta_receber_id", xID, TiposCampos.Int, "=")
+                BD.Insere_Where("conta_receber_id", xID, TiposCampos.Inteiro, "=")
                 BD.Atualiza()
 
                 Dim ObjectCheques = New Cheques(minhaSESSAO)
@@ -807,7 +807,7 @@ Public Class ContasReceber
                 Next
 
                 BD.Inicia_Delete("contas_receber")
-                BD.Insere_Where("id", xID, TiposCampos.Int, "=")
+                BD.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 
                 If BD.Atualiza() > 0 Then
                     GeraLog(minhaSESSAO, TiposLog.Exclusao, "ID " & (xID).ToString)
@@ -818,7 +818,7 @@ Public Class ContasReceber
                             ' The slip is removed only when no other charge still points to it.
                             If BD.TemRegistros("select id from contas_receber where boleto_id = " & CInt(Tabela.Rows(0)("boleto_id")).ToString & " and id <> " & xID.ToString, 0) = False Then
                                 BD.Inicia_Delete("boletos")
-                                BD.Insere_Where("id", CInt(Tabela.Rows(0)("boleto_id")), TiposCampos.Int, "=")
+                                BD.Insere_Where("id", CInt(Tabela.Rows(0)("boleto_id")), TiposCampos.Inteiro, "=")
                                 BD.Atualiza()
                             End If
                         End If
@@ -832,9 +832,9 @@ Public Class ContasReceber
                                            " and data = " & BD.DataSQL(CDate(Tabela.Rows(0)("vencimento"))), 0) = False Then
 
                             BD.Inicia_Insert("contas_excluidas")
-                            BD.Insere_Campo("pessoa_id", CInt(Tabela.Rows(0)("pessoa_id")), TiposCampos.Int)
-                            BD.Insere_Campo("servico_id", CInt(Tabela.Rows(0)("servico_id")), TiposCampos.Int)
-                            BD.Insere_Campo("data", CDate(Tabela.Rows(0)("vencimento")), TiposCampos.Date)
+                            BD.Insere_Campo("pessoa_id", CInt(Tabela.Rows(0)("pessoa_id")), TiposCampos.Inteiro)
+                            BD.Insere_Campo("servico_id", CInt(Tabela.Rows(0)("servico_id")), TiposCampos.Inteiro)
+                            BD.Insere_Campo("data", CDate(Tabela.Rows(0)("vencimento")), TiposCampos.Data)
                             BD.Atualiza()
                         End If
                     End If
@@ -958,9 +958,9 @@ Public Class ContasReceber
 
         BD.Inicia_Update("contas_receber")
 
-        BD.Insere_Campo("quitado", False, TiposCampos.Boolean)
+        BD.Insere_Campo("quitado", False, TiposCampos.Logico)
 
-        BD.Insere_Where("id", ContaReceberID, TiposCampos.Int, "=")
+        BD.Insere_Where("id", ContaReceberID, TiposCampos.Inteiro, "=")
 
         BD.Atualiza()
 

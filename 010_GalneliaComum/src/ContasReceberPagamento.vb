@@ -69,18 +69,18 @@ Dim Resultado As ResultadoGravacaoContaReceberPagamento = ChecaDados(Dados, xDB)
 If Resultado <> ResultadoGravacaoContaReceberPagamento.OK Then Return Resultado
 
 xDB.Inicia_Insert("contas_receber_pagtos")
-xDB.Insere_Campo("conta_receber_id", Dados.ContaReceberID, TiposCampos.campoInteiro)
-xDB.Insere_Campo("pagto_data", Dados.PagtoData, TiposCampos.campoData)
-xDB.Insere_Campo("pagto_valor", Dados.PagtoValor, TiposCampos.campoCurrency)
-xDB.Insere_Campo("pagto_tipo", CByte(Dados.PagtoTipo), TiposCampos.campoInteiro)
-xDB.Insere_Campo("conta_corrente_id", Dados.ContaCorrenteID, TiposCampos.campoInteiro)
+xDB.Insere_Campo("conta_receber_id", Dados.ContaReceberID, TiposCampos.Inteiro)
+xDB.Insere_Campo("pagto_data", Dados.PagtoData, TiposCampos.Data)
+xDB.Insere_Campo("pagto_valor", Dados.PagtoValor, TiposCampos.Cifrao)
+xDB.Insere_Campo("pagto_tipo", CByte(Dados.PagtoTipo), TiposCampos.Inteiro)
+xDB.Insere_Campo("conta_corrente_id", Dados.ContaCorrenteID, TiposCampos.Inteiro)
 If Dados.ChequeID > 0 Then
-    xDB.Insere_Campo("cheque_id", Dados.ChequeID, TiposCampos.campoInteiro)
+    xDB.Insere_Campo("cheque_id", Dados.ChequeID, TiposCampos.Inteiro)
 Else
-    xDB.Insere_Campo("cheque_id", DBNull.Value, TiposCampos.campoInteiro)
+    xDB.Insere_Campo("cheque_id", DBNull.Value, TiposCampos.Inteiro)
 End If
-xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.campoInteiro)
-xDB.Insere_Campo("alteracao_data", Date.Now, TiposCampos.campoData)
+xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+xDB.Insere_Campo("alteracao_data", Date.Now, TiposCampos.Data)
 If xDB.Atualiza > 0 Then
     ' RetornaUltimoID is called only after the insert affected at least one row, and its value is
     ' used only for the log text.
@@ -107,20 +107,20 @@ Dim Resultado As ResultadoGravacaoContaReceberPagamento = ChecaDados(Dados, xDB)
 If Resultado <> ResultadoGravacaoContaReceberPagamento.OK Then Return Resultado
 
 xDB.Inicia_Update("contas_receber_pagtos")
-xDB.Insere_Campo("conta_receber_id", Dados.ContaReceberID, TiposCampos.campoInteiro)
-xDB.Insere_Campo("pagto_data", Dados.PagtoData, TiposCampos.campoData)
-xDB.Insere_Campo("pagto_valor", Dados.PagtoValor, TiposCampos.campoCurrency)
-xDB.Insere_Campo("pagto_tipo", CByte(Dados.PagtoTipo), TiposCampos.campoInteiro)
-xDB.Insere_Campo("conta_corrente_id", Dados.ContaCorrenteID, TiposCampos.campoInteiro)
+xDB.Insere_Campo("conta_receber_id", Dados.ContaReceberID, TiposCampos.Inteiro)
+xDB.Insere_Campo("pagto_data", Dados.PagtoData, TiposCampos.Data)
+xDB.Insere_Campo("pagto_valor", Dados.PagtoValor, TiposCampos.Cifrao)
+xDB.Insere_Campo("pagto_tipo", CByte(Dados.PagtoTipo), TiposCampos.Inteiro)
+xDB.Insere_Campo("conta_corrente_id", Dados.ContaCorrenteID, TiposCampos.Inteiro)
 If Dados.ChequeID > 0 Then
-    xDB.Insere_Campo("cheque_id", Dados.ChequeID, TiposCampos.campoInteiro)
+    xDB.Insere_Campo("cheque_id", Dados.ChequeID, TiposCampos.Inteiro)
 Else
-    xDB.Insere_Campo("cheque_id", DBNull.Value, TiposCampos.campoInteiro)
+    xDB.Insere_Campo("cheque_id", DBNull.Value, TiposCampos.Inteiro)
 End If
-xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.campoInteiro)
-xDB.Insere_Campo("alteracao_data", Date.Now, TiposCampos.campoData)
+xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+xDB.Insere_Campo("alteracao_data", Date.Now, TiposCampos.Data)
 ' Without this filter the update would rewrite every payment row.
-xDB.Insere_Where("id", xID, TiposCampos.campoInteiro, "=")
+xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 If xDB.Atualiza > 0 Then
     GeraLog(minhaSESSAO, RegrasAcesso.Log_Sistema.ContasReceberPagamento_alterar, "ID " & xID.ToString)
     Return ResultadoGravacaoContaReceberPagamento.OK
@@ -146,7 +146,7 @@ Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
 If minhaSESSAO.DadosUsuario.ID = 0 Then Return ResultadoExclusaoContaReceberPagamento.UsuarioNaoEncontrado
 
 xDB.Inicia_Delete("contas_receber_pagtos")
-xDB.Insere_Where("id", xID, TiposCampos.campoInteiro, "=")
+xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 
 If xDB.Atualiza > 0 Then
     GeraLog(minhaSESSAO, RegrasAcesso.Log_Sistema.ContasReceberPagamento_excluir, "ID " & xID.ToString)
@@ -163,7 +163,7 @@ End Function
 Public Sub ExcluiPagamentosPorContaReceber(ByVal xCONTA_RECEBER_ID As Integer)
 Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
 xDB.Inicia_Delete("contas_receber_pagtos")
-xDB.Insere_Where("conta_receber_id", xCONTA_RECEBER_ID, TiposCampos.campoInteiro, "=")
+xDB.Insere_Where("conta_receber_id", xCONTA_RECEBER_ID, TiposCampos.Inteiro, "=")
 xDB.Atualiza()
 GeraLog(minhaSESSAO, RegrasAcesso.Log_Sistema.ContasReceberPagamento_excluir, "CONTA RECEBER ID " & xCONTA_RECEBER_ID.ToString)
 End Sub
@@ -178,7 +178,7 @@ Public Function LocalizarContaReceberPagamento(ByVal xID As Integer, ByRef Dados
 Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
 ' The ID is passed as a parameter, not concatenated into the SQL.
 xDB.PreparaSelectComando("select * from contas_receber_pagtos where id = @id", 0)
-xDB.Insere_Parametro("@id", xID, TiposCampos.campoInteiro)
+xDB.Insere_Parametro("@id", xID, TiposCampos.Inteiro)
 Dim DTable As DataTable = xDB.RetornaSelectComando
 
 ' Finally disposes the table on both the not-found and the found return paths.

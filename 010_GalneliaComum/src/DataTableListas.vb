@@ -41,7 +41,7 @@ NIdentificador = TiraZerosEsquerda(NIdentificador)
 Linha("n_identificador") = NIdentificador
 
 xDB.PreparaSelectComando("select nome, id from pessoas where n_identificador = @matricula", 0)
-xDB.Insere_Parametro("@matricula", NIdentificador, TiposCampos.campoString)
+xDB.Insere_Parametro("@matricula", NIdentificador, TiposCampos.Texto)
 Dim Tabela As DataTable = xDB.RetornaSelectComando
 
 ' With no match, nome and pessoa_id stay DBNull and the row is still added. With several matches,

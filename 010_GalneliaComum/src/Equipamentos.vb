@@ -202,138 +202,138 @@ Public Class Equipamentos
 
                 xDB.Insere_Campo("codigo", DadosEquipamento.Codigo, TiposCampos.Texto)
                 xDB.Insere_Campo("descricao", DadosEquipamento.Descricao, TiposCampos.Texto)
-                xDB.Insere_Campo("tipo", DadosEquipamento.Tipo, TiposCampos.Numero)
-                xDB.Insere_Campo("on_line", DadosEquipamento.Online, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("tipo", DadosEquipamento.Tipo, TiposCampos.Inteiro)
+                xDB.Insere_Campo("on_line", DadosEquipamento.Online, TiposCampos.Logico)
 
                 ' A zero numeric field means "not set" and is stored as NULL. LoadData leaves the
                 ' field at 0 when the column is NULL, so the value round-trips. Every field below
                 ' that is handled this way follows the same rule.
                 If DadosEquipamento.Velocidade = 0 Then
-                    xDB.Insere_Campo("velocidade", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("velocidade", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("velocidade", DadosEquipamento.Velocidade, TiposCampos.Numero)
+                    xDB.Insere_Campo("velocidade", DadosEquipamento.Velocidade, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.PortaCOM = 0 Then
-                    xDB.Insere_Campo("porta_com", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("porta_com", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("porta_com", DadosEquipamento.PortaCOM, TiposCampos.Numero)
+                    xDB.Insere_Campo("porta_com", DadosEquipamento.PortaCOM, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("tipo_com", DadosEquipamento.TipoComunicacao, TiposCampos.Numero)
+                xDB.Insere_Campo("tipo_com", DadosEquipamento.TipoComunicacao, TiposCampos.Inteiro)
                 xDB.Insere_Campo("ip", DadosEquipamento.IP, TiposCampos.Texto)
 
                 If DadosEquipamento.TempoAcionamento = 0 Then
-                    xDB.Insere_Campo("tempo_acionamento", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("tempo_acionamento", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("tempo_acionamento", DadosEquipamento.TempoAcionamento, TiposCampos.Numero)
+                    xDB.Insere_Campo("tempo_acionamento", DadosEquipamento.TempoAcionamento, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("catraca", DadosEquipamento.Catraca, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("catraca", DadosEquipamento.Catraca, TiposCampos.Logico)
 
                 ' Nenhum is stored as NULL, and LoadData turns NULL back into Nenhum. Entrada and
                 ' Saida are stored as their byte values 1 and 2, so the order of
                 ' TiposIgnorarRegistro is part of the stored data.
                 If DadosEquipamento.IgnorarRegistro = TiposIgnorarRegistro.Nenhum Then
-                    xDB.Insere_Campo("ignorar_registro", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("ignorar_registro", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("ignorar_registro", DadosEquipamento.IgnorarRegistro, TiposCampos.Numero)
+                    xDB.Insere_Campo("ignorar_registro", DadosEquipamento.IgnorarRegistro, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("lado_automatico", DadosEquipamento.LadoAutomatico, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("controlar_giro", DadosEquipamento.ControlarGiro, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("solicita_senha", DadosEquipamento.SolicitarSenha, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("lado_automatico", DadosEquipamento.LadoAutomatico, TiposCampos.Logico)
+                xDB.Insere_Campo("controlar_giro", DadosEquipamento.ControlarGiro, TiposCampos.Logico)
+                xDB.Insere_Campo("solicita_senha", DadosEquipamento.SolicitarSenha, TiposCampos.Logico)
                 xDB.Insere_Campo("config", DadosEquipamento.Config, TiposCampos.Texto)
-                xDB.Insere_Campo("controlar_urna", DadosEquipamento.ControlarUrna, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("desativar_visitantes", DadosEquipamento.DesativarVisitantes, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("usar_descripto", DadosEquipamento.UsarDescriptografia, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("controlar_estacionamento", DadosEquipamento.ControlarEstacionamento, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("controlar_claviculario", DadosEquipamento.ControlarClaviculario, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("controlar_urna", DadosEquipamento.ControlarUrna, TiposCampos.Logico)
+                xDB.Insere_Campo("desativar_visitantes", DadosEquipamento.DesativarVisitantes, TiposCampos.Logico)
+                xDB.Insere_Campo("usar_descripto", DadosEquipamento.UsarDescriptografia, TiposCampos.Logico)
+                xDB.Insere_Campo("controlar_estacionamento", DadosEquipamento.ControlarEstacionamento, TiposCampos.Logico)
+                xDB.Insere_Campo("controlar_claviculario", DadosEquipamento.ControlarClaviculario, TiposCampos.Logico)
 
                 If DadosEquipamento.VersaoEpron = 0 Then
-                    xDB.Insere_Campo("versao_epron", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("versao_epron", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("versao_epron", DadosEquipamento.VersaoEpron, TiposCampos.Numero)
+                    xDB.Insere_Campo("versao_epron", DadosEquipamento.VersaoEpron, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.TempoMsg = 0 Then
-                    xDB.Insere_Campo("tempo_msg", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("tempo_msg", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("tempo_msg", DadosEquipamento.TempoMsg, TiposCampos.Numero)
+                    xDB.Insere_Campo("tempo_msg", DadosEquipamento.TempoMsg, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.RevistaAcessos = 0 Then
-                    xDB.Insere_Campo("revista_acessos", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("revista_acessos", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("revista_acessos", DadosEquipamento.RevistaAcessos, TiposCampos.Numero)
+                    xDB.Insere_Campo("revista_acessos", DadosEquipamento.RevistaAcessos, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.AmbienteID = 0 Then
-                    xDB.Insere_Campo("ambiente_id", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("ambiente_id", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("ambiente_id", DadosEquipamento.AmbienteID, TiposCampos.Numero)
+                    xDB.Insere_Campo("ambiente_id", DadosEquipamento.AmbienteID, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.ControladorID = 0 Then
-                    xDB.Insere_Campo("controlador_id", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("controlador_id", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("controlador_id", DadosEquipamento.ControladorID, TiposCampos.Numero)
+                    xDB.Insere_Campo("controlador_id", DadosEquipamento.ControladorID, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("controlar_refeitorio", DadosEquipamento.ControlarRefeitorio, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("controlar_refeitorio", DadosEquipamento.ControlarRefeitorio, TiposCampos.Logico)
                 ' Stored as the enum's byte value: AcessoEPonto is 0, Ponto is 1 and Acesso is 2.
-                xDB.Insere_Campo("integracao_config", CByte(DadosEquipamento.IntegracaoConfig), TiposCampos.Numero)
+                xDB.Insere_Campo("integracao_config", CByte(DadosEquipamento.IntegracaoConfig), TiposCampos.Inteiro)
 
                 ' Any value not above zero, negative values included, is stored as NULL.
                 If DadosEquipamento.CameraID > 0 Then
-                    xDB.Insere_Campo("camera_id", DadosEquipamento.CameraID, TiposCampos.Numero)
+                    xDB.Insere_Campo("camera_id", DadosEquipamento.CameraID, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("camera_id", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("camera_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
                 ' Same NULL rule as ignorar_registro, and the same reliance on the byte values of
                 ' TiposIgnorarRegistro.
                 If DadosEquipamento.IgnorarCobranca = TiposIgnorarRegistro.Nenhum Then
-                    xDB.Insere_Campo("ignorar_cobranca_ref", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("ignorar_cobranca_ref", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("ignorar_cobranca_ref", DadosEquipamento.IgnorarCobranca, TiposCampos.Numero)
+                    xDB.Insere_Campo("ignorar_cobranca_ref", DadosEquipamento.IgnorarCobranca, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.ProcessoLiberadoID = 0 Then
-                    xDB.Insere_Campo("processo_id_liberado", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_liberado", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("processo_id_liberado", DadosEquipamento.ProcessoLiberadoID, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_liberado", DadosEquipamento.ProcessoLiberadoID, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.ProcessoNegadoID = 0 Then
-                    xDB.Insere_Campo("processo_id_negado", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_negado", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("processo_id_negado", DadosEquipamento.ProcessoNegadoID, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_negado", DadosEquipamento.ProcessoNegadoID, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.ProcessoConectadoID = 0 Then
-                    xDB.Insere_Campo("processo_id_conectado", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_conectado", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("processo_id_conectado", DadosEquipamento.ProcessoConectadoID, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_conectado", DadosEquipamento.ProcessoConectadoID, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.ProcessoDesconectadoID = 0 Then
-                    xDB.Insere_Campo("processo_id_desconectado", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_desconectado", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("processo_id_desconectado", DadosEquipamento.ProcessoDesconectadoID, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_desconectado", DadosEquipamento.ProcessoDesconectadoID, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("acesso_empresa", DadosEquipamento.AcessoAEmpresa, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("consulta_saldo", DadosEquipamento.ConsultaSaldo, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("controlar_visitas", DadosEquipamento.ControlarVisitas, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("acesso_empresa", DadosEquipamento.AcessoAEmpresa, TiposCampos.Logico)
+                xDB.Insere_Campo("consulta_saldo", DadosEquipamento.ConsultaSaldo, TiposCampos.Logico)
+                xDB.Insere_Campo("controlar_visitas", DadosEquipamento.ControlarVisitas, TiposCampos.Logico)
 
                 If DadosEquipamento.CatracaSaidaID = 0 Then
-                    xDB.Insere_Campo("catraca_saida_id", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("catraca_saida_id", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("catraca_saida_id", DadosEquipamento.CatracaSaidaID, TiposCampos.Numero)
+                    xDB.Insere_Campo("catraca_saida_id", DadosEquipamento.CatracaSaidaID, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("comunicar_servidor", DadosEquipamento.ComunicarServidor, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("comunicar_servidor", DadosEquipamento.ComunicarServidor, TiposCampos.Logico)
 
                 ' The acesso_grupo columns are written only for the main system and the online
                 ' communication service. Other system types leave them out of the statement. The
@@ -343,15 +343,15 @@ Public Class Equipamentos
                     ' non-NULL acesso_grupo_pessoas as AcessoSomenteEmGrupo = True and then reads
                     ' the seconds column without a NULL test.
                     If DadosEquipamento.AcessoSomenteEmGrupo Then
-                        xDB.Insere_Campo("acesso_grupo_pessoas", DadosEquipamento.AcessoGrupoPessoas, TiposCampos.Numero)
-                        xDB.Insere_Campo("acesso_grupo_segundos", DadosEquipamento.AcessoGrupoSegundos, TiposCampos.Numero)
+                        xDB.Insere_Campo("acesso_grupo_pessoas", DadosEquipamento.AcessoGrupoPessoas, TiposCampos.Inteiro)
+                        xDB.Insere_Campo("acesso_grupo_segundos", DadosEquipamento.AcessoGrupoSegundos, TiposCampos.Inteiro)
                     Else
-                        xDB.Insere_Campo("acesso_grupo_pessoas", DBNull.Value, TiposCampos.Numero)
-                        xDB.Insere_Campo("acesso_grupo_segundos", DBNull.Value, TiposCampos.Numero)
+                        xDB.Insere_Campo("acesso_grupo_pessoas", DBNull.Value, TiposCampos.Inteiro)
+                        xDB.Insere_Campo("acesso_grupo_segundos", DBNull.Value, TiposCampos.Inteiro)
                     End If
                 End If
 
-                xDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Numero)
+                xDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
                 xDB.Insere_Campo("criacao_data", Now, TiposCampos.Data)
 
                 xDB.Atualiza()
@@ -404,7 +404,7 @@ Public Class Equipamentos
             ' failure found is the one returned.
             If Resultado = ResultadoGravacaoEquipamento.OK Then
                 xDB.PreparaSelectComando("SELECT ID FROM equipamentos WHERE ID <> @id AND descricao = @descricao")
-                xDB.Insere_Parametro("@id", EquipamentoID, TiposCampos.Numero)
+                xDB.Insere_Parametro("@id", EquipamentoID, TiposCampos.Inteiro)
                 xDB.Insere_Parametro("@descricao", DadosEquipamento.Descricao, TiposCampos.Texto)
                 If xDB.RetornaSelectComando.Rows.Count > 0 Then
                     Resultado = ResultadoGravacaoEquipamento.DescricaoJaExistente
@@ -417,7 +417,7 @@ Public Class Equipamentos
                     ' conflict.
                     xDB.PreparaSelectComando("select id from equipamentos where ip = @ip and id <> @id")
                     xDB.Insere_Parametro("@ip", DadosEquipamento.IP, TiposCampos.Texto)
-                    xDB.Insere_Parametro("@id", EquipamentoID, TiposCampos.Numero)
+                    xDB.Insere_Parametro("@id", EquipamentoID, TiposCampos.Inteiro)
                     If xDB.RetornaSelectComando.Rows.Count > 0 Then
                         Resultado = ResultadoGravacaoEquipamento.IPJaExistente
                     End If
@@ -430,41 +430,41 @@ Public Class Equipamentos
 
                 xDB.Insere_Campo("codigo", DadosEquipamento.Codigo, TiposCampos.Texto)
                 xDB.Insere_Campo("descricao", DadosEquipamento.Descricao, TiposCampos.Texto)
-                xDB.Insere_Campo("tipo", DadosEquipamento.Tipo, TiposCampos.Numero)
-                xDB.Insere_Campo("on_line", DadosEquipamento.Online, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("tipo", DadosEquipamento.Tipo, TiposCampos.Inteiro)
+                xDB.Insere_Campo("on_line", DadosEquipamento.Online, TiposCampos.Logico)
 
                 If DadosEquipamento.Velocidade = 0 Then
-                    xDB.Insere_Campo("velocidade", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("velocidade", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("velocidade", DadosEquipamento.Velocidade, TiposCampos.Numero)
+                    xDB.Insere_Campo("velocidade", DadosEquipamento.Velocidade, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.PortaCOM = 0 Then
-                    xDB.Insere_Campo("porta_com", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("porta_com", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("porta_com", DadosEquipamento.PortaCOM, TiposCampos.Numero)
+                    xDB.Insere_Campo("porta_com", DadosEquipamento.PortaCOM, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("tipo_com", DadosEquipamento.TipoComunicacao, TiposCampos.Numero)
+                xDB.Insere_Campo("tipo_com", DadosEquipamento.TipoComunicacao, TiposCampos.Inteiro)
                 xDB.Insere_Campo("ip", DadosEquipamento.IP, TiposCampos.Texto)
 
                 If DadosEquipamento.TempoAcionamento = 0 Then
-                    xDB.Insere_Campo("tempo_acionamento", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("tempo_acionamento", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("tempo_acionamento", DadosEquipamento.TempoAcionamento, TiposCampos.Numero)
+                    xDB.Insere_Campo("tempo_acionamento", DadosEquipamento.TempoAcionamento, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("catraca", DadosEquipamento.Catraca, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("catraca", DadosEquipamento.Catraca, TiposCampos.Logico)
 
                 If DadosEquipamento.IgnorarRegistro = TiposIgnorarRegistro.Nenhum Then
-                    xDB.Insere_Campo("ignorar_registro", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("ignorar_registro", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("ignorar_registro", DadosEquipamento.IgnorarRegistro, TiposCampos.Numero)
+                    xDB.Insere_Campo("ignorar_registro", DadosEquipamento.IgnorarRegistro, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("lado_automatico", DadosEquipamento.LadoAutomatico, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("controlar_giro", DadosEquipamento.ControlarGiro, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("solicita_senha", DadosEquipamento.SolicitarSenha, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("lado_automatico", DadosEquipamento.LadoAutomatico, TiposCampos.Logico)
+                xDB.Insere_Campo("controlar_giro", DadosEquipamento.ControlarGiro, TiposCampos.Logico)
+                xDB.Insere_Campo("solicita_senha", DadosEquipamento.SolicitarSenha, TiposCampos.Logico)
 
                 ' Reads the stored row to compare types. When the type changes, config is written
                 ' as Nothing, so a config saved under the previous type is not carried over to the
@@ -477,109 +477,109 @@ Public Class Equipamentos
                     xDB.Insere_Campo("config", DadosEquipamento.Config, TiposCampos.Texto)
                 End If
 
-                xDB.Insere_Campo("controlar_urna", DadosEquipamento.ControlarUrna, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("desativar_visitantes", DadosEquipamento.DesativarVisitantes, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("usar_descripto", DadosEquipamento.UsarDescriptografia, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("controlar_estacionamento", DadosEquipamento.ControlarEstacionamento, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("controlar_claviculario", DadosEquipamento.ControlarClaviculario, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("controlar_urna", DadosEquipamento.ControlarUrna, TiposCampos.Logico)
+                xDB.Insere_Campo("desativar_visitantes", DadosEquipamento.DesativarVisitantes, TiposCampos.Logico)
+                xDB.Insere_Campo("usar_descripto", DadosEquipamento.UsarDescriptografia, TiposCampos.Logico)
+                xDB.Insere_Campo("controlar_estacionamento", DadosEquipamento.ControlarEstacionamento, TiposCampos.Logico)
+                xDB.Insere_Campo("controlar_claviculario", DadosEquipamento.ControlarClaviculario, TiposCampos.Logico)
 
                 If DadosEquipamento.VersaoEpron = 0 Then
-                    xDB.Insere_Campo("versao_epron", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("versao_epron", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("versao_epron", DadosEquipamento.VersaoEpron, TiposCampos.Numero)
+                    xDB.Insere_Campo("versao_epron", DadosEquipamento.VersaoEpron, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.TempoMsg = 0 Then
-                    xDB.Insere_Campo("tempo_msg", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("tempo_msg", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("tempo_msg", DadosEquipamento.TempoMsg, TiposCampos.Numero)
+                    xDB.Insere_Campo("tempo_msg", DadosEquipamento.TempoMsg, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.RevistaAcessos = 0 Then
-                    xDB.Insere_Campo("revista_acessos", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("revista_acessos", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("revista_acessos", DadosEquipamento.RevistaAcessos, TiposCampos.Numero)
+                    xDB.Insere_Campo("revista_acessos", DadosEquipamento.RevistaAcessos, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.AmbienteID = 0 Then
-                    xDB.Insere_Campo("ambiente_id", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("ambiente_id", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("ambiente_id", DadosEquipamento.AmbienteID, TiposCampos.Numero)
+                    xDB.Insere_Campo("ambiente_id", DadosEquipamento.AmbienteID, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.ControladorID = 0 Then
-                    xDB.Insere_Campo("controlador_id", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("controlador_id", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("controlador_id", DadosEquipamento.ControladorID, TiposCampos.Numero)
+                    xDB.Insere_Campo("controlador_id", DadosEquipamento.ControladorID, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("controlar_refeitorio", DadosEquipamento.ControlarRefeitorio, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("integracao_config", CByte(DadosEquipamento.IntegracaoConfig), TiposCampos.Numero)
+                xDB.Insere_Campo("controlar_refeitorio", DadosEquipamento.ControlarRefeitorio, TiposCampos.Logico)
+                xDB.Insere_Campo("integracao_config", CByte(DadosEquipamento.IntegracaoConfig), TiposCampos.Inteiro)
 
                 If DadosEquipamento.CameraID > 0 Then
-                    xDB.Insere_Campo("camera_id", DadosEquipamento.CameraID, TiposCampos.Numero)
+                    xDB.Insere_Campo("camera_id", DadosEquipamento.CameraID, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("camera_id", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("camera_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.IgnorarCobranca = TiposIgnorarRegistro.Nenhum Then
-                    xDB.Insere_Campo("ignorar_cobranca_ref", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("ignorar_cobranca_ref", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("ignorar_cobranca_ref", DadosEquipamento.IgnorarCobranca, TiposCampos.Numero)
+                    xDB.Insere_Campo("ignorar_cobranca_ref", DadosEquipamento.IgnorarCobranca, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.ProcessoLiberadoID = 0 Then
-                    xDB.Insere_Campo("processo_id_liberado", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_liberado", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("processo_id_liberado", DadosEquipamento.ProcessoLiberadoID, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_liberado", DadosEquipamento.ProcessoLiberadoID, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.ProcessoNegadoID = 0 Then
-                    xDB.Insere_Campo("processo_id_negado", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_negado", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("processo_id_negado", DadosEquipamento.ProcessoNegadoID, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_negado", DadosEquipamento.ProcessoNegadoID, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.ProcessoConectadoID = 0 Then
-                    xDB.Insere_Campo("processo_id_conectado", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_conectado", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("processo_id_conectado", DadosEquipamento.ProcessoConectadoID, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_conectado", DadosEquipamento.ProcessoConectadoID, TiposCampos.Inteiro)
                 End If
 
                 If DadosEquipamento.ProcessoDesconectadoID = 0 Then
-                    xDB.Insere_Campo("processo_id_desconectado", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_desconectado", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("processo_id_desconectado", DadosEquipamento.ProcessoDesconectadoID, TiposCampos.Numero)
+                    xDB.Insere_Campo("processo_id_desconectado", DadosEquipamento.ProcessoDesconectadoID, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("acesso_empresa", DadosEquipamento.AcessoAEmpresa, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("consulta_saldo", DadosEquipamento.ConsultaSaldo, TiposCampos.BooleanSimNao)
-                xDB.Insere_Campo("controlar_visitas", DadosEquipamento.ControlarVisitas, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("acesso_empresa", DadosEquipamento.AcessoAEmpresa, TiposCampos.Logico)
+                xDB.Insere_Campo("consulta_saldo", DadosEquipamento.ConsultaSaldo, TiposCampos.Logico)
+                xDB.Insere_Campo("controlar_visitas", DadosEquipamento.ControlarVisitas, TiposCampos.Logico)
 
                 If DadosEquipamento.CatracaSaidaID = 0 Then
-                    xDB.Insere_Campo("catraca_saida_id", DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("catraca_saida_id", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("catraca_saida_id", DadosEquipamento.CatracaSaidaID, TiposCampos.Numero)
+                    xDB.Insere_Campo("catraca_saida_id", DadosEquipamento.CatracaSaidaID, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("comunicar_servidor", DadosEquipamento.ComunicarServidor, TiposCampos.BooleanSimNao)
+                xDB.Insere_Campo("comunicar_servidor", DadosEquipamento.ComunicarServidor, TiposCampos.Logico)
 
                 ' On other system types the group columns are not in the UPDATE, so their stored
                 ' values stay as they were.
                 If minhaSESSAO.TipoSistema = TiposSistema.SistemaPrincipal Or minhaSESSAO.TipoSistema = TiposSistema.ServicodeComunicacaoOnline Then
                     If DadosEquipamento.AcessoSomenteEmGrupo Then
-                        xDB.Insere_Campo("acesso_grupo_pessoas", DadosEquipamento.AcessoGrupoPessoas, TiposCampos.Numero)
-                        xDB.Insere_Campo("acesso_grupo_segundos", DadosEquipamento.AcessoGrupoSegundos, TiposCampos.Numero)
+                        xDB.Insere_Campo("acesso_grupo_pessoas", DadosEquipamento.AcessoGrupoPessoas, TiposCampos.Inteiro)
+                        xDB.Insere_Campo("acesso_grupo_segundos", DadosEquipamento.AcessoGrupoSegundos, TiposCampos.Inteiro)
                     Else
-                        xDB.Insere_Campo("acesso_grupo_pessoas", DBNull.Value, TiposCampos.Numero)
-                        xDB.Insere_Campo("acesso_grupo_segundos", DBNull.Value, TiposCampos.Numero)
+                        xDB.Insere_Campo("acesso_grupo_pessoas", DBNull.Value, TiposCampos.Inteiro)
+                        xDB.Insere_Campo("acesso_grupo_segundos", DBNull.Value, TiposCampos.Inteiro)
                     End If
                 End If
 
-                xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Numero)
+                xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
                 xDB.Insere_Campo("alteracao_data", Now, TiposCampos.Data)
 
-                xDB.Insere_Where("id", EquipamentoID, TiposCampos.Numero)
+                xDB.Insere_Where("id", EquipamentoID, TiposCampos.Inteiro)
 
                 xDB.Atualiza()
 
@@ -650,7 +650,7 @@ Public Class Equipamentos
                 End If
 
                 xDB.Inicia_Delete("tempo_entre_acessos")
-                xDB.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Numero)
+                xDB.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
                 xDB.Atualiza()
             End If
 
@@ -658,11 +658,11 @@ Public Class Equipamentos
             ' first. For an unknown ID these deletes match nothing, and the row count below gives
             ' RegistroNaoEncontrado.
             xDB.Inicia_Delete("pessoas_digitais_envios")
-            xDB.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Numero)
+            xDB.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
             xDB.Atualiza()
 
             xDB.Inicia_Delete("equipamentos")
-            xDB.Insere_Where("id", EquipamentoID, TiposCampos.Numero)
+            xDB.Insere_Where("id", EquipamentoID, TiposCampos.Inteiro)
             Dim Reg As Integer = xDB.Atualiza()
 
             If Reg = 0 Then
@@ -809,7 +809,7 @@ Public Class Equipamentos
             End With
 
             xDB.PreparaSelectComando(sql.ToString)
-            xDB.Insere_Parametro("@id", EquipamentoID, TiposCampos.Numero)
+            xDB.Insere_Parametro("@id", EquipamentoID, TiposCampos.Inteiro)
             xDT = xDB.RetornaSelectComando
 
             ' DadosEquipamento is filled only when the row exists; otherwise it is left as passed.
@@ -871,9 +871,9 @@ Public Class Equipamentos
             xDB.Inicia_Update("equipamentos")
 
             xDB.Insere_Campo("Config", Config, TiposCampos.Texto)
-            xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Numero)
+            xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
             xDB.Insere_Campo("alteracao_data", Now, TiposCampos.Data)
-            xDB.Insere_Where("id", EquipamentoID, TiposCampos.Numero)
+            xDB.Insere_Where("id", EquipamentoID, TiposCampos.Inteiro)
 
             xDB.Atualiza()
 
@@ -898,8 +898,8 @@ Public Class Equipamentos
         Dim Reg As Integer
 
         xDB.Inicia_Insert("equipamentos_consistencia")
-        xDB.Insere_Campo("equipamento_id", EquipamentoID, TiposCampos.Numero)
-        xDB.Insere_Campo("consistencia_id", ConsistenciaID, TiposCampos.Numero)
+        xDB.Insere_Campo("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
+        xDB.Insere_Campo("consistencia_id", ConsistenciaID, TiposCampos.Inteiro)
 
         Reg = xDB.Atualiza()
 
@@ -924,8 +924,8 @@ Public Class Equipamentos
 
         xDB.Inicia_Delete("equipamentos_consistencia")
 
-        xDB.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Numero)
-        xDB.Insere_Where("consistencia_id", ConsistenciaID, TiposCampos.Numero)
+        xDB.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
+        xDB.Insere_Where("consistencia_id", ConsistenciaID, TiposCampos.Inteiro)
 
         Reg = xDB.Atualiza()
 
@@ -944,7 +944,7 @@ Public Class Equipamentos
 
         xDB.Inicia_Delete("equipamentos_consistencia")
 
-        xDB.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Numero)
+        xDB.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
 
         Reg = xDB.Atualiza()
 
@@ -968,7 +968,7 @@ Public Class Equipamentos
         Dim Reg As Integer
 
         xDB.PreparaSelectComando("SELECT consistencia_id FROM equipamentos_consistencia WHERE equipamento_id = @id")
-        xDB.Insere_Parametro("@id", EquipamentoID, TiposCampos.Numero)
+        xDB.Insere_Parametro("@id", EquipamentoID, TiposCampos.Inteiro)
         xDT = xDB.RetornaSelectComando
 
         ' Builds a parenthesised, comma-separated list. For example, rows 4, 9 and 15 give "(4, 9,
@@ -1000,9 +1000,9 @@ Public Class Equipamentos
         Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
 
         xDB.Inicia_Insert("tempo_entre_acessos")
-        xDB.Insere_Campo("equipamento_id", EquipamentoID, TiposCampos.Numero)
-        xDB.Insere_Campo("equip_relacionado_id", EquipamentoRelacionadoID, TiposCampos.Numero)
-        xDB.Insere_Campo("tempo", Segundos, TiposCampos.Numero)
+        xDB.Insere_Campo("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
+        xDB.Insere_Campo("equip_relacionado_id", EquipamentoRelacionadoID, TiposCampos.Inteiro)
+        xDB.Insere_Campo("tempo", Segundos, TiposCampos.Inteiro)
         xDB.Atualiza()
 
     End Sub
@@ -1018,12 +1018,12 @@ Public Class Equipamentos
         Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
 
         xDB.Inicia_Delete("tempo_entre_acessos")
-        xDB.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Numero)
+        xDB.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
 
         ' Any related ID of zero or less drops this filter and widens the delete to all rows of
         ' the device.
         If EquipamentoRelacionadoID > 0 Then
-            xDB.Insere_Where("equip_relacionado_id", EquipamentoRelacionadoID, TiposCampos.Numero)
+            xDB.Insere_Where("equip_relacionado_id", EquipamentoRelacionadoID, TiposCampos.Inteiro)
         End If
 
         xDB.Atualiza()
@@ -1190,7 +1190,7 @@ Public Class Equipamentos
 
                 ' With an ID of zero or less no WHERE is added, so every device row is stamped.
                 If EquipamentoID > 0 Then
-                    xDB.Insere_Where("id", EquipamentoID, TiposCampos.Numero)
+                    xDB.Insere_Where("id", EquipamentoID, TiposCampos.Inteiro)
                 End If
 
                 xDB.Atualiza()
@@ -1204,7 +1204,7 @@ Public Class Equipamentos
 
             ' With an ID of zero or less the stamp is cleared on every device row.
             If EquipamentoID > 0 Then
-                xDB.Insere_Where("id", EquipamentoID, TiposCampos.Numero)
+                xDB.Insere_Where("id", EquipamentoID, TiposCampos.Inteiro)
             End If
 
             xDB.Atualiza()
@@ -1234,7 +1234,7 @@ Public Class Equipamentos
 
         xDB.Inicia_Update("equipamentos")
         xDB.Insere_Campo("estacao", Estacao, TiposCampos.Texto)
-        xDB.Insere_Where("id", xID, TiposCampos.Numero)
+        xDB.Insere_Where("id", xID, TiposCampos.Inteiro)
         Alt = xDB.Atualiza
 
         Return Alt > 0

@@ -138,7 +138,7 @@ Public Class EquipamentosModelos
 
             xDataBase.Inicia_Insert("equipamentos_modelos")
 
-            xDataBase.Insere_Campo("id", DadosModelo.ID, TiposCampos.Numerico)
+            xDataBase.Insere_Campo("id", DadosModelo.ID, TiposCampos.Inteiro)
             xDataBase.Insere_Campo("marca", DadosModelo.Marca, TiposCampos.Texto)
             xDataBase.Insere_Campo("modelo", DadosModelo.Modelo, TiposCampos.Texto)
             xDataBase.Insere_Campo("prg_configuracao", DadosModelo.ProgramaConfiguracao, TiposCampos.Texto)
@@ -150,19 +150,19 @@ Public Class EquipamentosModelos
             xDataBase.Insere_Campo("rec_nome_arquivo", DadosModelo.NomeArquivoColeta, TiposCampos.Texto)
             ' The Matricula fields are stored in the rec_cracha columns. Each _ini/_tam pair
             ' holds the start and size of one field in the collected file.
-            xDataBase.Insere_Campo("rec_cracha_ini", DadosModelo.MatriculaInicio, TiposCampos.Numerico)
-            xDataBase.Insere_Campo("rec_cracha_tam", DadosModelo.MatricualTamanho, TiposCampos.Numerico)
-            xDataBase.Insere_Campo("rec_data_ini", DadosModelo.DataInicio, TiposCampos.Numerico)
-            xDataBase.Insere_Campo("rec_data_tam", DadosModelo.DataTamanho, TiposCampos.Numerico)
-            xDataBase.Insere_Campo("rec_hora_ini", DadosModelo.HoraInicio, TiposCampos.Numerico)
-            xDataBase.Insere_Campo("rec_hora_tam", DadosModelo.HoraTamanho, TiposCampos.Numerico)
-            xDataBase.Insere_Campo("rec_equip_ini", DadosModelo.EquipamentoIncio, TiposCampos.Numerico)
-            xDataBase.Insere_Campo("rec_equip_tam", DadosModelo.EquipamentoTamanho, TiposCampos.Numerico)
-            xDataBase.Insere_Campo("rec_sentido_ini", DadosModelo.SentidoInicio, TiposCampos.Numerico)
-            xDataBase.Insere_Campo("rec_sentido_tam", DadosModelo.SentidoTamanho, TiposCampos.Numerico)
+            xDataBase.Insere_Campo("rec_cracha_ini", DadosModelo.MatriculaInicio, TiposCampos.Inteiro)
+            xDataBase.Insere_Campo("rec_cracha_tam", DadosModelo.MatricualTamanho, TiposCampos.Inteiro)
+            xDataBase.Insere_Campo("rec_data_ini", DadosModelo.DataInicio, TiposCampos.Inteiro)
+            xDataBase.Insere_Campo("rec_data_tam", DadosModelo.DataTamanho, TiposCampos.Inteiro)
+            xDataBase.Insere_Campo("rec_hora_ini", DadosModelo.HoraInicio, TiposCampos.Inteiro)
+            xDataBase.Insere_Campo("rec_hora_tam", DadosModelo.HoraTamanho, TiposCampos.Inteiro)
+            xDataBase.Insere_Campo("rec_equip_ini", DadosModelo.EquipamentoIncio, TiposCampos.Inteiro)
+            xDataBase.Insere_Campo("rec_equip_tam", DadosModelo.EquipamentoTamanho, TiposCampos.Inteiro)
+            xDataBase.Insere_Campo("rec_sentido_ini", DadosModelo.SentidoInicio, TiposCampos.Inteiro)
+            xDataBase.Insere_Campo("rec_sentido_tam", DadosModelo.SentidoTamanho, TiposCampos.Inteiro)
             xDataBase.Insere_Campo("rec_sentido_palavra_sai", DadosModelo.PalavraSaida, TiposCampos.Texto)
-            xDataBase.Insere_Campo("rec_funcao_ini", DadosModelo.FuncaoInicio, TiposCampos.Numerico)
-            xDataBase.Insere_Campo("rec_funcao_tam", DadosModelo.FuncaoTamanho, TiposCampos.Numerico)
+            xDataBase.Insere_Campo("rec_funcao_ini", DadosModelo.FuncaoInicio, TiposCampos.Inteiro)
+            xDataBase.Insere_Campo("rec_funcao_tam", DadosModelo.FuncaoTamanho, TiposCampos.Inteiro)
             xDataBase.Insere_Campo("formato_data", DadosModelo.DataFormato, TiposCampos.Texto)
             xDataBase.Insere_Campo("usa_digitais", DadosModelo.UsarDigitais, TiposCampos.Logico)
 
@@ -210,25 +210,25 @@ Public Class EquipamentosModelos
                 xDataBase.Insere_Campo("prg_nome_janela_rec_dados", DadosModelo.NomeJanelaColeta, TiposCampos.Texto)
                 xDataBase.Insere_Campo("buscar_diretorio_sistema", DadosModelo.BuscaDiretorio, TiposCampos.Logico)
                 xDataBase.Insere_Campo("rec_nome_arquivo", DadosModelo.NomeArquivoColeta, TiposCampos.Texto)
-                xDataBase.Insere_Campo("rec_cracha_ini", DadosModelo.MatriculaInicio, TiposCampos.Numerico)
-                xDataBase.Insere_Campo("rec_cracha_tam", DadosModelo.MatricualTamanho, TiposCampos.Numerico)
-                xDataBase.Insere_Campo("rec_data_ini", DadosModelo.DataInicio, TiposCampos.Numerico)
-                xDataBase.Insere_Campo("rec_data_tam", DadosModelo.DataTamanho, TiposCampos.Numerico)
-                xDataBase.Insere_Campo("rec_hora_ini", DadosModelo.HoraInicio, TiposCampos.Numerico)
-                xDataBase.Insere_Campo("rec_hora_tam", DadosModelo.HoraTamanho, TiposCampos.Numerico)
-                xDataBase.Insere_Campo("rec_equip_ini", DadosModelo.EquipamentoIncio, TiposCampos.Numerico)
-                xDataBase.Insere_Campo("rec_equip_tam", DadosModelo.EquipamentoTamanho, TiposCampos.Numerico)
-                xDataBase.Insere_Campo("rec_sentido_ini", DadosModelo.SentidoInicio, TiposCampos.Numerico)
-                xDataBase.Insere_Campo("rec_sentido_tam", DadosModelo.SentidoTamanho, TiposCampos.Numerico)
+                xDataBase.Insere_Campo("rec_cracha_ini", DadosModelo.MatriculaInicio, TiposCampos.Inteiro)
+                xDataBase.Insere_Campo("rec_cracha_tam", DadosModelo.MatricualTamanho, TiposCampos.Inteiro)
+                xDataBase.Insere_Campo("rec_data_ini", DadosModelo.DataInicio, TiposCampos.Inteiro)
+                xDataBase.Insere_Campo("rec_data_tam", DadosModelo.DataTamanho, TiposCampos.Inteiro)
+                xDataBase.Insere_Campo("rec_hora_ini", DadosModelo.HoraInicio, TiposCampos.Inteiro)
+                xDataBase.Insere_Campo("rec_hora_tam", DadosModelo.HoraTamanho, TiposCampos.Inteiro)
+                xDataBase.Insere_Campo("rec_equip_ini", DadosModelo.EquipamentoIncio, TiposCampos.Inteiro)
+                xDataBase.Insere_Campo("rec_equip_tam", DadosModelo.EquipamentoTamanho, TiposCampos.Inteiro)
+                xDataBase.Insere_Campo("rec_sentido_ini", DadosModelo.SentidoInicio, TiposCampos.Inteiro)
+                xDataBase.Insere_Campo("rec_sentido_tam", DadosModelo.SentidoTamanho, TiposCampos.Inteiro)
                 xDataBase.Insere_Campo("rec_sentido_palavra_sai", DadosModelo.PalavraSaida, TiposCampos.Texto)
-                xDataBase.Insere_Campo("rec_funcao_ini", DadosModelo.FuncaoInicio, TiposCampos.Numerico)
-                xDataBase.Insere_Campo("rec_funcao_tam", DadosModelo.FuncaoTamanho, TiposCampos.Numerico)
+                xDataBase.Insere_Campo("rec_funcao_ini", DadosModelo.FuncaoInicio, TiposCampos.Inteiro)
+                xDataBase.Insere_Campo("rec_funcao_tam", DadosModelo.FuncaoTamanho, TiposCampos.Inteiro)
                 xDataBase.Insere_Campo("formato_data", DadosModelo.DataFormato, TiposCampos.Texto)
                 xDataBase.Insere_Campo("usa_digitais", DadosModelo.UsarDigitais, TiposCampos.Logico)
 
                 ' Only the row with this ID is updated. The id column is not in the field
                 ' list, so a model's ID never changes on update.
-                xDataBase.Insere_Where("id", ModeloID, TiposCampos.Numerico, "=")
+                xDataBase.Insere_Where("id", ModeloID, TiposCampos.Inteiro, "=")
 
                 xDataBase.Atualiza()
                 xRet = ResultadoGravacaoModelo.OK
@@ -266,7 +266,7 @@ Public Class EquipamentosModelos
             If xDataBase.TemRegistros("select id from equipamentos where tipo = " & ModeloID, 0) Then Return ResultadoExclusaoModelo.RegistrosEmEquipamentos
 
             xDataBase.Inicia_Delete("equipamentos_modelos")
-            xDataBase.Insere_Where("id", ModeloID, TiposCampos.Numerico, "=")
+            xDataBase.Insere_Where("id", ModeloID, TiposCampos.Inteiro, "=")
             xRet = xDataBase.Atualiza()
 
             ' A return of 0 from Atualiza is reported as RegistroNaoEncontrado.

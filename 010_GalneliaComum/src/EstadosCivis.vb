@@ -65,7 +65,7 @@ Public Class EstadosCivis
 
             ' Monta instrucao insert
             xDB.Inicia_Insert("estado_civil")
-            xDB.Insere_Campo("descricao", DadosEstCivil.Descricao, TiposCampos.String)
+            xDB.Insere_Campo("descricao", DadosEstCivil.Descricao, TiposCampos.Texto)
 
             ' Escreve registro no banco de dados
             xDB.Atualiza()
@@ -119,11 +119,11 @@ Public Class EstadosCivis
             If ResultadoGrav = ResultadoGravacaoEstCivil.OK Then
                 ' Monta instrucao update
                 xDB.Inicia_Update("estado_civil")
-                xDB.Insere_Campo("descricao", DadosEstCivil.Descricao, TiposCampos.String)
+                xDB.Insere_Campo("descricao", DadosEstCivil.Descricao, TiposCampos.Texto)
 
                 ' The WHERE clause is added after the fields, so only the row with this ID is
                 ' updated.
-                xDB.Insere_Where("id", EstCivilID, TiposCampos.Int, "=")
+                xDB.Insere_Where("id", EstCivilID, TiposCampos.Inteiro, "=")
 
                 ' Escreve registro no banco de dados
                 xDB.Atualiza()
@@ -169,7 +169,7 @@ Public Class EstadosCivis
 
             ' Monta instrucao delete
             xDB.Inicia_Delete("estado_civil")
-            xDB.Insere_Where("id", EstCivilID, TiposCampos.Int, "=")
+            xDB.Insere_Where("id", EstCivilID, TiposCampos.Inteiro, "=")
 
             ' Apaga
             qtdeRegs = CInt(xDB.Atualiza)

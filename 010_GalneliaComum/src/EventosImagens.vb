@@ -69,19 +69,19 @@ Public Class EventosImagens
 
             xDB.Inicia_Insert("eventos_imagens")
             xDB.Insere_Campo("inicio_data", DadosImagem.InicioData, TiposCampos.Data)
-            xDB.Insere_Campo("inicio_hora", DadosImagem.InicioHora, TiposCampos.Int)
+            xDB.Insere_Campo("inicio_hora", DadosImagem.InicioHora, TiposCampos.Inteiro)
             xDB.Insere_Campo("fim_data", DadosImagem.FimData, TiposCampos.Data)
-            xDB.Insere_Campo("fim_hora", DadosImagem.FimHora, TiposCampos.Int)
-            xDB.Insere_Campo("camera_id", DadosImagem.CameraID, TiposCampos.Int)
+            xDB.Insere_Campo("fim_hora", DadosImagem.FimHora, TiposCampos.Inteiro)
+            xDB.Insere_Campo("camera_id", DadosImagem.CameraID, TiposCampos.Inteiro)
 
             ' A PessoaID of 0 or negative is stored as NULL rather than as a number.
             If DadosImagem.PessoaID > 0 Then
-                xDB.Insere_Campo("pessoa_id", DadosImagem.PessoaID, TiposCampos.Int)
+                xDB.Insere_Campo("pessoa_id", DadosImagem.PessoaID, TiposCampos.Inteiro)
             Else
-                xDB.Insere_Campo("pessoa_id", Nothing, TiposCampos.Int)
+                xDB.Insere_Campo("pessoa_id", Nothing, TiposCampos.Inteiro)
             End If
 
-            xDB.Insere_Campo("imagem", bytes.ToArray, TiposCampos.Blob)
+            xDB.Insere_Campo("imagem", bytes.ToArray, TiposCampos.Imagem)
 
             ' The bytes were already copied out by ToArray, so releasing the stream here does not
             ' affect the queued field.
@@ -134,24 +134,24 @@ Public Class EventosImagens
                 DadosImagem.Imagem.Save(bytes, System.Drawing.Imaging.ImageFormat.Jpeg)
 
                 xDB.Insere_Campo("inicio_data", DadosImagem.InicioData, TiposCampos.Data)
-                xDB.Insere_Campo("inicio_hora", DadosImagem.InicioHora, TiposCampos.Int)
+                xDB.Insere_Campo("inicio_hora", DadosImagem.InicioHora, TiposCampos.Inteiro)
                 xDB.Insere_Campo("fim_data", DadosImagem.FimData, TiposCampos.Data)
-                xDB.Insere_Campo("fim_hora", DadosImagem.FimHora, TiposCampos.Int)
-                xDB.Insere_Campo("camera_id", DadosImagem.CameraID, TiposCampos.Int)
+                xDB.Insere_Campo("fim_hora", DadosImagem.FimHora, TiposCampos.Inteiro)
+                xDB.Insere_Campo("camera_id", DadosImagem.CameraID, TiposCampos.Inteiro)
 
                 If DadosImagem.PessoaID > 0 Then
-                    xDB.Insere_Campo("pessoa_id", DadosImagem.PessoaID, TiposCampos.Int)
+                    xDB.Insere_Campo("pessoa_id", DadosImagem.PessoaID, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("pessoa_id", Nothing, TiposCampos.Int)
+                    xDB.Insere_Campo("pessoa_id", Nothing, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("imagem", bytes.ToArray, TiposCampos.Blob)
+                xDB.Insere_Campo("imagem", bytes.ToArray, TiposCampos.Imagem)
 
                 bytes.Dispose()
                 bytes.Close()
 
                 ' The WHERE clause goes after all the fields, so the update is limited to this ID.
-                xDB.Insere_Where("id", ImagemID, TiposCampos.Int, "=")
+                xDB.Insere_Where("id", ImagemID, TiposCampos.Inteiro, "=")
 
                 ' Escreve registro no banco de dados
                 xDB.Atualiza()
@@ -185,7 +185,7 @@ Public Class EventosImagens
 
             ' Monta instrucao delete
             xDB.Inicia_Delete("eventos_imagens")
-            xDB.Insere_Where("id", ImagemID, TiposCampos.Int, "=")
+            xDB.Insere_Where("id", ImagemID, TiposCampos.Inteiro, "=")
 
             ' Apaga
             qtdeRegs = CInt(xDB.Atualiza)

@@ -66,22 +66,22 @@ Public Class EventosRegistros
             End If
             wDB.Inicia_Insert("eventos_registros")
             wDB.Insere_Campo("data", DadosRegistro.Data, TiposCampos.Data)
-            wDB.Insere_Campo("hora", DadosRegistro.Hora, TiposCampos.Numerico)
+            wDB.Insere_Campo("hora", DadosRegistro.Hora, TiposCampos.Inteiro)
             wDB.Insere_Campo("descricao", DadosRegistro.Descricao, TiposCampos.Texto)
-            wDB.Insere_Campo("tipo", CByte(DadosRegistro.Tipo), TiposCampos.Numerico)
+            wDB.Insere_Campo("tipo", CByte(DadosRegistro.Tipo), TiposCampos.Inteiro)
             ' A process ID of zero or below is stored as null. LoadData reads a null back as 0, so
             ' 0 round-trips as "no process".
             If DadosRegistro.ProcessoID > 0 Then
-                wDB.Insere_Campo("processo_id", DadosRegistro.ProcessoID, TiposCampos.Numerico)
+                wDB.Insere_Campo("processo_id", DadosRegistro.ProcessoID, TiposCampos.Inteiro)
             Else
-                wDB.Insere_Campo("processo_id", System.DBNull.Value, TiposCampos.Numerico)
+                wDB.Insere_Campo("processo_id", System.DBNull.Value, TiposCampos.Inteiro)
             End If
             ' The same rule holds for the person: zero or below is stored as empty. LoadData turns
             ' null back into 0.
             If DadosRegistro.PessoaID > 0 Then
-                wDB.Insere_Campo("pessoa_id", DadosRegistro.PessoaID, TiposCampos.Numerico)
+                wDB.Insere_Campo("pessoa_id", DadosRegistro.PessoaID, TiposCampos.Inteiro)
             Else
-                wDB.Insere_Campo("pessoa_id", Nothing, TiposCampos.Numerico)
+                wDB.Insere_Campo("pessoa_id", Nothing, TiposCampos.Inteiro)
             End If
             wDB.Atualiza()
 
@@ -121,22 +121,22 @@ Public Class EventosRegistros
             If wREG = ResultadoGravacaoRegistro.OK Then
                 wDB.Inicia_Update("eventos_registros")
                 wDB.Insere_Campo("data", DadosRegistro.Data, TiposCampos.Data)
-                wDB.Insere_Campo("hora", DadosRegistro.Hora, TiposCampos.Numerico)
+                wDB.Insere_Campo("hora", DadosRegistro.Hora, TiposCampos.Inteiro)
                 wDB.Insere_Campo("descricao", DadosRegistro.Descricao, TiposCampos.Texto)
-                wDB.Insere_Campo("tipo", CByte(DadosRegistro.Tipo), TiposCampos.Numerico)
+                wDB.Insere_Campo("tipo", CByte(DadosRegistro.Tipo), TiposCampos.Inteiro)
                 If DadosRegistro.PessoaID > 0 Then
-                    wDB.Insere_Campo("pessoa_id", DadosRegistro.PessoaID, TiposCampos.Numerico)
+                    wDB.Insere_Campo("pessoa_id", DadosRegistro.PessoaID, TiposCampos.Inteiro)
                 Else
-                    wDB.Insere_Campo("pessoa_id", Nothing, TiposCampos.Numerico)
+                    wDB.Insere_Campo("pessoa_id", Nothing, TiposCampos.Inteiro)
                 End If
                 If DadosRegistro.ProcessoID > 0 Then
-                    wDB.Insere_Campo("processo_id", DadosRegistro.ProcessoID, TiposCampos.Numerico)
+                    wDB.Insere_Campo("processo_id", DadosRegistro.ProcessoID, TiposCampos.Inteiro)
                 Else
-                    wDB.Insere_Campo("processo_id", System.DBNull.Value, TiposCampos.Numerico)
+                    wDB.Insere_Campo("processo_id", System.DBNull.Value, TiposCampos.Inteiro)
                 End If
                 ' The update is limited to this single ID. The existence check above ensures the
                 ' row was present when checked.
-                wDB.Insere_Where("id", RegistroID, TiposCampos.Numerico, "=")
+                wDB.Insere_Where("id", RegistroID, TiposCampos.Inteiro, "=")
                 wDB.Atualiza()
 
                 If Not mSEMGERALOG Then
@@ -170,7 +170,7 @@ Public Class EventosRegistros
             End If
 
             wDB.Inicia_Delete("eventos_registros")
-            wDB.Insere_Where("id", RegistroID, TiposCampos.Numerico, "=")
+            wDB.Insere_Where("id", RegistroID, TiposCampos.Inteiro, "=")
             ' Atualiza returns the number of affected rows. Zero means no row had this ID, and
             ' then nothing is logged.
             wAfeta = wDB.Atualiza()

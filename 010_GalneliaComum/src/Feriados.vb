@@ -117,7 +117,7 @@ Public Class Feriados
                 wDB.Inicia_Update("feriados")
                 wDB.Insere_Campo("descricao", DadosFeriado.Descricao, TiposCampos.Texto)
                 wDB.Insere_Campo("data", DadosFeriado.Data, TiposCampos.Data)
-                wDB.Insere_Where("id", FeriadoID, TiposCampos.Numerico, "=")
+                wDB.Insere_Where("id", FeriadoID, TiposCampos.Inteiro, "=")
                 wDB.Atualiza()
                 GeraLog(minhaSESSAO, 29, "ID " & FeriadoID)
                 Return ResultadoGravacaoFeriado.OK
@@ -154,11 +154,11 @@ Public Class Feriados
             ' The company links are removed before the holiday itself, so no feriados_empresas row
             ' is left pointing to the deleted ID.
             wDB.Inicia_Delete("feriados_empresas")
-            wDB.Insere_Where("feriado_id", FeriadoID, TiposCampos.Numerico, "=")
+            wDB.Insere_Where("feriado_id", FeriadoID, TiposCampos.Inteiro, "=")
             wAfeta = wDB.Atualiza()
 
             wDB.Inicia_Delete("feriados")
-            wDB.Insere_Where("id", FeriadoID, TiposCampos.Numerico, "=")
+            wDB.Insere_Where("id", FeriadoID, TiposCampos.Inteiro, "=")
             ' wAfeta is overwritten here. Only the count from the holiday delete decides
             ' RegistroNaoEncontrado, even when links were removed above.
             wAfeta = wDB.Atualiza()
@@ -262,8 +262,8 @@ Public Class Feriados
         Dim wRes As Integer
         wDB = Cria_Database(minhaSESSAO)
         wDB.Inicia_Insert("feriados_empresas")
-        wDB.Insere_Campo("feriado_id", FeriadoID, TiposCampos.Numerico)
-        wDB.Insere_Campo("empresa_id", EmpresaID, TiposCampos.Numerico)
+        wDB.Insere_Campo("feriado_id", FeriadoID, TiposCampos.Inteiro)
+        wDB.Insere_Campo("empresa_id", EmpresaID, TiposCampos.Inteiro)
         wRes = wDB.Atualiza()
         If wRes = 0 Then
             Return True
@@ -277,8 +277,8 @@ Public Class Feriados
         Dim wRes As Integer
         wDB = Cria_Database(minhaSESSAO)
         wDB.Inicia_Delete("feriados_empresas")
-        wDB.Insere_Where("feriado_id", FeriadoID, TiposCampos.Numerico, "=")
-        wDB.Insere_Where("empresa_id", EmpresaID, TiposCampos.Numerico, "=")
+        wDB.Insere_Where("feriado_id", FeriadoID, TiposCampos.Inteiro, "=")
+        wDB.Insere_Where("empresa_id", EmpresaID, TiposCampos.Inteiro, "=")
         wRes = wDB.Atualiza()
         If wRes = 0 Then
             Return True
@@ -292,7 +292,7 @@ Public Class Feriados
         Dim wRes As Integer
         wDB = Cria_Database(minhaSESSAO)
         wDB.Inicia_Delete("feriados_empresas")
-        wDB.Insere_Where("feriado_id", FeriadoID, TiposCampos.Numerico, "=")
+        wDB.Insere_Where("feriado_id", FeriadoID, TiposCampos.Inteiro, "=")
         wRes = wDB.Atualiza()
         If wRes = 0 Then
             Return True

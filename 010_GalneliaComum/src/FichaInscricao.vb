@@ -17,7 +17,7 @@ Public Class FichaInscricao
             xDB.Inicia_Insert("ficha_inscricao")
         End If
 
-        xDB.Insere_Campo("arquivo_rtf", System.Text.Encoding.ASCII.GetBytes(StringRTF), TiposCampos.Blob)
+        xDB.Insere_Campo("arquivo_rtf", System.Text.Encoding.ASCII.GetBytes(StringRTF), TiposCampos.Imagem)
 
         xDB.Atualiza()
     End Sub

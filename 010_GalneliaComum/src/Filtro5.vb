@@ -72,17 +72,17 @@ Public Class Filtro5
            Return ResultadoGravacaoFiltro5.DescricaoJaExistente
 
         xDB.Inicia_Insert("filtro5")
-        xDB.Insere_Campo("descricao", DadosFiltro5.Descricao, TiposCampos.campo_texto)
+        xDB.Insere_Campo("descricao", DadosFiltro5.Descricao, TiposCampos.Texto)
 
         If DadosFiltro5.ProcessoLiberadoID > 0 Then
-            xDB.Insere_Campo("processo_id_liberado", DadosFiltro5.ProcessoLiberadoID, TiposCampos.campo_inteiro)
+            xDB.Insere_Campo("processo_id_liberado", DadosFiltro5.ProcessoLiberadoID, TiposCampos.Inteiro)
         Else
-            xDB.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.campo_inteiro)
+            xDB.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.Inteiro)
         End If
         If DadosFiltro5.ProcessoNegadoID > 0 Then
-            xDB.Insere_Campo("processo_id_negado", DadosFiltro5.ProcessoNegadoID, TiposCampos.campo_inteiro)
+            xDB.Insere_Campo("processo_id_negado", DadosFiltro5.ProcessoNegadoID, TiposCampos.Inteiro)
         Else
-            xDB.Insere_Campo("processo_id_negado", Nothing, TiposCampos.campo_inteiro)
+            xDB.Insere_Campo("processo_id_negado", Nothing, TiposCampos.Inteiro)
         End If
 
         xDB.Atualiza()
@@ -119,18 +119,18 @@ Public Class Filtro5
 
         If AlterarFiltro5 = ResultadoGravacaoFiltro5.OK Then
             xDB.Inicia_Update("filtro5")
-            xDB.Insere_Campo("descricao", DadosFiltro5.Descricao, TiposCampos.campo_texto)
+            xDB.Insere_Campo("descricao", DadosFiltro5.Descricao, TiposCampos.Texto)
             If DadosFiltro5.ProcessoLiberadoID > 0 Then
-                xDB.Insere_Campo("processo_id_liberado", DadosFiltro5.ProcessoLiberadoID, TiposCampos.campo_inteiro)
+                xDB.Insere_Campo("processo_id_liberado", DadosFiltro5.ProcessoLiberadoID, TiposCampos.Inteiro)
             Else
-                xDB.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.campo_inteiro)
+                xDB.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.Inteiro)
             End If
             If DadosFiltro5.ProcessoNegadoID > 0 Then
-                xDB.Insere_Campo("processo_id_negado", DadosFiltro5.ProcessoNegadoID, TiposCampos.campo_inteiro)
+                xDB.Insere_Campo("processo_id_negado", DadosFiltro5.ProcessoNegadoID, TiposCampos.Inteiro)
             Else
-                xDB.Insere_Campo("processo_id_negado", Nothing, TiposCampos.campo_inteiro)
+                xDB.Insere_Campo("processo_id_negado", Nothing, TiposCampos.Inteiro)
             End If
-            xDB.Insere_Where("id", Filtro5ID, TiposCampos.campo_inteiro, "=")
+            xDB.Insere_Where("id", Filtro5ID, TiposCampos.Inteiro, "=")
             xDB.Atualiza()
             GeraLog(minhaSESSAO, 124, "ID " & Filtro5ID)
             AlterarFiltro5 = ResultadoGravacaoFiltro5.OK
@@ -159,7 +159,7 @@ Public Class Filtro5
         'Excluindo
         Dim Resultado As Integer
         xDB.Inicia_Delete("filtro5")
-        xDB.Insere_Where("id", Filtro5ID, TiposCampos.campo_inteiro, "=")
+        xDB.Insere_Where("id", Filtro5ID, TiposCampos.Inteiro, "=")
         Resultado = xDB.Atualiza
 
         If Resultado = 0 Then Return ResultadoExclusaoFiltro5.RegistroNaoEncontrado

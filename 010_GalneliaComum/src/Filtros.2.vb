@@ -48,16 +48,16 @@ Public Class Filtro3
                 xRESULT = ResultadoGravacaoFiltro3.DescricaoJaExistente
             Else
                 Call DBX.Inicia_Insert("filtro3")
-                DBX.Insere_Campo("descricao", DadosFiltro3.Descricao, TiposCampos.tpTexto)
+                DBX.Insere_Campo("descricao", DadosFiltro3.Descricao, TiposCampos.Texto)
                 If DadosFiltro3.ProcessoLiberadoID > 0 Then
-                    DBX.Insere_Campo("processo_id_liberado", DadosFiltro3.ProcessoLiberadoID, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_liberado", DadosFiltro3.ProcessoLiberadoID, TiposCampos.Inteiro)
                 Else
-                    DBX.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.Inteiro)
                 End If
                 If DadosFiltro3.ProcessoNegadoID > 0 Then
-                    DBX.Insere_Campo("processo_id_negado", DadosFiltro3.ProcessoNegadoID, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_negado", DadosFiltro3.ProcessoNegadoID, TiposCampos.Inteiro)
                 Else
-                    DBX.Insere_Campo("processo_id_negado", Nothing, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_negado", Nothing, TiposCampos.Inteiro)
                 End If
                 Call DBX.Atualiza()
                 xRESULT = ResultadoGravacaoFiltro3.OK
@@ -92,18 +92,18 @@ Public Class Filtro3
             End If
             If xRESULT = ResultadoGravacaoFiltro3.OK Then
                 Call DBX.Inicia_Update("filtro3")
-                DBX.Insere_Campo("descricao", DadosFiltro3.Descricao, TiposCampos.tpTexto)
+                DBX.Insere_Campo("descricao", DadosFiltro3.Descricao, TiposCampos.Texto)
                 If DadosFiltro3.ProcessoLiberadoID > 0 Then
-                    DBX.Insere_Campo("processo_id_liberado", DadosFiltro3.ProcessoLiberadoID, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_liberado", DadosFiltro3.ProcessoLiberadoID, TiposCampos.Inteiro)
                 Else
-                    DBX.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.Inteiro)
                 End If
                 If DadosFiltro3.ProcessoNegadoID > 0 Then
-                    DBX.Insere_Campo("processo_id_negado", DadosFiltro3.ProcessoNegadoID, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_negado", DadosFiltro3.ProcessoNegadoID, TiposCampos.Inteiro)
                 Else
-                    DBX.Insere_Campo("processo_id_negado", Nothing, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_negado", Nothing, TiposCampos.Inteiro)
                 End If
-                DBX.Insere_Where("id", Filtro3ID, TiposCampos.tpInteiro, "=")
+                DBX.Insere_Where("id", Filtro3ID, TiposCampos.Inteiro, "=")
                 Call DBX.Atualiza()
                 GeraLog(minhaSESSAO, 96, "ID " & Filtro3ID)
                 xRESULT = ResultadoGravacaoFiltro3.OK
@@ -130,7 +130,7 @@ Public Class Filtro3
                     Return ResultadoExclusaoFiltro3.RegistrosEmPessoas
                 End If
                 Call DBX.Inicia_Delete("filtro3")
-                DBX.Insere_Where("id", Filtro3ID, TiposCampos.tpInteiro, "=")
+                DBX.Insere_Where("id", Filtro3ID, TiposCampos.Inteiro, "=")
                 Dim xReg As Integer = DBX.Atualiza
                 If xReg = 0 Then
                     Return ResultadoExclusaoFiltro3.RegistroNaoEncontrado
@@ -297,16 +297,16 @@ Public Class Filtro4
                 xRESULT = ResultadoGravacaoFiltro4.DescricaoJaExistente
             Else
                 Call DBX.Inicia_Insert("filtro4")
-                DBX.Insere_Campo("descricao", DadosFiltro4.Descricao, TiposCampos.tpTexto)
+                DBX.Insere_Campo("descricao", DadosFiltro4.Descricao, TiposCampos.Texto)
                 If DadosFiltro4.ProcessoLiberadoID > 0 Then
-                    DBX.Insere_Campo("processo_id_liberado", DadosFiltro4.ProcessoLiberadoID, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_liberado", DadosFiltro4.ProcessoLiberadoID, TiposCampos.Inteiro)
                 Else
-                    DBX.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.Inteiro)
                 End If
                 If DadosFiltro4.ProcessoNegadoID > 0 Then
-                    DBX.Insere_Campo("processo_id_negado", DadosFiltro4.ProcessoNegadoID, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_negado", DadosFiltro4.ProcessoNegadoID, TiposCampos.Inteiro)
                 Else
-                    DBX.Insere_Campo("processo_id_negado", Nothing, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_negado", Nothing, TiposCampos.Inteiro)
                 End If
                 Call DBX.Atualiza()
                 xRESULT = ResultadoGravacaoFiltro4.OK
@@ -341,18 +341,18 @@ Public Class Filtro4
             End If
             If xRESULT = ResultadoGravacaoFiltro4.OK Then
                 Call DBX.Inicia_Update("filtro4")
-                DBX.Insere_Campo("descricao", DadosFiltro4.Descricao, TiposCampos.tpTexto)
+                DBX.Insere_Campo("descricao", DadosFiltro4.Descricao, TiposCampos.Texto)
                 If DadosFiltro4.ProcessoLiberadoID > 0 Then
-                    DBX.Insere_Campo("processo_id_liberado", DadosFiltro4.ProcessoLiberadoID, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_liberado", DadosFiltro4.ProcessoLiberadoID, TiposCampos.Inteiro)
                 Else
-                    DBX.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_liberado", Nothing, TiposCampos.Inteiro)
                 End If
                 If DadosFiltro4.ProcessoNegadoID > 0 Then
-                    DBX.Insere_Campo("processo_id_negado", DadosFiltro4.ProcessoNegadoID, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_negado", DadosFiltro4.ProcessoNegadoID, TiposCampos.Inteiro)
                 Else
-                    DBX.Insere_Campo("processo_id_negado", Nothing, TiposCampos.tpInteiro)
+                    DBX.Insere_Campo("processo_id_negado", Nothing, TiposCampos.Inteiro)
                 End If
-                DBX.Insere_Where("id", Filtro4ID, TiposCampos.tpInteiro, "=")
+                DBX.Insere_Where("id", Filtro4ID, TiposCampos.Inteiro, "=")
                 Call DBX.Atualiza()
                 GeraLog(minhaSESSAO, 99, "ID " & Filtro4ID)
                 xRESULT = ResultadoGravacaoFiltro4.OK
@@ -378,7 +378,7 @@ Public Class Filtro4
                     Return ResultadoExclusaoFiltro4.RegistrosEmPessoas
                 End If
                 Call DBX.Inicia_Delete("filtro4")
-                DBX.Insere_Where("id", Filtro4ID, TiposCampos.tpInteiro, "=")
+                DBX.Insere_Where("id", Filtro4ID, TiposCampos.Inteiro, "=")
                 Dim xReg As Integer = DBX.Atualiza
                 If xReg = 0 Then
                     Return ResultadoExclusaoFiltro4.RegistroNaoEncontrado

@@ -50,7 +50,7 @@ Public Class Filtro1
                 Return ResultadoGravacaoFiltro1.DescricaoJaExistente
             Else
                 xDB.Inicia_Insert("filtro1")
-                xDB.Insere_Campo("descricao", DadosFiltro1.Descricao, TiposCampos.Caracter)
+                xDB.Insere_Campo("descricao", DadosFiltro1.Descricao, TiposCampos.Texto)
 
                 If DadosFiltro1.ProcessoLiberadoID > 0 Then
                     xDB.Insere_Campo("processo_id_liberado", DadosFiltro1.ProcessoLiberadoID, TiposCampos.Inteiro)
@@ -101,7 +101,7 @@ Public Class Filtro1
             If ResultadoGravacao = ResultadoGravacaoFiltro1.OK Then
 
                 xDB.Inicia_Update("filtro1")
-                xDB.Insere_Campo("descricao", DadosFiltro1.Descricao, TiposCampos.Caracter)
+                xDB.Insere_Campo("descricao", DadosFiltro1.Descricao, TiposCampos.Texto)
 
                 If DadosFiltro1.ProcessoLiberadoID > 0 Then
                     xDB.Insere_Campo("processo_id_liberado", DadosFiltro1.ProcessoLiberadoID, TiposCampos.Inteiro)
@@ -351,7 +351,7 @@ Public Class Filtro2
                 Return ResultadoGravacaoFiltro2.DescricaoJaExistente
             Else
                 xDB.Inicia_Insert("filtro2")
-                xDB.Insere_Campo("descricao", DadosFiltro2.Descricao, TiposCampos.Caracter)
+                xDB.Insere_Campo("descricao", DadosFiltro2.Descricao, TiposCampos.Texto)
 
                 If DadosFiltro2.ProcessoLiberadoID > 0 Then
                     xDB.Insere_Campo("processo_id_liberado", DadosFiltro2.ProcessoLiberadoID, TiposCampos.Inteiro)
@@ -402,7 +402,7 @@ Public Class Filtro2
             If ResultadoGravacao = ResultadoGravacaoFiltro2.OK Then
 
                 xDB.Inicia_Update("filtro2")
-                xDB.Insere_Campo("descricao", DadosFiltro2.Descricao, TiposCampos.Caracter)
+                xDB.Insere_Campo("descricao", DadosFiltro2.Descricao, TiposCampos.Texto)
 
                 If DadosFiltro2.ProcessoLiberadoID > 0 Then
                     xDB.Insere_Campo("processo_id_liberado", DadosFiltro2.ProcessoLiberadoID, TiposCampos.Inteiro)

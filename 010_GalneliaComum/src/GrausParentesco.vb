@@ -58,7 +58,7 @@ Public Class GrausParentesco
 
 
         xDB.Inicia_Insert("grau_parentesco")
-        xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.campo_texto)
+        xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Texto)
 
         If (xDB.Atualiza() = 0) Then
             Return ResultadoGravacaoGrauParent.RegistroNaoEncontrado
@@ -94,9 +94,9 @@ Public Class GrausParentesco
 
         If Resultado = ResultadoGravacaoGrauParent.OK Then
             xDB.Inicia_Update("grau_parentesco")
-            xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.campo_texto)
+            xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Texto)
 
-            xDB.Insere_Where("id", GrauParentescoID, TiposCampos.campo_inteiro, "=")
+            xDB.Insere_Where("id", GrauParentescoID, TiposCampos.Inteiro, "=")
 
             If (xDB.Atualiza() = 0) Then
                 Resultado = ResultadoGravacaoGrauParent.RegistroNaoEncontrado
@@ -130,7 +130,7 @@ Public Class GrausParentesco
 
         xDB.Inicia_Delete("grau_parentesco")
 
-        xDB.Insere_Where("id", GrauParentescoID, TiposCampos.campo_inteiro, "=")
+        xDB.Insere_Where("id", GrauParentescoID, TiposCampos.Inteiro, "=")
 
 
         If (xDB.Atualiza() = 0) Then Return ResultadoExclusaoGrauParent.RegistroNaoEncontrado

@@ -74,7 +74,7 @@ Public Class LiberacoesExtras
             If Resultado <> ResultadoGravacaoLibExtras.OK Then Return Resultado
 
             xDB.Inicia_Insert("liberacoes_extras")
-            xDB.Insere_Campo("pessoa_id", DadosLibExtra.PessoaID, TiposCampos.Integer)
+            xDB.Insere_Campo("pessoa_id", DadosLibExtra.PessoaID, TiposCampos.Inteiro)
             xDB.Insere_Campo("data_inicio", DadosLibExtra.DataInicio, TiposCampos.Data)
             xDB.Insere_Campo("data_fim", DadosLibExtra.DataFim, TiposCampos.Data)
             xDB.Insere_Campo("hora_inicio", DadosLibExtra.HoraInicio, TiposCampos.Texto)
@@ -83,18 +83,18 @@ Public Class LiberacoesExtras
             xDB.Insere_Campo("equipamentos", DadosLibExtra.Equipamentos, TiposCampos.Texto)
             ' Zero or a negative approver ID is stored as NULL.
             If DadosLibExtra.AutorizacaoUsuarioID > 0 Then
-                xDB.Insere_Campo("autorizacao_usu_id", DadosLibExtra.AutorizacaoUsuarioID, TiposCampos.Integer)
+                xDB.Insere_Campo("autorizacao_usu_id", DadosLibExtra.AutorizacaoUsuarioID, TiposCampos.Inteiro)
             Else
-                xDB.Insere_Campo("autorizacao_usu_id", DBNull.Value, TiposCampos.Integer)
+                xDB.Insere_Campo("autorizacao_usu_id", DBNull.Value, TiposCampos.Inteiro)
             End If
             ' Only an exact 0 means "no group" and is stored as NULL. Any other value is
             ' stored as given.
             If DadosLibExtra.GrupoExtraID = 0 Then
-                xDB.Insere_Campo("grupo_extra_id", DBNull.Value, TiposCampos.Integer)
+                xDB.Insere_Campo("grupo_extra_id", DBNull.Value, TiposCampos.Inteiro)
             Else
-                xDB.Insere_Campo("grupo_extra_id", DadosLibExtra.GrupoExtraID, TiposCampos.Integer)
+                xDB.Insere_Campo("grupo_extra_id", DadosLibExtra.GrupoExtraID, TiposCampos.Inteiro)
             End If
-            xDB.Insere_Campo("criacao_usu_id", Me.minhaSESSAO.DadosUsuario.ID, TiposCampos.Integer)
+            xDB.Insere_Campo("criacao_usu_id", Me.minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
             xDB.Insere_Campo("criacao_data", Now, TiposCampos.Data)
             xDB.Atualiza()
 
@@ -138,7 +138,7 @@ Public Class LiberacoesExtras
             If Resultado = ResultadoGravacaoLibExtras.OK Then
 
                 xDB.Inicia_Update("liberacoes_extras")
-                xDB.Insere_Campo("pessoa_id", DadosLibExtra.PessoaID, TiposCampos.Integer)
+                xDB.Insere_Campo("pessoa_id", DadosLibExtra.PessoaID, TiposCampos.Inteiro)
                 xDB.Insere_Campo("data_inicio", DadosLibExtra.DataInicio, TiposCampos.Data)
                 xDB.Insere_Campo("data_fim", DadosLibExtra.DataFim, TiposCampos.Data)
                 xDB.Insere_Campo("hora_inicio", DadosLibExtra.HoraInicio, TiposCampos.Texto)
@@ -148,18 +148,18 @@ Public Class LiberacoesExtras
                 ' Same mapping as in the insert, so an edit can clear the approver or group by
                 ' passing 0.
                 If DadosLibExtra.AutorizacaoUsuarioID > 0 Then
-                    xDB.Insere_Campo("autorizacao_usu_id", DadosLibExtra.AutorizacaoUsuarioID, TiposCampos.Integer)
+                    xDB.Insere_Campo("autorizacao_usu_id", DadosLibExtra.AutorizacaoUsuarioID, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("autorizacao_usu_id", DBNull.Value, TiposCampos.Integer)
+                    xDB.Insere_Campo("autorizacao_usu_id", DBNull.Value, TiposCampos.Inteiro)
                 End If
                 If DadosLibExtra.GrupoExtraID = 0 Then
-                    xDB.Insere_Campo("grupo_extra_id", DBNull.Value, TiposCampos.Integer)
+                    xDB.Insere_Campo("grupo_extra_id", DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("grupo_extra_id", DadosLibExtra.GrupoExtraID, TiposCampos.Integer)
+                    xDB.Insere_Campo("grupo_extra_id", DadosLibExtra.GrupoExtraID, TiposCampos.Inteiro)
                 End If
-                xDB.Insere_Campo("alteracao_usu_id", Me.minhaSESSAO.DadosUsuario.ID, TiposCampos.Integer)
+                xDB.Insere_Campo("alteracao_usu_id", Me.minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
                 xDB.Insere_Campo("alteracao_data", Now, TiposCampos.Data)
-                xDB.Insere_Where("id", LibExtraID, TiposCampos.Integer, "=")
+                xDB.Insere_Where("id", LibExtraID, TiposCampos.Inteiro, "=")
                 xDB.Atualiza()
 
                 GeraLog(Me.minhaSESSAO, Sessao.stuPermissoes.LibExtraALT, "ID " & LibExtraID.ToString)
@@ -190,7 +190,7 @@ Public Class LiberacoesExtras
             If Me.minhaSESSAO.DadosUsuario.ID = 0 Then Return ResultadoExclusaoLibExtras.UsuarioNaoEncontrado
 
             xDB.Inicia_Delete("liberacoes_extras")
-            xDB.Insere_Where("id", LibExtraID, TiposCampos.Integer, "=")
+            xDB.Insere_Where("id", LibExtraID, TiposCampos.Inteiro, "=")
             qtdeRegistros = xDB.Atualiza()
             ' A row count of 0 from Atualiza means no row had this ID. In that case nothing is
             ' logged.

@@ -33,7 +33,7 @@ Public Class LogsDeInformacoes
 
             ' Zero means every user's entries.
             If UsuarioID <> 0 Then
-                Database.Insere_Where("usuario_id", UsuarioID, TiposCampos.Int, "=")
+                Database.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
             End If
 
             Dim Linhas_Afetadas As Integer = Database.Atualiza()

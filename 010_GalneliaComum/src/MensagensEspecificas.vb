@@ -50,22 +50,22 @@ Public Class MensagensEspecificas
         If xRet = ResultadoGravacaoMensagem.OK Then
             xDB.Inicia_Insert("mensagens")
             If Dados.PessoaID = 0 Then
-                xDB.Insere_Campo("pessoa_id", Nothing, Galnelia.DBA.TiposCampos._inteiro)
+                xDB.Insere_Campo("pessoa_id", Nothing, Galnelia.DBA.TiposCampos.Inteiro)
             Else
-                xDB.Insere_Campo("pessoa_id", Dados.PessoaID, Galnelia.DBA.TiposCampos._inteiro)
+                xDB.Insere_Campo("pessoa_id", Dados.PessoaID, Galnelia.DBA.TiposCampos.Inteiro)
             End If
 
             ' An unset DateTime equals Nothing and is stored as null, which RetornaID treats as a
             ' message valid on any day.
             If Dados.Data = Nothing Then
-                xDB.Insere_Campo("data", Nothing, Galnelia.DBA.TiposCampos._data)
+                xDB.Insere_Campo("data", Nothing, Galnelia.DBA.TiposCampos.Data)
             Else
-                xDB.Insere_Campo("data", Dados.Data, Galnelia.DBA.TiposCampos._data)
+                xDB.Insere_Campo("data", Dados.Data, Galnelia.DBA.TiposCampos.Data)
             End If
 
-            xDB.Insere_Campo("mensagem", Dados.Mensagem, Galnelia.DBA.TiposCampos._caracter)
-            xDB.Insere_Campo("mensagem_popup", Dados.MensagemPopup, Galnelia.DBA.TiposCampos._caracter)
-            xDB.Insere_Campo("equipamentos", EquipsToString(Dados.Equipamentos), Galnelia.DBA.TiposCampos._caracter)
+            xDB.Insere_Campo("mensagem", Dados.Mensagem, Galnelia.DBA.TiposCampos.Texto)
+            xDB.Insere_Campo("mensagem_popup", Dados.MensagemPopup, Galnelia.DBA.TiposCampos.Texto)
+            xDB.Insere_Campo("equipamentos", EquipsToString(Dados.Equipamentos), Galnelia.DBA.TiposCampos.Texto)
 
             ' Zero affected rows is reported as RegistroNaoEncontrado, and nothing is logged.
             If xDB.Atualiza = 0 Then
@@ -97,22 +97,22 @@ Public Class MensagensEspecificas
         If xRet = ResultadoGravacaoMensagem.OK Then
             xDB.Inicia_Update("mensagens")
             If Dados.PessoaID = 0 Then
-                xDB.Insere_Campo("pessoa_id", Nothing, Galnelia.DBA.TiposCampos._inteiro)
+                xDB.Insere_Campo("pessoa_id", Nothing, Galnelia.DBA.TiposCampos.Inteiro)
             Else
-                xDB.Insere_Campo("pessoa_id", Dados.PessoaID, Galnelia.DBA.TiposCampos._inteiro)
+                xDB.Insere_Campo("pessoa_id", Dados.PessoaID, Galnelia.DBA.TiposCampos.Inteiro)
             End If
 
             If Dados.Data = Nothing Then
-                xDB.Insere_Campo("data", Nothing, Galnelia.DBA.TiposCampos._data)
+                xDB.Insere_Campo("data", Nothing, Galnelia.DBA.TiposCampos.Data)
             Else
-                xDB.Insere_Campo("data", Dados.Data, Galnelia.DBA.TiposCampos._data)
+                xDB.Insere_Campo("data", Dados.Data, Galnelia.DBA.TiposCampos.Data)
             End If
 
-            xDB.Insere_Campo("mensagem", Dados.Mensagem, Galnelia.DBA.TiposCampos._caracter)
-            xDB.Insere_Campo("mensagem_popup", Dados.MensagemPopup, Galnelia.DBA.TiposCampos._caracter)
-            xDB.Insere_Campo("equipamentos", EquipsToString(Dados.Equipamentos), Galnelia.DBA.TiposCampos._caracter)
+            xDB.Insere_Campo("mensagem", Dados.Mensagem, Galnelia.DBA.TiposCampos.Texto)
+            xDB.Insere_Campo("mensagem_popup", Dados.MensagemPopup, Galnelia.DBA.TiposCampos.Texto)
+            xDB.Insere_Campo("equipamentos", EquipsToString(Dados.Equipamentos), Galnelia.DBA.TiposCampos.Texto)
 
-            xDB.Insere_Where("id", ID, Galnelia.DBA.TiposCampos._inteiro, "=")
+            xDB.Insere_Where("id", ID, Galnelia.DBA.TiposCampos.Inteiro, "=")
 
             ' Zero rows affected means no row has this ID, so no log entry is written.
             If xDB.Atualiza = 0 Then
@@ -140,7 +140,7 @@ Public Class MensagensEspecificas
 
         xDB = Cria_Database(minhaSESSAO)
         xDB.Inicia_Delete("mensagens")
-        xDB.Insere_Where("id", ID, Galnelia.DBA.TiposCampos._inteiro, "=")
+        xDB.Insere_Where("id", ID, Galnelia.DBA.TiposCampos.Inteiro, "=")
 
         ' An ID that deletes no row returns RegistroNaoEncontrado without a log entry.
         If xDB.Atualiza = 0 Then
@@ -185,7 +185,7 @@ Public Class MensagensEspecificas
 
         With Comando
             .PreparaSelectComando("select id, data, equipamentos, mensagem_popup from mensagens where pessoa_id = @id", 0)
-            .Insere_Parametro("@id", PessoaID, Galnelia.DBA.TiposCampos._inteiro)
+            .Insere_Parametro("@id", PessoaID, Galnelia.DBA.TiposCampos.Inteiro)
             Tab = .RetornaSelectComando()
         End With
 

@@ -73,11 +73,11 @@ Public Class PerguntasAdicionais
 
             xDB.Inicia_Insert("perguntas_adicionais")
 
-            xDB.Insere_Campo("descricao", DadosPergunta.Descricao, TiposCampos.String)
-            xDB.Insere_Campo("grupo", DadosPergunta.Grupo, TiposCampos.String)
-            xDB.Insere_Campo("ordem", DadosPergunta.Ordem, TiposCampos.Numero)
-            xDB.Insere_Campo("tamanho", DadosPergunta.Tamanho, TiposCampos.Numero)
-            xDB.Insere_Campo("nao_imprimir", DadosPergunta.NaoImprimir, TiposCampos.Booleano)
+            xDB.Insere_Campo("descricao", DadosPergunta.Descricao, TiposCampos.Texto)
+            xDB.Insere_Campo("grupo", DadosPergunta.Grupo, TiposCampos.Texto)
+            xDB.Insere_Campo("ordem", DadosPergunta.Ordem, TiposCampos.Inteiro)
+            xDB.Insere_Campo("tamanho", DadosPergunta.Tamanho, TiposCampos.Inteiro)
+            xDB.Insere_Campo("nao_imprimir", DadosPergunta.NaoImprimir, TiposCampos.Logico)
 
             xDB.Atualiza()
 
@@ -128,13 +128,13 @@ Public Class PerguntasAdicionais
 
                 xDB.Inicia_Update("perguntas_adicionais")
 
-                xDB.Insere_Campo("descricao", DadosPergunta.Descricao, TiposCampos.String)
-                xDB.Insere_Campo("grupo", DadosPergunta.Grupo, TiposCampos.String)
-                xDB.Insere_Campo("ordem", DadosPergunta.Ordem, TiposCampos.Numero)
-                xDB.Insere_Campo("tamanho", DadosPergunta.Tamanho, TiposCampos.Numero)
-                xDB.Insere_Campo("nao_imprimir", DadosPergunta.NaoImprimir, TiposCampos.Booleano)
+                xDB.Insere_Campo("descricao", DadosPergunta.Descricao, TiposCampos.Texto)
+                xDB.Insere_Campo("grupo", DadosPergunta.Grupo, TiposCampos.Texto)
+                xDB.Insere_Campo("ordem", DadosPergunta.Ordem, TiposCampos.Inteiro)
+                xDB.Insere_Campo("tamanho", DadosPergunta.Tamanho, TiposCampos.Inteiro)
+                xDB.Insere_Campo("nao_imprimir", DadosPergunta.NaoImprimir, TiposCampos.Logico)
 
-                xDB.Insere_Where("id", PerguntaID, TiposCampos.Numero, "=")
+                xDB.Insere_Where("id", PerguntaID, TiposCampos.Inteiro, "=")
 
                 xDB.Atualiza()
 
@@ -175,7 +175,7 @@ Public Class PerguntasAdicionais
 
             xDB.Inicia_Delete("perguntas_adicionais")
 
-            xDB.Insere_Where("id", PerguntaID, TiposCampos.Numero, "=")
+            xDB.Insere_Where("id", PerguntaID, TiposCampos.Inteiro, "=")
 
             ' Atualiza's result is used as the affected row count. Zero means no row had that
             ' ID, and nothing is logged.
@@ -271,9 +271,9 @@ Public Class PerguntasAdicionais
 
             ' NovaOrdem is an Integer, but LoadData reads ordem with CShort. Values outside
             ' the Short range make later reads of this question throw.
-            xDB.Insere_Campo("ordem", NovaOrdem, TiposCampos.Numero)
+            xDB.Insere_Campo("ordem", NovaOrdem, TiposCampos.Inteiro)
 
-            xDB.Insere_Where("id", PerguntaID, TiposCampos.Numero, "=")
+            xDB.Insere_Where("id", PerguntaID, TiposCampos.Inteiro, "=")
 
             xDB.Atualiza()
 

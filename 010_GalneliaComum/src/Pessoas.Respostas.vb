@@ -48,8 +48,8 @@ Public Class PessoasRespostas
                 Ret = ResultadoGravacaoResposta.RespostaJaExiste
             Else
                 dbs.Inicia_Insert("pessoas_respostas")
-                dbs.Insere_Campo("pessoa_id", DadosResposta.PessoaID, DBA.TiposCampos.Integer)
-                dbs.Insere_Campo("pergunta_id", DadosResposta.PerguntaID, DBA.TiposCampos.Integer)
+                dbs.Insere_Campo("pessoa_id", DadosResposta.PessoaID, DBA.TiposCampos.Inteiro)
+                dbs.Insere_Campo("pergunta_id", DadosResposta.PerguntaID, DBA.TiposCampos.Inteiro)
                 dbs.Insere_Campo("resposta", DadosResposta.Resposta, DBA.TiposCampos.Texto)
                 dbs.Atualiza()
                 Ret = ResultadoGravacaoResposta.OK
@@ -90,8 +90,8 @@ Public Class PessoasRespostas
             If Ret = ResultadoGravacaoResposta.OK Then
                 dbs.Inicia_Update("pessoas_respostas")
                 dbs.Insere_Campo("resposta", DadosResposta.Resposta, DBA.TiposCampos.Texto)
-                dbs.Insere_Where("pessoa_id", PessoaID, DBA.TiposCampos.Integer, "=")
-                dbs.Insere_Where("pergunta_id", PerguntaID, DBA.TiposCampos.Integer, "=")
+                dbs.Insere_Where("pessoa_id", PessoaID, DBA.TiposCampos.Inteiro, "=")
+                dbs.Insere_Where("pergunta_id", PerguntaID, DBA.TiposCampos.Inteiro, "=")
                 dbs.Atualiza()
                 GeraLog(minhaSESSAO, 47, "PesID " & PessoaID & " - PergID " & PerguntaID)
                 Ret = ResultadoGravacaoResposta.OK
@@ -113,8 +113,8 @@ Public Class PessoasRespostas
             End If
 
             dbs.Inicia_Delete("pessoas_respostas")
-            dbs.Insere_Where("pessoa_id", PessoaID, DBA.TiposCampos.Integer, "=")
-            dbs.Insere_Where("pergunta_id", PerguntaID, DBA.TiposCampos.Integer, "=")
+            dbs.Insere_Where("pessoa_id", PessoaID, DBA.TiposCampos.Inteiro, "=")
+            dbs.Insere_Where("pergunta_id", PerguntaID, DBA.TiposCampos.Inteiro, "=")
 
             ' Atualiza's count is kept so that log 48 is written only when a row was actually
             ' removed.

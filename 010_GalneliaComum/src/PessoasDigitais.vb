@@ -93,8 +93,8 @@ Public Class PessoasDigitais
                 xDB.Insere_Campo("pessoa_id", DadosDigital.PessoaID, TiposCampos.Inteiro)
             End If
 
-            xDB.Insere_Campo("matricula_digital", DadosDigital.MatriculaDigital, TiposCampos.Varchar)
-            xDB.Insere_Campo("template_codigo", DadosDigital.TemplateCodigo, TiposCampos.Varchar)
+            xDB.Insere_Campo("matricula_digital", DadosDigital.MatriculaDigital, TiposCampos.Texto)
+            xDB.Insere_Campo("template_codigo", DadosDigital.TemplateCodigo, TiposCampos.Texto)
             xDB.Insere_Campo("template", DadosDigital.Template, TiposCampos.Imagem)
 
             ' Integer.MinValue marks "no quality" and is stored as NULL.
@@ -105,8 +105,8 @@ Public Class PessoasDigitais
             End If
 
             xDB.Insere_Campo("dedo", CType(DadosDigital.Dedo, Byte), TiposCampos.Inteiro)
-            xDB.Insere_Campo("master", DadosDigital.Master, TiposCampos.Boleano)
-            xDB.Insere_Campo("panico", DadosDigital.Panico, TiposCampos.Boleano)
+            xDB.Insere_Campo("master", DadosDigital.Master, TiposCampos.Logico)
+            xDB.Insere_Campo("panico", DadosDigital.Panico, TiposCampos.Logico)
 
             ' NaoInformado is stored as NULL. RetornaID maps it to "is null" and LoadData maps
             ' NULL back to NaoInformado.
@@ -170,8 +170,8 @@ Public Class PessoasDigitais
                     xDB.Insere_Campo("pessoa_id", DadosDigital.PessoaID, TiposCampos.Inteiro)
                 End If
 
-                xDB.Insere_Campo("matricula_digital", DadosDigital.MatriculaDigital, TiposCampos.Varchar)
-                xDB.Insere_Campo("template_codigo", DadosDigital.TemplateCodigo, TiposCampos.Varchar)
+                xDB.Insere_Campo("matricula_digital", DadosDigital.MatriculaDigital, TiposCampos.Texto)
+                xDB.Insere_Campo("template_codigo", DadosDigital.TemplateCodigo, TiposCampos.Texto)
                 xDB.Insere_Campo("template", DadosDigital.Template, TiposCampos.Imagem)
 
                 If DadosDigital.TemplateQualidade = Integer.MinValue Then
@@ -181,8 +181,8 @@ Public Class PessoasDigitais
                 End If
 
                 xDB.Insere_Campo("dedo", CType(DadosDigital.Dedo, Byte), TiposCampos.Inteiro)
-                xDB.Insere_Campo("master", DadosDigital.Master, TiposCampos.Boleano)
-                xDB.Insere_Campo("panico", DadosDigital.Panico, TiposCampos.Boleano)
+                xDB.Insere_Campo("master", DadosDigital.Master, TiposCampos.Logico)
+                xDB.Insere_Campo("panico", DadosDigital.Panico, TiposCampos.Logico)
 
                 xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
                 xDB.Insere_Campo("alteracao_data", Now, TiposCampos.DataHora)
@@ -299,7 +299,7 @@ Public Class PessoasDigitais
 
             Dim Consultas As New Consultas(minhaSESSAO)
             Consultas.PreparaSelectComando("select id from pessoas_digitais where template_codigo = @template_codigo", 0)
-            Consultas.Insere_Parametro("@template_codigo", TemplateCodigo, TiposCampos.Varchar)
+            Consultas.Insere_Parametro("@template_codigo", TemplateCodigo, TiposCampos.Texto)
             Dim Tabela As DataTable = Consultas.RetornaSelectComando()
             If Tabela.Rows.Count = 0 Then
                 Return ResultadoExclusaoDigital.RegistroNaoEncontrado
@@ -327,7 +327,7 @@ Public Class PessoasDigitais
 
             xDB.Inicia_Delete("pessoas_digitais")
             ' This delete is by template code, so every row carrying that code is removed.
-            xDB.Insere_Where("template_codigo", TemplateCodigo, TiposCampos.Varchar, "=")
+            xDB.Insere_Where("template_codigo", TemplateCodigo, TiposCampos.Texto, "=")
             Dim RegistrosAfetados As Integer = xDB.Atualiza()
 
             If RegistrosAfetados = 0 Then
@@ -361,23 +361,23 @@ Public Class PessoasDigitais
                 End If
 
                 xDB.Inicia_Update("pessoas_digitais")
-                xDB.Insere_Campo("matricula_digital", numero, TiposCampos.Varchar)
+                xDB.Insere_Campo("matricula_digital", numero, TiposCampos.Texto)
 
                 If CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Hamster3G Or CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Hamster3GHID Or CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Hamster4GHID Or CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Hamster5GHID Then
                     ' Only the first dash-separated segment is replaced. For example, "15-3-1"
                     ' with numero "27" becomes "27-3-1".
                     Dim template_codigo As String() = linha("template_codigo").ToString().Split("-"c)
                     template_codigo(0) = numero
-                    xDB.Insere_Campo("template_codigo", String.Join("-", template_codigo), TiposCampos.Varchar)
+                    xDB.Insere_Campo("template_codigo", String.Join("-", template_codigo), TiposCampos.Texto)
 
                 ElseIf CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.DP1581BF Then
                     ' For this type the template code is the number itself.
-                    xDB.Insere_Campo("template_codigo", numero, TiposCampos.Varchar)
+                    xDB.Insere_Campo("template_codigo", numero, TiposCampos.Texto)
 
                 ElseIf CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Griaule Then
                     ' For this type the code is rebuilt from the number, the finger and the master
                     ' flag.
-                    xDB.Insere_Campo("template_codigo", Henry7x.RetornaTemplateCodigo7x(numero, CByte(linha("dedo")), CBool(linha("master"))), TiposCampos.Varchar)
+                    xDB.Insere_Campo("template_codigo", Henry7x.RetornaTemplateCodigo7x(numero, CByte(linha("dedo")), CBool(linha("master"))), TiposCampos.Texto)
 
                 End If
 
@@ -435,7 +435,7 @@ Public Class PessoasDigitais
             Dim Consultas As New Consultas(minhaSESSAO)
             Consultas.PreparaSelectComando("SELECT ID FROM pessoas_digitais WHERE " & _
                             "template_codigo = @template_codigo", 0)
-            Consultas.Insere_Parametro("@template_codigo", TemplateCodigo, TiposCampos.Varchar)
+            Consultas.Insere_Parametro("@template_codigo", TemplateCodigo, TiposCampos.Texto)
             Dim Digitais As DataTable = Consultas.RetornaSelectComando()
 
             If Digitais.Rows.Count <> 0 Then

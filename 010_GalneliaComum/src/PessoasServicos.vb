@@ -24,31 +24,31 @@ Public Class PessoasServicos
         End If
 
         dbs.Inicia_Insert("pessoas_servicos")
-        dbs.Insere_Campo("pessoa_id", Dados.PessoaID, DBA.TiposCampos.Integer)
-        dbs.Insere_Campo("servico_id", Dados.ServicoID, DBA.TiposCampos.Integer)
+        dbs.Insere_Campo("pessoa_id", Dados.PessoaID, DBA.TiposCampos.Inteiro)
+        dbs.Insere_Campo("servico_id", Dados.ServicoID, DBA.TiposCampos.Inteiro)
         ' Zero or a negative InstrutorID means no instructor and is stored as null.
         If Dados.InstrutorID > 0 Then
-            dbs.Insere_Campo("instrutor_id", Dados.InstrutorID, DBA.TiposCampos.Integer)
+            dbs.Insere_Campo("instrutor_id", Dados.InstrutorID, DBA.TiposCampos.Inteiro)
         Else
-            dbs.Insere_Campo("instrutor_id", DBNull.Value, DBA.TiposCampos.Integer)
+            dbs.Insere_Campo("instrutor_id", DBNull.Value, DBA.TiposCampos.Inteiro)
         End If
         dbs.Insere_Campo("data_inicio", Dados.DataInicio, DBA.TiposCampos.Data)
-        dbs.Insere_Campo("usa_valores_especiais", Dados.UsaValoresEspeciais, DBA.TiposCampos.Boolean)
+        dbs.Insere_Campo("usa_valores_especiais", Dados.UsaValoresEspeciais, DBA.TiposCampos.Logico)
         ' With special values off, price, discount, tolerance and due day are written as null and
         ' access blocking as False. Turning the flag off therefore discards the earlier special
         ' settings.
         If Dados.UsaValoresEspeciais Then
-            dbs.Insere_Campo("valor", Dados.Valor, DBA.TiposCampos.Decimal)
-            dbs.Insere_Campo("desconto", Dados.Desconto, DBA.TiposCampos.Decimal)
-            dbs.Insere_Campo("bloquear_acesso", Dados.BloquearAcesso, DBA.TiposCampos.Boolean)
-            dbs.Insere_Campo("bloquear_tolerancia", Dados.BloquearTolerancia, DBA.TiposCampos.Integer)
-            dbs.Insere_Campo("dia_vencimento", Dados.DiaVencimento, DBA.TiposCampos.Integer)
+            dbs.Insere_Campo("valor", Dados.Valor, DBA.TiposCampos.Cifrao)
+            dbs.Insere_Campo("desconto", Dados.Desconto, DBA.TiposCampos.Cifrao)
+            dbs.Insere_Campo("bloquear_acesso", Dados.BloquearAcesso, DBA.TiposCampos.Logico)
+            dbs.Insere_Campo("bloquear_tolerancia", Dados.BloquearTolerancia, DBA.TiposCampos.Inteiro)
+            dbs.Insere_Campo("dia_vencimento", Dados.DiaVencimento, DBA.TiposCampos.Inteiro)
         Else
-            dbs.Insere_Campo("valor", DBNull.Value, DBA.TiposCampos.Decimal)
-            dbs.Insere_Campo("desconto", DBNull.Value, DBA.TiposCampos.Decimal)
-            dbs.Insere_Campo("bloquear_acesso", False, DBA.TiposCampos.Boolean)
-            dbs.Insere_Campo("bloquear_tolerancia", DBNull.Value, DBA.TiposCampos.Integer)
-            dbs.Insere_Campo("dia_vencimento", DBNull.Value, DBA.TiposCampos.Integer)
+            dbs.Insere_Campo("valor", DBNull.Value, DBA.TiposCampos.Cifrao)
+            dbs.Insere_Campo("desconto", DBNull.Value, DBA.TiposCampos.Cifrao)
+            dbs.Insere_Campo("bloquear_acesso", False, DBA.TiposCampos.Logico)
+            dbs.Insere_Campo("bloquear_tolerancia", DBNull.Value, DBA.TiposCampos.Inteiro)
+            dbs.Insere_Campo("dia_vencimento", DBNull.Value, DBA.TiposCampos.Inteiro)
         End If
         dbs.Atualiza()
         Return xRET
@@ -65,27 +65,27 @@ Public Class PessoasServicos
         ' another pair. The row is matched by the IDs held in Dados.
         dbs.Inicia_Update("pessoas_servicos")
         If Dados.InstrutorID > 0 Then
-            dbs.Insere_Campo("instrutor_id", Dados.InstrutorID, DBA.TiposCampos.Integer)
+            dbs.Insere_Campo("instrutor_id", Dados.InstrutorID, DBA.TiposCampos.Inteiro)
         Else
-            dbs.Insere_Campo("instrutor_id", DBNull.Value, DBA.TiposCampos.Integer)
+            dbs.Insere_Campo("instrutor_id", DBNull.Value, DBA.TiposCampos.Inteiro)
         End If
         dbs.Insere_Campo("data_inicio", Dados.DataInicio, DBA.TiposCampos.Data)
-        dbs.Insere_Campo("usa_valores_especiais", Dados.UsaValoresEspeciais, DBA.TiposCampos.Boolean)
+        dbs.Insere_Campo("usa_valores_especiais", Dados.UsaValoresEspeciais, DBA.TiposCampos.Logico)
         If Dados.UsaValoresEspeciais Then
-            dbs.Insere_Campo("valor", Dados.Valor, DBA.TiposCampos.Decimal)
-            dbs.Insere_Campo("desconto", Dados.Desconto, DBA.TiposCampos.Decimal)
-            dbs.Insere_Campo("bloquear_acesso", Dados.BloquearAcesso, DBA.TiposCampos.Boolean)
-            dbs.Insere_Campo("bloquear_tolerancia", Dados.BloquearTolerancia, DBA.TiposCampos.Integer)
-            dbs.Insere_Campo("dia_vencimento", Dados.DiaVencimento, DBA.TiposCampos.Integer)
+            dbs.Insere_Campo("valor", Dados.Valor, DBA.TiposCampos.Cifrao)
+            dbs.Insere_Campo("desconto", Dados.Desconto, DBA.TiposCampos.Cifrao)
+            dbs.Insere_Campo("bloquear_acesso", Dados.BloquearAcesso, DBA.TiposCampos.Logico)
+            dbs.Insere_Campo("bloquear_tolerancia", Dados.BloquearTolerancia, DBA.TiposCampos.Inteiro)
+            dbs.Insere_Campo("dia_vencimento", Dados.DiaVencimento, DBA.TiposCampos.Inteiro)
         Else
-            dbs.Insere_Campo("valor", DBNull.Value, DBA.TiposCampos.Decimal)
-            dbs.Insere_Campo("desconto", DBNull.Value, DBA.TiposCampos.Decimal)
-            dbs.Insere_Campo("bloquear_acesso", False, DBA.TiposCampos.Boolean)
-            dbs.Insere_Campo("bloquear_tolerancia", DBNull.Value, DBA.TiposCampos.Integer)
-            dbs.Insere_Campo("dia_vencimento", DBNull.Value, DBA.TiposCampos.Integer)
+            dbs.Insere_Campo("valor", DBNull.Value, DBA.TiposCampos.Cifrao)
+            dbs.Insere_Campo("desconto", DBNull.Value, DBA.TiposCampos.Cifrao)
+            dbs.Insere_Campo("bloquear_acesso", False, DBA.TiposCampos.Logico)
+            dbs.Insere_Campo("bloquear_tolerancia", DBNull.Value, DBA.TiposCampos.Inteiro)
+            dbs.Insere_Campo("dia_vencimento", DBNull.Value, DBA.TiposCampos.Inteiro)
         End If
-        dbs.Insere_Where("pessoa_id", Dados.PessoaID, DBA.TiposCampos.Integer, "=")
-        dbs.Insere_Where("servico_id", Dados.ServicoID, DBA.TiposCampos.Integer, "=")
+        dbs.Insere_Where("pessoa_id", Dados.PessoaID, DBA.TiposCampos.Inteiro, "=")
+        dbs.Insere_Where("servico_id", Dados.ServicoID, DBA.TiposCampos.Inteiro, "=")
 
         ' Zero affected rows means no row matched the pair.
         If dbs.Atualiza = 0 Then
@@ -135,11 +135,11 @@ Public Class PessoasServicos
         End If
 
         dbs.Inicia_Delete("pessoas_servicos")
-        dbs.Insere_Where("pessoa_id", PessoaID, DBA.TiposCampos.Integer, "=")
+        dbs.Insere_Where("pessoa_id", PessoaID, DBA.TiposCampos.Inteiro, "=")
         ' Only a ServicoID other than Integer.MinValue narrows the delete to one service.
         ' Otherwise all rows of the person go.
         If ServicoID > Integer.MinValue Then
-            dbs.Insere_Where("servico_id", ServicoID, DBA.TiposCampos.Integer, "=")
+            dbs.Insere_Where("servico_id", ServicoID, DBA.TiposCampos.Inteiro, "=")
         End If
         If dbs.Atualiza > 0 Then
             Return ResultadoExclusaoPessoasServicos.OK

@@ -238,7 +238,7 @@ Public Class PlantasBaixas
             End If
 
             xDB.Inicia_Insert("plantas_baixas")
-            xDB.Insere_Campo("nome", DadosPlanta.Nome, TiposCampos.Text)
+            xDB.Insere_Campo("nome", DadosPlanta.Nome, TiposCampos.Texto)
             xDB.Insere_Campo("cor_fundo", DadosPlanta.CorFundo.ToArgb(), TiposCampos.Inteiro)
             xDB.Insere_Campo("tamanho_imagem", CByte(DadosPlanta.TamanhoImagem), TiposCampos.Inteiro)
 
@@ -297,7 +297,7 @@ Public Class PlantasBaixas
 
                 xDB.Inicia_Update("plantas_baixas")
 
-                xDB.Insere_Campo("nome", DadosPlanta.Nome, TiposCampos.Text)
+                xDB.Insere_Campo("nome", DadosPlanta.Nome, TiposCampos.Texto)
 
                 xDB.Insere_Campo("cor_fundo", DadosPlanta.CorFundo.ToArgb(), TiposCampos.Inteiro)
                 xDB.Insere_Campo("tamanho_imagem", CByte(DadosPlanta.TamanhoImagem), TiposCampos.Inteiro)
@@ -458,7 +458,7 @@ Public Class PlantasBaixas
         xDB.Insere_Campo("pos_topo", DadoItem.Localizacao.Y, TiposCampos.Inteiro)
         xDB.Insere_Campo("tipo", CInt(DadoItem.Tipo), TiposCampos.Inteiro)
         ' Config is expected in the format built by RetornaStringConfig for the item's Tipo.
-        xDB.Insere_Campo("config", DadoItem.Config, TiposCampos.Text)
+        xDB.Insere_Campo("config", DadoItem.Config, TiposCampos.Texto)
 
         Resultado = xDB.Atualiza()
         If Resultado = 0 Then Return True Else Return False

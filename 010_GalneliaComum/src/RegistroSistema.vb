@@ -288,7 +288,7 @@ Public Class RegistroSistema
 
             DBRegAltera.Inicia_Insert("registro_sistema")
             DBRegAltera.Insere_Campo("codigo_produto", IDProduto, TiposCampos.Inteiro)
-            DBRegAltera.Insere_Campo("chave", TentativaChave, TiposCampos.TextoLongo)
+            DBRegAltera.Insere_Campo("chave", TentativaChave, TiposCampos.Texto)
             ' Company 1 is the same row RetornaConfigsDLL reads for the name and tax ID.
             DBRegAltera.Insere_Campo("empresa_id", 1, TiposCampos.Inteiro)
             DBRegAltera.Atualiza()

@@ -43,23 +43,23 @@ Public Class ReservasRefeicoes
     ' without a filter.
     If Not dba.TemRegistros("select sistema from importar_reservas", 0) Then
       dba.Inicia_Insert("importar_reservas")
-      dba.Insere_Campo("id", 1, TiposCampos.Int)
+      dba.Insere_Campo("id", 1, TiposCampos.Inteiro)
     Else
       dba.Inicia_Update("importar_reservas")
     End If
 
-    dba.Insere_Campo("ativar", Dados.Ativar, TiposCampos.Bool)
-    dba.Insere_Campo("sistema", CInt(Dados.Sistema), TiposCampos.Int)
-    dba.Insere_Campo("banco_tipo", CInt(Dados.BancoTipo), TiposCampos.Int)
-    dba.Insere_Campo("banco_servidor", Dados.BancoServidor, TiposCampos.Str)
-    dba.Insere_Campo("banco_nome", Dados.BancoNome, TiposCampos.Str)
-    dba.Insere_Campo("banco_usuario", Dados.BancoUsuario, TiposCampos.Str)
-    dba.Insere_Campo("banco_senha", Dados.BancoSenha, TiposCampos.Str)
-    dba.Insere_Campo("atualizar_pessoas", Dados.AtualizarPessoas, TiposCampos.Bool)
-    dba.Insere_Campo("tipo_teste", CInt(Dados.TipoTeste), TiposCampos.Int)
-    dba.Insere_Campo("config", Dados.Config, TiposCampos.Str)
-    dba.Insere_Campo("campo_ligacao", CInt(Dados.CampoIntegracao), TiposCampos.Int)
-    dba.Insere_Campo("usa_faixas", Dados.UsaFaixas, TiposCampos.Bool)
+    dba.Insere_Campo("ativar", Dados.Ativar, TiposCampos.Logico)
+    dba.Insere_Campo("sistema", CInt(Dados.Sistema), TiposCampos.Inteiro)
+    dba.Insere_Campo("banco_tipo", CInt(Dados.BancoTipo), TiposCampos.Inteiro)
+    dba.Insere_Campo("banco_servidor", Dados.BancoServidor, TiposCampos.Texto)
+    dba.Insere_Campo("banco_nome", Dados.BancoNome, TiposCampos.Texto)
+    dba.Insere_Campo("banco_usuario", Dados.BancoUsuario, TiposCampos.Texto)
+    dba.Insere_Campo("banco_senha", Dados.BancoSenha, TiposCampos.Texto)
+    dba.Insere_Campo("atualizar_pessoas", Dados.AtualizarPessoas, TiposCampos.Logico)
+    dba.Insere_Campo("tipo_teste", CInt(Dados.TipoTeste), TiposCampos.Inteiro)
+    dba.Insere_Campo("config", Dados.Config, TiposCampos.Texto)
+    dba.Insere_Campo("campo_ligacao", CInt(Dados.CampoIntegracao), TiposCampos.Inteiro)
+    dba.Insere_Campo("usa_faixas", Dados.UsaFaixas, TiposCampos.Logico)
     dba.Atualiza()
 
     GeraLog(minhaSESSAO, 119, "")
@@ -80,14 +80,14 @@ Public Class ReservasRefeicoes
 
       If dbaMabore.TemRegistros("select * from configs where nome = 'Integracao_Reserva_Refeicao'", 0) Then
         dbaMabore.Inicia_Update("configs")
-        dbaMabore.Insere_Where("nome", "Integracao_Reserva_Refeicao", TiposCampos.Str, "=")
+        dbaMabore.Insere_Where("nome", "Integracao_Reserva_Refeicao", TiposCampos.Texto, "=")
       Else
         dbaMabore.Inicia_Insert("configs")
-        dbaMabore.Insere_Campo("nome", "Integracao_Reserva_Refeicao", TiposCampos.Str)
+        dbaMabore.Insere_Campo("nome", "Integracao_Reserva_Refeicao", TiposCampos.Texto)
       End If
 
       ' The flag is stored as Boolean text in the configs row keyed by nome.
-      dbaMabore.Insere_Campo("valor", Dados.Ativar.ToString, TiposCampos.Str)
+      dbaMabore.Insere_Campo("valor", Dados.Ativar.ToString, TiposCampos.Texto)
       dbaMabore.Atualiza()
     Catch ex As Exception
     End Try
@@ -352,11 +352,11 @@ Public Class ReservasRefeicoes
     Dim ret As Integer
     Dim dba = Cria_Database(minhaSESSAO)
     dba.Inicia_Insert("reservas_faixas")
-    dba.Insere_Campo("reserva_inicio", ReservaInicio, TiposCampos.Str)
-    dba.Insere_Campo("reserva_fim", ReservaFim, TiposCampos.Str)
-    dba.Insere_Campo("liberacao_inicio", LiberacaoInicio, TiposCampos.Str)
-    dba.Insere_Campo("liberacao_fim", LiberacaoFim, TiposCampos.Str)
-    dba.Insere_Campo("proximo_util", ProximoUtil, TiposCampos.Bool)
+    dba.Insere_Campo("reserva_inicio", ReservaInicio, TiposCampos.Texto)
+    dba.Insere_Campo("reserva_fim", ReservaFim, TiposCampos.Texto)
+    dba.Insere_Campo("liberacao_inicio", LiberacaoInicio, TiposCampos.Texto)
+    dba.Insere_Campo("liberacao_fim", LiberacaoFim, TiposCampos.Texto)
+    dba.Insere_Campo("proximo_util", ProximoUtil, TiposCampos.Logico)
     ret = dba.Atualiza
     If ret = 0 Then
       Return True

@@ -175,8 +175,8 @@ Public Class Servicos
 
             xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Texto)
             xDB.Insere_Campo("tipo_servico_id", Dados.TipoServicoID, TiposCampos.Inteiro)
-            xDB.Insere_Campo("valor", Dados.Valor, TiposCampos.Doub)
-            xDB.Insere_Campo("desconto", Dados.Desconto, TiposCampos.Doub)
+            xDB.Insere_Campo("valor", Dados.Valor, TiposCampos.Cifrao)
+            xDB.Insere_Campo("desconto", Dados.Desconto, TiposCampos.Cifrao)
             ' An instructor ID of zero or less means none, and is stored as NULL.
             If Dados.InstrutorID > 0 Then
                 xDB.Insere_Campo("instrutor_id", Dados.InstrutorID, TiposCampos.Inteiro)
@@ -197,8 +197,8 @@ Public Class Servicos
             ' The day flags are packed into a single text column. The packed string can be
             ' empty (see RetornaStringConfigIgnorarDias).
             xDB.Insere_Campo("ignorar_dias", RetornaStringConfigIgnorarDias(Dados), TiposCampos.Texto)
-            xDB.Insere_Campo("ignorar_antes", Dados.IgnorarAntes, TiposCampos.Bool)
-            xDB.Insere_Campo("bloquear_acesso", Dados.BloquearAcesso, TiposCampos.Bool)
+            xDB.Insere_Campo("ignorar_antes", Dados.IgnorarAntes, TiposCampos.Logico)
+            xDB.Insere_Campo("bloquear_acesso", Dados.BloquearAcesso, TiposCampos.Logico)
             xDB.Insere_Campo("bloquear_tolerancia", Dados.BloquearTolerancia, TiposCampos.Inteiro)
 
             xDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
@@ -249,8 +249,8 @@ Public Class Servicos
 
             xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Texto)
             xDB.Insere_Campo("tipo_servico_id", Dados.TipoServicoID, TiposCampos.Inteiro)
-            xDB.Insere_Campo("valor", Dados.Valor, TiposCampos.Doub)
-            xDB.Insere_Campo("desconto", Dados.Desconto, TiposCampos.Doub)
+            xDB.Insere_Campo("valor", Dados.Valor, TiposCampos.Cifrao)
+            xDB.Insere_Campo("desconto", Dados.Desconto, TiposCampos.Cifrao)
             If Dados.InstrutorID > 0 Then
                 xDB.Insere_Campo("instrutor_id", Dados.InstrutorID, TiposCampos.Inteiro)
             Else
@@ -268,8 +268,8 @@ Public Class Servicos
                 xDB.Insere_Campo("intervalo", DBNull.Value, TiposCampos.Inteiro)
             End If
             xDB.Insere_Campo("ignorar_dias", RetornaStringConfigIgnorarDias(Dados), TiposCampos.Texto)
-            xDB.Insere_Campo("ignorar_antes", Dados.IgnorarAntes, TiposCampos.Bool)
-            xDB.Insere_Campo("bloquear_acesso", Dados.BloquearAcesso, TiposCampos.Bool)
+            xDB.Insere_Campo("ignorar_antes", Dados.IgnorarAntes, TiposCampos.Logico)
+            xDB.Insere_Campo("bloquear_acesso", Dados.BloquearAcesso, TiposCampos.Logico)
             xDB.Insere_Campo("bloquear_tolerancia", Dados.BloquearTolerancia, TiposCampos.Inteiro)
 
             xDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)

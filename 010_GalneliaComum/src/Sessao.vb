@@ -184,7 +184,7 @@ Public Class Sessao
 
         Banco.PreparaSelectComando("SELECT valor FROM configs WHERE ucase(nome) = @nome", 0)
 
-        Banco.Insere_Parametro("@nome", ConfigNome.ToUpper, TiposCampos.gTexto)
+        Banco.Insere_Parametro("@nome", ConfigNome.ToUpper, TiposCampos.Texto)
 
         Dim Resultado As DataTable = Banco.RetornaSelectComando
 
@@ -211,20 +211,20 @@ Public Class Sessao
         ' disturbed.
         Dim BancoConsulta As IDBConnection = Cria_Database(Me)
         BancoConsulta.PreparaSelectComando("SELECT valor FROM configs WHERE ucase(nome) = @nome", 0)
-        BancoConsulta.Insere_Parametro("@nome", ConfigNome.ToUpper, TiposCampos.gTexto)
+        BancoConsulta.Insere_Parametro("@nome", ConfigNome.ToUpper, TiposCampos.Texto)
         Dim dtConfig As DataTable = BancoConsulta.RetornaSelectComando
         Dim ConfigExiste As Boolean = dtConfig.Rows.Count <> 0
         dtConfig.Dispose()
 
         If ConfigExiste Then
             Banco.Inicia_Update("configs")
-            Banco.Insere_Where("nome", ConfigNome, TiposCampos.gTexto, "=")
+            Banco.Insere_Where("nome", ConfigNome, TiposCampos.Texto, "=")
         Else
             Banco.Inicia_Insert("configs")
-            Banco.Insere_Campo("nome", ConfigNome, TiposCampos.gTexto)
+            Banco.Insere_Campo("nome", ConfigNome, TiposCampos.Texto)
         End If
 
-        Banco.Insere_Campo("valor", ConfigValor, TiposCampos.gTexto)
+        Banco.Insere_Campo("valor", ConfigValor, TiposCampos.Texto)
 
         Banco.Atualiza()
 
@@ -368,7 +368,7 @@ Public Class Sessao
             ' run writes "1 ".
             If dtResults.Rows.Count = 0 Then
                 Banco.Inicia_Insert("registro_sistema_config")
-                Banco.Insere_Campo("acessos", DBNull.Value, TiposCampos.gTexto)
+                Banco.Insere_Campo("acessos", DBNull.Value, TiposCampos.Texto)
                 Banco.Atualiza()
             End If
 
@@ -379,7 +379,7 @@ Public Class Sessao
             ' This update has no Insere_Where, so it sets acessos on every row of
             ' registro_sistema_config.
             Banco.Inicia_Update("registro_sistema_config")
-            Banco.Insere_Campo("acessos", intQuantidadeAcessos.ToString & " ", TiposCampos.gTexto)
+            Banco.Insere_Campo("acessos", intQuantidadeAcessos.ToString & " ", TiposCampos.Texto)
             Banco.Atualiza()
         Else
             mSistemaRegistrado = True

@@ -161,7 +161,7 @@ Public Class Seventh
         ' All settings go into one text column. StringToConfig splits on '|', so no field may
         ' contain that character.
         ConexaoDB.Insere_Campo("configs", ConfigToString(Configs), Galnelia.DBA.TiposCampos.Texto)
-        ConexaoDB.Insere_Where("id", CameraID, Galnelia.DBA.TiposCampos.Numero, "=")
+        ConexaoDB.Insere_Where("id", CameraID, Galnelia.DBA.TiposCampos.Inteiro, "=")
 
         ' Only an update is issued, so zero affected rows means no camera has that id; nothing is
         ' inserted.

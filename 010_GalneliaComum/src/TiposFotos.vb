@@ -32,13 +32,13 @@ Public Class TiposFotos
                 'Inclui novo tipo de foto
                 xDB.Inicia_Insert("fotos_cadastro")
                 xDB.Insere_Campo("descricao", DadosTipoFoto.Descricao, TiposCampos.Texto)
-                xDB.Insere_Campo("ordem", DadosTipoFoto.Ordem, TiposCampos.Numero)
-                xDB.Insere_Campo("tipo_captura", CByte(DadosTipoFoto.TipoCaptura), TiposCampos.Numero)
+                xDB.Insere_Campo("ordem", DadosTipoFoto.Ordem, TiposCampos.Inteiro)
+                xDB.Insere_Campo("tipo_captura", CByte(DadosTipoFoto.TipoCaptura), TiposCampos.Inteiro)
                 xDB.Insere_Campo("mostrar_visu", DadosTipoFoto.MostrarVisuAcessos, TiposCampos.Logico)
                 If DadosTipoFoto.CameraID = 0 Then
-                    xDB.Insere_Campo("camera_id", System.DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("camera_id", System.DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("camera_id", DadosTipoFoto.CameraID, TiposCampos.Numero)
+                    xDB.Insere_Campo("camera_id", DadosTipoFoto.CameraID, TiposCampos.Inteiro)
                 End If
                 xDB.Atualiza()
                 xResult = ResultadoGravacaoTiposFotos.OK
@@ -88,15 +88,15 @@ Public Class TiposFotos
             If xResult = ResultadoGravacaoTiposFotos.OK Then
                 xDB.Inicia_Update("fotos_cadastro")
                 xDB.Insere_Campo("descricao", DadosTipoFoto.Descricao, TiposCampos.Texto)
-                xDB.Insere_Campo("ordem", DadosTipoFoto.Ordem, TiposCampos.Numero)
-                xDB.Insere_Campo("tipo_captura", CByte(DadosTipoFoto.TipoCaptura), TiposCampos.Numero)
+                xDB.Insere_Campo("ordem", DadosTipoFoto.Ordem, TiposCampos.Inteiro)
+                xDB.Insere_Campo("tipo_captura", CByte(DadosTipoFoto.TipoCaptura), TiposCampos.Inteiro)
                 xDB.Insere_Campo("mostrar_visu", DadosTipoFoto.MostrarVisuAcessos, TiposCampos.Logico)
                 If DadosTipoFoto.CameraID = 0 Then
-                    xDB.Insere_Campo("camera_id", System.DBNull.Value, TiposCampos.Numero)
+                    xDB.Insere_Campo("camera_id", System.DBNull.Value, TiposCampos.Inteiro)
                 Else
-                    xDB.Insere_Campo("camera_id", DadosTipoFoto.CameraID, TiposCampos.Numero)
+                    xDB.Insere_Campo("camera_id", DadosTipoFoto.CameraID, TiposCampos.Inteiro)
                 End If
-                xDB.Insere_Where("id", TipoFotoID, TiposCampos.Numero, "=")
+                xDB.Insere_Where("id", TipoFotoID, TiposCampos.Inteiro, "=")
                 xDB.Atualiza()
                 GeraLog(minhaSESSAO, 38, "ID " & TipoFotoID)
                 xResult = ResultadoGravacaoTiposFotos.OK
@@ -144,7 +144,7 @@ Public Class TiposFotos
 
             'exclui
             xDB.Inicia_Delete("fotos_cadastro")
-            xDB.Insere_Where("id", TipoFotoID, TiposCampos.Numero, "=")
+            xDB.Insere_Where("id", TipoFotoID, TiposCampos.Inteiro, "=")
             LinhasAfetadas = xDB.Atualiza()
 
             If LinhasAfetadas = 0 Then
@@ -200,8 +200,8 @@ Public Class TiposFotos
             End If
 
             xDB.Inicia_Update("fotos_cadastro")
-            xDB.Insere_Campo("ordem", NovaOrdem, TiposCampos.Numero)
-            xDB.Insere_Where("id", TipoFotoID, TiposCampos.Numero, "=")
+            xDB.Insere_Campo("ordem", NovaOrdem, TiposCampos.Inteiro)
+            xDB.Insere_Where("id", TipoFotoID, TiposCampos.Inteiro, "=")
             xDB.Atualiza()
             GeraLog(minhaSESSAO, 38, "ID " & TipoFotoID)
 

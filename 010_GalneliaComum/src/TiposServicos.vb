@@ -59,7 +59,7 @@ Public Class TiposServicos
 
         xDB.Inicia_Update("tipos_servicos")
         xDB.Insere_Campo("descricao", Dados.Descricao, TiposCampos.Texto)
-        xDB.Insere_Where("id", xID, TiposCampos.Numero, "=")
+        xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 
         If xDB.Atualiza() > 0 Then
             modPUBLICO.GeraLog(minhaSESSAO, 142, "ID " & xID.ToString)
@@ -86,7 +86,7 @@ Public Class TiposServicos
         End If
 
         xDB.Inicia_Delete("tipos_servicos")
-        xDB.Insere_Where("id", xID, TiposCampos.Numero, "=")
+        xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 
         If xDB.Atualiza > 0 Then
             modPUBLICO.GeraLog(minhaSESSAO, 143, "ID " & xID.ToString)

@@ -127,54 +127,54 @@ Public Class Usuarios
                 Return ResultadoGravacaoUsuario.NomeJaExistente
             Else
                 mDB.Inicia_Insert("usuarios")
-                mDB.Insere_Campo("nome", DadosUsuario.Nome, TiposCampos.Text)
+                mDB.Insere_Campo("nome", DadosUsuario.Nome, TiposCampos.Texto)
 
-                mDB.Insere_Campo("administrador", DadosUsuario.Administrador, TiposCampos.YesNo)
+                mDB.Insere_Campo("administrador", DadosUsuario.Administrador, TiposCampos.Logico)
 
-                mDB.Insere_Campo("senha_entrada", EncryptData(DadosUsuario.SenhaEntrada), TiposCampos.Text)
-                mDB.Insere_Campo("senha_alteracao", EncryptData(DadosUsuario.SenhaAlteracao), TiposCampos.Text)
-                mDB.Insere_Campo("senha_comunicacao", EncryptData(DadosUsuario.SenhaComunicacao), TiposCampos.Text)
-                mDB.Insere_Campo("senha_cadastro", EncryptData(DadosUsuario.SenhaCadastro), TiposCampos.Text)
-                mDB.Insere_Campo("senha_exclusao", EncryptData(DadosUsuario.SenhaExclusao), TiposCampos.Text)
+                mDB.Insere_Campo("senha_entrada", EncryptData(DadosUsuario.SenhaEntrada), TiposCampos.Texto)
+                mDB.Insere_Campo("senha_alteracao", EncryptData(DadosUsuario.SenhaAlteracao), TiposCampos.Texto)
+                mDB.Insere_Campo("senha_comunicacao", EncryptData(DadosUsuario.SenhaComunicacao), TiposCampos.Texto)
+                mDB.Insere_Campo("senha_cadastro", EncryptData(DadosUsuario.SenhaCadastro), TiposCampos.Texto)
+                mDB.Insere_Campo("senha_exclusao", EncryptData(DadosUsuario.SenhaExclusao), TiposCampos.Texto)
 
-                mDB.Insere_Campo("dica_senha_entrada", DadosUsuario.DicaSenhaEntrada, TiposCampos.Text)
-                mDB.Insere_Campo("validade_senha_entrada", DadosUsuario.ValidadeSenhaEntrada, TiposCampos.DateHour)
-                mDB.Insere_Campo("mensalidade_alterar", DadosUsuario.MensalidadeAlterar, TiposCampos.YesNo)
-                mDB.Insere_Campo("mensalidade_excluir", DadosUsuario.MensalidadeExcluir, TiposCampos.YesNo)
-                mDB.Insere_Campo("bloqueado", DadosUsuario.Bloqueado, TiposCampos.YesNo)
-                mDB.Insere_Campo("desativado", DadosUsuario.Desativado, TiposCampos.YesNo)
-                mDB.Insere_Campo("bloquear_estado_pessoas", DadosUsuario.BloquearEstadoPessoas, TiposCampos.YesNo)
-                mDB.Insere_Campo("bloquear_principal", DadosUsuario.BloquearPrincipal, TiposCampos.YesNo)
+                mDB.Insere_Campo("dica_senha_entrada", DadosUsuario.DicaSenhaEntrada, TiposCampos.Texto)
+                mDB.Insere_Campo("validade_senha_entrada", DadosUsuario.ValidadeSenhaEntrada, TiposCampos.DataHora)
+                mDB.Insere_Campo("mensalidade_alterar", DadosUsuario.MensalidadeAlterar, TiposCampos.Logico)
+                mDB.Insere_Campo("mensalidade_excluir", DadosUsuario.MensalidadeExcluir, TiposCampos.Logico)
+                mDB.Insere_Campo("bloqueado", DadosUsuario.Bloqueado, TiposCampos.Logico)
+                mDB.Insere_Campo("desativado", DadosUsuario.Desativado, TiposCampos.Logico)
+                mDB.Insere_Campo("bloquear_estado_pessoas", DadosUsuario.BloquearEstadoPessoas, TiposCampos.Logico)
+                mDB.Insere_Campo("bloquear_principal", DadosUsuario.BloquearPrincipal, TiposCampos.Logico)
                 If ESPECIAL_SMARTPOINT_FLASH Then
-                    mDB.Insere_Campo("somente_liberacoes_extras", DadosUsuario.SomenteLiberacaoExtra, TiposCampos.YesNo)
+                    mDB.Insere_Campo("somente_liberacoes_extras", DadosUsuario.SomenteLiberacaoExtra, TiposCampos.Logico)
                 End If
                 If ESPECIAL_CONECTA_LIBERACAO Then
-                    mDB.Insere_Campo("habilitar_liberacao_manual", DadosUsuario.HabilitarLiberaçãoManual, TiposCampos.YesNo)
-                    mDB.Insere_Campo("liberacao_equipamentos", DadosUsuario.EquipamentosLiberacao, TiposCampos.Text)
+                    mDB.Insere_Campo("habilitar_liberacao_manual", DadosUsuario.HabilitarLiberaçãoManual, TiposCampos.Logico)
+                    mDB.Insere_Campo("liberacao_equipamentos", DadosUsuario.EquipamentosLiberacao, TiposCampos.Texto)
                 End If
 
                 If AcademiaOuClube() Then
                     If DadosUsuario.ContaCorrente <> 0 Then
-                        mDB.Insere_Campo("conta_corrente_id", DadosUsuario.ContaCorrente, TiposCampos.Integer)
+                        mDB.Insere_Campo("conta_corrente_id", DadosUsuario.ContaCorrente, TiposCampos.Inteiro)
                     Else
-                        mDB.Insere_Campo("conta_corrente_id", System.DBNull.Value, TiposCampos.Integer)
+                        mDB.Insere_Campo("conta_corrente_id", System.DBNull.Value, TiposCampos.Inteiro)
                     End If
-                    mDB.Insere_Campo("incluir_conta", DadosUsuario.PermiteIncluirContas, TiposCampos.YesNo)
-                    mDB.Insere_Campo("incluir_conta_senha", EncryptData(DadosUsuario.SenhaIncluirContas), TiposCampos.Text)
-                    mDB.Insere_Campo("alterar_conta", DadosUsuario.PermiteAlterarContas, TiposCampos.YesNo)
-                    mDB.Insere_Campo("alterar_conta_senha", EncryptData(DadosUsuario.SenhaAlterarContas), TiposCampos.Text)
-                    mDB.Insere_Campo("excluir_conta", DadosUsuario.PermiteExcluirContas, TiposCampos.YesNo)
-                    mDB.Insere_Campo("excluir_conta_senha", EncryptData(DadosUsuario.SenhaExcluirContas), TiposCampos.Text)
-                    mDB.Insere_Campo("incluir_pagto", DadosUsuario.PermiteIncluirPagtos, TiposCampos.YesNo)
-                    mDB.Insere_Campo("incluir_pagto_senha", EncryptData(DadosUsuario.SenhaIncluirPagtos), TiposCampos.Text)
-                    mDB.Insere_Campo("alterar_pagto", DadosUsuario.PermiteAlterarPagtos, TiposCampos.YesNo)
-                    mDB.Insere_Campo("alterar_pagto_senha", EncryptData(DadosUsuario.SenhaAlterarPagtos), TiposCampos.Text)
-                    mDB.Insere_Campo("excluir_pagto", DadosUsuario.PermiteExcluirPagtos, TiposCampos.YesNo)
-                    mDB.Insere_Campo("excluir_pagto_senha", EncryptData(DadosUsuario.SenhaExcluirPagtos), TiposCampos.Text)
+                    mDB.Insere_Campo("incluir_conta", DadosUsuario.PermiteIncluirContas, TiposCampos.Logico)
+                    mDB.Insere_Campo("incluir_conta_senha", EncryptData(DadosUsuario.SenhaIncluirContas), TiposCampos.Texto)
+                    mDB.Insere_Campo("alterar_conta", DadosUsuario.PermiteAlterarContas, TiposCampos.Logico)
+                    mDB.Insere_Campo("alterar_conta_senha", EncryptData(DadosUsuario.SenhaAlterarContas), TiposCampos.Texto)
+                    mDB.Insere_Campo("excluir_conta", DadosUsuario.PermiteExcluirContas, TiposCampos.Logico)
+                    mDB.Insere_Campo("excluir_conta_senha", EncryptData(DadosUsuario.SenhaExcluirContas), TiposCampos.Texto)
+                    mDB.Insere_Campo("incluir_pagto", DadosUsuario.PermiteIncluirPagtos, TiposCampos.Logico)
+                    mDB.Insere_Campo("incluir_pagto_senha", EncryptData(DadosUsuario.SenhaIncluirPagtos), TiposCampos.Texto)
+                    mDB.Insere_Campo("alterar_pagto", DadosUsuario.PermiteAlterarPagtos, TiposCampos.Logico)
+                    mDB.Insere_Campo("alterar_pagto_senha", EncryptData(DadosUsuario.SenhaAlterarPagtos), TiposCampos.Texto)
+                    mDB.Insere_Campo("excluir_pagto", DadosUsuario.PermiteExcluirPagtos, TiposCampos.Logico)
+                    mDB.Insere_Campo("excluir_pagto_senha", EncryptData(DadosUsuario.SenhaExcluirPagtos), TiposCampos.Texto)
                 End If
 
-                mDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Integer)
-                mDB.Insere_Campo("criacao_data", Now, TiposCampos.DateHour)
+                mDB.Insere_Campo("criacao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+                mDB.Insere_Campo("criacao_data", Now, TiposCampos.DataHora)
 
                 mDB.Atualiza()
 
@@ -217,56 +217,56 @@ Public Class Usuarios
             If (resChk = ResultadoGravacaoUsuario.OK) Then
 
                 mDB.Inicia_Update("usuarios")
-                mDB.Insere_Campo("nome", DadosUsuario.Nome, TiposCampos.Text)
+                mDB.Insere_Campo("nome", DadosUsuario.Nome, TiposCampos.Texto)
 
-                mDB.Insere_Campo("administrador", DadosUsuario.Administrador, TiposCampos.YesNo)
+                mDB.Insere_Campo("administrador", DadosUsuario.Administrador, TiposCampos.Logico)
 
-                mDB.Insere_Campo("senha_entrada", EncryptData(DadosUsuario.SenhaEntrada), TiposCampos.Text)
-                mDB.Insere_Campo("senha_alteracao", EncryptData(DadosUsuario.SenhaAlteracao), TiposCampos.Text)
-                mDB.Insere_Campo("senha_comunicacao", EncryptData(DadosUsuario.SenhaComunicacao), TiposCampos.Text)
-                mDB.Insere_Campo("senha_cadastro", EncryptData(DadosUsuario.SenhaCadastro), TiposCampos.Text)
-                mDB.Insere_Campo("senha_exclusao", EncryptData(DadosUsuario.SenhaExclusao), TiposCampos.Text)
+                mDB.Insere_Campo("senha_entrada", EncryptData(DadosUsuario.SenhaEntrada), TiposCampos.Texto)
+                mDB.Insere_Campo("senha_alteracao", EncryptData(DadosUsuario.SenhaAlteracao), TiposCampos.Texto)
+                mDB.Insere_Campo("senha_comunicacao", EncryptData(DadosUsuario.SenhaComunicacao), TiposCampos.Texto)
+                mDB.Insere_Campo("senha_cadastro", EncryptData(DadosUsuario.SenhaCadastro), TiposCampos.Texto)
+                mDB.Insere_Campo("senha_exclusao", EncryptData(DadosUsuario.SenhaExclusao), TiposCampos.Texto)
 
-                mDB.Insere_Campo("dica_senha_entrada", DadosUsuario.DicaSenhaEntrada, TiposCampos.Text)
-                mDB.Insere_Campo("validade_senha_entrada", DadosUsuario.ValidadeSenhaEntrada, TiposCampos.DateHour)
-                mDB.Insere_Campo("mensalidade_alterar", DadosUsuario.MensalidadeAlterar, TiposCampos.YesNo)
-                mDB.Insere_Campo("mensalidade_excluir", DadosUsuario.MensalidadeExcluir, TiposCampos.YesNo)
-                mDB.Insere_Campo("bloqueado", DadosUsuario.Bloqueado, TiposCampos.YesNo)
-                mDB.Insere_Campo("desativado", DadosUsuario.Desativado, TiposCampos.YesNo)
-                mDB.Insere_Campo("bloquear_estado_pessoas", DadosUsuario.BloquearEstadoPessoas, TiposCampos.YesNo)
-                mDB.Insere_Campo("bloquear_principal", DadosUsuario.BloquearPrincipal, TiposCampos.YesNo)
+                mDB.Insere_Campo("dica_senha_entrada", DadosUsuario.DicaSenhaEntrada, TiposCampos.Texto)
+                mDB.Insere_Campo("validade_senha_entrada", DadosUsuario.ValidadeSenhaEntrada, TiposCampos.DataHora)
+                mDB.Insere_Campo("mensalidade_alterar", DadosUsuario.MensalidadeAlterar, TiposCampos.Logico)
+                mDB.Insere_Campo("mensalidade_excluir", DadosUsuario.MensalidadeExcluir, TiposCampos.Logico)
+                mDB.Insere_Campo("bloqueado", DadosUsuario.Bloqueado, TiposCampos.Logico)
+                mDB.Insere_Campo("desativado", DadosUsuario.Desativado, TiposCampos.Logico)
+                mDB.Insere_Campo("bloquear_estado_pessoas", DadosUsuario.BloquearEstadoPessoas, TiposCampos.Logico)
+                mDB.Insere_Campo("bloquear_principal", DadosUsuario.BloquearPrincipal, TiposCampos.Logico)
 
                 If ESPECIAL_SMARTPOINT_FLASH Then
-                    mDB.Insere_Campo("somente_liberacoes_extras", DadosUsuario.SomenteLiberacaoExtra, TiposCampos.YesNo)
+                    mDB.Insere_Campo("somente_liberacoes_extras", DadosUsuario.SomenteLiberacaoExtra, TiposCampos.Logico)
                 End If
                 If ESPECIAL_CONECTA_LIBERACAO Then
-                    mDB.Insere_Campo("habilitar_liberacao_manual", DadosUsuario.HabilitarLiberaçãoManual, TiposCampos.YesNo)
-                    mDB.Insere_Campo("liberacao_equipamentos", DadosUsuario.EquipamentosLiberacao, TiposCampos.Text)
+                    mDB.Insere_Campo("habilitar_liberacao_manual", DadosUsuario.HabilitarLiberaçãoManual, TiposCampos.Logico)
+                    mDB.Insere_Campo("liberacao_equipamentos", DadosUsuario.EquipamentosLiberacao, TiposCampos.Texto)
                 End If
 
                 If AcademiaOuClube() Then
                     If DadosUsuario.ContaCorrente <> 0 Then
-                        mDB.Insere_Campo("conta_corrente_id", DadosUsuario.ContaCorrente, TiposCampos.Integer)
+                        mDB.Insere_Campo("conta_corrente_id", DadosUsuario.ContaCorrente, TiposCampos.Inteiro)
                     Else
-                        mDB.Insere_Campo("conta_corrente_id", System.DBNull.Value, TiposCampos.Integer)
+                        mDB.Insere_Campo("conta_corrente_id", System.DBNull.Value, TiposCampos.Inteiro)
                     End If
-                    mDB.Insere_Campo("incluir_conta", DadosUsuario.PermiteIncluirContas, TiposCampos.YesNo)
-                    mDB.Insere_Campo("incluir_conta_senha", EncryptData(DadosUsuario.SenhaIncluirContas), TiposCampos.Text)
-                    mDB.Insere_Campo("alterar_conta", DadosUsuario.PermiteAlterarContas, TiposCampos.YesNo)
-                    mDB.Insere_Campo("alterar_conta_senha", EncryptData(DadosUsuario.SenhaAlterarContas), TiposCampos.Text)
-                    mDB.Insere_Campo("excluir_conta", DadosUsuario.PermiteExcluirContas, TiposCampos.YesNo)
-                    mDB.Insere_Campo("excluir_conta_senha", EncryptData(DadosUsuario.SenhaExcluirContas), TiposCampos.Text)
-                    mDB.Insere_Campo("incluir_pagto", DadosUsuario.PermiteIncluirPagtos, TiposCampos.YesNo)
-                    mDB.Insere_Campo("incluir_pagto_senha", EncryptData(DadosUsuario.SenhaIncluirPagtos), TiposCampos.Text)
-                    mDB.Insere_Campo("alterar_pagto", DadosUsuario.PermiteAlterarPagtos, TiposCampos.YesNo)
-                    mDB.Insere_Campo("alterar_pagto_senha", EncryptData(DadosUsuario.SenhaAlterarPagtos), TiposCampos.Text)
-                    mDB.Insere_Campo("excluir_pagto", DadosUsuario.PermiteExcluirPagtos, TiposCampos.YesNo)
-                    mDB.Insere_Campo("excluir_pagto_senha", EncryptData(DadosUsuario.SenhaExcluirPagtos), TiposCampos.Text)
+                    mDB.Insere_Campo("incluir_conta", DadosUsuario.PermiteIncluirContas, TiposCampos.Logico)
+                    mDB.Insere_Campo("incluir_conta_senha", EncryptData(DadosUsuario.SenhaIncluirContas), TiposCampos.Texto)
+                    mDB.Insere_Campo("alterar_conta", DadosUsuario.PermiteAlterarContas, TiposCampos.Logico)
+                    mDB.Insere_Campo("alterar_conta_senha", EncryptData(DadosUsuario.SenhaAlterarContas), TiposCampos.Texto)
+                    mDB.Insere_Campo("excluir_conta", DadosUsuario.PermiteExcluirContas, TiposCampos.Logico)
+                    mDB.Insere_Campo("excluir_conta_senha", EncryptData(DadosUsuario.SenhaExcluirContas), TiposCampos.Texto)
+                    mDB.Insere_Campo("incluir_pagto", DadosUsuario.PermiteIncluirPagtos, TiposCampos.Logico)
+                    mDB.Insere_Campo("incluir_pagto_senha", EncryptData(DadosUsuario.SenhaIncluirPagtos), TiposCampos.Texto)
+                    mDB.Insere_Campo("alterar_pagto", DadosUsuario.PermiteAlterarPagtos, TiposCampos.Logico)
+                    mDB.Insere_Campo("alterar_pagto_senha", EncryptData(DadosUsuario.SenhaAlterarPagtos), TiposCampos.Texto)
+                    mDB.Insere_Campo("excluir_pagto", DadosUsuario.PermiteExcluirPagtos, TiposCampos.Logico)
+                    mDB.Insere_Campo("excluir_pagto_senha", EncryptData(DadosUsuario.SenhaExcluirPagtos), TiposCampos.Texto)
                 End If
 
-                mDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Integer)
-                mDB.Insere_Campo("alteracao_data", Now, TiposCampos.DateHour)
-                mDB.Insere_Where("id", UsuarioID, TiposCampos.Integer, "=")
+                mDB.Insere_Campo("alteracao_usu_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+                mDB.Insere_Campo("alteracao_data", Now, TiposCampos.DataHora)
+                mDB.Insere_Where("id", UsuarioID, TiposCampos.Inteiro, "=")
 
                 mDB.Atualiza()
 
@@ -332,13 +332,13 @@ Public Class Usuarios
                 End If
 
                 mDB.Inicia_Delete("usuarios_mensagens")
-                mDB.Insere_Where("remetente_id", UsuarioID, TiposCampos.Integer, "=")
+                mDB.Insere_Where("remetente_id", UsuarioID, TiposCampos.Inteiro, "=")
                 mDB.Atualiza()
                 mDB.Inicia_Delete("usuarios_mensagens")
-                mDB.Insere_Where("destino_id", UsuarioID, TiposCampos.Integer, "=")
+                mDB.Insere_Where("destino_id", UsuarioID, TiposCampos.Inteiro, "=")
                 mDB.Atualiza()
                 mDB.Inicia_Delete("usuarios")
-                mDB.Insere_Where("id", UsuarioID, TiposCampos.Integer, "=")
+                mDB.Insere_Where("id", UsuarioID, TiposCampos.Inteiro, "=")
                 linhasAfetadas = mDB.Atualiza()
 
                 If linhasAfetadas = 0 Then
@@ -500,8 +500,8 @@ Public Class Usuarios
             Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
             mDB.Inicia_Update("usuarios")
-            mDB.Insere_Campo("ultimo_login", Now.ToString, TiposCampos.DateHour)
-            mDB.Insere_Where("id", UsuarioID, TiposCampos.Integer, "=")
+            mDB.Insere_Campo("ultimo_login", Now.ToString, TiposCampos.DataHora)
+            mDB.Insere_Where("id", UsuarioID, TiposCampos.Inteiro, "=")
             linhasAfetadas = mDB.Atualiza()
 
             GeraLog(minhaSESSAO, EnumAcoes.Login, "SISTEMA: " & minhaSESSAO.NomeSistema)
@@ -537,8 +537,8 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Insert("usuarios_restricoes_classif")
-        mDB.Insere_Campo("usuario_id", UsuarioID, TiposCampos.Integer)
-        mDB.Insere_Campo("classificacao_id", ClassifID, TiposCampos.Integer)
+        mDB.Insere_Campo("usuario_id", UsuarioID, TiposCampos.Inteiro)
+        mDB.Insere_Campo("classificacao_id", ClassifID, TiposCampos.Inteiro)
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -555,8 +555,8 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Delete("usuarios_restricoes_classif")
-        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Integer, "=")
-        mDB.Insere_Where("classificacao_id", ClassifID, TiposCampos.Integer, "=")
+        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
+        mDB.Insere_Where("classificacao_id", ClassifID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -573,7 +573,7 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Delete("usuarios_restricoes_classif")
-        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Integer, "=")
+        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -611,8 +611,8 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Insert("usuarios_restricoes_empresa")
-        mDB.Insere_Campo("usuario_id", UsuarioID, TiposCampos.Integer)
-        mDB.Insere_Campo("empresa_id", EmpresaID, TiposCampos.Integer)
+        mDB.Insere_Campo("usuario_id", UsuarioID, TiposCampos.Inteiro)
+        mDB.Insere_Campo("empresa_id", EmpresaID, TiposCampos.Inteiro)
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -629,8 +629,8 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Delete("usuarios_restricoes_empresa")
-        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Integer, "=")
-        mDB.Insere_Where("empresa_id", EmpresaID, TiposCampos.Integer, "=")
+        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
+        mDB.Insere_Where("empresa_id", EmpresaID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -647,7 +647,7 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Delete("usuarios_restricoes_empresa")
-        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Integer, "=")
+        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -686,8 +686,8 @@ Public Class Usuarios
         If mDB.AntiSQLIn(NomeMenu) = True Then Return False
 
         mDB.Inicia_Insert("usuarios_menus")
-        mDB.Insere_Campo("usuario_id", UsuarioID, TiposCampos.Integer)
-        mDB.Insere_Campo("nome_menu", NomeMenu, TiposCampos.Text)
+        mDB.Insere_Campo("usuario_id", UsuarioID, TiposCampos.Inteiro)
+        mDB.Insere_Campo("nome_menu", NomeMenu, TiposCampos.Texto)
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -704,7 +704,7 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Delete("usuarios_menus")
-        mDB.Insere_Where("id", RestricaoID, TiposCampos.Integer, "=")
+        mDB.Insere_Where("id", RestricaoID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -721,7 +721,7 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Delete("usuarios_menus")
-        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Integer, "=")
+        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -832,8 +832,8 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Insert("usuarios_restricoes_equips")
-        mDB.Insere_Campo("usuario_id", UsuarioID, TiposCampos.Integer)
-        mDB.Insere_Campo("equipamento_id", EquipamentoID, TiposCampos.Integer)
+        mDB.Insere_Campo("usuario_id", UsuarioID, TiposCampos.Inteiro)
+        mDB.Insere_Campo("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -850,8 +850,8 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Delete("usuarios_restricoes_equips")
-        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Integer, "=")
-        mDB.Insere_Where("equipamento_id", EquipID, TiposCampos.Integer, "=")
+        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
+        mDB.Insere_Where("equipamento_id", EquipID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -868,7 +868,7 @@ Public Class Usuarios
         Dim mDB As IDBConnection = Cria_Database(minhaSESSAO)
 
         mDB.Inicia_Delete("usuarios_restricoes_equips")
-        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Integer, "=")
+        mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
         If (linhasAfetadas = 0) Then
@@ -905,8 +905,8 @@ Public Class Usuarios
         Dim dt As DataTable
 
         mDB.PreparaSelectComando("select id from usuarios_menus where usuario_id = @usuario_id and nome_menu = @nome_menu", 0)
-        mDB.Insere_Parametro("@usuario_id", UsuarioID, TiposCampos.Integer)
-        mDB.Insere_Parametro("@nome_menu", NomeMenu, TiposCampos.Text)
+        mDB.Insere_Parametro("@usuario_id", UsuarioID, TiposCampos.Inteiro)
+        mDB.Insere_Parametro("@nome_menu", NomeMenu, TiposCampos.Texto)
 
         dt = mDB.RetornaSelectComando
 

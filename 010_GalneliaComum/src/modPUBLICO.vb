@@ -623,19 +623,19 @@ Module modPUBLICO
             Dim Database As IDBConnection = Cria_Database(minhaSESSAO)
             If IsNothing(Imagem) Then
                 Database.Inicia_Delete("arquivo_fotos")
-                Database.Insere_Where("chave", NomeArquivo, TiposCampos.Caracter, "=")
+                Database.Insere_Where("chave", NomeArquivo, TiposCampos.Texto, "=")
                 Database.Atualiza()
             Else
                 If Database.TemRegistros("SELECT chave FROM arquivo_fotos WHERE chave = '" & NomeArquivo.Replace("'", "''") & "'", 0) Then
                     Database.Inicia_Update("arquivo_fotos")
-                    Database.Insere_Where("chave", NomeArquivo, TiposCampos.Caracter, "=")
+                    Database.Insere_Where("chave", NomeArquivo, TiposCampos.Texto, "=")
                 Else
                     Database.Inicia_Insert("arquivo_fotos")
-                    Database.Insere_Campo("chave", NomeArquivo, TiposCampos.Caracter)
+                    Database.Insere_Campo("chave", NomeArquivo, TiposCampos.Texto)
                 End If
                 Dim mStream As New System.IO.MemoryStream
                 Imagem.Save(mStream, Formato)
-                Database.Insere_Campo("dados", mStream.ToArray, TiposCampos.BinArray)
+                Database.Insere_Campo("dados", mStream.ToArray, TiposCampos.Imagem)
                 Database.Atualiza()
                 mStream.Close()
                 mStream.Dispose()
@@ -762,9 +762,9 @@ Module modPUBLICO
 
         banco = Cria_Database(SessaoAtual)
         banco.Inicia_Insert("logs")
-        banco.Insere_Campo("usuario_id", SessaoAtual.DadosUsuario.ID, TiposCampos.Numerico)
-        banco.Insere_Campo("acao_id", AcaoID, TiposCampos.Numerico)
-        banco.Insere_Campo("obs", Obs, TiposCampos.Caracter)
+        banco.Insere_Campo("usuario_id", SessaoAtual.DadosUsuario.ID, TiposCampos.Inteiro)
+        banco.Insere_Campo("acao_id", AcaoID, TiposCampos.Inteiro)
+        banco.Insere_Campo("obs", Obs, TiposCampos.Texto)
         banco.Atualiza()
 
     End Sub
