@@ -253,13 +253,13 @@ Public Class frmASSISTENTE
             dadosArquivo.SQLServerAutenticacaoWindows = False
             'Oracle
             If cboAUTENTICACAO.SelectedIndex = 0 Then 'com provider da microsoft
-                dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.Oracle
+                dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.OracleMS
             Else        'provider para clientes XE
-                dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.OracleClientXE
+                dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.NativeOracle10
             End If
         ElseIf cboTIPO_DB.SelectedIndex = 2 Then
             'Firebird
-            dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.Firebird
+            dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.FirebirdServer
         ElseIf cboTIPO_DB.SelectedIndex = 3 Then
             dadosArquivo.NomeServidor = dadosArquivo.NomeBanco
             dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.SQLServerCE
@@ -287,13 +287,13 @@ Public Class frmASSISTENTE
         ElseIf cboTIPO_DB.SelectedIndex = 1 Then
             'Oracle
             If cboAUTENTICACAO.SelectedIndex = 0 Then 'com provider da microsoft
-                dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.Oracle
+                dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.OracleMS
             Else        'provider para clientes XE
-                dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.OracleClientXE
+                dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.NativeOracle10
             End If
         ElseIf cboTIPO_DB.SelectedIndex = 2 Then
             'Firebird
-            dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.Firebird
+            dadosArquivo.TipoBancoDados = Comum.TiposBancoDeDados.FirebirdServer
         ElseIf cboTIPO_DB.SelectedIndex = 3 Then
             ' For the compact type, the file name also goes into NomeServidor. SalvaDados repeats
             ' this.

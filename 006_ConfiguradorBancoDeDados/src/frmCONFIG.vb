@@ -145,12 +145,12 @@ Public Class frmCONFIG
             ' Microsoft provider.
             dadosArquivo.SQLServerAutenticacaoWindows = False
             If cboAUTENTICACAO.SelectedIndex = 0 Then
-                dadosArquivo.TipoBancoDados = TiposBancoDeDados.OracleMicrosoft
+                dadosArquivo.TipoBancoDados = TiposBancoDeDados.OracleMS
             Else
-                dadosArquivo.TipoBancoDados = TiposBancoDeDados.Oracle
+                dadosArquivo.TipoBancoDados = TiposBancoDeDados.NativeOracle10
             End If
         ElseIf cboTIPO_DB.SelectedIndex = 2 Then
-            dadosArquivo.TipoBancoDados = TiposBancoDeDados.Firebird
+            dadosArquivo.TipoBancoDados = TiposBancoDeDados.FirebirdServer
         ElseIf cboTIPO_DB.SelectedIndex = 3 Then
             ' For SQL Server CE the file name is stored in NomeServidor. CarregaArquivo reverses
             ' this at 884, so saving and loading must keep the same mapping.
@@ -182,7 +182,7 @@ Public Class frmCONFIG
 
         ' DB is set here, because ConexaoOk can only be True after Cria_Database and the query
         ' have succeeded.
-        If ConexaoOk And dadosArquivo.TipoBancoDados = Galnelia.Comum.TiposBancoDeDados.OracleMicrosoft Then
+        If ConexaoOk And dadosArquivo.TipoBancoDados = Galnelia.Comum.TiposBancoDeDados.OracleMS Then
             ConexaoOk = False
             'Verifica o tipo de dados do banco de dados
             Try
@@ -219,13 +219,13 @@ Public Class frmCONFIG
             Else
                 cboAUTENTICACAO.SelectedIndex = 1
             End If
-        ElseIf dados.TipoBancoDados = TiposBancoDeDados.Oracle Then
+        ElseIf dados.TipoBancoDados = TiposBancoDeDados.NativeOracle10 Then
             cboTIPO_DB.SelectedIndex = 1
             cboAUTENTICACAO.SelectedIndex = 1
-        ElseIf dados.TipoBancoDados = TiposBancoDeDados.OracleMicrosoft Then
+        ElseIf dados.TipoBancoDados = TiposBancoDeDados.OracleMS Then
             cboTIPO_DB.SelectedIndex = 1
             cboAUTENTICACAO.SelectedIndex = 0
-        ElseIf dados.TipoBancoDados = TiposBancoDeDados.Firebird Then
+        ElseIf dados.TipoBancoDados = TiposBancoDeDados.FirebirdServer Then
             cboTIPO_DB.SelectedIndex = 2
         ElseIf dados.TipoBancoDados = TiposBancoDeDados.SQLServerCE Then
             cboTIPO_DB.SelectedIndex = 3
@@ -269,12 +269,12 @@ Public Class frmCONFIG
             End If
         ElseIf cboTIPO_DB.SelectedIndex = 1 Then
             If cboAUTENTICACAO.SelectedIndex = 0 Then
-                dadosArquivo.TipoBancoDados = TiposBancoDeDados.OracleMicrosoft
+                dadosArquivo.TipoBancoDados = TiposBancoDeDados.OracleMS
             Else
-                dadosArquivo.TipoBancoDados = TiposBancoDeDados.Oracle
+                dadosArquivo.TipoBancoDados = TiposBancoDeDados.NativeOracle10
             End If
         ElseIf cboTIPO_DB.SelectedIndex = 2 Then
-            dadosArquivo.TipoBancoDados = TiposBancoDeDados.Firebird
+            dadosArquivo.TipoBancoDados = TiposBancoDeDados.FirebirdServer
         ElseIf cboTIPO_DB.SelectedIndex = 3 Then
             ' Mirrors the SQL Server CE mapping in SalvaDados, so the connection string gets the
             ' file name in the server slot.

@@ -39,19 +39,19 @@ Public Class frmEXEC_SCRIPT
         conexao = DadosConexao
         mSessao = DLLSessao
         Select Case conexao.TipoBancoDados
-            Case TiposBancoDeDados.SqlServer
+            Case TiposBancoDeDados.SQLServer
                 lblTipo.Text = "SQL Server"
-            Case TiposBancoDeDados.ADO
+            Case TiposBancoDeDados.ADONet
                 lblTipo.Text = "ADO.Net"
-            Case TiposBancoDeDados.Firebird
+            Case TiposBancoDeDados.FirebirdServer
                 lblTipo.Text = "Firebird"
-            Case TiposBancoDeDados.SqlServerCompact
+            Case TiposBancoDeDados.SQLServerCE
                 lblTipo.Text = "SQL Server CE"
             Case Else
                 lblTipo.Text = "Oracle"
         End Select
         ' SQL Server CE has no server, so its label is hidden.
-        If conexao.TipoBancoDados = TiposBancoDeDados.SqlServerCompact Then
+        If conexao.TipoBancoDados = TiposBancoDeDados.SQLServerCE Then
             lblServidor.Visible = False
         End If
         lblServidor.Text = conexao.NomeServidor
@@ -103,9 +103,9 @@ Public Class frmEXEC_SCRIPT
         End If
         If oper = TAcao.CriarBanco Then
             Select Case conexao.TipoBancoDados
-                Case TiposBancoDeDados.SqlServer, TiposBancoDeDados.SqlServerCompact
+                Case TiposBancoDeDados.SQLServer, TiposBancoDeDados.SQLServerCE
                     caminhoSQL = CaminhoAPP & "scripts\SQL Server\1 - criacao SQL SERVER.sql"
-                Case TiposBancoDeDados.Firebird
+                Case TiposBancoDeDados.FirebirdServer
                     caminhoSQL = CaminhoAPP & "scripts\Firebird\1 - criacao FIREBIRD.sql"
                 Case Else
                     caminhoSQL = CaminhoAPP & "scripts\Oracle\1 - criacao ORACLE.sql"
@@ -113,9 +113,9 @@ Public Class frmEXEC_SCRIPT
             primeira_acao_silenciosa = True
         Else
             Select Case conexao.TipoBancoDados
-                Case TiposBancoDeDados.SqlServer, TiposBancoDeDados.SqlServerCompact
+                Case TiposBancoDeDados.SQLServer, TiposBancoDeDados.SQLServerCE
                     caminhoSQL = CaminhoAPP & "scripts\SQL Server\2 - atualiza SQL SERVER.sql"
-                Case TiposBancoDeDados.Firebird
+                Case TiposBancoDeDados.FirebirdServer
                     caminhoSQL = CaminhoAPP & "scripts\Firebird\2 - atualiza FIREBIRD.sql"
                 Case Else
                     caminhoSQL = CaminhoAPP & "scripts\Oracle\2 - atualiza ORACLE.sql"
@@ -132,7 +132,7 @@ Public Class frmEXEC_SCRIPT
         vparam(0) = streader.ReadToEnd
 
         ' For Oracle, the user name is passed where other engines pass the database name.
-        If conexao.TipoBancoDados = TiposBancoDeDados.OracleODP Or conexao.TipoBancoDados = TiposBancoDeDados.Oracle Then
+        If conexao.TipoBancoDados = TiposBancoDeDados.NativeOracle10 Or conexao.TipoBancoDados = TiposBancoDeDados.OracleMS Then
             vparam(1) = lblUsuario.Text
         Else
             ' Removes the line breaks that InformaAcao inserted for display, giving back the real

@@ -61,7 +61,7 @@ Public Class Acessos
 
             ' These four database types insert through a stored procedure. Any other type gets a
             ' direct INSERT into eventos_acessos with the same values.
-            If minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.SQLServer Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.Oracle Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.Postgres Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.VistaDB Then
+            If minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.SQLServer Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.NativeOracle10 Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.OracleMS Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Then
                 Call Database.Inicia_StoredProcedure("spo_incluir_acessos")
                 Call Database.Insere_Parametro("@Vpessoa_id", DadosAcesso.PessoaID, 1)
                 Call Database.Insere_Parametro("@Vdata", DadosAcesso.Data, 3)
@@ -246,7 +246,7 @@ Final:
             If Tipo = TiposRegistroAcesso.Indefinido Then
                 Tipo = DT.Rows(0)!tipo_acesso
             End If
-            If minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.SQLServer Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.Postgres Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.Oracle Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.VistaDB Then
+            If minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.SQLServer Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.OracleMS Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.NativeOracle10 Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Then
                 Call DB.Inicia_StoredProcedure("spo_confirmar_acessos")
                 Call DB.Insere_Parametro("@Vconfirmado", Confirmar, 4)
                 Call DB.Insere_Parametro("@Vdescricao", Descricao, 0)

@@ -1327,7 +1327,7 @@ Public Class Pessoas
                 xDB.Inicia_StoredProcedure("spo_atualizar_ultimo_acesso_pessoas")
                 xDB.Insere_Parametro("@Vultimo_acesso_entrada", UltimoAcessoEntrada, TiposCampos.Logico)
                 xDB.Insere_Parametro("@Vid", PessoaID, TiposCampos.Inteiro)
-            ElseIf minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.POSTGRESQL Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.ORACLE Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.NUVEM Then
+            ElseIf minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.OracleMS Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.NativeOracle10 Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Then
                 xDB.Inicia_StoredProcedure("spo_at_ult_acesso_pessoa")
                 xDB.Insere_Parametro("@Vultimo_acesso_entrada", UltimoAcessoEntrada, TiposCampos.Logico)
                 xDB.Insere_Parametro("@Vid", PessoaID, TiposCampos.Inteiro)
@@ -1521,11 +1521,11 @@ Public Class Pessoas
                 strSQL.Append(QtdDigitos)
             End If
 
-            If minhaSESSAO.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLSERVER Or minhaSESSAO.TipoBancoDeDados = Comum.TiposBancoDeDados.AZURE Then
+            If minhaSESSAO.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLSERVER Or minhaSESSAO.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServerCE Then
                 strSQL.Append(" ORDER BY CAST(n_identificador AS bigint) DESC")
-            ElseIf minhaSESSAO.TipoBancoDeDados = Comum.TiposBancoDeDados.ORACLE Or minhaSESSAO.TipoBancoDeDados = Comum.TiposBancoDeDados.POSTGRESQL Then
+            ElseIf minhaSESSAO.TipoBancoDeDados = Comum.TiposBancoDeDados.NativeOracle10 Or minhaSESSAO.TipoBancoDeDados = Comum.TiposBancoDeDados.OracleMS Then
                 strSQL.Append(" ORDER BY CAST(n_identificador AS NUMBER) DESC")
-            ElseIf minhaSESSAO.TipoBancoDeDados = Comum.TiposBancoDeDados.NUVEM Then
+            ElseIf minhaSESSAO.TipoBancoDeDados = Comum.TiposBancoDeDados.FirebirdServer Then
                 strSQL.Append(" ORDER BY CAST(n_identificador AS NUMERIC) DESC")
             Else
                 strSQL.Append(" ORDER BY val(n_identificador) DESC")

@@ -580,7 +580,7 @@ Partial Public Class Relatorios
         ' dates.
         Sql.Append("order by fluxo.data")
 
-        If minhaSESSAO.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.Oracle Then
+        If minhaSESSAO.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.NativeOracle10 Then
             Sql.Replace("N'", "'")
         End If
 

@@ -229,9 +229,9 @@ Public Class ImportarBancos
         'Cria a string de conexão
         Dim xDB_EXTERNO As IDBConnection
         Select Case mBancoExterno
-            Case TiposBancoDeDados.ORACLE_ManagedDirect
+            Case TiposBancoDeDados.OracleMS
                 xDB_EXTERNO = New clsMS_ORACLE(RetornaConectionString)
-            Case TiposBancoDeDados.ORACLE_OleDb
+            Case TiposBancoDeDados.NativeOracle10
                 xDB_EXTERNO = New clsORACLE(RetornaConectionString)
             Case TiposBancoDeDados.SQLSERVER
                 xDB_EXTERNO = New clsSQLSERVER(RetornaConectionString)
@@ -473,7 +473,7 @@ Fim:
     Private Function RetornaConectionString() As String
         Dim xSB As New StringBuilder
 
-        If mBancoExterno = TiposBancoDeDados.ACCESS Then
+        If mBancoExterno = TiposBancoDeDados.ADONet Then
             xSB.Append("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=")
             xSB.Append(mServidor)
         ElseIf mBancoExterno = TiposBancoDeDados.SQLSERVER Then
@@ -485,14 +485,14 @@ Fim:
             xSB.Append(mSenha)
             xSB.Append(";Initial Catalog=")
             xSB.Append(mNomeBanco)
-        ElseIf mBancoExterno = TiposBancoDeDados.ORACLE_OleDb Or mBancoExterno = TiposBancoDeDados.ORACLE_ManagedDirect Then
+        ElseIf mBancoExterno = TiposBancoDeDados.NativeOracle10 Or mBancoExterno = TiposBancoDeDados.OracleMS Then
             xSB.Append("Data Source=")
             xSB.Append(mServidor)
             xSB.Append(";User ID=")
             xSB.Append(mUsuario)
             xSB.Append(";Password=")
             xSB.Append(mSenha)
-        ElseIf mBancoExterno = TiposBancoDeDados.Firebird Then
+        ElseIf mBancoExterno = TiposBancoDeDados.FirebirdServer Then
             xSB.Append("Database=")
             xSB.Append(mNomeBanco)
             xSB.Append(";Datasource=")
@@ -513,7 +513,7 @@ Fim:
                 End Using
             End If
 
-        ElseIf mBancoExterno = TiposBancoDeDados.MySQL Then
+        ElseIf mBancoExterno = TiposBancoDeDados.SQLServerCE Then
             xSB.Append("Data source=")
             xSB.Append(mNomeBanco)
         End If

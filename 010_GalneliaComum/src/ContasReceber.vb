@@ -1,7 +1,7 @@
 Imports Galnelia.DBA
 Imports Comunicador.Classes
 Imports System.Text
-Imports Galnelia.Traducao
+Imports Galnelia.Comum.Traducao
 
 Public Class ContasReceber
 

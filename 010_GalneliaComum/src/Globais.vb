@@ -508,13 +508,13 @@ Partial Public Class HenrySF
     Return Resposta
   End Function
 
-  Public Function RetornaListaDadosOffline() As System.Collections.Generic.List(Of Comunicador.stuDADOSOFFLINE) Implements Comunicador.IEquipamentoOffline.RetornaListaDadosOffline
+  Public Function RetornaListaDadosOffline() As System.Collections.Generic.List(Of stuDADOSOFFLINE) Implements IEquipamentoOffline.RetornaListaDadosOffline
     ' This returns the internal list itself, not a copy. Changes made by the caller show up
     ' here, and a later ApagaListaDadosOffline also empties the list the caller holds.
     Return Me.ListaDadosOffline
   End Function
 
-  Public Sub ApagaListaDadosOffline() Implements Comunicador.IEquipamentoOffline.ApagaListaDadosOffline
+  Public Sub ApagaListaDadosOffline() Implements IEquipamentoOffline.ApagaListaDadosOffline
     Me.ListaDadosOffline.Clear()
   End Sub
 End Class

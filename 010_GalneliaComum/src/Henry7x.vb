@@ -2795,7 +2795,7 @@ Saida:
                 mMatcher = New Suprema.UFMatcher
             End If
             'Inicializando comunicação com scanner
-            If manSuprema.Init() = Suprema.UFS_STATUS.UFS_OK Then
+            If manSuprema.Init() = Suprema.UFS_STATUS.OK Then
                 ' The minimum quality comes from the Henry7x_Qualidade_Minima setting. Missing,
                 ' unreadable or 0 means 70.
                 Integer.TryParse(minhaSESSAO.LerConfig("Henry7x_Qualidade_Minima"), Qualidade)
@@ -2845,7 +2845,7 @@ Saida:
                 manSuprema = New Suprema.UFScannerManager(Nothing)
             End If
             'Inicializando comunicação com scanner
-            If manSuprema.Init() = Suprema.UFS_STATUS.UFS_OK And manSuprema.Scanners.Count <> 0 Then
+            If manSuprema.Init() = Suprema.UFS_STATUS.OK And manSuprema.Scanners.Count <> 0 Then
                 ' The capture runs on its own thread and this returns True at once. It starts only
                 ' when Init succeeds and at least one scanner is found.
                 trdCAPTURA_CONTINUA = New Thread(AddressOf ProcessaCapturaContinuoSuprema)

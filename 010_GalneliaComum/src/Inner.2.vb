@@ -12,8 +12,6 @@ Partial Public Class Inner
 
     Public PararOnline As Boolean = False
 
-    Public Delegate Sub ReceberRegistrosOffEventHandler(ByVal Registros As List(Of stuDADOSOFFLINE))
-
 #End Region
 
 #Region "Construtor"
@@ -228,6 +226,14 @@ Partial Public Class Inner
 
         ' Without the flag, the method connects and disconnects by itself.
         Return EnviaConfiguracoes(DadosEquip, False)
+    End Function
+
+    ''' <summary>
+    ''' The Inner's configuration is only sent (EnviaConfiguracoes); nothing is read back from the
+    ''' device, so DadosEquip is left as it is.
+    ''' </summary>
+    Public Function RecebeConfiguracoes(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.RecebeConfiguracoes
+        Return New stuRESPOSTA_OFFLINE
     End Function
 
     ''' <summary>

@@ -329,7 +329,7 @@ Partial Public Class Inner
 
     Public Function EnviaDigitais(DadosEquip As stuEQUIPAMENTO, Lista As DataTableListaDigitais) As stuRESPOSTA_OFFLINE
         Dim Resposta As New stuRESPOSTA_OFFLINE
-        Dim SQL As New Comunicador.Consultas(mSessao)
+        Dim SQL As New Consultas(mSessao)
         Dim cod_equip As Integer = DadosEquip.Codigo
         Dim dedo As Byte
         Dim ret_func, contador_op As Integer

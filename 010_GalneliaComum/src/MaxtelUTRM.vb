@@ -591,6 +591,14 @@ Partial Public Class MaxtelUTRM
         Return retorno
     End Function
     ''' <summary>
+    ''' The UTRM's configuration is only sent (EnviaConfiguracoes); nothing is read back from the
+    ''' device, so DadosEquip is left as it is.
+    ''' </summary>
+    Public Function RecebeConfiguracoes(ByRef DadosEquip As stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.RecebeConfiguracoes
+        Return New stuRESPOSTA_OFFLINE
+    End Function
+
+    ''' <summary>
     ''' Enviar data e hora do dispositivo, que podera ser usado para as batidas offline.
     ''' </summary>
     ''' <param name="DadosEquip">Dados do equipamento que tera hora alterada.</param>        

@@ -74,7 +74,7 @@ Public Class PessoasDigitais
     ''' </summary>
     Public Function IncluirDigital(ByVal DadosDigital As stuDIGITAL) As ResultadoGravacaoDigital
         Try
-            Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
 
             Dim TestarResultado As ResultadoGravacaoDigital = Checa_Dados(DadosDigital, xDB)
             If TestarResultado <> ResultadoGravacaoDigital.OK Then Return TestarResultado
@@ -139,7 +139,7 @@ Public Class PessoasDigitais
     ''' </summary>
     Public Function AlterarDigital(ByVal DigitalID As Integer, ByVal DadosDigital As stuDIGITAL) As ResultadoGravacaoDigital
         Try
-            Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
 
             Dim TestarResultado As ResultadoGravacaoDigital = Checa_Dados(DadosDigital, xDB)
             If TestarResultado <> ResultadoGravacaoDigital.OK Then Return TestarResultado
@@ -212,7 +212,7 @@ Public Class PessoasDigitais
     ''' </summary>
     Public Function ExcluirDigital(ByVal DigitalID As Integer) As ResultadoExclusaoDigital
         Try
-            Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
 
             ' Checked before any file or row is deleted.
             If minhaSESSAO.DadosUsuario.ID = 0 Then
@@ -260,7 +260,7 @@ Public Class PessoasDigitais
 
     Public Function ExcluirDigitaisPessoa(ByVal PessoaID As Integer) As ResultadoExclusaoDigital
         Try
-            Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
 
             If minhaSESSAO.DadosUsuario.ID = 0 Then
                 Return ResultadoExclusaoDigital.UsuarioNaoEncontrado
@@ -291,7 +291,7 @@ Public Class PessoasDigitais
     ''' </summary>
     Public Function ExcluirDigital(ByVal TemplateCodigo As String) As ResultadoExclusaoDigital
         Try
-            Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
 
             If minhaSESSAO.DadosUsuario.ID = 0 Then
                 Return ResultadoExclusaoDigital.UsuarioNaoEncontrado
@@ -346,7 +346,7 @@ Public Class PessoasDigitais
     ''' Every fingerprint of the person gets the new number. Nothing or "" is turned into "0".
     ''' </summary>
     Public Sub AlterarNumeroTemplates(pessoaId As Integer, numero As String)
-        Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+        Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
         Dim Henry7x As New Henry7x(minhaSESSAO)
 
         If numero Is Nothing Then numero = String.Empty
@@ -397,7 +397,7 @@ Public Class PessoasDigitais
             Dim Resultado As New StringBuilder
             Dim RetornoOK As Integer = 0
 
-            Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
 
             Resultado.Append("SELECT id FROM pessoas_digitais WHERE pessoa_id = ")
             Resultado.Append(PessoaID)
@@ -456,7 +456,7 @@ Public Class PessoasDigitais
     ''' </summary>
     Public Function LocalizarDigital(ByVal PessoaID As Integer, ByRef DadosDigital As List(Of stuDIGITAL)) As Boolean
         Try
-            Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
 
             Dim Digitais As DataTable = xDB.RetornaTabela("SELECT * FROM pessoas_digitais WHERE PESSOA_ID = " & PessoaID.ToString & " order by dedo", 0)
 
@@ -483,7 +483,7 @@ Public Class PessoasDigitais
     Public Function LocalizarDigital(ByVal DigitalID As Integer, ByRef DadosDigital As stuDIGITAL) As Boolean
         Try
             Dim RetornoOK As Boolean
-            Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
 
             Dim Digitais As DataTable = xDB.RetornaTabela("SELECT * FROM pessoas_digitais WHERE ID = " & DigitalID, 0)
 
@@ -510,7 +510,7 @@ Public Class PessoasDigitais
         Try
             Dim RetornoOK As Integer
 
-            Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
 
             Dim Tabela As DataTable = xDB.RetornaTabela("SELECT count(id) FROM pessoas_digitais WHERE (tipo_biometria is null or tipo_biometria = -1 or tipo_biometria = " & CType(TipoBiometria, Short).ToString & ") and pessoa_id = " & IDPessoa, 0)
 
@@ -531,7 +531,7 @@ Public Class PessoasDigitais
     ''' inserts one, but only if the fingerprint itself exists.
     ''' </summary>
     Public Function AtualizaDataEnvio(DigitalID As Integer, EquipamentoID As Integer, DataEnvio As Date) As Boolean
-        Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+        Dim xDB As Galnelia.DBA.IDBConnection = Cria_Database(minhaSESSAO)
 
         Try
             If xDB.TemRegistros("select digital_id from pessoas_digitais_envios where digital_id = " & DigitalID.ToString & " and equipamento_id = " & EquipamentoID.ToString, 1) Then
@@ -792,7 +792,7 @@ Public Class PessoasDigitais
     ''' Checks run in this order and the first failure is returned. A whitespace-only number counts
     ''' as empty, and TemplateCodigo is not checked for emptiness.
     ''' </summary>
-    Private Function Checa_Dados(ByVal DadosDigital As stuDIGITAL, ByRef xDB As IDBConnection) As ResultadoGravacaoDigital
+    Private Function Checa_Dados(ByVal DadosDigital As stuDIGITAL, ByRef xDB As Galnelia.DBA.IDBConnection) As ResultadoGravacaoDigital
         If String.IsNullOrEmpty(DadosDigital.MatriculaDigital) OrElse DadosDigital.MatriculaDigital.Trim().Equals("") Then
             Return ResultadoGravacaoDigital.MatriculaDigitalVazia
         End If

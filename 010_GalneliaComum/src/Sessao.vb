@@ -642,11 +642,11 @@ Public Class Sessao
     ''' </summary>
     Public Function RetornaArquivoIdiomaStimulsoft() As String
         Select Case Idioma
-            Case Idiomas.PT
+            Case Idiomas.Portugues
                 Return "Stimulsoft.Localization.xml"
-            Case Idiomas.EN
+            Case Idiomas.Ingles
                 Return "en.xml"
-            Case Idiomas.ES
+            Case Idiomas.Espanhol
                 Return "es.xml"
             Case Else
                 Return String.Empty

@@ -228,6 +228,14 @@ Partial Public Class VirdiAC2100
         Return EnviaConfiguracoes(DadosEquip)
     End Function
 
+    ''' <summary>
+    ''' No clock command is sent to the terminal through the UCSAPI here; nothing is sent and a
+    ''' default response comes back.
+    ''' </summary>
+    Public Function EnviaDataHora(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.EnviaDataHora
+        Return New stuRESPOSTA_OFFLINE
+    End Function
+
     Public Sub ApagaListaDadosOffline() Implements IEquipamentoOffline.ApagaListaDadosOffline
         registrosOffline.Clear()
     End Sub

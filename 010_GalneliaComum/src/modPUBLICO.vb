@@ -141,6 +141,18 @@ Module modPUBLICO
     Public ESPECIAL_QUAVANOR_FLASH As Boolean
     Public ESPECIAL_TALNOREN_DALVIVIA As Boolean
     Public ESPECIAL_CONECTA_LIBERACAO As Boolean
+    Public ESPECIAL_ANEEL As Boolean
+    Public ESPECIAL_CF_BRASIL_UNESP As Boolean
+    Public ESPECIAL_ELECTROLUX As Boolean
+    Public ESPECIAL_LABORINFO_FIRJAN As Boolean
+    Public ESPECIAL_MASTERSP_RAI As Boolean
+    Public ESPECIAL_MIDATEC As Boolean
+    Public ESPECIAL_MILLENIUM_DELL As Boolean
+    Public ESPECIAL_MULTICARD_VIVALLE As Boolean
+    Public ESPECIAL_SMARTPOINT_FLASH As Boolean
+    Public ESPECIAL_SUBSEA7 As Boolean
+    Public ESPECIAL_TRESP As Boolean
+    Public ESPECIAL_UFES As Boolean
     Public UsaMiniAcesso As Boolean
 
 #End Region
@@ -215,6 +227,23 @@ Module modPUBLICO
         serviceViewer.SendEMailEnabled = Not BloquearImpressao
         StiConfig.Save()
 
+    End Sub
+
+    ''' <summary>
+    ''' Passes the fixed texts of a report through the session's language. Texts holding an
+    ''' expression ({...}) are filled from data and are left as they are.
+    ''' </summary>
+    Public Sub TraduzRelatorio(ByVal Report As StiReport, ByVal DLLSessao As Sessao)
+        If Report Is Nothing Or DLLSessao Is Nothing Then Exit Sub
+
+        For Each Componente As Stimulsoft.Report.Components.StiComponent In Report.GetComponents()
+            If TypeOf Componente Is Stimulsoft.Report.Components.StiSimpleText Then
+                Dim Texto As Stimulsoft.Report.Components.StiSimpleText = DirectCast(Componente, Stimulsoft.Report.Components.StiSimpleText)
+                If Not String.IsNullOrEmpty(Texto.Text) AndAlso Not Texto.Text.Contains("{") Then
+                    Texto.Text = DLLSessao.TraduzPalavra(Texto.Text)
+                End If
+            End If
+        Next
     End Sub
     ''' <summary>
     '''   Retorna o país local

@@ -16,6 +16,7 @@ Public Interface IDBConnection
     Sub Inicia_StoredProcedure(ByVal Nome As String)
     Sub Insere_Campo(ByVal Campo As String, ByVal Valor As Object, Optional ByVal Tipo As TiposCampos = TiposCampos.Texto)
     Sub Insere_Where(ByVal Campo As String, ByVal Valor As Object, ByVal Tipo As TiposCampos, Optional ByVal Operador As String = "=")
+    Sub Insere_Where(ByVal Campo As String, ByVal Valor As Object)
     Sub Insere_Parametro(ByVal Nome As String, ByVal Valor As Object, ByVal Tipo As TiposCampos)
     Function Atualiza() As Integer
 
