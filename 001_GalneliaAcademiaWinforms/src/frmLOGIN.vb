@@ -12,7 +12,7 @@ Public Class frmLOGIN
                             ByVal e As System.EventArgs) Handles MyBase.Load
 
 
-    If DLLSessao.TipoSistema = TiposSistema.Consumo Then
+    If DLLSessao.TipoSistema = TiposSistema.ModuloConsumo Then
 
       If IO.File.Exists(DLLSessao.CaminhoApp & "jcm.lgnc") Then
         ' Image.FromFile keeps the file locked while the image is in use.
@@ -104,10 +104,10 @@ Public Class frmLOGIN
 
     If TelaJaAberta = False Then
 
-      If DLLSessao.TipoSistema = TiposSistema.Academia Then
+      If DLLSessao.TipoSistema = TiposSistema.SistemaPrincipal Then
         My.Forms.frmPRINCIPAL.Show()
         My.Forms.frmPRINCIPAL.TestaBaixarAtualizacao()
-      ElseIf DLLSessao.TipoSistema = TiposSistema.Consumo Then
+      ElseIf DLLSessao.TipoSistema = TiposSistema.ModuloConsumo Then
         My.Forms.frmCONSUMO_PRINCIPAL.Show()
       End If
 
@@ -144,7 +144,7 @@ Public Class frmLOGIN
 
     Select Case Us.TentaLogin(txtUSUARIO.Text, txtSENHA.Text, Usuario)
 
-      Case Usuarios.ResultadoLoginUsuario.Sucesso
+      Case Usuarios.ResultadoLoginUsuario.OK
 
         ' The login is hidden and the splash shown before the main window loads.
         EsconderTela()
@@ -161,7 +161,7 @@ Public Class frmLOGIN
 
         ChamarSistema()
 
-      Case Usuarios.ResultadoLoginUsuario.UsuarioInexistente
+      Case Usuarios.ResultadoLoginUsuario.NomeIncorreto
         MsgBox("Usuário não encontrado", MsgBoxStyle.Exclamation)
         txtUSUARIO.Focus()
 
@@ -169,7 +169,7 @@ Public Class frmLOGIN
         MsgBox("Senha expirada", MsgBoxStyle.Exclamation)
         txtUSUARIO.Focus()
 
-      Case Usuarios.ResultadoLoginUsuario.SenhaInvalida
+      Case Usuarios.ResultadoLoginUsuario.SenhaIncorreta
         MsgBox("Senha inválida", MsgBoxStyle.Exclamation)
         txtSENHA.Focus()
 
@@ -181,11 +181,11 @@ Public Class frmLOGIN
         MsgBox("Usuário desativado", MsgBoxStyle.Exclamation)
         txtUSUARIO.Focus()
 
-      Case Usuarios.ResultadoLoginUsuario.NaoTemPermissao
+      Case Usuarios.ResultadoLoginUsuario.SistemaPrincipalBloqueado
         MsgBox("Este usuário não tem permissão para acessar o sistema principal", MsgBoxStyle.Exclamation)
         txtUSUARIO.Focus()
 
-      Case Usuarios.ResultadoLoginUsuario.SemContaCorrenteNaoPodeAcessarConsumo
+      Case Usuarios.ResultadoLoginUsuario.ConsumoContaCorrenteDesativado
         MsgBox(DLLSessao.TraduzPalavra("Para utilizar o módulo 'Consumo', é necessário ativar a opção de 'Controle de Contas Correntes' no sistema principal", False, False), MsgBoxStyle.Exclamation)
         txtUSUARIO.Focus()
 

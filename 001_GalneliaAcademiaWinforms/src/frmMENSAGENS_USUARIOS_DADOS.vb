@@ -116,33 +116,33 @@ Public Class frmMENSAGENS_USUARIOS_DADOS
 
             _GravacaoResultado = _GravacaoMensagem.IncluirMensagem(_Mensagem)
 
-            If _GravacaoResultado <> ResultadoGravacaoMensagem.GravacaoOK Then
+            If _GravacaoResultado <> ResultadoGravacaoMensagem.OK Then
                 Exit For
             End If
             _Mensagem = Nothing
         Next
 
-        ' This is the result of the last attempt; only GravacaoOK closes the form, and any result
+        ' This is the result of the last attempt; only OK closes the form, and any result
         ' not listed leaves it open with no message.
         Select Case _GravacaoResultado
-            Case ResultadoGravacaoMensagem.CaracterInvalidoAssunto
+            Case ResultadoGravacaoMensagem.AssuntoCaracsInvalidos
                 MsgBox("O campo assunto contém caracteres inválidos", MsgBoxStyle.Exclamation)
                 txtASSUNTO.Focus()
-            Case ResultadoGravacaoMensagem.CampoObrigatorioAssunto
+            Case ResultadoGravacaoMensagem.AssuntoVazio
                 MsgBox("Preencha o campo assunto", MsgBoxStyle.Exclamation)
                 txtASSUNTO.Focus()
-            Case ResultadoGravacaoMensagem.CampoObrigatorioDestino
+            Case ResultadoGravacaoMensagem.DestinoIDVazio
                 MsgBox("Preencha o destinatário da mensagem", MsgBoxStyle.Exclamation)
                 txtDESTINO.Focus()
-            Case ResultadoGravacaoMensagem.CampoObrigatorioRemetente
+            Case ResultadoGravacaoMensagem.RemetenteIDVazio
                 MsgBox("Preencha o remetente da mensagem", MsgBoxStyle.Exclamation)
-            Case ResultadoGravacaoMensagem.CaracterInvalidoTexto
+            Case ResultadoGravacaoMensagem.TextoCaracsInvalidos
                 MsgBox("O campo texto contém caracteres inválidos", MsgBoxStyle.Exclamation)
                 txtTEXTO.Focus()
-            Case ResultadoGravacaoMensagem.CampoObrigatorioTexto
+            Case ResultadoGravacaoMensagem.TextoVazio
                 MsgBox("Preencha o campo texto", MsgBoxStyle.Exclamation)
                 txtTEXTO.Focus()
-            Case ResultadoGravacaoMensagem.GravacaoOK
+            Case ResultadoGravacaoMensagem.OK
                 Close()
         End Select
     End Sub

@@ -267,7 +267,7 @@ Partial Public Class frmPRINCIPAL
             If Not fcr Is Nothing Then
                 Dim cr As frmCONTAS_RECEBER = CType(fcr, frmCONTAS_RECEBER)
                 cr.Invoke(Sub()
-                              cr.ArrumaPropagandaRodapeContas()
+                              cr.ArrumaPropagandaContasReceber()
                           End Sub)
             End If
             data_ultima_propaganda = Now
@@ -395,7 +395,7 @@ Partial Public Class frmPRINCIPAL
 
     Private Sub mnu2ONLINE_Click(sender As System.Object, e As System.EventArgs) Handles mnu2ONLINE.Click
 
-        If Not Testa_Senha(Usuarios.TipoSenha.SenhaSuporte) Then 'não tem senha, ou acertou
+        If Not Testa_Senha(Usuarios.TipoSenha.Comunicacao) Then 'não tem senha, ou acertou
             Exit Sub
         End If
         Try 'garante que chamou o servidor online
@@ -459,7 +459,7 @@ Partial Public Class frmPRINCIPAL
     End Sub
 
     Private Sub mnu2ENVIARRECEBER_Click(sender As System.Object, e As System.EventArgs) Handles mnu2ENVIARRECEBER.Click
-        If Not Testa_Senha(Usuarios.TipoSenha.SenhaSuporte) Then
+        If Not Testa_Senha(Usuarios.TipoSenha.Comunicacao) Then
             Exit Sub
         End If
 
@@ -471,7 +471,7 @@ Partial Public Class frmPRINCIPAL
     End Sub
 
     Private Sub mnu2CONFIG_ESPECIAIS_Click(sender As System.Object, e As System.EventArgs) Handles mnu2CONFIG_ESPECIAIS.Click
-        If Not Testa_Senha(Usuarios.TipoSenha.SenhaConfiguracoesEspeciais) Then
+        If Not Testa_Senha(Usuarios.TipoSenha.Tecnica) Then
             Exit Sub
         End If
 

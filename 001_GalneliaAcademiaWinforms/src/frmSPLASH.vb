@@ -5,7 +5,7 @@ Public NotInheritable Class frmSPLASH
 
     Private Sub frmSPLASH_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim temSplash As Boolean
-        If DLLSessao.TipoSistema = Comum.TiposSistema.Consumo Then
+        If DLLSessao.TipoSistema = Comum.TiposSistema.ModuloConsumo Then
             ' CaminhoApp is joined without a separator, so it must end with one.
             If System.IO.File.Exists(DLLSessao.CaminhoApp + "jcm.splc") Then
                 Me.BackgroundImage = Image.FromFile(DLLSessao.CaminhoApp + "jcm.splc")

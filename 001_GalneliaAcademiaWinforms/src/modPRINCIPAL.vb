@@ -28,7 +28,7 @@ Module modPRINCIPAL
     Public Sub Inicia_APP()
 
         DLLSessao = New Galnelia.Comum.Sessao()
-        DLLSessao.TipoSistema = TiposSistema.Academia
+        DLLSessao.TipoSistema = TiposSistema.SistemaPrincipal
 
         Dim argumento As String
         ' Any argument starting with "-con", in any case, switches to the consumption module.
@@ -43,7 +43,7 @@ Module modPRINCIPAL
 
         DLLSessao.LerArquivoIdioma()
 
-        If DLLSessao.TipoSistema <> Comum.TiposSistema.Terminal Then
+        If DLLSessao.TipoSistema <> Comum.TiposSistema.ModuloConsultasAcademiaNet Then
 
             frmSPLASH.Show()
 
@@ -54,7 +54,7 @@ Module modPRINCIPAL
             Next
         End If
 
-        If DLLSessao.TipoSistema = TiposSistema.Academia Then
+        If DLLSessao.TipoSistema = TiposSistema.SistemaPrincipal Then
             DLLSessao.NomeSistema = "Sistema Principal"
         ElseIf DLLSessao.TipoSistema = TiposSistema.ModuloConsumo Then
             DLLSessao.NomeSistema = "Módulo Consumo"
@@ -150,7 +150,7 @@ Module modPRINCIPAL
 
         ' Forms become MDI children only in the main system. In the consumption module they open
         ' as separate windows.
-        If DLLSessao.TipoSistema = TiposSistema.Academia Then
+        If DLLSessao.TipoSistema = TiposSistema.SistemaPrincipal Then
             xFORM.MdiParent = frmPRINCIPAL
         End If
 

@@ -78,7 +78,7 @@ Public Class Online
             DLLSessao.TipoSistema = Comum.TiposSistema.AcademiaNet
             ' Ends with a backslash so file names can be appended directly.
             DLLSessao.CaminhoApp = My.Application.Info.DirectoryPath & "\"
-            DLLSessao.Idioma = Comum.Idiomas.Português
+            DLLSessao.Idioma = Comum.Idiomas.Portugues
             DLLSessao.NomeSistema = "Comunicação online"
 
             ' Without the settings file the service stops without writing to the error log.

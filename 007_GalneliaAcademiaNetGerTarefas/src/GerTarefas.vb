@@ -121,9 +121,9 @@ Public Class GerTarefas
             End If
 
             DLLSessao = New Sessao
-            DLLSessao.TipoSistema = TiposSistema.GerTarefas
+            DLLSessao.TipoSistema = TiposSistema.AcademiaNet
             DLLSessao.CaminhoApp = My.Application.Info.DirectoryPath & "\"
-            DLLSessao.Idioma = Idiomas.PTB
+            DLLSessao.Idioma = Idiomas.Portugues
             DLLSessao.NomeSistema = "Gerenciador Tarefas"
 
             ' Without the connection file the service stops at once, and nothing is written to the
@@ -566,13 +566,13 @@ Public Class GerTarefas
                             Select Case (RespostasEnvioPessoas.Resposta)
                                 Case ImportacaoPessoas.TipoResposta.ArquivoNaoEncontrado
                                     strRetorno = "Arquivo de importaçao nao encontrado."
-                                Case ImportacaoPessoas.TipoResposta.ErroAbrirArquivo
+                                Case ImportacaoPessoas.TipoResposta.ErroAoAbrirArquivo
                                     strRetorno = "Erro ao abrir arquivo de importacao. Verifique se o usuario tem permissao de leitura " & _
                                                 " ou se o arquivo esta sendo usado por outro usuario."
-                                Case ImportacaoPessoas.TipoResposta.Cancelado
+                                Case ImportacaoPessoas.TipoResposta.ImportacaoCancelada
                                     strRetorno = "A importacao foi cancelada"
 
-                                Case ImportacaoPessoas.TipoResposta.Executado
+                                Case ImportacaoPessoas.TipoResposta.OK
                                     strRetorno = "A importacao concluida com exito"
 
                             End Select
@@ -633,17 +633,17 @@ Public Class GerTarefas
                                     Case ServicosOnline.ResultadoVerificacaoBackupRemoto.ErroAutenticacao
                                         retorno = "Houve uma falha na autenticação com o servidor."
 
-                                    Case ServicosOnline.ResultadoVerificacaoBackupRemoto.ErroLocalizarContrato
+                                    Case ServicosOnline.ResultadoVerificacaoBackupRemoto.EmpresaNaoEncontrada
                                         retorno = "O sistema não conseguiu localizar o contrato do serviço para a empresa. " &
                                                    "Entre em contato com seu revendedor para maiores informações."
 
-                                    Case ServicosOnline.ResultadoVerificacaoBackupRemoto.ErroConexao
+                                    Case ServicosOnline.ResultadoVerificacaoBackupRemoto.ErroRede
                                         retorno = "Não foi possível consultar o estado do serviço. Verifique sua conexão com a internet."
 
-                                    Case ServicosOnline.ResultadoVerificacaoBackupRemoto.ErroObterConfiguracoes
+                                    Case ServicosOnline.ResultadoVerificacaoBackupRemoto.FaltaConfigFTP
                                         retorno = "Não foi possível localizar as configurações do servidor FTP."
 
-                                    Case ServicosOnline.ResultadoVerificacaoBackupRemoto.ContratoExpirado
+                                    Case ServicosOnline.ResultadoVerificacaoBackupRemoto.ValidadeExcedida
                                         retorno = "A validade do contrato do serviço para a empresa foi excedida. " &
                                             "Entre em contato com seu revendedor para maiores informações."
 
@@ -667,17 +667,17 @@ Public Class GerTarefas
                                         ' Only the text "1" selects deleting older remote files
                                         ' when space runs out. Any other value cancels the upload.
                                         If (DLLSessao.LerConfig("BacRemotoSemEspaco") = "1") Then
-                                            TipoEspacoInsuficiente = Download.TipoAcaoLmiteEsgotado.ApagarPrimeiroApagarAntigos
+                                            TipoEspacoInsuficiente = Download.TipoAcaoLmiteEsgotado.ApagarArquivosAntigos
                                         Else
-                                            TipoEspacoInsuficiente = Download.TipoAcaoLmiteEsgotado.Cancelar
+                                            TipoEspacoInsuficiente = Download.TipoAcaoLmiteEsgotado.AvisarErro
                                         End If
 
                                         ' Only "1" overwrites an existing remote file. Any other
-                                        ' value selects Perguntar.
+                                        ' value selects Renomear.
                                         If (DLLSessao.LerConfig("BacRemotoArquivoExiste") = "1") Then
-                                            TipoArquivoExiste = Download.TipoAcaoArquivoExiste.Apagar
+                                            TipoArquivoExiste = Download.TipoAcaoArquivoExiste.Sobrescrever
                                         Else
-                                            TipoArquivoExiste = Download.TipoAcaoArquivoExiste.Perguntar
+                                            TipoArquivoExiste = Download.TipoAcaoArquivoExiste.Renomear
                                         End If
 
                                         objDOWNLOAD.InformaCredenciais = New System.Net.NetworkCredential(LoginFtp, SenhaFtp)
@@ -750,15 +750,15 @@ Public Class GerTarefas
                                 Select Case Versao
                                     Case ServicosOnline.ResultadoVerificacaoAtualizacaoAutomatica.ErroAutenticacao
                                         retorno = "Houve uma falha na autenticação com o servidor."
-                                    Case ServicosOnline.ResultadoVerificacaoAtualizacaoAutomatica.ErroConexao
+                                    Case ServicosOnline.ResultadoVerificacaoAtualizacaoAutomatica.ErroRede
                                         retorno = "Não foi possível consultar o estado do serviço. Verifique sua conexão com a internet."
-                                    Case ServicosOnline.ResultadoVerificacaoAtualizacaoAutomatica.ErroLocalizarContrato
+                                    Case ServicosOnline.ResultadoVerificacaoAtualizacaoAutomatica.EmpresaNaoEncontrada
                                         retorno = "O sistema não conseguiu localizar o contrato do serviço para a empresa. " &
                                                   "Entre em contato com seu revendedor para maiores informações."
-                                    Case ServicosOnline.ResultadoVerificacaoAtualizacaoAutomatica.ContratoExpirado
+                                    Case ServicosOnline.ResultadoVerificacaoAtualizacaoAutomatica.ValidadeExcedida
                                         retorno = "A validade do contrato do serviço para a empresa foi excedida. " &
                                             "Entre em contato com seu revendedor para maiores informações."
-                                    Case ServicosOnline.ResultadoVerificacaoAtualizacaoAutomatica.SemAtualizacao
+                                    Case ServicosOnline.ResultadoVerificacaoAtualizacaoAutomatica.SemAtualizacaoDisponivel
                                         retorno = "Você já possui a última versão do sistema."
 
                                     Case ServicosOnline.ResultadoVerificacaoAtualizacaoAutomatica.Ok
@@ -844,11 +844,11 @@ Public Class GerTarefas
         ' A result not listed leaves texto empty. The remote log is then skipped, but the closing
         ' lines are still written.
         Select Case e
-            Case Download.RespostaDownloadArquivo.ErroConexao
+            Case Download.RespostaDownloadArquivo.FalhaConectarServidor
                 texto = "Atualização automática - Falha ao conectar servidor"
-            Case Download.RespostaDownloadArquivo.CanceladoUsuario
+            Case Download.RespostaDownloadArquivo.CanceladoPeloUsuario
                 texto = "Atualização automática - Cancelada pelo usuário"
-            Case Download.RespostaDownloadArquivo.ErroExecutar
+            Case Download.RespostaDownloadArquivo.Erro
                 texto = "Atualização automática - Erro ao executar"
                 GravaErro(objDOWNLOAD.UltimoErro)
             Case Download.RespostaDownloadArquivo.Ok
@@ -856,19 +856,19 @@ Public Class GerTarefas
                 ' Records which version and file were downloaded, only on Ok.
                 DLLSessao.SalvarConfig("UltVersaoBaixada", versao_download)
                 DLLSessao.SalvarConfig("UltCaminhoVersaoBaixada", caminho_download)
-            Case Download.RespostaDownloadArquivo.AtualizacaoBaixada
+            Case Download.RespostaDownloadArquivo.ArquivoJaExiste
                 texto = "Atualização automática - Atualização já baixada"
         End Select
 
         If Not (String.IsNullOrEmpty(texto)) Then
             GravaLog("    " & texto)
 
-            res = servico_online.SalvarLog(servico_id_download, inicio_download, Now, texto, ServicosOnline.TipoServicoOnline.Atualizacao)
+            res = servico_online.SalvarLog(servico_id_download, inicio_download, Now, texto, ServicosOnline.TipoServicoOnline.AtualizacaoAutomatica)
 
             Select Case (res)
                 Case ServicosOnline.ResultadoSalvarLogRemoto.ErroAutenticacao
                     GravaErro(New Exception("Não foi possível salvar o log remoto da utilização do serviço devido à um erro na autenticação com o servidor."))
-                Case ServicosOnline.ResultadoSalvarLogRemoto.ErroConexao
+                Case ServicosOnline.ResultadoSalvarLogRemoto.ErroRede
                     GravaErro(New Exception("Não foi possível conectar ao servidor para salvar o log remoto da utilização do serviço. Verifique sua conexão com a internet."))
             End Select
         End If
@@ -892,27 +892,27 @@ Public Class GerTarefas
             Case Download.RespostaUploadArquivo.Ok
                 texto = "Backup Remoto - OK"
                 aconteceu_erro = False
-            Case Download.RespostaUploadArquivo.Cancelado
+            Case Download.RespostaUploadArquivo.CanceladoPeloUsuario
                 texto = "Backup Remoto - Cancelado pelo usuário"
-            Case Download.RespostaUploadArquivo.ArquivoLocalExiste
+            Case Download.RespostaUploadArquivo.ArquivoLocalInvalido
                 texto = "Backup Remoto - Arquivo Local Inválido"
-            Case Download.RespostaUploadArquivo.FalhaLimiteEsgotado
+            Case Download.RespostaUploadArquivo.LimiteEsgotado
                 texto = "Backup Remoto - Limite Esgotado"
             Case Download.RespostaUploadArquivo.FalhaApagarArquivosAntigos
                 texto = "Backup Remoto - Falha Apagar Arquivos Antigos"
-            Case Download.RespostaUploadArquivo.ErroConectarServidor
+            Case Download.RespostaUploadArquivo.FalhaConectarServidor
                 texto = "Backup Remoto - Falha Conectar Servidor"
-            Case Download.RespostaUploadArquivo.ErroExecutar
+            Case Download.RespostaUploadArquivo.Erro
                 texto = "Backup Remoto - Erro ao executar"
                 GravaErro(objDOWNLOAD.UltimoErro)
         End Select
 
-        res = servico_online.SalvarLog(servico_id_upload, inicio_upload, Now, texto, ServicosOnline.TipoServicoOnline.Backup)
+        res = servico_online.SalvarLog(servico_id_upload, inicio_upload, Now, texto, ServicosOnline.TipoServicoOnline.BackupRemoto)
 
         Select Case res
             Case ServicosOnline.ResultadoSalvarLogRemoto.ErroAutenticacao
                 GravaErro(New Exception("Não foi possível salvar o log remoto da utilização do serviço devido à um erro na autenticação com o servidor."))
-            Case ServicosOnline.ResultadoSalvarLogRemoto.ErroConexao
+            Case ServicosOnline.ResultadoSalvarLogRemoto.ErroRede
                 GravaErro(New Exception("Não foi possível conectar ao servidor para salvar o log remoto da utilização do serviço. Verifique sua conexão com a internet."))
 
         End Select

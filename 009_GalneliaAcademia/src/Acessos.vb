@@ -243,7 +243,7 @@ Final:
             End If
             ' Tipo defaults to Indefinido, which keeps the stored type. The stored type is
             ' replaced only when a caller passes another value.
-            If Tipo = TiposRegistroAcesso.Indefinido Then
+            If Tipo = TiposRegistroAcesso.Registro Then
                 Tipo = DT.Rows(0)!tipo_acesso
             End If
             If minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.SQLServer Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.OracleMS Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.NativeOracle10 Or minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Then
@@ -276,7 +276,7 @@ Final:
             Data.EquipamentoID = .Rows(0).Item("equipamento_id")
             ' A tipo_acesso outside 0–2 leaves TipoAcesso unchanged.
             Select Case .Rows(0).Item("tipo_acesso")
-                Case 0 : Data.TipoAcesso = TiposRegistroAcesso.Indefinido
+                Case 0 : Data.TipoAcesso = TiposRegistroAcesso.Registro
                 Case 1 : Data.TipoAcesso = TiposRegistroAcesso.Entrada
                 Case 2 : Data.TipoAcesso = TiposRegistroAcesso.Saida
             End Select

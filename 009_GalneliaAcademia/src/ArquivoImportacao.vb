@@ -387,7 +387,7 @@ Public Class ArquivoImportacao
           dados.EquipamentoCodigo = eqCodigoRegPad
 
           If DT_Equipamentos.DefaultView.Count = 0 Then
-            MotivoRejeicao = DataTableRejeitados.TiposMotivos.EquipamentoNaoExiste
+            MotivoRejeicao = DataTableRejeitados.TiposMotivos.EquipamentoNaoEncontrado
             rejeita = True
             dados.EquipamentoCodigo = ""
           Else
@@ -408,7 +408,7 @@ Public Class ArquivoImportacao
         'Tratamento do sentido da Entrada/Saida das Marcações OFF
 
         If Layout.SentidoInicio = 0 Then
-          dados.TipoRegistro = TiposRegistroAcesso.EntradaPunch
+          dados.TipoRegistro = TiposRegistroAcesso.Registro
         Else
 
           If (Layout.SentidoInicio <= str1.Length) And (Layout.SentidoInicio - 1 + Layout.SentidoTamanho <= str1.Length) Then
@@ -426,7 +426,7 @@ Public Class ArquivoImportacao
             Case Layout.SentidoSaida
               dados.TipoRegistro = TiposRegistroAcesso.Saida
             Case Else
-              dados.TipoRegistro = TiposRegistroAcesso.EntradaPunch
+              dados.TipoRegistro = TiposRegistroAcesso.Registro
           End Select
 
         End If

@@ -80,7 +80,7 @@ Public Class AvisosEmail
   ''' turned on, and the first failing check is returned.
   ''' </summary>
   Public Function ChecaDados(ByRef cfg As stConfigAvisosEmail) As ResultadoGravacaoConfigs
-    Dim db As DBA.IDBConnection = modPUBLICO.Cria_Database(_sessao)
+    Dim db As DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(_sessao)
     If Not String.IsNullOrEmpty(cfg.AtrasoPagtoAssunto) Then cfg.AtrasoPagtoAssunto = cfg.AtrasoPagtoAssunto.Trim()
     If Not String.IsNullOrEmpty(cfg.AtrasoPagtoTexto) Then cfg.AtrasoPagtoTexto = cfg.AtrasoPagtoTexto.Trim()
     If Not String.IsNullOrEmpty(cfg.SemAcessoAssunto) Then cfg.SemAcessoAssunto = cfg.SemAcessoAssunto.Trim()
@@ -124,7 +124,7 @@ Public Class AvisosEmail
               Try
                 emails.Enviar(destinatario, configs.AtrasoPagtoAssunto, configs.AtrasoPagtoTexto, Nothing)
               Catch ex As Exception
-                modPUBLICO.GravaErro(_sessao, ex)
+                Comum.modPUBLICO.GravaErro(_sessao, ex)
               End Try
             End Sub
             )
@@ -132,12 +132,12 @@ Public Class AvisosEmail
           End If
         Next
         ' This log is written only after every overdue-payment e-mail has been queued.
-        modPUBLICO.GeraLog(_sessao, 182, "")
+        Comum.modPUBLICO.GeraLog(_sessao, 182, "")
       End If
     Catch ex As Exception
       ' A failure here returns False before the no-visit reminders run, and e-mails already queued
       ' still go out.
-      modPUBLICO.GravaErro(_sessao, ex)
+      Comum.modPUBLICO.GravaErro(_sessao, ex)
       Return False
     End Try
     Try
@@ -150,17 +150,17 @@ Public Class AvisosEmail
               Try
                 emails.Enviar(destinatario, configs.SemAcessoAssunto, configs.SemAcessoTexto, Nothing)
               Catch ex As Exception
-                modPUBLICO.GravaErro(_sessao, ex)
+                Comum.modPUBLICO.GravaErro(_sessao, ex)
               End Try
             End Sub
             )
             quantidade += 1
           End If
         Next
-        modPUBLICO.GeraLog(_sessao, 183, "")
+        Comum.modPUBLICO.GeraLog(_sessao, 183, "")
       End If
     Catch ex As Exception
-      modPUBLICO.GravaErro(_sessao, ex)
+      Comum.modPUBLICO.GravaErro(_sessao, ex)
       Return False
     End Try
     Return True

@@ -93,7 +93,7 @@ Public Class ComunicacaoOffline
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
-                modPUBLICO.GravaErro(minhaSESSAO, ex)
+                Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
             End Try
@@ -119,7 +119,7 @@ Public Class ComunicacaoOffline
                         End If
 
                         If objHENRY7x Is Nothing Then objHENRY7x = New Henry7x(minhaSESSAO)
-                        stRESP = objHENRY7x.EnviarDataHora(stEQUIP)
+                        stRESP = objHENRY7x.EnviaDataHora(stEQUIP)
                     End If
 
                 Case "TOPDATA"
@@ -172,7 +172,7 @@ Public Class ComunicacaoOffline
                     Else
                         objPROVEU = New ProveuAcesso(minhaSESSAO)
                     End If
-                    stRESP = objPROVEU.EnviarDataHora(stEQUIP)
+                    stRESP = objPROVEU.EnviaDataHora(stEQUIP)
                     objPROVEU.Desconectar()
 
                 Case "ANVIZ"
@@ -230,7 +230,7 @@ Public Class ComunicacaoOffline
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
-                modPUBLICO.GravaErro(minhaSESSAO, ex)
+                Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
             End Try
@@ -350,7 +350,7 @@ Public Class ComunicacaoOffline
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
-                modPUBLICO.GravaErro(minhaSESSAO, ex)
+                Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
             End Try
@@ -563,7 +563,7 @@ Public Class ComunicacaoOffline
             dtEquip = objConsultas.RetornaTabela("SELECT ignorar_registro, Controlar_Refeitorio, ignorar_cobranca_ref from equipamentos where id = " & ListaOff(ii).EquipamentoID.ToString, 0)
             registroProcessado = False
             registroSincronizadoNoDispositivo = False
-            matric = modPUBLICO.TiraZerosEsquerda(ListaOff(ii).Matricula)
+            matric = Comum.modPUBLICO.TiraZerosEsquerda(ListaOff(ii).Matricula)
 
             SQLAux.Remove(0, SQLAux.Length)
             SQLAux.Append("SELECT pessoas.id, n_identificador,n_provisorio, ultimo_acesso_entrada, provisorio_inicio, ")
@@ -581,17 +581,17 @@ Public Class ComunicacaoOffline
                 End If
             Else
                 If Not IsDBNull(dtAux.Rows(0).Item("n_provisorio")) And provisorioVencido Then
-                    objPessoas.AlterarNumero(dtAux.Rows(0).Item("id"), TiposNumero.Identificador, "", Nothing, Nothing, False)
+                    objPessoas.AlterarNumero(dtAux.Rows(0).Item("id"), TiposNumero.NIdentificador, "", Nothing, Nothing, False)
                 End If
             End If
 
             stACESSO = Nothing
             If registroProcessado = False Then
-                If ListaOff(ii).TipoEvento = TiposEventoRegsOffline.Confirmacao Then
+                If ListaOff(ii).TipoEvento = TiposEventoRegsOffline.ConfirmacaoOnline Then
                     If CBool(dtEquip.Rows(0).Item("controlar_giro")) Then
                         stACESSO.Data = ListaOff(ii).Data
                         stACESSO.EquipamentoID = ListaOff(ii).EquipamentoID
-                        stACESSO.Hora = modPUBLICO.Segundos(ListaOff(ii).Hora)
+                        stACESSO.Hora = Comum.modPUBLICO.Segundos(ListaOff(ii).Hora)
                         stACESSO.PessoaID = CInt(dtAux.Rows(0).Item("id"))
 
                         Select Case ListaOff(ii).TipoRegistro
@@ -603,9 +603,9 @@ Public Class ComunicacaoOffline
                                 stACESSO.Descricao = minhaSESSAO.TraduzPalavra("Saída")
                                 stACESSO.TipoAcesso = TiposRegistroAcesso.Saida
 
-                            Case TiposRegistroAcesso.Todos
+                            Case TiposRegistroAcesso.Registro
                                 stACESSO.Descricao = minhaSESSAO.TraduzPalavra("Registro")
-                                stACESSO.TipoAcesso = TiposRegistroAcesso.Todos
+                                stACESSO.TipoAcesso = TiposRegistroAcesso.Registro
 
                         End Select
 
@@ -637,7 +637,7 @@ Public Class ComunicacaoOffline
                 Else
                     stACESSO.Data = ListaOff(ii).Data
                     stACESSO.EquipamentoID = ListaOff(ii).EquipamentoID
-                    stACESSO.Hora = modPUBLICO.Segundos(ListaOff(ii).Hora)
+                    stACESSO.Hora = Comum.modPUBLICO.Segundos(ListaOff(ii).Hora)
                     stACESSO.Negado = ListaOff(ii).Negado
                     stACESSO.PessoaID = CInt(dtAux.Rows(0).Item("id"))
                     stACESSO.Periferico = ListaOff(ii).TipoPeriferico
@@ -650,9 +650,9 @@ Public Class ComunicacaoOffline
                             stACESSO.Descricao = minhaSESSAO.TraduzPalavra("Saída")
                             stACESSO.TipoAcesso = TiposRegistroAcesso.Saida
 
-                        Case TiposRegistroAcesso.Todos
+                        Case TiposRegistroAcesso.Registro
                             stACESSO.Descricao = minhaSESSAO.TraduzPalavra("Registro")
-                            stACESSO.TipoAcesso = TiposRegistroAcesso.Todos
+                            stACESSO.TipoAcesso = TiposRegistroAcesso.Registro
 
                     End Select
 
@@ -675,7 +675,7 @@ Public Class ComunicacaoOffline
 
                     If Not IsDate(ListaOff(ii).Hora) Or ListaOff(ii).Data = Nothing Then
                         If dtREJEITADOS IsNot Nothing Then
-                            dtREJEITADOS.IncluirLinha(ListaOff(ii).Matricula, ListaOff(ii).Data, ListaOff(ii).Hora, ListaOff(ii).EquipamentoCodigo, DataTableRejeitados.TiposMotivos.RegistroInvalido)
+                            dtREJEITADOS.IncluirLinha(ListaOff(ii).Matricula, ListaOff(ii).Data, ListaOff(ii).Hora, ListaOff(ii).EquipamentoCodigo, DataTableRejeitados.TiposMotivos.HoraInvalida)
                         End If
                         grava = False
                     End If
@@ -685,7 +685,7 @@ Public Class ComunicacaoOffline
                 End If
             Else
                 If dtREJEITADOS IsNot Nothing Then
-                    dtREJEITADOS.IncluirLinha(ListaOff(ii).Matricula, ListaOff(ii).Data, ListaOff(ii).Hora, ListaOff(ii).EquipamentoCodigo, DataTableRejeitados.TiposMotivos.PessoaNaoEncontrada)
+                    dtREJEITADOS.IncluirLinha(ListaOff(ii).Matricula, ListaOff(ii).Data, ListaOff(ii).Hora, ListaOff(ii).EquipamentoCodigo, DataTableRejeitados.TiposMotivos.NumeroNaoEncontrado)
                 End If
             End If
 
@@ -871,7 +871,7 @@ Public Class ComunicacaoOffline
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
-                modPUBLICO.GravaErro(minhaSESSAO, ex)
+                Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
             End Try
@@ -984,7 +984,7 @@ Public Class ComunicacaoOffline
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
-                modPUBLICO.GravaErro(minhaSESSAO, ex)
+                Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
             End Try
@@ -1106,7 +1106,7 @@ Public Class ComunicacaoOffline
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
-                modPUBLICO.GravaErro(minhaSESSAO, ex)
+                Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
             End Try
@@ -1223,7 +1223,7 @@ Public Class ComunicacaoOffline
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
-                modPUBLICO.GravaErro(minhaSESSAO, ex)
+                Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
             End Try
@@ -1256,7 +1256,7 @@ Public Class ComunicacaoOffline
 
                 Case "IR/Schlage".ToUpper
                     objIR = New IRHandKey(minhaSESSAO)
-                    stRESP = objIR.RecebeDigitais(stEQUIP, Lista)
+                    stRESP = objIR.RecebeListaDigitais(stEQUIP, Lista)
                     objIR.Dispose()
                     objIR = Nothing
 
@@ -1344,7 +1344,7 @@ Public Class ComunicacaoOffline
                         stRESP.ErroComunicacao = True
                         stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
                     Catch ex As Exception
-                        modPUBLICO.GravaErro(minhaSESSAO, ex)
+                        Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                         stRESP.ErroComunicacao = True
                         stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
                     End Try
@@ -1424,7 +1424,7 @@ Public Class ComunicacaoOffline
                 objEquip.MarcaComunicando(IDEquipamento, False)
             End If
         Catch ex As Exception
-            modPUBLICO.GravaErro(minhaSESSAO, ex)
+            Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
         End Try
 
         Return stRESP
@@ -1610,7 +1610,7 @@ Public Class ComunicacaoOffline
 
                 Try
                     strEquipAux = lines.Substring(CInt(drEQUIP.Item("rec_equip_ini")) - 1, CInt(drEQUIP.Item("rec_equip_tam"))).Trim
-                    strEquipAux = modPUBLICO.TiraZerosEsquerda(strEquipAux)
+                    strEquipAux = Comum.modPUBLICO.TiraZerosEsquerda(strEquipAux)
                 Catch ex As Exception
                 End Try
 
@@ -1676,7 +1676,7 @@ Public Class ComunicacaoOffline
                     stDADOS.Negado = False
                     stDADOS.Confirmado = True
 
-                    Arquivo.InsereRegistro(stDADOS.Matricula, stDADOS.Data, stDADOS.Hora, stDADOS.TipoRegistro = TiposRegistroAcesso.Saida, Integer.Parse(stDADOS.EquipamentoCodigo), CByte(stDADOS.Funcao), False, False, True)
+                    Arquivo.InsereRegistro(stDADOS.Matricula, stDADOS.Data, stDADOS.Hora, stDADOS.TipoRegistro = TiposRegistroAcesso.Saida, Integer.Parse(stDADOS.EquipamentoCodigo), CByte(stDADOS.Funcao), False, False, True, stDADOS.TipoPeriferico)
                     lista.Add(stDADOS)
                 End If
             End While
@@ -1829,7 +1829,7 @@ FIM_ROTINA:
                     Case 0
                         If CInt(dtPES.Rows(ii).Item("horario_id")) = 1 Then
                             'Neutro
-                            jj = modPUBLICO.RetornaNivelIDPorPessoaEquipamento(dtPES.Rows(ii).Item("id"), stEQUIP.ID, minhaSESSAO)
+                            jj = Comum.modPUBLICO.RetornaNivelIDPorPessoaEquipamento(dtPES.Rows(ii).Item("id"), stEQUIP.ID, minhaSESSAO)
                             dtNIV.DefaultView.RowFilter = "nivel_id = " & jj.ToString
                             If dtNIV.DefaultView.Count = 0 Then
                                 'Bloquear por falta de definição
@@ -1938,7 +1938,7 @@ FIM_ROTINA:
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
-                modPUBLICO.GravaErro(minhaSESSAO, ex)
+                Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
             End Try
@@ -1970,25 +1970,25 @@ FIM_ROTINA:
         Dim objConsultas As New Consultas(minhaSESSAO)
 
         Select Case TipoBiometria
-            Case ScannersDigitais.TiposBiometrias.BIO_ANVIZ
+            Case ScannersDigitais.TiposBiometrias.Anviz
                 Return 10
-            Case ScannersDigitais.TiposBiometrias.BIO_DIGICON
+            Case ScannersDigitais.TiposBiometrias.Topdata
                 Return 1
-            Case ScannersDigitais.TiposBiometrias.BIO_HENRY
+            Case ScannersDigitais.TiposBiometrias.HandKey
                 Return 1
-            Case ScannersDigitais.TiposBiometrias.BIO_IR
+            Case ScannersDigitais.TiposBiometrias.DigiconSagem
                 Return 1
-            Case ScannersDigitais.TiposBiometrias.BIO_MAXTEL
+            Case ScannersDigitais.TiposBiometrias.TecnibraIhm
                 Return 10
-            Case ScannersDigitais.TiposBiometrias.BIO_PRIMME
+            Case ScannersDigitais.TiposBiometrias.PrimmeArgos
                 Return 10
-            Case ScannersDigitais.TiposBiometrias.BIO_PROVEU
+            Case ScannersDigitais.TiposBiometrias.Galnelia
                 Return 10
-            Case ScannersDigitais.TiposBiometrias.BIO_TOPDATA
+            Case ScannersDigitais.TiposBiometrias.Henry7x
                 Return 10
-            Case ScannersDigitais.TiposBiometrias.BIO_TRIX
+            Case ScannersDigitais.TiposBiometrias.TrixXTM
                 Return 2
-            Case ScannersDigitais.TiposBiometrias.Nenhum
+            Case ScannersDigitais.TiposBiometrias.NaoInformado
                 Return 0
             Case Else
                 Return 0
@@ -2000,39 +2000,39 @@ FIM_ROTINA:
         Dim lista As New List(Of ScannersDigitais.TiposBiometrias)
 
         If objConsultas.TemRegistros("select id from equipamentos where tipo = 14", 1) Then
-            lista.Add(ScannersDigitais.TiposBiometrias.BIO_HENRY)
+            lista.Add(ScannersDigitais.TiposBiometrias.HandKey)
         End If
 
         If objConsultas.TemRegistros("select id from equipamentos where tipo in (3, 4)", 1) Then
-            lista.Add(ScannersDigitais.TiposBiometrias.BIO_TOPDATA)
+            lista.Add(ScannersDigitais.TiposBiometrias.Henry7x)
         End If
 
         If objConsultas.TemRegistros("select id from equipamentos where tipo = 5", 1) Then
-            lista.Add(ScannersDigitais.TiposBiometrias.BIO_DIGICON)
+            lista.Add(ScannersDigitais.TiposBiometrias.Topdata)
         End If
 
         If objConsultas.TemRegistros("select id from equipamentos where tipo = 8", 1) Then
-            lista.Add(ScannersDigitais.TiposBiometrias.BIO_IR)
+            lista.Add(ScannersDigitais.TiposBiometrias.DigiconSagem)
         End If
 
         If objConsultas.TemRegistros("select id from equipamentos where tipo = 12", 1) Then
-            lista.Add(ScannersDigitais.TiposBiometrias.BIO_MAXTEL)
+            lista.Add(ScannersDigitais.TiposBiometrias.TecnibraIhm)
         End If
 
         If objConsultas.TemRegistros("select id from equipamentos where tipo = 11", 1) Then
-            lista.Add(ScannersDigitais.TiposBiometrias.BIO_TRIX)
+            lista.Add(ScannersDigitais.TiposBiometrias.TrixXTM)
         End If
 
         If objConsultas.TemRegistros("select id from equipamentos where tipo = 17", 1) Then
-            lista.Add(ScannersDigitais.TiposBiometrias.BIO_PRIMME)
+            lista.Add(ScannersDigitais.TiposBiometrias.PrimmeArgos)
         End If
 
         If objConsultas.TemRegistros("select id from equipamentos where tipo = 19", 1) Then
-            lista.Add(ScannersDigitais.TiposBiometrias.BIO_PROVEU)
+            lista.Add(ScannersDigitais.TiposBiometrias.Galnelia)
         End If
 
         If objConsultas.TemRegistros("select id from equipamentos where tipo = 20", 1) Then
-            lista.Add(ScannersDigitais.TiposBiometrias.BIO_ANVIZ)
+            lista.Add(ScannersDigitais.TiposBiometrias.Anviz)
         End If
 
         Return lista.ToArray

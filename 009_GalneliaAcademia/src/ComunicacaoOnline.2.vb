@@ -70,7 +70,7 @@ Partial Public Class ComunicacaoOnline
         If String.IsNullOrEmpty(matricula) = False Then
             ' The access is processed before the person lookup. The reply keeps its message
             ' and denial even when no pessoas row exists.
-            Dim marc As stuRESPOSTA_ONLINE = Me.ProcessaAcessoOnline(matricula, Dados.EquipamentoID, Dados.Saida, 255, False, Nothing, TiposPerifericos.Nenhum, False)
+            Dim marc As stuRESPOSTA_ONLINE = Me.ProcessaAcessoOnline(matricula, Dados.EquipamentoID, Dados.Saida, 255, False, Nothing, TiposPerifericos.NaoInformado, False)
 
             ' The matrícula is placed in single quotes with any quote doubled, so a quote in
             ' it cannot end the literal.
@@ -183,7 +183,7 @@ Partial Public Class ComunicacaoOnline
     Private Sub SalvarLog(ByVal Tipo As Comum.TipoPacoteRegistro, ByVal Linha As String) Handles objTOPDATA.SalvarLog
         ComunicacaoOnline.log_comu.SalvarLinha(Tipo, Linha)
     End Sub
-    Public Function LiberarAcesso(ByVal IDEquipamento As Integer) As Boolean
+    Public Function LiberarAcesso(ByVal IDEquipamento As Integer) As Boolean Implements IWCFServicoOnline.LiberarAcesso
         Try
             If IsNothing(Me.lstEQUIPAMENTOS) Then
                 Return False
@@ -221,7 +221,7 @@ Partial Public Class ComunicacaoOnline
                                 If arrCONFIGS(Contador).Conectado Then
                                     Dim mar As New stuRESPOSTA_ONLINE
                                     mar.Mensagem = Me.minhaSESSAO.TraduzPalavra("Acesso").PadRight(16, " ") & Me.minhaSESSAO.TraduzPalavra("Liberado").PadRight(16, " ")
-                                    mar.Liberacao = Galnelia.Comum.TiposRespostaOnline.Liberado
+                                    mar.Liberacao = Galnelia.Comum.TiposRespostaOnline.AmbosOsLados
                                     mar.TempoMensagem = Tempo
                                     Me.objTOPDATA.ResponderOnline(Me.lstEQUIPAMENTOS(Contador), mar, False, False)
                                     resposta = True
@@ -229,7 +229,7 @@ Partial Public Class ComunicacaoOnline
                             Case "GALNELIA"
                                 resposta = Me.objSECBIO.AcionamentoAtivado(IDEquipamento)
                                 If resposta Then
-                                    Me.objSECBIO.LiberarAcesso(IDEquipamento, BiometriaGalnelia.TipoLiberacao.Temporaria)
+                                    Me.objSECBIO.LiberarAcesso(IDEquipamento, BiometriaGalnelia.TipoLiberacao.LiberarUm)
                                 End If
                             ' PROVEU always releases for 3 seconds, whatever TempoMsg holds.
                             Case "PROVEU"
@@ -238,7 +238,7 @@ Partial Public Class ComunicacaoOnline
 
                         ' Only a successful release is written to the communication log.
                         If resposta Then
-                            ComunicacaoOnline.log_comu.SalvarLinha(Comum.TipoPacoteRegistro.ISecsol, Me.minhaSESSAO.TraduzPalavra("Libera acesso") & " - " & Me.minhaSESSAO.TraduzPalavra("Equipamento") & " ID: " & IDEquipamento.ToString)
+                            ComunicacaoOnline.log_comu.SalvarLinha(Comum.TipoPacoteRegistro.Enviados, Me.minhaSESSAO.TraduzPalavra("Libera acesso") & " - " & Me.minhaSESSAO.TraduzPalavra("Equipamento") & " ID: " & IDEquipamento.ToString)
                         End If
                         ' The first equipment with the ID decides the result. If none matches,
                         ' the loop ends and the function returns its default, False.
@@ -251,7 +251,7 @@ Partial Public Class ComunicacaoOnline
             Return False
         End Try
     End Function
-    Public Function LiberarAcessoContinuo(ByVal IDEquipamento As Integer) As Boolean
+    Public Function LiberarAcessoContinuo(ByVal IDEquipamento As Integer) As Boolean Implements IWCFServicoOnline.LiberarAcessoContinuo
         Try
             If IsNothing(Me.lstEQUIPAMENTOS) Then
                 Return False
@@ -283,7 +283,7 @@ Partial Public Class ComunicacaoOnline
                             Case "GALNELIA"
                                 resposta = Me.objSECBIO.AcionamentoAtivado(IDEquipamento)
                                 If resposta Then
-                                    Me.objSECBIO.LiberarAcesso(IDEquipamento, BiometriaGalnelia.TipoLiberacao.Continua)
+                                    Me.objSECBIO.LiberarAcesso(IDEquipamento, BiometriaGalnelia.TipoLiberacao.LiberarContinuo)
                                 End If
 
                             ' TOPDATA and PROVEU send no command here but still report
@@ -297,7 +297,7 @@ Partial Public Class ComunicacaoOnline
                         End Select
 
                         If resposta Then
-                            ComunicacaoOnline.log_comu.SalvarLinha(Comum.TipoPacoteRegistro.ISecsol, Me.minhaSESSAO.TraduzPalavra("Libera acesso contínuo") & " - " & Me.minhaSESSAO.TraduzPalavra("Equipamento") & " ID: " & IDEquipamento.ToString)
+                            ComunicacaoOnline.log_comu.SalvarLinha(Comum.TipoPacoteRegistro.Enviados, Me.minhaSESSAO.TraduzPalavra("Libera acesso contínuo") & " - " & Me.minhaSESSAO.TraduzPalavra("Equipamento") & " ID: " & IDEquipamento.ToString)
                         End If
                         Return resposta
                     End If
@@ -308,7 +308,7 @@ Partial Public Class ComunicacaoOnline
             Return False
         End Try
     End Function
-    Public Function CancelarAcessoContinuo(ByVal IDEquipamento As Integer) As Boolean
+    Public Function CancelarAcessoContinuo(ByVal IDEquipamento As Integer) As Boolean Implements IWCFServicoOnline.CancelarAcessoContinuo
         Try
             If IsNothing(Me.lstEQUIPAMENTOS) Then
                 Return False
@@ -339,7 +339,7 @@ Partial Public Class ComunicacaoOnline
                         ElseIf _retVal = "GALNELIA" Then
                             resposta = Me.objSECBIO.AcionamentoAtivado(IDEquipamento)
                             If resposta Then
-                                Me.objSECBIO.LiberarAcesso(IDEquipamento, BiometriaGalnelia.TipoLiberacao.Bloqueio)
+                                Me.objSECBIO.LiberarAcesso(IDEquipamento, BiometriaGalnelia.TipoLiberacao.LiberarContinuoCancela)
                             End If
                         ElseIf _retVal = "TOPDATA" Then
                             ' These brands report success without a device command, the same
@@ -350,7 +350,7 @@ Partial Public Class ComunicacaoOnline
                         End If
 
                         If resposta Then
-                            ComunicacaoOnline.log_comu.SalvarLinha(Comum.TipoPacoteRegistro.ISecsol, Me.minhaSESSAO.TraduzPalavra("Cancela acesso contínuo") & " - " & Me.minhaSESSAO.TraduzPalavra("Equipamento") & " ID: " & IDEquipamento.ToString)
+                            ComunicacaoOnline.log_comu.SalvarLinha(Comum.TipoPacoteRegistro.Enviados, Me.minhaSESSAO.TraduzPalavra("Cancela acesso contínuo") & " - " & Me.minhaSESSAO.TraduzPalavra("Equipamento") & " ID: " & IDEquipamento.ToString)
                         End If
 
                         Return resposta
@@ -363,7 +363,7 @@ Partial Public Class ComunicacaoOnline
         End Try
     End Function
     Public Function ProcuraPessoaServidor(ByVal matricula As String, ByVal IDEquipamento As Integer) As Comum.stuRESPOSTA_ONLINE Implements IWCFServicoOnline.ProcuraPessoaServidor
-        Return Me.ProcessaAcessoOnline(matricula, IDEquipamento, False, 255, False, Nothing, TiposPerifericos.Nenhum, True)
+        Return Me.ProcessaAcessoOnline(matricula, IDEquipamento, False, 255, False, Nothing, TiposPerifericos.NaoInformado, True)
     End Function
     Public Function CapturarUmaDigital(ByVal tipoScanner As TiposBiometrias, ByVal templateComparar() As Byte) As Comum.ScannersDigitais.TemplateScanner Implements IWCFServicoOnline.CapturarUmaDigital
         Dim template As Comum.ScannersDigitais.TemplateScanner

@@ -121,10 +121,10 @@ Partial Public Class ComunicacaoOnline
                 ' Reads from the visualizer never drop the record, and turn control stays on
                 ' only for access-control equipment.
                 If ViaVisualizador Then
-                    If stuEqp.Tipo <> TiposEquipamentos.ControleAcesso Then
+                    If stuEqp.Tipo <> Comum.Equipamentos.Equipamento.ControleAcesso Then
                         stuEqp.ControlarGiro = False
                     End If
-                    stuEqp.IgnorarRegistro = Galnelia.Comum.Equipamentos.TiposIgnorarRegistro.Nunca
+                    stuEqp.IgnorarRegistro = Galnelia.Comum.Equipamentos.TiposIgnorarRegistro.Nenhum
                 End If
 
                 ' lstEQUIPAMENTOS and arrCONFIGS are parallel by index. The freshly loaded
@@ -155,9 +155,9 @@ Partial Public Class ComunicacaoOnline
 
                 ' The stripped value is what is compared with pending passwords and with
                 ' n_identificador and n_provisorio.
-                Matricula = modPUBLICO.TiraZerosEsquerda(Matricula)
+                Matricula = Comum.modPUBLICO.TiraZerosEsquerda(Matricula)
 
-                RetOnline.Liberacao = TiposRespostaOnline.Liberado
+                RetOnline.Liberacao = TiposRespostaOnline.AmbosOsLados
 
                 ' A Date parameter left as Nothing holds Date.MinValue, so an omitted DataHora
                 ' means the server clock. Route windows, birthdays and visitor deactivation
@@ -166,7 +166,7 @@ Partial Public Class ComunicacaoOnline
                     DataHora = Now
                 End If
 
-                If (Not modPUBLICO.ESPECIAL_RALVIRO) Then
+                If (Not Comum.modPUBLICO.ESPECIAL_RALVIRO) Then
 
                     ' A pending lstSENHAS entry for this equipment captures the next read
                     ' there. The entry is consumed whether or not the value matches, no person
@@ -205,13 +205,13 @@ Partial Public Class ComunicacaoOnline
                 ' EhProvisorio marks a match on the second. Only the first returned row is
                 ' used when several people share a number.
                 objConsult.PreparaSelectComando(StrSQL.ToString() & " AND n_identificador = @matricula")
-                objConsult.Insere_Parametro("@matricula", Matricula)
+                objConsult.Insere_Parametro("@matricula", Matricula, TiposCampos.Texto)
 
                 availablePessoa = objConsult.RetornaSelectComando()
 
                 If availablePessoa.Rows.Count = 0 Then
                     objConsult.PreparaSelectComando(StrSQL.ToString() & " AND n_provisorio = @matricula")
-                    objConsult.Insere_Parametro("@matricula", Matricula)
+                    objConsult.Insere_Parametro("@matricula", Matricula, TiposCampos.Texto)
 
                     availablePessoa = objConsult.RetornaSelectComando()
 
@@ -305,7 +305,7 @@ Partial Public Class ComunicacaoOnline
                         If dtNIVEL.Rows.Count <> 0 AndAlso (dtNIVEL.Rows(0).Item("fechamento_rota") IsNot DBNull.Value AndAlso CInt(dtNIVEL.Rows(0).Item("fechamento_rota")) >= 0) Then
 
                             ' Uses the server clock, not DataHora.
-                            If (modPUBLICO.Segundos(Now.ToString("HH:mm:ss")) >= CInt(dtNIVEL.Rows(0).Item("fechamento_rota"))) Then
+                            If (Comum.modPUBLICO.Segundos(Now.ToString("HH:mm:ss")) >= CInt(dtNIVEL.Rows(0).Item("fechamento_rota"))) Then
                                 StrSQL.Append(" and data = " & objConsult.DataSQL(Now.Date))
                                 StrSQL.Append(" and hora >= " & CStr(dtNIVEL.Rows(0).Item("fechamento_rota").ToString))
                             Else
@@ -345,11 +345,11 @@ Partial Public Class ComunicacaoOnline
                     ' still holds the default centred "** LIBERADO **"; a customised
                     ' MSG_Liberado keeps its own wording. Display lines are 16 characters
                     ' wide.
-                    If dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString = modPUBLICO.CentralizaTexto("** " & Me.minhaSESSAO.TraduzPalavra("LIBERADO").ToUpper() & " **", 16) Then
+                    If dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString = Comum.modPUBLICO.CentralizaTexto("** " & Me.minhaSESSAO.TraduzPalavra("LIBERADO").ToUpper() & " **", 16) Then
                         If EhSaida Then
-                            Msg_LCD = modPUBLICO.CentralizaTexto("** " & modPUBLICO.Tira_Acentos(Me.minhaSESSAO.TraduzPalavra("SAÍDA").ToUpper()) & " **", 16)
+                            Msg_LCD = Comum.modPUBLICO.CentralizaTexto("** " & Comum.modPUBLICO.Tira_Acentos(Me.minhaSESSAO.TraduzPalavra("SAÍDA").ToUpper()) & " **", 16)
                         Else
-                            Msg_LCD = modPUBLICO.CentralizaTexto("** " & Me.minhaSESSAO.TraduzPalavra("ENTRADA").ToUpper() & " **", 16)
+                            Msg_LCD = Comum.modPUBLICO.CentralizaTexto("** " & Me.minhaSESSAO.TraduzPalavra("ENTRADA").ToUpper() & " **", 16)
                         End If
                     End If
                 Else
@@ -361,7 +361,7 @@ Partial Public Class ComunicacaoOnline
                 If EhProvisorio = True Then
                     If Not IsDBNull(availablePessoa.Rows(0).Item("provisorio_inicio")) Then
                         If CDate(availablePessoa.Rows(0).Item("provisorio_inicio")) > DataHora.Date Then
-                            RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                            RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                             dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_N_Prov_Bloq'"
                             RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
@@ -370,7 +370,7 @@ Partial Public Class ComunicacaoOnline
 
                     If Not IsDBNull(availablePessoa.Rows(0).Item("provisorio_fim")) Then
                         If CDate(availablePessoa.Rows(0).Item("provisorio_fim")) < DataHora.Date Then
-                            RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                            RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                             dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_N_Prov_Bloq'"
                             RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
@@ -381,7 +381,7 @@ Partial Public Class ComunicacaoOnline
                     ' Desativar_Provisorio reads exactly "True", even if this read is later
                     ' denied.
                     If Not IsDBNull(availablePessoa.Rows(0).Item("n_provisorio")) And DesativarPeriodoProvisorio Then
-                        objPes.AlterarNumero(availablePessoa.Rows(0).Item("id"), TiposNumero.Provisório, "")
+                        objPes.AlterarNumero(availablePessoa.Rows(0).Item("id"), TiposNumero.NProvisorio, "")
                     End If
                 End If
 
@@ -389,14 +389,14 @@ Partial Public Class ComunicacaoOnline
                 ' validity, schedule, class, direction and financial block below; any other
                 ' estado skips all of it.
                 If CByte(availablePessoa.Rows(0).Item("estado")) = 1 Then
-                    RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                    RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Pessoa_Bloq'"
                     RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                 End If
 
                 If CByte(availablePessoa.Rows(0).Item("estado")) = 3 Then
-                    RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                    RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Pessoa_Deslig'"
                     RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
@@ -418,7 +418,7 @@ Partial Public Class ComunicacaoOnline
                 StrSQL.Append(" and data_fim >= ")
                 StrSQL.Append(objConsult.DataSQL(DataHora.Date))
                 StrSQL.Append(" and tipo = ")
-                StrSQL.Append(CType(TipoBloqExtra.BloqueiokA, Byte).ToString())
+                StrSQL.Append(CType(BloqueiosExtras.TiposBloqueiosExtras.Periodo, Byte).ToString())
                 StrSQL.Append(" order by hora_inicio")
 
                 dt = objConsult.RetornaTabela(StrSQL.ToString, 0)
@@ -436,7 +436,7 @@ Partial Public Class ComunicacaoOnline
                                 If dr.Item("obs") IsNot DBNull.Value Then
                                     obsBloqExtra = dr.Item("obs").ToString
                                 End If
-                                RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                                RetOnline.Liberacao = TiposRespostaOnline.Negado
                                 RetOnline.Mensagem = dr.Item("msg_display").ToString()
                                 Exit For
                             End If
@@ -459,7 +459,7 @@ Partial Public Class ComunicacaoOnline
                     StrSQL.Append(" and data_inicio <= ")
                     StrSQL.Append(objConsult.DataSQL(DataHora.Date))
                     StrSQL.Append(" and tipo = ")
-                    StrSQL.Append(CType(TipoBloqExtra.AvisarOpe, Byte).ToString())
+                    StrSQL.Append(CType(BloqueiosExtras.TiposBloqueiosExtras.Vencimento, Byte).ToString())
                     StrSQL.Append(" order by hora_inicio")
 
                     Dim dtAvisosOpe As DataTable = objConsult.RetornaTabela(StrSQL.ToString, 0)
@@ -477,7 +477,7 @@ Partial Public Class ComunicacaoOnline
                                     If drAvisosOpe.Item("obs") IsNot DBNull.Value Then
                                         obsBloqExtra = drAvisosOpe.Item("obs").ToString
                                     End If
-                                    RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                                    RetOnline.Liberacao = TiposRespostaOnline.Negado
                                     RetOnline.Mensagem = drAvisosOpe.Item("msg_display").ToString
                                     Exit For
                                 End If
@@ -493,10 +493,10 @@ Partial Public Class ComunicacaoOnline
                 ' Validity is inclusive, to the minute. Example: validade_data_fim today with
                 ' validade_hora_fim 18:00 allows a read at 18:00 and refuses one at 18:01.
                 ' This block is skipped when an earlier step already denied.
-                If CByte(availablePessoa.Rows(0).Item("estado")) = 0 And Not RetOnline.Liberacao = TiposRespostaOnline.SemResposta Then
+                If CByte(availablePessoa.Rows(0).Item("estado")) = 0 And Not RetOnline.Liberacao = TiposRespostaOnline.Negado Then
                     If Not IsDBNull(availablePessoa.Rows(0).Item("validade_data_ini")) Then
                         If CDate(availablePessoa.Rows(0).Item("validade_data_ini")) > DataHora.Date Then
-                            RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                            RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                             dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Fora_Validade'"
                             RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
@@ -504,8 +504,8 @@ Partial Public Class ComunicacaoOnline
 
                         If CDate(availablePessoa.Rows(0).Item("validade_data_ini")) = DataHora.Date Then
                             If Not IsDBNull(availablePessoa.Rows(0).Item("validade_hora_ini")) Then
-                                If modPUBLICO.Minutos(CStr(availablePessoa.Rows(0).Item("validade_hora_ini"))) > modPUBLICO.Minutos(DataHora.ToString("HH:mm")) Then
-                                    RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                                If Comum.modPUBLICO.Minutos(CStr(availablePessoa.Rows(0).Item("validade_hora_ini"))) > Comum.modPUBLICO.Minutos(DataHora.ToString("HH:mm")) Then
+                                    RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Fora_Validade'"
                                     RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
@@ -516,7 +516,7 @@ Partial Public Class ComunicacaoOnline
 
                     If Not IsDBNull(availablePessoa.Rows(0).Item("validade_data_fim")) Then
                         If CDate(availablePessoa.Rows(0).Item("validade_data_fim")) < DataHora.Date Then
-                            RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                            RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                             dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Fora_Validade'"
                             RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
@@ -524,8 +524,8 @@ Partial Public Class ComunicacaoOnline
 
                         If CDate(availablePessoa.Rows(0).Item("validade_data_fim")) = DataHora.Date Then
                             If Not IsDBNull(availablePessoa.Rows(0).Item("validade_hora_fim")) Then
-                                If modPUBLICO.Minutos(CStr(availablePessoa.Rows(0).Item("validade_hora_fim"))) < modPUBLICO.Minutos(DataHora.ToString("HH:mm")) Then
-                                    RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                                If Comum.modPUBLICO.Minutos(CStr(availablePessoa.Rows(0).Item("validade_hora_fim"))) < Comum.modPUBLICO.Minutos(DataHora.ToString("HH:mm")) Then
+                                    RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Fora_Validade'"
                                     RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
@@ -534,7 +534,7 @@ Partial Public Class ComunicacaoOnline
                         End If
                     End If
 
-                    If RetOnline.Liberacao <> TiposRespostaOnline.SemResposta Then
+                    If RetOnline.Liberacao <> TiposRespostaOnline.Negado Then
                         ' A horario_id above 1 is tested directly, exactly 1 means access
                         ' comes from the person's levels, and 0 or less applies no schedule
                         ' here.
@@ -549,7 +549,7 @@ Partial Public Class ComunicacaoOnline
                             ' SemNiveisAcesso is set; an extra release marked "-" checks that
                             ' flag later.
                             If Acessos_Nivel.Count = 0 Then
-                                RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                                RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                                 dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Acesso_Restr'"
                                 RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
@@ -585,9 +585,9 @@ Partial Public Class ComunicacaoOnline
 
                                 ' Route order applies only without UsaMiniAcesso, and only to
                                 ' items that have a rota_ordem.
-                                If Not modPUBLICO.UsaMiniAcesso Then
+                                If Not Comum.modPUBLICO.UsaMiniAcesso Then
                                     ' SE LIBERADO, VERIFICA A ROTA
-                                    If RetOnline.Liberacao <> TiposRespostaOnline.SemResposta Then
+                                    If RetOnline.Liberacao <> TiposRespostaOnline.Negado Then
                                         If Not IsDBNull(dtAcessoNivel.Rows(0).Item("rota_ordem")) Then
 
                                             With StrSQL
@@ -633,7 +633,7 @@ Partial Public Class ComunicacaoOnline
                                             ' level row exists.
                                             If dtNIVEL.Rows(0).Item("fechamento_rota") IsNot DBNull.Value AndAlso CInt(dtNIVEL.Rows(0).Item("fechamento_rota")) >= 0 Then
 
-                                                If (modPUBLICO.Segundos(Now.ToString("HH:mm:ss")) >= CInt(dtNIVEL.Rows(0).Item("fechamento_rota"))) Then
+                                                If (Comum.modPUBLICO.Segundos(Now.ToString("HH:mm:ss")) >= CInt(dtNIVEL.Rows(0).Item("fechamento_rota"))) Then
                                                     StrSQL.Append(" and data = " & objConsult.DataSQL(Now.Date))
                                                     StrSQL.Append(" and hora >= " & CStr(dtNIVEL.Rows(0).Item("fechamento_rota").ToString))
                                                 Else
@@ -718,7 +718,7 @@ Partial Public Class ComunicacaoOnline
                                                 Dt_Verificar_Acesso_Rota.Dispose()
                                             End If
 
-                                            If RetOnline.Liberacao = TiposRespostaOnline.SemResposta Then
+                                            If RetOnline.Liberacao = TiposRespostaOnline.Negado Then
                                                 dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Fora_Rota'"
                                                 RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                                             ElseIf dtAcesso.Rows.Count > 0 AndAlso dtNIVEL.Rows(0).Item("tempo_maximo") IsNot DBNull.Value Then
@@ -743,7 +743,7 @@ Partial Public Class ComunicacaoOnline
 
                                 dtAcessoNivel.Dispose()
 
-                                If Not RetOnline.Liberacao = TiposRespostaOnline.SemResposta Then
+                                If Not RetOnline.Liberacao = TiposRespostaOnline.Negado Then
                                     Exit For
                                 Else
                                     If j < Acessos_Nivel.Count - 1 Then
@@ -757,7 +757,7 @@ Partial Public Class ComunicacaoOnline
                     ' Runs whenever the read is denied at this point, whatever the cause,
                     ' including validity dates. RetornaTurmasPessoa returns the parenthesised
                     ' id list placed after IN, or empty text when the person has no class.
-                    If RetOnline.Liberacao = TiposRespostaOnline.SemResposta Then
+                    If RetOnline.Liberacao = TiposRespostaOnline.Negado Then
                         'NAO CONSEGUIU LIBERAR ACESSO POR NIVEL DA PESSOA
                         'TERA QUE TESTAR SE ESTA EM ALGUMA TURMA DE ESTUDANTES/ALUNOS
 
@@ -786,7 +786,7 @@ Partial Public Class ComunicacaoOnline
                                         End If
                                     End If
 
-                                    If Not RetOnline.Liberacao = TiposRespostaOnline.SemResposta Then
+                                    If Not RetOnline.Liberacao = TiposRespostaOnline.Negado Then
                                         Exit For
                                     End If
                                 Next
@@ -805,7 +805,7 @@ Partial Public Class ComunicacaoOnline
                     End If
 
                     'So verifica se tem acessos feito caso nao seja a primeira entrada do dia
-                    If RetOnline.Liberacao <> TiposRespostaOnline.SemResposta And equips_consistencia.Length <> 0 And Not Igual_Caso_Opcao Then
+                    If RetOnline.Liberacao <> TiposRespostaOnline.Negado And equips_consistencia.Length <> 0 And Not Igual_Caso_Opcao Then
                         StrSQL.Remove(0, StrSQL.Length)
                         StrSQL.Append("SELECT tipo_acesso from eventos_acessos where negado = ")
                         StrSQL.Append(objConsult.BooleanSQL(False))
@@ -829,7 +829,7 @@ Partial Public Class ComunicacaoOnline
                             End If
 
                             If CInt(dt.Rows(0).Item(0)) = stuAcesso.TipoAcesso Then
-                                RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                                RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                                 If EhSaida Then
                                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Saida_Neg'"
@@ -845,7 +845,7 @@ Partial Public Class ComunicacaoOnline
                     ' The financial check runs whenever estado is 0, even after a denial, and
                     ' its message then replaces the earlier one.
                     If objCR.ConsultarAcesso(availablePessoa.Rows(0).Item("id")) = False Then
-                        RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                        RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                         dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Consultar_Finan'"
                         RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
@@ -857,12 +857,12 @@ Partial Public Class ComunicacaoOnline
                 ' allowed reads; the fourth is held for search and the counter resets, so
                 ' every fourth allowed read is stopped. Later steps (liberacao_imediata,
                 ' Master, extra release) can still let that read through.
-                If (RetOnline.Liberacao <> TiposRespostaOnline.SemResposta) And (stuEqp.RevistaAcessos <> 0) Then
+                If (RetOnline.Liberacao <> TiposRespostaOnline.Negado) And (stuEqp.RevistaAcessos <> 0) Then
                     For m As Integer = 0 To Me.lstEQUIPAMENTOS.Count - 1
                         If IDEquipamento = Me.lstEQUIPAMENTOS.Item(m).ID Then
                             If (Me.arrCONFIGS(m).RevistaVezes >= stuEqp.RevistaAcessos) Then
                                 Me.arrCONFIGS(m).RevistaVezes = 0
-                                RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                                RetOnline.Liberacao = TiposRespostaOnline.Negado
                                 dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Aguardar_Rev'"
                                 RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                             Else
@@ -876,7 +876,7 @@ Partial Public Class ComunicacaoOnline
                 ' Occupancy is written here, before the final outcome; an override or
                 ' exception later does not undo it. With ControlarGiro the count is not
                 ' changed here.
-                If (RetOnline.Liberacao <> TiposRespostaOnline.SemResposta) And (stuEqp.AmbienteID <> 0) Then
+                If (RetOnline.Liberacao <> TiposRespostaOnline.Negado) And (stuEqp.AmbienteID <> 0) Then
                     'nao sera verificada lotacao se nao autoriza, caso de funcao nao autorizada
                     dtEqpAmbiente = objConsult.RetornaTabela("select lotacao_maxima, quantidade_atual from ambientes where id = " & stuEqp.AmbienteID, 0)
 
@@ -914,13 +914,13 @@ Partial Public Class ComunicacaoOnline
                 ' is cleared at once. A DBNull in that column throws and ends in the
                 ' server-failure reply. Master is ByVal, so setting it only affects the
                 ' description recorded here.
-                If (RetOnline.Liberacao = TiposRespostaOnline.SemResposta) AndAlso availablePessoa.Rows(0).Item("liberacao_imediata") Then
+                If (RetOnline.Liberacao = TiposRespostaOnline.Negado) AndAlso availablePessoa.Rows(0).Item("liberacao_imediata") Then
                     Master = True
-                    RetOnline.Liberacao = TiposRespostaOnline.Liberado
+                    RetOnline.Liberacao = TiposRespostaOnline.AmbosOsLados
                     objPes.SalvaLiberacaoImediata(availablePessoa.Rows(0).Item("id"), False, True)
                 Else
                     If Master Then
-                        RetOnline.Liberacao = TiposRespostaOnline.Liberado
+                        RetOnline.Liberacao = TiposRespostaOnline.AmbosOsLados
                     End If
                 End If
 
@@ -929,7 +929,7 @@ Partial Public Class ComunicacaoOnline
                 ' "-" releases unless the person had no level for this equipment. Otherwise
                 ' the comma list must hold this ID. A release counts as Master and clears the
                 ' message, so the message is rebuilt below.
-                If RetOnline.Liberacao = TiposRespostaOnline.SemResposta Then
+                If RetOnline.Liberacao = TiposRespostaOnline.Negado Then
                     StrSQL.Remove(0, StrSQL.Length)
                     StrSQL.Append("SELECT equipamentos, hora_inicio, hora_fim  FROM Liberacoes_Extras WHERE pessoa_id = ")
                     StrSQL.Append(availablePessoa.Rows(0).Item("id"))
@@ -943,12 +943,12 @@ Partial Public Class ComunicacaoOnline
 
                     For j As Integer = 0 To dtLibExtra.Rows.Count - 1
                         If Minutos(dtLibExtra.Rows(j).Item("hora_inicio")) <= Minutos(DataHora.ToString("HH:mm")) AndAlso Minutos(dtLibExtra.Rows(j).Item("hora_fim")) >= Minutos(DataHora.ToString("HH:mm")) Then
-                            RetOnline.Liberacao = TiposRespostaOnline.Liberado
+                            RetOnline.Liberacao = TiposRespostaOnline.AmbosOsLados
 
                             If Not IsDBNull(dtLibExtra.Rows(j).Item("equipamentos")) Then
                                 If CStr(dtLibExtra.Rows(j).Item("equipamentos")) = "-" Then
                                     If SemNiveisAcesso Then
-                                        RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                                        RetOnline.Liberacao = TiposRespostaOnline.Negado
                                     End If
                                 Else
                                     EquipsLiberacao = New String(0) {}
@@ -958,12 +958,12 @@ Partial Public Class ComunicacaoOnline
                                     End Try
 
                                     If Array.IndexOf(EquipsLiberacao, CStr(IDEquipamento)) = -1 Then
-                                        RetOnline.Liberacao = TiposRespostaOnline.SemResposta
+                                        RetOnline.Liberacao = TiposRespostaOnline.Negado
                                     End If
                                 End If
                             End If
 
-                            If Not RetOnline.Liberacao = TiposRespostaOnline.SemResposta Then
+                            If Not RetOnline.Liberacao = TiposRespostaOnline.Negado Then
                                 Master = True
                                 RetOnline.Mensagem = ""
                                 Exit For
@@ -975,11 +975,11 @@ Partial Public Class ComunicacaoOnline
                 End If
 
                 'controla estacionamento nao faz parte do refinamento, controle deve ser feito via modulo presenca
-                If Not RetOnline.Liberacao = TiposRespostaOnline.SemResposta And stuEqp.ControlarEstacionamento Then
+                If Not RetOnline.Liberacao = TiposRespostaOnline.Negado And stuEqp.ControlarEstacionamento Then
                 End If
 
                 ' An allowed reply becomes Entrada or Saida according to the final EhSaida.
-                If RetOnline.Liberacao <> TiposRespostaOnline.SemResposta Then
+                If RetOnline.Liberacao <> TiposRespostaOnline.Negado Then
                     If EhSaida Then
                         RetOnline.Liberacao = TiposRespostaOnline.Saida
                     Else
@@ -1055,7 +1055,7 @@ Partial Public Class ComunicacaoOnline
             stuAcesso.EquipamentoID = stuEqp.ID
             ' Hora is whole seconds of the day. Example: 14:30:15.8 gives 52215.
             stuAcesso.Hora = Fix(DataHora.TimeOfDay.TotalSeconds)
-            stuAcesso.Negado = (RetOnline.Liberacao = TiposRespostaOnline.SemResposta)
+            stuAcesso.Negado = (RetOnline.Liberacao = TiposRespostaOnline.Negado)
             stuAcesso.PessoaID = availablePessoa.Rows(0).Item("id")
 
             If EhSaida Then
@@ -1071,7 +1071,7 @@ Partial Public Class ComunicacaoOnline
                     stuAcesso.Descricao = Me.minhaSESSAO.TraduzPalavra("Saída")
                 Case TiposRespostaOnline.Entrada
                     stuAcesso.Descricao = Me.minhaSESSAO.TraduzPalavra("Entrada")
-                Case TiposRespostaOnline.SemResposta
+                Case TiposRespostaOnline.Negado
                     If ehBloqueioExtra Then
                         stuAcesso.Descricao = Me.minhaSESSAO.TraduzPalavra("ACESSO").ToUpper() & " " & Me.minhaSESSAO.TraduzPalavra("NEGADO") & " - " & Me.minhaSESSAO.TraduzPalavra("Bloqueio Extra") & ": "
                         ' Gravar_Aviso_Bloq_Extra must read exactly "True" for the matched
@@ -1085,7 +1085,7 @@ Partial Public Class ComunicacaoOnline
                     stuAcesso.Descricao &= RetOnline.Mensagem
             End Select
 
-            If RetOnline.Liberacao <> TiposRespostaOnline.SemResposta Then
+            If RetOnline.Liberacao <> TiposRespostaOnline.Negado Then
                 If Master Then
                     stuAcesso.Descricao &= " - Master"
                 End If
@@ -1102,7 +1102,7 @@ Partial Public Class ComunicacaoOnline
             NaoPossuiAntigoControleOnline = True
 
             'Se eh um acesso negado, nao testa o intervalo
-            If (RetOnline.Liberacao <> TiposRespostaOnline.SemResposta) And (ControleAntiPassBack <> 0) Then
+            If (RetOnline.Liberacao <> TiposRespostaOnline.Negado) And (ControleAntiPassBack <> 0) Then
                 StrSQL.Remove(0, StrSQL.Length)
                 StrSQL.Append("SELECT id FROM eventos_ACESSOS WHERE PESSOA_ID = ")
                 StrSQL.Append(availablePessoa.Rows(0).Item("id"))
@@ -1113,9 +1113,9 @@ Partial Public Class ComunicacaoOnline
                 StrSQL.Append(" AND CONFIRMADO = ")
                 StrSQL.Append(objConsult.BooleanSQL(True))
                 StrSQL.Append(" AND HORA >= ")
-                StrSQL.Append(modPUBLICO.Segundos(DataHora.ToString("HH:mm")) - (ControleAntiPassBack * 60))
+                StrSQL.Append(Comum.modPUBLICO.Segundos(DataHora.ToString("HH:mm")) - (ControleAntiPassBack * 60))
                 StrSQL.Append(" AND HORA <= ")
-                StrSQL.Append(modPUBLICO.Segundos(DataHora.ToString("HH:mm")))
+                StrSQL.Append(Comum.modPUBLICO.Segundos(DataHora.ToString("HH:mm")))
 
                 If objConsult.TemRegistros(StrSQL.ToString, 0) Then
                     NaoPossuiAntigoControleOnline = False
@@ -1123,13 +1123,13 @@ Partial Public Class ComunicacaoOnline
             End If
 
             'Se eh um acesso negado, nao testa o control
-            If Not RetOnline.Liberacao = TiposRespostaOnline.SemResposta And stuEqp.ControlarGiro Then
+            If Not RetOnline.Liberacao = TiposRespostaOnline.Negado And stuEqp.ControlarGiro Then
                 stuAcesso.Confirmado = False
             End If
 
             For i As Integer = 0 To Me.lstEQUIPAMENTOS.Count - 1
                 If IDEquipamento = Me.lstEQUIPAMENTOS.Item(i).ID Then
-                    If Not RetOnline.Liberacao = TiposRespostaOnline.SemResposta And stuEqp.ControlarGiro Then
+                    If Not RetOnline.Liberacao = TiposRespostaOnline.Negado And stuEqp.ControlarGiro Then
                         Me.arrCONFIGS(i).AcessoGiro = stuAcesso
                     Else
                         Me.arrCONFIGS(i).AcessoGiro = Nothing
@@ -1141,10 +1141,10 @@ Partial Public Class ComunicacaoOnline
             ' IgnorarRegistro drops the record of an exit when set to UltimoEntrada, and of an
             ' entry when set to UltimoSaida. The reply and the pending AcessoGiro are not
             ' affected.
-            If (stuEqp.IgnorarRegistro <> Galnelia.Comum.Equipamentos.TiposIgnorarRegistro.Nunca) Then
-                If (EhSaida And stuEqp.IgnorarRegistro = Galnelia.Comum.Equipamentos.TiposIgnorarRegistro.UltimoEntrada) Then
+            If (stuEqp.IgnorarRegistro <> Galnelia.Comum.Equipamentos.TiposIgnorarRegistro.Nenhum) Then
+                If (EhSaida And stuEqp.IgnorarRegistro = Galnelia.Comum.Equipamentos.TiposIgnorarRegistro.Saida) Then
                     NaoPossuiAntigoControleOnline = False
-                ElseIf (Not EhSaida And stuEqp.IgnorarRegistro = Galnelia.Comum.Equipamentos.TiposIgnorarRegistro.UltimoSaida) Then
+                ElseIf (Not EhSaida And stuEqp.IgnorarRegistro = Galnelia.Comum.Equipamentos.TiposIgnorarRegistro.Entrada) Then
                     NaoPossuiAntigoControleOnline = False
                 End If
             End If
@@ -1161,19 +1161,19 @@ Partial Public Class ComunicacaoOnline
                     End If
 
                     If (stuEqp.DesativarVisitantes = True) Then
-                        objPes.AlterarNumero(availablePessoa.Rows(0).Item("id"), TiposNumero.Crachá, "")
+                        objPes.AlterarNumero(availablePessoa.Rows(0).Item("id"), TiposNumero.NIdentificador, "")
                     End If
                 End If
             End If
 
             ' Replaces every description built above.
-            If modPUBLICO.ESPECIAL_MIDATEC Then
+            If Comum.modPUBLICO.ESPECIAL_MIDATEC Then
                 stuAcesso.Descricao = "Carregado"
             End If
 
             ' The flag read by the next automatic-side decision is saved here only without
             ' ControlarGiro.
-            If (RetOnline.Liberacao <> TiposRespostaOnline.SemResposta) And (stuEqp.LadoAutomatico) And Not (stuEqp.ControlarGiro) Then
+            If (RetOnline.Liberacao <> TiposRespostaOnline.Negado) And (stuEqp.LadoAutomatico) And Not (stuEqp.ControlarGiro) Then
                 objPes.SalvaUltimoAcessoEntrada(availablePessoa.Rows(0).Item("id"), Not EhSaida) 'o metodo salva o contrário, por isso esta negação
             End If
 
@@ -1206,12 +1206,12 @@ Partial Public Class ComunicacaoOnline
                 RaiseEvent RegistroOnline(infoAcessoOnline)
             End If
 
-            If RetOnline.Liberacao <> TiposRespostaOnline.SemResposta Then
+            If RetOnline.Liberacao <> TiposRespostaOnline.Negado Then
                 If stCONFIGIMPRESSAO.AtivarImpressao AndAlso ValidarImpressaoFichaTreino(availablePessoa.Rows(0).Item("id"), IDEquipamento, RetOnline.Liberacao, objConsult) Then
                     ' Printing runs on its own thread so the reply does not wait for it. A new
                     ' Thread is a foreground thread by default.
                     Dim imprimirTreino As Thread = New Thread(AddressOf ImprimirFichaTreino)
-                    imprimirTreino.Start()
+                    imprimirTreino.Start(availablePessoa.Rows(0).Item("id"))
                 End If
             End If
 
@@ -1221,7 +1221,7 @@ Partial Public Class ComunicacaoOnline
             End If
 
             ' Longer messages are not cut; shorter ones are padded to two 16-character lines.
-            RetOnline.Mensagem = modPUBLICO.Tira_Acentos(RetOnline.Mensagem)
+            RetOnline.Mensagem = Comum.modPUBLICO.Tira_Acentos(RetOnline.Mensagem)
 
             If RetOnline.Mensagem.Length < 32 Then
                 RetOnline.Mensagem = RetOnline.Mensagem.PadRight(32)
@@ -1232,8 +1232,8 @@ Partial Public Class ComunicacaoOnline
         Catch ex As Exception
             ' Any exception denies with a fixed two-line server-failure text, and no access is
             ' recorded for that read.
-            RetOnline.Liberacao = TiposRespostaOnline.SemResposta
-            RetOnline.Mensagem = modPUBLICO.CentralizaTexto(Me.minhaSESSAO.TraduzPalavra("ACESSO").ToUpper() & "  " & Me.minhaSESSAO.TraduzPalavra("NEGADO").ToUpper(), 16) & modPUBLICO.CentralizaTexto(Me.minhaSESSAO.TraduzPalavra("Falha") & " " & Me.minhaSESSAO.TraduzPalavra("Servidor"), 16)
+            RetOnline.Liberacao = TiposRespostaOnline.Negado
+            RetOnline.Mensagem = Comum.modPUBLICO.CentralizaTexto(Me.minhaSESSAO.TraduzPalavra("ACESSO").ToUpper() & "  " & Me.minhaSESSAO.TraduzPalavra("NEGADO").ToUpper(), 16) & Comum.modPUBLICO.CentralizaTexto(Me.minhaSESSAO.TraduzPalavra("Falha") & " " & Me.minhaSESSAO.TraduzPalavra("Servidor"), 16)
 
             RaiseEvent GerouException(ex)
         End Try

@@ -12,8 +12,8 @@ Partial Public Class ComunicacaoOnline
         If Not Me.stCONFIGIMPRESSAO.TodosEquipamentos AndAlso Not Me.stCONFIGIMPRESSAO.ListaEspecifica.Contains(IDEquipamento) Then Return False
 
         If Me.stCONFIGIMPRESSAO.Sentido <> ConfigImpressaoFicha.TipoSentido.Todos Then
-            If TipoRespostaOnline = TiposRespostaOnline.Liberacao And Me.stCONFIGIMPRESSAO.Sentido = ConfigImpressaoFicha.TipoSentido.Saida Then Return False
-            If TipoRespostaOnline = TiposRespostaOnline.LiberacaoSaida And Me.stCONFIGIMPRESSAO.Sentido = ConfigImpressaoFicha.TipoSentido.Entrada Then Return False
+            If TipoRespostaOnline = TiposRespostaOnline.Entrada And Me.stCONFIGIMPRESSAO.Sentido = ConfigImpressaoFicha.TipoSentido.Saida Then Return False
+            If TipoRespostaOnline = TiposRespostaOnline.Saida And Me.stCONFIGIMPRESSAO.Sentido = ConfigImpressaoFicha.TipoSentido.Entrada Then Return False
         End If
 
         If Me.stCONFIGIMPRESSAO.Acesso <> ConfigImpressaoFicha.TipoAcesso.ACadaAcesso Then
@@ -40,7 +40,7 @@ Partial Public Class ComunicacaoOnline
         Dim xLigacoes As String
         Try
             ' Starts refused, so no matching time item means no release.
-            RespostaOnline.Liberacao = TiposRespostaOnline.SemTratamento
+            RespostaOnline.Liberacao = TiposRespostaOnline.Negado
 
             ' The filter is shared state on this table, so every message lookup resets it
             ' before reading row 0. A missing message name throws.
@@ -68,7 +68,7 @@ Partial Public Class ComunicacaoOnline
             dtDADOS.Dispose()
 
             If EscalaTamanho = 0 Then
-                xSQL = "SELECT HORARIOS_ITENS.* from horarios,horarios_itens WHERE horarios_itens.horario_id =  horarios.id AND horarios.id = " & IDHorario & " AND " & modPUBLICO.Horario_semana(DataHora.Date, Me.minhaSESSAO) & " = " & xQUERY.BooleanSQL(True) & " order by INICIO"
+                xSQL = "SELECT HORARIOS_ITENS.* from horarios,horarios_itens WHERE horarios_itens.horario_id =  horarios.id AND horarios.id = " & IDHorario & " AND " & Comum.modPUBLICO.Horario_semana(DataHora.Date, Me.minhaSESSAO) & " = " & xQUERY.BooleanSQL(True) & " order by INICIO"
             Else
                 dias_decorrido_ciclo = (DataHora.Date - EscalaData).Days
 
@@ -120,11 +120,11 @@ Partial Public Class ComunicacaoOnline
                 ' Both ends are inclusive, to the minute. Items are ordered by start time, and
                 ' the loop exits after the first match, so with overlapping items the earliest
                 ' start wins.
-                If modPUBLICO.Minutos(dtITENS.Rows(j).Item("Inicio")) <= modPUBLICO.Minutos(DataHora.ToString("HH:mm")) AndAlso modPUBLICO.Minutos(dtITENS.Rows(j).Item("fim")) >= modPUBLICO.Minutos(DataHora.ToString("HH:mm")) Then ' Está no horário
+                If Comum.modPUBLICO.Minutos(dtITENS.Rows(j).Item("Inicio")) <= Comum.modPUBLICO.Minutos(DataHora.ToString("HH:mm")) AndAlso Comum.modPUBLICO.Minutos(dtITENS.Rows(j).Item("fim")) >= Comum.modPUBLICO.Minutos(DataHora.ToString("HH:mm")) Then ' Está no horário
 
                     ' Release is granted here and may still be revoked by the limit, direction
                     ' and interval checks below.
-                    RespostaOnline.Liberacao = TiposRespostaOnline.Liberacao : RespostaOnline.Mensagem = ""
+                    RespostaOnline.Liberacao = TiposRespostaOnline.AmbosOsLados : RespostaOnline.Mensagem = ""
 
                     xLigacoes = xITENS.RetornaLigacoesEquipamentos(dtITENS.Rows(j).Item("id"))
 
@@ -154,7 +154,7 @@ Partial Public Class ComunicacaoOnline
                     If CompEquipamento AndAlso Not IsDBNull(dtITENS.Rows(j).Item("limite_acessos")) AndAlso CInt(dtITENS.Rows(j).Item("limite_acessos")) <> 0 Then
                         Select Case CInt(dtITENS.Rows(j).Item("tipo_limite"))
                             Case 0 'Diário
-                                xSQL = "SELECT count(id) FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and data = " & xQUERY.DataSQL(DataHora.Date) & " and hora >= " & modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes
+                                xSQL = "SELECT count(id) FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and data = " & xQUERY.DataSQL(DataHora.Date) & " and hora >= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes
                             Case 1 'Semanal
                                 ' Weeks start on Monday. A Wednesday (Weekday 4) goes back 2
                                 ' days, and a Sunday (Weekday 1) goes back 6 days, to the same
@@ -165,11 +165,11 @@ Partial Public Class ComunicacaoOnline
                                     DataJusta = DataHora.Date.AddDays(-1 * (Weekday(DataHora, FirstDayOfWeek.Sunday) - 2))
                                 End If
 
-                                xSQL = "SELECT count(id) FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and (data BETWEEN " & xQUERY.DataSQL(DataJusta.Date) & " AND " & xQUERY.DataSQL(DataHora.Date) & ")" & " and hora >= " & modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes
+                                xSQL = "SELECT count(id) FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and (data BETWEEN " & xQUERY.DataSQL(DataJusta.Date) & " AND " & xQUERY.DataSQL(DataHora.Date) & ")" & " and hora >= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes
                             Case 2 'Mensal
                                 ' First day of the month: on day 17 this goes back 16 days.
                                 DataJusta = DataHora.Date.AddDays(-1 * DataHora.Day + 1)
-                                xSQL = "SELECT count(id) FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and (data BETWEEN " & xQUERY.DataSQL(DataJusta.Date) & " AND " & xQUERY.DataSQL(DataHora.Date) & ")" & " and hora >= " & modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes
+                                xSQL = "SELECT count(id) FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and (data BETWEEN " & xQUERY.DataSQL(DataJusta.Date) & " AND " & xQUERY.DataSQL(DataHora.Date) & ")" & " and hora >= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes
 
                             Case 3 'Por dia
                                 xSQL = ""
@@ -183,7 +183,7 @@ Partial Public Class ComunicacaoOnline
                                 ' yesterday, so passes made today are not counted. Example:
                                 ' with a limit of 3 and accesses on Monday, Tuesday and
                                 ' Wednesday, Thursday is refused.
-                                xSQL = " (SELECT distinct data FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and (data BETWEEN " & xQUERY.DataSQL(DataJusta.Date) & " AND " & xQUERY.DataSQL(DataHora.Date.AddDays(-1)) & ")" & " and hora >= " & modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes & ")"
+                                xSQL = " (SELECT distinct data FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and (data BETWEEN " & xQUERY.DataSQL(DataJusta.Date) & " AND " & xQUERY.DataSQL(DataHora.Date.AddDays(-1)) & ")" & " and hora >= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes & ")"
                                 xSQL = "select count(x.data) from " & xSQL & " x"
                         End Select
 
@@ -192,7 +192,7 @@ Partial Public Class ComunicacaoOnline
                         ' The pass being tested is not yet counted, so reaching the limit
                         ' already refuses it.
                         If CInt(dtDADOS.Rows(0).Item(0)) >= CInt(dtITENS.Rows(j).Item("limite_acessos")) Then
-                            RespostaOnline.Liberacao = TiposRespostaOnline.SemTratamento
+                            RespostaOnline.Liberacao = TiposRespostaOnline.Negado
                             Me.dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Acesso_Limit'"
                             RespostaOnline.Mensagem = Me.dtMSG_ONLINE.DefaultView(0).Item("valor").ToString
                         End If
@@ -203,11 +203,11 @@ Partial Public Class ComunicacaoOnline
                     ' liberar 1 blocks exits and 2 blocks entries inside this item's window.
                     If Not dtITENS.Rows(j).Item("liberar") Is DBNull.Value AndAlso CInt(dtITENS.Rows(j).Item("liberar")) > 0 Then
                         If CInt(dtITENS.Rows(j).Item("liberar")) = 1 And Saida Then
-                            RespostaOnline.Liberacao = TiposRespostaOnline.SemTratamento
+                            RespostaOnline.Liberacao = TiposRespostaOnline.Negado
                             Me.dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Saida_Neg'"
                             RespostaOnline.Mensagem = Me.dtMSG_ONLINE.DefaultView(0).Item("valor").ToString
                         ElseIf CInt(dtITENS.Rows(j).Item("liberar")) = 2 And Not Saida Then
-                            RespostaOnline.Liberacao = TiposRespostaOnline.SemTratamento
+                            RespostaOnline.Liberacao = TiposRespostaOnline.Negado
                             Me.dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Entrada_Neg'"
                             RespostaOnline.Mensagem = Me.dtMSG_ONLINE.DefaultView(0).Item("valor").ToString
                         End If
@@ -215,7 +215,7 @@ Partial Public Class ComunicacaoOnline
                     End If
 
                     'Teste de intervalo curto
-                    If RespostaOnline.Liberacao <> TiposRespostaOnline.SemTratamento And TemTminimo Then
+                    If RespostaOnline.Liberacao <> TiposRespostaOnline.Negado And TemTminimo Then
                         TestaIntervaloCurto(DataHora, IDPessoa, IDHorario, Saida, dtITENS, RespostaOnline)
                     End If
                     'Fim do teste de intervalo curto
@@ -244,7 +244,7 @@ Partial Public Class ComunicacaoOnline
         Dim stAcesso As New Acessos.stuACESSO
         Dim stHorarioItem As New HorariosItens.stuHORARIOITENS
 
-        Dim sbSQL As New Text.StringBuilder, objBanco As IDBConnection = Cria_Database(Me.minhaSESSAO)
+        Dim sbSQL As New System.Text.StringBuilder, objBanco As IDBConnection = Cria_Database(Me.minhaSESSAO)
         Dim xHoraBase As String
         Dim xTempoAnterior As Date
 
@@ -344,7 +344,7 @@ Partial Public Class ComunicacaoOnline
             ' Fractional minutes: a previous access at 10:00:00 and a pass at 10:04:30 give
             ' 4.5, which is below a minimum of 5 and is refused.
             If (DataHora - xTempoAnterior).TotalMinutes < stHorarioItem.TMinimoTempo Then
-                RespostaOnline.Liberacao = TiposRespostaOnline.SemTratamento
+                RespostaOnline.Liberacao = TiposRespostaOnline.Negado
                 Me.dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Interv_curto'"
                 RespostaOnline.Mensagem = Me.dtMSG_ONLINE.DefaultView(0).Item("valor").ToString
             End If

@@ -121,7 +121,7 @@ Partial Public Class ComunicacaoOnline
 
                     ' SE A PESSOA DEVER SER MARCADA COMO INATIVA
                     If bVisitante Then
-                        cPessoas.AlterarNumero(dt.Rows(0).Item("id"), Galnelia.Comum.TiposNumero.Inativo, "", Date.MinValue, Date.MinValue, False)
+                        cPessoas.AlterarNumero(dt.Rows(0).Item("id"), Galnelia.Comum.TiposNumero.NIdentificador, "", Date.MinValue, Date.MinValue, False)
                     End If
                 End If
             End If
@@ -206,7 +206,7 @@ Partial Public Class ComunicacaoOnline
 
                     ' EXECUTA RECONEXAO
                     If bFazerReconexao Then
-                        log_comu.SalvarLinha(Galnelia.Comum.TipoPacoteRegistro.Verificacao, _
+                        log_comu.SalvarLinha(Galnelia.Comum.TipoPacoteRegistro.Evento, _
                         minhaSESSAO.TraduzPalavra("RECONEXÃO AUTOMÁTICA", False, False).ToUpper & " - " & _
                             minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & lstEQUIPAMENTOS.Item(x).ID.ToString("00000"))
 
@@ -276,7 +276,7 @@ Partial Public Class ComunicacaoOnline
         Try
             For Each IHM In objTEC
                 ' Only terminals with online biometrics not set to Off receive templates.
-                If IHM.ParametrosConfiguracao.BiometriaOnline <> Galnelia.Comum.TecnibraTCAIHM.tBiometriaOnline.Off Then
+                If IHM.ParametrosConfiguracao.BiometriaOnline <> Galnelia.Comum.TecnibraTCAIHM.tBiometriaOnline.Desativada Then
                     lstTec_ComBiometria.Add(IHM)
                 End If
             Next
@@ -285,8 +285,8 @@ Partial Public Class ComunicacaoOnline
             strTmp.Append("inner join pessoas p on d.pessoa_id = p.id ")
             ' Templates of inactive people and of other biometric types are never loaded.
             strTmp.Append("where " & _
-                          "p.estado <> " & Convert.ToInt32(Galnelia.Comum.TiposEstadoPessoa.Inativo) & " and " & _
-                          "d.tipo_biometria = " & Convert.ToInt32(Galnelia.Comum.TipoBiometria.Tecnibra))
+                          "p.estado <> " & Convert.ToInt32(Galnelia.Comum.TipoEstadoPessoa.Desligado) & " and " & _
+                          "d.tipo_biometria = " & Convert.ToInt32(Galnelia.Comum.ScannersDigitais.TiposBiometrias.TecnibraIhm))
 
 
 #Region "PARA LICENCA REMOTA"
@@ -365,9 +365,9 @@ Partial Public Class ComunicacaoOnline
 
         strTmp.Append(" FROM pessoas_digitais d, pessoas p")
         strTmp.Append(" WHERE d.pessoa_id = p.id ")
-        strTmp.Append(" AND p.estado <> " & Galnelia.Comum.TiposEstadoPessoa.Inativo)
+        strTmp.Append(" AND p.estado <> " & Galnelia.Comum.TipoEstadoPessoa.Desligado)
         ' A null biometric type is treated as Henry.
-        strTmp.Append(" and (d.tipo_biometria is null or d.tipo_biometria = " & Galnelia.Comum.TipoBiometria.Henry & ") ")
+        strTmp.Append(" and (d.tipo_biometria is null or d.tipo_biometria = " & Galnelia.Comum.ScannersDigitais.TiposBiometrias.Henry7x & ") ")
 
 #Region "PARA LICENCA REMOTA"
 
@@ -520,11 +520,11 @@ Partial Public Class ComunicacaoOnline
     ''' leaves its record at default, so its process ID is 0 and is skipped.
     ''' </summary>
     Private Sub VerificaProcesso(ByRef Acesso As Galnelia.Comum.stuRESPOSTA_ONLINE, _
-                                      ByVal ProcessoPessoaLiberada, ByVal ProcessoPessoaNegada, _
-                                      ByVal ProcessoEquipLiberado, ByVal ProcessoEquipNegado, _
-                                      ByVal PessoaID As Integer, ByVal Filtro1ID, _
-                                      ByVal Filtro2ID, ByVal Filtro3ID, ByVal Filtro4ID, _
-                                      ByVal Filtro5ID)
+                                      ByVal ProcessoPessoaLiberada As Object, ByVal ProcessoPessoaNegada As Object, _
+                                      ByVal ProcessoEquipLiberado As Object, ByVal ProcessoEquipNegado As Object, _
+                                      ByVal PessoaID As Integer, ByVal Filtro1ID As Object, _
+                                      ByVal Filtro2ID As Object, ByVal Filtro3ID As Object, ByVal Filtro4ID As Object, _
+                                      ByVal Filtro5ID As Object)
 
         Dim clsProcesso As Galnelia.Academia.Processos = New Processos(minhaSESSAO)
         Dim clsFiltro1 As Galnelia.Comum.Filtro1 = New Galnelia.Comum.Filtro1(minhaSESSAO)

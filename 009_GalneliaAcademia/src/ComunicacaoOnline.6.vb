@@ -28,7 +28,7 @@ Partial Public Class ComunicacaoOnline
                 Call classPR.ExecutaProcesso(intIDPROC, Me)
             End If
         Catch ex As Exception
-            modPUBLICO.GravaErro(minhaSESSAO, ex)
+            Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
         End Try
     End Sub
 
@@ -94,10 +94,10 @@ Partial Public Class ComunicacaoOnline
             If lstEQUIPAMENTOS(intIND).Codigo = CodigoInner Then
 
                 If classEQUIP.RetornaMarca(lstEQUIPAMENTOS(intIND).Tipo, False, False).ToUpper = "TOPDATA" Then
-                    If Estado = Inner.EstadoOnline.Desconectado Then
+                    If Estado = Inner.EstadoOnline.Conectar Then
                         arrCONFIGS(intIND).Conectado = False
 
-                    ElseIf Estado = Inner.EstadoOnline.Conectado Then
+                    ElseIf Estado = Inner.EstadoOnline.VerificarDados Then
                         arrCONFIGS(intIND).Conectado = True
 
                     End If
@@ -133,8 +133,8 @@ Partial Public Class ComunicacaoOnline
             top_ult_estado_conectado = arrCONFIGS(intIND).Conectado
 
             ' grava log na comunicacao
-            If Estado = Inner.EstadoOnline.UsuarioNaoEncontrado Or Estado = Inner.EstadoOnline.Desconectado Or Estado = Inner.EstadoOnline.UsuarioSemPermissao Or Estado = Inner.EstadoOnline.Bloqueado Then
-                log_comu.SalvarLinha(TipoPacoteRegistro.Informacao, minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intIND).ID.ToString("00000") & " - Status " & Estado.ToString)
+            If Estado = Inner.EstadoOnline.Conectar Or Estado = Inner.EstadoOnline.Conectar Or Estado = Inner.EstadoOnline.Conectar Or Estado = Inner.EstadoOnline.Conectar Then
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intIND).ID.ToString("00000") & " - Status " & Estado.ToString)
             End If
 
         End If
@@ -155,33 +155,33 @@ Partial Public Class ComunicacaoOnline
             ' verification writes a blank.
             If GravarGiro Then
                 Dim strTipoGIRO As Char = " "
-                If Tipo <> Galnelia.Comum.Inner.TipoRegistroOnline.RegistroVerificacao Then
-                    strTipoGIRO = IIf(Tipo = Galnelia.Comum.Inner.TipoRegistroOnline.RegistroEntrada, "S", "E")
+                If Tipo <> Galnelia.Comum.Inner.TipoRegistroOnline.Indefinido Then
+                    strTipoGIRO = IIf(Tipo = Galnelia.Comum.Inner.TipoRegistroOnline.Saida, "S", "E")
                 End If
-                log_comu.SalvarLinha(TipoPacoteRegistro.Acesso, minhaSESSAO.TraduzPalavra("Equipamento") & " ID: " & Equipamento.ID.ToString("00000") & " " & minhaSESSAO.TraduzPalavra("GIRO").ToUpper & " " & strTipoGIRO)
+                log_comu.SalvarLinha(TipoPacoteRegistro.Recebidos, minhaSESSAO.TraduzPalavra("Equipamento") & " ID: " & Equipamento.ID.ToString("00000") & " " & minhaSESSAO.TraduzPalavra("GIRO").ToUpper & " " & strTipoGIRO)
                 Call GravaGiro(Equipamento.ID, strTipoGIRO, "")
                 Exit Sub
             End If
 
-            log_comu.SalvarLinha(Cracha, Now.Date, Now.ToString("HH:mm:ss"), Equipamento.Codigo, Master, Funcao, False, (Tipo = Inner.TipoRegistroOnline.RegistroEntrada), Not Equipamento.Catraca, Equipamento.ID, 0, 0, "")
+            log_comu.SalvarLinha(Cracha, Now.Date, Now.ToString("HH:mm:ss"), Equipamento.Codigo, Master, Funcao, False, (Tipo = Inner.TipoRegistroOnline.Saida), Not Equipamento.Catraca, Equipamento.ID, 0, 0, "")
 
-            stuRESP = ProcessaAcessoOnline(Cracha, Equipamento.ID, Tipo = Inner.TipoRegistroOnline.RegistroEntrada, Funcao, Master, Nothing, Periferico, False)
+            stuRESP = ProcessaAcessoOnline(Cracha, Equipamento.ID, Tipo = Inner.TipoRegistroOnline.Saida, Funcao, Master, Nothing, Periferico, False)
             ' A zero message time from the access check is replaced with 3.
             If stuRESP.TempoMensagem = 0 Then stuRESP.TempoMensagem = 3
 
             ' The turnstile is released online only for a visitor on a ballot-box unit whose
             ' answer is ExibirMsgEncosto and whose data came online. And evaluates every
             ' operand.
-            If Equipamento.ControlarUrna And stuRESP.EhVisitante And stuRESP.Liberacao = TiposRespostaOnline.ExibirMsgEncosto And Origem = Inner.TipoOrigemDados.Online Then
+            If Equipamento.ControlarUrna And stuRESP.EhVisitante And stuRESP.Liberacao = TiposRespostaOnline.Saida And Origem = Inner.TipoOrigemDados.Leitor2 Then
                 LiberarCatracaOnline = True
             End If
 
             ' An exit overrides any answer other than BloquearAcesso with LiberarCatraca.
-            If Tipo = Inner.TipoRegistroOnline.RegistroSaida And stuRESP.Liberacao <> TiposRespostaOnline.BloquearAcesso Then
-                stuRESP.Liberacao = TiposRespostaOnline.LiberarCatraca
+            If Tipo = Inner.TipoRegistroOnline.Entrada And stuRESP.Liberacao <> TiposRespostaOnline.Negado Then
+                stuRESP.Liberacao = TiposRespostaOnline.Entrada
             End If
 
-            log_comu.SalvarLinha(TipoPacoteRegistro.Resposta, minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & Equipamento.ID.ToString("00000") & " " & stuRESP.Mensagem & " " & stuRESP.TempoMensagem)
+            log_comu.SalvarLinha(TipoPacoteRegistro.Enviados, minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & Equipamento.ID.ToString("00000") & " " & stuRESP.Mensagem & " " & stuRESP.TempoMensagem)
 
             ' Funcao 255 is the only value that passes False here.
             objTOPDATA.ResponderOnline(Equipamento, stuRESP, Funcao <> 255, LiberarCatracaOnline)
@@ -195,7 +195,7 @@ Partial Public Class ComunicacaoOnline
 
         ' deixa a thread off liberada para coleta, ela sera verificada nas proximas coletas online
         arrCONFIGS(intEQUIP).ColetarRegsOffline = True
-        log_comu.SalvarLinha(TipoPacoteRegistro.Informacao, minhaSESSAO.TraduzPalavra("Existem Registros Offline") & " - " & minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intEQUIP).ID.ToString("00000") & " - KIndex:" & pThreadIndex.ToString("000"))
+        log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Existem Registros Offline") & " - " & minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intEQUIP).ID.ToString("00000") & " - KIndex:" & pThreadIndex.ToString("000"))
     End Sub
 
     ''' <summary>
@@ -217,7 +217,7 @@ Partial Public Class ComunicacaoOnline
 
             ' coleta o kernelthreadIndex correto
             Dim intKERNELTHREAD As Integer = arrCONFIGS(intINDICE).H7xIndice
-            log_comu.SalvarLinha(TipoPacoteRegistro.Informacao, minhaSESSAO.TraduzPalavra("Coletar Registros Offline") & " - " & minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intINDICE).ID.ToString("00000") & " - KIndex:" & intKERNELTHREAD.ToString("000"))
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Coletar Registros Offline") & " - " & minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intINDICE).ID.ToString("00000") & " - KIndex:" & intKERNELTHREAD.ToString("000"))
 
             'se a conexao com o kernel for via serial no mesmo processo 
             If arrCONFIGS(intINDICE).H7xConfig.Serial485 Then
@@ -235,7 +235,7 @@ Partial Public Class ComunicacaoOnline
                 classONLOFF.NaoAlterarComunicacaoOnline(True)
                 Dim stuRESP As stuRESPOSTA_OFFLINE = id_kernel.RecebeRegistrosOffline(lstEQUIPAMENTOS(intINDICE), False)
                 If stuRESP.ErroComunicacao Then
-                    log_comu.SalvarLinha(TipoPacoteRegistro.Informacao, minhaSESSAO.TraduzPalavra("Houve um erro na coleta de registros") & " - " & minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intINDICE).ID.ToString("00000") & " - " & stuRESP.MensagemErro)
+                    log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Houve um erro na coleta de registros") & " - " & minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intINDICE).ID.ToString("00000") & " - " & stuRESP.MensagemErro)
                 End If
             End If
 
@@ -243,7 +243,7 @@ Partial Public Class ComunicacaoOnline
             intFULL = id_kernel.RetornaListaDadosOffline.Count
             ' With zero collected records, nothing is processed or cleared.
             If intFULL > 0 Then
-                log_comu.SalvarLinha(TipoPacoteRegistro.Informacao, minhaSESSAO.TraduzPalavra("Coletados") & " " & intFULL.ToString & " " & minhaSESSAO.TraduzPalavra("registros").ToLower & " - " & minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intINDICE).ID.ToString("00000"))
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Coletados") & " " & intFULL.ToString & " " & minhaSESSAO.TraduzPalavra("registros").ToLower & " - " & minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intINDICE).ID.ToString("00000"))
                 Call classONLOFF.ProcessaRegistrosOffline(id_kernel.RetornaListaDadosOffline(), Nothing)
 
                 'apaga a lista para evitar duplicidade

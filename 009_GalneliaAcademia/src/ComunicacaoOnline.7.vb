@@ -67,8 +67,8 @@ Partial Public Class ComunicacaoOnline
         ' Default reply is a denial reading "Sem resposta / Tente novamente" for 3 seconds. It is
         ' sent whenever no later step replaces it.
         objRespostaOnline.Liberacao = TiposRespostaOnline.Negado
-        objRespostaOnline.Mensagem = modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Sem resposta", True), 16)
-        objRespostaOnline.Mensagem &= modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Tente novamente"), 16)
+        objRespostaOnline.Mensagem = Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Sem resposta", True), 16)
+        objRespostaOnline.Mensagem &= Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Tente novamente"), 16)
         objRespostaOnline.TempoMensagem = 3
 
         respOnline = SAcessoOnline.Negado
@@ -133,8 +133,8 @@ Partial Public Class ComunicacaoOnline
                 If i = lstEQUIPAMENTOS.Count Then
 
                     objRespostaOnline.Liberacao = TiposRespostaOnline.Negado
-                    objRespostaOnline.Mensagem = modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Equipamento"), 16)
-                    objRespostaOnline.Mensagem &= modPUBLICO.CentralizaTexto(modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("não encontrado").ToLower), 16)
+                    objRespostaOnline.Mensagem = Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Equipamento"), 16)
+                    objRespostaOnline.Mensagem &= Comum.modPUBLICO.CentralizaTexto(Comum.modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("não encontrado").ToLower), 16)
                     objRespostaOnline.TempoMensagem = 3
 
                     respOnline = SAcessoOnline.Negado
@@ -183,8 +183,8 @@ Partial Public Class ComunicacaoOnline
                     If i = lstEQUIPAMENTOS.Count Then
 
                         objRespostaOnline.Liberacao = TiposRespostaOnline.Negado
-                        objRespostaOnline.Mensagem = modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Equipamento"), 16)
-                        objRespostaOnline.Mensagem &= modPUBLICO.CentralizaTexto(modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("não encontrado").ToLower), 16)
+                        objRespostaOnline.Mensagem = Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Equipamento"), 16)
+                        objRespostaOnline.Mensagem &= Comum.modPUBLICO.CentralizaTexto(Comum.modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("não encontrado").ToLower), 16)
                         objRespostaOnline.TempoMensagem = 3
 
                         respOnline = SAcessoOnline.Negado
@@ -248,16 +248,16 @@ Partial Public Class ComunicacaoOnline
 
                     Case SFonteEntrada.CrcFrente
 
-                        TipoPeriferico = Comum.TiposPerifericos.Leitor1
+                        TipoPeriferico = Comum.TiposPerifericos.Barras
 
                     ' CRC V35 and rear reads are both treated as the button peripheral.
                     Case SFonteEntrada.CrcV35
 
-                        TipoPeriferico = Comum.TiposPerifericos.Botoeira
+                        TipoPeriferico = Comum.TiposPerifericos.Biometria
 
                     Case SFonteEntrada.CrcTras
 
-                        TipoPeriferico = Comum.TiposPerifericos.Botoeira
+                        TipoPeriferico = Comum.TiposPerifericos.Biometria
 
                     Case SFonteEntrada.Teclado
 
@@ -265,7 +265,7 @@ Partial Public Class ComunicacaoOnline
 
                     Case Else
 
-                        TipoPeriferico = Comum.TiposPerifericos.Desconhecido
+                        TipoPeriferico = Comum.TiposPerifericos.Outros
 
                 End Select
 
@@ -359,8 +359,8 @@ Partial Public Class ComunicacaoOnline
                             ' match either the main or the temporary identifier, and only the
                             ' first row is read.
                             pTABpes = oCon.RetornaTabela("select sem_digital from pessoas " &
-                                                       "where n_identificador = '" & modPUBLICO.TiraZerosEsquerda(strCred).Replace("'", "''") & "' " &
-                                                       "or n_provisorio = '" & modPUBLICO.TiraZerosEsquerda(strCred).Replace("'", "''") & "'", 0, False)
+                                                       "where n_identificador = '" & Comum.modPUBLICO.TiraZerosEsquerda(strCred).Replace("'", "''") & "' " &
+                                                       "or n_provisorio = '" & Comum.modPUBLICO.TiraZerosEsquerda(strCred).Replace("'", "''") & "'", 0, False)
 
                             If (pTABpes.Rows.Count <> 0) Then
 
@@ -442,7 +442,7 @@ Partial Public Class ComunicacaoOnline
 
                                 respOnline = SAcessoOnline.Negado
 
-                            Case TiposRespostaOnline.Liberado
+                            Case TiposRespostaOnline.Entrada, TiposRespostaOnline.Saida, TiposRespostaOnline.AmbosOsLados
 
                                 respOnline = SAcessoOnline.Amplo
 
@@ -527,7 +527,7 @@ Pule_Processamento:
 
                 ' Type 9 controllers get the relay settings from the device's stored configuration
                 ' instead of a display message.
-                mKernel.RespostaOnB(intKIndex, CBool(respOnline), bytConfigGeral, respOnlineB.Rele1, respOnlineB.Rele2, respOnlineB.Rele3)
+                mKernel.RespostaOnB(intKIndex, CBool(respOnline), bytConfigGeral, CBool(respOnlineB.Rele1), CBool(respOnlineB.Rele2), CBool(respOnlineB.Rele3))
 
             Else
                 mKernel.RespostaOn(intKIndex, respOnline, objRespostaOnline.Mensagem, objRespostaOnline.TempoMensagem)
@@ -542,7 +542,7 @@ Pule_Processamento:
             ' The ID is padded to 5 digits and the response and kernel index to 3, e.g. ID 42 and
             ' index 7 give "00042" and "007".
             log_comu.SalvarLinha _
-            (TipoPacoteRegistro.RespostaOnline, minhaSESSAO.TraduzPalavra("Equipamento") & " " & "ID:" & intEQID.ToString("00000") & " " _
+            (TipoPacoteRegistro.Enviados, minhaSESSAO.TraduzPalavra("Equipamento") & " " & "ID:" & intEQID.ToString("00000") & " " _
              & objRespostaOnline.Mensagem & " " & objRespostaOnline.TempoMensagem.ToString & " " & CInt(respOnline).ToString("000") & _
              " KIndex:" & intKIndex.ToString("000"))
 
@@ -597,7 +597,7 @@ Pule_Processamento:
 
             ElseIf pStatus = 3 Then
 
-                Status = modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("Botão"))
+                Status = Comum.modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("Botão"))
 
             ElseIf pStatus = 2 Then
 
@@ -609,7 +609,7 @@ Pule_Processamento:
 
             ElseIf pStatus = 5 Then
 
-                Status = modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("Porta forçada"))
+                Status = Comum.modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("Porta forçada"))
 
             Else
                 Status = pStatus.ToString
@@ -617,7 +617,7 @@ Pule_Processamento:
             End If
 
             log_comu.SalvarLinha _
-            (TipoPacoteRegistro.ComunicacaoOnline, minhaSESSAO.TraduzPalavra("Equipamento") & " " & "ID:" & lstEQUIPAMENTOS(i).ID.ToString("00000") & " - " & "KIndex:" & pThreadIndex.ToString("000") & " - " & "Status: " & Status & " - " & pDeviceID.ToString)
+            (TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Equipamento") & " " & "ID:" & lstEQUIPAMENTOS(i).ID.ToString("00000") & " - " & "KIndex:" & pThreadIndex.ToString("000") & " - " & "Status: " & Status & " - " & pDeviceID.ToString)
 
             Dim processo As New Processos(minhaSESSAO)
 
@@ -661,7 +661,7 @@ Pule_Processamento:
         Catch ex As Exception
 
             ' Failures here go to the error log rather than through GerouException.
-            modPUBLICO.GravaErro(minhaSESSAO, ex)
+            Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
 
         End Try
 
@@ -740,8 +740,8 @@ Pule_Processamento:
         Dim objRespostaOnline As Galnelia.Comum.stuRESPOSTA_ONLINE
 
         objRespostaOnline.Liberacao = TiposRespostaOnline.Negado
-        objRespostaOnline.Mensagem = modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Sem resposta", True), 16)
-        objRespostaOnline.Mensagem &= modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Tente novamente"), 16)
+        objRespostaOnline.Mensagem = Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Sem resposta", True), 16)
+        objRespostaOnline.Mensagem &= Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Tente novamente"), 16)
         objRespostaOnline.TempoMensagem = 3
 
         ' With no matching MCA, i equals Count and the reply below throws. The error is raised
@@ -758,21 +758,21 @@ Pule_Processamento:
 
             Select Case Registro.Periferico
 
-                Case Comum.DigiconMCANet.McaNetTipoPeriferico.Botoeira
+                Case Comum.DigiconMCANet.McaNetTipoPeriferico.Biometria
 
-                    slcTipoPeriferico = TiposPerifericos.Botoeira
+                    slcTipoPeriferico = TiposPerifericos.Biometria
 
-                Case Comum.DigiconMCANet.McaNetTipoPeriferico.Leitor1
+                Case Comum.DigiconMCANet.McaNetTipoPeriferico.CodBarras
 
-                    slcTipoPeriferico = TiposPerifericos.Leitor1
+                    slcTipoPeriferico = TiposPerifericos.Barras
 
-                Case Comum.DigiconMCANet.McaNetTipoPeriferico.Leitor3
+                Case Comum.DigiconMCANet.McaNetTipoPeriferico.Mifare
 
-                    slcTipoPeriferico = TiposPerifericos.Leitor3
+                    slcTipoPeriferico = TiposPerifericos.Mifare
 
-                Case Comum.DigiconMCANet.McaNetTipoPeriferico.Leitor2
+                Case Comum.DigiconMCANet.McaNetTipoPeriferico.Proximidade
 
-                    slcTipoPeriferico = TiposPerifericos.Leitor2
+                    slcTipoPeriferico = TiposPerifericos.Proximidade
 
                 Case Comum.DigiconMCANet.McaNetTipoPeriferico.Teclado
 
@@ -780,7 +780,7 @@ Pule_Processamento:
 
                 Case Else
 
-                    slcTipoPeriferico = TiposPerifericos.Desconhecido
+                    slcTipoPeriferico = TiposPerifericos.Outros
 
             End Select
 
@@ -806,7 +806,7 @@ Pule_Processamento:
             objMCANET.Item(i).EnviaRespostaOnline(objRespostaOnline.Liberacao, objRespostaOnline.Mensagem, objRespostaOnline.TempoMensagem)
 
             log_comu.SalvarLinha _
-            (TipoPacoteRegistro.RespostaOnline, Registro.EquipamentoID.ToString("00000") & " " & CInt(objRespostaOnline.Liberacao).ToString & " " & objRespostaOnline.Mensagem)
+            (TipoPacoteRegistro.Enviados, Registro.EquipamentoID.ToString("00000") & " " & CInt(objRespostaOnline.Liberacao).ToString & " " & objRespostaOnline.Mensagem)
 
         Catch ex As Exception
             RaiseEvent GerouException(ex)
@@ -836,7 +836,7 @@ Pule_Processamento:
         strCred.Append(": ")
         strCred.Append(Digito)
 
-        log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, strCred.ToString)
+        log_comu.SalvarLinha(TipoPacoteRegistro.Evento, strCred.ToString)
 
         Call Me.GravaGiro(EquipamentoID, Digito, "")
 
@@ -859,7 +859,7 @@ Pule_Processamento:
 
         End If
 
-        log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, strStatus.ToString)
+        log_comu.SalvarLinha(TipoPacoteRegistro.Evento, strStatus.ToString)
 
         Try
 
@@ -899,7 +899,7 @@ Pule_Processamento:
 
         Catch ex As Exception
 
-            modPUBLICO.GravaErro(minhaSESSAO, ex)
+            Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
 
             Exit Sub
 
@@ -921,7 +921,7 @@ Pule_Processamento:
 
     Private Sub objMCANET_LogComunicacao(Texto As String)
 
-        log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, Texto)
+        log_comu.SalvarLinha(TipoPacoteRegistro.Evento, Texto)
 
     End Sub
 

@@ -17,7 +17,6 @@ Partial Public Class ComunicacaoOnline
     ' é utilizada pelo frmMONITOR para Monitorar
     ' independente da ORIGEM ( Set/Get )
 
-    Private Property objHENRY6x As List(Of Comum.Henry6x)
 
 #End Region
 
@@ -34,7 +33,7 @@ Partial Public Class ComunicacaoOnline
 
         ' This is logged before the Try, so every sensor event is recorded even when the lookup
         ' below fails.
-        SalvarLog(TipoPacoteRegistro.Geral, minhaSESSAO.TraduzPalavra("Estado") & "=" & CStr(Estado) & " IdEquip=" & Id_Equip.ToString & " NumSensor=" & NumSensor.ToString)
+        SalvarLog(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Estado") & "=" & CStr(Estado) & " IdEquip=" & Id_Equip.ToString & " NumSensor=" & NumSensor.ToString)
 
         Try
 
@@ -197,7 +196,7 @@ Partial Public Class ComunicacaoOnline
                             ' Sensor numbers outside 1 to 24 are recorded as errors and leave
                             ' ProcessoID as it was.
                             Case Else
-                                modPUBLICO.GravaErro(minhaSESSAO, New Exception(minhaSESSAO.TraduzPalavra("Sensor não esperado foi acionado.") & NumSensor.ToString))
+                                Comum.modPUBLICO.GravaErro(minhaSESSAO, New Exception(minhaSESSAO.TraduzPalavra("Sensor não esperado foi acionado.") & NumSensor.ToString))
                         End Select
                     End With
                 End If
@@ -206,7 +205,7 @@ Partial Public Class ComunicacaoOnline
             ' For example, sensor 3 going active with Sensor3ProcessoAtivar = 12 runs process 12,
             ' and a value of 0 there runs nothing.
             If ProcessoID <> 0 Then
-                SalvarLog(TipoPacoteRegistro.Configuracao, minhaSESSAO.TraduzPalavra("Evento/Processo para equipamento") & " " & Id_Equip.ToString)
+                SalvarLog(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Evento/Processo para equipamento") & " " & Id_Equip.ToString)
                 ' A fresh Processos is built for each event. Me is passed so the process can act
                 ' on this communication object.
                 p = New Processos(minhaSESSAO)
@@ -215,7 +214,7 @@ Partial Public Class ComunicacaoOnline
 
         Catch ex As Exception
             ' Failures are recorded through GravaErro rather than raised through GerouException.
-            modPUBLICO.GravaErro(minhaSESSAO, ex)
+            Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
         End Try
 
     End Sub

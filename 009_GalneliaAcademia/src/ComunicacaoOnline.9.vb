@@ -8,7 +8,6 @@ Partial Public Class ComunicacaoOnline
 
 #Region "Declarações"
 
-    Private Property objPRIMME As List(Of HenryPrimmeAcesso)
 
 #End Region
 
@@ -23,7 +22,7 @@ Partial Public Class ComunicacaoOnline
         Try
             ' The ID is padded to five digits (42 becomes "00042"), followed by "S" for exit or
             ' "E" for entry.
-            log_comu.SalvarLinha(TipoPacoteRegistro.Giro, "GIRO " & Equip.ID.ToString("00000") & " " & If(Saida, "S", "E"))
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, "GIRO " & Equip.ID.ToString("00000") & " " & If(Saida, "S", "E"))
             GravaGiro(Equip.ID, If(Saida, "S"c, "E"c), "")
         Catch ex As Exception
             RaiseEvent GerouException(ex)
@@ -64,8 +63,8 @@ Partial Public Class ComunicacaoOnline
             ' The Primme fallback answer is filled in here, so the second Try block below still
             ' sends a reply after a processing failure.
             With CreRes
-                .Liberacao = TiposRespostaOnline.SemLiberacao
-                .Mensagem = modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Sem resposta", True, False), 16) & modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Tente novamente", False, False), 16)
+                .Liberacao = TiposRespostaOnline.Negado
+                .Mensagem = Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Sem resposta", True, False), 16) & Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Tente novamente", False, False), 16)
                 .TempoMensagem = 3
             End With
 
@@ -77,7 +76,7 @@ Partial Public Class ComunicacaoOnline
         ' one while processing. It runs even when the first block ended in the catch.
         Try
             objPRIMME.Item(indice).RespostaOnline(CreRes) 'Responde o Primme 
-            log_comu.SalvarLinha(TipoPacoteRegistro.RespostaOnline, CInt(CreRes.Liberacao).ToString() & " - " & CreRes.Mensagem & " - " & CreRes.TempoMensagem.ToString())
+            log_comu.SalvarLinha(TipoPacoteRegistro.Enviados, CInt(CreRes.Liberacao).ToString() & " - " & CreRes.Mensagem & " - " & CreRes.TempoMensagem.ToString())
         Catch ex As Exception
             RaiseEvent GerouException(ex)
         End Try
@@ -99,7 +98,7 @@ Partial Public Class ComunicacaoOnline
                 sStatus = " - " & minhaSESSAO.TraduzPalavra("Desconectado", False, False)
             End If
             ' The ID is padded to three digits (42 becomes "042"). IDs above 999 print in full.
-            log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, EquipamentoID.ToString("000") & sStatus)
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, EquipamentoID.ToString("000") & sStatus)
 
             ' The position found in lstEQUIPAMENTOS is also used to index arrCONFIGS, so both must
             ' list the equipment in the same order.
@@ -164,7 +163,7 @@ Partial Public Class ComunicacaoOnline
                 Exit Sub
             End If
 
-            log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, minhaSESSAO.TraduzPalavra("Inicia coleta registros offline", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & equipamentoID.ToString("00000"))
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Inicia coleta registros offline", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & equipamentoID.ToString("00000"))
             With objOFF
                 .ProcessaRegistrosOffline(objPRIMME.Item(indice).RetornaListaDadosOffline(), Nothing)
             End With
@@ -174,9 +173,9 @@ Partial Public Class ComunicacaoOnline
             objPRIMME.Item(indice).ApagaListaDadosOffline()
 
             If objRES.ErroComunicacao Then
-                log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, minhaSESSAO.TraduzPalavra("Coleta offline concluída com erros", False, False) & ": " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & equipamentoID.ToString("00000"))
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Coleta offline concluída com erros", False, False) & ": " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & equipamentoID.ToString("00000"))
             Else
-                log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, minhaSESSAO.TraduzPalavra("Coleta offline concluída com êxito", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & equipamentoID.ToString("00000"))
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Coleta offline concluída com êxito", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & equipamentoID.ToString("00000"))
             End If
 
         Catch ex As Exception
@@ -188,7 +187,7 @@ Partial Public Class ComunicacaoOnline
     ''' The raw event text from the device is logged unchanged after the three-digit ID.
     ''' </summary>
     Private Sub objPRIMME_EventoOnline(equipamentoID As Integer, dados As String)
-        log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, equipamentoID.ToString("000") & " " & dados)
+        log_comu.SalvarLinha(TipoPacoteRegistro.Evento, equipamentoID.ToString("000") & " " & dados)
     End Sub
 
 #End Region
@@ -209,7 +208,7 @@ Partial Public Class ComunicacaoOnline
             Else
                 sStatus = " - " & minhaSESSAO.TraduzPalavra("Desconectado", False, False)
             End If
-            log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, EquipamentoId.ToString("000") & sStatus)
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, EquipamentoId.ToString("000") & sStatus)
 
             For i As Integer = 0 To lstEQUIPAMENTOS.Count - 1
                 If lstEQUIPAMENTOS.Item(i).ID = EquipamentoId Then
@@ -252,8 +251,8 @@ Partial Public Class ComunicacaoOnline
         ' The fallback answer is set before the Try block, so the device still gets "Sem resposta
         ' / Tente novamente" for 3 seconds when processing throws. If the equipment is not found,
         ' the method returns before the second Try and the device gets no answer.
-        crpRES.Liberacao = TiposRespostaOnline.SemLiberacao
-        crpRES.Mensagem = modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Sem resposta", True, False), 16) & modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Tente novamente", False, False), 16)
+        crpRES.Liberacao = TiposRespostaOnline.Negado
+        crpRES.Mensagem = Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Sem resposta", True, False), 16) & Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Tente novamente", False, False), 16)
         crpRES.TempoMensagem = 3
 
         Try
@@ -287,26 +286,26 @@ Partial Public Class ComunicacaoOnline
             ' SemLiberacao is checked before the NaoGirou operation, so a missing answer always
             ' maps to SemAcao. Codes 1, 2 and 3 map to entry, exit and not-turned. Any other code
             ' leaves clResultado at the enum's zero value.
-            If crpRES.Liberacao = TiposRespostaOnline.SemLiberacao Then 'Sem resposta
-                clResultado = ProveuAcesso.TipoAcaoAcesso.SemAcao
-            ElseIf operacao = ProveuAcesso.TipoSentidoProveu.NaoGirou Then 'Nao Girou
-                clResultado = ProveuAcesso.TipoAcaoAcesso.NaoGirou
+            If crpRES.Liberacao = TiposRespostaOnline.Negado Then 'Sem resposta
+                clResultado = ProveuAcesso.TipoAcaoAcesso.Bloquear
+            ElseIf operacao = ProveuAcesso.TipoSentidoProveu.Automatico Then 'Nao Girou
+                clResultado = ProveuAcesso.TipoAcaoAcesso.Bloquear
             Else
                 If crpRES.Liberacao = 1 Then 'entrada liberada
-                    clResultado = ProveuAcesso.TipoAcaoAcesso.EntradaLiberada1
+                    clResultado = ProveuAcesso.TipoAcaoAcesso.LiberarEntrada
                 ElseIf crpRES.Liberacao = 2 Then 'saida liberada
-                    clResultado = ProveuAcesso.TipoAcaoAcesso.SaidaLiberada2
+                    clResultado = ProveuAcesso.TipoAcaoAcesso.LiberarSaida
                 ElseIf crpRES.Liberacao = 3 Then 'acesso negado
-                    clResultado = ProveuAcesso.TipoAcaoAcesso.NaoGirou
+                    clResultado = ProveuAcesso.TipoAcaoAcesso.Bloquear
                 End If
             End If
 
             ' Mensagem must hold at least 32 characters. It is split into two 16-character display
             ' lines: characters 0–15 and 16–31. The fallback text meets this because each phrase
             ' is centred to 16, and 16 + 16 = 32.
-            objPROVEU.RespondeOnline(indiceProveu, clResultado, ProveuAcesso.TipoAcaoBiometria.SemAcao, crpRES.Mensagem.Substring(0, 16), crpRES.Mensagem.Substring(16, 16), crpRES.TempoMensagem)
+            objPROVEU.RespondeOnline(indiceProveu, clResultado, ProveuAcesso.TipoAcaoBiometria.NaoExige, crpRES.Mensagem.Substring(0, 16), crpRES.Mensagem.Substring(16, 16), crpRES.TempoMensagem)
 
-            log_comu.SalvarLinha(TipoPacoteRegistro.RespostaOnline, CInt(crpRES.Liberacao).ToString() & " - " & crpRES.Mensagem & " - " & crpRES.TempoMensagem.ToString())
+            log_comu.SalvarLinha(TipoPacoteRegistro.Enviados, CInt(crpRES.Liberacao).ToString() & " - " & crpRES.Mensagem & " - " & crpRES.TempoMensagem.ToString())
         Catch ex As Exception
             RaiseEvent GerouException(ex)
         End Try
@@ -330,17 +329,17 @@ Partial Public Class ComunicacaoOnline
 
             ' Only Entrada and Saida count as a turn and reach GravaGiro. The other statuses are
             ' only logged.
-            If status = ProveuAcesso.TipoStatusProveu.Entrada Or status = ProveuAcesso.TipoStatusProveu.Saida Then
-                If status = ProveuAcesso.TipoStatusProveu.Entrada Then sentido = "E"c
-                If status = ProveuAcesso.TipoStatusProveu.Saida Then sentido = "S"c
-                log_comu.SalvarLinha(TipoPacoteRegistro.Giro, "GIRO " & EquipamentoId.ToString() & " " & sentido.ToString)
+            If status = ProveuAcesso.TipoStatusProveu.GirouEntrada Or status = ProveuAcesso.TipoStatusProveu.GirouSaida Then
+                If status = ProveuAcesso.TipoStatusProveu.GirouEntrada Then sentido = "E"c
+                If status = ProveuAcesso.TipoStatusProveu.GirouSaida Then sentido = "S"c
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, "GIRO " & EquipamentoId.ToString() & " " & sentido.ToString)
                 GravaGiro(EquipamentoId, sentido, "")
             ElseIf status = ProveuAcesso.TipoStatusProveu.DesistenciaDeAcesso Then
-                log_comu.SalvarLinha(TipoPacoteRegistro.Giro, EquipamentoId.ToString() & " - Desistencia de Acesso")
-            ElseIf status = ProveuAcesso.TipoStatusProveu.FalhaAcesso Then
-                log_comu.SalvarLinha(TipoPacoteRegistro.Giro, EquipamentoId.ToString() & " - Falha na Verificação Biometrica")
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, EquipamentoId.ToString() & " - Desistencia de Acesso")
+            ElseIf status = ProveuAcesso.TipoStatusProveu.FalhaValidacaoBiometrica Then
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, EquipamentoId.ToString() & " - Falha na Verificação Biometrica")
             ElseIf status = ProveuAcesso.TipoStatusProveu.NaoGirou Then
-                log_comu.SalvarLinha(TipoPacoteRegistro.Giro, EquipamentoId.ToString() & " - Nao Girou")
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, EquipamentoId.ToString() & " - Nao Girou")
             End If
         Catch ex As Exception
             RaiseEvent GerouException(ex)
@@ -354,14 +353,14 @@ Partial Public Class ComunicacaoOnline
     Private Sub objPROVEU_ExistemRegistrosOffline(ByVal EquipamentoId As Integer) Handles objPROVEU.ExistemRegistrosOffline
         'Processar os registros offline
         Try
-            log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, minhaSESSAO.TraduzPalavra("Existem Registros Offline", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & EquipamentoId.ToString("00000"))
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Existem Registros Offline", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & EquipamentoId.ToString("00000"))
 
             Dim cOFF As New ComunicacaoOffline(minhaSESSAO)
-            log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, minhaSESSAO.TraduzPalavra("Coletar Registros Offline", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & EquipamentoId.ToString("00000"))
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Coletar Registros Offline", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & EquipamentoId.ToString("00000"))
 
             Dim qtd As Integer = objPROVEU.RetornaListaDadosOffline(EquipamentoId).Count
             If qtd > 0 Then 'se quantidade Coletada for maior que zero
-                log_comu.SalvarLinha(TipoPacoteRegistro.ComunicacaoOnline, minhaSESSAO.TraduzPalavra("Coletados", False, False) & " " & qtd.ToString() & " " & minhaSESSAO.TraduzPalavra("registros", False, False).ToLower & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & EquipamentoId.ToString("00000"))
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Coletados", False, False) & " " & qtd.ToString() & " " & minhaSESSAO.TraduzPalavra("registros", False, False).ToLower & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & EquipamentoId.ToString("00000"))
                 With cOFF
                     .ProcessaRegistrosOffline(objPROVEU.RetornaListaDadosOffline(EquipamentoId), Nothing)
                 End With
@@ -407,7 +406,7 @@ Partial Public Class ComunicacaoOnline
 
             ' This log line keeps the seconds ("HH:mm:ss"), unlike the Primme and Proveu lines,
             ' which use "HH:mm".
-            log_comu.SalvarLinha(matricula, Date.Now.Date, Date.Now.ToString("HH:mm:ss"), lstEQUIPAMENTOS.Item(indiceEquip).Codigo, False, 255, Not semDigital, sentido = BiometriaGalnelia.Sentido.Saida, Not lstEQUIPAMENTOS.Item(indiceEquip).Catraca, equipamentoId, 0, TiposPerifericos.SemPeriferico, "0")
+            log_comu.SalvarLinha(matricula, Date.Now.Date, Date.Now.ToString("HH:mm:ss"), lstEQUIPAMENTOS.Item(indiceEquip).Codigo, False, 255, Not semDigital, sentido = BiometriaGalnelia.Sentido.Saida, Not lstEQUIPAMENTOS.Item(indiceEquip).Catraca, equipamentoId, 0, TiposPerifericos.NaoInformado, "0")
 
             cREP = New stuRESPOSTA_ONLINE
 
@@ -421,17 +420,17 @@ Partial Public Class ComunicacaoOnline
                 With objDAT
                     .PessoaID = pessoaId
                     .Data = Date.Now.Date
-                    .Hora = modPUBLICO.Segundos(Date.Now.ToString("HH:mm:ss"))
+                    .Hora = Comum.modPUBLICO.Segundos(Date.Now.ToString("HH:mm:ss"))
                     .Descricao = minhaSESSAO.TraduzPalavra("Acesso Negado", False, False).ToUpper & " " & minhaSESSAO.TraduzPalavra("Digital não permitida", False, False)
                     .EquipamentoID = equipamentoId
-                    .Periferico = TiposPerifericos.SemPeriferico
+                    .Periferico = TiposPerifericos.NaoInformado
                     Select Case sentido
                         Case BiometriaGalnelia.Sentido.Entrada
                             .TipoAcesso = TiposRegistroAcesso.Entrada
                         Case BiometriaGalnelia.Sentido.Saida
                             .TipoAcesso = TiposRegistroAcesso.Saida
                         Case Else
-                            .TipoAcesso = TiposRegistroAcesso.Indefinido
+                            .TipoAcesso = TiposRegistroAcesso.Registro
                     End Select
                     .Confirmado = True
                     .Negado = True
@@ -441,11 +440,11 @@ Partial Public Class ComunicacaoOnline
                 cREP.TempoMensagem = 0
                 cREP.Mensagem = objDAT.Descricao
             Else
-                cREP = ProcessaAcessoOnline(matricula, equipamentoId, sentido = BiometriaGalnelia.Sentido.Saida, 255, False, Nothing, TiposPerifericos.SemPeriferico, False)
+                cREP = ProcessaAcessoOnline(matricula, equipamentoId, sentido = BiometriaGalnelia.Sentido.Saida, 255, False, Nothing, TiposPerifericos.NaoInformado, False)
                 objSECBIO.ResponderOnline(equipamentoId, cREP)
             End If
 
-            log_comu.SalvarLinha(TipoPacoteRegistro.RespostaOnline, minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & equipamentoId.ToString("00000") & " " & cREP.Mensagem & " " & cREP.TempoMensagem)
+            log_comu.SalvarLinha(TipoPacoteRegistro.Enviados, minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & equipamentoId.ToString("00000") & " " & cREP.Mensagem & " " & cREP.TempoMensagem)
         Catch ex As Exception
             RaiseEvent GerouException(ex)
         End Try
@@ -505,7 +504,7 @@ Partial Public Class ComunicacaoOnline
         Try
             ' A null direction is stored as a blank character, both in the log and in GravaGiro.
             _sentido = If(sentido, " "c)
-            log_comu.SalvarLinha(TipoPacoteRegistro.Giro, minhaSESSAO.TraduzPalavra("Giro", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " Id: " & equipamentoId & " - " & minhaSESSAO.TraduzPalavra("Sentido", False, False) & ": " & _sentido)
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Giro", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " Id: " & equipamentoId & " - " & minhaSESSAO.TraduzPalavra("Sentido", False, False) & ": " & _sentido)
 
             GravaGiro(equipamentoId, _sentido, "")
         Catch ex As Exception

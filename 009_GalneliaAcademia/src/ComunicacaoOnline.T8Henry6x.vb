@@ -16,16 +16,16 @@ Partial Public Class ComunicacaoOnline
             ' halt em coleta online 
             Finalizar(DadosEquip.ID)
 
-            log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, $"{minhaSESSAO.TraduzPalavra("Inicia coleta registros offline")} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{DadosEquip.ID.ToString("00000")}")
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, $"{minhaSESSAO.TraduzPalavra("Inicia coleta registros offline")} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{DadosEquip.ID.ToString("00000")}")
 
             Dim resp = coffline.RecebeRegistros(DadosEquip.ID, Nothing, True)
 
             ' A communication error is only logged, and Iniciar still runs, so online collection
             ' resumes either way.
             If resp.ErroComunicacao Then
-                log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, $"{minhaSESSAO.TraduzPalavra("Coleta offline concluída com erros")}: {resp.MensagemErro} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{DadosEquip.ID.ToString("00000")}")
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, $"{minhaSESSAO.TraduzPalavra("Coleta offline concluída com erros")}: {resp.MensagemErro} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{DadosEquip.ID.ToString("00000")}")
             Else
-                log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, $"{minhaSESSAO.TraduzPalavra("Coleta offline concluída com êxito")} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{DadosEquip.ID.ToString("00000")}")
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, $"{minhaSESSAO.TraduzPalavra("Coleta offline concluída com êxito")} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{DadosEquip.ID.ToString("00000")}")
             End If
 
             ' libera para coleta online
@@ -54,7 +54,7 @@ Partial Public Class ComunicacaoOnline
             Else
                 msgStatusComunicacao = " - " & minhaSESSAO.TraduzPalavra("Desconectado")
             End If
-            log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, Equip.ID.ToString("000") & msgStatusComunicacao)
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, Equip.ID.ToString("000") & msgStatusComunicacao)
 
             'obtem index do config
             '-------------------------------------------------------------
@@ -108,10 +108,10 @@ Partial Public Class ComunicacaoOnline
         Try
 
             ' inicia resposta
-            dadosRESPOSTA.Liberacao = TiposRespostaOnline.Tentar_novamente
+            dadosRESPOSTA.Liberacao = TiposRespostaOnline.Negado
             ' Default reply text built as two halves, each centred to 16 characters. It is
             ' replaced by the decision below.
-            dadosRESPOSTA.Mensagem = modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Sem resposta", True), 16) & modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Tente novamente"), 16)
+            dadosRESPOSTA.Mensagem = Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Sem resposta", True), 16) & Comum.modPUBLICO.CentralizaTexto(minhaSESSAO.TraduzPalavra("Tente novamente"), 16)
             dadosRESPOSTA.TempoMensagem = 3
 
             ' obtem index de objeto w32 
@@ -131,7 +131,7 @@ Partial Public Class ComunicacaoOnline
             ' X is the matching index from the loop above. The reply goes only to that first
             ' object.
             objHENRY6x.Item(X).ResponderOnline(dadosRESPOSTA)
-            log_comu.SalvarLinha(TipoPacoteRegistro.Registro, CInt(dadosRESPOSTA.Liberacao).ToString & " - " & dadosRESPOSTA.Mensagem)
+            log_comu.SalvarLinha(TipoPacoteRegistro.Enviados, CInt(dadosRESPOSTA.Liberacao).ToString & " - " & dadosRESPOSTA.Mensagem)
 
         Catch ex As Exception
             RaiseEvent GerouException(ex)

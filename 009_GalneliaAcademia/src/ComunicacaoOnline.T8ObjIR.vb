@@ -10,7 +10,7 @@ Partial Public Class ComunicacaoOnline
         Dim r As stuRESPOSTA_ONLINE
         Dim cb As Integer
 
-        log_comu.SalvarLinha(TipoPacoteRegistro.Geral, NIdentificador.ToString.PadLeft(20, "0"c) & " - " & EquipID.ToString.PadLeft(5, "0"c))
+        log_comu.SalvarLinha(TipoPacoteRegistro.Evento, NIdentificador.ToString.PadLeft(20, "0"c) & " - " & EquipID.ToString.PadLeft(5, "0"c))
 
         'processa acesso e envia resposta
         '----------------------------------------------------------------------
@@ -19,7 +19,7 @@ Partial Public Class ComunicacaoOnline
         ' No Exit For, so every IR object with this ID gets the reply and a log line.
         For cb = 0 To objIR.Count - 1
             If objIR(cb).EquipamentoID = EquipID Then
-                log_comu.SalvarLinha(TipoPacoteRegistro.Registro, r.Mensagem & " - " & CInt(r.Liberacao).ToString)
+                log_comu.SalvarLinha(TipoPacoteRegistro.Enviados, r.Mensagem & " - " & CInt(r.Liberacao).ToString)
                 objIR(cb).ResponderOnline(r)
             End If
         Next

@@ -11,7 +11,7 @@ Partial Public Class ComunicacaoOnline
         Dim r As stuRESPOSTA_ONLINE
         Dim cb As Integer
 
-        log_comu.SalvarLinha(TipoPacoteRegistro.Geral, Cartao.ToString.PadLeft(20, "0"c) & " - " & EquipamentoID.ToString.PadLeft(5, "0"c) & " - " & Saida.ToString)
+        log_comu.SalvarLinha(TipoPacoteRegistro.Evento, Cartao.ToString.PadLeft(20, "0"c) & " - " & EquipamentoID.ToString.PadLeft(5, "0"c) & " - " & Saida.ToString)
 
         'processa acesso e envia resposta
         '----------------------------------------------------------------------
@@ -20,7 +20,7 @@ Partial Public Class ComunicacaoOnline
         ' No Exit For, so every MAXTEL object with this ID gets the reply and a log line.
         For cb = 0 To objMAXTEL.Count - 1
             If objMAXTEL(cb).EquipamentoID = EquipamentoID Then
-                log_comu.SalvarLinha(TipoPacoteRegistro.Registro, r.Mensagem & " - " & CInt(r.Liberacao).ToString)
+                log_comu.SalvarLinha(TipoPacoteRegistro.Enviados, r.Mensagem & " - " & CInt(r.Liberacao).ToString)
                 objMAXTEL(cb).ResponderOnline(r)
             End If
         Next

@@ -12,14 +12,14 @@ Partial Public Class ComunicacaoOnline
     ''' </summary>
     Private Sub objTEC_Girou(ByVal Lado As Char, ByVal Id_Equipamento As Integer)
 
-        log_comu.SalvarLinha(TipoPacoteRegistro.Geral, "GIRO " & Id_Equipamento.ToString & " " & Lado.ToString)
+        log_comu.SalvarLinha(TipoPacoteRegistro.Evento, "GIRO " & Id_Equipamento.ToString & " " & Lado.ToString)
 
         GravaGiro(Id_Equipamento, Lado, "")
 
     End Sub
     Private Sub objTEC_DepositouCartao(ByVal Id_Equipamento As Integer)
 
-        log_comu.SalvarLinha(TipoPacoteRegistro.Geral, "DEPOSITOU CARTAO NO COFRE " & Id_Equipamento.ToString)
+        log_comu.SalvarLinha(TipoPacoteRegistro.Evento, "DEPOSITOU CARTAO NO COFRE " & Id_Equipamento.ToString)
 
     End Sub
     ''' <summary>
@@ -99,7 +99,7 @@ Partial Public Class ComunicacaoOnline
             Else
                 strConec = " - " & minhaSESSAO.TraduzPalavra("Desconectado")
             End If
-            log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, IDEquipamento.ToString("000") & strConec)
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, IDEquipamento.ToString("000") & strConec)
             '--------------------------------------------------------------------------------------
 
             'quando Conectar
@@ -135,7 +135,7 @@ Partial Public Class ComunicacaoOnline
             '--------------------------------------------------------------------------------------
 
         Catch ex As Exception
-            modPUBLICO.GravaErro(minhaSESSAO, ex)
+            Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
         End Try
 
     End Sub
@@ -145,7 +145,7 @@ Partial Public Class ComunicacaoOnline
 
         Try
 
-            log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, IDEquipamento.ToString("000") & " - " & modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("Houve Reconexão")))
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, IDEquipamento.ToString("000") & " - " & Comum.modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("Houve Reconexão")))
 
             'obtem index do config
             '-------------------------------------------------------------
@@ -166,7 +166,7 @@ Partial Public Class ComunicacaoOnline
             arrCONFIGS(X).Conectado = True
 
         Catch ex As Exception
-            modPUBLICO.GravaErro(minhaSESSAO, ex)
+            Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
         End Try
 
     End Sub

@@ -12,11 +12,11 @@ Partial Public Class ComunicacaoOnline
 
         Try
 
-            log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, $"{minhaSESSAO.TraduzPalavra("Existem Registros Offline")} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{equipamentoId.ToString("00000")}")
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, $"{minhaSESSAO.TraduzPalavra("Existem Registros Offline")} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{equipamentoId.ToString("00000")}")
 
             Dim coff As New ComunicacaoOffline(minhaSESSAO)
 
-            log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, $"{minhaSESSAO.TraduzPalavra("Coletar Registros Offline")} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{equipamentoId.ToString("00000")}")
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, $"{minhaSESSAO.TraduzPalavra("Coletar Registros Offline")} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{equipamentoId.ToString("00000")}")
 
 
             ' The list is read once here only to count it and again below to process it.
@@ -24,7 +24,7 @@ Partial Public Class ComunicacaoOnline
 
             If numReg > 0 Then
 
-                log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, $"{minhaSESSAO.TraduzPalavra("Coletados")} {numReg.ToString} {minhaSESSAO.TraduzPalavra("registros").ToLower} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{equipamentoId.ToString("00000")}")
+                log_comu.SalvarLinha(TipoPacoteRegistro.Evento, $"{minhaSESSAO.TraduzPalavra("Coletados")} {numReg.ToString} {minhaSESSAO.TraduzPalavra("registros").ToLower} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{equipamentoId.ToString("00000")}")
                 coff.ProcessaRegistrosOffline(objTRIX.RetornaListaDadosOffline(equipamentoId), Nothing)
 
                 'apaga lista de registros offline
@@ -43,9 +43,9 @@ Partial Public Class ComunicacaoOnline
     ''' </summary>
     Private Sub objTrix_MudouEstado(Conectado As Boolean, EquipamentoId As Integer) Handles objTRIX.MudouEstado
         If Conectado = True Then
-            log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, $"{minhaSESSAO.TraduzPalavra("EquipamentoId")}: {EquipamentoId.ToString()} - Status: {minhaSESSAO.TraduzPalavra("Conectado")}")
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, $"{minhaSESSAO.TraduzPalavra("EquipamentoId")}: {EquipamentoId.ToString()} - Status: {minhaSESSAO.TraduzPalavra("Conectado")}")
         Else
-            log_comu.SalvarLinha(TipoPacoteRegistro.Configuracao, $"{minhaSESSAO.TraduzPalavra("EquipamentoId")}: {EquipamentoId.ToString()} - Status: {minhaSESSAO.TraduzPalavra("Desconectado")}")
+            log_comu.SalvarLinha(TipoPacoteRegistro.Evento, $"{minhaSESSAO.TraduzPalavra("EquipamentoId")}: {EquipamentoId.ToString()} - Status: {minhaSESSAO.TraduzPalavra("Desconectado")}")
         End If
 
         'obtem index do config
@@ -89,7 +89,7 @@ Partial Public Class ComunicacaoOnline
     End Sub
     Private Sub objTRIX_GirouBraco(DadosGiro As TrixXTM.stDadosGiro) Handles objTRIX.Girou
         Dim Msg = $"Giro - EquipamentoId: {DadosGiro.id_Equip} - Sentido: {DadosGiro.Sentido}"
-        log_comu.SalvarLinha(TipoPacoteRegistro.Geral, Msg)
+        log_comu.SalvarLinha(TipoPacoteRegistro.Evento, Msg)
         GravaGiro(DadosGiro.id_Equip, DadosGiro.Sentido, "")
     End Sub
     ''' <summary>
@@ -129,7 +129,7 @@ Partial Public Class ComunicacaoOnline
         strMsgLog = String.Format($"{minhaSESSAO.TraduzPalavra("Equipamento")} ID:{DadosRecebidos.Equipamento_codigo} {respOnline.Mensagem} {respOnline.TempoMensagem}")
 
 
-        log_comu.SalvarLinha(TipoPacoteRegistro.Registro, strMsgLog)
+        log_comu.SalvarLinha(TipoPacoteRegistro.Enviados, strMsgLog)
 
     End Sub
     Public Sub objTRIX_SalvarLog(Tipo As Comum.TipoPacoteRegistro, Linha As String) Handles objTRIX.SalvarLog

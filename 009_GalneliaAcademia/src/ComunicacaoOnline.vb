@@ -265,7 +265,7 @@ Partial Public Class ComunicacaoOnline
 
                 If boOK Then
 
-                    log_comu.SalvarLinha(Comum.TipoPacoteRegistro.Finalizacao, minhaSESSAO.TraduzPalavra("Finaliza", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & lstEQUIPAMENTOS(instancia_thread).ID.ToString("00000"))
+                    log_comu.SalvarLinha(Comum.TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Finaliza", False, False) & " - " & minhaSESSAO.TraduzPalavra("Equipamento", False, False) & " ID:" & lstEQUIPAMENTOS(instancia_thread).ID.ToString("00000"))
 
                     With lstEQUIPAMENTOS(instancia_thread)
                         '*** VERIFICA SE EXISTEM MENSAGENS ENVIANDO ***'

@@ -124,7 +124,7 @@ Public Class ConfigEtiquetas
   ''' duplicate-name check run before anything is written.
   ''' </summary>
   Public Function IncluirEtiqueta(Dados As stuETIQUETA) As ResultadoGravacaoEtiqueta
-    Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+    Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
     'Verifica dados
     IncluirEtiqueta = ChecaDados(Dados, xDB)
@@ -160,11 +160,11 @@ Public Class ConfigEtiquetas
     xDB.Atualiza()
 
     ' RetornaUltimoID is read after Atualiza, so it returns the id of the row just inserted.
-    modPUBLICO.GeraLog(minhaSESSAO, Log.EtiquetasIncluir, "ID: " + xDB.RetornaUltimoID("etiquetas", "").ToString)
+    Comum.modPUBLICO.GeraLog(minhaSESSAO, TiposLog.EtiquetasInclusao, "ID: " + xDB.RetornaUltimoID("etiquetas", "").ToString)
   End Function
 
   Public Function AlterarEtiqueta(xID As Integer, Dados As stuETIQUETA) As ResultadoGravacaoEtiqueta
-    Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+    Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
     'Verifica dados
     AlterarEtiqueta = ChecaDados(Dados, xDB)
@@ -204,7 +204,7 @@ Public Class ConfigEtiquetas
       Return ResultadoGravacaoEtiqueta.RegistroNaoEncontrado
     End If
 
-    modPUBLICO.GeraLog(minhaSESSAO, Log.EtiquetasAlterar, "ID: " + xID.ToString)
+    Comum.modPUBLICO.GeraLog(minhaSESSAO, TiposLog.EtiquetasAlteracao, "ID: " + xID.ToString)
   End Function
 
   Enum ResultadoExclusaoEtiqueta
@@ -221,7 +221,7 @@ Public Class ConfigEtiquetas
       Return ResultadoExclusaoEtiqueta.UsuarioNaoEncontrado
     End If
 
-    Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+    Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
     'Exclui na tabela etiquetas_itens
     xDB.Inicia_Delete("etiquetas_itens")
@@ -235,7 +235,7 @@ Public Class ConfigEtiquetas
       Return ResultadoExclusaoEtiqueta.RegistroNaoEncontrado
     End If
 
-    modPUBLICO.GeraLog(minhaSESSAO, Log.EtiquetasExcluir, "ID: " + xID.ToString)
+    Comum.modPUBLICO.GeraLog(minhaSESSAO, TiposLog.EtiquetasExclusao, "ID: " + xID.ToString)
     Return ResultadoExclusaoEtiqueta.OK
   End Function
   ''' <summary>
@@ -243,7 +243,7 @@ Public Class ConfigEtiquetas
   ''' False.
   ''' </summary>
   Public Function LocalizarEtiqueta(xID As Integer, ByRef Dados As stuETIQUETA) As Boolean
-    Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+    Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
     Dim SQL As String = "select * from etiquetas where id = " + xID.ToString
 
@@ -261,7 +261,7 @@ Public Class ConfigEtiquetas
   ''' single quotes are doubled.
   ''' </summary>
   Public Function RetornaID(Nome As String) As Integer
-    Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+    Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
     RetornaID = 0
     Dim SQL As String = "select id from etiquetas where nome = '" + If(Nome, "").Replace("'", "''") + "'"
@@ -277,7 +277,7 @@ Public Class ConfigEtiquetas
   ''' its layout id from DadosItem.EtiquetaID.
   ''' </summary>
   Public Sub IncluirItemEtiqueta(EtiquetaID As Integer, DadosItem As stuETIQUETA_ITEM)
-    Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+    Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
     xDB.Inicia_Insert("etiquetas_itens")
     xDB.Insere_Campo("etiqueta_id", DadosItem.EtiquetaID, TiposCampos.Inteiro)
@@ -300,7 +300,7 @@ Public Class ConfigEtiquetas
   End Sub
 
   Public Sub ApagarItensEtiqueta(EtiquetaID As Integer)
-    Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+    Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
     xDB.Inicia_Delete("etiquetas_itens")
     xDB.Insere_Where("etiqueta_id", EtiquetaID, TiposCampos.Inteiro, "=")
     xDB.Atualiza()
@@ -312,7 +312,7 @@ Public Class ConfigEtiquetas
   ''' </summary>
   Public Function RetornaItensEtiqueta(EtiquetaID As Integer) As stuETIQUETA_ITEM()
     Dim xLista As List(Of stuETIQUETA_ITEM) = New List(Of stuETIQUETA_ITEM)
-    Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+    Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
     Dim SQL As String = "select * from etiquetas_itens where etiqueta_id = " + EtiquetaID.ToString + " order by id"
     Using dt As DataTable = xDB.RetornaTabela(SQL, 0)
       For Each item As DataRow In dt.Rows

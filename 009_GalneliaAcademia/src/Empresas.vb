@@ -91,7 +91,7 @@ Public Class Empresas
         Try
             Dim objRestricoes As New RestricoesCadastros(minhaSESSAO)
             ' A True result from the restriction check ends the call with OK and writes nothing.
-            If objRestricoes.VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Empresa, RestricoesCadastros.TiposAcao.Criacao) Then
+            If objRestricoes.VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Empresas, RestricoesCadastros.TiposAcao.Incluir) Then
                 Return ResultadoGravacaoEmpresa.OK
             End If
 
@@ -161,7 +161,7 @@ Public Class Empresas
     Public Function AlterarEmpresa(ByVal EmpresaID As Integer, ByVal DadosEmpresa As stuEMPRESA, AlterarLogo As Boolean) As ResultadoGravacaoEmpresa
         Try
             Dim objRestricoes As New RestricoesCadastros(minhaSESSAO)
-            If objRestricoes.VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Empresa, RestricoesCadastros.TiposAcao.Alteracao) Then
+            If objRestricoes.VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Empresas, RestricoesCadastros.TiposAcao.Alterar) Then
                 Return ResultadoGravacaoEmpresa.OK
             End If
 
@@ -249,7 +249,7 @@ Public Class Empresas
         End If
 
         Dim objRestricoes As New RestricoesCadastros(minhaSESSAO)
-        If objRestricoes.VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Empresa, RestricoesCadastros.TiposAcao.Exclusao) Then
+        If objRestricoes.VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Empresas, RestricoesCadastros.TiposAcao.Excluir) Then
             Return ResultadoExclusaoEmpresa.OK
         End If
 

@@ -95,7 +95,7 @@ Public Class Exercicios
 
         If res.VerificaRestricaoCadastro(_sessao.DadosUsuario.ID,
                 RestricoesCadastros.TiposTelasCadastro.Exercicios,
-                RestricoesCadastros.TiposAcao.Inclusao) Then
+                RestricoesCadastros.TiposAcao.Incluir) Then
             Return ResultadoGravacaoExercicio.OK
         End If
 
@@ -116,7 +116,7 @@ Public Class Exercicios
 
         If res.VerificaRestricaoCadastro(_sessao.DadosUsuario.ID,
                 RestricoesCadastros.TiposTelasCadastro.Exercicios,
-                RestricoesCadastros.TiposAcao.Alteracao) Then
+                RestricoesCadastros.TiposAcao.Alterar) Then
             Return ResultadoGravacaoExercicio.OK
         End If
 
@@ -134,7 +134,7 @@ Public Class Exercicios
 
         If res.VerificaRestricaoCadastro(_sessao.DadosUsuario.ID,
                 RestricoesCadastros.TiposTelasCadastro.Exercicios,
-                RestricoesCadastros.TiposAcao.Exclusao) Then
+                RestricoesCadastros.TiposAcao.Excluir) Then
             Return ResultadoExclusaoExercicio.OK
         End If
 
@@ -173,7 +173,7 @@ Public Class Exercicios
         End If
 
         GeraLog(_sessao,
-                Log.Acao.ExcluirExercicio,
+                TiposLog.ExerciciosExclusao,
                 "ID " & id)
 
         Return ResultadoExclusaoExercicio.OK
@@ -362,11 +362,11 @@ Public Class Exercicios
                 dados.Id = RetornaId(dados.Nome)
 
                 GeraLog(_sessao,
-                        Log.Acao.IncluirExercicio,
+                        TiposLog.ExerciciosInclusao,
                         "ID " & dados.Id)
             Else
                 GeraLog(_sessao,
-                        Log.Acao.AlterarExercicio,
+                        TiposLog.ExerciciosAlteracao,
                         "ID " & dados.Id)
             End If
 

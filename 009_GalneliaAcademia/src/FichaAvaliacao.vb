@@ -71,7 +71,7 @@ Public Class FichaAvaliacao
 
     Public Function IncluirFichaAvaliacao(ByVal Dados As stFichaAvaliacao) As ResultadoGravacaoFichaAvaliacao
 
-        Dim Database = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim Database = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
         ' Dados is ByVal, so clearing the id only affects the duplicate check here and never
         ' the caller's copy.
         Dados.ID = 0
@@ -90,14 +90,14 @@ Public Class FichaAvaliacao
         Database.Atualiza()
 
         ' The new id is read only after the insert and is used only for the log text.
-        modPUBLICO.GeraLog(minhaSESSAO, 192, "ID = " + Database.RetornaUltimoID("avaliacao").ToString)
+        Comum.modPUBLICO.GeraLog(minhaSESSAO, 192, "ID = " + Database.RetornaUltimoID("avaliacao").ToString)
         Return ResultadoGravacaoFichaAvaliacao.OK
 
     End Function
 
     Public Function AlterarFichaAvaliacao(ByVal xID As Integer, ByVal Dados As stFichaAvaliacao) As ResultadoGravacaoFichaAvaliacao
 
-        Dim Database = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim Database = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
         Dados.ID = xID
 
         Dim Erro = ChecaDadosFichaAvaliacao(Dados, Database)
@@ -114,7 +114,7 @@ Public Class FichaAvaliacao
         ' Zero rows updated means the id does not exist.
         If Database.Atualiza() = 0 Then Return ResultadoGravacaoFichaAvaliacao.RegistroNaoEncontrado
 
-        modPUBLICO.GeraLog(minhaSESSAO, 193, "ID = " + xID.ToString)
+        Comum.modPUBLICO.GeraLog(minhaSESSAO, 193, "ID = " + xID.ToString)
         Return ResultadoGravacaoFichaAvaliacao.OK
 
     End Function
@@ -124,7 +124,7 @@ Public Class FichaAvaliacao
         ' No user in the session means nothing is deleted, not even the answers.
         If minhaSESSAO.DadosUsuario.ID = 0 Then Return ResultadoExclusaoFichaAvaliacao.UsuarioNaoEncontrado
 
-        Dim Database = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim Database = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
         ' Answers are removed before the assessment row. If no assessment matches, the result
         ' is RegistroNaoEncontrado, but answers with that id have already been removed.
         Database.Inicia_Delete("avaliacao_respostas")
@@ -136,7 +136,7 @@ Public Class FichaAvaliacao
         ' A delete that touches no row is reported as not found.
         If Database.Atualiza() = 0 Then Return ResultadoExclusaoFichaAvaliacao.RegistroNaoEncontrado
 
-        modPUBLICO.GeraLog(minhaSESSAO, 194, "ID = " + xID.ToString)
+        Comum.modPUBLICO.GeraLog(minhaSESSAO, 194, "ID = " + xID.ToString)
         Return ResultadoExclusaoFichaAvaliacao.OK
 
     End Function
@@ -183,7 +183,7 @@ Public Class FichaAvaliacao
     Public Function IncluirFichaAvaliacaoQuestao(ByVal Dados As stFichaAvaliacaoQuestao) As ResultadoGravacaoFichaAvaliacaoQuestao
 
 
-        Dim Database = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim Database = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
         Dados.ID = 0
 
         Dim Erro = ChecaDadosFichaAvaliacaoQuestao(Dados, Database)
@@ -196,7 +196,7 @@ Public Class FichaAvaliacao
         Database.Insere_Campo("ordem", RetornaNovaOrdemQuestao, TiposCampos.Inteiro)
         Database.Atualiza()
 
-        modPUBLICO.GeraLog(minhaSESSAO, 195, "ID = " + Database.RetornaUltimoID("avaliacao_questoes").ToString)
+        Comum.modPUBLICO.GeraLog(minhaSESSAO, 195, "ID = " + Database.RetornaUltimoID("avaliacao_questoes").ToString)
         Return ResultadoGravacaoFichaAvaliacaoQuestao.OK
 
 
@@ -204,7 +204,7 @@ Public Class FichaAvaliacao
 
     Public Function AlterarFichaAvaliacaoQuestao(ByVal xID As Integer, ByVal Dados As stFichaAvaliacaoQuestao) As ResultadoGravacaoFichaAvaliacaoQuestao
 
-        Dim Database = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim Database = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
         Dados.ID = xID
 
         Dim Erro = ChecaDadosFichaAvaliacaoQuestao(Dados, Database)
@@ -216,7 +216,7 @@ Public Class FichaAvaliacao
         Database.Insere_Where("id", xID, TiposCampos.Inteiro)
         If Database.Atualiza() = 0 Then Return ResultadoGravacaoFichaAvaliacaoQuestao.RegistroNaoEncontrado
 
-        modPUBLICO.GeraLog(minhaSESSAO, 196, "ID = " + xID.ToString)
+        Comum.modPUBLICO.GeraLog(minhaSESSAO, 196, "ID = " + xID.ToString)
         Return ResultadoGravacaoFichaAvaliacaoQuestao.OK
 
     End Function
@@ -225,7 +225,7 @@ Public Class FichaAvaliacao
 
         If minhaSESSAO.DadosUsuario.ID = 0 Then Return ResultadoExclusaoFichaAvaliacaoQuestao.UsuarioNaoEncontrado
 
-        Dim Database = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim Database = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
         ' A question that any stored answer points to is never deleted, so answers always
         ' refer to an existing question.
@@ -235,7 +235,7 @@ Public Class FichaAvaliacao
         Database.Insere_Where("id", xID, TiposCampos.Inteiro)
         If Database.Atualiza() = 0 Then Return ResultadoExclusaoFichaAvaliacaoQuestao.RegistroNaoEncontrado
 
-        modPUBLICO.GeraLog(minhaSESSAO, 197, "ID = " + xID.ToString)
+        Comum.modPUBLICO.GeraLog(minhaSESSAO, 197, "ID = " + xID.ToString)
 
         ' Closes the gap left by the deleted question by renumbering every remaining question
         ' 1..n in its current order. Example: orders 1,2,3,4 with 2 deleted become 1,2,3.
@@ -461,7 +461,7 @@ Public Class FichaAvaliacao
 
     Public Sub ApagaRespostasAvaliacao(ByVal AvaliacaoID As Integer)
 
-        Dim Database = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim Database = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
         Database.Inicia_Delete("avaliacao_respostas")
         Database.Insere_Where("avaliacao_id", AvaliacaoID, TiposCampos.Inteiro)
         Database.Atualiza()
@@ -473,7 +473,7 @@ Public Class FichaAvaliacao
     ''' </summary>
     Public Sub InsereRespostaAvaliacao(ByVal Dados As stFichaAvaliacaoResposta)
 
-        Dim Database = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim Database = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
         ' An empty answer is not stored. RetornaRespostaAvaliacao then gives Nothing for that
         ' question.
@@ -510,7 +510,7 @@ Public Class FichaAvaliacao
     ''' </summary>
     Public Sub AlteraOrdemQuestao(ByVal xID As Integer, ByVal Ordem As Integer)
 
-        Dim Database = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim Database = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
         Database.Inicia_Update("avaliacao_questoes")
         Database.Insere_Campo("ordem", Ordem, TiposCampos.Inteiro)
@@ -597,7 +597,7 @@ Public Class FichaAvaliacao
     ''' </summary>
     Private Function RetornaNovaOrdemQuestao() As Integer
 
-        Dim Database = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim Database = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
         Using dt As DataTable = Database.RetornaTabela("select max(ordem) as ordem from avaliacao_questoes")
 

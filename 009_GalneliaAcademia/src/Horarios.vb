@@ -43,7 +43,7 @@ Public Class Horarios
             ' written or logged.
             If (New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Horarios, RestricoesCadastros.TiposAcao.Incluir) = True) Then Return ResultadoGravacaoHorario.OK
 
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             ' Checa_Dados takes the structure ByRef, so the trimmed name it sets is the one used
             ' by the duplicate check and the insert below. The caller's copy keeps the untrimmed
             ' name because this parameter is ByVal.
@@ -63,7 +63,7 @@ Public Class Horarios
                 IncluirHorario = ResultadoGravacaoHorario.OK
                 ' The logged ID is found again by name, so this relies on the duplicate-name check
                 ' above keeping names unique.
-                Call modPUBLICO.GeraLog(minhaSESSAO, 22, "ID " & RetornaID(DadosHorario.Nome))
+                Call Comum.modPUBLICO.GeraLog(minhaSESSAO, 22, "ID " & RetornaID(DadosHorario.Nome))
             End If
 
         Catch ex As Exception
@@ -75,7 +75,7 @@ Public Class Horarios
         Try
             If (New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Horarios, RestricoesCadastros.TiposAcao.Alterar) = True) Then Return ResultadoGravacaoHorario.OK
 
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
             AlterarHorario = Checa_Dados(DadosHorario, xDB)
             If (AlterarHorario <> ResultadoGravacaoHorario.OK) Then Exit Function
@@ -100,7 +100,7 @@ Public Class Horarios
                 Call xDB.Insere_Where("id", HorarioID, TiposCampos.Inteiro, "=")
                 Call xDB.Atualiza()
 
-                Call modPUBLICO.GeraLog(minhaSESSAO, 23, "ID " & HorarioID)
+                Call Comum.modPUBLICO.GeraLog(minhaSESSAO, 23, "ID " & HorarioID)
 
                 AlterarHorario = ResultadoGravacaoHorario.OK
             End If
@@ -116,7 +116,7 @@ Public Class Horarios
             If (New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Horarios, RestricoesCadastros.TiposAcao.Excluir) = True) Then Return ResultadoExclusaoHorario.OK
 
             Dim erro As Integer
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
             ' Comparing an Integer with Nothing tests for 0, so a session user ID of 0 counts as
             ' no user.
@@ -162,7 +162,7 @@ Public Class Horarios
                 Exit Function
             End If
 
-            Call modPUBLICO.GeraLog(minhaSESSAO, 23, "ID " & HorarioID)
+            Call Comum.modPUBLICO.GeraLog(minhaSESSAO, 23, "ID " & HorarioID)
 
             ExcluirHorario = ResultadoExclusaoHorario.OK
         Catch ex As Exception
@@ -172,7 +172,7 @@ Public Class Horarios
 
     Public Function LocalizarHorario(ByVal Nome As String, ByRef DadosHorario As stuHORARIO) As Boolean
         Try
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             ' Returning Nothing from a Boolean function yields False, so a rejected name looks the
             ' same as a name that is not found.
             If (xDB.AntiSQLIn(Nome) = True) Then Return Nothing
@@ -193,7 +193,7 @@ Public Class Horarios
     Public Function RetornaID(ByVal Nome As String) As Integer
         Try
             Dim retorno As Integer = 0
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             ' Here Nothing becomes 0, the same value returned when no schedule has this name.
             If (xDB.AntiSQLIn(Nome) = True) Then Return Nothing
             Dim xDT As DataTable = xDB.RetornaTabela("SELECT ID FROM horarios WHERE nome = '" & Replace(Nome, "'", "''") & "'", 0)
@@ -212,7 +212,7 @@ Public Class Horarios
         Try
             ' An empty string is returned when no schedule has this ID.
             Dim retorno As String = ""
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             Dim xDT As DataTable = xDB.RetornaTabela("SELECT Nome FROM horarios WHERE id = " & HorarioID, 0)
             If (xDT.Rows.Count = 0) Then
             Else
@@ -227,7 +227,7 @@ Public Class Horarios
 
     Public Function LocalizarHorario(ByVal HorarioID As Integer, ByRef DadosHorario As stuHORARIO) As Boolean
         Try
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             Dim xDT As DataTable = xDB.RetornaTabela("SELECT * FROM horarios WHERE ID = " & HorarioID, 0)
             If (xDT.Rows.Count = 0) Then
                 Return False
@@ -262,7 +262,7 @@ Public Class Horarios
     ''' Validates the name and the session user before any write. DadosHorario is ByRef because its
     ''' Nome is trimmed in place.
     ''' </summary>
-    Private Function Checa_Dados(ByRef DadosHorario As stuHORARIO, ByRef xDB As IDBConnection) As ResultadoGravacaoHorario
+    Private Function Checa_Dados(ByRef DadosHorario As stuHORARIO, ByRef xDB As Galnelia.DBA.IDBConnection) As ResultadoGravacaoHorario
         ' A name of only spaces trims to empty and is reported as NomeVazio, not
         ' NomeCaracsInvalidos.
         If (String.IsNullOrEmpty(DadosHorario.Nome) = False) Then DadosHorario.Nome = DadosHorario.Nome.Trim()

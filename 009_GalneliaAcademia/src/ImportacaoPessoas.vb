@@ -229,7 +229,7 @@ Public Class ImportacaoPessoas
         Dim lPessoaResp As Pessoas.stuPESSOA
         Dim consulta As New Galnelia.Comum.Consultas(minhaSESSAO)
         Dim arquivo_total_linhas As Long
-        Dim ComandoSelect As New Text.StringBuilder
+        Dim ComandoSelect As New System.Text.StringBuilder
         ' A single Pessoas instance serves every lookup and save for the whole file.
         Dim iPessoa As New Pessoas(minhaSESSAO)
         Dim CampoPosicao As Integer

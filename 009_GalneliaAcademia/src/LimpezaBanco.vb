@@ -46,7 +46,7 @@ Public Class LimpezaBanco
       Try
          If Not cancelado AndAlso LimpConfig.DesligarPessoasDias > 0 Then
             sSql.Append("select id from pessoas where estado <> ")
-            sSql.Append(Pessoas.EstadosCatraca.DESLIGADO)
+            sSql.Append(Comum.TipoEstadoPessoa.Desligado)
             sSql.Append(" and not id in (")
             sSql.Append("select p.id from pessoas p, eventos_acessos a where p.id = a.pessoa_id and a.data >= ")
             sSql.Append(dados.DataSQL(Date.Now.Date.AddDays(LimpConfig.DesligarPessoasDias * -1)))
@@ -62,10 +62,10 @@ Public Class LimpezaBanco
 
                   ' desvincular do numerario
                   pess.AlterarNumero(CInt(dt.Rows(i)("id")), Comum.TiposNumero.NFolha, "", Nothing, Nothing, True)
-                  pess.AlterarNumero(CInt(dt.Rows(i)("id")), Comum.TiposNumero.NCracha, "", Nothing, Nothing, True)
+                  pess.AlterarNumero(CInt(dt.Rows(i)("id")), Comum.TiposNumero.NIdentificador, "", Nothing, Nothing, True)
 
                   db.Inicia_Update("pessoas")
-                  db.Insere_Campo("estado", Pessoas.EstadosCatraca.DESLIGADO, DBA.TiposCampos.Inteiro)
+                  db.Insere_Campo("estado", Comum.TipoEstadoPessoa.Desligado, DBA.TiposCampos.Inteiro)
                   db.Insere_Where("id", CInt(dt.Rows(i)("id")), DBA.TiposCampos.Inteiro, "=")
                   db.Atualiza()
                Next

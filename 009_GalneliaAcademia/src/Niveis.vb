@@ -32,12 +32,12 @@ Public Class Niveis
         Try
             Dim resultado As ResultadoGravacaoNivelDeAcesso
 
-            If New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.NivelDeAcesso,
+            If New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.NiveisDeAcesso,
                                     RestricoesCadastros.TiposAcao.Incluir) Then
                 Return ResultadoGravacaoNivelDeAcesso.OK
             End If
 
-            Dim db As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim db As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
             'Verifica se os dados do nível foram preenchidos corretamente
             resultado = Checa_Dados(DadosNivel, db)
@@ -84,12 +84,12 @@ Public Class Niveis
         Try
             Dim resultado As ResultadoGravacaoNivelDeAcesso
 
-            If New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.NivelDeAcesso,
+            If New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.NiveisDeAcesso,
                                     RestricoesCadastros.TiposAcao.Alterar) Then
                 Return ResultadoGravacaoNivelDeAcesso.OK
             End If
 
-            Dim db As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim db As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
             'Verifica se os dados do nível foram preenchidos corretamente
             resultado = Checa_Dados(DadosNivel, db)
@@ -153,12 +153,12 @@ Public Class Niveis
     Public Function ExcluirNivelDeAcesso(ByVal NivelID As Integer) As ResultadoExclusaoNivelDeAcesso
         Try
 
-            If New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.NivelDeAcesso,
+            If New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.NiveisDeAcesso,
                                     RestricoesCadastros.TiposAcao.Excluir) Then
                 Return ResultadoExclusaoNivelDeAcesso.OK
             End If
 
-            Dim db As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim db As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
             If minhaSESSAO.DadosUsuario.ID = 0 Then
                 Return ResultadoExclusaoNivelDeAcesso.UsuarioNaoEncontrado
@@ -199,7 +199,7 @@ Public Class Niveis
 
     Public Function LocalizarNivel(ByVal Descricao As String, ByRef DadosNivel As stuNIVEL) As Boolean
         Try
-            Dim db As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim db As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
             If db.AntiSQLIn(Descricao) Then
                 Return False
@@ -223,7 +223,7 @@ Public Class Niveis
     Public Function RetornaID(ByVal Descricao As String) As Integer
         Try
             Dim retorno As Integer = 0
-            Dim db As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim db As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
             If db.AntiSQLIn(Descricao) Then
                 Return 0
@@ -244,7 +244,7 @@ Public Class Niveis
     Public Function RetornaDescricao(ByVal NivelID As Integer) As String
         Dim Retorno As String = ""
         Try
-            Dim db As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim db As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             Dim dt As DataTable = db.RetornaTabela("SELECT Descricao FROM niveis WHERE id = " & NivelID, 0)
 
             If dt.Rows.Count Then
@@ -262,7 +262,7 @@ Public Class Niveis
 
     Public Function LocalizarNivel(ByVal NivelID As Integer, ByRef DadosNivel As stuNIVEL) As Boolean
         Try
-            Dim db As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim db As Galnelia.DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             Dim dt As DataTable = db.RetornaTabela("SELECT * FROM niveis WHERE ID = " & NivelID, 0)
 
             If dt.Rows.Count Then
@@ -316,7 +316,7 @@ Public Class Niveis
         End With
     End Sub
 
-    Private Function Checa_Dados(ByRef DadosNivel As stuNIVEL, ByRef xDB As IDBConnection) As ResultadoGravacaoNivelDeAcesso
+    Private Function Checa_Dados(ByRef DadosNivel As stuNIVEL, ByRef xDB As Galnelia.DBA.IDBConnection) As ResultadoGravacaoNivelDeAcesso
         If Not String.IsNullOrEmpty(DadosNivel.Descricao) Then
             DadosNivel.Descricao = DadosNivel.Descricao.Trim
         End If

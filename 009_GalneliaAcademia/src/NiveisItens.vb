@@ -14,7 +14,7 @@ Public Class NiveisItens
 
     Public Function IncluirItemNivel(DadosItensNiveis As stuNIVEISITENS) As ResultadoGravacaoItensNivelDeAcesso
         Try
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             Dim rsp As ResultadoGravacaoItensNivelDeAcesso = ResultadoGravacaoItensNivelDeAcesso.OK
 
             ' Nothing is written unless validation returns OK, and the failing code goes back to
@@ -50,7 +50,7 @@ Public Class NiveisItens
 
     Public Function AlterarItemNivel(ItemNivelID As Integer, DadosItensNiveis As stuNIVEISITENS) As ResultadoGravacaoItensNivelDeAcesso
         Try
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
 
             Dim rsp As ResultadoGravacaoItensNivelDeAcesso
 
@@ -87,7 +87,7 @@ Public Class NiveisItens
 
     Public Function ExcluirItemNivel(ItemNivelID As Integer) As ResultadoExclusaoItensNiveisDeAcesso
         Try
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             Dim result As Integer
 
             ' The user check comes before the delete, so a session with user ID 0 never removes
@@ -118,7 +118,7 @@ Public Class NiveisItens
     ''' </summary>
     Public Function ExcluirItemNivelGrupo(NivelID As Integer) As ResultadoExclusaoItensNiveisDeAcesso
         Try
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             Dim result As Integer
 
             If minhaSESSAO.DadosUsuario.ID = 0 Then
@@ -142,7 +142,7 @@ Public Class NiveisItens
 
     Public Function LocalizarItemNivel(ItemNivelID As Integer, ByRef DadosItensNiveis As stuNIVEISITENS) As Boolean
         Try
-            Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+            Dim xDB As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
             Dim xDT As DataTable
 
             xDT = xDB.RetornaTabela("SELECT * FROM Niveis_itens WHERE ID = " & ItemNivelID, 0)

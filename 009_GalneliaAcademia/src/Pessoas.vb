@@ -215,12 +215,12 @@ Public Class Pessoas
             Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
             Dim RetorneiCode As ResultadoGravacaoPessoa
             ' Verifica qual o estado para configurar horário e nível
-            If DadosPessoa.Estado <> TipoEstadoPessoa.Visitante Then
+            If DadosPessoa.Estado <> TipoEstadoPessoa.Ativo Then
                 DadosPessoa.HorarioID = 1
                 DadosPessoa.NivelID = 1
             End If
 
-            If DadosPessoa.Estado = TipoEstadoPessoa.Atleta Then
+            If DadosPessoa.Estado = TipoEstadoPessoa.Desligado Then
                 DadosPessoa.NIdentificador = ""
                 DadosPessoa.NProvisorio = ""
                 DadosPessoa.NFolha = ""
@@ -536,12 +536,12 @@ Public Class Pessoas
             Dim NProvisorioAntes As String
             Dim ClassifIDAntes As Integer
             ' Verifica qual o estado para configurar horário e nível
-            If DadosPessoa.Estado <> TipoEstadoPessoa.Visitante Then
+            If DadosPessoa.Estado <> TipoEstadoPessoa.Ativo Then
                 DadosPessoa.HorarioID = 1
                 DadosPessoa.NivelID = 1
             End If
 
-            If DadosPessoa.Estado = TipoEstadoPessoa.Atleta Then
+            If DadosPessoa.Estado = TipoEstadoPessoa.Desligado Then
                 DadosPessoa.NIdentificador = ""
                 DadosPessoa.NProvisorio = ""
                 DadosPessoa.NFolha = ""

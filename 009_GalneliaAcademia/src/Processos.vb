@@ -162,7 +162,7 @@ Public Class Processos
 
                 ' The insert does not return the new key, so the ID is looked up again by the
                 ' unique description for the log.
-                Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.AcoesLog.IncluirProcesso, "ID " & RetornaID(DadosProcesso.Descricao))
+                Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.TiposLog.ProcessosInclusao, "ID " & RetornaID(DadosProcesso.Descricao))
 
             End If
 
@@ -216,7 +216,7 @@ Public Class Processos
                 DB.Insere_Where("id", ProcessoID, TiposCampos.Inteiro, "=")
                 DB.Atualiza()
 
-                Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.AcoesLog.AlterarProcesso, "ID " & ProcessoID)
+                Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.TiposLog.ProcessosAlteracao, "ID " & ProcessoID)
 
                 ret = ResultadoGravacaoProcessos.OK
 
@@ -333,7 +333,7 @@ Public Class Processos
             ' has been overwritten.
             If intAfetados = 0 Then Return ResultadoExclusaoProcessos.RegistroNaoEncontrado
 
-            Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.AcoesLog.ExcluirProcesso, "ID " & ProcessoID)
+            Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.TiposLog.ProcessosExclusao, "ID " & ProcessoID)
 
             'Retornando OK
             Return ResultadoExclusaoProcessos.OK

@@ -9,7 +9,7 @@ Public Class Produtos
         Dim xResult As ResultadoGravacaoProduto
         Dim xDB As DBA.IDBConnection
 
-        If (New Comum.RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(Me.minhaSESSAO.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Produtos, Comum.RestricoesCadastros.TiposAcao.Inclusao)) Then
+        If (New Comum.RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(Me.minhaSESSAO.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.ConsumoProdutos, Comum.RestricoesCadastros.TiposAcao.Incluir)) Then
             Return ResultadoGravacaoProduto.OK
         End If
 
@@ -38,7 +38,7 @@ Public Class Produtos
             xDB.Insere_Campo("criacao_data", Now, DBA.TiposCampos.DataHora)
 
             If xDB.Atualiza > 0 Then
-                Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.Enumeracoes.TiposLogsSistema.lgCadastroProduto, "ID " & Me.RetornaID(Dados.Codigo).ToString)
+                Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.TiposLog.ProdutosInclusao, "ID " & Me.RetornaID(Dados.Codigo).ToString)
                 xResult = ResultadoGravacaoProduto.OK
             Else
                 xResult = ResultadoGravacaoProduto.RegistroNaoEncontrado
@@ -52,7 +52,7 @@ Public Class Produtos
         Dim xResult As ResultadoGravacaoProduto
         Dim xDB As DBA.IDBConnection
 
-        If (New Comum.RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(Me.minhaSESSAO.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Produtos, Comum.RestricoesCadastros.TiposAcao.Alteracao)) Then
+        If (New Comum.RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(Me.minhaSESSAO.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.ConsumoProdutos, Comum.RestricoesCadastros.TiposAcao.Alterar)) Then
             Return ResultadoGravacaoProduto.OK
         End If
 
@@ -82,7 +82,7 @@ Public Class Produtos
             xDB.Insere_Where("id", xID, DBA.TiposCampos.Inteiro, "=")
 
             If xDB.Atualiza > 0 Then
-                Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.Enumeracoes.TiposLogsSistema.lgEdicaoProduto, "ID " & xID.ToString)
+                Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.TiposLog.ProdutosAlteracao, "ID " & xID.ToString)
                 xResult = ResultadoGravacaoProduto.OK
             Else
                 xResult = ResultadoGravacaoProduto.RegistroNaoEncontrado
@@ -95,7 +95,7 @@ Public Class Produtos
     Public Function ExcluirProduto(ByVal xID As Integer) As ResultadoExclusaoProduto
         Dim xDB As DBA.IDBConnection
 
-        If (New Comum.RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(Me.minhaSESSAO.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Produtos, Comum.RestricoesCadastros.TiposAcao.Exclusao)) Then
+        If (New Comum.RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(Me.minhaSESSAO.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.ConsumoProdutos, Comum.RestricoesCadastros.TiposAcao.Excluir)) Then
             Return ResultadoExclusaoProduto.OK
         End If
 
@@ -111,7 +111,7 @@ Public Class Produtos
         xDB.Insere_Where("id", xID, DBA.TiposCampos.Inteiro, "=")
 
         If xDB.Atualiza > 0 Then
-            Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.Enumeracoes.TiposLogsSistema.lgExclusaoProduto, "ID " & xID.ToString)
+            Comum.modPUBLICO.GeraLog(minhaSESSAO, Comum.TiposLog.ProdutosExclusao, "ID " & xID.ToString)
             Return ResultadoExclusaoProduto.OK
         Else
             Return ResultadoExclusaoProduto.RegistroNaoEncontrado

@@ -236,7 +236,7 @@ Partial Public Class Relatorios
                 ' Shows the date as dd/MM/yyyy, then the hour text, then the equipment of that
                 ' access.
                 tabela.Rows(i).Item("ultimo_acesso") = CDate(tabela.Rows(i).Item("data")).ToString("dd/MM/yyyy") & " " &
-                                                       modPUBLICO.HoraSegundos(CInt(tabela.Rows(i).Item("hora"))) & " - " &
+                                                       Comum.modPUBLICO.HoraSegundos(CInt(tabela.Rows(i).Item("hora"))) & " - " &
                                                        tabela.Rows(i).Item("equipamento").ToString()
             Else
                 tabela.Rows(i).Item("ultimo_acesso") = ""

@@ -194,14 +194,14 @@ Partial Public Class Relatorios
             Relatorio.AppendLine(FormataTexto(minhaSESSAO.TraduzPalavra("INSTRUTOR", False, False) & ": " & Aux_Str.ToUpper, 40, False))
 
             Aux_Str = If(IsDBNull(Dt.Rows(0)("reavaliacao")), "", CDate(Dt.Rows(0)("reavaliacao")).ToString("dd/MM/yyyy"))
-            Relatorio.AppendLine(FormataTexto(modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("Reavaliação", False, False)).ToUpper & ": " & Aux_Str, 40, False))
+            Relatorio.AppendLine(FormataTexto(Comum.modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("Reavaliação", False, False)).ToUpper & ": " & Aux_Str, 40, False))
 
             Aux_Str = If(IsDBNull(Dt.Rows(0)("obs")), "", Dt.Rows(0)("obs").ToString)
             Relatorio.AppendLine(FormataTexto(minhaSESSAO.TraduzPalavra("OBS", False, False) & ": " & Aux_Str.ToUpper, 40, False))
 
             Relatorio.AppendLine(StrDup(40, "-"c))
             'títulos
-            Relatorio.AppendLine(FormataTexto(modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("Exercício", False, False)).ToUpper & "               S. " & minhaSESSAO.TraduzPalavra("rep/tem", False, False).ToUpper & " " & minhaSESSAO.TraduzPalavra("carga", False, False).ToUpper, 40, False))
+            Relatorio.AppendLine(FormataTexto(Comum.modPUBLICO.Tira_Acentos(minhaSESSAO.TraduzPalavra("Exercício", False, False)).ToUpper & "               S. " & minhaSESSAO.TraduzPalavra("rep/tem", False, False).ToUpper & " " & minhaSESSAO.TraduzPalavra("carga", False, False).ToUpper, 40, False))
 
             Relatorio.AppendLine(StrDup(40, "-"c))
 
@@ -484,7 +484,7 @@ Partial Public Class Relatorios
 
                 If UsarMascaraNIdentificador Then
                     strColuna = "n_identificador"
-                    modPUBLICO.OcultaColuna(dtGrade, strColuna)
+                    Comum.modPUBLICO.OcultaColuna(dtGrade, strColuna)
                 End If
 
                 For Each linha In dtGrade.Rows
@@ -553,7 +553,7 @@ Partial Public Class Relatorios
             dtGrade = DT
             If UsarMascaraNIdentificador Then
                 strColuna = "n_identificador"
-                modPUBLICO.OcultaColuna(dtGrade, strColuna)
+                Comum.modPUBLICO.OcultaColuna(dtGrade, strColuna)
             End If
         End If
 

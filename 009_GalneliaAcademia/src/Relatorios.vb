@@ -38,7 +38,7 @@ Partial Public Class Relatorios
     ''' </summary>
     Public Function DtContasReceberEmAtraso(ByVal stuFILTRO As stuFILTRO_CONTA_RECEBER_ATRASO) As DataTable
         Dim CONSULTAS As New Consultas(minhaSESSAO)
-        Dim DBABase As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
+        Dim DBABase As IDBConnection = Comum.modPUBLICO.Cria_Database(minhaSESSAO)
         Dim DtEntrada As DataTable
         Dim DtSaida As DataTable
         Dim DataRowE As DataRow

@@ -20,7 +20,7 @@ Partial Public Class Relatorios
         Dim sqlAcessos As New Text.StringBuilder
         Dim classeUsuario As New Usuarios(minhaSESSAO)
         Dim classeEmpresas As New Empresas(minhaSESSAO, False, False)
-        Dim Logo() As Byte
+        Dim Logo As Image
         Dim rest_consulta As String
         Dim retorno As stuRELATORIO = Nothing
 
@@ -154,7 +154,7 @@ Partial Public Class Relatorios
         Dim Consultas As New Consultas(minhaSESSAO)
         Dim sqlAcessos As New Text.StringBuilder
         Dim Linha As DataRow
-        Dim Logo() As Byte
+        Dim Logo As Image
         Dim classeFiltro1 As Filtro1
         Dim classeFiltro2 As Filtro2
         Dim classeUsuario As New Usuarios(minhaSESSAO)
@@ -250,15 +250,15 @@ Partial Public Class Relatorios
             Select Case FiltroSentido
                 Case 1 'entrada
                     .Append(" and eventos_acessos.tipo_acesso = ")
-                    .Append(TiposAcessos.Entrada)
+                    .Append(TiposRegistroAcesso.Entrada)
 
                 Case 2 'saída
                     .Append(" and eventos_acessos.tipo_acesso = ")
-                    .Append(TiposAcessos.Saida)
+                    .Append(TiposRegistroAcesso.Saida)
 
                 Case 3 'bilhetes
                     .Append(" and eventos_acessos.tipo_acesso = ")
-                    .Append(TiposAcessos.Bilhetes)
+                    .Append(TiposRegistroAcesso.Registro)
             End Select
 
             ' Any value other than 255 restricts to a single peripheral. CByte requires the value
@@ -363,7 +363,7 @@ Partial Public Class Relatorios
         Dim Classeconsulta As Consultas = Nothing
         Dim classeEmpresas As Empresas
         Dim EmpresaID As Integer
-        Dim Logo() As Byte
+        Dim Logo As Image
         Dim N_identificador As String = ""
         Dim hora_inicial As Integer
         Dim retorno As stuRELATORIO = Nothing

@@ -389,9 +389,9 @@ Public Class ImportarBancos
                 xPESSOA.HorarioID = 1
 
                 If CInt(xROW("estado")) = 1 Or CInt(xROW("estado")) = 2 Then
-                    xPESSOA.Estado = TipoEstadoPessoa.Trabalhando
+                    xPESSOA.Estado = TipoEstadoPessoa.Ativo
                 Else
-                    xPESSOA.Estado = TipoEstadoPessoa.Demitido
+                    xPESSOA.Estado = TipoEstadoPessoa.Desligado
                 End If
 
                 xDATA_EXTERNO2 = xDB_EXTERNO.RetornaTabela("select descricao from departamentos where id = " & CStr(xROW("departamento_id")), 0)

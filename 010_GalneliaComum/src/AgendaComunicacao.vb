@@ -97,7 +97,7 @@ Public Class AgendaComunicacao
             mRetorno = ResultadoGravacaoAgendaCom.OK
 
             ' The log entry records the task as its numeric byte value.
-            Comum.modPUBLICO.GeraLog(minhaSESSAO, EventosSistema.IncluirAgendamento,
+            Comum.modPUBLICO.GeraLog(minhaSESSAO, TiposLog.AgendaComunicacaoInclusao,
                                      "Tarefa: " & CByte(DadosAgendaCom.Tarefa))
 
             Return mRetorno
@@ -152,7 +152,7 @@ Public Class AgendaComunicacao
 
                 mDB.Atualiza()
 
-                Comum.modPUBLICO.GeraLog(minhaSESSAO, EventosSistema.AlterarAgendamento, "ID " & AgendaComID)
+                Comum.modPUBLICO.GeraLog(minhaSESSAO, TiposLog.AgendaComunicacaoAlteracao, "ID " & AgendaComID)
 
                 mRetorno = ResultadoGravacaoAgendaCom.OK
             End If
@@ -186,7 +186,7 @@ Public Class AgendaComunicacao
             ' after a real delete.
             If mRetorno = 0 Then Return ResultadoExclusaoAgendaCom.RegistroNaoEncontrado
 
-            Comum.modPUBLICO.GeraLog(minhaSESSAO, EventosSistema.ExcluirAgendamento, "ID " & AgendaComID)
+            Comum.modPUBLICO.GeraLog(minhaSESSAO, TiposLog.AgendaComunicacaoExclusao, "ID " & AgendaComID)
 
 
             Return ResultadoExclusaoAgendaCom.OK

@@ -94,7 +94,7 @@ Public Class Ambientes
                 ' The new ID is looked up by description after the insert, which works because the
                 ' description was just checked to be unique. RetornaID gives 0 if the row is not
                 ' found.
-                GeraLog(minhaSESSAO, TiposLogs.InclusaoAmbientes, "ID " & RetornaID(DadosAmbiente.Descricao))
+                GeraLog(minhaSESSAO, TiposLog.AmbientesInclusao, "ID " & RetornaID(DadosAmbiente.Descricao))
             End If
 
             Return resultado
@@ -157,7 +157,7 @@ Public Class Ambientes
                 xDB.Insere_Where("id", AmbienteID, TiposCampos.Inteiro, "=")
                 xDB.Atualiza()
 
-                GeraLog(minhaSESSAO, TiposLogs.AlteracaoAmbientes, "ID " & AmbienteID)
+                GeraLog(minhaSESSAO, TiposLog.AmbientesAlteracao, "ID " & AmbienteID)
 
                 resultado = ResultadoGravacaoAmbientes.OK
             End If
@@ -202,7 +202,7 @@ Public Class Ambientes
             If reg = 0 Then
                 Return ResultadoExclusaoAmbientes.RegistroNaoEncontrado
             Else
-                GeraLog(minhaSESSAO, TiposLogs.ExclusaoAmbientes, "ID " & AmbienteID)
+                GeraLog(minhaSESSAO, TiposLog.AmbientesExclusao, "ID " & AmbienteID)
                 Return ResultadoExclusaoAmbientes.OK
             End If
         Catch ex As Exception

@@ -659,11 +659,11 @@ Public Class BiometriaGalnelia
             ' cases leaves the default, Ambos.
             If _listaEquipsOnline(indiceEquipamento).LadoAutomatico Then
                 Select Case resposta.Liberacao
-                    Case TiposRespostaOnline.PermiteEntrar
+                    Case TiposRespostaOnline.Entrada
                         sentidoLiberacao = Sentido.Entrada
-                    Case TiposRespostaOnline.PermiteSair
+                    Case TiposRespostaOnline.Saida
                         sentidoLiberacao = Sentido.Saida
-                    Case TiposRespostaOnline.PermiteAmbos
+                    Case TiposRespostaOnline.AmbosOsLados
                         sentidoLiberacao = Sentido.Ambos
                 End Select
             Else

@@ -131,7 +131,7 @@ Public Class Boletos
         Select Case Comando
             Case BoletosLayouts.TCampoLayout.BancoNomeBanco
                 coluna = "banco_nome"
-            Case BoletosLayouts.TCampoLayout.BancoNumeroDoBanco
+            Case BoletosLayouts.TCampoLayout.BancoNumeroBanco
                 coluna = "banco_numero"
 
             Case BoletosLayouts.TCampoLayout.ContaCorrenteAgencia
@@ -155,12 +155,12 @@ Public Class Boletos
             Case BoletosLayouts.TCampoLayout.ContaCorrenteVariacaoCarteira
                 coluna = "variacao_carteira"
 
-            Case BoletosLayouts.TCampoLayout.ContaReceberNumeroTitulo
+            Case BoletosLayouts.TCampoLayout.ContaReceberNumero
                 coluna = "conta_numero"
-            Case BoletosLayouts.TCampoLayout.ContaReceberTotalContaValor
+            Case BoletosLayouts.TCampoLayout.ContaReceberValorInteiro
                 coluna = "valor"
                 ehNumerico = True
-            Case BoletosLayouts.TCampoLayout.ContaReceberTotalContaValorFracionado
+            Case BoletosLayouts.TCampoLayout.ContaReceberValorDecimal
                 coluna = "valor"
                 ehMoeda = True
             Case BoletosLayouts.TCampoLayout.ContaReceberVencimentoTitulo

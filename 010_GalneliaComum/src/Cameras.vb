@@ -55,7 +55,7 @@ Public Class Cameras
 
             ' The new ID is found again by description, which works only because duplicates were
             ' refused above. RetornaID gives 0 if no row matches.
-            GeraLog(minhaSESSAO, Log.InclusaoCamera, "ID " & RetornaID(DadosCamera.Descricao))
+            GeraLog(minhaSESSAO, TiposLog.CamerasInclusao, "ID " & RetornaID(DadosCamera.Descricao))
             Return ResultadoGravacaoCamera.OK
 
         Catch ex As Exception
@@ -118,7 +118,7 @@ Public Class Cameras
 
                 db.Atualiza()
 
-                GeraLog(minhaSESSAO, Log.AlteracaoCamera, "ID " & CameraID)
+                GeraLog(minhaSESSAO, TiposLog.CamerasAlteracao, "ID " & CameraID)
 
                 Return ResultadoGravacaoCamera.OK
             Else
@@ -173,7 +173,7 @@ Public Class Cameras
                 Return ResultadoExclusaoCamera.RegistroNaoEncontrado
             End If
 
-            GeraLog(minhaSESSAO, Log.ExclusaoCamera, "ID " & CameraID)
+            GeraLog(minhaSESSAO, TiposLog.CamerasExclusao, "ID " & CameraID)
 
             Return ResultadoExclusaoCamera.OK
 

@@ -156,7 +156,7 @@ Public Class Classificacoes
                 Res = ResultadoGravacaoClassif.OK
 
                 ' Gera log
-                GeraLog(minhaSESSAO, TipoLog.ClassificacaoIncluida, "ID " & RetornaID(DadosClassif.Descricao))
+                GeraLog(minhaSESSAO, TiposLog.ClassificacoesInclusao, "ID " & RetornaID(DadosClassif.Descricao))
             End If
 
             Return Res
@@ -235,7 +235,7 @@ Public Class Classificacoes
                 dbLocal.Atualiza()
 
                 ' gera log
-                GeraLog(minhaSESSAO, TipoLog.ClassificacaoAlterada, "ID " & CStr(ClassifID))
+                GeraLog(minhaSESSAO, TiposLog.ClassificacoesAlteracao, "ID " & CStr(ClassifID))
 
                 Res = ResultadoGravacaoClassif.OK
             End If
@@ -304,7 +304,7 @@ Public Class Classificacoes
             End If
 
             ' gera log
-            GeraLog(minhaSESSAO, TipoLog.ClassificacaoExcluida, "ID " & CStr(ClassifID))
+            GeraLog(minhaSESSAO, TiposLog.ClassificacoesExclusao, "ID " & CStr(ClassifID))
 
             Return ResultadoExclusaoClassif.OK
 

@@ -593,7 +593,7 @@ Public Class CommboxMIO
         ' must lie in 0..&HFFFFFFFF. Larger or negative values give more than 8 digits.
         If lngHex < 8 Then
             '-> Colocamos 0 até que completemos ocm 7 bits
-            Return StrDup(8 - lngHex, "0"c) & strHex
+            Return StrDup(CInt(8 - lngHex), "0"c) & strHex
         Else
             '-> COmpletado, retornamos
             Return strHex

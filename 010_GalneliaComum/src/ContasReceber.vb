@@ -212,7 +212,7 @@ Public Class ContasReceber
 
         strSQL.Append("select id from pessoas where classificacao_id <> 1 ")
         strSQL.Append(" and estado <> ")
-        strSQL.Append(CByte(Pessoas.TipoEstado.Excluida))
+        strSQL.Append(CByte(TipoEstadoPessoa.Desligado))
         If PessoaID > 0 Then
             strSQL.Append(" and id = ")
             strSQL.Append(PessoaID)
@@ -636,7 +636,7 @@ Public Class ContasReceber
             If ComLog = True Then
                 ' The new ID is read back after Atualiza, so the log call must stay after the
                 ' insert.
-                GeraLog(minhaSESSAO, TiposLog.Inclusao, "ID " & BD.RetornaUltimoID("contas_receber", "").ToString)
+                GeraLog(minhaSESSAO, TiposLog.ContasReceberInclusao, "ID " & BD.RetornaUltimoID("contas_receber", "").ToString)
             End If
 
             Return ResultadoGravacaoContaReceber.OK
@@ -763,7 +763,7 @@ Public Class ContasReceber
             End If
             BD.Atualiza()
 
-            GeraLog(minhaSESSAO, TiposLog.Alteracao, "ID " & xID.ToString())
+            GeraLog(minhaSESSAO, TiposLog.ContasReceberAlteracao, "ID " & xID.ToString())
 
             Return ResultadoGravacaoContaReceber.OK
 
@@ -810,7 +810,7 @@ Public Class ContasReceber
                 BD.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 
                 If BD.Atualiza() > 0 Then
-                    GeraLog(minhaSESSAO, TiposLog.Exclusao, "ID " & (xID).ToString)
+                    GeraLog(minhaSESSAO, TiposLog.ContasReceberExclusao, "ID " & (xID).ToString)
 
                     If Tabela.Rows.Count > 0 Then
 
@@ -964,7 +964,7 @@ Public Class ContasReceber
 
         BD.Atualiza()
 
-        GeraLog(minhaSESSAO, TiposLog.Alteracao, "ID " & ContaReceberID.ToString)
+        GeraLog(minhaSESSAO, TiposLog.ContasReceberAlteracao, "ID " & ContaReceberID.ToString)
 
     End Sub
 #End Region

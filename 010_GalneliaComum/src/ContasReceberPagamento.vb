@@ -84,7 +84,7 @@ xDB.Insere_Campo("alteracao_data", Date.Now, TiposCampos.Data)
 If xDB.Atualiza > 0 Then
     ' RetornaUltimoID is called only after the insert affected at least one row, and its value is
     ' used only for the log text.
-    GeraLog(minhaSESSAO, RegrasAcesso.Log_Sistema.ContasReceberPagamento_incluir, "ID " & xDB.RetornaUltimoID("contas_receber_pagtos", "").ToString)
+    GeraLog(minhaSESSAO, TiposLog.ContasReceberPagamentoInclusao, "ID " & xDB.RetornaUltimoID("contas_receber_pagtos", "").ToString)
     Return ResultadoGravacaoContaReceberPagamento.OK
 Else
     ' An insert that affects no rows has no failure code of its own and is reported as
@@ -122,7 +122,7 @@ xDB.Insere_Campo("alteracao_data", Date.Now, TiposCampos.Data)
 ' Without this filter the update would rewrite every payment row.
 xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 If xDB.Atualiza > 0 Then
-    GeraLog(minhaSESSAO, RegrasAcesso.Log_Sistema.ContasReceberPagamento_alterar, "ID " & xID.ToString)
+    GeraLog(minhaSESSAO, TiposLog.ContasReceberPagamentoAlteracao, "ID " & xID.ToString)
     Return ResultadoGravacaoContaReceberPagamento.OK
 Else
     Return ResultadoGravacaoContaReceberPagamento.RegistroNaoEncontrado
@@ -149,7 +149,7 @@ xDB.Inicia_Delete("contas_receber_pagtos")
 xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 
 If xDB.Atualiza > 0 Then
-    GeraLog(minhaSESSAO, RegrasAcesso.Log_Sistema.ContasReceberPagamento_excluir, "ID " & xID.ToString)
+    GeraLog(minhaSESSAO, TiposLog.ContasReceberPagamentoExclusao, "ID " & xID.ToString)
     Return ResultadoExclusaoContaReceberPagamento.OK
 Else
     Return ResultadoExclusaoContaReceberPagamento.RegistroNaoEncontrado
@@ -165,7 +165,7 @@ Dim xDB As IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
 xDB.Inicia_Delete("contas_receber_pagtos")
 xDB.Insere_Where("conta_receber_id", xCONTA_RECEBER_ID, TiposCampos.Inteiro, "=")
 xDB.Atualiza()
-GeraLog(minhaSESSAO, RegrasAcesso.Log_Sistema.ContasReceberPagamento_excluir, "CONTA RECEBER ID " & xCONTA_RECEBER_ID.ToString)
+GeraLog(minhaSESSAO, TiposLog.ContasReceberPagamentoExclusao, "CONTA RECEBER ID " & xCONTA_RECEBER_ID.ToString)
 End Sub
 
 ''' <summary>

@@ -2131,6 +2131,54 @@ LIMPA_BUFFER:
     ''' <summary>
     ''' Reads the stored punch count as a 4-byte big-endian value; qtd stays 0 on any error.
     ''' </summary>
+    ''' <summary>
+    ''' Reads one packet of offline punches. Each punch has the layout of the online punch payload
+    ''' (identifier text up to a zero byte, day, month, year minus 2000, hour, minute, second,
+    ''' direction with 1 = exit, peripheral). Punches go to the punch file ARQ and to lstDADOS_OFF.
+    ''' </summary>
+    Private Function RecebePacoteRegistros(ByVal ARQ As ArquivoDeBatidas) As stuRESPOSTA_OFFLINE
+        Dim RESP As New stuRESPOSTA_OFFLINE
+        Dim DADOS() As Byte = EnviaRecebePacote(McaNetComandos.ReceberPacoteRegs, Nothing, RESP)
+        If RESP.ErroComunicacao = True Then Return RESP
+
+        Dim i As Integer = 0
+        Do While i < DADOS.Length
+            Dim NIdentificador As New System.Text.StringBuilder
+            Do While i < DADOS.Length AndAlso DADOS(i) <> 0
+                NIdentificador.Append(Chr(DADOS(i)))
+                i += 1
+            Loop
+            i += 1
+            If i + 8 > DADOS.Length Then Exit Do
+
+            Dim DataHora As New Date(2000 + DADOS(i + 2), DADOS(i + 1), DADOS(i), DADOS(i + 3), DADOS(i + 4), DADOS(i + 5))
+            Dim Registro As New stuDADOSOFFLINE
+            Registro.Matricula = NIdentificador.ToString
+            Registro.Data = DataHora.Date
+            Registro.Hora = DataHora.ToString("HH:mm:ss")
+            Registro.EquipamentoID = stuEQUIP.ID
+            Registro.EquipamentoCodigo = stuEQUIP.Codigo
+            Registro.TipoRegistro = If(DADOS(i + 6) = 1, TiposRegistroAcesso.Saida, TiposRegistroAcesso.Entrada)
+            Registro.Funcao = &HFF
+            Registro.Confirmado = True
+            Select Case CType(DADOS(i + 7), McaNetTipoPeriferico)
+                Case McaNetTipoPeriferico.Teclado : Registro.TipoPeriferico = TiposPerifericos.Teclado
+                Case McaNetTipoPeriferico.CodBarras : Registro.TipoPeriferico = TiposPerifericos.Barras
+                Case McaNetTipoPeriferico.Proximidade : Registro.TipoPeriferico = TiposPerifericos.Proximidade
+                Case McaNetTipoPeriferico.Mifare : Registro.TipoPeriferico = TiposPerifericos.Mifare
+                Case McaNetTipoPeriferico.Biometria : Registro.TipoPeriferico = TiposPerifericos.Biometria
+            End Select
+            Registro.TipoEvento = TiposEventoRegsOffline.RegistroOffline
+            i += 8
+
+            lstDADOS_OFF.Add(Registro)
+            ARQ.InsereRegistro(Registro.Matricula, Registro.Data, Registro.Hora, Registro.TipoRegistro = TiposRegistroAcesso.Saida, CInt(stuEQUIP.Codigo), CByte(Registro.Funcao), False, False, True, Registro.TipoPeriferico)
+            RESP.RegistrosProcessados += 1
+        Loop
+
+        Return RESP
+    End Function
+
     Private Function RecebeQuantidadeRegistrosOffline(ByRef qtd As Integer) As stuRESPOSTA_OFFLINE
         Dim DADOS() As Byte
         Dim RESP As New stuRESPOSTA_OFFLINE

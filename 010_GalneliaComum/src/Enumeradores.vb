@@ -165,5 +165,7 @@ Public Enum TiposRespostaOnline
     Entrada
     Saida
     AmbosOsLados
+    AreaComum
+    Especial
 
 End Enum

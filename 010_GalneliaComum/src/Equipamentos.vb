@@ -63,6 +63,17 @@ Public Class Equipamentos
         Saida
     End Enum
 
+    ''' <summary>
+    ''' Equipment types (the tipo column, see ListaEquipamentosDisponiveis) that the online code
+    ''' names: the Henry clock read through its file, the Primme Acesso and the access-control
+    ''' station (Galnelia biometria).
+    ''' </summary>
+    Public Enum Equipamento As Byte
+        HenryClock = 13
+        Galnelia_Primme = 17
+        ControleAcesso = 19
+    End Enum
+
     Public Enum TipoIntegracaoEquip As Byte
         AcessoEPonto
         Ponto
@@ -360,7 +371,7 @@ Public Class Equipamentos
 
                 ' The new ID is looked up by description, which the duplicate check above keeps
                 ' unique.
-                modPUBLICO.GeraLog(minhaSESSAO, TipoLog.IncluirEquipamento, "ID " & RetornaID(DadosEquipamento.Descricao))
+                modPUBLICO.GeraLog(minhaSESSAO, TiposLog.EquipamentosInclusao, "ID " & RetornaID(DadosEquipamento.Descricao))
 
             End If
 
@@ -583,7 +594,7 @@ Public Class Equipamentos
 
                 xDB.Atualiza()
 
-                modPUBLICO.GeraLog(minhaSESSAO, TipoLog.AlterarEquipamento, "ID " & EquipamentoID)
+                modPUBLICO.GeraLog(minhaSESSAO, TiposLog.EquipamentosAlteracao, "ID " & EquipamentoID)
 
                 Resultado = ResultadoGravacaoEquipamento.OK
 
@@ -669,7 +680,7 @@ Public Class Equipamentos
                 Return ResultadoExclusaoEquipamento.RegistroNaoEncontrado
             End If
 
-            modPUBLICO.GeraLog(minhaSESSAO, TipoLog.ExcluirEquipamento, "ID " & EquipamentoID)
+            modPUBLICO.GeraLog(minhaSESSAO, TiposLog.EquipamentosExclusao, "ID " & EquipamentoID)
 
             Return ResultadoExclusaoEquipamento.OK
 
@@ -877,7 +888,7 @@ Public Class Equipamentos
 
             xDB.Atualiza()
 
-            modPUBLICO.GeraLog(minhaSESSAO, TipoLog.AlterarEquipamento, "ID " & EquipamentoID)
+            modPUBLICO.GeraLog(minhaSESSAO, TiposLog.EquipamentosAlteracao, "ID " & EquipamentoID)
 
             Return True
 
@@ -1447,7 +1458,7 @@ Public Class Equipamentos
 
         Select Case DadosEquipamento.TipoComunicacao
 
-            Case TipoComunicacao.TCP_peloSacServer
+            Case TipoComunicacao.TcpIP
                 ' Type 5 may use this communication type without an IP. This is the same type that
                 ' RetornaTipoBiometria maps to Topdata. Every other type needs an IP here.
                 If (String.IsNullOrEmpty(DadosEquipamento.IP) OrElse DadosEquipamento.IP.Trim.Equals("")) AndAlso DadosEquipamento.Tipo <> 5 Then Return ResultadoGravacaoEquipamento.IPVazio
@@ -1457,7 +1468,7 @@ Public Class Equipamentos
                 DadosEquipamento.PortaCOM = Short.MinValue
                 DadosEquipamento.Velocidade = Integer.MinValue
 
-            Case TipoComunicacao.COM
+            Case TipoComunicacao.Serial
 
                 If DadosEquipamento.PortaCOM = 0 Then Return ResultadoGravacaoEquipamento.PortaComVazia
                 If DadosEquipamento.Velocidade = 0 Then Return ResultadoGravacaoEquipamento.VelocidadeVazia
@@ -1465,7 +1476,7 @@ Public Class Equipamentos
                 ' duplicate check, which skips blank IPs.
                 DadosEquipamento.IP = ""
 
-            Case TipoComunicacao.LPT
+            Case TipoComunicacao.Paralela
 
                 ' For LPT the port number is carried in PortaCOM.
                 If DadosEquipamento.PortaCOM = 0 Then Return ResultadoGravacaoEquipamento.PortaLPTVazia
@@ -1473,14 +1484,14 @@ Public Class Equipamentos
                 ' LPT devices are saved with a blank IP, like COM devices.
                 DadosEquipamento.IP = ""
 
-            Case TipoComunicacao.TCP
+            Case TipoComunicacao.Modem
 
                 If String.IsNullOrEmpty(DadosEquipamento.IP) OrElse DadosEquipamento.IP.Trim.Equals("") Then Return ResultadoGravacaoEquipamento.IPVazio
                 If DadosEquipamento.PortaCOM = 0 Then Return ResultadoGravacaoEquipamento.PortaComVazia
 
                 DadosEquipamento.Velocidade = Integer.MinValue
 
-            Case TipoComunicacao.Digiconet
+            Case TipoComunicacao.USB
 
                 DadosEquipamento.IP = ""
                 DadosEquipamento.PortaCOM = Short.MinValue

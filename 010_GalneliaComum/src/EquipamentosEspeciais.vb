@@ -52,19 +52,19 @@ Public Class EquipamentosEspeciais
 
                 Select Case Config.Modelo
 
-                    Case CommboxMIO.Modelo.AnviMIX
+                    Case CommboxMIO.Modelo.MIO100
                         Return 1
-                    Case CommboxMIO.Modelo.ScorpionMatricial
+                    Case CommboxMIO.Modelo.MIO400
                         Return 4
-                    Case CommboxMIO.Modelo.Anvi
+                    Case CommboxMIO.Modelo.MIO800
                         Return 8
-                    Case CommboxMIO.Modelo.Scorpion_NAO_MAIS_UTILIZADO
+                    Case CommboxMIO.Modelo.MIO401
                         Return 1
-                    Case CommboxMIO.Modelo.AnviMini
+                    Case CommboxMIO.Modelo.MIO801
                         Return 1
-                    Case CommboxMIO.Modelo.ScorpionMicro
+                    Case CommboxMIO.Modelo.MIO0824
                         Return 24
-                    Case CommboxMIO.Modelo.AnviMini_v2
+                    Case CommboxMIO.Modelo.MIO2408
                         Return 8
 
                 End Select
@@ -483,7 +483,7 @@ Public Class EquipamentosEspeciais
         Select Case DadosEquipamento.TipoComunicacao
 
             'IP
-            Case Galnelia.Comum.TipoComunicacao.IP
+            Case Galnelia.Comum.TipoComunicacao.TcpIP
 
                 If (String.IsNullOrEmpty(DadosEquipamento.IP) OrElse DadosEquipamento.IP.Trim().Equals("")) And (DadosEquipamento.Tipo <> 5) Then
                     Return ResultadoGravacaoEquipEsp.IPVazio
@@ -493,7 +493,7 @@ Public Class EquipamentosEspeciais
                 DadosEquipamento.Velocidade = -2147483648
 
                 'RS-232/422/485
-            Case Galnelia.Comum.TipoComunicacao.RS232_422
+            Case Galnelia.Comum.TipoComunicacao.Serial
 
                 If DadosEquipamento.PortaCOM = 0 Or DadosEquipamento.PortaCOM = -32768 Then Return ResultadoGravacaoEquipEsp.PortaComVazia
                 If DadosEquipamento.Velocidade = 0 Or DadosEquipamento.Velocidade = -2147483648 Then Return ResultadoGravacaoEquipEsp.VelocidadeVazia
@@ -501,14 +501,14 @@ Public Class EquipamentosEspeciais
                 DadosEquipamento.IP = ""
 
                 'TCP
-            Case Galnelia.Comum.TipoComunicacao.TCP
+            Case Galnelia.Comum.TipoComunicacao.Modem
 
                 If String.IsNullOrEmpty(DadosEquipamento.IP) OrElse DadosEquipamento.IP.Trim().Equals("") Then Return ResultadoGravacaoEquipEsp.IPVazio
                 If DadosEquipamento.PortaCOM = 0 Or DadosEquipamento.PortaCOM = -32768 Then Return ResultadoGravacaoEquipEsp.PortaComVazia
 
                 DadosEquipamento.Velocidade = -2147483648
 
-            Case Galnelia.Comum.TipoComunicacao.ModuloUSB
+            Case Galnelia.Comum.TipoComunicacao.USB
 
                 DadosEquipamento.IP = ""
                 DadosEquipamento.PortaCOM = -32768

@@ -63,7 +63,7 @@ Public Class EquipamentosFuncoes
             Tb.Insere_Campo("descricao", DadosEquipFuncao.Descricao)
             Tb.Atualiza()
 
-            modPUBLICO.GeraLog(minhaSESSAO, LogTipo.incluir_equip_funcao, "ID " + CStr(RetornaID(DadosEquipFuncao.Codigo)))
+            modPUBLICO.GeraLog(minhaSESSAO, TiposLog.EquipamentosFuncoesInclusao, "ID " + CStr(RetornaID(DadosEquipFuncao.Codigo)))
 
             Return ResultadoGravacaoEquipFuncao.OK
 
@@ -116,7 +116,7 @@ Public Class EquipamentosFuncoes
                 Tb.Insere_Where("id", EquipFuncaoID)
                 Tb.Atualiza()
 
-                modPUBLICO.GeraLog(minhaSESSAO, LogTipo.alterar_equip_funcao, "ID " + CStr(EquipFuncaoID))
+                modPUBLICO.GeraLog(minhaSESSAO, TiposLog.EquipamentosFuncoesAlteracao, "ID " + CStr(EquipFuncaoID))
 
                 Return ResultadoGravacaoEquipFuncao.OK
 
@@ -162,7 +162,7 @@ Public Class EquipamentosFuncoes
                 Return ResultadoExclusaoEquipFuncao.RegistroNaoEncontrado
             End If
 
-            modPUBLICO.GeraLog(minhaSESSAO, LogTipo.excluir_equip_funcao, "ID " + CStr(EquipFuncaoID))
+            modPUBLICO.GeraLog(minhaSESSAO, TiposLog.EquipamentosFuncoesExclusao, "ID " + CStr(EquipFuncaoID))
 
             Return ResultadoExclusaoEquipFuncao.OK
 

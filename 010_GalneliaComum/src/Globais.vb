@@ -63,6 +63,10 @@ Partial Public Class HenryPrimmeAcesso
     Provisorio
     CrachMestre
     Outros
+    CrachMestreNivel1
+    CrachMestreNivel2
+    CrachMestreNivel3
+    RelogiosColetores
   End Enum
   ''' <summary>
   ''' Members take implicit values starting at 0, as the trailing comments show. Inserting or

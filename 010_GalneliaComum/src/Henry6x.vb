@@ -1108,13 +1108,13 @@ Fim:
         ' Libera and LiberaMSG both send 1. Any value not listed leaves 0, the same as
         ' Bloqueia.
         Select Case Resposta.Liberacao
-            Case TiposRespostaOnline.Bloqueia
+            Case TiposRespostaOnline.Negado
                 Comando(0) = 0
-            Case TiposRespostaOnline.Libera
+            Case TiposRespostaOnline.Entrada
                 Comando(0) = 1
-            Case TiposRespostaOnline.LiberaMSG_ERRO
+            Case TiposRespostaOnline.Saida
                 Comando(0) = 2
-            Case TiposRespostaOnline.LiberaMSG
+            Case TiposRespostaOnline.AmbosOsLados
                 Comando(0) = 1
         End Select
 

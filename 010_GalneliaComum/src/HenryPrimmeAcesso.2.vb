@@ -33,7 +33,7 @@ Partial Public Class HenryPrimmeAcesso
             RetornoProtocolo.MensagemErro = RetornaMensagemErro(Retorno)
         ElseIf Not IsConnected Then
             RetornoProtocolo.ErroComunicacao = True
-            RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ErroAberturaPorta)
+            RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.NaoConectado)
         Else
             Try
                 For i = 0 To Lista.Rows.Count - 1
@@ -52,7 +52,7 @@ Partial Public Class HenryPrimmeAcesso
                     Catch ex As Exception
                         GravaErro(_sessao, ex)
                         RetornoProtocolo.ErroComunicacao = True
-                        RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ErroRecebendoDados) & " " & ex.Message
+                        RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.FalhaAoReceberDados) & " " & ex.Message
                         Exit Try
                     End Try
 
@@ -108,7 +108,7 @@ Partial Public Class HenryPrimmeAcesso
                         End If
                     Catch ex As Exception
                         RetornoProtocolo.ErroComunicacao = True
-                        RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ErroDescriptografaDados)
+                        RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.HouveErroDecodificar)
                         Return RetornoProtocolo
                     End Try
 
@@ -117,7 +117,7 @@ Partial Public Class HenryPrimmeAcesso
 
             Catch ex As Exception
                 RetornoProtocolo.ErroComunicacao = True
-                RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ErroRecebendoDados) & " " & ex.Message
+                RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.FalhaAoReceberDados) & " " & ex.Message
                 Return RetornoProtocolo
             End Try
         End If
@@ -152,7 +152,7 @@ Partial Public Class HenryPrimmeAcesso
             RetornoProtocolo.MensagemErro = RetornaMensagemErro(Retorno)
         ElseIf Not IsConnected Then
             RetornoProtocolo.ErroComunicacao = True
-            RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ErroAberturaPorta)
+            RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.NaoConectado)
         Else
             Try
                 ' Sorting puts every row of one identifier together, so MatriculaUltima can
@@ -172,7 +172,7 @@ Partial Public Class HenryPrimmeAcesso
 
                         If ListaUsuarios.Count < 1 Then
                             RetornoProtocolo.ErroComunicacao = True
-                            RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ErroPessoa)
+                            RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.UsuarioNaoEncontrandoNoEquipamento)
                             Exit Try
                         End If
 
@@ -209,7 +209,7 @@ Partial Public Class HenryPrimmeAcesso
                         Catch ex As Exception
                             GravaErro(_sessao, ex)
                             RetornoProtocolo.ErroComunicacao = True
-                            RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ErroRecebendoDados) & " " & ex.Message
+                            RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.FalhaAoReceberDados) & " " & ex.Message
                             Exit Try
                         End Try
 
@@ -324,7 +324,7 @@ Partial Public Class HenryPrimmeAcesso
 
         Catch ex As Exception
             RetornoProtocolo.ErroComunicacao = True
-            RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ErroDescriptografaDados)
+            RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.HouveErroDecodificar)
             Return RetornoProtocolo
         End Try
 
@@ -438,7 +438,7 @@ Partial Public Class HenryPrimmeAcesso
             ' The Select blocks here have no Case Else. A value outside the listed cases sends
             ' an empty value, as "code[]".
             Select Case ConfigHenry.LayoutTeclado
-                Case ConfiguracoesLayoutTeclado.Abnt
+                Case ConfiguracoesLayoutTeclado.ABNT2
                     .Append("A")
                 Case ConfiguracoesLayoutTeclado.Usa
                     .Append("U")
@@ -448,13 +448,13 @@ Partial Public Class HenryPrimmeAcesso
             .Append(PC_CONFIG_TIPO_VALIDA)
             .Append("[")
             Select Case ConfigHenry.TipoValida
-                Case TiposValidacoes.TRV_ACO_FECHADA
+                Case TiposValidacoes.Offline
                     .Append("F")
-                Case TiposValidacoes.TRV_ACO_OPCIONAL
+                Case TiposValidacoes.Online
                     .Append("O")
-                Case TiposValidacoes.TRV_ACO_APENAS_ENTRADA
+                Case TiposValidacoes.OnOff
                     .Append("A")
-                Case TiposValidacoes.TRV_ACO_APENAS_SAIDA
+                Case TiposValidacoes.ModoAcessoProx
                     .Append("S")
             End Select
             .Append("]")
@@ -501,11 +501,11 @@ Partial Public Class HenryPrimmeAcesso
             .Append(PC_CONFIG_ACESSO_USUARIO)
             .Append("[")
             Select Case ConfigHenry.AcessoUsuario
-                Case TipoAcessoUsuario.Biometrico
+                Case TipoAcessoUsuario.BloquearNaoCadastrados
                     .Append("B")
-                Case TipoAcessoUsuario.Cartao
+                Case TipoAcessoUsuario.LivreNaoCadastrados
                     .Append("V")
-                Case TipoAcessoUsuario.Senha
+                Case TipoAcessoUsuario.LivreTodos
                     .Append("L")
             End Select
             .Append("]")
@@ -540,13 +540,13 @@ Partial Public Class HenryPrimmeAcesso
             Select Case ConfigHenry.TipoComunicacao
                 Case TiposComunicacao.Serial
                     .Append("S")
-                Case TiposComunicacao.Ethernet
+                Case TiposComunicacao.Serial485
                     .Append("Q")
-                Case TiposComunicacao.GPRS
+                Case TiposComunicacao.TCPIP
                     .Append("T")
                 Case TiposComunicacao.Wifi
                     .Append("W")
-                Case TiposComunicacao.GSM
+                Case TiposComunicacao.GPRS
                     .Append("G")
             End Select
             .Append("]")
@@ -599,9 +599,9 @@ Partial Public Class HenryPrimmeAcesso
             .Append(PC_CONFIG_LUMINOSIDADE)
             .Append("[")
             Select Case ConfigHenry.Luminosidade
-                Case TiposLuminosidade.Intensa
+                Case TiposLuminosidade.Interna
                     .Append("I")
-                Case TiposLuminosidade.Ecomida
+                Case TiposLuminosidade.Externa
                     .Append("E")
             End Select
             .Append("]")
@@ -654,13 +654,13 @@ Partial Public Class HenryPrimmeAcesso
             .Append(PC_CONFIG_TAMPER_EXTERNO)
             .Append("[")
             Select Case ConfigHenry.TamperExterno
-                Case ConfiguracoesTamper.Desativado
+                Case ConfiguracoesTamper.Desabilitado
                     .Append("D")
-                Case ConfiguracoesTamper.Aberto
+                Case ConfiguracoesTamper.Alerta
                     .Append("A")
-                Case ConfiguracoesTamper.Fechado
+                Case ConfiguracoesTamper.Bloqueio
                     .Append("B")
-                Case ConfiguracoesTamper.Separado
+                Case ConfiguracoesTamper.AlertaMaisBloqueio
                     .Append("S")
             End Select
             .Append("]")

@@ -457,7 +457,7 @@ Partial Public Class HenryPrimmeAcesso
                 Retorno.ErroComunicacao = True
                 ' One malformed entry is enough to land here. All values parsed before it are
                 ' discarded and Config is not touched.
-                Retorno.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ErroBufferInvalido)
+                Retorno.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.RespostaNaComunicacaoInvalida)
                 Return Retorno
             End Try
 

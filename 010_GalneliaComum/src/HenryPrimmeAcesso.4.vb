@@ -299,7 +299,7 @@ Partial Public Class HenryPrimmeAcesso
             ' terminal being busy.
             If Not IsConnected Then
                 resp.ErroComunicacao = True
-                resp.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.Ocupado)
+                resp.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.NaoConectado)
 
                 Return resp
             End If
@@ -316,7 +316,7 @@ Partial Public Class HenryPrimmeAcesso
                 resp = RecebeStatusInterno(False, Nothing, TiposStatus.QtdeRegistrosNaoColetados, msgStatus)
 
                 If resp.ErroComunicacao Then
-                    resp.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.Ocupado)
+                    resp.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.NaoConectado)
 
                     Return resp
                 ElseIf msgStatus = "0" Then
@@ -357,7 +357,7 @@ Partial Public Class HenryPrimmeAcesso
             GravaErro(_sessao, ex)
 
             resp.ErroComunicacao = True
-            resp.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ErroLeitura) & " " & ex.Message
+            resp.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.FalhaAoReceberDados) & " " & ex.Message
         End Try
 
         If Not NaoConectar Then

@@ -576,28 +576,28 @@ Partial Public Class HenryPrimmeAcesso
             Case ResultadosComunicacao.DadosRecebidosForamInsuficientes
                 Return _sessao.TraduzPalavra("Dados Recebidos foram insuficientes", False, False)
 
-            Case ResultadosComunicacao.FalhaEnviarDados
+            Case ResultadosComunicacao.FalhaAoEnviarDados
                 Return _sessao.TraduzPalavra("Falha ao enviar dados", False, False)
 
-            Case ResultadosComunicacao.FalhaReceberDados
+            Case ResultadosComunicacao.FalhaAoReceberDados
                 Return _sessao.TraduzPalavra("Falha ao receber dados", False, False)
 
             Case ResultadosComunicacao.HouveErroComunicacao
                 Return _sessao.TraduzPalavra("Houve um erro na comunicação com o equipamento", False, False)
 
-            Case ResultadosComunicacao.FalhaDecodificacao
+            Case ResultadosComunicacao.HouveErroDecodificar
                 Return _sessao.TraduzPalavra("Falha na decodificação dos dados recebidos", False, False)
 
-            Case ResultadosComunicacao.NãoFoiPossivelConectar
+            Case ResultadosComunicacao.NaoConectado
                 Return _sessao.TraduzPalavra("Não foi possível conectar com o equipamento", False, False)
 
-            Case ResultadosComunicacao.LimiteCadastroUsuariosAtingido
+            Case ResultadosComunicacao.NumeroMaximoDeEnvioDeUsuarios
                 Return _sessao.TraduzPalavra("Limite de cadastro de usuários atingido", False, False)
 
-            Case ResultadosComunicacao.RespostaInvalida
+            Case ResultadosComunicacao.RespostaNaComunicacaoInvalida
                 Return _sessao.TraduzPalavra("Resposta de comunicação inválida", False, False)
 
-            Case ResultadosComunicacao.PessoaNaoEncontrada
+            Case ResultadosComunicacao.UsuarioNaoEncontrandoNoEquipamento
                 Return _sessao.TraduzPalavra("Pessoa não encontrada no equipamento", False, False)
 
             Case ResultadosComunicacao.OK
@@ -618,9 +618,9 @@ Partial Public Class HenryPrimmeAcesso
 
             Case ResultadoConectar.FalhaAoConectar
                 Return _sessao.TraduzPalavra("Falha ao conectar com o equipamento", False, False)
-            Case ResultadoConectar.SemIPInformado
+            Case ResultadoConectar.IPNaoInformado
                 Return _sessao.TraduzPalavra("IP não informado", False, False)
-            Case ResultadoConectar.SemPortaInformada
+            Case ResultadoConectar.PortaNaoInformada
                 Return _sessao.TraduzPalavra("Porta não informada", False, False)
             Case ResultadoConectar.OK
                 Return String.Empty
@@ -681,7 +681,7 @@ Partial Public Class HenryPrimmeAcesso
 
             Catch ex As Exception
                 Resposta.ErroComunicacao = True
-                Resposta.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.FalhaDecodificacao)
+                Resposta.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.HouveErroDecodificar)
                 Return Resposta
             End Try
 

@@ -59,7 +59,7 @@ Partial Public Class HenryPrimmeAcesso
 
             If oRespostaAux.ErroComunicacao Then
                 oRespostaAux.ErroComunicacao = True
-                oRespostaAux.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.DadosInvalidos)
+                oRespostaAux.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.RespostaNaComunicacaoInvalida)
                 Return oRespostaAux
             End If
 
@@ -436,6 +436,8 @@ Partial Public Class HenryPrimmeAcesso
                         sRegsBatidas = dadosComando.ToString.Split("]"c)
 
                         Dim info_leitura As New sAcessoOnline()
+                        info_leitura.Leitor = Me
+                        info_leitura.Evento = dadosComando.ToString
 
                         ' A first field of "0" is an access event and needs fields 1–5. If a
                         ' field is missing, an exception is reported through GerouException
@@ -652,7 +654,7 @@ Partial Public Class HenryPrimmeAcesso
         ' status and so counts as a failure for the first person.
         If rLista.Exists(Function(valor As String) (valor <> "2")) Then
             oRetorno.ErroComunicacao = True
-            oRetorno.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.FalhaOperacao)
+            oRetorno.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.HouveErroComunicacao)
             oRetorno.MensagemErro += ". "
             oRetorno.MensagemErro += _sessao.TraduzPalavra("Pessoas não enviadas", False, False)
             oRetorno.MensagemErro += ": "
@@ -665,7 +667,7 @@ Partial Public Class HenryPrimmeAcesso
                               If valor2 <> "2" Then '2=OpOk
                                   ' The message names only the failed people, each with their
                                   ' PIS.
-                                  sRetorno &= pessoas(iContador).Nome.ToString & " (PIS: " & pessoas(iContador).PIS & "), "
+                                  sRetorno &= pessoas(iContador).Nome.ToString & " (PIS: " & pessoas(iContador).Indice & "), "
                               End If
                               iContador += 1
                           End Sub

@@ -90,7 +90,7 @@ Partial Public Class HenryPrimmeAcesso
                 ' Any parsing exception is reported as ResultadoIncorreto. Users added to
                 ' lista before the exception remain in it.
                 retorno_comunicacao.ErroComunicacao = True
-                retorno_comunicacao.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ResultadoIncorreto)
+                retorno_comunicacao.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.RespostaNaComunicacaoInvalida)
                 Return retorno_comunicacao
             End Try
         End If
@@ -160,7 +160,7 @@ Partial Public Class HenryPrimmeAcesso
                 End If
             Catch ex As Exception
                 retorno_comunicacao.ErroComunicacao = True
-                retorno_comunicacao.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ResultadoIncorreto)
+                retorno_comunicacao.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.RespostaNaComunicacaoInvalida)
                 Return retorno_comunicacao
             End Try
         End If
@@ -293,11 +293,11 @@ Partial Public Class HenryPrimmeAcesso
             sb.Append("[")
             If Not EhArgos Then
                 Select Case cartoes(i).Cartao.Posicao
-                    Case PosicaoCartao.Dedo0Mao0
+                    Case PosicaoCartao.Fora
                         sb.Append("0")
-                    Case PosicaoCartao.Dedo0Mao3
+                    Case PosicaoCartao.Dentro
                         sb.Append("1")
-                    Case PosicaoCartao.Dedo1Mao3
+                    Case PosicaoCartao.MantemUltimoEstado
                         sb.Append("2")
                 End Select
             End If
@@ -561,7 +561,7 @@ Partial Public Class HenryPrimmeAcesso
                         Next
                     End If
 
-                Case TipoEstadoPessoa.Liberado
+                Case TipoEstadoPessoa.Livre
                     dadosUsuario.Cartao.Estado = TipoEstadoCartao.Livre
 
                 Case Else

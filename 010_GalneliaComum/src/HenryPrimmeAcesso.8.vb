@@ -550,7 +550,7 @@ Partial Public Class HenryPrimmeAcesso
 
         If IsConnected = False Then
             r.ErroComunicacao = True
-            r.MensagemErro = Me.RetornaMensagemErro(ResultadosComunicacao.ConexãoSerial)
+            r.MensagemErro = Me.RetornaMensagemErro(ResultadosComunicacao.NaoConectado)
             Return r
         End If
 
@@ -571,14 +571,14 @@ Partial Public Class HenryPrimmeAcesso
 
         If SendData(buffer_byte.ToArray()) = False Then
             r.ErroComunicacao = True
-            r.MensagemErro = Me.RetornaMensagemErro(ResultadosComunicacao.EnviandoDados)
+            r.MensagemErro = Me.RetornaMensagemErro(ResultadosComunicacao.FalhaAoEnviarDados)
             Return r
         End If
 
         dResposta = ReadData()
         If dResposta.Erro Then
             r.ErroComunicacao = True
-            r.MensagemErro = Me.RetornaMensagemErro(ResultadosComunicacao.LendoDados)
+            r.MensagemErro = Me.RetornaMensagemErro(ResultadosComunicacao.FalhaAoReceberDados)
             Return r
         End If
 
@@ -595,7 +595,7 @@ Partial Public Class HenryPrimmeAcesso
             For intx = 0 To comando.Length - 1
                 If dResposta.BufferComu(3 + intx) <> Asc(comando.Chars(intx)) Then
                     r.ErroComunicacao = True
-                    r.MensagemErro = Me.RetornaMensagemErro(ResultadosComunicacao.StatusError)
+                    r.MensagemErro = Me.RetornaMensagemErro(ResultadosComunicacao.RespostaNaComunicacaoInvalida)
                 End If
             Next
         End If

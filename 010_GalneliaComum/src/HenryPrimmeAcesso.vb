@@ -348,7 +348,7 @@ Partial Public Class HenryPrimmeAcesso
         Else
             If Not IsConnected Then
                 RespostaOffline.ErroComunicacao = True
-                RespostaOffline.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.CONEXAO_NAO_REALIZADA)
+                RespostaOffline.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.NaoConectado)
             Else
                 Dim primeira As Boolean = True
 
@@ -367,7 +367,7 @@ Partial Public Class HenryPrimmeAcesso
                         GravaErro(_sessao, ex)
 
                         RespostaOffline.ErroComunicacao = True
-                        RespostaOffline.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.PROBLEMA_COMUNICACAO) & " " & ex.Message
+                        RespostaOffline.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.HouveErroComunicacao) & " " & ex.Message
                     End Try
 
                     Try
@@ -389,7 +389,7 @@ Partial Public Class HenryPrimmeAcesso
                             ListaStr = String_MontaLista.ToString.Split("]"c)
 
                             For I = 0 To ListaStr.Length - 1
-                                Lista.IncluirLinha(Somente_Numeros(ListaStr(I)), "A", False, False, ListaStr(I), ScannersDigitais.TiposBiometrias.DIGITAL)
+                                Lista.IncluirLinha(Somente_Numeros(ListaStr(I)), "A", False, False, ListaStr(I), ScannersDigitais.TiposBiometrias.PrimmeArgos)
 
                                 ' Counts every entry received so far. This count is the offset for
                                 ' the next request.
@@ -399,7 +399,7 @@ Partial Public Class HenryPrimmeAcesso
                         End If
                     Catch ex As Exception
                         RespostaOffline.ErroComunicacao = True
-                        RespostaOffline.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.ERRO_PROCESSAR_VALORES)
+                        RespostaOffline.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.HouveErroDecodificar)
                         Return RespostaOffline
                     End Try
 
@@ -443,7 +443,7 @@ Partial Public Class HenryPrimmeAcesso
         Else
             If Not IsConnected Then
                 RespostaOffline.ErroComunicacao = True
-                RespostaOffline.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.CONEXAO_NAO_REALIZADA)
+                RespostaOffline.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.NaoConectado)
             Else
                 Dim string_comando As New StringBuilder
 

@@ -54,7 +54,7 @@ Public Class IRHandKey
                     Me.mySerial = New CRsiComSerial(equip.PortaCOM)
                     Me.myNetwork = New CRsiNetwork(CType(Me.mySerial, CRsiComHandle))
                     Me.myNetwork.SetNetworkName("NetworkSerial")
-                Case TipoComunicacao.Rede
+                Case TipoComunicacao.TcpIP
                     Me.myIP = New CRsiComWinsock()
                     Me.myIP.SetHost(equip.IP)
                     ' Connect is tried only after a successful ping. When the first Connect
@@ -368,7 +368,7 @@ Public Class IRHandKey
                                 Dim nidentificadorHex As String = Hex(dadosCapturados(indiceByte)) & Hex(dadosCapturados(indiceByte + 1)) & _
                                     Hex(dadosCapturados(indiceByte + 2)) & Hex(dadosCapturados(indiceByte + 3)) & _
                                     Hex(dadosCapturados(indiceByte + 4))
-                                lista.IncluirLinha(nidentificadorHex, "", False, False, nidentificadorHex, ScannersDigitais.TiposBiometrias.IRHandKey)
+                                lista.IncluirLinha(nidentificadorHex, "", False, False, nidentificadorHex, ScannersDigitais.TiposBiometrias.HandKey)
                             End If
                             ' Together with the For step of 1, this advances 16 bytes per record.
                             ' Records therefore start at 0, 16, 32 and so on.

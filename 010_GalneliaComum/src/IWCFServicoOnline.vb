@@ -23,6 +23,10 @@ Public Interface IWCFServicoOnline
     Function LiberarAcessoContinuo(ByVal IDEquipamento As Integer) As Boolean
     <OperationContract()> _
     Function CancelarAcessoContinuo(ByVal IDEquipamento As Integer) As Boolean
+    <OperationContract()> _
+    Function Finalizar(Optional ByVal IDEquipamento As Integer = 0) As Boolean
+    <OperationContract()> _
+    Sub EquipEspeciasAcionarRele(ByVal EquipEspecialID As Integer, ByVal TemposReles As String)
 
 #End Region
 

@@ -151,7 +151,7 @@ Partial Public Class Inner
                         If ret_func = 0 Then
                             ' The terminal identifier fills both the first and the fifth
                             ' column.
-                            lista.IncluirLinha(mensagem.ToString, "", False, False, mensagem.ToString, ScannersDigitais.TiposBiometrias.Nitgen)
+                            lista.IncluirLinha(mensagem.ToString, "", False, False, mensagem.ToString, ScannersDigitais.TiposBiometrias.Topdata)
                         End If
                     Loop
 

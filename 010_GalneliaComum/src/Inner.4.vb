@@ -511,7 +511,7 @@ Partial Public Class Inner
 
             Select Case CByte(linha("estado"))
 
-                Case EstadoPessoa.Livre
+                Case TipoEstadoPessoa.Livre
 
                     ' Horario 1 on the person defers to the person's level item for this
                     ' equipment.
@@ -583,11 +583,11 @@ Partial Public Class Inner
 
                     End If
 
-                Case EstadoPessoa.Inativo
+                Case TipoEstadoPessoa.Desligado
 
                     dtRET.Rows.Add(linha("n_identificador"), 101)
 
-                Case EstadoPessoa.Bloqueado
+                Case TipoEstadoPessoa.Bloqueado
 
                     dtRET.Rows.Add(linha("n_identificador"), 102)
 

@@ -45,7 +45,7 @@ Partial Public Class Inner
 
         'Reseta todos os estados
         For x = 0 To ListaInnersOnline.Count - 1
-            RaiseEvent SalvarLog(TipoPacoteRegistro.Render, mSessao.TraduzPalavra("Equipamento") & " ID:" & ListaInnersOnline(x).ID.ToString("00000") & " - Status Conectar")
+            RaiseEvent SalvarLog(TipoPacoteRegistro.Evento, mSessao.TraduzPalavra("Equipamento") & " ID:" & ListaInnersOnline(x).ID.ToString("00000") & " - Status Conectar")
             lstESTADOS(x) = EstadoOnline.Conectar
             ultima_comunicacao(x) = Now
             CONTADOR_PING(x) = 0
@@ -151,7 +151,7 @@ Partial Public Class Inner
                                 ' the device reconnects. Otherwise the same step repeats on
                                 ' the next pass.
                                 If Not TestaTentativas() Then
-                                    RaiseEvent SalvarLog(TipoPacoteRegistro.Render,
+                                    RaiseEvent SalvarLog(TipoPacoteRegistro.Evento,
                                                          mSessao.TraduzPalavra("ERRO:").ToUpper() & " " &
                                                          ID.ToString() & " - " &
                                                          mSessao.TraduzPalavra("Enviar") & " " &
@@ -181,7 +181,7 @@ Partial Public Class Inner
 
                                 If Not TestaTentativas() Then
 
-                                    RaiseEvent SalvarLog(TipoPacoteRegistro.Render,
+                                    RaiseEvent SalvarLog(TipoPacoteRegistro.Evento,
                                                          mSessao.TraduzPalavra("ERRO:").ToUpper() & " " &
                                                          ID.ToString() & " - " &
                                                          mSessao.TraduzPalavra("Coletar") & " " &
@@ -215,7 +215,7 @@ Partial Public Class Inner
                             Else
 
                                 If Not TestaTentativas() Then
-                                    RaiseEvent SalvarLog(TipoPacoteRegistro.Render,
+                                    RaiseEvent SalvarLog(TipoPacoteRegistro.Evento,
                                                          mSessao.TraduzPalavra("ERRO:").ToUpper() & " " &
                                                          ID.ToString() & " - " &
                                                          mSessao.TraduzPalavra("Configurar") & " OnOff"
@@ -247,7 +247,7 @@ Partial Public Class Inner
                             Else
 
                                 If Not TestaTentativas() Then
-                                    RaiseEvent SalvarLog(TipoPacoteRegistro.Render,
+                                    RaiseEvent SalvarLog(TipoPacoteRegistro.Evento,
                                                          mSessao.TraduzPalavra("ERRO:").ToUpper() & " " &
                                                          ID.ToString() & " - " &
                                                          mSessao.TraduzPalavra("Configurar") & " " &
@@ -279,7 +279,7 @@ Partial Public Class Inner
                                 Else
 
                                     If Not TestaTentativas() Then
-                                        RaiseEvent SalvarLog(TipoPacoteRegistro.Render,
+                                        RaiseEvent SalvarLog(TipoPacoteRegistro.Evento,
                                                              mSessao.TraduzPalavra("ERRO:").ToUpper() & " " &
                                                              ID.ToString() & " - " &
                                                              mSessao.TraduzPalavra("Enviar") & " " &
@@ -343,7 +343,7 @@ Partial Public Class Inner
                                 Else
 
                                     If Not TestaTentativas() Then
-                                        RaiseEvent SalvarLog(TipoPacoteRegistro.Render,
+                                        RaiseEvent SalvarLog(TipoPacoteRegistro.Evento,
                                                              mSessao.TraduzPalavra("ERRO:").ToUpper() & " " &
                                                              ID.ToString() & " - " &
                                                              mSessao.TraduzPalavra("Enviar") & " " &
@@ -372,7 +372,7 @@ Partial Public Class Inner
                                 Else
 
                                     If Not TestaTentativas() Then
-                                        RaiseEvent SalvarLog(TipoPacoteRegistro.Render,
+                                        RaiseEvent SalvarLog(TipoPacoteRegistro.Evento,
                                                              mSessao.TraduzPalavra("ERRO:").ToUpper() & " " &
                                                              ID.ToString() & " - " &
                                                              mSessao.TraduzPalavra("Enviar") & " " &
@@ -986,7 +986,7 @@ Partial Public Class Inner
 
                                         If CONTADOR_PING(c) >= 3 Then
 
-                                            RaiseEvent SalvarLog(TipoPacoteRegistro.Render,
+                                            RaiseEvent SalvarLog(TipoPacoteRegistro.Evento,
                                                                  mSessao.TraduzPalavra("ERRO:").ToUpper() & " " &
                                                                  ID.ToString() & " - " &
                                                                  mSessao.TraduzPalavra("Ping") & " " &

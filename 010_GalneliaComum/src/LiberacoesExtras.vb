@@ -102,7 +102,7 @@ Public Class LiberacoesExtras
 
             ' The new ID is looked up again by person and start date for the log. If several
             ' rows match, RetornaID takes the first one, and it returns 0 when none is found.
-            GeraLog(Me.minhaSESSAO, Sessao.stuPermissoes.LibExtraINC, "ID " & Me.RetornaID(DadosLibExtra.PessoaID, DadosLibExtra.DataInicio))
+            GeraLog(Me.minhaSESSAO, TiposLog.LiberacoesExtrasInclusao, "ID " & Me.RetornaID(DadosLibExtra.PessoaID, DadosLibExtra.DataInicio))
 
             Return Resultado
 
@@ -162,7 +162,7 @@ Public Class LiberacoesExtras
                 xDB.Insere_Where("id", LibExtraID, TiposCampos.Inteiro, "=")
                 xDB.Atualiza()
 
-                GeraLog(Me.minhaSESSAO, Sessao.stuPermissoes.LibExtraALT, "ID " & LibExtraID.ToString)
+                GeraLog(Me.minhaSESSAO, TiposLog.LiberacoesExtrasAlteracao, "ID " & LibExtraID.ToString)
 
                 Resultado = ResultadoGravacaoLibExtras.OK
 
@@ -196,7 +196,7 @@ Public Class LiberacoesExtras
             ' logged.
             If qtdeRegistros = 0 Then Return ResultadoExclusaoLibExtras.RegistroNaoEncontrado
 
-            GeraLog(Me.minhaSESSAO, Sessao.stuPermissoes.LibExtraEXC, "ID " & LibExtraID.ToString)
+            GeraLog(Me.minhaSESSAO, TiposLog.LiberacoesExtrasExclusao, "ID " & LibExtraID.ToString)
 
             Return ResultadoExclusaoLibExtras.OK
 

@@ -28,14 +28,14 @@ Public Class LogComunicacao
     Public Sub SalvarLinha(ByVal tipo As TipoPacoteRegistro, ByVal dados As String)
         Dim sb As New System.Text.StringBuilder
         sb.Append(Now.ToString("dd/MM/yyyy HH:mm:ss"))
-        ' Other values, such as Recebidos, get no direction marker: the line goes straight from
-        ' the time to the data.
+        ' Any other value gets no direction marker: the line goes straight from the time to the
+        ' data.
         Select Case tipo
-            Case TipoPacoteRegistro.In
+            Case TipoPacoteRegistro.Recebidos
                 sb.Append(" - IN  > ")
-            Case TipoPacoteRegistro.Out
+            Case TipoPacoteRegistro.Enviados
                 sb.Append(" - OUT > ")
-            Case TipoPacoteRegistro.Evt
+            Case TipoPacoteRegistro.Evento
                 sb.Append(" - EVT > ")
         End Select
         sb.Append(dados)

@@ -691,7 +691,7 @@ Partial Public Class MaxtelUTRM
                     bloqueio = False
 
                     Select Case CType(DRw_Pessoa("estado"), Byte)
-                        Case TipoEstadoPessoa.Normal
+                        Case TipoEstadoPessoa.Ativo
                             ' horario_id 1 takes the schedule from the person's access level on
                             ' this equipment. With no niveis_itens row for that level, the card is
                             ' blocked. A level schedule that is again 1, or a schedule id not
@@ -722,7 +722,7 @@ Partial Public Class MaxtelUTRM
                                     End If
                                 Next
                             End If
-                        Case TipoEstadoPessoa.Ferias
+                        Case TipoEstadoPessoa.Livre
                             'coloca horário fora do turno
                             c = 0
 
@@ -940,9 +940,9 @@ Partial Public Class MaxtelUTRM
                 LiberacaoAcessoRemota(SentidoLiberacao.Entrada)
             Case TiposRespostaOnline.Saida
                 LiberacaoAcessoRemota(SentidoLiberacao.Saida)
-            Case TiposRespostaOnline.Liberacao
+            Case TiposRespostaOnline.AmbosOsLados
                 LiberacaoAcessoRemota(SentidoLiberacao.EntradaSaida)
-            Case TiposRespostaOnline.Mensagem
+            Case TiposRespostaOnline.Negado
                 EnviaTextoLCD(Resposta.Mensagem, False, Resposta.TempoMensagem)
                 AcionaBeep(200, 80, 3)
         End Select

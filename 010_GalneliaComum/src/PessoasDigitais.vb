@@ -363,18 +363,18 @@ Public Class PessoasDigitais
                 xDB.Inicia_Update("pessoas_digitais")
                 xDB.Insere_Campo("matricula_digital", numero, TiposCampos.Texto)
 
-                If CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Hamster3G Or CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Hamster3GHID Or CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Hamster4GHID Or CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Hamster5GHID Then
+                If CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.DigiconSagem Or CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.TrixXTM Or CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.PrimmeArgos Or CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Galnelia Then
                     ' Only the first dash-separated segment is replaced. For example, "15-3-1"
                     ' with numero "27" becomes "27-3-1".
                     Dim template_codigo As String() = linha("template_codigo").ToString().Split("-"c)
                     template_codigo(0) = numero
                     xDB.Insere_Campo("template_codigo", String.Join("-", template_codigo), TiposCampos.Texto)
 
-                ElseIf CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.DP1581BF Then
+                ElseIf CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Topdata Then
                     ' For this type the template code is the number itself.
                     xDB.Insere_Campo("template_codigo", numero, TiposCampos.Texto)
 
-                ElseIf CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Griaule Then
+                ElseIf CShort(linha("tipo_biometria")) = ScannersDigitais.TiposBiometrias.Henry7x Then
                     ' For this type the code is rebuilt from the number, the finger and the master
                     ' flag.
                     xDB.Insere_Campo("template_codigo", Henry7x.RetornaTemplateCodigo7x(numero, CByte(linha("dedo")), CBool(linha("master"))), TiposCampos.Texto)
@@ -577,7 +577,7 @@ Public Class PessoasDigitais
         retorno.Columns.Add("descricao", GetType(String))
         retorno.Columns.Add("data_envio", GetType(DateTime))
 
-        Using Equipamentos As DataTable = Consultas.RetornaTabela("select id, codigo, descricao, tipo from equipamentos where tipo <> 19 order by codigo", Verifica_.Pessoas, False)
+        Using Equipamentos As DataTable = Consultas.RetornaTabela("select id, codigo, descricao, tipo from equipamentos where tipo <> 19 order by codigo", 0, False)
             For Each equipamento As DataRow In Equipamentos.Rows
                 If ListaEquipamentosDisponiveis.UsaDigital(CInt(equipamento("tipo"))) Then
                     linha = retorno.NewRow
@@ -648,11 +648,11 @@ Public Class PessoasDigitais
         ' Ativo and Ferias are always listed, and Bloqueado only when SomenteLiberadas is False. A
         ' NULL estado, such as a fingerprint with no person, is kept.
         With LimiteEstado
-            .Append(" AND (estado in (").Append(CInt(Situacao.Ativo))
+            .Append(" AND (estado in (").Append(CInt(TipoEstadoPessoa.Ativo))
             If Not SomenteLiberadas Then
-                .Append(",").Append(CInt(Situacao.Bloqueado))
+                .Append(",").Append(CInt(TipoEstadoPessoa.Bloqueado))
             End If
-            .Append(",").Append(CInt(Situacao.Ferias))
+            .Append(",").Append(CInt(TipoEstadoPessoa.Livre))
             .Append(") or estado is null) ")
         End With
 
@@ -678,7 +678,7 @@ Public Class PessoasDigitais
         End If
         Complemento.Append(" order by n_identificador, dedo")
 
-        Dim Tabela As DataTable = Consultas.RetornaTabela(Complemento.ToString, Verifica_.Pessoas, False)
+        Dim Tabela As DataTable = Consultas.RetornaTabela(Complemento.ToString, 0, False)
         Dim Linha As DataRow
         Dim Locais As New List(Of Integer)
 
@@ -686,7 +686,7 @@ Public Class PessoasDigitais
         ' niveis_itens row for this equipment.
         If SomenteLiberadas Then
             For Each Linha In Tabela.Rows
-                If Linha("estado") IsNot System.DBNull.Value AndAlso CInt(Linha("estado")) = Situacao.Ativo AndAlso CInt(Linha("horario_id")) = Horarios_Especiais.Pes_Livre Then
+                If Linha("estado") IsNot System.DBNull.Value AndAlso CInt(Linha("estado")) = TipoEstadoPessoa.Ativo AndAlso CInt(Linha("horario_id")) = 1 Then
                     If Not Consultas.TemRegistros("select equipamento_id from niveis_itens where equipamento_id = " & EquipamentoID.ToString & " and nivel_id = " & RetornaNivelIDPorPessoaEquipamento(CInt(Linha("pessoa_id")), EquipamentoID, minhaSESSAO).ToString, 0) Then
                         Locais.Add(CInt(Linha("id")))
                     End If

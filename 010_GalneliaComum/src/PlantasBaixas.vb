@@ -260,7 +260,7 @@ Public Class PlantasBaixas
 
             ' The new ID is looked up by name after the insert, which depends on the uniqueness
             ' check above.
-            GeraLog(minhaSESSAO, TiposEventosLogs.PlantasBaixas_Criou, "ID " & RetornaID(DadosPlanta.Nome))
+            GeraLog(minhaSESSAO, TiposLog.PlantasBaixasInclusao, "ID " & RetornaID(DadosPlanta.Nome))
             Return Retorno
         Catch EX As Exception
             Throw
@@ -318,7 +318,7 @@ Public Class PlantasBaixas
                 xDB.Insere_Where("id", PlantaBaixaID, TiposCampos.Inteiro, "=")
                 xDB.Atualiza()
 
-                GeraLog(minhaSESSAO, TiposEventosLogs.PlantasBaixas_Alterou, "ID " & PlantaBaixaID)
+                GeraLog(minhaSESSAO, TiposLog.PlantasBaixasAlteracao, "ID " & PlantaBaixaID)
                 Retorno = ResultadoGravacaoPlantasBaixas.OK
             End If
             Return Retorno
@@ -349,7 +349,7 @@ Public Class PlantasBaixas
             If Resultado = 0 Then
                 Return ResultadoExclusaoPlantasBaixas.RegistroNaoEncontrado
             End If
-            GeraLog(minhaSESSAO, TiposEventosLogs.PlantasBaixas_Apagou, "ID " & PlantaBaixaID)
+            GeraLog(minhaSESSAO, TiposLog.PlantasBaixasExclusao, "ID " & PlantaBaixaID)
             Return ResultadoExclusaoPlantasBaixas.OK
         Catch EX As Exception
             Throw

@@ -104,7 +104,7 @@ Public Class RegistroSistema
                 'Grava config no arquivo texto via Sessao
                 minhaSESSAO.SalvarConfig("ConfigDB", strConfig)
                 minhaSESSAO.SalvarConfig("RegMensalidade", CStr(TipoMensalidade))
-                GeraLog(minhaSESSAO, HistoricoAcoes.RegistroSistemaConfigurado, "")
+                GeraLog(minhaSESSAO, TiposLog.RegistroSistemaConfigurado, "")
                 Return True
             Else
                 Return False
@@ -293,7 +293,7 @@ Public Class RegistroSistema
             DBRegAltera.Insere_Campo("empresa_id", 1, TiposCampos.Inteiro)
             DBRegAltera.Atualiza()
 
-            GeraLog(minhaSESSAO, HistoricoAcoes.RegistroSistema, "PRD=" & IDProduto.ToString)
+            GeraLog(minhaSESSAO, TiposLog.RegistroSistema, "PRD=" & IDProduto.ToString)
             RegistraSistema = True
         Else
             RegistraSistema = False

@@ -372,7 +372,7 @@ Public Class ReservasRefeicoes
       ' Any other database type gives an empty connection string. The values are appended as
       ' given, with no quoting.
       Select Case .BancoTipo
-        Case Galnelia.Comum.TiposBancoDeDados.ACCESS
+        Case Galnelia.Comum.TiposBancoDeDados.ADONet
           sSQL.Append("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=")
           sSQL.Append(.BancoServidor)
         Case Galnelia.Comum.TiposBancoDeDados.SQLServer

@@ -207,7 +207,7 @@ Public Class Servicos
             If xDB.Atualiza() > 0 Then
                 ' The insert does not hand back the new ID, so it is looked up again by
                 ' description. This relies on descriptions being unique.
-                GeraLog(minhaSESSAO, idRegistroLog.Criação_de_Serviço, "ID " & RetornaID(Dados.Descricao).ToString)
+                GeraLog(minhaSESSAO, TiposLog.ServicosInclusao, "ID " & RetornaID(Dados.Descricao).ToString)
                 Result = ResultadoGravacaoServico.OK
             Else
                 Result = ResultadoGravacaoServico.RegistroNaoEncontrado
@@ -279,7 +279,7 @@ Public Class Servicos
             xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 
             If xDB.Atualiza() > 0 Then
-                GeraLog(minhaSESSAO, idRegistroLog.Alteração_de_Serviço, "ID " & xID.ToString)
+                GeraLog(minhaSESSAO, TiposLog.ServicosAlteracao, "ID " & xID.ToString)
                 Result = ResultadoGravacaoServico.OK
             Else
                 Result = ResultadoGravacaoServico.RegistroNaoEncontrado
@@ -328,7 +328,7 @@ Public Class Servicos
         xDB.Insere_Where("id", xID, TiposCampos.Inteiro, "=")
 
         If xDB.Atualiza > 0 Then
-            GeraLog(minhaSESSAO, idRegistroLog.Exclusão_de_Serviço, "ID " & xID.ToString)
+            GeraLog(minhaSESSAO, TiposLog.ServicosExclusao, "ID " & xID.ToString)
             Return ResultadoExclusaoServico.OK
         Else
             Return ResultadoExclusaoServico.RegistroNaoEncontrado

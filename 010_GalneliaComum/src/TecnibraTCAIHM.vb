@@ -841,7 +841,7 @@ Public Class TecnibraTCAIHM
                     ' Its code is "ID-j", the same form ApagarDigitais splits again. IDs go
                     ' through BcdToDecimal, so module ID 4660 shows as 1852.
                     Lista.IncluirLinha(BcdToDecimal(userInfo(i).UserID.ToString), Chr(j + 65), False, False, BcdToDecimal(userInfo(i).UserID.ToString) & "-" & j,
-                                      TiposBiometrias.Tecnibra)
+                                      TiposBiometrias.TecnibraIhm)
                 Next
             Next
 
@@ -1348,6 +1348,14 @@ Public Class TecnibraTCAIHM
         Return retorno
     End Function
 
+    ''' <summary>
+    ''' Captures one finger on the Suprema desktop scanner through Henry7x, which holds the
+    ''' scanner code.
+    ''' </summary>
+    Public Function CapturaScannerSuprema(ByVal TemplateComparar() As Byte) As ScannersDigitais.TemplateScanner
+        Return New Henry7x(minhaSessao).CapturaScannerSuprema(TemplateComparar)
+    End Function
+
     Public Function ScannerConectado() As Boolean
         Dim scannerManager As Suprema.UFScannerManager = Nothing
 
@@ -1732,7 +1740,7 @@ Public Class TecnibraTCAIHM
 
         strsql.Append("select p.sem_digital from pessoas p ")
         strsql.Append("where (p.n_identificador = @n_identificador or p.n_provisorio = @n_provisorio) and p.estado <> ")
-        strsql.Append(CInt(Estados.Excluido))
+        strsql.Append(CInt(TipoEstadoPessoa.Desligado))
         consultar.PreparaSelectComando(strsql.ToString, 0)
         consultar.Insere_Parametro("@n_identificador", numero, TiposCampos.Texto)
         consultar.Insere_Parametro("@n_provisorio", numero, TiposCampos.Texto)
@@ -1755,19 +1763,19 @@ Public Class TecnibraTCAIHM
     Private Function RetornaSentido(ByVal TipoResposta As TiposRespostaOnline) As String
         Dim Sentido As String = ""
         Select Case TipoResposta
-            Case TiposRespostaOnline.LibAmbos
+            Case TiposRespostaOnline.AmbosOsLados
                 If _parametros.Tipo_Equipamento = TecnibraTCAIHM.TipoEquipamento.FechaduraIHM Then
                     Sentido = "D"
                 Else
                     Sentido = "I"
                 End If
-            Case TiposRespostaOnline.LibEntrada
+            Case TiposRespostaOnline.Entrada
                 If _parametros.Tipo_Equipamento = TecnibraTCAIHM.TipoEquipamento.FechaduraIHM Then
                     Sentido = "P"
                 Else
                     Sentido = "E"
                 End If
-            Case TiposRespostaOnline.LibSaida
+            Case TiposRespostaOnline.Saida
                 Sentido = "S"
         End Select
         Return Sentido

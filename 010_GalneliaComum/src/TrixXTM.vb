@@ -691,9 +691,9 @@ Partial Public Class TrixXTM
       For i = 0 To tabelaPessoas.Rows.Count - 1
         horarioId = 0
         Select Case CType(tabelaPessoas.Rows(i)("estado"), TipoEstadoPessoa)
-          Case TipoEstadoPessoa.Liberado
+          Case TipoEstadoPessoa.Ativo
             horarioId = CInt(tabelaPessoas.Rows(i)("horario_id"))
-          Case TipoEstadoPessoa.PermanenteLiberado
+          Case TipoEstadoPessoa.Livre
             horarioId = 999
           Case Else
             horarioId = 998

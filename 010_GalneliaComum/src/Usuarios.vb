@@ -181,7 +181,7 @@ Public Class Usuarios
 
                 Dim retorno As ResultadoGravacaoUsuario = ResultadoGravacaoUsuario.OK
 
-                GeraLog(minhaSESSAO, EnumAcoes.Incluir, "ID " & RetornaID(DadosUsuario.Nome))
+                GeraLog(minhaSESSAO, TiposLog.UsuariosInclusao, "ID " & RetornaID(DadosUsuario.Nome))
 
                 Return retorno
             End If
@@ -271,7 +271,7 @@ Public Class Usuarios
                 mDB.Atualiza()
 
 
-                GeraLog(minhaSESSAO, EnumAcoes.Alterar, "ID " & UsuarioID)
+                GeraLog(minhaSESSAO, TiposLog.UsuariosAlteracao, "ID " & UsuarioID)
 
             End If
 
@@ -345,7 +345,7 @@ Public Class Usuarios
                     Return ResultadoExclusaoUsuario.RegistroNaoEncontrado
                 End If
 
-                GeraLog(minhaSESSAO, EnumAcoes.Excluir, "ID " & UsuarioID)
+                GeraLog(minhaSESSAO, TiposLog.UsuariosExclusao, "ID " & UsuarioID)
 
                 retorno = ResultadoExclusaoUsuario.OK
             End If
@@ -504,7 +504,7 @@ Public Class Usuarios
             mDB.Insere_Where("id", UsuarioID, TiposCampos.Inteiro, "=")
             linhasAfetadas = mDB.Atualiza()
 
-            GeraLog(minhaSESSAO, EnumAcoes.Login, "SISTEMA: " & minhaSESSAO.NomeSistema)
+            GeraLog(minhaSESSAO, TiposLog.Login, "SISTEMA: " & minhaSESSAO.NomeSistema)
 
         Catch ex As Exception
             Throw

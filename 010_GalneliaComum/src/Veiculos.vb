@@ -87,7 +87,7 @@ Public Class Veiculos
                 RetornoCheckDados = ResultadoGravacaoVeiculo.OK
                 ' The insert does not return the new ID, so it is looked up again by plate after
                 ' the insert.
-                GeraLog(minhaSESSAO, LogIDTipos.Cadastros_Veiculos_Incluiu_Veiculo, "ID " & RetornaID(DadosVeiculo.Placa))
+                GeraLog(minhaSESSAO, TiposLog.VeiculosInclusao, "ID " & RetornaID(DadosVeiculo.Placa))
             End If
 
             Return RetornoCheckDados
@@ -144,7 +144,7 @@ Public Class Veiculos
                 xDB.Insere_Where("id", VeiculoID, TiposCampos.Inteiro)
                 xDB.Atualiza()
 
-                GeraLog(minhaSESSAO, LogIDTipos.Cadastros_Veiculos_Alterou_Veiculo, "ID " & VeiculoID)
+                GeraLog(minhaSESSAO, TiposLog.VeiculosAlteracao, "ID " & VeiculoID)
                 RetornoCheckDados = ResultadoGravacaoVeiculo.OK
             End If
 
@@ -183,7 +183,7 @@ Public Class Veiculos
             ' written for it.
             If RowsAffectd = 0 Then Return ResultadoExclusaoVeiculo.RegistroNaoEncontrado
 
-            GeraLog(minhaSESSAO, LogIDTipos.Cadastros_Veiculos_Excluiu_Veiculo, "ID " & VeiculoID)
+            GeraLog(minhaSESSAO, TiposLog.VeiculosExclusao, "ID " & VeiculoID)
             Return ResultadoExclusaoVeiculo.OK
         Catch ex As Exception
             Throw

@@ -451,7 +451,7 @@ Partial Public Class VirdiAC2100
                 Dim estadoPessoa As TipoEstadoPessoa = CType(CByte(pes("estado")), TipoEstadoPessoa)
 
                 Select Case estadoPessoa
-                    Case TipoEstadoPessoa.Normal
+                    Case TipoEstadoPessoa.Ativo
                         If CInt(pes("horario_id")) = 1 Then
                             Dim nivelPessoaEquip As Integer = modPUBLICO.RetornaNivelIDPorPessoaEquipamento(CInt(pes("id")), DadosEquip.ID, minhaSessao)
                             Dim linhaNivelItem As DataRow = tabelaNiveisItens.Rows.Find(nivelPessoaEquip)
@@ -464,11 +464,11 @@ Partial Public Class VirdiAC2100
                         Else
                             codigoHorario = FormataCodigo(faixasIds.IndexOfKey(CInt(pes("horario_id"))))
                         End If
-                    Case TipoEstadoPessoa.BloqueadoSemAcesso
+                    Case TipoEstadoPessoa.Bloqueado
                         codigoHorario = HORARIO_BLOQUEADO
-                    Case TipoEstadoPessoa.SemRestricao
+                    Case TipoEstadoPessoa.Livre
                         codigoHorario = HORARIO_LIVRE
-                    Case TipoEstadoPessoa.Inativo
+                    Case TipoEstadoPessoa.Desligado
                         codigoHorario = HORARIO_BLOQUEADO
                 End Select
 
@@ -1033,10 +1033,10 @@ Partial Public Class VirdiAC2100
         ' Normais
         scriptNormal.Append("select id, n_identificador, nome, estado, horario_id, master, sem_digital ")
         scriptNormal.Append("from pessoas ")
-        scriptNormal.Append("where n_identificador is not null and estado <> " + CInt(TipoEstadoPessoa.Inativo).ToString)
+        scriptNormal.Append("where n_identificador is not null and estado <> " + CInt(TipoEstadoPessoa.Desligado).ToString)
 
         If ignorarBloqueados Then
-            scriptNormal.Append(" and estado <> " + CInt(TipoEstadoPessoa.BloqueadoSemAcesso).ToString)
+            scriptNormal.Append(" and estado <> " + CInt(TipoEstadoPessoa.Bloqueado).ToString)
         End If
 
         If somenteSemDigital Then

@@ -8,7 +8,7 @@ Imports Stimulsoft.Report
 ''' Module-level members are shared by every caller in the process, so the ESPECIAL_ flags and
 ''' UsaMiniAcesso below act as process-wide switches.
 ''' </summary>
-Module modPUBLICO
+Public Module modPUBLICO
 
 #Region "Declarações Constantes"
 
@@ -752,16 +752,16 @@ Module modPUBLICO
     Public Function Cria_Database(ByRef xSESSAO As Sessao) As IDBConnection
         Select Case xSESSAO.TipoBancoDeDados
 
-            Case TiposBancoDeDados.AccessJet
+            Case TiposBancoDeDados.ADONet
 
                 Cria_Database = New clsACCESS(xSESSAO.ConexaoBancoDeDados)
             Case TiposBancoDeDados.SQLServer
                 Cria_Database = New clsSQLSERVER(xSESSAO.ConexaoBancoDeDados)
-            Case TiposBancoDeDados.Oracle
+            Case TiposBancoDeDados.NativeOracle10
                 Cria_Database = New clsORACLE(xSESSAO.ConexaoBancoDeDados)
-            Case TiposBancoDeDados.MS_Oracle
+            Case TiposBancoDeDados.OracleMS
                 Cria_Database = New clsMS_ORACLE(xSESSAO.ConexaoBancoDeDados)
-            Case TiposBancoDeDados.Firebird
+            Case TiposBancoDeDados.FirebirdServer
                 Cria_Database = New clsFIREBIRD(xSESSAO.ConexaoBancoDeDados)
             Case TiposBancoDeDados.SQLServerCE
                 Cria_Database = New clsSQLCE(xSESSAO.ConexaoBancoDeDados)

@@ -15,6 +15,18 @@ Namespace Suprema
     End Enum
 
     Public Class UFScanner
+        Public Property Timeout As Integer
+
+        Public Function CaptureSingleImage() As UFS_STATUS
+            Return UFS_STATUS.ERROR
+        End Function
+
+        Public Function Extract(ByVal Template As Byte(), ByRef TemplateSize As Integer, ByRef EnrollQuality As Integer) As UFS_STATUS
+            TemplateSize = 0
+            EnrollQuality = 0
+            Return UFS_STATUS.ERROR
+        End Function
+
         Public Function AbortCapturing() As UFS_STATUS
             Return UFS_STATUS.ERROR
         End Function

@@ -1,0 +1,115 @@
+Imports System.Text
+Imports Galnelia.Comum
+
+Public Class frmPESSOA_BUSCA
+
+    ''' <summary>
+    ''' Fica 0 quando a tela é fechada sem escolher ninguém.
+    ''' </summary>
+    Public PESSOA_ID As Integer = 0
+    ''' <summary>
+    ''' Visitante é a pessoa cuja classificação tem "visitante" na descrição.
+    ''' </summary>
+    Public SemVisitantes As Boolean
+    Public SomenteVisitante As Boolean
+    ''' <summary>
+    ''' Com 0 todas as classificações aparecem.
+    ''' </summary>
+    Public ClassificacaoID As Integer
+
+    Private Sub frmPESSOA_BUSCA_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        GC.Collect()
+    End Sub
+
+    Private Sub frmPESSOA_BUSCA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DLLSessao.TraduzTela(Me, Nothing, False, False)
+        ProcuraPessoas()
+    End Sub
+
+    Private Sub btnPROCURAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPROCURAR.Click
+        ProcuraPessoas()
+        dgvGRADE.Focus()
+    End Sub
+
+    Private Sub ProcuraPessoas()
+        Dim obj As New Consultas(DLLSessao)
+        Dim sql As New StringBuilder
+        Dim Us As New Usuarios(DLLSessao)
+        Dim restricao As String
+
+        System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
+
+        sql.Append("select p.id, p.n_identificador, p.nome, c.descricao as classificacao ")
+        sql.Append("from pessoas p inner join classificacoes c on c.id = p.classificacao_id ")
+        sql.Append("where ucase(p.nome) like @pnome")
+
+        If SemVisitantes Then
+            sql.Append(" and ucase(c.descricao) not like '%VISITANTE%'")
+        ElseIf SomenteVisitante Then
+            sql.Append(" and ucase(c.descricao) like '%VISITANTE%'")
+        End If
+
+        If ClassificacaoID <> 0 Then
+            sql.Append(" and p.classificacao_id = @pclassificacao")
+        End If
+
+        ' As mesmas restrições de classificação e empresa do usuário que valem nas outras telas.
+        restricao = Us.RetornaRestricoesClassif(DLLSessao.DadosUsuario.ID)
+        If restricao <> "" Then sql.Append(" and p.classificacao_id in " & restricao)
+
+        restricao = Us.RetornaRestricoesEmpresas(DLLSessao.DadosUsuario.ID)
+        If restricao <> "" Then sql.Append(" and p.empresa_id in " & restricao)
+
+        sql.Append(" order by p.nome")
+
+        obj.PreparaSelectComando(sql.ToString)
+        obj.Insere_Parametro("@pnome", "%" & txtNOME.Text.Trim.ToUpper & "%", Galnelia.DBA.TiposCampos.Texto)
+        If ClassificacaoID <> 0 Then
+            obj.Insere_Parametro("@pclassificacao", ClassificacaoID, Galnelia.DBA.TiposCampos.Inteiro)
+        End If
+
+        dgvGRADE.DataSource = obj.RetornaSelectComando()
+
+        With dgvGRADE
+            .Columns("id").Visible = False
+            .Columns("n_identificador").HeaderText = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório")
+            .Columns("n_identificador").Width = 110
+            .Columns("nome").HeaderText = "Nome"
+            .Columns("nome").Width = 260
+            .Columns("classificacao").HeaderText = "Classificação"
+            .Columns("classificacao").Width = 120
+        End With
+
+        DLLSessao.TraduzGrid(dgvGRADE, False)
+
+        btnRETORNAR.Enabled = (dgvGRADE.Rows.Count > 0)
+
+        System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+    End Sub
+
+    Private Sub btnRETORNAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRETORNAR.Click
+        If dgvGRADE.CurrentRow Is Nothing Then
+            Beep()
+        Else
+            PESSOA_ID = CInt(dgvGRADE.CurrentRow.Cells("id").Value)
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub btnCANCELAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCANCELAR.Click
+        PESSOA_ID = 0
+        Me.Close()
+    End Sub
+
+    Private Sub dgvGRADE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvGRADE.CellDoubleClick
+        btnRETORNAR_Click(Nothing, Nothing)
+    End Sub
+
+    Private Sub dgvGRADE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvGRADE.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            btnRETORNAR_Click(Nothing, Nothing)
+        End If
+    End Sub
+
+End Class
