@@ -8,9 +8,13 @@ Imports System.Text.RegularExpressions
 Partial Public Class frmCONFIG_PRIMMEACESSO
     Inherits System.Windows.Forms.Form
 
+    ' Run through Me.Invoke by the communication threads below.
+    Private Delegate Sub GenericCallBack()
+    Private Delegate Function GenericCallBackComRetorno(Of T)() As T
+
 #Region " Relés "
 
-    Private Sub cboRELE1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboRELE1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRELE1.SelectedIndexChanged
         'Se o relé for tipo pulso OU seja desconectado
         If CByte(cboRELE1.SelectedValue) = 0 Then
             nudTEMPOR1.Enabled = False
@@ -23,7 +27,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub cboRELE2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboRELE2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRELE2.SelectedIndexChanged
         'Se o relé for tipo pulso OU seja desconectado
         If CByte(cboRELE2.SelectedValue) = 0 Then
             nudTEMPOR2.Enabled = False
@@ -35,7 +39,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub cboRELE3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboRELE3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRELE3.SelectedIndexChanged
         'Se o relé for tipo pulso OU seja desconectado
         If CByte(cboRELE3.SelectedValue) = 0 Then
             nudTEMPOR3.Enabled = False
@@ -47,15 +51,15 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub nudTEMPOR1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudTEMPOR1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTEMPOR1.ValueChanged
         alterou_dados = True
     End Sub
 
-    Private Sub nudTEMPOR2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudTEMPOR2_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTEMPOR2.ValueChanged
         alterou_dados = True
     End Sub
 
-    Private Sub nudTEMPOR3_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudTEMPOR3_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTEMPOR3.ValueChanged
         alterou_dados = True
     End Sub
 
@@ -63,7 +67,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #Region " Sensores "
 
-    Private Sub cboSENSOR1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboSENSOR1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSENSOR1.SelectedIndexChanged
         'Se o sensor estiver desconectado
         If CByte(cboSENSOR1.SelectedValue) = 0 Then
             clstSENSOR1.Enabled = False
@@ -82,7 +86,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub cboSENSOR2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboSENSOR2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSENSOR2.SelectedIndexChanged
         'Se o sensor estiver desconectado
         If CByte(cboSENSOR2.SelectedValue) = 0 Then
             clstSENSOR2.Enabled = False
@@ -99,11 +103,11 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub clstSENSOR1_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
+    Private Sub clstSENSOR1_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles clstSENSOR1.ItemCheck
         alterou_dados = True
     End Sub
 
-    Private Sub clstSENSOR2_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
+    Private Sub clstSENSOR2_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles clstSENSOR2.ItemCheck
         alterou_dados = True
     End Sub
 
@@ -111,27 +115,27 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #Region " Biometria "
 
-    Private Sub trkBIO_SENSIBILIDADE_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub trkBIO_SENSIBILIDADE_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkBIO_SENSIBILIDADE.Scroll
         lblBIO_SENSIBILIDADE.Text = trkBIO_SENSIBILIDADE.Value.ToString
         alterou_dados = True
     End Sub
 
-    Private Sub trkBIO_SEGURANCA_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub trkBIO_SEGURANCA_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkBIO_SEGURANCA.Scroll
         lblBIO_SEGURANCA.Text = trkBIO_SEGURANCA.Value.ToString
         alterou_dados = True
     End Sub
 
-    Private Sub trkBIO_QUALIDADE_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub trkBIO_QUALIDADE_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkBIO_QUALIDADE.Scroll
         lblBIO_QUALIDADE.Text = trkBIO_QUALIDADE.Value.ToString
         alterou_dados = True
     End Sub
 
-    Private Sub trkBIO_MIN_QUALIDADE_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub trkBIO_MIN_QUALIDADE_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkBIO_MIN_QUALIDADE.Scroll
         lblBIO_MIN_QUALIDADE.Text = trkBIO_MIN_QUALIDADE.Value.ToString
         alterou_dados = True
     End Sub
 
-    Private Sub btnBIO_PADRAO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBIO_PADRAO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBIO_PADRAO.Click
         ' These values must lie within each track bar's Minimum and Maximum, or the assignment
         ' throws.
         trkBIO_SENSIBILIDADE.Value = 55
@@ -148,19 +152,19 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
     End Sub
 
-    Private Sub radBIO_EXTERNO_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub radBIO_EXTERNO_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radBIO_EXTERNO.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub radBIO_INTERNO_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub radBIO_INTERNO_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radBIO_INTERNO.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkBIO_AUTO_ON_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkBIO_AUTO_ON_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBIO_AUTO_ON.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkBIO_1N_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkBIO_1N_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBIO_1N.CheckedChanged
         alterou_dados = True
 
         ' The automatic option is only available in 1:N mode, and it is unchecked on every change,
@@ -169,19 +173,19 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         chkBIO_AUTO_ON.Checked = False
     End Sub
 
-    Private Sub chkLEITORAS_DIGITAIS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkLEITORAS_DIGITAIS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkLEITORAS_DIGITAIS.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboGERENCIAMENTO_ACESSO_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboGERENCIAMENTO_ACESSO_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboGERENCIAMENTO_ACESSO.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkCONTROLAR_HORARIOS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkCONTROLAR_HORARIOS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCONTROLAR_HORARIOS.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkCONTROLAR_VALIDADE_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkCONTROLAR_VALIDADE_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCONTROLAR_VALIDADE.CheckedChanged
         alterou_dados = True
     End Sub
 
@@ -189,19 +193,19 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #Region " Acesso "
 
-    Private Sub cboMODO_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboMODO_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMODO.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboTIPO_GRAVACAO_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboTIPO_GRAVACAO_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTIPO_GRAVACAO.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkREPORTA_OFFLINE_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkREPORTA_OFFLINE_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkREPORTA_OFFLINE.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub nupTIMEOUT_ONLINE_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nupTIMEOUT_ONLINE_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTIMEOUT_ONLINE.ValueChanged
         alterou_dados = True
         ' Warning label only; sending is still allowed, and ConsisteDados asks for confirmation in
         ' mode 2.
@@ -212,11 +216,11 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         End If
     End Sub
 
-    Private Sub nupLATENCIA_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nupLATENCIA_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudLATENCIA.ValueChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkHABILITAR_PASS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkHABILITAR_PASS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkHABILITAR_PASS.CheckedChanged
         If chkHABILITAR_PASS.Checked Then
             nudTEMPO_PASS.Enabled = True
             chkDIRECAO_PASS.Enabled = True
@@ -231,15 +235,15 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub nudTEMPO_PASS_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudTEMPO_PASS_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudTEMPO_PASS.ValueChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkDIRECAO_PASS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkDIRECAO_PASS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDIRECAO_PASS.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub btnFECHAR_AVISO_PRIMEIRA_VEZ_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnFECHAR_AVISO_PRIMEIRA_VEZ_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFECHAR_AVISO_PRIMEIRA_VEZ.Click
         pnlAVISO_PRIMEIRA_VEZ.Visible = False
     End Sub
 
@@ -271,7 +275,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         Dim Config As HenryPrimmeAcesso.sDadosConfigs = primme.RetornaConfig(dadosEquipamento.Config)
 
         'Se a senha não tiver 9 digitos
-        If Config.Modelo = HenryPrimmeAcesso.TiposModelo.SP3 AndAlso (chkMENU.Checked And txtSENHA.Text.Length < 9) Then
+        If Config.Modelo = HenryPrimmeAcesso.TiposModelo.ARGOS AndAlso (chkMENU.Checked And txtSENHA.Text.Length < 9) Then
             MsgBox(DLLSessao.TraduzPalavra("A Senha de Acesso deve ter 9 dígitos.", False, False), MsgBoxStyle.Exclamation)
             tcCONFIGS.SelectedTab = tabCOMUNICACAO
             Return False
@@ -352,7 +356,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         End If
     End Sub
 
-    Private Sub btnRECEBER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRECEBER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRECEBER.Click
         If Not ConsisteDados() Then Exit Sub
 
         pnlAVISO_PRIMEIRA_VEZ.Visible = False
@@ -402,7 +406,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         End If
     End Sub
 
-    Private Sub btnENVIAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnENVIAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnENVIAR.Click
         If Not ConsisteDados() Then Exit Sub
         HabilitaCampos(False)
 
@@ -426,7 +430,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #Region " Concluir "
 
-    Private Sub btnCONCLUIR_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCONCLUIR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
         Dim Config As HenryPrimmeAcesso.sDadosConfigs
         If Not ConsisteDados() Then Exit Sub
 
@@ -451,7 +455,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #Region " Cancelar "
 
-    Private Sub btnCANCELAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCANCELAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCANCELAR.Click
         Me.Close()
     End Sub
 
@@ -459,7 +463,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #Region " Cancelar Operação "
 
-    Private Sub btnCANCELAR_OP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCANCELAR_OP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCANCELAR_OP.Click
         primme.AbortaOperacaoCorrente()
         ' Worker threads read this button's Enabled state to suppress their error message and, in
         ' ReceberStatus, to skip the remaining queries.
@@ -469,7 +473,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #End Region
 
-    Private Sub chkMENU_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkMENU_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkMENU.CheckedChanged
         If chkMENU.Checked Then
             txtSENHA.Enabled = True
         Else
@@ -487,26 +491,26 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #Region " Campos "
 
-    Private Sub cboMEN_ENT_L1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        txtMEN_ENT_L1.Enabled = CByte(cboMEN_ENT_L1.SelectedValue) = HenryPrimmeAcesso.TiposMensagemPadrao.SelecionaMensagem
+    Private Sub cboMEN_ENT_L1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMEN_ENT_L1.SelectedIndexChanged
+        txtMEN_ENT_L1.Enabled = CByte(cboMEN_ENT_L1.SelectedValue) = HenryPrimmeAcesso.TipoMensagensPadrao.Personalizada
         ' Entry lines lose their text when disabled; the exit line handlers below keep it.
         If Not txtMEN_ENT_L1.Enabled Then txtMEN_ENT_L1.Text = String.Empty
         alterou_dados = True
     End Sub
 
-    Private Sub cboMEN_ENT_L2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        txtMEN_ENT_L2.Enabled = CByte(cboMEN_ENT_L2.SelectedValue) = HenryPrimmeAcesso.TiposMensagemPadrao.SelecionaMensagem
+    Private Sub cboMEN_ENT_L2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMEN_ENT_L2.SelectedIndexChanged
+        txtMEN_ENT_L2.Enabled = CByte(cboMEN_ENT_L2.SelectedValue) = HenryPrimmeAcesso.TipoMensagensPadrao.Personalizada
         If Not txtMEN_ENT_L2.Enabled Then txtMEN_ENT_L2.Text = String.Empty
         alterou_dados = True
     End Sub
 
-    Private Sub cboMEN_SAI_L1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        txtMEN_SAI_L1.Enabled = CByte(cboMEN_SAI_L1.SelectedValue) = HenryPrimmeAcesso.TiposMensagemPadrao.SelecionaMensagem
+    Private Sub cboMEN_SAI_L1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMEN_SAI_L1.SelectedIndexChanged
+        txtMEN_SAI_L1.Enabled = CByte(cboMEN_SAI_L1.SelectedValue) = HenryPrimmeAcesso.TipoMensagensPadrao.Personalizada
         alterou_dados = True
     End Sub
 
-    Private Sub cboMEN_SAI_L2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        txtMEN_SAI_L2.Enabled = CByte(cboMEN_SAI_L2.SelectedValue) = HenryPrimmeAcesso.TiposMensagemPadrao.SelecionaMensagem
+    Private Sub cboMEN_SAI_L2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMEN_SAI_L2.SelectedIndexChanged
+        txtMEN_SAI_L2.Enabled = CByte(cboMEN_SAI_L2.SelectedValue) = HenryPrimmeAcesso.TipoMensagensPadrao.Personalizada
         alterou_dados = True
     End Sub
 
@@ -514,7 +518,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #Region " Enviar  "
 
-    Private Sub btnMSG_ENVIAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMSG_ENVIAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMSG_ENVIAR.Click
         ' No ConsisteDados check runs before this send, unlike btnENVIAR_Click.
         HabilitaCampos(False)
 
@@ -552,7 +556,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #Region " Receber "
 
-    Private Sub btnMSG_RECEBER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMSG_RECEBER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMSG_RECEBER.Click
         HabilitaCampos(False)
 
         Dim Thread As New System.Threading.Thread(AddressOf ReceberMSGPadrao)
@@ -587,7 +591,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
 
 #Region " Status "
 
-    Private Sub btnRECEBER_STATUS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRECEBER_STATUS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRECEBER_STATUS.Click
         HabilitaCampos(False)
 
         Dim Thread As New System.Threading.Thread(AddressOf ReceberStatus)
@@ -604,7 +608,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         Dim ct As New stuRESPOSTA_OFFLINE
         Dim Valor As String = ""
         Dim Config As HenryPrimmeAcesso.sDadosConfigs = primme.RetornaConfig(dadosEquipamento.Config)
-        Dim Modelo_SP3 As Boolean = Config.Modelo = HenryPrimmeAcesso.TiposModelo.SP3
+        Dim Modelo_SP3 As Boolean = Config.Modelo = HenryPrimmeAcesso.TiposModelo.ARGOS
 
         dtStatus.Rows.Clear()
 
@@ -619,19 +623,19 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         End If
 
         If btnCANCELAR_OP.Enabled Then
-            ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.QtdeRegistros, Valor)
+            ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.QtdeRegistrosTotais, Valor)
             If Not ct.ErroComunicacao Then dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Quantidade de Registros", False, False), Valor)
         End If
 
         ' Se o leitor foi configurado para SP3, não consulta a quantidade
         ' de registros não coletados pois a SP3 não tem suporte a este comando
         If btnCANCELAR_OP.Enabled And Not Modelo_SP3 Then
-            ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.RegistrosNaoColetados, Valor)
+            ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.QtdeRegistrosNaoColetados, Valor)
             If Not ct.ErroComunicacao Then dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Registros não coletados", False, False), Valor)
         End If
 
         If btnCANCELAR_OP.Enabled Then
-            ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.QtdeCartoes, Valor)
+            ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.QtdeCartoesCadastrados, Valor)
             If Not ct.ErroComunicacao Then dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Quantidade de cartões", False, False), Valor)
         End If
 
@@ -664,22 +668,22 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         End With
     End Sub
 
-    Private Sub dgvGRADE_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub dgvGRADE_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvGRADE.DataError
         ' Handling this event keeps the grid from showing its default error dialog.
         e.Cancel = False
     End Sub
 
 #End Region
 
-    Private Sub cboTAMPER_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboTAMPER_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTAMPER.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkDESATIVAR_ICMP_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkDESATIVAR_ICMP_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDESATIVAR_ICMP.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub txtULTIMOINDICE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtULTIMOINDICE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtULTIMOINDICE.KeyPress
         ' Typed characters are limited here, but pasted text skips KeyPress, which is why
         ' ConsisteDados checks the field again.
         If Not Char.IsDigit(e.KeyChar) And Not CharsPermitidos(e.KeyChar) Then
@@ -687,7 +691,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         End If
     End Sub
 
-    Private Sub txtULTIMOINDICE_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtULTIMOINDICE_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtULTIMOINDICE.TextChanged
         alterou_dados = True
     End Sub
 

@@ -17,8 +17,8 @@ Public Class frmAGENDACOMUNICACAO
         'Permissões
         Dim RestricoesCadastros As New Galnelia.Comum.RestricoesCadastros(DLLSessao)
         ' A button is enabled only when no restriction exists for the current user and action.
-        btnINCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.AgendamentoComunicacao, RestricoesCadastros.TiposAcao.Incluir)
-        btnEXCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.AgendamentoComunicacao, RestricoesCadastros.TiposAcao.Excluir)
+        btnINCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.AgendamentoDeComunicacao, RestricoesCadastros.TiposAcao.Incluir)
+        btnEXCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.AgendamentoDeComunicacao, RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
     Public Sub Atualiza_Grade()
@@ -134,7 +134,7 @@ Public Class frmAGENDACOMUNICACAO
 
             ' The administrator password is asked before the confirmation. A failed or cancelled
             ' password leaves everything untouched.
-            If Not Testa_Senha(Usuarios.TipoSenha.Administrador) Then Exit Sub
+            If Not Testa_Senha(Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
             If MessageBox.Show(mensagem, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Cursor.Current = Cursors.WaitCursor
@@ -147,10 +147,10 @@ Public Class frmAGENDACOMUNICACAO
                 For Each DataGridViewRow As DataGridViewRow In dgvGRADE.SelectedRows
                     Retornos = AgendaComunicacao.ExcluirAgendaCom(DataGridViewRow.Cells(0).Value)
                     Select Case Retornos
-                        Case AgendaComunicacao.ResultadoExclusaoAgendaCom.RegistroInexistente
+                        Case AgendaComunicacao.ResultadoExclusaoAgendaCom.RegistroNaoEncontrado
                             MessageBox.Show("Registro não encontrado", Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit For
-                        Case AgendaComunicacao.ResultadoExclusaoAgendaCom.UsuarioInexistente
+                        Case AgendaComunicacao.ResultadoExclusaoAgendaCom.UsuarioNaoEncontrado
                             MessageBox.Show("Usuário não encontrado", Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit For
                     End Select

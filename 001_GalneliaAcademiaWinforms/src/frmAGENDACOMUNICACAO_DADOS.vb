@@ -76,7 +76,7 @@ Public Class frmAGENDACOMUNICACAO_DADOS
 
             ' Editing is blocked when the user has an alteration restriction on this screen. This
             ' check runs only for an existing record.
-            btnCONCLUIR.Enabled = Not xRESTRICAO.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.AGENDAMENTO_DE_COMUNICACAO, RestricoesCadastros.TiposAcao.ALTERACAO)
+            btnCONCLUIR.Enabled = Not xRESTRICAO.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.AgendamentoDeComunicacao, RestricoesCadastros.TiposAcao.Alterar)
 
         End If
 
@@ -134,7 +134,7 @@ Public Class frmAGENDACOMUNICACAO_DADOS
     Private Sub btnCONCLUIR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
 
         ' A failed password check stops before any field is validated or saved.
-        If Testa_Senha(Usuarios.TipoSenha.HORA_EXTRA) = False Then
+        If Testa_Senha(Usuarios.TipoSenha.Cadastro) = False Then
             Exit Sub
         End If
 
@@ -208,16 +208,16 @@ Public Class frmAGENDACOMUNICACAO_DADOS
         ' Only these three results stop the save. Any other result goes on to store the equipment
         ' links and close.
         Select Case xRESULTADO
-            Case Galnelia.Comum.AgendaComunicacao.ResultadoGravacaoAgendaCom.HORA_INVALIDO
+            Case Galnelia.Comum.AgendaComunicacao.ResultadoGravacaoAgendaCom.HoraCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Hora", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 mskHORA.Focus()
                 Exit Sub
 
-            Case Galnelia.Comum.AgendaComunicacao.ResultadoGravacaoAgendaCom.REGISTRO_NAO_ENCONTRADO
+            Case Galnelia.Comum.AgendaComunicacao.ResultadoGravacaoAgendaCom.RegistroNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Registro não Encontrado", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
 
-            Case Galnelia.Comum.AgendaComunicacao.ResultadoGravacaoAgendaCom.USUARIO_NAO_ENCONTRADO
+            Case Galnelia.Comum.AgendaComunicacao.ResultadoGravacaoAgendaCom.UsuarioNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não Encontrado", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
         End Select

@@ -40,8 +40,8 @@ Public Class frmAMBIENTE
 
         Dim restricoesCadastros As New Comum.RestricoesCadastros(DLLSessao)
 
-        Me.btnINCLUIR.Enabled = Not restricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Ambientes, Comum.RestricoesCadastros.TiposAcao.Inclusao)
-        Me.btnEXCLUIR.Enabled = Not restricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Ambientes, Comum.RestricoesCadastros.TiposAcao.Exclusao)
+        Me.btnINCLUIR.Enabled = Not restricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Ambientes, Comum.RestricoesCadastros.TiposAcao.Incluir)
+        Me.btnEXCLUIR.Enabled = Not restricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Ambientes, Comum.RestricoesCadastros.TiposAcao.Excluir)
 
     End Sub
 
@@ -100,7 +100,7 @@ Public Class frmAMBIENTE
         End If
 
         ' The password is asked before the confirmation, so a failed check leaves nothing deleted.
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.ExclusaoSenha) Then Exit Sub
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
         If MessageBox.Show(msg, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
@@ -114,7 +114,7 @@ Public Class frmAMBIENTE
 
                 result = ambienteExc.ExcluirAmbiente(CInt(linha.Cells(0).Value))
 
-                If result = Comum.Ambientes.ResultadoExclusaoAmbientes.TemEquipamentos Then
+                If result = Comum.Ambientes.ResultadoExclusaoAmbientes.RegistrosEmEquipamentos Then
                     MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) & " " & DLLSessao.TraduzPalavra("ambiente", False, False).ToLower & ", " & _
                            DLLSessao.TraduzPalavra("pois há registros em", False, False) & " " & DLLSessao.TraduzPalavra("equipamentos", False, False) & " " & DLLSessao.TraduzPalavra("ligados à ele", False, False), _
                            MsgBoxStyle.Critical)

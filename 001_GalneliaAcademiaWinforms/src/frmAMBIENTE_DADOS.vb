@@ -45,7 +45,7 @@ Public Class frmAMBIENTE_DADOS
     End Sub
 
     Public Sub Ajusta_Tela()
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         Me.Text = Me.Text & " " & DLLSessao.TraduzPalavra("Ambientes")
         ' This must run after TraduzTela. Label1 autosizes, so translated text changes its width
         ' and the status label is moved to follow it.
@@ -62,7 +62,7 @@ Public Class frmAMBIENTE_DADOS
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
 
         ' A failed password check leaves the form open with its input untouched.
-        If Testa_Senha(Usuarios.TipoSenha.Secundaria) = False Then
+        If Testa_Senha(Usuarios.TipoSenha.Cadastro) = False Then
             Exit Sub
         End If
 
@@ -88,17 +88,17 @@ Public Class frmAMBIENTE_DADOS
         ' Case or the form will close.
         Select Case resultado
 
-            Case Ambientes.ResultadoGravacaoAmbientes.LotacaoInvalida
+            Case Ambientes.ResultadoGravacaoAmbientes.LotacaoMaximaVazia
 
                 MsgBox(DLLSessao.TraduzPalavra("A lotação informada deve ser maior do que zero"), MsgBoxStyle.Exclamation)
                 txtMAX.Focus()
 
-            Case Ambientes.ResultadoGravacaoAmbientes.CaracteresInvalidos
+            Case Ambientes.ResultadoGravacaoAmbientes.DescricaoCaracsInvalidos
 
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Descrição") & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos") & vbCr & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtDESCRICAO.Focus()
 
-            Case Ambientes.ResultadoGravacaoAmbientes.DescricaoDuplicada
+            Case Ambientes.ResultadoGravacaoAmbientes.DescricaoJaExistente
 
                 MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um ambiente cadastrado com esta descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtDESCRICAO.Focus()
@@ -116,11 +116,11 @@ Public Class frmAMBIENTE_DADOS
 
                 MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não Encontrado"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
-            Case Ambientes.ResultadoGravacaoAmbientes.AtualMaiorQueLotacao
+            Case Ambientes.ResultadoGravacaoAmbientes.QuantidadeMaiorLotacao
 
                 MsgBox(DLLSessao.TraduzPalavra("A quantidade atual informada é maior que a lotação"), MsgBoxStyle.Exclamation)
 
-            Case Ambientes.ResultadoGravacaoAmbientes.AtualMenorZero
+            Case Ambientes.ResultadoGravacaoAmbientes.QuantidadeAtualNegativo
 
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Quantidade Atual") & "' " & DLLSessao.TraduzPalavra("deve ser maior ou igual a que zero"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtATUAL.Focus()

@@ -99,7 +99,7 @@ Public Class frmAVISO_ANIVERSARIANTES
             relatorio.Dictionary.DataSources(0).Name = "datatable"
             relatorio.Dictionary.DataSources(0).Alias = "datatable"
             relatorio.Dictionary.Synchronize()
-            modPUBLICO.ConfiguraRelatorio(relatorio, tabela.logo, DLLSessao.CaminhoApp, modPRINCIPAL.NomePrograma, False)
+            Comum.modPUBLICO.ConfiguraRelatorio(relatorio, tabela.logo, DLLSessao.CaminhoApp, modPRINCIPAL.NomePrograma, False)
             relatorio.Show(True)
 
         End Using

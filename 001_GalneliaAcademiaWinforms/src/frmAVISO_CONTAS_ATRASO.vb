@@ -40,7 +40,7 @@ Public Class frmAVISO_CONTAS_ATRASO
         Dim myRel As New Academia.Relatorios(DLLSessao)
         Dim Filtro As New Academia.Relatorios.stuFILTRO_CONTA_RECEBER_ATRASO
         Filtro.DiasAtraso = quant_dias
-        Filtro.TipoOperador = Academia.Relatorios.TOperadorContasReceber.Between
+        Filtro.TipoOperador = Academia.Relatorios.TOperadorContasReceber.Maior
         ' Kept disabled while the report is open so repeat clicks cannot start a second one; an
         ' exception before the end leaves it disabled.
         btnIMPRIMIR.Enabled = False

@@ -25,7 +25,7 @@ Public Class frmBANCOS
         Me.Top = 10
         Me.Left = 10
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         Me.Text &= " " & DLLSessao.TraduzPalavra("Bancos")
 
@@ -95,7 +95,7 @@ Public Class frmBANCOS
 
         ' The password is checked before the confirmation is shown. Cancelling either one leaves
         ' the data untouched.
-        If Testa_Senha(Usuarios.TipoSenha.Alteracoes) = False Then Exit Sub
+        If Testa_Senha(Usuarios.TipoSenha.Exclusao) = False Then Exit Sub
 
         If MessageBox.Show(msg, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
@@ -110,10 +110,10 @@ Public Class frmBANCOS
             ' this loop stay deleted.
             For Each row As DataGridViewRow In dgvGRADE.SelectedRows
                 Select Case bancos.ExcluirBanco(CInt(row.Cells("id").Value))
-                    Case Comum.Bancos.ResultadoExclusaoBanco.ExistemCheques
+                    Case Comum.Bancos.ResultadoExclusaoBanco.RegistrosEmCheques
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este") & " '" & DLLSessao.TraduzPalavra("Banco") & "' " & DLLSessao.TraduzPalavra("pois existem") & " '" & DLLSessao.TraduzPalavra("Cheques") & "' " & DLLSessao.TraduzPalavra("associadas a ele"), MsgBoxStyle.Exclamation)
                         Exit For
-                    Case Comum.Bancos.ResultadoExclusaoBanco.ExistemContasCorrentes
+                    Case Comum.Bancos.ResultadoExclusaoBanco.RegistrosEmContasCorrentes
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este") & " '" & DLLSessao.TraduzPalavra("Banco") & "' " & DLLSessao.TraduzPalavra("pois existem") & " '" & DLLSessao.TraduzPalavra("Contas Correntes") & "' " & DLLSessao.TraduzPalavra("associadas a ele"), MsgBoxStyle.Exclamation)
                         Exit For
                     Case Comum.Bancos.ResultadoExclusaoBanco.RegistroNaoEncontrado

@@ -41,7 +41,7 @@ Public Class frmBANCOS_DADOS
         Me.Top = 30
         Me.Left = 110
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         Text = Text & " " & DLLSessao.TraduzPalavra("Bancos")
 

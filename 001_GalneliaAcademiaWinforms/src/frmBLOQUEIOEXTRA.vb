@@ -115,10 +115,10 @@ Public Class frmBLOQUEIOEXTRA
                 ' The first error stops the remaining deletions, but rows already deleted stay
                 ' deleted and vanish on the reload below.
                 Select Case BloqueiosExtras.ExcluirGrupoBloqueioExtra(CInt(row.Cells(0).Value))
-                    Case ResultadoGravacaoGrupoBloqueioExtra.ErroRegistroNaoEncontrado
+                    Case ResultadoGravacaoGrupoBloqueioExtra.RegistroNaoEncontrado
                         MessageBox.Show(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
-                    Case ResultadoGravacaoGrupoBloqueioExtra.ErroUsuarioNaoEncontrado
+                    Case ResultadoGravacaoGrupoBloqueioExtra.UsuarioNaoEncontrado
                         MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
                 End Select

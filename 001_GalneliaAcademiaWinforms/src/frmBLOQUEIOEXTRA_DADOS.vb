@@ -147,7 +147,7 @@ Public Class frmBLOQUEIOEXTRA_DADOS
         End If
 
         ' If this returns False, the save stops before anything is written.
-        If Not Testa_Senha(Usuarios.TipoSenha.Coletor) Then Return False
+        If Not Testa_Senha(Usuarios.TipoSenha.Cadastro) Then Return False
 
         Return True
 
@@ -172,16 +172,16 @@ Public Class frmBLOQUEIOEXTRA_DADOS
 
         Dim msg As String = ""
         Select Case resultado1
-            Case BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.ErroDadosInvalidos
+            Case BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.DescricaoCaracsInvalidos
                 msg = DLLSessao.TraduzPalavra("O campo", False, False) + " '" + DLLSessao.TraduzPalavra("Descrição", False, False) + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) + Chr(13) +
                    MsgCaracteresInvalidos()
-            Case BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.ErroDescisaoDuplicada
+            Case BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.DescricaoJaExistente
                 msg = DLLSessao.TraduzPalavra("Já existe um bloqueio cadastrado com esta descrição", False, False)
-            Case BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.ErroDescricaoObrigatoria
+            Case BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.DescricaoVazia
                 msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("descrição", False, False)
-            Case BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.ErroRegistroNaoEncontrado
+            Case BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.RegistroNaoEncontrado
                 msg = DLLSessao.TraduzPalavra("Registro não Encontrado", False, False)
-            Case BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.ErroUsuarioNaoEncontrado
+            Case BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.UsuarioNaoEncontrado
                 msg = DLLSessao.TraduzPalavra("Usuário não Encontrado", False, False)
         End Select
         If resultado1 <> BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.OK Then
@@ -259,61 +259,61 @@ Public Class frmBLOQUEIOEXTRA_DADOS
             Dim resultado As BloqueiosExtras.ResultadoGravacaoBloqueioExtra = bloqueioextra.IncluirBloqueioExtra(stuBlo)
 
             Select Case resultado
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroDataFimObrigatoria
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.DataFimVazia
                     msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Validade Fim", False, False)
                     mskDATA_FIM.Focus()
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroDataInicioObrigatoria
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.DataInicioVazia
                     msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Validade Início", False, False)
                     mskDATA_INI.Focus()
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroDescisaoDuplicada
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.EquipamentosCaracsInvalidos
                     msg = DLLSessao.TraduzPalavra("O campo", False, False) + " '" + DLLSessao.TraduzPalavra("Equipamentos", False, False) + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) + Chr(13) +
                       MsgCaracteresInvalidos()
                     pnlCOLETORES.Visible = True
                     lstEQUIPAMENTOS.Focus()
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroHoraFimInvalida
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraFimCaracsInvalidos
                     msg = DLLSessao.TraduzPalavra("O campo", False, False) + " '" + DLLSessao.TraduzPalavra("Hora Fim", False, False) + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) + Chr(13) +
                       MsgCaracteresInvalidos()
                     mskHORA_INI.Focus()
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroHoraFimObrigatoria
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraFimVazia
                     msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Hora Fim", False, False)
                     mskHORA_FIM.Focus()
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroHoraInicioInvalida
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraInicioCaracsInvalidos
                     msg = DLLSessao.TraduzPalavra("O campo", False, False) + " '" + DLLSessao.TraduzPalavra("Hora Início", False, False) + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) + Chr(13) +
                     MsgCaracteresInvalidos()
                     mskHORA_INI.Focus()
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroHoraInicioObrigatoria
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraInicioVazia
                     msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Hora Início", False, False)
                     mskHORA_INI.Focus()
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroMotivoObrigatorio
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ObsVazia
                     msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Motivo", False, False)
                     txtOBS.Focus()
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroMotivoInvalido
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ObsCaracsInvalidos
                     msg = DLLSessao.TraduzPalavra("O campo", False, False) + " '" + DLLSessao.TraduzPalavra("Motivo", False, False) + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) + Chr(13) +
                         MsgCaracteresInvalidos()
                     txtOBS.Focus()
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroPessoaObrigatoria
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.PessoaIDVazio
                     msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Pessoas", False, False)
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroRegistroNaoEncontrado
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.RegistroNaoEncontrado
                     msg = DLLSessao.TraduzPalavra("Registro não Encontrado", False, False)
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroUsuarioNaoEncontrado
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.UsuarioNaoEncontrado
                     msg = DLLSessao.TraduzPalavra("Usuário não Encontrado", False, False)
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroMsgDisplayInvalido
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.MsgDisplayCaracsInvalidos
                     msg = DLLSessao.TraduzPalavra("O campo", False, False) + " '" + DLLSessao.TraduzPalavra("Msg do Display", False, False) + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) +
                         Chr(13) + MsgCaracteresInvalidos()
 
-                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ErroMsgDisplayObrigatorio
+                Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.MsgDisplayVazia
                     msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Msg do Display", False, False)
             End Select
             ' The first rejected person stops the save and leaves the form open.
@@ -499,7 +499,7 @@ Public Class frmBLOQUEIOEXTRA_DADOS
             Dim restricoes As New RestricoesCadastros(DLLSessao)
             ' The data is still shown, but saving is disabled when the user may not edit this kind
             ' of record.
-            btnCONCLUIR.Enabled = Not restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.BloqueioExtra, RestricoesCadastros.TiposAcao.Edicao)
+            btnCONCLUIR.Enabled = Not restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.BloqueiosExtras, RestricoesCadastros.TiposAcao.Alterar)
 
         End If
 

@@ -46,10 +46,10 @@ Public Class frmBLOQUEIOEXTRA_ESPECIFICA
 
         Dim restricoes As New Galnelia.Comum.RestricoesCadastros(DLLSessao)
 
-        Me.btnINCLUIR.Enabled = Not restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.BLOQUEIO_EXTRA,
+        Me.btnINCLUIR.Enabled = Not restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.BloqueiosExtras,
                                                                          Comum.RestricoesCadastros.TiposAcao.INCLUIR)
 
-        Me.btnEXCLUIR.Enabled = Not restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.BLOQUEIO_EXTRA,
+        Me.btnEXCLUIR.Enabled = Not restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.BloqueiosExtras,
                                                                          Comum.RestricoesCadastros.TiposAcao.EXCLUIR)
 
     End Sub
@@ -160,7 +160,7 @@ Public Class frmBLOQUEIOEXTRA_ESPECIFICA
         End If
 
         ' The password is asked only when something is selected, and before the confirmation.
-        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.CADASTROS) Then Exit Sub
+        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
         If MessageBox.Show(pergunta, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
@@ -172,7 +172,7 @@ Public Class frmBLOQUEIOEXTRA_ESPECIFICA
             For Each row As DataGridViewRow In dgvGRADE.SelectedRows
                 ' Column 0 holds the hidden id. The loop stops at the first failure, so rows
                 ' deleted before it stay deleted, and the grid is reloaded either way.
-                If BloqueioExtra.ExcluirBloqueioExtra(CInt(row.Cells(0).Value)) <> Comum.BloqueiosExtras.ResultadoExclusaoBloqueioExtra.EXCLUIDO Then
+                If BloqueioExtra.ExcluirBloqueioExtra(CInt(row.Cells(0).Value)) <> Comum.BloqueiosExtras.ResultadoExclusaoBloqueioExtra.OK Then
                     MessageBox.Show(DLLSessao.TraduzPalavra("Impossível excluir este registro", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Exit For
                 End If

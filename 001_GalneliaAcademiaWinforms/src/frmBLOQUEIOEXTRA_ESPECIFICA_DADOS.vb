@@ -79,7 +79,7 @@ Public Class frmBLOQUEIOEXTRA_ESPECIFICA_DADOS
 
         Dim rest As Comum.RestricoesCadastros = New RestricoesCadastros(DLLSessao)
 
-        btnCONCLUIR.Enabled = Not (rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.tcBLOQUEIOS_EXTRAS, RestricoesCadastros.TiposAcao._Alterar))
+        btnCONCLUIR.Enabled = Not (rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.BloqueiosExtras, RestricoesCadastros.TiposAcao.Alterar))
 
     End Sub
 
@@ -197,7 +197,7 @@ Public Class frmBLOQUEIOEXTRA_ESPECIFICA_DADOS
 
     Private Sub btnCONCLUIR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
         ' Nothing is validated or saved unless the password check passes.
-        If Not Testa_Senha(Usuarios.TipoSenha.tsCADASTROS) Then
+        If Not Testa_Senha(Usuarios.TipoSenha.Cadastro) Then
             Exit Sub
         End If
 
@@ -267,42 +267,42 @@ Public Class frmBLOQUEIOEXTRA_ESPECIFICA_DADOS
 
         Dim Msg As String = ""
         Select Case Ret
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.PreenchaData_FIM
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.DataFimVazia
                 Msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Validade Fim", False, False)
                 mskDATA_FIM.Focus()
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.PreenchaData_INICIO
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.DataInicioVazia
                 Msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) + " " + DLLSessao.TraduzPalavra("Validade Início", False, False) + " " + DLLSessao.TraduzPalavra("corretamente", False, False)
                 mskDATA_INI.Focus()
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.CaracterInvalido_EQUIPAMENTOS
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.EquipamentosCaracsInvalidos
                 Msg = DLLSessao.TraduzPalavra("O campo", False, False) + " " + "'" + DLLSessao.TraduzPalavra("Equipamentos", False, False) + "' " + DLLSessao.TraduzPalavra("possui caracteres inválidos", False, False) + Chr(13) + MsgCaracteresInvalidos()
                 ' The device panel is reopened so the list the error refers to is visible.
                 pnlCOLETORES.Visible = True
                 Me.lstEQUIPAMENTOS.Focus()
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.CaracterInvalido_HORA_FIM
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraFimCaracsInvalidos
                 Msg = DLLSessao.TraduzPalavra("O campo", False, False) + "' " + DLLSessao.TraduzPalavra("Hora Fim", False, False) + "' " + DLLSessao.TraduzPalavra("possui caracteres inválidos", False, False) + Chr(13) + MsgCaracteresInvalidos()
                 mskHORA_INI.Focus()
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.PreenchaHora_FIM
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraFimVazia
                 Msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) + " " + DLLSessao.TraduzPalavra("Hora Fim", False, False) + " " + DLLSessao.TraduzPalavra("corretamente", False, False)
                 mskHORA_FIM.Focus()
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.CaracterInvalido_HORA_INICIO
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraInicioCaracsInvalidos
                 Msg = DLLSessao.TraduzPalavra("O campo", False, False) + "' " + DLLSessao.TraduzPalavra("Hora Início", False, False) + "' " + DLLSessao.TraduzPalavra("possui caracteres inválidos", False, False) + Chr(13) + MsgCaracteresInvalidos()
                 mskHORA_INI.Focus()
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.PreenchaHora_INICIO
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraInicioVazia
                 Msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) + " " + DLLSessao.TraduzPalavra("Hora Início", False, False) + " " + DLLSessao.TraduzPalavra("corretamente", False, False)
                 mskHORA_INI.Focus()
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.PreenchaMotivo
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ObsVazia
                 Msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) + " " + DLLSessao.TraduzPalavra("Motivo", False, False)
                 txtOBS.Focus()
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.CaracterInvalido_OBS
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.ObsCaracsInvalidos
                 Msg = DLLSessao.TraduzPalavra("O campo", False, False) + "' " + DLLSessao.TraduzPalavra("Obs", False, False) + "' " + DLLSessao.TraduzPalavra("possui caracteres inválidos", False, False) + Chr(13) + MsgCaracteresInvalidos()
                 txtOBS.Focus()
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.PessoaNãoEncontrada
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.PessoaIDVazio
                 Msg = DLLSessao.TraduzPalavra("Registro não Encontrado", False, False)
-            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.UsuarioNãoEncontrado
+            Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.UsuarioNaoEncontrado
                 Msg = DLLSessao.TraduzPalavra("Usuário não Encontrado", False, False)
         End Select
 
-        If Ret <> BloqueiosExtras.ResultadoGravacaoBloqueioExtra.Gravou Then
+        If Ret <> BloqueiosExtras.ResultadoGravacaoBloqueioExtra.OK Then
             MsgBox(Msg, MsgBoxStyle.Exclamation)
         Else
             ' The default instance of frmBLOQUEIOEXTRA_ESPECIFICA is given the person before this

@@ -24,8 +24,8 @@ Public Class frmCAMERAS
         Me.Text = Me.Text & " " & DLLSessao.TraduzPalavra("Câmeras", False, False)
 
         Dim Verifica As New RestricoesCadastros(DLLSessao)
-        btnINCLUIR.Enabled = Not Verifica.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.CADASTRO_FOTOS, RestricoesCadastros.TiposAcao.Incluir)
-        btnEXCLUIR.Enabled = Not Verifica.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.CADASTRO_FOTOS, RestricoesCadastros.TiposAcao.Excluir)
+        btnINCLUIR.Enabled = Not Verifica.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Cameras, RestricoesCadastros.TiposAcao.Incluir)
+        btnEXCLUIR.Enabled = Not Verifica.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Cameras, RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
     Public Sub Atualiza_Grade()
@@ -77,7 +77,7 @@ Public Class frmCAMERAS
 
             ' The password is asked before the confirmation. Failing it leaves every record
             ' untouched.
-            If Testa_Senha(Usuarios.TipoSenha.Tipo_4) = False Then Exit Sub
+            If Testa_Senha(Usuarios.TipoSenha.Exclusao) = False Then Exit Sub
 
             If MessageBox.Show(Mensagem, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 Cursor.Current = Cursors.WaitCursor
@@ -93,19 +93,19 @@ Public Class frmCAMERAS
                     Resultado = Cam.ExcluirCamera(CInt(Linha.Cells(0).Value))
 
                     Select Case Resultado
-                        Case Cameras.ResultadoExclusaoCamera.ExistiaFotosUsandoCamera
+                        Case Cameras.ResultadoExclusaoCamera.RegistrosEmImagens
                             MessageBox.Show("A câmera não pode ser excluída pois existem imagens gravadas com ela", Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit For
 
-                        Case Cameras.ResultadoExclusaoCamera.ExistiaTerminaisUsandoCamera
+                        Case Cameras.ResultadoExclusaoCamera.RegistroEmEquipamentos
                             MessageBox.Show("A câmera não pode ser excluída pois existem equipamentos configurados com ela", Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit For
 
-                        Case Cameras.ResultadoExclusaoCamera.ExistiaTiposFotosUsandoCamera
+                        Case Cameras.ResultadoExclusaoCamera.RegistroEmTiposFotos
                             MessageBox.Show("A câmera não pode ser excluída pois existem tipos de fotos configurados com ela", Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit For
 
-                        Case Cameras.ResultadoExclusaoCamera.NaoExisteRegistro
+                        Case Cameras.ResultadoExclusaoCamera.RegistroNaoEncontrado
                             MessageBox.Show("Registro não encontrado", Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit For
 

@@ -21,7 +21,7 @@ Public Class frmCAMERAS_DADOS
 
             ' Only the Galnelia vendor keeps IP and port on this record; the other vendors are
             ' configured in their own forms.
-            If stuCAMERA.Fabricante = Cameras.TipoFabricante.Galnelia Then
+            If stuCAMERA.Fabricante = Cameras.TipoFabricante.GalneliaDVR Then
                 txtIP.Text = stuCAMERA.IP
                 txtPORTA.Text = stuCAMERA.Porta.ToString
             End If
@@ -32,7 +32,7 @@ Public Class frmCAMERAS_DADOS
             Dim RestricoesCadastros As New Comum.RestricoesCadastros(DLLSessao)
             If RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID,
                                                              Comum.RestricoesCadastros.TiposTelasCadastro.Cameras,
-                                                             Comum.RestricoesCadastros.TiposAcao.Alteracao) Then
+                                                             Comum.RestricoesCadastros.TiposAcao.Alterar) Then
                 btnCONCLUIR.Enabled = False
                 restri_alt = True
             End If
@@ -57,7 +57,7 @@ Public Class frmCAMERAS_DADOS
         xTABELA.Columns.Add("id", GetType(Byte))
         xTABELA.Columns.Add("descricao", GetType(String))
 
-        xTABELA.Rows.Add(CByte(Comum.Cameras.TipoFabricante.Galnelia), "Galnelia - Galnelia DVR")
+        xTABELA.Rows.Add(CByte(Comum.Cameras.TipoFabricante.GalneliaDVR), "Galnelia - Galnelia DVR")
         xTABELA.Rows.Add(CByte(Comum.Cameras.TipoFabricante.Seventh), "Seventh - D Guard Center")
         xTABELA.Rows.Add(CByte(Comum.Cameras.TipoFabricante.Digifort), "Digifort - Digifort Enterprise")
         xTABELA.Rows.Add(CByte(Comum.Cameras.TipoFabricante.AlphaDigi), "Alpha Digi - Alpha Digi H.264 DVR")
@@ -115,7 +115,7 @@ Public Class frmCAMERAS_DADOS
             Return True
         End If
 
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.CadastrosFuncionarios) Then
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) Then
             Return False
         End If
 
@@ -128,7 +128,7 @@ Public Class frmCAMERAS_DADOS
         Int32.TryParse(txtNUMERO.Text, stuCAMERA.Numero)
         stuCAMERA.Fabricante = CByte(cboFABRICANTE.SelectedValue)
 
-        If stuCAMERA.Fabricante = Cameras.TipoFabricante.Galnelia Then
+        If stuCAMERA.Fabricante = Cameras.TipoFabricante.GalneliaDVR Then
             stuCAMERA.IP = txtIP.Text
             Int32.TryParse(txtPORTA.Text, stuCAMERA.Porta)
         End If
@@ -144,22 +144,22 @@ Public Class frmCAMERAS_DADOS
         End If
 
         Select Case xResult
-            Case Cameras.ResultadoGravacaoCamera.DescricaoJaCadastrada
+            Case Cameras.ResultadoGravacaoCamera.DescricaoJaExistente
                 MessageBox.Show("Já existe uma câmera cadastrada com esta descrição", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
                 Return False
 
-            Case Cameras.ResultadoGravacaoCamera.DescricaoNaoInformada
+            Case Cameras.ResultadoGravacaoCamera.DescricaoVazia
                 MessageBox.Show("Preencha o campo descrição", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
                 Return False
 
-            Case Cameras.ResultadoGravacaoCamera.DescricaoInvalida
+            Case Cameras.ResultadoGravacaoCamera.DescricaoCaracsInvalidos
                 MessageBox.Show("O campo 'Descrição' contém caracteres inválidos " & vbCr & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
                 Return False
 
-            Case Cameras.ResultadoGravacaoCamera.NaoEncontrado
+            Case Cameras.ResultadoGravacaoCamera.RegistroNaoEncontrado
                 MessageBox.Show("Registro não Encontrado", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
 
@@ -167,14 +167,14 @@ Public Class frmCAMERAS_DADOS
                 MessageBox.Show("Usuário não Encontrado", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
 
-            Case Cameras.ResultadoGravacaoCamera.IpInvalido
+            Case Cameras.ResultadoGravacaoCamera.IPCaracsInvalidos
                 MessageBox.Show("O campo 'IP / Nome na rede' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 ' The panel is reopened so the rejected IP field can be seen.
                 pnlSERVIDOR_DVR.Visible = True
                 txtIP.Focus()
                 Return False
 
-            Case Cameras.ResultadoGravacaoCamera.Sucesso
+            Case Cameras.ResultadoGravacaoCamera.OK
                 ' The new ID is looked up by description, which works because a duplicate
                 ' description is rejected as DescricaoJaCadastrada.
                 xID_CAMERA = mDados.RetornaID(stuCAMERA.Descricao)
@@ -197,7 +197,7 @@ Public Class frmCAMERAS_DADOS
         End If
 
         Select Case CByte(cboFABRICANTE.SelectedValue)
-            Case Cameras.TipoFabricante.Galnelia
+            Case Cameras.TipoFabricante.GalneliaDVR
                 pnlSERVIDOR_DVR.BringToFront()
                 pnlSERVIDOR_DVR.Visible = True
 

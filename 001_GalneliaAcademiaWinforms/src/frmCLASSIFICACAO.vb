@@ -17,7 +17,7 @@ Public Class frmCLASSIFICACAO
     Me.Top = 10
     Me.Left = 10
 
-    DLLSessao.TraduzTela(Me)
+    DLLSessao.TraduzTela(Me, Nothing)
 
     Text &= (" " & DLLSessao.TraduzPalavra("Classificações"))
     ' Label1's width can change after translation, so Label2 is placed 8 pixels to its right at
@@ -28,8 +28,8 @@ Public Class frmCLASSIFICACAO
 
     Dim RestCad As New RestricoesCadastros(DLLSessao)
     ' Only adding and deleting are restricted on this screen. Editing stays enabled.
-    btnINCLUIR.Enabled = Not RestCad.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Classificação, RestricoesCadastros.TiposAcao.Incluir)
-    btnEXCLUIR.Enabled = Not RestCad.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Classificação, RestricoesCadastros.TiposAcao.Excluir)
+    btnINCLUIR.Enabled = Not RestCad.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Classificacoes, RestricoesCadastros.TiposAcao.Incluir)
+    btnEXCLUIR.Enabled = Not RestCad.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Classificacoes, RestricoesCadastros.TiposAcao.Excluir)
   End Sub
 
   Sub Atualiza_Grade()
@@ -91,7 +91,7 @@ Public Class frmCLASSIFICACAO
 
     ' The password is checked before the confirmation dialog. Failing it leaves every record
     ' untouched.
-    If Not Testa_Senha(Usuarios.TipoSenha.Excluir) Then
+    If Not Testa_Senha(Usuarios.TipoSenha.Exclusao) Then
       Exit Sub
     End If
 
@@ -108,11 +108,11 @@ Public Class frmCLASSIFICACAO
         Resultado = classif.ExcluirClassificacao(CInt(row.Cells(0).Value))
 
         Select Case Resultado
-          Case Classificacoes.ResultadoExclusaoClassif.NaoEncontrado
+          Case Classificacoes.ResultadoExclusaoClassif.RegistroNaoEncontrado
             MessageBox.Show(DLLSessao.TraduzPalavra("Registro não encontrado"), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit For
 
-          Case Classificacoes.ResultadoExclusaoClassif.ExistemPessoas
+          Case Classificacoes.ResultadoExclusaoClassif.RegistrosEmPessoas
             MessageBox.Show(DLLSessao.TraduzPalavra("A classificação não pode ser excluída pois existem pessoas cadastradas nela"), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit For
 
@@ -120,15 +120,15 @@ Public Class frmCLASSIFICACAO
             MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não encontrado"), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit For
 
-          Case Classificacoes.ResultadoExclusaoClassif.ClassifIsVisitante
+          Case Classificacoes.ResultadoExclusaoClassif.ClassificacaoVisitante
             MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir esta") & " " & DLLSessao.TraduzPalavra("classificação") & " " & DLLSessao.TraduzPalavra("pois ela é utilizada pelo sistema para") & " " & DLLSessao.TraduzPalavra("cadastro de visitantes", True), MsgBoxStyle.Critical)
             Exit For
 
-          Case Classificacoes.ResultadoExclusaoClassif.ExistemTelasPessoas
+          Case Classificacoes.ResultadoExclusaoClassif.RegistrosEmConfigTelas
             MessageBox.Show(DLLSessao.TraduzPalavra("A classificação não pode ser excluída pois existem telas de pessoas configuradas com ela"), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit For
 
-          Case Classificacoes.ResultadoExclusaoClassif.ExistemHistorico
+          Case Classificacoes.ResultadoExclusaoClassif.RegistrosEmHistoricoClassif
             MessageBox.Show(DLLSessao.TraduzPalavra("A classificação não pode ser excluída pois existem registros no histórico de classificações com ela"), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit For
         End Select

@@ -49,7 +49,7 @@ Public Class frmCLASSIFICACAO_DADOS
         Top = 30
         Left = 110
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         Me.Text &= " " & DLLSessao.TraduzPalavra("Classificações")
         lblSTATUS.Left = Me.Label1.Left + Me.Label1.Width + 8
 

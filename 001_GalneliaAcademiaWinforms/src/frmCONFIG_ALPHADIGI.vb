@@ -178,7 +178,7 @@ Public Class frmCONFIG_ALPHADIGI
                 ' message box closes and also when this is called from the test thread.
                 Me.BeginInvoke(DirectCast(Sub() txtSERVIDOR.Focus(), System.Windows.Forms.MethodInvoker))
 
-            Case AlphaDigi.ResultadoGravacaoConfigs.ServidorInvalido
+            Case AlphaDigi.ResultadoGravacaoConfigs.ServidorCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Servidor") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos").ToLower() & vbCr & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 Me.BeginInvoke(DirectCast(Sub() txtSERVIDOR.Focus(), System.Windows.Forms.MethodInvoker))
 
@@ -190,17 +190,17 @@ Public Class frmCONFIG_ALPHADIGI
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Porta") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                 Me.BeginInvoke(DirectCast(Sub() txtPORTA.Focus(), System.Windows.Forms.MethodInvoker))
 
-            Case AlphaDigi.ResultadoGravacaoConfigs.UsuarioInvalido
+            Case AlphaDigi.ResultadoGravacaoConfigs.UsuarioCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Usuário") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos").ToLower() & vbCr & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 Me.BeginInvoke(DirectCast(Sub() txtUSUARIO.Focus(), System.Windows.Forms.MethodInvoker))
 
-            Case AlphaDigi.ResultadoGravacaoConfigs.SenhaInvalida
+            Case AlphaDigi.ResultadoGravacaoConfigs.SenhaCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Senha") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos").ToLower() & vbCr & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 Me.BeginInvoke(DirectCast(Sub() txtSENHA.Focus(), System.Windows.Forms.MethodInvoker))
 
             Case AlphaDigi.ResultadoGravacaoConfigs.CameraVazia
                 MsgBox(DLLSessao.TraduzPalavra("Selecione uma") & " '" & DLLSessao.TraduzPalavra("Câmera") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
-            Case AlphaDigi.ResultadoGravacaoConfigs.CameraInvalida
+            Case AlphaDigi.ResultadoGravacaoConfigs.CameraCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Câmera") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos").ToLower() & vbCr & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
 
             Case AlphaDigi.ResultadoGravacaoConfigs.RegistroNaoEncontrado
@@ -209,7 +209,7 @@ Public Class frmCONFIG_ALPHADIGI
             Case AlphaDigi.ResultadoGravacaoConfigs.UsuarioNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
 
-            Case AlphaDigi.ResultadoGravacaoConfigs.Sucesso
+            Case AlphaDigi.ResultadoGravacaoConfigs.OK
                 Return True
 
         End Select

@@ -55,7 +55,7 @@ Public Class frmCONFIG_ANVIZ
     End Sub
 
     Private Sub AjustaTela()
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         CentralizaObjeto(pnlCOMUNICANDO, Me)
     End Sub
 

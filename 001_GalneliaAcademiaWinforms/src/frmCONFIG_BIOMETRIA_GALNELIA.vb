@@ -96,7 +96,7 @@ Public Class frmCONFIG_BIOMETRIA_GALNELIA
 
         If Me._dadosEquip.Catraca Then
             Procura_Item_Combo(Me.cboTIPO_ACIONAMENTO, CByte(configs.TipoCatraca).ToString)
-            If configs.TipoCatraca = BiometriaGalnelia.TipoCatraca.Manual Then
+            If configs.TipoCatraca = BiometriaGalnelia.TipoCatraca.ConfiguracaoManual Then
                 Me.txtACI_ENT.Text = configs.PinoAcionaEntrada.ToString
                 Me.txtACI_SAI.Text = configs.PinoAcionaSaida.ToString
                 Me.txtSENSOR_ENT.Text = configs.PinoSensorEntrada.ToString
@@ -269,7 +269,7 @@ Public Class frmCONFIG_BIOMETRIA_GALNELIA
     End Sub
 
     Private Sub AjustaTela()
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         ' Appended after TraduzTela, so the number is not run through translation.
         Me.lblLEITOR1.Text &= " 1"
         Me.lblLEITOR2.Text &= " 2"
@@ -324,7 +324,7 @@ Public Class frmCONFIG_BIOMETRIA_GALNELIA
     Private Sub cboTIPO_ACIONAMENTO_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTIPO_ACIONAMENTO.SelectedIndexChanged
         ' SelectedValue is the "id" column of the catracas table.
         Dim tipo_acionamento As BiometriaGalnelia.TipoCatraca = CType(CByte(Me.cboTIPO_ACIONAMENTO.SelectedValue), BiometriaGalnelia.TipoCatraca)
-        If tipo_acionamento = BiometriaGalnelia.TipoCatraca.Manual Then
+        If tipo_acionamento = BiometriaGalnelia.TipoCatraca.ConfiguracaoManual Then
             Me.txtACI_ENT.Enabled = True
             Me.txtACI_SAI.Enabled = True
             Me.txtSENSOR_ENT.Enabled = True

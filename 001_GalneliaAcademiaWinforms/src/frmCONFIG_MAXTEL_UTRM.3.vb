@@ -57,51 +57,51 @@ Partial Public Class frmCONFIG_MAXTEL_UTRM
     tabCdados.Columns.Add("dados", GetType(Comum.MaxtelUTRM.ConfigPorta))
     tabCdados.Columns.Add("nome", GetType(String))
     tabCdados.Rows.Add(New Object() {New Comum.MaxtelUTRM.ConfigPorta() _
-                            With {.NPortas = NumeroPortas.Maximo1Porta,
+                            With {.NPortas = NumeroPortas.UmaPorta,
                             .EventoL1 = Sentido.Entrada,
                             .EventoL2 = Sentido.Saida,
-                            .AcessoBT1 = Liberacao.Saida,
-                            .AcessoBT2 = Liberacao.Saida,
+                            .AcessoBT1 = Liberacao.Liberado,
+                            .AcessoBT2 = Liberacao.Liberado,
                             .EventoBT1 = Sentido.Entrada,
                             .EventoBT2 = Sentido.Saida}, "1 Porta / L1 = Entrada / L2 = Saída"})
     tabCdados.Rows.Add(New Object() {New Comum.MaxtelUTRM.ConfigPorta() _
-                            With {.NPortas = NumeroPortas.Maximo1Porta,
+                            With {.NPortas = NumeroPortas.UmaPorta,
                             .EventoL1 = Sentido.Saida,
                             .EventoL2 = Sentido.Entrada,
-                            .AcessoBT1 = Liberacao.Saida,
-                            .AcessoBT2 = Liberacao.Saida,
+                            .AcessoBT1 = Liberacao.Liberado,
+                            .AcessoBT2 = Liberacao.Liberado,
                             .EventoBT1 = Sentido.Saida,
                             .EventoBT2 = Sentido.Entrada}, "1 Porta / L1 = Saída / L2 = Entrada"})
     tabCdados.Rows.Add(New Object() {New Comum.MaxtelUTRM.ConfigPorta() _
-                            With {.NPortas = NumeroPortas.Maximo2Portas,
+                            With {.NPortas = NumeroPortas.DuasPortas,
                             .EventoL1 = Sentido.Entrada,
                             .EventoL2 = Sentido.Saida,
-                            .AcessoBT1 = Liberacao.Saida,
-                            .AcessoBT2 = Liberacao.Saida,
+                            .AcessoBT1 = Liberacao.Liberado,
+                            .AcessoBT2 = Liberacao.Liberado,
                             .EventoBT1 = Sentido.Entrada,
                             .EventoBT2 = Sentido.Saida}, "2 Portas / L1 = Entrada / L2 = Saída"})
     tabCdados.Rows.Add(New Object() {New Comum.MaxtelUTRM.ConfigPorta() _
-                            With {.NPortas = NumeroPortas.Maximo2Portas,
+                            With {.NPortas = NumeroPortas.DuasPortas,
                             .EventoL1 = Sentido.Entrada,
                             .EventoL2 = Sentido.Entrada,
-                            .AcessoBT1 = Liberacao.Saida,
-                            .AcessoBT2 = Liberacao.Saida,
+                            .AcessoBT1 = Liberacao.Liberado,
+                            .AcessoBT2 = Liberacao.Liberado,
                             .EventoBT1 = Sentido.Entrada,
                             .EventoBT2 = Sentido.Entrada}, "2 Portas / L1 = Entrada / L2 = Entrada"})
     tabCdados.Rows.Add(New Object() {New Comum.MaxtelUTRM.ConfigPorta() _
-                            With {.NPortas = NumeroPortas.Maximo2Portas,
+                            With {.NPortas = NumeroPortas.DuasPortas,
                             .EventoL1 = Sentido.Saida,
                             .EventoL2 = Sentido.Saida,
-                            .AcessoBT1 = Liberacao.Saida,
-                            .AcessoBT2 = Liberacao.Saida,
+                            .AcessoBT1 = Liberacao.Liberado,
+                            .AcessoBT2 = Liberacao.Liberado,
                             .EventoBT1 = Sentido.Saida,
                             .EventoBT2 = Sentido.Saida}, "2 Portas / L1 = Saída / L2 = Saída"})
     tabCdados.Rows.Add(New Object() {New Comum.MaxtelUTRM.ConfigPorta() _
-                            With {.NPortas = NumeroPortas.Maximo2Portas,
+                            With {.NPortas = NumeroPortas.DuasPortas,
                             .EventoL1 = Sentido.Saida,
                             .EventoL2 = Sentido.Entrada,
-                            .AcessoBT1 = Liberacao.Saida,
-                            .AcessoBT2 = Liberacao.Saida,
+                            .AcessoBT1 = Liberacao.Liberado,
+                            .AcessoBT2 = Liberacao.Liberado,
                             .EventoBT1 = Sentido.Saida,
                             .EventoBT2 = Sentido.Entrada}, "2 Portas / L1 = Saída / L2 = Entrada"})
     cboPORTA_CONFIG.DataSource = tabCdados

@@ -81,33 +81,33 @@ Partial Public Class frmCONFIG_MAXTEL_UTRM
         Dim msg As String = ""
         Dim tipo As MaxtelUTRM.TipoMensagens = CType(cboTIPO_MENSAGEM.SelectedValue, MaxtelUTRM.TipoMensagens)
 
-        If tipo = MaxtelUTRM.TipoMensagens.ENTRADA_PERMITIDA Then
+        If tipo = MaxtelUTRM.TipoMensagens.MSG01EntradaPermitida Then
             msg = stuConfig.MSG01EntradaPermitida
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.SAIDA_PERMITIDA Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG02SaidaPermitida Then
             msg = stuConfig.MSG02SaidaPermitida
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.ACESSO_PERMITIDO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG03AcessoPermitido Then
             msg = stuConfig.MSG03AcessoPermitido
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.ACESSO_BLOQUEADO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG04AcessoBloqueado Then
             msg = stuConfig.MSG04AcessoBloqueado
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.DEPOSITE_CARTAO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG05DepositeCartaoCofre Then
             msg = stuConfig.MSG05DepositeCartao
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.CARTAO_NAO_ENCONTRADO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG06CartaoNaoEncontrado Then
             msg = stuConfig.MSG06CartaoNaoEncontrado
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.MEMORIA_VAZIA Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG07MemoriaVazia Then
             msg = stuConfig.MSG07MemoriaVazia
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_FORA_TURNO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG08BloqueioForaTurno Then
             msg = stuConfig.MSG08BloqueioForaTurno
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_FERIADO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG09BloqueioFeriado Then
             msg = stuConfig.MSG09BloqueioFeriado
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_SABADO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG0ABloqueioSabado Then
             msg = stuConfig.MSG0ABloqueioSabado
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_DOMINGO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG0BBloqueioDomingo Then
             msg = stuConfig.MSG0BBloqueioDomingo
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_ANTIPASSBACK Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG0CBloqueioAntiPassBack Then
             msg = stuConfig.MSG0CBloqueioAntiPassback
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_SENHA_INVALIDA Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG0DBloqueioSenhaInvalida Then
             msg = stuConfig.MSG0DBloqueioSenhaInvalida
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.DIGITE_SENHA Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG0EDigiteSenha Then
             msg = stuConfig.MSG0EDigiteSenha
         End If
 
@@ -129,33 +129,33 @@ Partial Public Class frmCONFIG_MAXTEL_UTRM
         ' loop reads every text back from stuConfig, so this edit goes out together with the
         ' others.
         Dim tipo As MaxtelUTRM.TipoMensagens = CType(cboTIPO_MENSAGEM.SelectedValue, MaxtelUTRM.TipoMensagens)
-        If tipo = MaxtelUTRM.TipoMensagens.ENTRADA_PERMITIDA Then
+        If tipo = MaxtelUTRM.TipoMensagens.MSG01EntradaPermitida Then
             stuConfig.MSG01EntradaPermitida = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.SAIDA_PERMITIDA Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG02SaidaPermitida Then
             stuConfig.MSG02SaidaPermitida = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.ACESSO_PERMITIDO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG03AcessoPermitido Then
             stuConfig.MSG03AcessoPermitido = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.ACESSO_BLOQUEADO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG04AcessoBloqueado Then
             stuConfig.MSG04AcessoBloqueado = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.DEPOSITE_CARTAO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG05DepositeCartaoCofre Then
             stuConfig.MSG05DepositeCartao = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.CARTAO_NAO_ENCONTRADO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG06CartaoNaoEncontrado Then
             stuConfig.MSG06CartaoNaoEncontrado = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.MEMORIA_VAZIA Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG07MemoriaVazia Then
             stuConfig.MSG07MemoriaVazia = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_FORA_TURNO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG08BloqueioForaTurno Then
             stuConfig.MSG08BloqueioForaTurno = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_FERIADO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG09BloqueioFeriado Then
             stuConfig.MSG09BloqueioFeriado = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_SABADO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG0ABloqueioSabado Then
             stuConfig.MSG0ABloqueioSabado = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_DOMINGO Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG0BBloqueioDomingo Then
             stuConfig.MSG0BBloqueioDomingo = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_ANTIPASSBACK Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG0CBloqueioAntiPassBack Then
             stuConfig.MSG0CBloqueioAntiPassback = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.BLOQUEIO_SENHA_INVALIDA Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG0DBloqueioSenhaInvalida Then
             stuConfig.MSG0DBloqueioSenhaInvalida = msg
-        ElseIf tipo = MaxtelUTRM.TipoMensagens.DIGITE_SENHA Then
+        ElseIf tipo = MaxtelUTRM.TipoMensagens.MSG0EDigiteSenha Then
             stuConfig.MSG0EDigiteSenha = msg
         End If
 
@@ -210,33 +210,33 @@ Partial Public Class frmCONFIG_MAXTEL_UTRM
     Private Function RetornaMSG(ByVal tipo As MaxtelUTRM.TipoMensagens) As String
 
         Select Case tipo
-            Case MaxtelUTRM.TipoMensagens.ENTRADA_PERMITIDA
+            Case MaxtelUTRM.TipoMensagens.MSG01EntradaPermitida
                 Return stuConfig.MSG01EntradaPermitida
-            Case MaxtelUTRM.TipoMensagens.SAIDA_PERMITIDA
+            Case MaxtelUTRM.TipoMensagens.MSG02SaidaPermitida
                 Return stuConfig.MSG02SaidaPermitida
-            Case MaxtelUTRM.TipoMensagens.ACESSO_PERMITIDO
+            Case MaxtelUTRM.TipoMensagens.MSG03AcessoPermitido
                 Return stuConfig.MSG03AcessoPermitido
-            Case MaxtelUTRM.TipoMensagens.ACESSO_BLOQUEADO
+            Case MaxtelUTRM.TipoMensagens.MSG04AcessoBloqueado
                 Return stuConfig.MSG04AcessoBloqueado
-            Case MaxtelUTRM.TipoMensagens.DEPOSITE_CARTAO
+            Case MaxtelUTRM.TipoMensagens.MSG05DepositeCartaoCofre
                 Return stuConfig.MSG05DepositeCartao
-            Case MaxtelUTRM.TipoMensagens.CARTAO_NAO_ENCONTRADO
+            Case MaxtelUTRM.TipoMensagens.MSG06CartaoNaoEncontrado
                 Return stuConfig.MSG06CartaoNaoEncontrado
-            Case MaxtelUTRM.TipoMensagens.MEMORIA_VAZIA
+            Case MaxtelUTRM.TipoMensagens.MSG07MemoriaVazia
                 Return stuConfig.MSG07MemoriaVazia
-            Case MaxtelUTRM.TipoMensagens.BLOQUEIO_FORA_TURNO
+            Case MaxtelUTRM.TipoMensagens.MSG08BloqueioForaTurno
                 Return stuConfig.MSG08BloqueioForaTurno
-            Case MaxtelUTRM.TipoMensagens.BLOQUEIO_FERIADO
+            Case MaxtelUTRM.TipoMensagens.MSG09BloqueioFeriado
                 Return stuConfig.MSG09BloqueioFeriado
-            Case MaxtelUTRM.TipoMensagens.BLOQUEIO_SABADO
+            Case MaxtelUTRM.TipoMensagens.MSG0ABloqueioSabado
                 Return stuConfig.MSG0ABloqueioSabado
-            Case MaxtelUTRM.TipoMensagens.BLOQUEIO_DOMINGO
+            Case MaxtelUTRM.TipoMensagens.MSG0BBloqueioDomingo
                 Return stuConfig.MSG0BBloqueioDomingo
-            Case MaxtelUTRM.TipoMensagens.BLOQUEIO_ANTIPASSBACK
+            Case MaxtelUTRM.TipoMensagens.MSG0CBloqueioAntiPassBack
                 Return stuConfig.MSG0CBloqueioAntiPassback
-            Case MaxtelUTRM.TipoMensagens.BLOQUEIO_SENHA_INVALIDA
+            Case MaxtelUTRM.TipoMensagens.MSG0DBloqueioSenhaInvalida
                 Return stuConfig.MSG0DBloqueioSenhaInvalida
-            Case MaxtelUTRM.TipoMensagens.DIGITE_SENHA
+            Case MaxtelUTRM.TipoMensagens.MSG0EDigiteSenha
                 Return stuConfig.MSG0EDigiteSenha
             Case Else
                 Return ""

@@ -215,7 +215,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         Me.txtULTIMOINDICE.Text = CStr(configs.UltimoIndiceBatidas)
 
         ' Visibilidade de cada aba conforme o modelo
-        Dim modeloPrimme As Boolean = (configs.Modelo <> HenryPrimmeAcesso.TiposModelo.Novo_Prime)
+        Dim modeloPrimme As Boolean = (configs.Modelo <> HenryPrimmeAcesso.TiposModelo.ARGOS)
 
         ' modeloPrimme is True for every model except Novo_Prime, so all these fields are locked
         ' only for Novo_Prime.
@@ -394,7 +394,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         configs.QualidadeMinimaCadastro = CType(Me.trkBIO_MIN_QUALIDADE.Value, Byte)
 
         ' Luminosidade
-        configs.Luminosidade = If(Me.radBIO_EXTERNO.Checked, HenryPrimmeAcesso.TiposLuminosidade.TipoLuminosidadeReduzida, HenryPrimmeAcesso.TiposLuminosidade.TipoLuminosidadePadrao)
+        configs.Luminosidade = If(Me.radBIO_EXTERNO.Checked, HenryPrimmeAcesso.TiposLuminosidade.Externa, HenryPrimmeAcesso.TiposLuminosidade.Interna)
 
         ' Auto On
         configs.AutoOn = Me.chkBIO_AUTO_ON.Checked
@@ -466,11 +466,11 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
     ''' Marks the form as having unsaved changes. The other handlers that only set alterou_dados do
     ''' the same for their field.
     ''' </summary>
-    Private Sub txtMSG_DISPLAY_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtMSG_DISPLAY_TextChanged(sender As Object, e As EventArgs) Handles txtMSG_DISPLAY.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub txtSENHA_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSENHA_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtSENHA.KeyPress
         ' Setting Handled drops the typed character. Only digits and the characters accepted by
         ' CharsPermitidos get into the password.
         If (Char.IsDigit(e.KeyChar) = False And modPRINCIPAL.CharsPermitidos(e.KeyChar) = False) Then
@@ -478,27 +478,27 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         End If
     End Sub
 
-    Private Sub txtSENHA_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtSENHA_TextChanged(sender As Object, e As EventArgs) Handles txtSENHA.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub nudVOLUME_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudVOLUME_ValueChanged(sender As Object, e As EventArgs) Handles nudVOLUME.ValueChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboLAYOUT_TECLADO_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboLAYOUT_TECLADO_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboLAYOUT_TECLADO.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkGER_INTELIGENTE_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkGER_INTELIGENTE_CheckedChanged(sender As Object, e As EventArgs) Handles chkGER_INTELIGENTE.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkARMAZENAMENTO_CICLICO_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkARMAZENAMENTO_CICLICO_CheckedChanged(sender As Object, e As EventArgs) Handles chkARMAZENAMENTO_CICLICO.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkCONEXAO_SEGURA_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkCONEXAO_SEGURA_CheckedChanged(sender As Object, e As EventArgs) Handles chkCONEXAO_SEGURA.CheckedChanged
         If (Me.chkCONEXAO_SEGURA.Checked) Then
             Me.txtIP_CONEXAO_SEGURA.Enabled = True
         Else
@@ -510,11 +510,11 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub txtIP_CONEXAO_SEGURA_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtIP_CONEXAO_SEGURA_TextChanged(sender As Object, e As EventArgs) Handles txtIP_CONEXAO_SEGURA.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkCRIPTOGRAFIA_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkCRIPTOGRAFIA_CheckedChanged(sender As Object, e As EventArgs) Handles chkCRIPTOGRAFIA.CheckedChanged
         If (Me.chkCRIPTOGRAFIA.Checked) Then
             Me.txtCHAVE_CRIPTOGRAFIA.Enabled = True
         Else
@@ -526,16 +526,16 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub txtCHAVE_CRIPTOGRAFIA_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtCHAVE_CRIPTOGRAFIA_LostFocus(sender As Object, e As EventArgs) Handles txtCHAVE_CRIPTOGRAFIA.LostFocus
         ' Normalises the key to upper case when the field loses focus.
         Me.txtCHAVE_CRIPTOGRAFIA.Text = Me.txtCHAVE_CRIPTOGRAFIA.Text.ToUpper()
     End Sub
 
-    Private Sub txtCHAVE_CRIPTOGRAFIA_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtCHAVE_CRIPTOGRAFIA_TextChanged(sender As Object, e As EventArgs) Handles txtCHAVE_CRIPTOGRAFIA.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboTIPO_LEITORA1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboTIPO_LEITORA1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTIPO_LEITORA1.SelectedIndexChanged
         ' Selecionado Nenhuma
         If (CByte(Me.cboTIPO_LEITORA1.SelectedValue) = 0) Then
             ' A reader type of 0 means none. Its direction is locked and reset to the first item,
@@ -550,7 +550,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub cboTIPO_LEITORA2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboTIPO_LEITORA2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTIPO_LEITORA2.SelectedIndexChanged
         ' Selecionado Nenhuma
         If (CByte(Me.cboTIPO_LEITORA2.SelectedValue) = 0) Then
             ' Same rule as for reader 1.
@@ -563,7 +563,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub cboMODULO_BIOMETRICO_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboMODULO_BIOMETRICO_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboMODULO_BIOMETRICO.SelectedIndexChanged
         ' Selecionado Nenhuma
         If (CByte(Me.cboMODULO_BIOMETRICO.SelectedValue) = 0) Then
             ' Same rule for the biometric module and its direction.
@@ -576,7 +576,7 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub cboTIPO_TECLADO_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboTIPO_TECLADO_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTIPO_TECLADO.SelectedIndexChanged
         ' Selecionado Nenhuma
         If (CByte(Me.cboTIPO_TECLADO.SelectedValue) = 0) Then
             ' Same rule for the keypad and its direction.
@@ -589,23 +589,23 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         alterou_dados = True
     End Sub
 
-    Private Sub cboSENTIDO_TECLADO_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboSENTIDO_TECLADO_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboSENTIDO_TECLADO.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboSENTIDO1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboSENTIDO1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboSENTIDO1.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboSENTIDO2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboSENTIDO2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboSENTIDO2.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboSENTIDO_BIOMETRICO_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboSENTIDO_BIOMETRICO_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboSENTIDO_BIOMETRICO.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkBEEP_TECLADO_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkBEEP_TECLADO_CheckedChanged(sender As Object, e As EventArgs) Handles chkBEEP_TECLADO.CheckedChanged
         alterou_dados = True
     End Sub
 

@@ -11,7 +11,7 @@ Public Class frmCONFIG_TEC_IHM
     Private _id_equipamento_temp As Integer
 
     Private Sub frmCONFIG_TEC_IHM_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         ' Centers the processing panel before any send shows it.
         CentralizaObjeto(pnlPROCESSANDO, Me)
 
@@ -64,7 +64,7 @@ Public Class frmCONFIG_TEC_IHM
             If cboSentidoBiometria.SelectedIndex <> 0 Then .Leitor_Biometrico = tHabilita.Habilitado Else .Leitor_Biometrico = tHabilita.Desabilitado
             If cboSentidoBiometria.SelectedIndex <> 0 Then .Sentido_Biometrico = cboSentidoBiometria.SelectedIndex - 1
 
-            If chkInvertida.Checked Then .Sentido_Giro_Entrada = tSentido_Giro_Entrada.Invertido Else .Sentido_Giro_Entrada = tSentido_Giro_Entrada.Normal
+            If chkInvertida.Checked Then .Sentido_Giro_Entrada = tSentido_Giro_Entrada.Esquerda_para_direita Else .Sentido_Giro_Entrada = tSentido_Giro_Entrada.Direita_Para_Esquerda
 
             .Padrao_Codigo_Barras = cboPadraoBarras.SelectedIndex
 
@@ -101,13 +101,13 @@ Public Class frmCONFIG_TEC_IHM
                 ' Index 1 is "1:1" and maps to BiometriaOnline. Index 0, "1:N", maps to
                 ' BiometriaOnlineVarios.
                 If cboBIO_ON_MODO.SelectedIndex = 1 Then
-                    .BiometriaOnline = tBiometriaOnline.BiometriaOnline
+                    .BiometriaOnline = tBiometriaOnline.UmPraUm
                 Else
-                    .BiometriaOnline = tBiometriaOnline.BiometriaOnlineVarios
+                    .BiometriaOnline = tBiometriaOnline.UmPraN
                 End If
 
             Else
-                .BiometriaOnline = tBiometriaOnline.BiometriaOffline
+                .BiometriaOnline = tBiometriaOnline.Desativada
             End If
             .HabCofreBurro = chkHAB_COFRE_BURRO.Checked
             .TempoAguardoResposta = numTEMPO_AGUARDO_RESPOSTA.Value

@@ -161,7 +161,7 @@ Public Class frmCONFIG_TRIX_STD
         chkLEITORASNAOVERIFICAMDIGITAIS.Checked = stuConfigTRX_STD.LeitorasNaoVerificamDigitais
 
         ' Over RS232 the port box is emptied. RetornaEstrutura then stores PortaTCP as 0.
-        If stuEquip.TipoComunicacao = Galnelia.Comum.TipoComunicacao.RS232 Then
+        If stuEquip.TipoComunicacao = Galnelia.Comum.TipoComunicacao.Serial Then
             Me.txtPORTA.Enabled = False
             Me.txtPORTA.Text = ""
             Me.lblVERSOES.Visible = False
@@ -230,17 +230,17 @@ Public Class frmCONFIG_TRIX_STD
 
             objComunica.HandleForm = Me.Handle
             Select Case objComunica.EnviarPrograma(stuEquip)
-                Case ResultadoComunicacao.ProgramaEnviado
+                Case ResultadoComunicacao.Ok
                     MsgBox(DLLSessao.TraduzPalavra("Programa enviado com êxito", False, False) & ".", MsgBoxStyle.Information) : programaEnviado = True
-                Case ResultadoComunicacao.ErroAbrirCanal
+                Case ResultadoComunicacao.ErroAbrirPortaComunicacao
                     MsgBox(DLLSessao.TraduzPalavra("Erro ao abrir canal de comunicação", False, False), MsgBoxStyle.Exclamation)
-                Case ResultadoComunicacao.ArquivoNaoEncontrado
+                Case ResultadoComunicacao.ErroArquivoNaoEncontrado
                     MsgBox(DLLSessao.TraduzPalavra("Arquivo não encontrado", False, False), MsgBoxStyle.Exclamation)
-                Case ResultadoComunicacao.ErroModoRemotoDesativar
+                Case ResultadoComunicacao.ErroDesativarModoRemoto
                     MsgBox(DLLSessao.TraduzPalavra("Erro ao desativar Modo Remoto", False, False), MsgBoxStyle.Exclamation)
-                Case ResultadoComunicacao.ErroModoRemotoLimparReservada
+                Case ResultadoComunicacao.ErroLimparMemoriaColetor
                     MsgBox(DLLSessao.TraduzPalavra("Erro ao limpar a Memória do Coletor reservada para o programa", False, False) & ".", MsgBoxStyle.Exclamation)
-                Case ResultadoComunicacao.ErroModoRemotoTravarModoRemoto
+                Case ResultadoComunicacao.ErroEstabelecerModoRemoto
                     MsgBox(DLLSessao.TraduzPalavra("Erro ao estabelecer Modo Remoto", False, False), MsgBoxStyle.Exclamation)
                 Case Else
                     MsgBox(DLLSessao.TraduzPalavra("Erro não previsto", False, False) & ".", MsgBoxStyle.Exclamation)
@@ -393,7 +393,7 @@ Public Class frmCONFIG_TRIX_STD
             cboPadraoMag.SelectedIndex = 0
             ' cboBIO index 3 ("Pergunta E/S") exists only in the version 2 list. The version 1
             ' list has 3 items.
-            If CInt(cboVERSAO_FIRMWARE.SelectedValue) = TipoVersaoFirmware.Version2 Then
+            If CInt(cboVERSAO_FIRMWARE.SelectedValue) = TipoVersaoFirmware.V2x Then
                 cboBIO.SelectedIndex = 3
             End If
             If stuEquip.Catraca Then
@@ -476,7 +476,7 @@ Public Class frmCONFIG_TRIX_STD
         ' cboBIO after this runs.
         cboBIO.Items.Clear()
 
-        If CInt(cboVERSAO_FIRMWARE.SelectedValue) = TipoVersaoFirmware.Version1 Then
+        If CInt(cboVERSAO_FIRMWARE.SelectedValue) = TipoVersaoFirmware.V1x Then
             lblTipoLeitor2.Visible = True
             cboTipoLeitor2.Visible = True
             lblLeitor2.Text = DLLSessao.TraduzPalavra("Leitor", False, False) & " 2"

@@ -30,7 +30,7 @@ Public Class frmCONTAS_CORRENTES
         Me.Top = 10
         Me.Left = 10
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         ' This appends to the designer caption "Cadastro de".
         Me.Text += " " + DLLSessao.TraduzPalavra("Contas Correntes")
 
@@ -41,9 +41,9 @@ Public Class frmCONTAS_CORRENTES
 
         Dim objRestricoesCadastros As New RestricoesCadastros(DLLSessao)
         'Incluir
-        Me.btnINCLUIR.Enabled = Not objRestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.tcCONTA_CORRENTE, RestricoesCadastros.TiposAcao.taIncluir)
+        Me.btnINCLUIR.Enabled = Not objRestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.ContasCorrentes, RestricoesCadastros.TiposAcao.Incluir)
         'Excluir
-        Me.btnEXCLUIR.Enabled = Not objRestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.tcCONTA_CORRENTE, RestricoesCadastros.TiposAcao.taExcluir)
+        Me.btnEXCLUIR.Enabled = Not objRestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.ContasCorrentes, RestricoesCadastros.TiposAcao.Excluir)
 
     End Sub
 
@@ -108,7 +108,7 @@ Public Class frmCONTAS_CORRENTES
 
         ' The password is asked for before the confirmation, so a wrong password ends the action
         ' with no question shown.
-        If Not Testa_Senha(Usuarios.TipoSenha.tsExcluir) Then Exit Sub
+        If Not Testa_Senha(Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
         If MessageBox.Show(mensagem, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
@@ -123,27 +123,27 @@ Public Class frmCONTAS_CORRENTES
 
                 Select Case ct.ExcluirContaCorrente(row.Cells("id").Value)
 
-                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.ICentroExclusaoContaCorrenteNaoExcluido
+                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.ImpossivelExcluirCaixaDaEmpresa
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir esta") + " '" + DLLSessao.TraduzPalavra("Conta Corrente") + "' " + DLLSessao.TraduzPalavra("pois ela é utilizada internamente pelo sistema"), MsgBoxStyle.Exclamation)
                         Exit For
 
-                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.IContaCorrenteExistenciaEmContasPagarNaoExcluido
+                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.RegistrosEmContasPagar
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir esta") + " '" + DLLSessao.TraduzPalavra("Conta Corrente") + "' " + DLLSessao.TraduzPalavra("pois existem") + " '" + DLLSessao.TraduzPalavra("Contas a Pagar") + "' " + DLLSessao.TraduzPalavra("associadas a ela"), MsgBoxStyle.Exclamation)
                         Exit For
 
-                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.IContaCorrenteExistenciaEmContasReceberNaoExcluido
+                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.RegistrosEmContasReceberPagtos
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir esta") + " '" + DLLSessao.TraduzPalavra("Conta Corrente") + "' " + DLLSessao.TraduzPalavra("pois existem") + " '" + DLLSessao.TraduzPalavra("Contas a Receber") + "' " + DLLSessao.TraduzPalavra("associadas a ela"), MsgBoxStyle.Exclamation)
                         Exit For
 
-                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.IContaCorrenteExistenciaEmUsuariosNaoExcluido
+                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.RegistrosEmUsuarios
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir esta") + " '" + DLLSessao.TraduzPalavra("Conta Corrente") + "' " + DLLSessao.TraduzPalavra("pois existem") + " '" + DLLSessao.TraduzPalavra("Usuários") + "' " + DLLSessao.TraduzPalavra("associadas a ela"), MsgBoxStyle.Exclamation)
                         Exit For
 
-                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.IRegistroNaoEncontrado
+                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.RegistroNaoEncontrado
                         MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), MsgBoxStyle.Exclamation)
                         Exit For
 
-                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.IUsuarioNaoEncontrado
+                    Case ContasCorrentes.ResultadoExclusaoContaCorrente.UsuarioNaoEncontrado
                         MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
                         Exit For
 

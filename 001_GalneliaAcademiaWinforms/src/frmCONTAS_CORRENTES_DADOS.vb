@@ -67,7 +67,7 @@ Public Class frmCONTAS_CORRENTES_DADOS
 
             ' The edit restriction is applied only when an existing account is loaded; new
             ' accounts are not checked here.
-            btnCONCLUIR.Enabled = Not objRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.CONTAS_CORRENTES, Comum.RestricoesCadastros.TiposAcao.ALTERAR)
+            btnCONCLUIR.Enabled = Not objRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.ContasCorrentes, Comum.RestricoesCadastros.TiposAcao.ALTERAR)
         End If
         Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
@@ -183,7 +183,7 @@ Public Class frmCONTAS_CORRENTES_DADOS
             If objBanco.RetornaID(cboBANCO.Text) = 0 Then
                 ' A user barred from adding auxiliary records cannot create the bank here and is
                 ' sent back to the field instead.
-                If objRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.CADASTROS_AUXILIARES_PROFISSIONAL, Comum.RestricoesCadastros.TiposAcao.INCLUIR) Then
+                If objRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Bancos, Comum.RestricoesCadastros.TiposAcao.INCLUIR) Then
                     MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " '" & DLLSessao.TraduzPalavra("Banco", False, False) & "' " & DLLSessao.TraduzPalavra("corretamente", False, False).ToLower, MsgBoxStyle.Exclamation)
                     cboBANCO.Focus()
                     Return False
@@ -192,17 +192,17 @@ Public Class frmCONTAS_CORRENTES_DADOS
                 ' Only Gravado continues, after reloading the combos. Every listed failure shows a
                 ' message and stops the save.
                 Select Case objBanco.IncluirBanco(New stuBANCO With {.Descricao = cboBANCO.Text})
-                    Case ResultadoGravacaoBanco.CaracteresInvalidos
+                    Case ResultadoGravacaoBanco.DescricaoCaracteresInvalidos
                         MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Banco", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                         cboBANCO.Focus()
                         Return False
 
-                    Case ResultadoGravacaoBanco.DescricaoExistente
+                    Case ResultadoGravacaoBanco.DescricaoJaExiste
                         MsgBox(DLLSessao.TraduzPalavra("Já existe um", False, False) & " '" & DLLSessao.TraduzPalavra("Banco", False, False) & "' " & DLLSessao.TraduzPalavra("cadastrado com este nome", False, False), MsgBoxStyle.Exclamation)
                         cboBANCO.Focus()
                         Return False
 
-                    Case ResultadoGravacaoBanco.DescricaoVazio
+                    Case ResultadoGravacaoBanco.DescricaoVazia
                         MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " '" & DLLSessao.TraduzPalavra("Banco", False, False) & "'", MsgBoxStyle.Exclamation)
                         cboBANCO.Focus()
                         Return False
@@ -215,7 +215,7 @@ Public Class frmCONTAS_CORRENTES_DADOS
                         MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), MsgBoxStyle.Exclamation)
                         Return False
 
-                    Case ResultadoGravacaoBanco.Gravado ' Incluiu com sucesso, então deve atualizar os dados
+                    Case ResultadoGravacaoBanco.OK ' Incluiu com sucesso, então deve atualizar os dados
                         ' After the reload, cboBANCO.SelectedValue holds the new bank's id, which
                         ' is read when the account is saved.
                         EncheCombos()
@@ -234,7 +234,7 @@ Public Class frmCONTAS_CORRENTES_DADOS
     ''' </summary>
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
         ' Testa Senha
-        If Not Testa_Senha(TipoSenha.CONFIGURACOES) Then Exit Sub
+        If Not Testa_Senha(TipoSenha.Cadastro) Then Exit Sub
         If Not ConsisteDados() Then Exit Sub
 
         Dim objContasCorrentes As New ContasCorrentes(DLLSessao)
@@ -277,15 +277,15 @@ Public Class frmCONTAS_CORRENTES_DADOS
         ' Each rejected result shows its message and focuses the field it names, leaving the form
         ' open. Only Gravado refreshes the list and closes the form.
         Select Case resultado
-            Case ResultadoGravacaoContaCorrente.CaracteresInvalidos
+            Case ResultadoGravacaoContaCorrente.DescricaoCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Descrição", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 Me.txtDESCRICAO.Focus()
 
-            Case ResultadoGravacaoContaCorrente.DescricaoExistente
+            Case ResultadoGravacaoContaCorrente.DescricaoJaExiste
                 MsgBox(DLLSessao.TraduzPalavra("Já existe uma", False, False) & " '" & DLLSessao.TraduzPalavra("Conta Corrente", False, False) & "' " & DLLSessao.TraduzPalavra("cadastrada com esta descrição", False, False), MsgBoxStyle.Exclamation)
                 Me.txtDESCRICAO.Focus()
 
-            Case ResultadoGravacaoContaCorrente.DescricaoVazio
+            Case ResultadoGravacaoContaCorrente.DescricaoVazia
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Descrição", False, False), MsgBoxStyle.Exclamation)
                 Me.txtDESCRICAO.Focus()
 
@@ -293,7 +293,7 @@ Public Class frmCONTAS_CORRENTES_DADOS
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Agência", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 Me.txtAGENCIA.Focus()
 
-            Case ResultadoGravacaoContaCorrente.NumeroCampoInvalido
+            Case ResultadoGravacaoContaCorrente.NumeroContaCorrenteCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Nº Conta Corrente", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 Me.txtN_CONTA_CORRENTE.Focus()
 
@@ -307,7 +307,7 @@ Public Class frmCONTAS_CORRENTES_DADOS
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Dígito da Agência", False, False), MsgBoxStyle.Exclamation)
                 Me.txtAGENCIA_DIGITO.Focus()
 
-            Case ResultadoGravacaoContaCorrente.AgenciaVazio
+            Case ResultadoGravacaoContaCorrente.AgenciaVazia
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Agência", False, False), MsgBoxStyle.Exclamation)
                 Me.txtAGENCIA.Focus()
 
@@ -319,7 +319,7 @@ Public Class frmCONTAS_CORRENTES_DADOS
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Número da Conta Corrente", False, False), MsgBoxStyle.Exclamation)
                 Me.txtN_CONTA_CORRENTE.Focus()
 
-            Case ResultadoGravacaoContaCorrente.ContaCorrenteDigitoVazio
+            Case ResultadoGravacaoContaCorrente.NumeroContaCorrenteDigitoVazio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Dígito da Conta Corrente", False, False), MsgBoxStyle.Exclamation)
                 Me.txtCONTA_CORRENTE_DIGITO.Focus()
 
@@ -327,19 +327,19 @@ Public Class frmCONTAS_CORRENTES_DADOS
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Dígito da Conta Corrente", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 Me.txtCONTA_CORRENTE_DIGITO.Focus()
 
-            Case ResultadoGravacaoContaCorrente.CodigoCedenteVazio
+            Case ResultadoGravacaoContaCorrente.CodCedenteVazio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Código Cedente", False, False), MsgBoxStyle.Exclamation)
                 Me.txtCOD_CEDENTE.Focus()
 
-            Case ResultadoGravacaoContaCorrente.CodigoCedenteCaracteresInvalidos
+            Case ResultadoGravacaoContaCorrente.CodCedenteCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Código Cedente", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 Me.txtCOD_CEDENTE.Focus()
 
-            Case ResultadoGravacaoContaCorrente.CodigoCedenteDigitoVazio
+            Case ResultadoGravacaoContaCorrente.CodCedenteDigitoVazio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Dígito do Código Cedente", False, False), MsgBoxStyle.Exclamation)
                 Me.txtCOD_CEDENTE_DIGITO.Focus()
 
-            Case ResultadoGravacaoContaCorrente.CodigoCedenteDigitoCaracteresInvalidos
+            Case ResultadoGravacaoContaCorrente.CodCedenteDigitoCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Dígito do Código Cedente", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 Me.txtCOD_CEDENTE_DIGITO.Focus()
 
@@ -379,7 +379,7 @@ Public Class frmCONTAS_CORRENTES_DADOS
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Layout do Boleto", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 Me.cboLAYOUT_BOLETO.Focus()
 
-            Case ResultadoGravacaoContaCorrente.Gravado
+            Case ResultadoGravacaoContaCorrente.OK
                 ' Refreshes the grid on the default instance of the list form so the saved account
                 ' appears there.
                 My.Forms.frmCONTAS_CORRENTES.AtualizaGrade()

@@ -36,7 +36,7 @@ Public Class frmCONTROLE_ESTOQUE
     Private Sub AjustaTela()
 
         CentralizaObjeto(pnlINCLUIR, Me)
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         lblPRODUTO.Text = _nomeProduto
 
     End Sub
@@ -115,7 +115,7 @@ Public Class frmCONTROLE_ESTOQUE
 
         ' The supervisor password is asked before the quantity is checked, so it is asked even
         ' when the quantity is then refused.
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Supervisor) Then
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) Then
             Exit Sub
         End If
 
@@ -140,41 +140,41 @@ Public Class frmCONTROLE_ESTOQUE
             rst.ProdutoID = produto_id
             rst.OBS = txtOBS.Text
             rst.Quantidade = CDbl(txtQUANTIDADE.Text)
-            rst.TipoOrigem = Estoque.TiposDeOrigemEstoque.Normal
+            rst.TipoOrigem = Estoque.TiposDeOrigemEstoque.LancamentoManual
 
             Try
                 Select Case objEstoque.IncluirEstoque(rst)
 
-                    Case Estoque.ResultadoGravacaoEstoque.ResultadoGravacaoEstoque_QuantidadeEstoqueInsuficiente
+                    Case Estoque.ResultadoGravacaoEstoque.FaltaProdutoEmEstoque
 
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível inserir o registro pois a quantidade em estoque do produto ficará negativa"), MsgBoxStyle.Exclamation)
 
-                    Case Estoque.ResultadoGravacaoEstoque.ResultadoGravacaoEstoque_CamposInvalidos
+                    Case Estoque.ResultadoGravacaoEstoque.HoraCaracsInvalidos
 
                         MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Hora") + "' " + DLLSessao.TraduzPalavra("possui caracteres inválidos") + vbCr + MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
 
-                    Case Estoque.ResultadoGravacaoEstoque.ResultadoGravacaoEstoque_CampoVazio
+                    Case Estoque.ResultadoGravacaoEstoque.HoraVazia
 
                         MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") + " '" + DLLSessao.TraduzPalavra("Hora") + "'", MsgBoxStyle.Exclamation)
 
-                    Case Estoque.ResultadoGravacaoEstoque.ResultadoGravacaoEstoque_CamposObservacoesInvalidos
+                    Case Estoque.ResultadoGravacaoEstoque.ObsCaracsInvalidos
 
                         MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Observações") + "' " + DLLSessao.TraduzPalavra("possui caracteres inválidos") + vbCr + MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                         txtOBS.Focus()
 
-                    Case Estoque.ResultadoGravacaoEstoque.ResultadoGravacaoEstoque_RegistroNaoEncontrado
+                    Case Estoque.ResultadoGravacaoEstoque.RegistroNaoEncontrado
 
                         MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), MsgBoxStyle.Exclamation)
 
-                    Case Estoque.ResultadoGravacaoEstoque.ResultadoGravacaoEstoque_UsuarioNaoEncontrado
+                    Case Estoque.ResultadoGravacaoEstoque.UsuarioNaoEncontrado
 
                         MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
 
-                    Case Estoque.ResultadoGravacaoEstoque.ResultadoGravacaoEstoque_ProdutoNaoEncontrado
+                    Case Estoque.ResultadoGravacaoEstoque.ProdutoIDVazio
 
                         MsgBox(DLLSessao.TraduzPalavra("Produto não encontrado"), MsgBoxStyle.Exclamation)
 
-                    Case Estoque.ResultadoGravacaoEstoque.ResultadoGravacaoEstoque_OK
+                    Case Estoque.ResultadoGravacaoEstoque.OK
                         ' If form_produto is Nothing, the exception is raised after the movement
                         ' is already stored. The grid is then not refreshed, and the error message
                         ' appears.

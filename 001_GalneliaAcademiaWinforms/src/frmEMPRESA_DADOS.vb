@@ -66,7 +66,7 @@ Public Class frmEMPRESA_DADOS
         Top = 30
         Left = 110
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         Me.Text &= " " & DLLSessao.TraduzPalavra("Empresas")
         lblSTATUS.Left = Me.Label1.Left + Me.Label1.Width + 8
 

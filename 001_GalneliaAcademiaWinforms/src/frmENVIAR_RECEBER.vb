@@ -175,7 +175,7 @@ Public Class frmENVIAR_RECEBER
                 ' For these databases on_line and catraca are shown as bound checkbox columns.
                 ' Header, width and position are copied before the original text columns are
                 ' hidden.
-                If DLLSessao.TipoBancoDeDados = TiposBancoDeDados.Firebird Or DLLSessao.TipoBancoDeDados = TiposBancoDeDados.SQLServer Or DLLSessao.TipoBancoDeDados = TiposBancoDeDados.MySQL Then
+                If DLLSessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Or DLLSessao.TipoBancoDeDados = TiposBancoDeDados.SQLServer Or DLLSessao.TipoBancoDeDados = TiposBancoDeDados.SQLServerCE Then
 
                     Dim chkOnline As DataGridViewCheckBoxColumn
                     Dim chkCatraca As DataGridViewCheckBoxColumn

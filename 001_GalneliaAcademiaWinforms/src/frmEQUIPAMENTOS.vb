@@ -147,9 +147,9 @@ Public Class frmEQUIPAMENTOS
             ' replaced by checkbox columns bound to the same fields. The originals are kept but
             ' hidden, so the lookups by name still resolve. Other types show the generated
             ' columns.
-            If DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.Access Or _
-                DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.MSSql Or _
-                DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.Firebird Then
+            If DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.ADONet Or _
+                DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Or _
+                DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.FirebirdServer Then
                 Dim colunaOnLine As DataGridViewCheckBoxColumn = New DataGridViewCheckBoxColumn
                 colunaOnLine.DataPropertyName = "on_line"
                 ' This names the same column object as colunaOnLine, not a copy, so the settings
@@ -213,7 +213,7 @@ Public Class frmEQUIPAMENTOS
 
         ' The password is asked before the confirmation, so a failed check ends without any
         ' prompt.
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.EQUIPAMENTOS) Then
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao) Then
             Exit Sub
         End If
 
@@ -235,19 +235,19 @@ Public Class frmEQUIPAMENTOS
                 resultadoExclusao = objEquipamentos.ExcluirEquipamento(CInt(itemGrid.Cells(0).Value))
 
                 Select Case resultadoExclusao
-                    Case Comum.Equipamentos.ResultadoExclusaoEquipamento.HAGENDAMENTOS
+                    Case Comum.Equipamentos.ResultadoExclusaoEquipamento.RegistrosEmAcessos
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) + " " + DLLSessao.TraduzPalavra("equipamento", False, False) + ", " + DLLSessao.TraduzPalavra("pois há registros em", False, False) + " " + DLLSessao.TraduzPalavra("acessos", False, False) + " " + DLLSessao.TraduzPalavra("ligados à ele", False, False), MsgBoxStyle.Critical)
                         Exit For
-                    Case Comum.Equipamentos.ResultadoExclusaoEquipamento.PACOTES_COMUNICACAO
+                    Case Comum.Equipamentos.ResultadoExclusaoEquipamento.RegistrosEmEquipamentosConsistencia
                         MsgBox(mensagemExcluirEquipamento, MsgBoxStyle.Critical)
                         Exit For
-                    Case Comum.Equipamentos.ResultadoExclusaoEquipamento.EQUIPAMENTOS_VINCULADOS
+                    Case Comum.Equipamentos.ResultadoExclusaoEquipamento.RegistrosEmControladorID
                         MsgBox(mensagemExcluirEquipamento, MsgBoxStyle.Critical)
                         Exit For
-                    Case Comum.Equipamentos.ResultadoExclusaoEquipamento.POSSUI_VINCULO_RESTRICOES_USUARIO
+                    Case Comum.Equipamentos.ResultadoExclusaoEquipamento.RegistrosEmRestricoesUsuarios
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir o", False, False) + " " + DLLSessao.TraduzPalavra("equipamento", False, False) + ", " + DLLSessao.TraduzPalavra("pois existem", False, False) + " " + DLLSessao.TraduzPalavra("Restrições por Usuário", False, False) + " " + DLLSessao.TraduzPalavra("associadas a ele", False, False), MsgBoxStyle.Critical)
                         Exit For
-                    Case Comum.Equipamentos.ResultadoExclusaoEquipamento.NIVEIS_ACESSO
+                    Case Comum.Equipamentos.ResultadoExclusaoEquipamento.RegistrosEmNiveis
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) + " " + DLLSessao.TraduzPalavra("equipamento", False, False) + ", " + DLLSessao.TraduzPalavra("pois há registros em", False, False) + " " + DLLSessao.TraduzPalavra("níveis de acesso", False, False) + " " + DLLSessao.TraduzPalavra("ligados à ele", False, False), MsgBoxStyle.Critical)
                         Exit For
                 End Select

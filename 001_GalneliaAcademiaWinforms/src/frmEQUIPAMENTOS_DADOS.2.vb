@@ -110,7 +110,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
         Next
     End Sub
 
-    Private Sub chkATIVAR_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkATIVAR_CheckedChanged(sender As Object, e As EventArgs) Handles chkATIVAR.CheckedChanged
         If chkATIVAR.Checked = True Then
             lstEQUIPAMENTOS.Enabled = True
             btnMARCAR.Enabled = True
@@ -126,15 +126,15 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
 
 #Region "Opções"
 
-    Private Sub lnkOPCOES_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkOPCOES_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkOPCOES.LinkClicked
         pnlOPCOES.Visible = True
     End Sub
 
-    Private Sub cboCOMUNICACAO_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboCOMUNICACAO_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCOMUNICACAO.SelectedIndexChanged
         Ajusta_Comunicacao(cboCOMUNICACAO.Text)
     End Sub
 
-    Private Sub btnFECHAR_OP_Click(sender As Object, e As EventArgs)
+    Private Sub btnFECHAR_OP_Click(sender As Object, e As EventArgs) Handles btnFECHAR_OP.Click
         pnlOPCOES.Visible = False
     End Sub
 
@@ -143,16 +143,16 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
 
 #Region "Consistência"
 
-    Private Sub lnkCONSISTENCIA_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkCONSISTENCIA_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkCONSISTENCIA.LinkClicked
         pnlCONSISTENCIA.BringToFront()
         pnlCONSISTENCIA.Visible = True
     End Sub
 
-    Private Sub btnFECHAR_Click(sender As Object, e As EventArgs)
+    Private Sub btnFECHAR_Click(sender As Object, e As EventArgs) Handles btnFECHAR.Click
         pnlCONSISTENCIA.Visible = False
     End Sub
 
-    Private Sub chkIGNORAR_REGS_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkIGNORAR_REGS_CheckedChanged(sender As Object, e As EventArgs) Handles chkIGNORAR_REGS.CheckedChanged
         alterou_dados = True
         If chkIGNORAR_REGS.Checked = True Then
             cmbIGNORAR_REGS.Enabled = True
@@ -165,7 +165,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
         End If
     End Sub
 
-    Private Sub chkREVISTA_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkREVISTA_CheckedChanged(sender As Object, e As EventArgs) Handles chkREVISTA.CheckedChanged
         alterou_dados = True
         If chkREVISTA.Checked = True Then
             txtREVISTA.Enabled = True
@@ -177,7 +177,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
         End If
     End Sub
 
-    Private Sub chkCATRACA_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkCATRACA_CheckedChanged(sender As Object, e As EventArgs) Handles chkCATRACA.CheckedChanged
         If chkCATRACA.Checked Then
             chkGIRO.Enabled = True
         Else
@@ -194,7 +194,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
         alterou_dados = True
     End Sub
 
-    Private Sub chkONLINE_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkONLINE_CheckedChanged(sender As Object, e As EventArgs) Handles chkONLINE.CheckedChanged
         alterou_dados = True
         If chkONLINE.Checked = True Then
             chkVISITANTES.Enabled = True
@@ -303,7 +303,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
         End If
     End Function
 
-    Private Sub lnkCONFIG_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkCONFIG_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkCONFIG.LinkClicked
         ' Pending edits are saved first, so the configuration screen reads what the user sees.
         ' Without edits the fields are only validated.
         If alterou_dados = True Then
@@ -439,7 +439,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
 
 #Region " Ajusta Tipo de Comunicação "
 
-    Private Sub cboVERSAO_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboVERSAO_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboVERSAO.SelectedIndexChanged
         ' Any non-Nothing Tag means the list is being filled by code, not changed by the user.
         ' Ajusta_Modelo sets it during the rebind.
         If cboVERSAO.Tag Is Nothing = False Then Exit Sub
@@ -453,7 +453,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
 
     End Sub
 
-    Private Sub cboVELOCIDADE_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboVELOCIDADE_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboVELOCIDADE.SelectedIndexChanged
         ' A non-Nothing Tag marks a fill by code, so the speed combo does not set alterou_dados
         ' then.
         If cboVELOCIDADE.Tag Is Nothing = False Then Exit Sub
@@ -463,15 +463,15 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
 
 #End Region
 
-    Private Sub txtPORTA_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtPORTA_TextChanged(sender As Object, e As EventArgs) Handles txtPORTA.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub txtIP_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtIP_TextChanged(sender As Object, e As EventArgs) Handles txtIP.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub lnkDIGITAIS_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkDIGITAIS_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkDIGITAIS.LinkClicked
         Dim DLLE = New ListaEquipamentosDisponiveis(DLLSessao, False)
 
         ' Unlike the configuration link, unchanged data is not validated here.
@@ -482,7 +482,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
         ' Model 19 maintains fingerprints in the system only and needs no device.
         If CInt(cboMODELO.SelectedValue) = 19 Then 'Manutenção Biometrica
             Dim frmOffLine = New frmMAN_DIGITAIS_SOMENTE_SISTEMA()
-            frmOffLine.InformaTipoBiometria(ScannersDigitais.TiposBiometrias.Sistema)
+            frmOffLine.InformaTipoBiometria(ScannersDigitais.TiposBiometrias.Galnelia)
             Abre_Form(frmOffLine)
             Exit Sub
         End If
@@ -540,11 +540,11 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
 
 #Region " Rotinas para marcar/desmarcar catracas "
 
-    Private Sub btnMARCAR_Click(sender As Object, e As EventArgs)
+    Private Sub btnMARCAR_Click(sender As Object, e As EventArgs) Handles btnMARCAR.Click
         Marca(True)
     End Sub
 
-    Private Sub btnDESMARCAR_Click(sender As Object, e As EventArgs)
+    Private Sub btnDESMARCAR_Click(sender As Object, e As EventArgs) Handles btnDESMARCAR.Click
         Marca(False)
     End Sub
 
@@ -560,7 +560,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
 
 #End Region
 
-    Private Sub chkDRV_CAMERA_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkDRV_CAMERA_CheckedChanged(sender As Object, e As EventArgs) Handles chkDRV_CAMERA.CheckedChanged
         alterou_dados = True
         If chkDRV_CAMERA.Checked = True Then
             cboCAMERA.Enabled = True
@@ -573,21 +573,21 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
 
 #Region " Rotinas de Processo "
 
-    Private Sub lnkPROCESSOS_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkPROCESSOS_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkPROCESSOS.LinkClicked
         pnlPROCESSO.Visible = True
     End Sub
 
-    Private Sub cmdPROC_FECHAR_Click(sender As Object, e As EventArgs)
+    Private Sub cmdPROC_FECHAR_Click(sender As Object, e As EventArgs) Handles cmdPROC_FECHAR.Click
         pnlPROCESSO.Visible = False
     End Sub
 
 #End Region
 
-    Private Sub txtCODIGO_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtCODIGO_TextChanged(sender As Object, e As EventArgs) Handles txtCODIGO.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub generico_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub generico_CheckedChanged(sender As Object, e As EventArgs) Handles chkLADO.CheckedChanged, chkVISITANTES.CheckedChanged, chkURNA.CheckedChanged, chkGIRO.CheckedChanged, chkSENHA.CheckedChanged, chkDESCRIPTOGRAFIA.CheckedChanged, chkACESSO_ENTRADA.CheckedChanged, chkCOMUNICAR_SERVIDOR.CheckedChanged
         alterou_dados = True
     End Sub
 End Class

@@ -22,8 +22,8 @@ Public Class frmEQUIPAMENTOS_FUNCOES
         Dim Restricoes As New Comum.RestricoesCadastros(DLLSessao)
 
         ' Only include and delete are checked against the user's restrictions here.
-        Me.btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.tcFuncaoDoEquipamento, Comum.RestricoesCadastros.TiposAcao.taIncluir)
-        Me.btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.tcFuncaoDoEquipamento, Comum.RestricoesCadastros.TiposAcao.taExcluir)
+        Me.btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.FuncoesDoEquipamento, Comum.RestricoesCadastros.TiposAcao.Incluir)
+        Me.btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.FuncoesDoEquipamento, Comum.RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
     Public Sub Atualiza_Grade()
@@ -74,7 +74,7 @@ Public Class frmEQUIPAMENTOS_FUNCOES
         End If
 
         ' The password is asked before the Yes/No confirmation. Failing it exits without asking.
-        If Testa_Senha(Comum.Usuarios.TipoSenha.GestorRH) = False Then
+        If Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao) = False Then
             Exit Sub
         End If
 
@@ -93,16 +93,16 @@ Public Class frmEQUIPAMENTOS_FUNCOES
                 ' Deletion stops at the first refused row, but rows already deleted stay deleted.
                 ' The grid is reloaded afterwards either way, so it always shows what is left.
                 Select Case CType(Tabela.ExcluirEquipFuncao(Integer.Parse(viRow.Cells(0).Value.ToString)), ResultadoExclusaoEquipFuncao)
-                    Case ResultadoExclusaoEquipFuncao.FuncaoEmUso
+                    Case ResultadoExclusaoEquipFuncao.RegistroNaoEncontrado
                         MsgBox("Registro não encontrado", MsgBoxStyle.Critical)
                         Exit For
-                    Case ResultadoExclusaoEquipFuncao.TemAcessos
+                    Case ResultadoExclusaoEquipFuncao.RegistrosEmAcessos
                         MsgBox("A função não pode ser excluída pois existem acessos feitos com ela", MsgBoxStyle.Critical)
                         Exit For
-                    Case ResultadoExclusaoEquipFuncao.FuncaoEstaNaIntegracao
+                    Case ResultadoExclusaoEquipFuncao.RegistrosEmIntegracao
                         MsgBox("A função não pode ser excluída pois a integração com sistemas está configurada com ela", MsgBoxStyle.Critical)
                         Exit For
-                    Case ResultadoExclusaoEquipFuncao.Falha
+                    Case ResultadoExclusaoEquipFuncao.UsuarioNaoEncontrado
                         MsgBox("Usuário não encontrado", MsgBoxStyle.Critical)
                         Exit For
                 End Select

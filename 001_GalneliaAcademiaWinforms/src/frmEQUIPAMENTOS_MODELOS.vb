@@ -85,7 +85,7 @@ Public Class frmEQUIPAMENTOS_MODELOS
 
         ' The password is checked before the confirmation prompt, so a refused password leaves
         ' every row untouched.
-        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Equipameno_modelo_e) Then Exit Sub
+        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
         If MessageBox.Show(sMsg, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Cursor.Current = Cursors.WaitCursor
@@ -96,7 +96,7 @@ Public Class frmEQUIPAMENTOS_MODELOS
             ' tried, and the grid is still reloaded below.
             For Each r As DataGridViewRow In dgvGRADE.SelectedRows
                 Select Case equipamentosModelos.ExcluirModelo(CInt(r.Cells(0).Value))
-                    Case ResultadoExclusaoModelo.ModeloEmUso
+                    Case ResultadoExclusaoModelo.RegistrosEmEquipamentos
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) & " " & DLLSessao.TraduzPalavra("modelo", False, False) & ", " & DLLSessao.TraduzPalavra("pois há registros em", False, False) & DLLSessao.TraduzPalavra("equipamentos", False, False) & " " & DLLSessao.TraduzPalavra("ligados à ele", False, False), MsgBoxStyle.Critical)
                         Exit For
                     Case ResultadoExclusaoModelo.RegistroNaoEncontrado

@@ -300,12 +300,12 @@ Public Class frmEQUIPAMENTOS_MODELOS_DADOS
         Select Case xResultado
             ' Errors on fields inside the layout panel reopen it first, so that Focus can reach
             ' the control.
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.CamposInvalidosDataFormato
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.FormatoDataCarcsInvalidos
                 MsgBox("O campo 'Formato Data' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 lnkCONFIG_COLETA_LinkClicked(Nothing, Nothing)
                 txtFORMATO_DATA.Focus()
                 Return False
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.CamposInvalidosMarca
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.MarcaCaracsInvalidos
                 MsgBox("O campo 'Marca' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 txtMARCA.Focus()
                 Return False
@@ -315,12 +315,12 @@ Public Class frmEQUIPAMENTOS_MODELOS_DADOS
                 txtMARCA.Focus()
                 Return False
 
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.CamposInvalidosModelo
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.ModeloCaracsInvalidos
                 MsgBox("O campo 'Modelo' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 txtMODELO.Focus()
                 Return False
 
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.ModeloDuplicado
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.ModeloJaExistente
                 MsgBox("Já existe um modelo cadastrado com este nome", MsgBoxStyle.Exclamation)
                 txtMODELO.Focus()
                 Return False
@@ -330,39 +330,39 @@ Public Class frmEQUIPAMENTOS_MODELOS_DADOS
                 txtMODELO.Focus()
                 Return False
 
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.CamposInvalidosNomeArquivo
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.NomeArquivoColetaCaracsInvalidos
                 MsgBox("O campo 'Nome do Arquivo' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 lnkCONFIG_COLETA_LinkClicked(Nothing, Nothing)
                 txtARQUIVO_COLETA.Focus()
                 Return False
 
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.CamposInvalidosJanelaColeta
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.NomeJanelaColetaCaracsInvalidos
                 MsgBox("O campo 'Janela Coleta' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 txtJANELA_COLETA.Focus()
                 Return False
 
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.CamposInvalidosPalavraSaida
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.PalavraSaidaCaracsInvalidos
                 MsgBox("O campo 'Palavra Saída' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 lnkCONFIG_COLETA_LinkClicked(Nothing, Nothing)
                 txtPALAVRA_SAIDA.Focus()
                 Return False
 
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.CamposInvalidosColeta
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.ProgramaColetaCaracsInvalidos
                 MsgBox("O campo 'Coleta' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 txtPRG_COLETA.Focus()
                 Return False
 
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.CamposInvalidosConfiguracoes
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.ProgramaConfiguracoesCaracsInvalidos
                 MsgBox("O campo 'Configurações' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 txtPRG_CONFIG.Focus()
                 Return False
 
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.CamposInvalidosDigitais
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.ProgramaDigitaisCaracsInvalidos
                 MsgBox("O campo 'Digitais' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 txtPRG_DIGITAIS.Focus()
                 Return False
 
-            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.CamposInvalidosEnvio
+            Case Comum.EquipamentosModelos.ResultadoGravacaoModelo.ProgramaEnvioCaracsInvalidos
                 MsgBox("O campo 'Envio' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 txtPRG_ENVIO.Focus()
                 Return False
@@ -519,7 +519,7 @@ Public Class frmEQUIPAMENTOS_MODELOS_DADOS
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
         ' The equipment password is required before anything is validated or saved. A refusal
         ' leaves the form open with its edits.
-        If Testa_Senha(Comum.Usuarios.TipoSenha.Equipamentos) = False Then
+        If Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) = False Then
             Exit Sub
         End If
 

@@ -85,7 +85,7 @@ Public Class frmESTADOCIVIL
 
         ' The password check runs before the confirmation box, so a refused or cancelled password
         ' leaves every selected row untouched.
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.SENHA_EXCLUI_ESTADO_CIVIL) Then Exit Sub
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
         If MessageBox.Show(msg, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Cursor.Current = Cursors.WaitCursor
@@ -97,7 +97,7 @@ Public Class frmESTADOCIVIL
             For Each linha As DataGridViewRow In dgvGRADE.SelectedRows
                 Dim retorno As Comum.EstadosCivis.ResultadoExclusaoEstCivil = EstCivil.ExcluirEstadoCivil(CInt(linha.Cells(0).Value))
 
-                If retorno = Comum.EstadosCivis.ResultadoExclusaoEstCivil.ExistemRegistrosVinculadosPessoa Then
+                If retorno = Comum.EstadosCivis.ResultadoExclusaoEstCivil.RegistrosEmPessoas Then
                     MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) & " " & DLLSessao.TraduzPalavra("estado civil", False, False) & ", " & DLLSessao.TraduzPalavra("pois há registros em", False, False) & " " & DLLSessao.TraduzPalavra("pessoas", False, False) & " " & DLLSessao.TraduzPalavra("ligados à ele", False, False), MsgBoxStyle.Critical)
                     Exit For
                 End If

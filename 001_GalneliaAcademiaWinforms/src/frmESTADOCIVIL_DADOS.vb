@@ -41,7 +41,7 @@ Public Class frmESTADOCIVIL_DADOS
         Top = 30
         Left = 110
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         ' The suffix is appended, so each call adds it again.
         Me.Text &= " " & DLLSessao.TraduzPalavra("Estados Civis")
         ' This runs after TraduzTela because the AutoSize Label1 can change width once translated.
@@ -55,7 +55,7 @@ Public Class frmESTADOCIVIL_DADOS
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
 
         ' Verifica se a senha que acessou a função é valida
-        If Not Testa_Senha(Usuarios.TipoSenha.CadastroEstadosCivis) Then
+        If Not Testa_Senha(Usuarios.TipoSenha.Cadastro) Then
             ' The password is checked before any database access.
             Exit Sub
         End If
@@ -75,18 +75,18 @@ Public Class frmESTADOCIVIL_DADOS
 
         ' On an error the dialog stays open so the description can be corrected.
         Select Case retGravacao
-            Case ResultadoGravacaoEstCivil.Nome_Campos_Invalido_Chars
+            Case ResultadoGravacaoEstCivil.DescricaoCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Descrição") & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos") & vbCr & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
-            Case ResultadoGravacaoEstCivil.Retorno_Estado_Civil_Nome_Ja_Existe
+            Case ResultadoGravacaoEstCivil.DescricaoJaExistente
                 MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um Estado Civil cadastrado com esta descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
-            Case ResultadoGravacaoEstCivil.Retorno_Estado_Civil_Nome_Vazio
+            Case ResultadoGravacaoEstCivil.DescricaoVazia
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("Descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
-            Case ResultadoGravacaoEstCivil.Retorno_Registro_Nao_Encontrado
+            Case ResultadoGravacaoEstCivil.RegistroNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Registro não Encontrado"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Case ResultadoGravacaoEstCivil.Retorno_Usuario_Nao_Encontrado
+            Case ResultadoGravacaoEstCivil.UsuarioNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não Encontrado"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' Any result not listed above counts as success. The parent grid is refreshed before
             ' this dialog closes.

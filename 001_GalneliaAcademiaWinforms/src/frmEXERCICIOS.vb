@@ -11,7 +11,7 @@ Public Class frmEXERCICIOS
 
     Private Sub AjustaTela()
         Me.Location = New Point(10, 10)
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         ' Appended after TraduzTela, giving "Cadastro de" plus the translated word.
         Me.Text += " " + DLLSessao.TraduzPalavra("Exercícios")
 
@@ -19,8 +19,8 @@ Public Class frmEXERCICIOS
 
         Dim Restricoes As New Comum.RestricoesCadastros(DLLSessao)
         ' A button is enabled only when no restriction is found for this user and action.
-        Me.btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Exercicios, Comum.RestricoesCadastros.TiposAcao.Cadastro)
-        Me.btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Exercicios, Comum.RestricoesCadastros.TiposAcao.Exclusao)
+        Me.btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Exercicios, Comum.RestricoesCadastros.TiposAcao.Incluir)
+        Me.btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Exercicios, Comum.RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
     Private Sub btnINCLUIR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnINCLUIR.Click
@@ -35,7 +35,7 @@ Public Class frmEXERCICIOS
     Private Sub btnEXCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEXCLUIR.Click
         ' The admin password is asked before the selection is checked, so it is asked even when no
         ' row is selected.
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.SenhAdmin) Then Exit Sub
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
         Dim mens_confirma As String = ""
 
@@ -64,7 +64,7 @@ Public Class frmEXERCICIOS
                 ' message.
                 Select Case dadosExercicio.ExcluirExercicio(CInt(dgvr.Cells("id").Value))
 
-                    Case Academia.Exercicios.ResultadoExclusaoExercicio.ExisteReferencia
+                    Case Academia.Exercicios.ResultadoExclusaoExercicio.RegistrosEmFichaDeTreinos
                         MsgBox(DLLSessao.TraduzPalavra("Não foi possível excluir o exercício") + " '" + dgvr.Cells("nome").Value.ToString + "' " + DLLSessao.TraduzPalavra("pois existem fichas de treino cadastradas com este exercício"), MsgBoxStyle.Exclamation)
                         Exit For
 

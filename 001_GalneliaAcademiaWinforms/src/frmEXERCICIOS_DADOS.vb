@@ -236,7 +236,7 @@ Public Class frmEXERCICIOS_DADOS
     ''' </summary>
     Private Sub EnviaDados(ByVal dados As Exercicios.stExercicio)
         ' Nothing is saved unless the password check for Cadastros passes.
-        If Testa_Senha(Comum.Usuarios.TipoSenha.Cadastros) = False Then Exit Sub
+        If Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) = False Then Exit Sub
 
         Dim Exercicio As New Exercicios(DLLSessao)
 
@@ -254,22 +254,22 @@ Public Class frmEXERCICIOS_DADOS
 
         Select Case Resultado
 
-            Case Exercicios.ResultadoGravacaoExercicio.TextoComCaracteresInvalidos
+            Case Exercicios.ResultadoGravacaoExercicio.DescricaoCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Descrição") & "' " &
                        DLLSessao.TraduzPalavra("contém caracteres inválidos") & ControlChars.Cr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
 
                 Me.Invoke(New MethodInvoker(Sub() txtDESCRICAO.Focus()))
 
-            Case Exercicios.ResultadoGravacaoExercicio.CampoNomeVazio
+            Case Exercicios.ResultadoGravacaoExercicio.NomeVazio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("Nome"), MsgBoxStyle.Exclamation)
                 Me.Invoke(New MethodInvoker(Sub() txtNOME.Focus()))
 
-            Case Exercicios.ResultadoGravacaoExercicio.NomeComCaracteresInvalidos
+            Case Exercicios.ResultadoGravacaoExercicio.NomeCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Nome") & "' " &
                        DLLSessao.TraduzPalavra("contém caracteres inválidos") & ControlChars.Cr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 Me.Invoke(New MethodInvoker(Sub() txtNOME.Focus()))
 
-            Case Exercicios.ResultadoGravacaoExercicio.NomeExercicioJaExiste
+            Case Exercicios.ResultadoGravacaoExercicio.NomeJaExiste
                 MsgBox(DLLSessao.TraduzPalavra("Já existe um") & " '" & DLLSessao.TraduzPalavra("Exercício") & "' " &
                        DLLSessao.TraduzPalavra("cadastrado com este Nome"), MsgBoxStyle.Exclamation)
 
@@ -281,7 +281,7 @@ Public Class frmEXERCICIOS_DADOS
             Case Exercicios.ResultadoGravacaoExercicio.UsuarioNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
 
-            Case Exercicios.ResultadoGravacaoExercicio.NomeArquivoComCaracteresInvalidos
+            Case Exercicios.ResultadoGravacaoExercicio.NomeArquivoCaracteresInvalidos
                 Dim classConsulta As New Consultas(DLLSessao)
 
                 ' Shows the first file name for which TestaAntiSQLInjection returns True.
@@ -494,7 +494,7 @@ Public Class frmEXERCICIOS_DADOS
 
             ' Only saved files of an existing exercise become Alterar. A file marked Incluir stays
             ' Incluir.
-            If Me._exercicioId > 0 And Arquivo.Acao <> Exercicios.AcaoArquivo.Incluir Then Arquivo.Acao = Exercicios.AcaoArquivo.Alterar
+            If Me._exercicioId > 0 And Arquivo.Acao <> Exercicios.AcaoArquivo.Incluir Then Arquivo.Acao = Exercicios.AcaoArquivo.AlteraDados
 
             _arquivos(indexMidia) = Arquivo
 
@@ -632,7 +632,7 @@ Public Class frmEXERCICIOS_DADOS
             arq.Ordem = i + 1
             ' Every item is marked Incluir for a new exercise (_exercicioId = 0) and Alterar for
             ' an existing one.
-            arq.Acao = If(Me._exercicioId = 0, Exercicios.AcaoArquivo.Incluir, Exercicios.AcaoArquivo.Alterar)
+            arq.Acao = If(Me._exercicioId = 0, Exercicios.AcaoArquivo.Incluir, Exercicios.AcaoArquivo.AlteraDados)
 
             ' The changed copy is written back so the change is kept even if stMidia is a value
             ' type.
@@ -673,8 +673,8 @@ Public Class frmEXERCICIOS_DADOS
         End If
 
         ' An item still marked Incluir keeps that mark so that it is inserted rather than updated.
-        If (Me._exercicioId > 0 And midia1.Acao <> Exercicios.AcaoArquivo.Incluir) Then midia1.Acao = Exercicios.AcaoArquivo.Alterar
-        If (Me._exercicioId > 0 And midia2.Acao <> Exercicios.AcaoArquivo.Incluir) Then midia2.Acao = Exercicios.AcaoArquivo.Alterar
+        If (Me._exercicioId > 0 And midia1.Acao <> Exercicios.AcaoArquivo.Incluir) Then midia1.Acao = Exercicios.AcaoArquivo.AlteraDados
+        If (Me._exercicioId > 0 And midia2.Acao <> Exercicios.AcaoArquivo.Incluir) Then midia2.Acao = Exercicios.AcaoArquivo.AlteraDados
 
         _arquivos(indice1 - 1) = midia2
         _arquivos(indice2 - 1) = midia1

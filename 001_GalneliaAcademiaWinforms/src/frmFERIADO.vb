@@ -30,14 +30,14 @@ Public Class frmFERIADO
         'restrições de cadastros
         Dim lRestricoes = New RestricoesCadastros(DLLSessao)
         With DLLSessao.DadosUsuario
-            If lRestricoes.VerificaRestricaoCadastro(.ID, RestricoesCadastros.TiposTelasCadastro.Feriados, RestricoesCadastros.TiposAcao.Inclusao) Then
+            If lRestricoes.VerificaRestricaoCadastro(.ID, RestricoesCadastros.TiposTelasCadastro.Feriados, RestricoesCadastros.TiposAcao.Incluir) Then
                 btnINCLUIR.Enabled = False
                 ' Loading standard holidays inserts records, so it follows the inclusion
                 ' restriction.
                 btnPADROES.Enabled = False
             End If
 
-            btnEXCLUIR.Enabled = Not lRestricoes.VerificaRestricaoCadastro(.ID, RestricoesCadastros.TiposTelasCadastro.Feriados, RestricoesCadastros.TiposAcao.Exclusao)
+            btnEXCLUIR.Enabled = Not lRestricoes.VerificaRestricaoCadastro(.ID, RestricoesCadastros.TiposTelasCadastro.Feriados, RestricoesCadastros.TiposAcao.Excluir)
         End With
 
     End Sub
@@ -100,7 +100,7 @@ Public Class frmFERIADO
 
         ' The password is asked only after there is something selected, and before the
         ' confirmation prompt.
-        If Testa_Senha(Usuarios.TipoSenha.ExcluirCadastros) = False Then Exit Sub
+        If Testa_Senha(Usuarios.TipoSenha.Exclusao) = False Then Exit Sub
 
         If System.Windows.Forms.MessageBox.Show(msg, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
@@ -111,7 +111,7 @@ Public Class frmFERIADO
 
             For Each row As DataGridViewRow In dgvGRADE.SelectedRows
 
-                If Feriado.ExcluirFeriado(row.Cells(0).Value) <> Feriados.ResultadoExclusaoFeriado.ExcluidoComSucesso Then
+                If Feriado.ExcluirFeriado(row.Cells(0).Value) <> Feriados.ResultadoExclusaoFeriado.OK Then
                     MessageBox.Show(DLLSessao.TraduzPalavra("Impossível excluir este registro", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ' Deletion stops at the first failure. Rows already deleted stay deleted, and
                     ' the grid is still refreshed below.
@@ -145,7 +145,7 @@ Public Class frmFERIADO
 
     Private Sub btnPADROES_Click(sender As System.Object, e As System.EventArgs) Handles btnPADROES.Click
 
-        If Testa_Senha(Usuarios.TipoSenha.IncluirCadastros) = False Then Exit Sub
+        If Testa_Senha(Usuarios.TipoSenha.Cadastro) = False Then Exit Sub
 
         btnPADROES.Enabled = False
         Cursor.Current = Cursors.WaitCursor

@@ -58,7 +58,7 @@ Public Class frmFERIADO_DADOS
 
             ' Only the edit path applies the registration restriction. A restricted user can view
             ' the record but cannot save it.
-            btnCONCLUIR.Enabled = Not RestricoesCadastro.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.Feriados, Galnelia.Comum.RestricoesCadastros.TiposAcao.Incluir_Editar)
+            btnCONCLUIR.Enabled = Not RestricoesCadastro.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.Feriados, Galnelia.Comum.RestricoesCadastros.TiposAcao.Alterar)
 
         End If
 
@@ -99,7 +99,7 @@ Public Class frmFERIADO_DADOS
 
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
 
-        If Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.CadastroEditar) = False Then
+        If Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Cadastro) = False Then
             Exit Sub
         End If
 
@@ -131,22 +131,22 @@ Public Class frmFERIADO_DADOS
         End If
 
         Select Case Resultado
-            Case Galnelia.Comum.Feriados.ResultadoGravacaoFeriado.RegistroExistente
+            Case Galnelia.Comum.Feriados.ResultadoGravacaoFeriado.DataJaExistente
                 MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um feriado cadastrado nesta data", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 mskDATA.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Feriados.ResultadoGravacaoFeriado.Data_Nao_Preenchida
+            Case Galnelia.Comum.Feriados.ResultadoGravacaoFeriado.DataVazia
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " '" & DLLSessao.TraduzPalavra("Data", False, False) & "' " & DLLSessao.TraduzPalavra("corretamente", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 mskDATA.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Feriados.ResultadoGravacaoFeriado.Descricao_Nao_Preenchida
+            Case Galnelia.Comum.Feriados.ResultadoGravacaoFeriado.DescricaoCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Descrição", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos ", False, False) & vbCr & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtDESCRICAO.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Feriados.ResultadoGravacaoFeriado.Registro_Nao_Encontrado
+            Case Galnelia.Comum.Feriados.ResultadoGravacaoFeriado.RegistroNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Registro não Encontrado", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
-            Case Galnelia.Comum.Feriados.ResultadoGravacaoFeriado.Usuario_nao_encontrado
+            Case Galnelia.Comum.Feriados.ResultadoGravacaoFeriado.UsuarioNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não Encontrado", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
         End Select

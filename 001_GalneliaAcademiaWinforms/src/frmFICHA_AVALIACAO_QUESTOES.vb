@@ -36,20 +36,20 @@ Public Class frmFICHA_AVALIACAO_QUESTOES
 
         Dim RestricoesCadastros As New Galnelia.Comum.RestricoesCadastros(DLLSessao)
 
-        If RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.FW_AvaliacaoQuestao, Comum.RestricoesCadastros.TiposAcao.Incluir) Then
+        If RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.FichaAvaliacao, Comum.RestricoesCadastros.TiposAcao.Incluir) Then
             ' Loading the standard questions inserts records, so it falls under the same include
             ' restriction.
             btnINCLUIR.Enabled = False
             btnPADROES.Enabled = False
         End If
 
-        If RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.FW_AvaliacaoQuestao, Comum.RestricoesCadastros.TiposAcao.Editar) Then
+        If RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.FichaAvaliacao, Comum.RestricoesCadastros.TiposAcao.Alterar) Then
             ' Reordering writes the ordem field, so it needs the edit right.
             btnCIMA.Enabled = False
             btnBAIXO.Enabled = False
         End If
 
-        If RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.FW_AvaliacaoQuestao, Comum.RestricoesCadastros.TiposAcao.Excluir) Then
+        If RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.FichaAvaliacao, Comum.RestricoesCadastros.TiposAcao.Excluir) Then
             btnEXCLUIR.Enabled = False
         End If
 
@@ -124,7 +124,7 @@ Public Class frmFICHA_AVALIACAO_QUESTOES
 
         ' The password is asked before the selection is checked, so an empty selection still
         ' prompts for it.
-        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Excluir) Then
+        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Exclusao) Then
             Exit Sub
         End If
 
@@ -151,7 +151,7 @@ Public Class frmFICHA_AVALIACAO_QUESTOES
             ' already deleted stay deleted.
             For Each Linha As DataGridViewRow In dgvGRADE.SelectedRows
                 Select Case FichaAvaliacao.ExcluirFichaAvaliacaoQuestao(Linha.Cells("id").Value)
-                    Case Academia.FichaAvaliacao.ResultadoExclusaoFichaAvaliacaoQuestao.ExisteRespostasParaQuestao
+                    Case Academia.FichaAvaliacao.ResultadoExclusaoFichaAvaliacaoQuestao.RegistrosEmAvaliacaoRespostas
                         MsgBox(DLLSessao.TraduzPalavra("Não foi possível excluir a questão") & " '" & Linha.Cells("descricao").Value.ToString & "' " & DLLSessao.TraduzPalavra("pois já existem respostas para ela nas fichas de avaliação"), MsgBoxStyle.Exclamation)
                         Exit For
                     Case Academia.FichaAvaliacao.ResultadoExclusaoFichaAvaliacaoQuestao.RegistroNaoEncontrado
@@ -179,7 +179,7 @@ Public Class frmFICHA_AVALIACAO_QUESTOES
     ''' <param name="e">Argumentos adicionais do evento.</param>
     Private Sub btnPADROES_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPADROES.Click
 
-        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Incluir) Then
+        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Cadastro) Then
             Exit Sub
         End If
 

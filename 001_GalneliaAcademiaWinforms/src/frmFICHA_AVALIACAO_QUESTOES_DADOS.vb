@@ -24,7 +24,7 @@ Public Class frmFICHA_AVALIACAO_QUESTOES_DADOS
 
             ' A True result means the user is restricted from adding or changing, so saving is
             ' blocked while the data stays visible.
-            If RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.tcSISTEMA_FICHA_AVALIACAO_MOVIMENTACAO, RestricoesCadastros.TiposAcao.taIncluirAlterar) Then
+            If RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.FichaAvaliacao, RestricoesCadastros.TiposAcao.Alterar) Then
                 Me.btnCONCLUIR.Enabled = False
             End If
         End If
@@ -47,7 +47,7 @@ Public Class frmFICHA_AVALIACAO_QUESTOES_DADOS
     Private Sub AjustaTela()
         Me.Top = 30
         Me.Left = 110
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         ' Runs after TraduzTela so the designer caption is translated before the suffix is added.
         Me.Text = Me.Text & " " & DLLSessao.TraduzPalavra("Questões das Fichas de Avaliação")
@@ -76,7 +76,7 @@ Public Class frmFICHA_AVALIACAO_QUESTOES_DADOS
 
     Private Function EnviaDados() As Boolean
 
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.tsSistema) Then Return False
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) Then Return False
 
         Dim dllAnamnese As New Galnelia.Academia.FichaAvaliacao(DLLSessao)
         Dim questao As New Galnelia.Academia.FichaAvaliacao.stFichaAvaliacaoQuestao
@@ -95,15 +95,15 @@ Public Class frmFICHA_AVALIACAO_QUESTOES_DADOS
 
         Select Case Resultado
 
-            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacaoQuestao.descricaoInvalida
+            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacaoQuestao.DescricaoVazia
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Descrição") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                 Me.txtDESCRICAO.Focus()
 
-            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacaoQuestao.descricaoContemCaracteresInvalidos
+            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacaoQuestao.DescricaoCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Descrição") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & vbNewLine & vbNewLine & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 Me.txtDESCRICAO.Focus()
 
-            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacaoQuestao.descricaoJaCadastrada
+            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacaoQuestao.DescricaoJaExiste
                 MsgBox(DLLSessao.TraduzPalavra("Já existe uma") & " '" & DLLSessao.TraduzPalavra("Questão") & "' " & DLLSessao.TraduzPalavra("cadastrada com esta") & " '" & DLLSessao.TraduzPalavra("Descrição") & "'", MsgBoxStyle.Exclamation)
                 Me.txtDESCRICAO.Focus()
 

@@ -35,7 +35,7 @@ Public Class frmFICHA_TREINO
 
 		' A restriction on adding also blocks deleting and saving the auto-print choice. The
 		' Delete key follows btnEXCLUIR.Enabled, so it is blocked as well.
-		If objRestricaoCadastro.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.FichasTreinoPessoa, Comum.RestricoesCadastros.TiposAcao.Incluir) Then
+		If objRestricaoCadastro.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Pessoas, Comum.RestricoesCadastros.TiposAcao.Incluir) Then
 			btnINCLUIR.Enabled = False
 			btnEXCLUIR.Enabled = False
 			btnOK.Enabled = False
@@ -85,7 +85,7 @@ Public Class frmFICHA_TREINO
 			'de Byte que sempre era gerado.
 
 			.Columns("vencida").Width = 80
-			If DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer2008 Or DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer2012 Or DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLAzure Then
+			If DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Or DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Or DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Then
 				' The new column copies header, width, position and alignment from the generated
 				' column, so those must be set above before this block runs.
 				Dim colCheck As New DataGridViewCheckBoxColumn()
@@ -138,7 +138,7 @@ Public Class frmFICHA_TREINO
 
 	Private Sub btnEXCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEXCLUIR.Click
 
-		If Not Testa_Senha(Usuarios.TipoSenha.Usuario) Then Exit Sub
+		If Not Testa_Senha(Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
 		If dgvGRADE.SelectedRows.Count = 0 Then
 			Beep()
@@ -161,7 +161,7 @@ Public Class frmFICHA_TREINO
 			For Each Linha As DataGridViewRow In Me.dgvGRADE.SelectedRows
 				Resultado = objFichas.ExcluirFichaTreino(CInt(Linha.Cells("id").Value))
 				Select Case Resultado
-					Case Academia.FichaTreino.ResultadoExclusaoFichaTreino.NaoEncontrado
+					Case Academia.FichaTreino.ResultadoExclusaoFichaTreino.RegistroNaoEncontrado
 						MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), MsgBoxStyle.Exclamation)
 						Exit For
 					Case Academia.FichaTreino.ResultadoExclusaoFichaTreino.UsuarioNaoEncontrado
@@ -214,7 +214,7 @@ Public Class frmFICHA_TREINO
 	Private Sub AplicaFiltro()
 		' This relies on AtualizaGrade having bound a DataTable.
 		Dim tb As DataTable = CType(dgvGRADE.DataSource, DataTable)
-		txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+		txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 		If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
 			Dim RowFilter As New System.Text.StringBuilder
 			' Only text columns are searched. For example, "abc" with text columns x and y gives

@@ -66,9 +66,9 @@ Partial Public Class frmFICHA_TREINO_DADOS
                 mskREAVALIACAO.Text = ""
             End If
 
-            PreencheDatatable(FichaTreino.LocalizarFichaTreinoItem(Me.ficha_treino_id, FichaTreino.TipoTreino.Pre), FichaTreino.TipoTreino.Pre)
+            PreencheDatatable(FichaTreino.LocalizarFichaTreinoItem(Me.ficha_treino_id, FichaTreino.TipoTreino.PreTreino), FichaTreino.TipoTreino.PreTreino)
             PreencheDatatable(FichaTreino.LocalizarFichaTreinoItem(Me.ficha_treino_id, FichaTreino.TipoTreino.Treino), FichaTreino.TipoTreino.Treino)
-            PreencheDatatable(FichaTreino.LocalizarFichaTreinoItem(Me.ficha_treino_id, FichaTreino.TipoTreino.Pos), FichaTreino.TipoTreino.Pos)
+            PreencheDatatable(FichaTreino.LocalizarFichaTreinoItem(Me.ficha_treino_id, FichaTreino.TipoTreino.PosTreino), FichaTreino.TipoTreino.PosTreino)
 
             ' The order value stays in each row but is hidden from the user.
             dgvGRADEPRE.Columns.Item("ordem").Visible = False
@@ -100,7 +100,7 @@ Partial Public Class frmFICHA_TREINO_DADOS
         Dim dt As DataTable
 
         ' Any type other than Pre or Treino goes into the cool-down table.
-        If TipoTreino = FichaTreino.TipoTreino.Pre Then
+        If TipoTreino = FichaTreino.TipoTreino.PreTreino Then
             dt = DtTreinoPre
         ElseIf TipoTreino = FichaTreino.TipoTreino.Treino Then
             dt = DtTreino
@@ -178,7 +178,7 @@ Partial Public Class frmFICHA_TREINO_DADOS
 
         Dim restricoes As New RestricoesCadastros(DLLSessao)
         ' A True result means the user is restricted from including sheets, so saving is disabled.
-        If restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.FichasTreinos, RestricoesCadastros.TiposAcao.Incluir) = True Then
+        If restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Pessoas, RestricoesCadastros.TiposAcao.Incluir) = True Then
             btnCONCLUIR.Enabled = False
         End If
 
@@ -255,7 +255,7 @@ Partial Public Class frmFICHA_TREINO_DADOS
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
 
         ' Without the gym password nothing is saved and the form stays open.
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Academia) Then
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) Then
             Exit Sub
         End If
 

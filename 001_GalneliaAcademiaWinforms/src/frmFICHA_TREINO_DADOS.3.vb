@@ -53,44 +53,44 @@ Partial Public Class frmFICHA_TREINO_DADOS
         End If
 
         Select Case Result
-            Case FichaTreino.ResultadoGravacaoFichaTreino.CampoDataInvalido
+            Case FichaTreino.ResultadoGravacaoFichaTreino.DataVazia
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Data") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                 mskDATA.Focus()
 
-            Case FichaTreino.ResultadoGravacaoFichaTreino.JaExiste
+            Case FichaTreino.ResultadoGravacaoFichaTreino.DataJaExiste
                 MsgBox(DLLSessao.TraduzPalavra("Já existe uma") & " '" & DLLSessao.TraduzPalavra("Ficha de Treino") & "' " & DLLSessao.TraduzPalavra("cadastrada nesta data e com esse ciclo para essa pessoa").ToLower, MsgBoxStyle.Exclamation)
                 mskDATA.Focus()
 
-            Case FichaTreino.ResultadoGravacaoFichaTreino.CampoReavaliacaoInvalido
+            Case FichaTreino.ResultadoGravacaoFichaTreino.DataInvalida
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Data") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                 mskDATA.Focus()
 
-            Case FichaTreino.ResultadoGravacaoFichaTreino.CampoPessoaInvalido
+            Case FichaTreino.ResultadoGravacaoFichaTreino.PessoaVazia
                 MsgBox(DLLSessao.TraduzPalavra("Seleciona uma") & " '" & DLLSessao.TraduzPalavra("Pessoa") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
 
-            Case FichaTreino.ResultadoGravacaoFichaTreino.ItemNaoEncontrado
+            Case FichaTreino.ResultadoGravacaoFichaTreino.RegistroNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), MsgBoxStyle.Exclamation)
 
             Case FichaTreino.ResultadoGravacaoFichaTreino.UsuarioNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
 
-            Case FichaTreino.ResultadoGravacaoFichaTreino.CampoCicloInvalido
+            Case FichaTreino.ResultadoGravacaoFichaTreino.CicloVazio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Ciclo") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                 txtCICLO.Focus()
 
-            Case FichaTreino.ResultadoGravacaoFichaTreino.CampoCicloInvalidoChar
+            Case FichaTreino.ResultadoGravacaoFichaTreino.CicloCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Ciclo") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & "" & vbCrLf & vbCrLf & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 txtCICLO.Focus()
 
-            Case FichaTreino.ResultadoGravacaoFichaTreino.CampoObservacaoInvalidoChar
+            Case FichaTreino.ResultadoGravacaoFichaTreino.ObservacaoCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Observação") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & "" & vbCrLf & vbCrLf & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 txtOBSERVACAO.Focus()
 
-            Case FichaTreino.ResultadoGravacaoFichaTreino.dtFimPeriodoReavaliacao
+            Case FichaTreino.ResultadoGravacaoFichaTreino.DataReavaliacaoMenor
                 MsgBox(DLLSessao.TraduzPalavra("A data de reavaliação deve ser superior a data da ficha"), MsgBoxStyle.Exclamation)
                 mskREAVALIACAO.Focus()
 
-            Case FichaTreino.ResultadoGravacaoFichaTreino.dtFimPeriodoReavaliacaoInvalida
+            Case FichaTreino.ResultadoGravacaoFichaTreino.DataReavaliacaoInvalida
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Reavaliação") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                 mskREAVALIACAO.Focus()
 
@@ -114,7 +114,7 @@ Partial Public Class frmFICHA_TREINO_DADOS
                 ' The loop counts rows in the table but reads them from the grid. The grid follows
                 ' DefaultView, which is sorted by ordem, so items go out in displayed order.
                 For i As Integer = 0 To DtTreinoPre.Rows.Count - 1
-                    FichaTreinoItem.Tipo_Treino = FichaTreino.TipoTreino.Preparatorio
+                    FichaTreinoItem.Tipo_Treino = FichaTreino.TipoTreino.PreTreino
                     FichaTreinoItem.Ordem = CType(dgvGRADEPRE.Rows(i).Cells("ordem").Value, Integer)
 
                     If Not IsDBNull(dgvGRADEPRE.Rows(i).Cells("exercicio_id").Value) Then
@@ -144,7 +144,7 @@ Partial Public Class frmFICHA_TREINO_DADOS
                 Next
 
                 For i As Integer = 0 To DtTreinoPos.Rows.Count - 1
-                    FichaTreinoItem.Tipo_Treino = FichaTreino.TipoTreino.Pos
+                    FichaTreinoItem.Tipo_Treino = FichaTreino.TipoTreino.PosTreino
                     FichaTreinoItem.Ordem = CType(dgvGRADEPOS.Rows(i).Cells("ordem").Value, Integer)
 
                     If Not IsDBNull(dgvGRADEPOS.Rows(i).Cells("exercicio_id").Value) Then
@@ -193,7 +193,7 @@ Partial Public Class frmFICHA_TREINO_DADOS
 
         ' Any execution type other than Repeticoes is shown as time, so the label never stays on a
         ' stale value.
-        If exer.TipoExecucao = Exercicios.TipoExecucao.Repeticoes Then
+        If exer.TipoExecucao = Exercicios.TipoExecucao.PorRepeticoes Then
             lblTipoExercicio.Text = "Repetições"
         Else
             lblTipoExercicio.Text = "Tempo"
@@ -244,15 +244,15 @@ Partial Public Class frmFICHA_TREINO_DADOS
 
         Select Case Result
 
-            Case FichaTreino.ResultadoGravacaoFichaTreinoItens.Ex_CamposItem
+            Case FichaTreino.ResultadoGravacaoFichaTreinoItens.ExercicioObrigatorio
                 MsgBox(DLLSessao.TraduzPalavra("Selecione um") & " '" & DLLSessao.TraduzPalavra("Exercício") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                 cboExercicio.Focus()
 
-            Case FichaTreino.ResultadoGravacaoFichaTreinoItens.CamposItem
+            Case FichaTreino.ResultadoGravacaoFichaTreinoItens.ItemObrigatorio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha algum destes itens") & ":" & vbNewLine & DLLSessao.TraduzPalavra("Série, Repetições/Tempo, Carga"), MsgBoxStyle.Exclamation)
                 txtSERIE.Focus()
 
-            Case FichaTreino.ResultadoGravacaoFichaTreinoItens.CamposItemChar
+            Case FichaTreino.ResultadoGravacaoFichaTreinoItens.ItemCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("Os campos") & " '" & DLLSessao.TraduzPalavra("Série, Repetições/Tempo, Carga") & "' " & DLLSessao.TraduzPalavra("possuem caracteres inválidos") & "" & vbCrLf & vbCrLf & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 txtSERIE.Focus()
 

@@ -32,8 +32,8 @@ Public Class frmFILTRO1
         Me.txtPESQUISA_RAPIDA.TextoPadrao = DLLSessao.TraduzPalavra("Pesquisa Rápida", False, False)
 
         Dim ObjRestrCadastro As New Comum.RestricoesCadastros(DLLSessao)
-        Me.btnINCLUIR.Enabled = Not ObjRestrCadastro.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Filtro1, Comum.RestricoesCadastros.TiposAcao.Inclusão)
-        Me.btnEXCLUIR.Enabled = Not ObjRestrCadastro.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Filtro1, Comum.RestricoesCadastros.TiposAcao.Exclusão)
+        Me.btnINCLUIR.Enabled = Not ObjRestrCadastro.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Filtro1, Comum.RestricoesCadastros.TiposAcao.Incluir)
+        Me.btnEXCLUIR.Enabled = Not ObjRestrCadastro.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Filtro1, Comum.RestricoesCadastros.TiposAcao.Excluir)
 
     End Sub
 
@@ -94,7 +94,7 @@ Public Class frmFILTRO1
 
             ' The password check comes before the confirmation. A failed check leaves without
             ' deleting anything.
-            If Not Testa_Senha(Comum.Usuarios.TipoSenha.ExclusãoFiltros) Then Exit Sub
+            If Not Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
             If MessageBox.Show(NOM_OBJETO, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
@@ -113,15 +113,15 @@ Public Class frmFILTRO1
 
                     Select Case resultadoExclusao
 
-                        Case Comum.Filtro1.ResultadoExclusaoFiltro1.ExitemPessoas
+                        Case Comum.Filtro1.ResultadoExclusaoFiltro1.RegistrosEmPessoas
                             MessageBox.Show(DLLSessao.TraduzPalavra("O registro não pode ser excluído pois existem pessoas cadastradas nele", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit For
 
-                        Case Comum.Filtro1.ResultadoExclusaoFiltro1.Inexistente
+                        Case Comum.Filtro1.ResultadoExclusaoFiltro1.RegistroNaoEncontrado
                             MessageBox.Show(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit For
 
-                        Case Comum.Filtro1.ResultadoExclusaoFiltro1.UsuarioRestrito
+                        Case Comum.Filtro1.ResultadoExclusaoFiltro1.UsuarioNaoEncontrado
                             MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit For
 

@@ -32,7 +32,7 @@ Public Class frmFILTRO1_DADOS
             ' Concluir is disabled when the user has an Alterar restriction for filters. This
             ' check runs only for an existing record, not for a new one.
             btnCONCLUIR.Enabled = Not rc.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID,
-                                                                   RestricoesCadastros.TiposTelasCadastro.TA_FILTROS,
+                                                                   RestricoesCadastros.TiposTelasCadastro.Filtro1,
                                                                    RestricoesCadastros.TiposAcao.Alterar)
         End If
 
@@ -96,7 +96,7 @@ Public Class frmFILTRO1_DADOS
     End Sub
 
     Private Sub btnCONCLUIR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
-        If Not Testa_Senha(Usuarios.TipoSenha.AlterarRegistro) Then
+        If Not Testa_Senha(Usuarios.TipoSenha.Cadastro) Then
             Exit Sub
         End If
 
@@ -129,17 +129,17 @@ Public Class frmFILTRO1_DADOS
         ' Any result not listed here falls through and is treated as success.
         Select Case resultado
 
-            Case Filtro1.ResultadoGravacaoFiltro1.CampoObrigatorio
+            Case Filtro1.ResultadoGravacaoFiltro1.DescricaoVazia
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Descrição", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtDESCRICAO.Focus()
                 Exit Sub
 
-            Case Filtro1.ResultadoGravacaoFiltro1.RegistroDuplicado
+            Case Filtro1.ResultadoGravacaoFiltro1.DescricaoJaExistente
                 MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um registro cadastrado com esta descrição", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtDESCRICAO.Focus()
                 Exit Sub
 
-            Case Filtro1.ResultadoGravacaoFiltro1.CaracteresInvalidos
+            Case Filtro1.ResultadoGravacaoFiltro1.DescricaoCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Descrição", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & _
                     vbCr & modPRINCIPAL.MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtDESCRICAO.Focus()

@@ -17,7 +17,7 @@ Public Class frmFILTRO2
     Private Sub Ajusta_Tela()
         Me.Location = New Point(10, 10)
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         lblTITULO.Text = DLLSessao.LerConfig("Nome_Filtro2_Plural")
         ' Uses the title's width before " |" is appended. The window caption also gets the name
         ' without it.
@@ -30,8 +30,8 @@ Public Class frmFILTRO2
         Dim oRestricoes As RestricoesCadastros = New RestricoesCadastros(DLLSessao)
         ' Each button is disabled when the user has a restriction for that action. Alterar has no
         ' such check.
-        btnINCLUIR.Enabled = Not oRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.CadastroFiltro2, RestricoesCadastros.TiposAcao.Incluir)
-        btnEXCLUIR.Enabled = Not oRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.CadastroFiltro2, RestricoesCadastros.TiposAcao.Excluir)
+        btnINCLUIR.Enabled = Not oRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Filtro2, RestricoesCadastros.TiposAcao.Incluir)
+        btnEXCLUIR.Enabled = Not oRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Filtro2, RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
     Public Sub Atualiza_Grade()
@@ -83,7 +83,7 @@ Public Class frmFILTRO2
 
         ' The password is asked before the confirmation. Failing it exits without deleting
         ' anything.
-        If Not modPRINCIPAL.Testa_Senha(Usuarios.TipoSenha.CadastroFiltros2) Then
+        If Not modPRINCIPAL.Testa_Senha(Usuarios.TipoSenha.Exclusao) Then
             Exit Sub
         End If
 
@@ -99,10 +99,10 @@ Public Class frmFILTRO2
             ' is reloaded afterwards either way.
             For Each oLinha As DataGridViewRow In dgvGRADE.SelectedRows
                 Select Case oFiltro.ExcluirFiltro2(CInt(oLinha.Cells(0).Value))
-                    Case Filtro2.ResultadoExclusaoFiltro2.DependenciaPessoas
+                    Case Filtro2.ResultadoExclusaoFiltro2.RegistrosEmPessoas
                         MessageBox.Show(DLLSessao.TraduzPalavra("O registro não pode ser excluído pois existem pessoas cadastradas nele"), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
-                    Case Filtro2.ResultadoExclusaoFiltro2.NaoEncontrado
+                    Case Filtro2.ResultadoExclusaoFiltro2.RegistroNaoEncontrado
                         MessageBox.Show(DLLSessao.TraduzPalavra("Registro não encontrado"), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
                     Case Filtro2.ResultadoExclusaoFiltro2.UsuarioNaoEncontrado

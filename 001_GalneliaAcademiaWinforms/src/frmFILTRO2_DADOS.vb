@@ -33,7 +33,7 @@ Public Class frmFILTRO2_DADOS
             'Desativa o botão concluir se for o caso
             Dim RestricoesCadastros As New Comum.RestricoesCadastros(DLLSessao)
             ' This is checked only when editing. New records keep Concluir enabled.
-            Me.btnCONCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Tela_Cadastro_Filtro2,
+            Me.btnCONCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Filtro2,
                                                                         Comum.RestricoesCadastros.TiposAcao.Alterar)
         End If
         Cursor.Current = Cursors.Default
@@ -57,7 +57,7 @@ Public Class frmFILTRO2_DADOS
         'Seta posição da tela
         Me.Location = New System.Drawing.Point(110, 30)
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         Me.lblTITULO.Text = DLLSessao.LerConfig("Nome_Filtro2_Plural")
         ' The caption must take the name before " |" is appended to the title.
         Me.Text = Me.Text & " " & Me.lblTITULO.Text
@@ -99,7 +99,7 @@ Public Class frmFILTRO2_DADOS
     End Sub
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
         'testa senha
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Configuracao) Then Exit Sub
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) Then Exit Sub
 
         'forca trocar o selected index
         Me.cboPROC_LIBERADO.SelectedIndex = Me.cboPROC_LIBERADO.FindStringExact(Me.cboPROC_LIBERADO.Text)
@@ -136,17 +136,17 @@ Public Class frmFILTRO2_DADOS
 
         'Trata o Retorno
         Select Case Retorno
-            Case Comum.Filtro2.ResultadoGravacaoFiltro2.RegistroDuplicado
+            Case Comum.Filtro2.ResultadoGravacaoFiltro2.DescricaoJaExistente
                 MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um registro cadastrado com esta descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Me.txtDESCRICAO.Focus()
                 Exit Sub
 
-            Case Comum.Filtro2.ResultadoGravacaoFiltro2.CampoObrigatorioNaoInformado
+            Case Comum.Filtro2.ResultadoGravacaoFiltro2.DescricaoVazia
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("Descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Me.txtDESCRICAO.Focus()
                 Exit Sub
 
-            Case Comum.Filtro2.ResultadoGravacaoFiltro2.CamposComCaracteresInvalidos
+            Case Comum.Filtro2.ResultadoGravacaoFiltro2.DescricaoCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Descrição") & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos") & vbCr & modPRINCIPAL.MsgCaracteresInvalidos, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Me.txtDESCRICAO.Focus()
                 Exit Sub

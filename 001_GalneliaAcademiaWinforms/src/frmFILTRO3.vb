@@ -30,8 +30,8 @@ Public Class frmFILTRO3
 
         RestricoesCadastros = New Galnelia.Comum.RestricoesCadastros(DLLSessao)
         ' Only inclusion and deletion are gated by restrictions. Alterar stays enabled.
-        btnINCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Cadastro_de_Filtro_3, RestricoesCadastros.TiposAcao.Inclusao)
-        btnEXCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Cadastro_de_Filtro_3, RestricoesCadastros.TiposAcao.Exclusao)
+        btnINCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Filtro3, RestricoesCadastros.TiposAcao.Incluir)
+        btnEXCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Filtro3, RestricoesCadastros.TiposAcao.Excluir)
 
     End Sub
 
@@ -45,7 +45,7 @@ Public Class frmFILTRO3
         SQL.Append("FROM filtro3 ")
         SQL.Append("ORDER BY descricao")
 
-        dgvGRADE.DataSource = Consulta.RetornaTabela(SQL.ToString, Comum.AplicacaoMovel.SistemaPrincipal, False)
+        dgvGRADE.DataSource = Consulta.RetornaTabela(SQL.ToString, Comum.TiposSistema.SistemaPrincipal, False)
 
         ' Column 0 holds the ID. It is hidden but is read by edit and delete.
         dgvGRADE.Columns.Item(0).Visible = False
@@ -88,7 +88,7 @@ Public Class frmFILTRO3
         End If
 
         ' The password is checked before the Yes/No prompt. A failed check deletes nothing.
-        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Web) Then Exit Sub
+        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
         If MessageBox.Show(mensagem, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
@@ -101,13 +101,13 @@ Public Class frmFILTRO3
             ' grid is reloaded either way.
             For Each selLinha As DataGridViewRow In dgvGRADE.SelectedRows
                 Select Case objFiltro3.ExcluirFiltro3(selLinha.Cells(0).Value)
-                    Case ResultadoExclusaoFiltro3.PessoaEncontrada
+                    Case ResultadoExclusaoFiltro3.RegistrosEmPessoas
                         MessageBox.Show(DLLSessao.TraduzPalavra("O registro não pode ser excluído pois existem pessoas cadastradas nele", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
-                    Case ResultadoExclusaoFiltro3.RegistroInexistente
+                    Case ResultadoExclusaoFiltro3.RegistroNaoEncontrado
                         MessageBox.Show(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
-                    Case ResultadoExclusaoFiltro3.UsuarioInexistente
+                    Case ResultadoExclusaoFiltro3.UsuarioNaoEncontrado
                         MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
                 End Select

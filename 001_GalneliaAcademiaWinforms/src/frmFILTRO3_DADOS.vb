@@ -34,7 +34,7 @@ Public Class frmFILTRO3_DADOS
             With Me.btnCONCLUIR
                 ' The edit restriction is checked only for an existing record; new entries keep
                 ' Concluir enabled.
-                .Enabled = Not restCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.FiltroTres, Comum.RestricoesCadastros.TiposAcao.Alterar)
+                .Enabled = Not restCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Filtro3, Comum.RestricoesCadastros.TiposAcao.Alterar)
             End With
         End If
 
@@ -95,7 +95,7 @@ Public Class frmFILTRO3_DADOS
     End Sub
 
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
-        If Testa_Senha(Comum.Usuarios.TipoSenha.Tpa) = False Then Exit Sub
+        If Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) = False Then Exit Sub
 
         ' Typed text that matches no list item exactly gets index -1, so that process is left at
         ' its default instead of keeping a stale selection.
@@ -128,15 +128,15 @@ Public Class frmFILTRO3_DADOS
         ' Rejected saves return here with the dialog open; any other result refreshes the list and
         ' closes.
         Select Case rResp_Cabecalho
-            Case Comum.Filtro3.ResultadoGravacaoFiltro3.DescricaoJaCadastrada
+            Case Comum.Filtro3.ResultadoGravacaoFiltro3.DescricaoJaExistente
                 MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um registro cadastrado com esta descrição", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
                 Exit Sub
-            Case Comum.Filtro3.ResultadoGravacaoFiltro3.DescricaoNaoPreenchida
+            Case Comum.Filtro3.ResultadoGravacaoFiltro3.DescricaoVazia
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Descrição", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtDESCRICAO.Focus()
                 Exit Sub
-            Case Comum.Filtro3.ResultadoGravacaoFiltro3.DescricaoContemCaracteresInvalidos
+            Case Comum.Filtro3.ResultadoGravacaoFiltro3.DescricaoCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Descrição", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtDESCRICAO.Focus()
                 Exit Sub

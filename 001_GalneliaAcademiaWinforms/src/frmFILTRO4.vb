@@ -128,20 +128,20 @@ Public Class frmFILTRO4
          For Each linha As DataGridViewRow In dgvGRADE.SelectedRows
 
             Select Case objFiltro4.ExcluirFiltro4(linha.Cells(0).Value)
-               Case Is = Filtro4.ResultadoExclusaoFiltro4.ExcluidoComSucesso
-               Case Is = Filtro4.ResultadoExclusaoFiltro4.RegistroInexistente
+               Case Is = Filtro4.ResultadoExclusaoFiltro4.OK
+               Case Is = Filtro4.ResultadoExclusaoFiltro4.RegistroNaoEncontrado
                   MessageBox.Show(DLLSessao.TraduzPalavra("Registro não encontrado", False, False),
                                   Me.ProductName,
                                   MessageBoxButtons.OK,
                                   MessageBoxIcon.Error)
                   Exit For
-               Case Is = Filtro4.ResultadoExclusaoFiltro4.RegistroAssociadoPessoa
+               Case Is = Filtro4.ResultadoExclusaoFiltro4.RegistrosEmPessoas
                   MessageBox.Show(DLLSessao.TraduzPalavra("O registro não pode ser excluído pois existem pessoas cadastradas nele", False, False),
                                   Me.ProductName,
                                   MessageBoxButtons.OK,
                                   MessageBoxIcon.Error)
                   Exit For
-               Case Is = Filtro4.ResultadoExclusaoFiltro4.UsuarioInexistente
+               Case Is = Filtro4.ResultadoExclusaoFiltro4.UsuarioNaoEncontrado
                   MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False),
                                   Me.ProductName,
                                   MessageBoxButtons.OK,

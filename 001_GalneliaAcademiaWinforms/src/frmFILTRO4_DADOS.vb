@@ -36,7 +36,7 @@ Public Class frmFILTRO4_DADOS
             Dim veRestrições As New Galnelia.Comum.RestricoesCadastros(DLLSessao)
             ' Saving is blocked when the user has an include/edit restriction on this screen. This
             ' check runs only for existing records.
-            btnCONCLUIR.Enabled = Not veRestrições.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, TiposTelasCadastro.Filtro4, TiposAcao.PermitirIncluirEditar)
+            btnCONCLUIR.Enabled = Not veRestrições.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, TiposTelasCadastro.Filtro4, TiposAcao.Alterar)
 
         End If
 
@@ -107,7 +107,7 @@ Public Class frmFILTRO4_DADOS
     End Sub
 
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
-        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.IncluirEditar) Then
+        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Cadastro) Then
             Exit Sub
         End If
 
@@ -152,21 +152,21 @@ Public Class frmFILTRO4_DADOS
         ' closes.
         Select Case resp
 
-            Case ResultadoGravacaoFiltro4.JaExistente
+            Case ResultadoGravacaoFiltro4.DescricaoJaExistente
 
                 MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um registro cadastrado com esta descrição", False, False),
                                 Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtDESCRICAO.Focus()
                 Exit Sub
 
-            Case ResultadoGravacaoFiltro4.CampoObrigatorio
+            Case ResultadoGravacaoFiltro4.DescricaoVazia
 
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo", False, False) + " " + DLLSessao.TraduzPalavra("Descrição", False, False),
                                 Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtDESCRICAO.Focus()
                 Exit Sub
 
-            Case ResultadoGravacaoFiltro4.CaracteresInvalidos
+            Case ResultadoGravacaoFiltro4.DescricaoCaracsInvalidos
 
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Descrição", False, False) & "' " &
                                 DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -180,7 +180,7 @@ Public Class frmFILTRO4_DADOS
                                 Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
 
-            Case ResultadoGravacaoFiltro4.UsuarioSemPermissao
+            Case ResultadoGravacaoFiltro4.UsuarioNaoEncontrado
 
                 MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não Encontrado", False, False),
                                 Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)

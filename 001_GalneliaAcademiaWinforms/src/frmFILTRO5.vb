@@ -23,7 +23,7 @@ Public Class frmFILTRO5
 
     End With
 
-    DLLSessao.TraduzTela(Me)
+    DLLSessao.TraduzTela(Me, Nothing)
 
     lblTITULO.Text = DLLSessao.LerConfig("Nome_Filtro5_Plural")
     lblSUBTITULO.left = lblTITULO.left + lblTITULO.Width + 8
@@ -109,11 +109,11 @@ Public Class frmFILTRO5
 
         Select Case Resultado
 
-          Case Comum.Filtro5.ResultadoExclusaoFiltro5.TemPessoas
+          Case Comum.Filtro5.ResultadoExclusaoFiltro5.RegistrosEmPessoas
             MessageBox.Show(DLLSessao.TraduzPalavra("O registro não pode ser excluído pois existem pessoas cadastradas nele"), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit For
 
-          Case Comum.Filtro5.ResultadoExclusaoFiltro5.FiltroNaoEncontrado
+          Case Comum.Filtro5.ResultadoExclusaoFiltro5.RegistroNaoEncontrado
             MessageBox.Show(DLLSessao.TraduzPalavra("Registro não encontrado"), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit For
 

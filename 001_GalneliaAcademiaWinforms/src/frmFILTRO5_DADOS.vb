@@ -36,7 +36,7 @@ Public Class frmFILTRO5_DADOS
             Dim ocRestricoes As New Comum.RestricoesCadastros(DLLSessao)
             ' Concluir is disabled only in edit mode, when the user has an edit restriction on
             ' this screen.
-            btnCONCLUIR.Enabled = Not ocRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Filtro5, RestricoesCadastros.TiposAcao.Alteracao)
+            btnCONCLUIR.Enabled = Not ocRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Filtro5, RestricoesCadastros.TiposAcao.Alterar)
         End If
         Cursor.Current = Cursors.Default
     End Sub
@@ -52,7 +52,7 @@ Public Class frmFILTRO5_DADOS
 
     Private Sub Ajusta_tela()
         Me.Location = New Point(110, 30)
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         lblTITULO.Text = DLLSessao.LerConfig("Nome_Filtro5_Plural")
         ' The window text must be extended before " |" is added to the label, e.g. "Cadastro de
         ' Turnos" and "Turnos |".
@@ -134,17 +134,17 @@ Public Class frmFILTRO5_DADOS
             Cursor.Current = Cursors.Default
 
             Select Case xResultado_gravacao
-                Case Filtro5.ResultadoGravacaoFiltro5.JaExiste
+                Case Filtro5.ResultadoGravacaoFiltro5.DescricaoJaExistente
                     MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um registro cadastrado com esta descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtDESCRICAO.Focus()
                     Exit Sub
 
-                Case Filtro5.ResultadoGravacaoFiltro5.NaoPreencheuDescricao
+                Case Filtro5.ResultadoGravacaoFiltro5.DescricaoVazia
                     MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("Descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtDESCRICAO.Focus()
                     Exit Sub
 
-                Case Filtro5.ResultadoGravacaoFiltro5.CaracterInválidoDescricao
+                Case Filtro5.ResultadoGravacaoFiltro5.DescricaoCaracsInvalidos
                     MessageBox.Show(DLLSessao.TraduzPalavra("O campo") & " '" & _
                                     DLLSessao.TraduzPalavra("Descrição") & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos") & _
                                     vbCr & MsgCaracteresInvalidos, _

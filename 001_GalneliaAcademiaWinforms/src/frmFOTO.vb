@@ -57,7 +57,7 @@ Public Class frmFOTO
         RecebeConfigs()
 
         'Traduz essa tela
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
     End Sub
 

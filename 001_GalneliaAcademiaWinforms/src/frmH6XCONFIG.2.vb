@@ -70,16 +70,16 @@ Partial Public Class frmH6XCONFIG
             ProcuraItem(cboGRAVACAO, Config.GravacaoRegistros)
             ProcuraItem(cboREVISTA, Config.Revista)
 
-            If Config.Revista = TipoRevista.PorPercentual Then
+            If Config.Revista = TipoRevista.Porcentagem Then
                 nudREVISTA.Value = Config.PercentualRevista
             End If
 
             Select Case Config.PadraoCodigoBarras
                 Case TipoCodigoBarras.Automatico
                     optDIGITOS_AUTOMATICOS.Checked = True
-                Case TipoCodigoBarras.Padrao
+                Case TipoCodigoBarras.PadraoHenry
                     optPADRAO_HENRY.Checked = True
-                Case TipoCodigoBarras.Manual
+                Case TipoCodigoBarras.Livre
                     optDIGITOS_MANUAL.Checked = True
 
                     ' DigitosSelecionados holds one '1' or '0' per digit position, and character
@@ -153,9 +153,9 @@ Partial Public Class frmH6XCONFIG
             ult_padrao_barras = Config.PadraoCodigoBarras
             ult_qtd_digitos = Config.QuantidadeDigitos
 
-            If stEQUIP.TipoComunicacao = Galnelia.Comum.TipoComunicacao.SerialRS485 Then
+            If stEQUIP.TipoComunicacao = Galnelia.Comum.TipoComunicacao.Serial Then
                 pnlAVISO485.Visible = True
-            ElseIf stEQUIP.TipoComunicacao = Galnelia.Comum.TipoComunicacao.Ethernet Then
+            ElseIf stEQUIP.TipoComunicacao = Galnelia.Comum.TipoComunicacao.TcpIP Then
                 lblPORTA_TCP.Visible = True
                 txtPORTA_TCP.Visible = True
             End If
@@ -194,16 +194,16 @@ Partial Public Class frmH6XCONFIG
         Config.GravacaoRegistros = DirectCast(cboGRAVACAO.SelectedValue, ControleRegistros)
         Config.Revista = DirectCast(cboREVISTA.SelectedValue, TipoRevista)
 
-        If Config.Revista = TipoRevista.PorPercentual Then
+        If Config.Revista = TipoRevista.Porcentagem Then
             Config.PercentualRevista = nudREVISTA.Value
         End If
 
         If optDIGITOS_AUTOMATICOS.Checked Then
             Config.PadraoCodigoBarras = TipoCodigoBarras.Automatico
         ElseIf optPADRAO_HENRY.Checked Then
-            Config.PadraoCodigoBarras = TipoCodigoBarras.Padrao
+            Config.PadraoCodigoBarras = TipoCodigoBarras.PadraoHenry
         Else
-            Config.PadraoCodigoBarras = TipoCodigoBarras.Manual
+            Config.PadraoCodigoBarras = TipoCodigoBarras.Livre
             ' Relies on implicit string-to-number conversion. For example, "8" becomes 8.
             Config.QuantidadeDigitos = cboDIGITOS.Text
             Config.DigitosSelecionados = String.Empty
@@ -317,11 +317,11 @@ Partial Public Class frmH6XCONFIG
         tabEQUIP.Columns.Add("id", GetType(EstadoLeitor))
         tabEQUIP.Columns.Add("descricao", GetType(String))
 
-        tabEQUIP.Rows.Add(EstadoLeitor.Desativada, DLLSessao.TraduzPalavra("Desativado", False, False))
-        tabEQUIP.Rows.Add(EstadoLeitor.Entrada_Saida, DLLSessao.TraduzPalavra("Entrada", False, False) & "/" & DLLSessao.TraduzPalavra("Saída", False, False))
-        tabEQUIP.Rows.Add(EstadoLeitor.Saida_Entrada, DLLSessao.TraduzPalavra("Saída", False, False) & "/" & DLLSessao.TraduzPalavra("Entrada", False, False))
-        tabEQUIP.Rows.Add(EstadoLeitor.EntradaFixo, DLLSessao.TraduzPalavra("Entrada", False, False))
-        tabEQUIP.Rows.Add(EstadoLeitor.SaidaFixo, DLLSessao.TraduzPalavra("Saída", False, False))
+        tabEQUIP.Rows.Add(EstadoLeitor.Desativado, DLLSessao.TraduzPalavra("Desativado", False, False))
+        tabEQUIP.Rows.Add(EstadoLeitor.EntradaSaida, DLLSessao.TraduzPalavra("Entrada", False, False) & "/" & DLLSessao.TraduzPalavra("Saída", False, False))
+        tabEQUIP.Rows.Add(EstadoLeitor.SaidaEntrada, DLLSessao.TraduzPalavra("Saída", False, False) & "/" & DLLSessao.TraduzPalavra("Entrada", False, False))
+        tabEQUIP.Rows.Add(EstadoLeitor.Entrada, DLLSessao.TraduzPalavra("Entrada", False, False))
+        tabEQUIP.Rows.Add(EstadoLeitor.Saida, DLLSessao.TraduzPalavra("Saída", False, False))
         tabEQUIP.Rows.Add(EstadoLeitor.Automatico, DLLSessao.TraduzPalavra("Automático", False, False))
 
         cboLEITOR1.DisplayMember = "descricao"
@@ -340,10 +340,10 @@ Partial Public Class frmH6XCONFIG
         tabEQUIP.Columns.Add("id", GetType(EstadoTeclado))
         tabEQUIP.Columns.Add("descricao", GetType(String))
 
-        tabEQUIP.Rows.Add(EstadoTeclado.Desativada, DLLSessao.TraduzPalavra("Desativado", False, False))
-        tabEQUIP.Rows.Add(EstadoTeclado.PerguntaEntradaSaida, DLLSessao.TraduzPalavra("Pergunta E/S", False, False))
-        tabEQUIP.Rows.Add(EstadoTeclado.TecladoLeitor1, DLLSessao.TraduzPalavra("Leitor 1", False, False))
-        tabEQUIP.Rows.Add(EstadoTeclado.TecladoLeitor2, DLLSessao.TraduzPalavra("Leitor 2", False, False))
+        tabEQUIP.Rows.Add(EstadoTeclado.Desativado, DLLSessao.TraduzPalavra("Desativado", False, False))
+        tabEQUIP.Rows.Add(EstadoTeclado.PerguntaES, DLLSessao.TraduzPalavra("Pergunta E/S", False, False))
+        tabEQUIP.Rows.Add(EstadoTeclado.Leitor1, DLLSessao.TraduzPalavra("Leitor 1", False, False))
+        tabEQUIP.Rows.Add(EstadoTeclado.Leitor2, DLLSessao.TraduzPalavra("Leitor 2", False, False))
 
         cboTECLADO.DisplayMember = "descricao"
         cboTECLADO.ValueMember = "id"
@@ -355,7 +355,7 @@ Partial Public Class frmH6XCONFIG
         tabEQUIP.Columns.Add("id", GetType(EstadoRele))
         tabEQUIP.Columns.Add("descricao", GetType(String))
 
-        tabEQUIP.Rows.Add(EstadoRele.Desativada, DLLSessao.TraduzPalavra("Desativado", False, False))
+        tabEQUIP.Rows.Add(EstadoRele.Desativado, DLLSessao.TraduzPalavra("Desativado", False, False))
         tabEQUIP.Rows.Add(EstadoRele.Sirene, DLLSessao.TraduzPalavra("Sirene", False, False))
         tabEQUIP.Rows.Add(EstadoRele.PortaEletrica, DLLSessao.TraduzPalavra("Porta Elétrica", False, False))
         tabEQUIP.Rows.Add(EstadoRele.Outros, DLLSessao.TraduzPalavra("Outros", False, False))
@@ -376,8 +376,8 @@ Partial Public Class frmH6XCONFIG
         tabEQUIP.Columns.Add("descricao", GetType(String))
 
         tabEQUIP.Rows.Add(TipoControle.LivreParaTodos, DLLSessao.TraduzPalavra("Livre para todos", False, False))
-        tabEQUIP.Rows.Add(TipoControle.Bloquear, DLLSessao.TraduzPalavra("Bloquear não cadastrados", False, False))
-        tabEQUIP.Rows.Add(TipoControle.Liberar, DLLSessao.TraduzPalavra("Liberar não cadastrados", False, False))
+        tabEQUIP.Rows.Add(TipoControle.BloquearNaoCadastrados, DLLSessao.TraduzPalavra("Bloquear não cadastrados", False, False))
+        tabEQUIP.Rows.Add(TipoControle.LivreParaNaoCadastrados, DLLSessao.TraduzPalavra("Liberar não cadastrados", False, False))
 
         cboLIBERACAO.DisplayMember = "descricao"
         cboLIBERACAO.ValueMember = "id"
@@ -390,8 +390,8 @@ Partial Public Class frmH6XCONFIG
         tabEQUIP.Columns.Add("descricao", GetType(String))
 
         tabEQUIP.Rows.Add(ControleRegistros.GravarTodos, DLLSessao.TraduzPalavra("Gravar todos", False, False))
-        tabEQUIP.Rows.Add(ControleRegistros.BloqueadosLiberados, DLLSessao.TraduzPalavra("Gravar somente bloqueados", False, False))
-        tabEQUIP.Rows.Add(ControleRegistros.LiberadosBloqueados, DLLSessao.TraduzPalavra("Gravar somente liberados", False, False))
+        tabEQUIP.Rows.Add(ControleRegistros.GravarBloqueados, DLLSessao.TraduzPalavra("Gravar somente bloqueados", False, False))
+        tabEQUIP.Rows.Add(ControleRegistros.GravarLiberados, DLLSessao.TraduzPalavra("Gravar somente liberados", False, False))
         tabEQUIP.Rows.Add(ControleRegistros.NaoGravarRegistros, DLLSessao.TraduzPalavra("Não gravar registros", False, False))
 
         cboGRAVACAO.DisplayMember = "descricao"
@@ -404,9 +404,9 @@ Partial Public Class frmH6XCONFIG
         tabEQUIP.Columns.Add("id", GetType(TipoRevista))
         tabEQUIP.Columns.Add("descricao", GetType(String))
 
-        tabEQUIP.Rows.Add(TipoRevista.Desativada, DLLSessao.TraduzPalavra("Desativada", False, False))
-        tabEQUIP.Rows.Add(TipoRevista.PorPercentual, DLLSessao.TraduzPalavra("Por Percentual", False, False))
-        tabEQUIP.Rows.Add(TipoRevista.Aleatória, DLLSessao.TraduzPalavra("Aleatória", False, False))
+        tabEQUIP.Rows.Add(TipoRevista.Desativado, DLLSessao.TraduzPalavra("Desativada", False, False))
+        tabEQUIP.Rows.Add(TipoRevista.Porcentagem, DLLSessao.TraduzPalavra("Por Percentual", False, False))
+        tabEQUIP.Rows.Add(TipoRevista.Aleatoria, DLLSessao.TraduzPalavra("Aleatória", False, False))
 
         cboREVISTA.DisplayMember = "descricao"
         cboREVISTA.ValueMember = "id"
@@ -440,7 +440,7 @@ Partial Public Class frmH6XCONFIG
         ' exit lists offer it. Inserting at 2 makes index 2 of those lists Matrícula and pushes
         ' Personalizada to 3.
         Dim dtwDATA As DataRow = tabEQUIP.NewRow
-        dtwDATA.ItemArray = New Object() {TipoMensagemPadrao.MatriculaFuncionario, DLLSessao.TraduzPalavra("Matrícula", False, False)}
+        dtwDATA.ItemArray = New Object() {TipoMensagemPadrao.Matricula, DLLSessao.TraduzPalavra("Matrícula", False, False)}
         tabEQUIP.Rows.InsertAt(dtwDATA, 2)
 
         cboMENSENTRADA.DisplayMember = "descricao"
@@ -456,7 +456,7 @@ Partial Public Class frmH6XCONFIG
         tabEQUIP.Dispose()
     End Sub
 
-    Private Sub btnCANCELAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCANCELAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCANCELAR.Click
         Me.Close()
     End Sub
 
@@ -464,8 +464,7 @@ Partial Public Class frmH6XCONFIG
     ''' Offline mode forces "work offline" off and locks it. Unchecking it in turn clears and locks
     ''' offline access control.
     ''' </summary>
-    Private Sub cboMODO_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cboMODO_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMODO.SelectedIndexChanged
         alterou_dados = True
 
         If cboMODO.SelectedIndex = 0 Then
@@ -476,7 +475,7 @@ Partial Public Class frmH6XCONFIG
         End If
     End Sub
 
-    Private Sub chkHABILITAR_OFF_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkHABILITAR_OFF_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkHABILITAR_OFF.CheckedChanged
         alterou_dados = True
 
         If chkHABILITAR_OFF.Checked Then
@@ -487,8 +486,7 @@ Partial Public Class frmH6XCONFIG
         End If
     End Sub
 
-    Private Sub cboRELE1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cboRELE1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRELE1.SelectedIndexChanged
         alterou_dados = True
 
         If DirectCast(cboRELE1.SelectedValue, EstadoRele) = EstadoRele.Outros Then
@@ -501,8 +499,7 @@ Partial Public Class frmH6XCONFIG
         End If
     End Sub
 
-    Private Sub cboRELE2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cboRELE2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRELE2.SelectedIndexChanged
         alterou_dados = True
 
         If DirectCast(cboRELE2.SelectedValue, EstadoRele) = EstadoRele.Outros Then
@@ -513,11 +510,10 @@ Partial Public Class frmH6XCONFIG
         End If
     End Sub
 
-    Private Sub cboREVISTA_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-
+    Private Sub cboREVISTA_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboREVISTA.SelectedIndexChanged
         alterou_dados = True
 
-        If DirectCast(cboREVISTA.SelectedValue, TipoRevista) = TipoRevista.PorPercentual Then
+        If DirectCast(cboREVISTA.SelectedValue, TipoRevista) = TipoRevista.Porcentagem Then
             lblREVISTA.Visible = True
             nudREVISTA.Visible = True
         Else
@@ -526,7 +522,7 @@ Partial Public Class frmH6XCONFIG
         End If
     End Sub
 
-    Private Sub cboDIGITOS_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDIGITOS_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDIGITOS.SelectedIndexChanged
         Dim Qtd_digitos As Integer
 
         alterou_dados = True

@@ -7,7 +7,29 @@ Partial Public Class frmH6XCONFIG
     Private Delegate Sub dlgAvisoExistemRegistros(ByVal Existe As Boolean)
     Private Delegate Sub dlgMensagemProcessando(ByVal Mostrar As Boolean, ByVal Mensagem As String)
 
-    Private Sub optDIGITOS_AUTOMATICOS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>
+    ''' Shows or hides the processing panel with its notice; calls from the communication thread
+    ''' are re-invoked on the UI thread.
+    ''' </summary>
+    Private Sub MensagemProcessando(ByVal Mostrar As Boolean, ByVal Mensagem As String)
+        If Me.InvokeRequired Then
+            Me.Invoke(New dlgMensagemProcessando(AddressOf MensagemProcessando), New Object() {Mostrar, Mensagem})
+        Else
+            lblPROC_AVISO.Text = Mensagem
+            pnlPROCESSANDO.Visible = Mostrar
+            If Mostrar Then pnlPROCESSANDO.BringToFront()
+            pnlPROCESSANDO.Refresh()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Selects the item of a bound combo whose value (the "id" column) is Valor.
+    ''' </summary>
+    Private Sub ProcuraItem(ByVal Combo As Galnelia.ControlsNet.secCOMBOBOX, ByVal Valor As Object)
+        Combo.SelectedValue = Valor
+    End Sub
+
+    Private Sub optDIGITOS_AUTOMATICOS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDIGITOS_AUTOMATICOS.CheckedChanged
         alterou_dados = True
         ' The list is empty while the form is still being filled. The guard avoids an out-of-range
         ' SelectedIndex then.
@@ -22,7 +44,7 @@ Partial Public Class frmH6XCONFIG
         End If
     End Sub
 
-    Private Sub optPADRAO_HENRY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optPADRAO_HENRY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPADRAO_HENRY.CheckedChanged
         alterou_dados = True
         If cboDIGITOS.Items.Count = 0 Then Exit Sub
 
@@ -32,7 +54,7 @@ Partial Public Class frmH6XCONFIG
         End If
     End Sub
 
-    Private Sub optDIGITOS_MANUAL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optDIGITOS_MANUAL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDIGITOS_MANUAL.CheckedChanged
         alterou_dados = True
         If cboDIGITOS.Items.Count = 0 Then Exit Sub
 
@@ -42,7 +64,7 @@ Partial Public Class frmH6XCONFIG
         End If
     End Sub
 
-    Private Sub chkSENHA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkSENHA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSENHA.CheckedChanged
         alterou_dados = True
         If chkSENHA.Checked Then
             txtSENHA.Visible = True
@@ -53,7 +75,7 @@ Partial Public Class frmH6XCONFIG
         End If
     End Sub
 
-    Private Sub cboMENSPADRAO_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboMENSPADRAO_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMENSPADRAO.SelectedIndexChanged
         alterou_dados = True
 
         ' Both lines are reset first. Each message type then enables only the line it uses.
@@ -65,20 +87,20 @@ Partial Public Class frmH6XCONFIG
 
         Dim padrao As Henry6x.TipoMensagemPadrao = CType(cboMENSPADRAO.SelectedValue, Henry6x.TipoMensagemPadrao)
 
-        If padrao = Henry6x.TipoMensagemPadrao.NREGISTROS Then
+        If padrao = Henry6x.TipoMensagemPadrao.Desativada Then
             txtPADRAOLINHA2.Enabled = False
-        ElseIf padrao = Henry6x.TipoMensagemPadrao.DATA Then
+        ElseIf padrao = Henry6x.TipoMensagemPadrao.DataHora Then
             txtPADRAOLINHA1.Text = Now.ToString("HH:mm  ddd dd/MM")
-        ElseIf padrao = Henry6x.TipoMensagemPadrao.VALOR Then
+        ElseIf padrao = Henry6x.TipoMensagemPadrao.Matricula Then
             ' Read-only sample of the value layout. "1" padded to 16 characters gives
             ' "0000000000000001".
             txtPADRAOLINHA1.Text = "1".PadLeft(16, "0"c)
-        ElseIf padrao = Henry6x.TipoMensagemPadrao.USUARIO Then
+        ElseIf padrao = Henry6x.TipoMensagemPadrao.Personalizada Then
             txtPADRAOLINHA1.Enabled = True
         End If
     End Sub
 
-    Private Sub cboMENSENTRADA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboMENSENTRADA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMENSENTRADA.SelectedIndexChanged
         alterou_dados = True
 
         txtENTRADALINHA1.Enabled = False
@@ -88,18 +110,18 @@ Partial Public Class frmH6XCONFIG
 
         Dim padrao As Henry6x.TipoMensagemPadrao = CType(cboMENSENTRADA.SelectedValue, Henry6x.TipoMensagemPadrao)
 
-        If padrao = Henry6x.TipoMensagemPadrao.NREGISTROS Then
+        If padrao = Henry6x.TipoMensagemPadrao.Desativada Then
             txtENTRADALINHA2.Enabled = False
-        ElseIf padrao = Henry6x.TipoMensagemPadrao.DATA Then
+        ElseIf padrao = Henry6x.TipoMensagemPadrao.DataHora Then
             txtENTRADALINHA1.Text = Now.ToString("HH:mm  ddd dd/MM")
-        ElseIf padrao = Henry6x.TipoMensagemPadrao.VALOR Then
+        ElseIf padrao = Henry6x.TipoMensagemPadrao.Matricula Then
             txtENTRADALINHA1.Text = "1".PadLeft(16, "0"c)
-        ElseIf padrao = Henry6x.TipoMensagemPadrao.USUARIO Then
+        ElseIf padrao = Henry6x.TipoMensagemPadrao.Personalizada Then
             txtENTRADALINHA1.Enabled = True
         End If
     End Sub
 
-    Private Sub cboMENSSAIDA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboMENSSAIDA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMENSSAIDA.SelectedIndexChanged
         alterou_dados = True
 
         txtSAIDALINHA1.Enabled = False
@@ -109,13 +131,13 @@ Partial Public Class frmH6XCONFIG
 
         Dim padrao As Henry6x.TipoMensagemPadrao = CType(cboMENSSAIDA.SelectedValue, Henry6x.TipoMensagemPadrao)
 
-        If padrao = Henry6x.TipoMensagemPadrao.NREGISTROS Then
+        If padrao = Henry6x.TipoMensagemPadrao.Desativada Then
             txtSAIDALINHA2.Enabled = False
-        ElseIf padrao = Henry6x.TipoMensagemPadrao.DATA Then
+        ElseIf padrao = Henry6x.TipoMensagemPadrao.DataHora Then
             txtSAIDALINHA1.Text = Now.ToString("HH:mm  ddd dd/MM")
-        ElseIf padrao = Henry6x.TipoMensagemPadrao.VALOR Then
+        ElseIf padrao = Henry6x.TipoMensagemPadrao.Matricula Then
             txtSAIDALINHA1.Text = "1".PadLeft(16, "0"c)
-        ElseIf padrao = Henry6x.TipoMensagemPadrao.USUARIO Then
+        ElseIf padrao = Henry6x.TipoMensagemPadrao.Personalizada Then
             txtSAIDALINHA1.Enabled = True
         End If
     End Sub
@@ -127,7 +149,7 @@ Partial Public Class frmH6XCONFIG
         btnCONCLUIR.Enabled = Habilitar
     End Sub
 
-    Private Sub btnRECEBER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRECEBER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRECEBER.Click
         HabilitaBotoes(False)
 
         ' Serializes the current screen into stEQUIP.Config before the worker starts, so the
@@ -179,7 +201,7 @@ Partial Public Class frmH6XCONFIG
         MensagemProcessando(False, "")
     End Sub
 
-    Private Sub btnENVIAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnENVIAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnENVIAR.Click
         HabilitaBotoes(False)
 
         stEQUIP.Config = objHENRY6x.ConfiguracoesParaString(RetornaConfigs())
@@ -262,7 +284,7 @@ Partial Public Class frmH6XCONFIG
         alterou_dados = False
     End Sub
 
-    Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
         HabilitaBotoes(False)
 
         stEQUIP.Config = objHENRY6x.ConfiguracoesParaString(RetornaConfigs())
@@ -288,99 +310,99 @@ Partial Public Class frmH6XCONFIG
         HabilitaBotoes(True)
     End Sub
 
-    Private Sub chkCONTROLAR_OFF_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkCONTROLAR_OFF_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCONTROLAR_OFF.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboLEITOR1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboLEITOR1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboLEITOR1.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboLEITOR2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboLEITOR2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboLEITOR2.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboTECLADO_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboTECLADO_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTECLADO.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub nudTEMPOR1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTEMPOR1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTEMPOR1.ValueChanged
         alterou_dados = True
     End Sub
 
-    Private Sub nudTEMPOR2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudTEMPOR2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTEMPOR2.ValueChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboLIBERACAO_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboLIBERACAO_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboLIBERACAO.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub cboGRAVACAO_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboGRAVACAO_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboGRAVACAO.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub nudREVISTA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudREVISTA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudREVISTA.ValueChanged
         alterou_dados = True
     End Sub
 
-    Private Sub lstDIGITOS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstDIGITOS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstDIGITOS.SelectedIndexChanged
         alterou_dados = True
     End Sub
 
-    Private Sub txtSENHA_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSENHA_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSENHA.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkMASTER_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkMASTER_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMASTER.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkSINALIZAR_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkSINALIZAR_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSINALIZAR.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub chkINVERTIDA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkINVERTIDA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkINVERTIDA.CheckedChanged
         alterou_dados = True
     End Sub
 
-    Private Sub txtPADRAOLINHA1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPADRAOLINHA1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPADRAOLINHA1.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub txtPADRAOLINHA2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPADRAOLINHA2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPADRAOLINHA2.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub nudMENSENTRADA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudMENSENTRADA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudMENSENTRADA.ValueChanged
         alterou_dados = True
     End Sub
 
-    Private Sub txtENTRADALINHA1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtENTRADALINHA1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtENTRADALINHA1.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub txtENTRADALINHA2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtENTRADALINHA2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtENTRADALINHA2.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub nudMENSSAIDA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudMENSSAIDA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudMENSSAIDA.ValueChanged
         alterou_dados = True
     End Sub
 
-    Private Sub txtSAIDALINHA1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSAIDALINHA1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSAIDALINHA1.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub txtSAIDALINHA2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSAIDALINHA2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSAIDALINHA2.TextChanged
         alterou_dados = True
     End Sub
 
-    Private Sub btnCOPIAR_CANC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCOPIAR_CANC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCOPIAR_CANC.Click
         pnlCOPIAR_ABRIR.Visible = False
     End Sub
 
-    Private Sub cmdABRIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdABRIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdABRIR.Click
         ' Clears any earlier choice, so OK always needs a fresh selection.
         cboEQUIPAMENTO.SelectedIndex = -1
         ' Brought to front so the panel sits above the other controls.
@@ -388,7 +410,7 @@ Partial Public Class frmH6XCONFIG
         pnlCOPIAR_ABRIR.Visible = True
     End Sub
 
-    Private Sub btnCOPIAR_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCOPIAR_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCOPIAR_OK.Click
         ' SelectedIndex is -1 when nothing is chosen. The panel stays open then.
         If cboEQUIPAMENTO.SelectedIndex = -1 Then
             MsgBox(DLLSessao.TraduzPalavra("Selecione", False, False) & " " & DLLSessao.TraduzPalavra("um", False, False).ToLower & " '" & DLLSessao.TraduzPalavra("Equipamento", False, False) & "' " & DLLSessao.TraduzPalavra("corretamente", False, False).ToLower, MsgBoxStyle.Exclamation)
@@ -423,7 +445,7 @@ Partial Public Class frmH6XCONFIG
         alterou_dados = True
     End Sub
 
-    Private Sub txtPORTA_TCP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPORTA_TCP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPORTA_TCP.TextChanged
         alterou_dados = True
     End Sub
 

@@ -85,7 +85,7 @@ Public Class frmHORARIO
 
         ' The password is checked before the confirmation, so a failed password leaves without
         ' asking and without deleting.
-        If Testa_Senha(Comum.Usuarios.TipoSenha.Excluir) = False Then Exit Sub
+        If Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao) = False Then Exit Sub
 
         If MessageBox.Show(quest, ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Cursor.Current = Cursors.WaitCursor
@@ -96,17 +96,17 @@ Public Class frmHORARIO
             ' stay deleted and rows after it are never tried.
             For Each linha As DataGridViewRow In dgvGRADE.SelectedRows
                 Select Case horario.ExcluirHorario(CInt(linha.Cells(0).Value))
-                    Case Academia.Horarios.ResultadoExclusaoHorario.PossuiVinculoNivelAcesso
+                    Case Academia.Horarios.ResultadoExclusaoHorario.RegistrosEmNiveisDeAcesso
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) & " " & DLLSessao.TraduzPalavra("Horário", False, False) & ", " &
                                DLLSessao.TraduzPalavra("pois há registros em", False, False) & " " & DLLSessao.TraduzPalavra("Níveis de Acesso", False, False) & " " &
                                DLLSessao.TraduzPalavra("ligados à ele", False, False), MsgBoxStyle.Critical)
                         Exit For
-                    Case Academia.Horarios.ResultadoExclusaoHorario.PossuiVinculoPessoas
+                    Case Academia.Horarios.ResultadoExclusaoHorario.RegistrosEmPessoas
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) & " " & DLLSessao.TraduzPalavra("Horário", False, False) & ", " &
                                DLLSessao.TraduzPalavra("pois há registros em", False, False) & " " & DLLSessao.TraduzPalavra("Pessoas", False, False) & " " &
                                DLLSessao.TraduzPalavra("ligados à ele", False, False), MsgBoxStyle.Critical)
                         Exit For
-                    Case Academia.Horarios.ResultadoExclusaoHorario.PossuiVinculoTurmas
+                    Case Academia.Horarios.ResultadoExclusaoHorario.RegistrosEmTurmas
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) & " " & DLLSessao.TraduzPalavra("Horário", False, False) & ", " &
                                DLLSessao.TraduzPalavra("pois há registros em", False, False) & " " & DLLSessao.TraduzPalavra("Turmas", False, False) & " " &
                                DLLSessao.TraduzPalavra("ligados à ele", False, False), MsgBoxStyle.Critical)

@@ -77,13 +77,13 @@ Partial Public Class frmHORARIO_DADOS
                 ' Only codes 0 to 3 are mapped. Any other value leaves TipoLimite as it was.
                 dblTIPO = Val(linha("tipo_limite"))
                 If dblTIPO = 0 Then
-                    stuHORARIOITENS.TipoLimite = TipoLimiteItemHorario.Dia
+                    stuHORARIOITENS.TipoLimite = TipoLimiteItemHorario.Diario
                 ElseIf dblTIPO = 1 Then
-                    stuHORARIOITENS.TipoLimite = TipoLimiteItemHorario.Semana
+                    stuHORARIOITENS.TipoLimite = TipoLimiteItemHorario.Semanal
                 ElseIf dblTIPO = 2 Then
-                    stuHORARIOITENS.TipoLimite = TipoLimiteItemHorario.Mes 'Limite de Acessos
+                    stuHORARIOITENS.TipoLimite = TipoLimiteItemHorario.Mensal 'Limite de Acessos
                 ElseIf dblTIPO = 3 Then
-                    stuHORARIOITENS.TipoLimite = TipoLimiteItemHorario.DiasSemana 'Limite de Acessos
+                    stuHORARIOITENS.TipoLimite = TipoLimiteItemHorario.PorDiaSemana 'Limite de Acessos
                 End If
 
                 ' The builder is shared across rows, so it is emptied before each row is built.
@@ -160,13 +160,13 @@ Partial Public Class frmHORARIO_DADOS
                 If stuHORARIOITENS.LimiteAcessos <> 0 Then 'Monta a string de LImite de Acessos
 
                     Select Case stuHORARIOITENS.TipoLimite
-                        Case TipoLimiteItemHorario.Dia
+                        Case TipoLimiteItemHorario.Diario
                             xLimite_Acessos = stuHORARIOITENS.LimiteAcessos & " " & DLLSessao.TraduzPalavra("por dia")
-                        Case TipoLimiteItemHorario.Semana
+                        Case TipoLimiteItemHorario.Semanal
                             xLimite_Acessos = stuHORARIOITENS.LimiteAcessos & " " & DLLSessao.TraduzPalavra("por semana")
-                        Case TipoLimiteItemHorario.Mes
+                        Case TipoLimiteItemHorario.Mensal
                             xLimite_Acessos = stuHORARIOITENS.LimiteAcessos & " " & DLLSessao.TraduzPalavra("por mês")
-                        Case TipoLimiteItemHorario.DiasSemana
+                        Case TipoLimiteItemHorario.PorDiaSemana
                             xLimite_Acessos = stuHORARIOITENS.LimiteAcessos & " " & DLLSessao.TraduzPalavra("dia(s) por semana")
                     End Select
                 Else
@@ -184,7 +184,7 @@ Partial Public Class frmHORARIO_DADOS
                 If linha("liberar") IsNot DBNull.Value Then
                     stuHORARIOITENS.Liberar = CShort(linha("liberar"))
                 Else
-                    stuHORARIOITENS.Liberar = TipoLiberar.AmbosOsLados
+                    stuHORARIOITENS.Liberar = TipoLiberar.Ambos
                 End If
 
                 'gera linha do datagrid
@@ -225,7 +225,7 @@ Partial Public Class frmHORARIO_DADOS
             Dim objRestricoes As New RestricoesCadastros(DLLSessao)
             ' Saving is disabled when a restriction exists for this user on altering Horarios.
             ' Viewing is still allowed.
-            btnCONCLUIR.Enabled = Not objRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, TiposTelasCadastro.Horarios, TiposAcao.Alteracao)
+            btnCONCLUIR.Enabled = Not objRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, TiposTelasCadastro.Horarios, TiposAcao.Alterar)
         End If
 
         Cursor.Current = Cursors.Default

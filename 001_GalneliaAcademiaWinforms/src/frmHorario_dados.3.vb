@@ -13,7 +13,7 @@ Partial Public Class frmHORARIO_DADOS
       Dim intCiclo As Integer
 
       ' Nothing is saved unless the password check passes.
-      blnOk = Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Desenvolvimento)
+      blnOk = Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Cadastro)
       If blnOk = False Then Exit Sub
 
       ' A schedule needs at least one time range.
@@ -72,7 +72,7 @@ Partial Public Class frmHORARIO_DADOS
       ' Results not listed here, including success, go on to save the items.
       Select Case resHorario
 
-        Case Galnelia.Academia.Horarios.ResultadoGravacaoHorario.ConteudoInvalido
+        Case Galnelia.Academia.Horarios.ResultadoGravacaoHorario.NomeCaracsInvalidos
           MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & "Nome" & "' " & _
                            DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & _
                            MsgCaracteresInvalidos(), _
@@ -81,12 +81,12 @@ Partial Public Class frmHORARIO_DADOS
           txtNOME.Focus()
           Exit Sub
 
-        Case Galnelia.Academia.Horarios.ResultadoGravacaoHorario.DadoDuplicado
+        Case Galnelia.Academia.Horarios.ResultadoGravacaoHorario.NomeJaExistente
           MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um horário cadastrado com este nome", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
           txtNOME.Focus()
           Exit Sub
 
-        Case Galnelia.Academia.Horarios.ResultadoGravacaoHorario.DadoObrigatorioNaoPreenchido
+        Case Galnelia.Academia.Horarios.ResultadoGravacaoHorario.NomeVazio
           MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("nome", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
           txtNOME.Focus()
           Exit Sub
@@ -141,7 +141,7 @@ Partial Public Class frmHORARIO_DADOS
 
         Select Case resHorarioItem
 
-          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.HoraFinalInvalida
+          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.FimCaracsInvalidos
             MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & "Fim" & "' " & _
                              DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & _
                              MsgCaracteresInvalidos(), _
@@ -151,17 +151,17 @@ Partial Public Class frmHORARIO_DADOS
             btnCONCLUIR.Enabled = True
             Exit Sub
 
-          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.HoraFinalNaoPreenchida
+          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.FimVazio
             MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & "'" & DLLSessao.TraduzPalavra("Fim", False, False) & "'", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             AvisoInconsistencia(i, mskFIM)
             btnCONCLUIR.Enabled = True
             Exit Sub
 
-          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.FalhaNaGravacao
+          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.HorarioIDVazio
             MessageBox.Show(DLLSessao.TraduzPalavra("Não foi possível salvar o registro", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
 
-          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.HoraInicialInvalida
+          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.InicioCaracsInvalidos
             MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & _
                             DLLSessao.TraduzPalavra("Início", False, False) & "' " & _
                             DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & vbCr & _
@@ -172,13 +172,13 @@ Partial Public Class frmHORARIO_DADOS
             btnCONCLUIR.Enabled = True
             Exit Sub
 
-          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.HoraInicialNaoPreenchida
+          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.InicioVazio
             MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Início", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             AvisoInconsistencia(i, mskINICIO)
             btnCONCLUIR.Enabled = True
             Exit Sub
 
-          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.HoraInicialMaiorFinal
+          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.InicioMaiorQueFim
             MessageBox.Show(DLLSessao.TraduzPalavra("A hora final deve ser maior que a hora inicial", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             AvisoInconsistencia(i, mskINICIO)
             btnCONCLUIR.Enabled = True
@@ -192,7 +192,7 @@ Partial Public Class frmHORARIO_DADOS
             MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não Encontrado", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
 
-          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.SalvoOk
+          Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.OK
             Dim strIDItem As String
 
             ' Takes the highest id in horarios_itens as the item just inserted. This holds only

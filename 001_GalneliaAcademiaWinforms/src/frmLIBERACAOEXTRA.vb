@@ -34,8 +34,8 @@ Public Class frmLIBERACAOEXTRA
 
         'restrições dos botões
         Dim Restricoes As New Galnelia.Comum.RestricoesCadastros(DLLSessao)
-        btnINCLUIR.Enabled = Not (Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.LiberacoesExtrasGrupo, Comum.RestricoesCadastros.TiposAcao.Incluir))
-        btnEXCLUIR.Enabled = Not (Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.LiberacoesExtrasGrupo, Comum.RestricoesCadastros.TiposAcao.Excluir))
+        btnINCLUIR.Enabled = Not (Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.LiberacoesExtras, Comum.RestricoesCadastros.TiposAcao.Incluir))
+        btnEXCLUIR.Enabled = Not (Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.LiberacoesExtras, Comum.RestricoesCadastros.TiposAcao.Excluir))
 
     End Sub
 
@@ -94,7 +94,7 @@ Public Class frmLIBERACAOEXTRA
 
         ' The password is checked before the confirmation prompt. A failed check cancels the whole
         ' delete, and nothing is removed.
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.GrupoHorarios) Then Exit Sub
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
         If MessageBox.Show(Msg, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Cursor.Current = Cursors.WaitCursor
@@ -111,8 +111,8 @@ Public Class frmLIBERACAOEXTRA
                 ResultadoExclusao = Bd.ExcluirGrupoLibExtra(CInt(Row.Cells(0).Value))
 
                 Select Case ResultadoExclusao
-                    Case Galnelia.Comum.LiberacoesExtrasGrupo.ResultadoExclusaoGrupoLibExtra.Sucesso
-                    Case Galnelia.Comum.LiberacoesExtrasGrupo.ResultadoExclusaoGrupoLibExtra.RegistroNaoExiste
+                    Case Galnelia.Comum.LiberacoesExtrasGrupo.ResultadoExclusaoGrupoLibExtra.OK
+                    Case Galnelia.Comum.LiberacoesExtrasGrupo.ResultadoExclusaoGrupoLibExtra.RegistroNaoEncontrado
                         MessageBox.Show(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit For
                     Case Galnelia.Comum.LiberacoesExtrasGrupo.ResultadoExclusaoGrupoLibExtra.UsuarioNaoEncontrado

@@ -94,7 +94,7 @@ Public Class frmLIBERACAOEXTRA_DADOS
 
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
 
-        If Not Testa_Senha(Usuarios.TipoSenha.LiberacaoExtra) Then
+        If Not Testa_Senha(Usuarios.TipoSenha.Cadastro) Then
             Exit Sub
         End If
 
@@ -113,13 +113,13 @@ Public Class frmLIBERACAOEXTRA_DADOS
 
         Dim Mensagem As String = ""
         Select Case Resultado
-            Case LiberacoesExtrasGrupo.ResultadoGravacaoGrupoLibExtra.CamposInvalidos
+            Case LiberacoesExtrasGrupo.ResultadoGravacaoGrupoLibExtra.DescricaoCaracsInvalidos
                 Mensagem = DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Descrição") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + vbCr + modPRINCIPAL.MsgCaracteresInvalidos
 
-            Case LiberacoesExtrasGrupo.ResultadoGravacaoGrupoLibExtra.DescricaoExistente
+            Case LiberacoesExtrasGrupo.ResultadoGravacaoGrupoLibExtra.DescricaoJaExistente
                 Mensagem = DLLSessao.TraduzPalavra("Já existe uma liberação cadastrada com esta descrição")
 
-            Case LiberacoesExtrasGrupo.ResultadoGravacaoGrupoLibExtra.DescricaoNaoPreenchida
+            Case LiberacoesExtrasGrupo.ResultadoGravacaoGrupoLibExtra.DescricaoVazia
                 Mensagem = DLLSessao.TraduzPalavra("Preencha o campo") + " " + DLLSessao.TraduzPalavra("descrição")
 
             Case LiberacoesExtrasGrupo.ResultadoGravacaoGrupoLibExtra.RegistroNaoEncontrado
@@ -188,44 +188,44 @@ Public Class frmLIBERACAOEXTRA_DADOS
             xStuLiberacaoExtra.PessoaID = Convert.ToInt32(dr.Cells(0).Value)
             ResultadoLib = xLiberacaoExtra.IncluirLiberacaoExtra(xStuLiberacaoExtra)
             Select Case ResultadoLib
-                Case LiberacoesExtras.ResultadoGravacaoLibExtras.DataInicialMaiorF
+                Case LiberacoesExtras.ResultadoGravacaoLibExtras.DataInicioMaiorFinal
                     Mensagem = DLLSessao.TraduzPalavra("A data inicial não pode ser maior que a data final")
                     mskDATA_FIM.Focus()
 
-                Case LiberacoesExtras.ResultadoGravacaoLibExtras.DataVencimentoNaoPreenchido
+                Case LiberacoesExtras.ResultadoGravacaoLibExtras.DataFimVazia
                     Mensagem = DLLSessao.TraduzPalavra("Preencha o campo") + " " + DLLSessao.TraduzPalavra("Validade Fim")
                     mskDATA_FIM.Focus()
 
-                Case LiberacoesExtras.ResultadoGravacaoLibExtras.DataVigenciaNaoPreenchido
+                Case LiberacoesExtras.ResultadoGravacaoLibExtras.DataInicioVazia
                     Mensagem = DLLSessao.TraduzPalavra("Preencha o campo") + " " + DLLSessao.TraduzPalavra("Validade Início")
                     mskDATA_INI.Focus()
 
-                Case LiberacoesExtras.ResultadoGravacaoLibExtras.EquipamentoInvalido
+                Case LiberacoesExtras.ResultadoGravacaoLibExtras.EquipamentosCaracsInvalidos
                     Mensagem = DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Equipamentos") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + vbCr + modPRINCIPAL.MsgCaracteresInvalidos
                     pnlCOLETORES.Visible = True
                     lstEQUIPAMENTOS.Focus()
 
-                Case LiberacoesExtras.ResultadoGravacaoLibExtras.HoraFinalInvalida
+                Case LiberacoesExtras.ResultadoGravacaoLibExtras.HoraFimCaracsInvalidos
                     Mensagem = DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Hora Fim") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + vbCr + modPRINCIPAL.MsgCaracteresInvalidos
                     mskHORA_FIM.Focus()
 
-                Case LiberacoesExtras.ResultadoGravacaoLibExtras.HoraFinalNaoPreenchido
+                Case LiberacoesExtras.ResultadoGravacaoLibExtras.HoraFimVazia
                     Mensagem = DLLSessao.TraduzPalavra("Preencha o campo") + " " + DLLSessao.TraduzPalavra("Hora Fim")
                     mskHORA_FIM.Focus()
 
-                Case LiberacoesExtras.ResultadoGravacaoLibExtras.HoraInicialInvalida
+                Case LiberacoesExtras.ResultadoGravacaoLibExtras.HoraInicioCaracsInvalidos
                     Mensagem = DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Hora Início") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + vbCr + modPRINCIPAL.MsgCaracteresInvalidos
                     mskHORA_INI.Focus()
 
-                Case LiberacoesExtras.ResultadoGravacaoLibExtras.HoraInicialNaoPreenchido
+                Case LiberacoesExtras.ResultadoGravacaoLibExtras.HoraInicioVazia
                     Mensagem = DLLSessao.TraduzPalavra("Preencha o campo") + " " + DLLSessao.TraduzPalavra("Hora Início")
                     mskHORA_INI.Focus()
 
-                Case LiberacoesExtras.ResultadoGravacaoLibExtras.ObsInvalida
+                Case LiberacoesExtras.ResultadoGravacaoLibExtras.ObsCaracsInvalidos
                     Mensagem = DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Obs") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + vbCr + modPRINCIPAL.MsgCaracteresInvalidos
                     txtOBS.Focus()
 
-                Case LiberacoesExtras.ResultadoGravacaoLibExtras.PessoaNaoPreenchido
+                Case LiberacoesExtras.ResultadoGravacaoLibExtras.PessoaIDVazio
                     Mensagem = DLLSessao.TraduzPalavra("Preencha o campo") + " " + DLLSessao.TraduzPalavra("Pessoas")
 
                 Case LiberacoesExtras.ResultadoGravacaoLibExtras.RegistroNaoEncontrado
@@ -404,7 +404,7 @@ Public Class frmLIBERACAOEXTRA_DADOS
             lblSTATUS.Text = DLLSessao.TraduzPalavra("Editar")
 
             Dim xRestricoes As New RestricoesCadastros(DLLSessao)
-            btnCONCLUIR.Enabled = Not xRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.tcLiberacoesExtras, RestricoesCadastros.TiposAcao.taEditar)
+            btnCONCLUIR.Enabled = Not xRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.LiberacoesExtras, RestricoesCadastros.TiposAcao.Alterar)
         End If
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default

@@ -29,7 +29,7 @@ Public Class frmLIBERACAOEXTRA_ESPECIFICA
     Private Sub Ajusta_tela()
 
         With DLLSessao
-            .TraduzTela(Me)
+            .TraduzTela(Me, Nothing)
             Me.Text &= " " & .TraduzPalavra("Liberações Extras")
         End With
 
@@ -37,8 +37,8 @@ Public Class frmLIBERACAOEXTRA_ESPECIFICA
         Label2.Left = Label1.Left + Label1.Width + 8
 
         Dim restricoes = New RestricoesCadastros(DLLSessao)
-        btnINCLUIR.Enabled = Not restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.LiberacoesExtras, RestricoesCadastros.TiposAcao.Inclusao)
-        btnEXCLUIR.Enabled = Not restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.LiberacoesExtras, RestricoesCadastros.TiposAcao.Exclusao)
+        btnINCLUIR.Enabled = Not restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.LiberacoesExtras, RestricoesCadastros.TiposAcao.Incluir)
+        btnEXCLUIR.Enabled = Not restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.LiberacoesExtras, RestricoesCadastros.TiposAcao.Excluir)
 
     End Sub
 
@@ -127,7 +127,7 @@ Public Class frmLIBERACAOEXTRA_ESPECIFICA
             End If
 
             ' The password is asked before the confirmation. Failing it deletes nothing.
-            If Not Testa_Senha(Usuarios.TipoSenha.LiberacaoDeExtras) Then
+            If Not Testa_Senha(Usuarios.TipoSenha.Exclusao) Then
                 Exit Sub
             End If
 

@@ -118,7 +118,7 @@ Public Class frmLIBERACAOEXTRA_ESPECIFICA_DADOS
 
     Private Sub Ajusta_tela()
         CentralizaObjeto(pnlCOLETORES, Me)
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         Me.Text = Me.Text & " " & DLLSessao.TraduzPalavra("Liberações Extras")
         ' This runs after TraduzTela because translation can change Label1's auto-sized width. The
         ' status label is kept 8 pixels to its right.
@@ -221,42 +221,42 @@ Public Class frmLIBERACAOEXTRA_ESPECIFICA_DADOS
         mensagem = ""
 
         Select Case resp
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instDATA_INI_MAIOR
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.DataInicioMaiorFinal
                 mensagem = DLLSessao.TraduzPalavra("A data inicial não pode ser maior que a data final")
                 mskDATA_FIM.Focus()
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instDATA_FIM_VAZIA
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.DataFimVazia
                 mensagem = DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("Validade Fim")
                 mskDATA_FIM.Focus()
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instDATA_INI_VAZIA
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.DataInicioVazia
                 mensagem = DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("Validade Início")
                 mskDATA_INI.Focus()
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instINVEQUIPAMENTOS
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.EquipamentosCaracsInvalidos
                 mensagem = DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Equipamentos") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & vbCr & MsgCaracteresInvalidos()
                 ' The panel is reopened so the focused equipment list is visible.
                 pnlCOLETORES.Visible = True
                 lstEQUIPAMENTOS.Focus()
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instINVHORAFIM
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.HoraFimCaracsInvalidos
                 mensagem = DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Hora Fim") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & vbCr & MsgCaracteresInvalidos()
                 mskHORA_FIM.Focus()
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instHORAFIM_VAZIA
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.HoraFimVazia
                 mensagem = DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("Hora Fim")
                 mskHORA_FIM.Focus()
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instINVHORAINI
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.HoraInicioCaracsInvalidos
                 mensagem = DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Hora Início") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & vbCr & MsgCaracteresInvalidos()
                 mskHORA_INI.Focus()
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instHORAINI_VAZIA
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.HoraInicioVazia
                 mensagem = DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("Hora Início")
                 mskHORA_INI.Focus()
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instINVOBS
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.ObsCaracsInvalidos
                 mensagem = DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Obs") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & vbCr & MsgCaracteresInvalidos()
                 txtOBS.Focus()
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instERRO_INVREGISTRONaoEncon
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.RegistroNaoEncontrado
                 mensagem = DLLSessao.TraduzPalavra("Registro não Encontrado")
-            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instERRO_USUNAOENCONTRADO
+            Case Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.UsuarioNaoEncontrado
                 mensagem = DLLSessao.TraduzPalavra("Usuário não Encontrado")
         End Select
 
-        If resp <> Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.instOK Then
+        If resp <> Galnelia.Comum.LiberacoesExtras.ResultadoGravacaoLibExtras.OK Then
             MsgBox(mensagem, MsgBoxStyle.Exclamation)
         Else
             My.Forms.frmLIBERACAOEXTRA_ESPECIFICA.InformaPessoa(pessoa_id)

@@ -107,7 +107,7 @@ Public Class frmMAN_DIGITAIS
             .Columns("dedo").Visible = False
 
             ' These three biometric types have no master flag, so the column is hidden.
-            If tipo_biometria <> Galnelia.Comum.ScannersDigitais.TiposBiometrias.BIOTIME_8 And tipo_biometria <> Galnelia.Comum.ScannersDigitais.TiposBiometrias.GRANDE_LITE_5 And tipo_biometria <> Galnelia.Comum.ScannersDigitais.TiposBiometrias.VIRDI_i300 Then
+            If tipo_biometria <> Galnelia.Comum.ScannersDigitais.TiposBiometrias.DigiconSagem And tipo_biometria <> Galnelia.Comum.ScannersDigitais.TiposBiometrias.Anviz And tipo_biometria <> Galnelia.Comum.ScannersDigitais.TiposBiometrias.HandKey Then
                 .Columns("master").HeaderText = "Master"
                 .Columns("master").Width = 50
             Else
@@ -115,11 +115,11 @@ Public Class frmMAN_DIGITAIS
             End If
 
             ' The panic column is shown only for types outside this list.
-            If (tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.ACSCON_911Z Or _
-                tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.VIRDI_i300 Or _
-                tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.BIOTIME_Biokey_4 Or _
-                tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.GRANDE_LITE_5 Or _
-                tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.BIOTIME_8) Then
+            If (tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.TecnibraIhm Or _
+                tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.HandKey Or _
+                tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.TrixXTM Or _
+                tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.Anviz Or _
+                tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.DigiconSagem) Then
                 .Columns("panico").Visible = False
             Else
                 .Columns("panico").HeaderText = DLLSessao.TraduzPalavra("Pânico")
@@ -137,11 +137,11 @@ Public Class frmMAN_DIGITAIS
 
             .Columns("nome").HeaderText = DLLSessao.TraduzPalavra("Nome")
             .Columns("nome").DisplayIndex = 1
-            If tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.VIRDI_i300 Then
+            If tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.HandKey Then
                 .Columns("nome").Width = 260
-            ElseIf tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.GRANDE_LITE_5 Then
+            ElseIf tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.Anviz Then
                 .Columns("nome").Width = 200
-            ElseIf tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.BIOTIME_8 Then
+            ElseIf tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.DigiconSagem Then
                 .Columns("nome").Width = 210
             Else
                 .Columns("nome").Width = 150
@@ -153,7 +153,7 @@ Public Class frmMAN_DIGITAIS
             .Columns("data").HeaderText = DLLSessao.TraduzPalavra("Alteração")
             .Columns("data").Width = 120
 
-            If Not tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.VIRDI_i300 Then
+            If Not tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.HandKey Then
                 .Columns("dedo_nome").HeaderText = DLLSessao.TraduzPalavra("Dedo")
                 .Columns("dedo_nome").Width = 50
                 .Columns("dedo_nome").DisplayIndex = 2
@@ -170,7 +170,7 @@ Public Class frmMAN_DIGITAIS
             ' Cells("master") and Cells("panico") by name.
             If DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Or _
                DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SqlServerCe Or _
-                DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.Firebird Then
+                DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.FirebirdServer Then
                 ' Visible here reflects the choice made above from tipo_biometria, so the checkbox
                 ' column is only added when the field is meant to be shown.
                 If CBool(.Columns("master").Visible) Then
@@ -288,7 +288,7 @@ fim:
             .Columns(4).Width = 60
             .Columns("data_cadastro").Visible = False
 
-            If tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.VIRDI_i300 Then
+            If tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.HandKey Then
                 .Columns(3).Visible = False
                 .Columns(4).Visible = False
                 .Columns("data_cadastro").HeaderText = DLLSessao.TraduzPalavra("Data Cadastro")
@@ -297,7 +297,7 @@ fim:
                 .Columns("data_cadastro").Visible = True
             End If
 
-            If tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.GRANDE_LITE_5 Then
+            If tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.Anviz Then
                 With .Columns(1)
                     .Width = .Width + 60
                 End With
@@ -308,7 +308,7 @@ fim:
             .Columns(6).Visible = False
             .Columns(7).Visible = False
 
-            If tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.BIOTIME_8 Then
+            If tipo_biometria = Galnelia.Comum.ScannersDigitais.TiposBiometrias.DigiconSagem Then
                 .Columns("master").Visible = False
                 .Columns("nome").Width = 230
             End If
@@ -677,7 +677,7 @@ fim:
     Private Sub frmMAN_DIGITAIS_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim largura As Integer
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, ToolTip1)
         largura = frmPRINCIPAL.Width - 30
         If largura >= 1140 Then largura = 1140
         Me.Size = New Drawing.Size(largura, frmPRINCIPAL.Height - 130)

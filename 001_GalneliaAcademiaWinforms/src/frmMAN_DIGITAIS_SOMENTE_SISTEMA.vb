@@ -118,10 +118,10 @@ Public Class frmMAN_DIGITAIS_SOMENTE_SISTEMA
                 ' Each selected row is deleted on its own. A failure shows a message and the loop
                 ' carries on; other results show nothing.
                 Select Case pessoasDigitais.ExcluirDigital(CInt(linha.Cells("id").Value))
-                    Case Comum.PessoasDigitais.ResultadoExclusaoDigital.RegistroNaoEncontrato
+                    Case Comum.PessoasDigitais.ResultadoExclusaoDigital.RegistroNaoEncontrado
                         MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), MsgBoxStyle.Exclamation)
 
-                    Case Comum.PessoasDigitais.ResultadoExclusaoDigital.UsuarioNaoEncontrato
+                    Case Comum.PessoasDigitais.ResultadoExclusaoDigital.UsuarioNaoEncontrado
                         MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), MsgBoxStyle.Exclamation)
 
                 End Select

@@ -55,10 +55,10 @@ Public Class frmMENSAGENS_ESPECIFICAS
         ' Only Incluir and Excluir are restricted here. Alterar stays enabled.
         btnINCLUIR.Enabled = Not restricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, _
                                                                      RestricoesCadastros.TiposTelasCadastro.MensagensEspecificas, _
-                                                                     RestricoesCadastros.TiposAcao.Inclusao)
+                                                                     RestricoesCadastros.TiposAcao.Incluir)
         btnEXCLUIR.Enabled = Not restricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, _
                                                                     RestricoesCadastros.TiposTelasCadastro.MensagensEspecificas, _
-                                                                    RestricoesCadastros.TiposAcao.Exclusao)
+                                                                    RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
     ' **** ROTINA DE CARREGAMENTO DE ITENS DAS COMBO ****
@@ -167,7 +167,7 @@ Public Class frmMENSAGENS_ESPECIFICAS
 
     ' **** ROTINA EXECUTADA NO CLIQUE DO BOTÃO EXCLUIR ****
     Private Sub btnEXCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEXCLUIR.Click
-        If Not Testa_Senha(Usuarios.TipoSenha.Exclusao_de_Registros) Then
+        If Not Testa_Senha(Usuarios.TipoSenha.Exclusao) Then
             Return
         End If
 
@@ -192,13 +192,13 @@ Public Class frmMENSAGENS_ESPECIFICAS
                 ' The loop stops at the first failure. Rows deleted before it stay deleted, and
                 ' the grid reloads either way.
                 Select Case mensagens.ExcluirMensagem(CInt(row.Cells("id").Value))
-                    Case ResultadoExclusaoMensagem.Msg_NaoExcluido
+                    Case ResultadoExclusaoMensagem.UsuarioNaoEncontrado
                         MessageBox.Show("Usuário não encontrado", Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit For
-                    Case ResultadoExclusaoMensagem.Msg_NaoExiste
+                    Case ResultadoExclusaoMensagem.RegistroNaoEncontrado
                         MessageBox.Show("Registro não encontrado", Me.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit For
-                    Case ResultadoExclusaoMensagem.Msg_Excluido
+                    Case ResultadoExclusaoMensagem.OK
                         'Mensagem excluída com sucesso
                 End Select
             Next row

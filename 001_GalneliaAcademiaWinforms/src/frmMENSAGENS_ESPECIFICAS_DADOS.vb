@@ -61,7 +61,7 @@ Public Class frmMENSAGENS_ESPECIFICAS_DADOS
             Dim rest As New Galnelia.Comum.RestricoesCadastros(DLLSessao)
             ' Only the edit path applies the Alterar restriction; new records keep Concluir
             ' enabled.
-            btnCONCLUIR.Enabled = Not rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.MENSAGENS_ESPECIFICAS, Galnelia.Comum.RestricoesCadastros.TiposAcao.Alterar)
+            btnCONCLUIR.Enabled = Not rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.MensagensEspecificas, Galnelia.Comum.RestricoesCadastros.TiposAcao.Alterar)
         End If
 
     End Sub
@@ -144,7 +144,7 @@ Public Class frmMENSAGENS_ESPECIFICAS_DADOS
     Private Sub btnCONCLUIR_Click(sender As System.Object, e As System.EventArgs) Handles btnCONCLUIR.Click
 
         ' A failed password leaves the form open with nothing saved.
-        If Not Testa_Senha(TipoSenha.Cadastros) Then
+        If Not Testa_Senha(TipoSenha.Cadastro) Then
             Exit Sub
         End If
 
@@ -181,19 +181,19 @@ Public Class frmMENSAGENS_ESPECIFICAS_DADOS
         End If
 
         Select Case Res
-            Case ResultadoGravacaoMensagem.MensagemInvalida
+            Case ResultadoGravacaoMensagem.MensagemCaracsInvalidos
                 MsgBox("O campo mensagem contém caracteres inválidos", MsgBoxStyle.Exclamation)
-            Case ResultadoGravacaoMensagem.MensagemPopupInvalida
+            Case ResultadoGravacaoMensagem.MensagemPopupCaracsInvalidos
                 MsgBox("O campo mensagem popup contém caracteres inválidos", MsgBoxStyle.Exclamation)
             Case ResultadoGravacaoMensagem.MensagemVazia
                 MsgBox("Você deve preencher a mensagem", MsgBoxStyle.Exclamation)
-            Case ResultadoGravacaoMensagem.PessoaVazia
+            Case ResultadoGravacaoMensagem.PessoaIDVazio
                 MsgBox("Você deve selecionar uma pessoa", MsgBoxStyle.Exclamation)
             Case ResultadoGravacaoMensagem.RegistroNaoEncontrado
                 MsgBox("Registro não encontrado", MsgBoxStyle.Exclamation)
             Case ResultadoGravacaoMensagem.UsuarioNaoEncontrado
                 MsgBox("Usuário não encontrado", MsgBoxStyle.Exclamation)
-            Case ResultadoGravacaoMensagem.Sucesso
+            Case ResultadoGravacaoMensagem.OK
                 My.Forms.frmMENSAGENS_ESPECIFICAS.AtualizaGrade()
                 Close()
         End Select

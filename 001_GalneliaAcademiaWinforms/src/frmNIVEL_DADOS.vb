@@ -68,7 +68,7 @@ Public Class frmNIVEL_DADOS
 
             ' Concluir is disabled only when the user has the edit restriction on this screen. New
             ' levels never reach this check.
-            btnCONCLUIR.Enabled = Not rstCADASTRO.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.CadastroNiveisAcesso, Galnelia.Comum.RestricoesCadastros.TiposAcao.Alterar)
+            btnCONCLUIR.Enabled = Not rstCADASTRO.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.NiveisDeAcesso, Galnelia.Comum.RestricoesCadastros.TiposAcao.Alterar)
 
 
         End If
@@ -95,7 +95,7 @@ Public Class frmNIVEL_DADOS
         Me.Left = 110
 
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         With dtITENS
             .Columns.Add("ID", GetType(Integer))
@@ -194,7 +194,7 @@ Public Class frmNIVEL_DADOS
     Private Sub btnCONCLUIR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
 
         ' The password is checked before anything is read or written.
-        If Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Cadastros) = False Then
+        If Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Cadastro) = False Then
             Exit Sub
         End If
 
@@ -229,24 +229,24 @@ Public Class frmNIVEL_DADOS
 
         Select Case eStatus
 
-            Case Niveis.ResultadoGravacaoNivelDeAcesso.CamposInvalidos
+            Case Niveis.ResultadoGravacaoNivelDeAcesso.DescricaoCaracsInvalidos
 
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo") & " " & "'" & DLLSessao.TraduzPalavra("Descrição") & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos") & ChrW(13) & "" & Galnelia.AcademiaWinforms.MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
                 Exit Sub
 
-            Case Niveis.ResultadoGravacaoNivelDeAcesso.CamposInvalidos_DescricaoJaExiste
+            Case Niveis.ResultadoGravacaoNivelDeAcesso.DescricaoJaExistente
 
                 MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um nivel cadastrado com esta descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
                 Exit Sub
 
-            Case Niveis.ResultadoGravacaoNivelDeAcesso.CamposInvalidos_DescricaoNaoInformada
+            Case Niveis.ResultadoGravacaoNivelDeAcesso.DescricaoVazio
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
                 Exit Sub
 
-            Case Niveis.ResultadoGravacaoNivelDeAcesso.NaoEncontrado
+            Case Niveis.ResultadoGravacaoNivelDeAcesso.RegistroNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Registro não Encontrado"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
 
@@ -288,13 +288,13 @@ Public Class frmNIVEL_DADOS
                 eStatusDois = DllNivelItens.IncluirItemNivel(rgNIVELITENS)
 
                 Select Case eStatusDois
-                    Case NiveisItens.ResultadoGravacaoItensNivelDeAcesso.ErroAoExcluirItensNivel
+                    Case NiveisItens.ResultadoGravacaoItensNivelDeAcesso.NivelIDVazio
                         MessageBox.Show(DLLSessao.TraduzPalavra("Erro ao salvar nível de acesso"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
-                    Case NiveisItens.ResultadoGravacaoItensNivelDeAcesso.ErroAoIncluirItensNivel
+                    Case NiveisItens.ResultadoGravacaoItensNivelDeAcesso.EquipamentoIDVazio
                         MessageBox.Show(DLLSessao.TraduzPalavra("Erro ao salvar nível de acesso"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
-                    Case NiveisItens.ResultadoGravacaoItensNivelDeAcesso.NaoEncontrado
+                    Case NiveisItens.ResultadoGravacaoItensNivelDeAcesso.RegistroNaoEncontrado
                         MessageBox.Show(DLLSessao.TraduzPalavra("Registro não Encontrado"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     Case NiveisItens.ResultadoGravacaoItensNivelDeAcesso.UsuarioNaoEncontrado

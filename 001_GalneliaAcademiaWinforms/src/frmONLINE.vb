@@ -21,13 +21,13 @@ Public Class frmONLINE
 
         ' Any other response leaves txtLIBERACAO's previous text and colour unchanged.
         Select Case DadoRegistro.Resposta
-            Case Comum.TiposRespostaOnline.ROA_AcessoNegado
+            Case Comum.TiposRespostaOnline.Negado
                 txtLIBERACAO.Text = "Acesso negado"
                 txtLIBERACAO.ForeColor = System.Drawing.Color.Red
-            Case Comum.TiposRespostaOnline.ROA_Entrada
+            Case Comum.TiposRespostaOnline.Entrada
                 txtLIBERACAO.Text = "Entrada"
                 txtLIBERACAO.ForeColor = System.Drawing.Color.Green
-            Case Comum.TiposRespostaOnline.ROA_Saida
+            Case Comum.TiposRespostaOnline.Saida
                 txtLIBERACAO.Text = "Saída"
                 txtLIBERACAO.ForeColor = System.Drawing.Color.Green
         End Select

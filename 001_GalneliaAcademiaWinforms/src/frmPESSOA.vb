@@ -239,7 +239,7 @@ Public Class frmPESSOA
 
     Private Sub AplicaFiltro()
         Dim dtLista As DataTable = CType(dgvGRADE.DataSource, DataTable)
-        txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
         If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
             Dim sb As New System.Text.StringBuilder

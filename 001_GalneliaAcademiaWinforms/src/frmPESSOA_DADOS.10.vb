@@ -129,7 +129,7 @@ Partial Public Class frmPESSOA_DADOS
             Dim stuListaRet As Academia.Relatorios.stuLISTAPESSOAS = rel.DtRelFichaInscricao(Nothing, Me.xID_PESSOA)
 
             ' On this result no report is built or shown.
-            If stuListaRet.resultado = Academia.Relatorios.ResultadoListagemPessoas.ErroArquivoInvalido Then
+            If stuListaRet.resultado = Academia.Relatorios.ResultadoListagemPessoas.FalhaAoAcessarRTF Then
                 MsgBox(DLLSessao.TraduzPalavra("Houve um erro ao abrir o arquivo. Certifique-se de que o mesmo seja um arquivo válido no formato RTF e não esteja sendo usado", False, False), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -307,7 +307,7 @@ Partial Public Class frmPESSOA_DADOS
 
             ' Same flow as lnkREL_FICHA_INSCRICAO_LinkClicked. Keep both in step when either
             ' changes.
-            If stuListaRet.resultado = Academia.Relatorios.ResultadoListagemPessoas.ErroArquivoInvalido Then
+            If stuListaRet.resultado = Academia.Relatorios.ResultadoListagemPessoas.FalhaAoAcessarRTF Then
                 MsgBox(DLLSessao.TraduzPalavra("Houve um erro ao abrir o arquivo. Certifique-se de que o mesmo seja um arquivo válido no formato RTF e não esteja sendo usado", False, False), MsgBoxStyle.Exclamation)
                 Exit Sub
             End If

@@ -34,16 +34,16 @@ Partial Public Class frmPESSOA_DADOS
             Procura_Item_Combo(cboNIVEL, stuPESS.NivelID.ToString)
             txtFOLHA.Text = stuPESS.NFolha
 
-            ' The combo items must be in the order Ativo, Bloqueado, Provisorio, Demitido. Any
+            ' The combo items must be in the order Ativo, Bloqueado, Livre, Desligado. Any
             ' other state leaves the current selection unchanged.
             Select Case stuPESS.Estado
                 Case TipoEstadoPessoa.Ativo
                     cboESTADO.SelectedIndex = 0
                 Case TipoEstadoPessoa.Bloqueado
                     cboESTADO.SelectedIndex = 1
-                Case TipoEstadoPessoa.Provisorio
+                Case TipoEstadoPessoa.Livre
                     cboESTADO.SelectedIndex = 2
-                Case TipoEstadoPessoa.Demitido
+                Case TipoEstadoPessoa.Desligado
                     cboESTADO.SelectedIndex = 3
             End Select
             ' Keeps the state as loaded, apart from the combo the user can change.
@@ -273,9 +273,9 @@ Partial Public Class frmPESSOA_DADOS
                         cboESTADO.SelectedIndex = 0
                     Case TipoEstadoPessoa.Bloqueado
                         cboESTADO.SelectedIndex = 1
-                    Case TipoEstadoPessoa.Provisorio
+                    Case TipoEstadoPessoa.Livre
                         cboESTADO.SelectedIndex = 2
-                    Case TipoEstadoPessoa.Demitido
+                    Case TipoEstadoPessoa.Desligado
                         cboESTADO.SelectedIndex = 3
                 End Select
                 Procura_Item_Combo(cboHORARIO, stuPESS.HorarioID.ToString)

@@ -73,15 +73,15 @@ Partial Public Class frmPESSOA_DADOS
         Dado_Pessoa.EmpresaID = cboEMPRESA.SelectedValue
         Dado_Pessoa.ClassificacaoID = cboCLASSIF.SelectedValue
         Dado_Pessoa.NFolha = txtFOLHA.Text
-        ' The combo index order must stay 0 Ativo, 1 Inativo, 2 Suspenso, 3 Desligado. With no
+        ' The combo index order must stay 0 Ativo, 1 Bloqueado, 2 Livre, 3 Desligado. With no
         ' selection (-1), Estado keeps its default value.
         Select Case cboESTADO.SelectedIndex
             Case 0
                 Dado_Pessoa.Estado = TipoEstadoPessoa.Ativo
             Case 1
-                Dado_Pessoa.Estado = TipoEstadoPessoa.Inativo
+                Dado_Pessoa.Estado = TipoEstadoPessoa.Bloqueado
             Case 2
-                Dado_Pessoa.Estado = TipoEstadoPessoa.Suspenso
+                Dado_Pessoa.Estado = TipoEstadoPessoa.Livre
             Case 3
                 Dado_Pessoa.Estado = TipoEstadoPessoa.Desligado
         End Select
@@ -266,183 +266,174 @@ Partial Public Class frmPESSOA_DADOS
         ' labels that can be renamed come from RetornaNomeCampo, so messages follow the configured
         ' names.
         Select Case resultadoEnvio
-            Case ResultadoGravacaoPessoa.CampoNaoEspecificadoErro
+            Case ResultadoGravacaoPessoa.NomeVazio
                 Mens_erro(DLLSessao.TraduzPalavra("Preencha o campo") + " " + DLLSessao.TraduzPalavra("nome") + " " + DLLSessao.TraduzPalavra("corretamente"), False, txtNOME)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharBairro
+            Case ResultadoGravacaoPessoa.BairroCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Bairro") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtBAIRRO)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharCargo
+            Case ResultadoGravacaoPessoa.CargoCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Cargo") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtCARGO)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharCelular
+            Case ResultadoGravacaoPessoa.CelularCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Celular") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtCELULAR)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharCep
+            Case ResultadoGravacaoPessoa.CepCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("CEP") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, mskCEP)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharCidade
+            Case ResultadoGravacaoPessoa.CidadeCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Cidade") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtCIDADE)
                 Exit Select
-            Case ResultadoGravacaoPessoa.ClassificacaoNaoEspecificadaErro
+            Case ResultadoGravacaoPessoa.ClassificacaoIDVazia
                 Mens_erro(DLLSessao.TraduzPalavra("Preencha o campo") + " " + "'" + DLLSessao.TraduzPalavra("Classificação") + "'", False, cboCLASSIF)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharCpf
+            Case ResultadoGravacaoPessoa.CPFCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Cpf") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtCPF)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharEmail
+            Case ResultadoGravacaoPessoa.EmailCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("E-Mail") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtEMAIL)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharEmpresaFone
+            Case ResultadoGravacaoPessoa.EmpresaFoneCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Fone da Empresa") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtEMPRESA_FONE)
                 Exit Select
-            Case ResultadoGravacaoPessoa.EmpresaNaoEspecificadaErro
+            Case ResultadoGravacaoPessoa.EmpresaIDVazia
                 Mens_erro(DLLSessao.TraduzPalavra("Preencha o campo") + " " + "'" + DLLSessao.TraduzPalavra("Empresa") + "'", False, cboEMPRESA)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharEmpresaNome
+            Case ResultadoGravacaoPessoa.EmpresaNomeCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Nome da Empresa") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtNOME_EMPRESA)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharEndereco
+            Case ResultadoGravacaoPessoa.EnderecoCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Endereço") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtENDERECO)
                 Exit Select
-            Case ResultadoGravacaoPessoa.EstadoCivilNaoEspecificadoErro
+            Case ResultadoGravacaoPessoa.EstadoCivilIDVazio
                 Mens_erro(DLLSessao.TraduzPalavra("Preencha o campo") + " " + "'" + DLLSessao.TraduzPalavra("Estado Civil") + "'", True, cboESTADO_CIVIL)
                 Exit Select
-            Case ResultadoGravacaoPessoa.HorerioNaoEspecificadoErro
+            Case ResultadoGravacaoPessoa.HorarioIDVazio
                 Mens_erro(DLLSessao.TraduzPalavra("Preencha o campo") + " " + "'" + DLLSessao.TraduzPalavra("Horário") + "'", False, cboHORARIO)
                 Exit Select
             ' The provisional panel is shown first so the control to be focused is visible.
-            Case ResultadoGravacaoPessoa.InconsistenciaDataProvisorio
+            Case ResultadoGravacaoPessoa.InconsistenciaDatasProvisorio
                 pnlPROVISORIO.Visible = True
                 Mens_erro(DLLSessao.TraduzPalavra("Inconsistência nas datas do " + DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NProvisorio", "Nº Provisório")), False, mskPROVISORIO_INICIO)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InconsistenciaValidade
+            Case ResultadoGravacaoPessoa.InconsistenciaDatasValidade
                 Mens_erro(DLLSessao.TraduzPalavra("Inconsistência nas datas de validade"), False, mskDATA_INI)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharNaturalidade
+            Case ResultadoGravacaoPessoa.NaturalidadeCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Naturalidade") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtNATURALIDADE)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharNfolha
+            Case ResultadoGravacaoPessoa.NFolhaCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra(DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NFolha", "Nº Provisório")) + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), False, txtFOLHA)
                 Exit Select
-            Case ResultadoGravacaoPessoa.JaExisteNFolha
+            Case ResultadoGravacaoPessoa.NFolhaJaExistente
                 Mens_erro(DLLSessao.TraduzPalavra("Já existe uma pessoa cadastrada com este") + " " + DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NFolha", "Nº Provisório"), False, txtFOLHA)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharNIdentificador
+            Case ResultadoGravacaoPessoa.NIdentificadorCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra(DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório")) + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), False, txtMATRICULA)
                 Exit Select
-            Case ResultadoGravacaoPessoa.JaExisteNIdentificador
+            Case ResultadoGravacaoPessoa.NIdentificadorJaExistenteEmNIdentificador
                 Mens_erro(DLLSessao.TraduzPalavra("Já existe uma pessoa cadastrada com este") + " " + DLLSessao.TraduzPalavra(DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório")), False, txtMATRICULA)
                 Exit Select
-            Case ResultadoGravacaoPessoa.JaExisteNProvisorioId
+            Case ResultadoGravacaoPessoa.NIdentificadorJaExistenteEmNProvisorio
                 Mens_erro(DLLSessao.TraduzPalavra("Já existe uma pessoa cadastrada com este") + " " + DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório") + " em " + DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NProvisorio", "Nº Provisório"), False, txtPROVISORIO)
                 Exit Select
-            Case ResultadoGravacaoPessoa.NivelNaoEspecificadoErro
+            Case ResultadoGravacaoPessoa.NivelIDVazio
                 Mens_erro(DLLSessao.TraduzPalavra("Preencha o campo") + " " + "'Nível'", False, cboNIVEL)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharNome
+            Case ResultadoGravacaoPessoa.NomeCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Nome") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), False, txtNOME)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharNomeMae
+            Case ResultadoGravacaoPessoa.NomeMaeCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Nome da Mãe") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtMAE)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharNomePai
+            Case ResultadoGravacaoPessoa.NomePaiCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Nome do Pai") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtPAI)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharNProvisorio
+            Case ResultadoGravacaoPessoa.NProvisorioCaracsInvalidos
                 pnlPROVISORIO.Visible = True
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NProvisorio", "Nº Provisório") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), False, txtPROVISORIO)
                 Exit Select
-            Case ResultadoGravacaoPessoa.JaExisteNProvisorio
+            Case ResultadoGravacaoPessoa.NProvisorioJaExistenteEmNIdentificador
                 pnlPROVISORIO.Visible = True
                 Mens_erro(DLLSessao.TraduzPalavra("Esse " + DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NProvisorio", "Nº Provisório").ToLower + " já está sendo utilizado") + " " + DLLSessao.TraduzPalavra("como") + " " + DLLSessao.TraduzPalavra(DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório")), False, txtPROVISORIO)
                 Exit Select
-            Case ResultadoGravacaoPessoa.JaExisteAlguemComEsseNProvisorio
+            Case ResultadoGravacaoPessoa.NProvisorioJaExistenteEmNProvisorio
                 pnlPROVISORIO.Visible = True
                 Mens_erro(DLLSessao.TraduzPalavra("Esse " + DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NProvisorio", "Nº Provisório").ToLower + " já está sendo utilizado"), False, txtPROVISORIO)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharObs
+            Case ResultadoGravacaoPessoa.OBSCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Obs") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), False, txtOBS)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharPais
+            Case ResultadoGravacaoPessoa.PaisCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("País") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtNACIONALIDADE)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharRamal
+            Case ResultadoGravacaoPessoa.RamalCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Ramal") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtEMPRESA_RAMAL)
                 Exit Select
-            Case ResultadoGravacaoPessoa.RegistroNaoEncontradoErro
+            Case ResultadoGravacaoPessoa.RegistroNaoEncontrado
                 Mens_erro(DLLSessao.TraduzPalavra("Registro não encontrado"), False, Nothing)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharRg
+            Case ResultadoGravacaoPessoa.RGCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("RG") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtRG)
                 Exit Select
-            Case ResultadoGravacaoPessoa.JaExisteRg
+            Case ResultadoGravacaoPessoa.RGJaExistente
                 Mens_erro(DLLSessao.TraduzPalavra("Já existe um registro com o RG informado"), True, txtRG)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharRgSsp
+            Case ResultadoGravacaoPessoa.RGSSPCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("SSP") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtSSP)
                 Exit Select
-            ' This result and the two schedule and filter results show no message, but they still
-            ' stop the save below.
-            Case ResultadoGravacaoPessoa.ValidadeInconsistencia
-
-                Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharTelefone
+            Case ResultadoGravacaoPessoa.TelefoneCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Telefone") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtTELEFONE)
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharUf
+            Case ResultadoGravacaoPessoa.UFCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("UF") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtESTADO)
                 Exit Select
-            Case ResultadoGravacaoPessoa.UsuarioAlteradorNaoEncontrado
+            Case ResultadoGravacaoPessoa.UsuarioNaoEncontrado
                 Mens_erro(DLLSessao.TraduzPalavra("Usuário não encontrado"), False, Nothing)
-            Case ResultadoGravacaoPessoa.HorariosErro
-
-            Case ResultadoGravacaoPessoa.FiltrosErro
-
-            Case ResultadoGravacaoPessoa.NFolhaNaoEspecificadoErro
+            Case ResultadoGravacaoPessoa.NFolhaVazio
                 Mens_erro(DLLSessao.TraduzPalavra("Preencha o campo") + " '" + DLLSessao.TraduzPalavra(DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NFolha", "Nº Provisório")) + "' " + DLLSessao.TraduzPalavra("corretamente"), True, txtFOLHA)
                 Exit Select
-            Case ResultadoGravacaoPessoa.NIdentificadorIgualNProvisorio
+            Case ResultadoGravacaoPessoa.NIdentificadorIgualProvisorio
                 Mens_erro(DLLSessao.TraduzPalavra("O") + " " + lblN_IDENTIFICADOR.Text + " " + DLLSessao.TraduzPalavra("deve ser diferente de") + " " + lblPROVISORIO.Text, False, txtMATRICULA)
                 Exit Select
             ' Billing fields sit inside two panels, so Mens_erro receives Nothing and the panels
             ' are shown before focusing the field.
-            Case ResultadoGravacaoPessoa.InvalidCharCobrancaBairro
+            Case ResultadoGravacaoPessoa.CobrancaBairroCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Bairro") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), False, Nothing)
                 pnlADICIONAIS.Visible = True
                 pnlCOBRANCA.Visible = True
                 txtCOBRANCA_BAIRRO.Focus()
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharCobrancaCep
+            Case ResultadoGravacaoPessoa.CobrancaCEPCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("CEP") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), False, Nothing)
                 pnlADICIONAIS.Visible = True
                 pnlCOBRANCA.Visible = True
                 txtCOBRANCA_CEP.Focus()
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharCobrancaCidade
+            Case ResultadoGravacaoPessoa.CobrancaCidadeCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Cidade") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), False, Nothing)
                 pnlADICIONAIS.Visible = True
                 pnlCOBRANCA.Visible = True
                 txtCOBRANCA_CIDADE.Focus()
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharCobrancaEndereco
+            Case ResultadoGravacaoPessoa.CobrancaEnderecoCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Endereco") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), False, Nothing)
                 pnlADICIONAIS.Visible = True
                 pnlCOBRANCA.Visible = True
                 txtCOBRANCA_ENDERECO.Focus()
                 Exit Select
-            Case ResultadoGravacaoPessoa.InvalidCharCobrancaUf
+            Case ResultadoGravacaoPessoa.CobrancaEstadoCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Estado") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), False, Nothing)
                 pnlADICIONAIS.Visible = True
                 pnlCOBRANCA.Visible = True
                 txtCOBRANCA_ESTADO.Focus()
                 Exit Select
-            Case ResultadoGravacaoPessoa.NaoPodeLimparNIdentificador
+            Case ResultadoGravacaoPessoa.PerigoDigitaisCadastradas
                 Mens_erro(DLLSessao.TraduzPalavra("Não é possível limpar o campo") + " " + DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório") + " " + DLLSessao.TraduzPalavra("enquanto houver biometrias cadastradas para esta pessoa."), False, Nothing)
                 Exit Select
             ' Both panels are brought to the front and shown before the message, so the focused
             ' box is visible.
-            Case ResultadoGravacaoPessoa.InvalidCharSenhaConsumo
+            Case ResultadoGravacaoPessoa.SenhaConsumoCaracteresInvalidos
                 pnlADICIONAIS.BringToFront()
                 pnlADICIONAIS.Visible = True
 

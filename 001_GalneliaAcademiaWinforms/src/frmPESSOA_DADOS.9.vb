@@ -232,7 +232,7 @@ Partial Public Class frmPESSOA_DADOS
         ' that had no id when Concluir was pressed.
         Dim novo As Boolean = (xID_PESSOA = 0)
 
-        If Not Testa_Senha(TipoSenha.Alterar) Then Exit Sub
+        If Not Testa_Senha(TipoSenha.Cadastro) Then Exit Sub
 
         Dim turmasClass As New Turmas(DLLSessao)
 
@@ -449,7 +449,7 @@ Partial Public Class frmPESSOA_DADOS
 
         ' The card value reaches txtMATRICULA only when no error is reported; otherwise the field
         ' is left as it was.
-        If (retorno.Erro = CartoesMifare.ErroHMiFare.Nenhum) Then
+        If (retorno.Erro = CartoesMifare.ErroHMiFare.OK) Then
             txtMATRICULA.Text = n_identificador
         Else
             MsgBox(retorno.Mensagem, MsgBoxStyle.Exclamation)
@@ -470,7 +470,7 @@ Partial Public Class frmPESSOA_DADOS
         mifare = cMifare.HMifareLerGravar(CartoesMifare.TipoAcaoHMifare.Gravar, txtMATRICULA.Text)
 
         Select Case mifare.Erro
-            Case CartoesMifare.ErroHMiFare.Nenhum
+            Case CartoesMifare.ErroHMiFare.OK
                 MsgBox(DLLSessao.TraduzPalavra("Os dados foram gravados com sucesso"), MsgBoxStyle.Information)
 
             Case Else

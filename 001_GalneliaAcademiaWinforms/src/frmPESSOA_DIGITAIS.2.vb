@@ -98,13 +98,13 @@ Partial Public Class frmPESSOA_DIGITAIS
 
         EncheComboBiometria(False)
         ' With exactly one type it is preselected. Master is only allowed for Henry7x, Tecnibra
-        ' and Nenhum, and for any other type it is unchecked so it is not saved.
+        ' and NaoInformado, and for any other type it is unchecked so it is not saved.
         If Me.tipos_scanner.Length = 1 Then
             Me.tipo_biometria_selecionada = Me.tipos_scanner(0)
 
             If Me.tipo_biometria_selecionada = TiposBiometrias.Henry7x Or
-               Me.tipo_biometria_selecionada = TiposBiometrias.Tecnibra Or
-               Me.tipo_biometria_selecionada = TiposBiometrias.Nenhum Then
+               Me.tipo_biometria_selecionada = TiposBiometrias.TecnibraIhm Or
+               Me.tipo_biometria_selecionada = TiposBiometrias.NaoInformado Then
                 Me.chkMASTER.Enabled = True
             Else
                 Me.chkMASTER.Checked = False
@@ -166,9 +166,9 @@ Partial Public Class frmPESSOA_DIGITAIS
                 ' The stored finger index becomes a letter: 0 gives "A", 2 gives "C".
                 .Rows(i).Item("dedo_nome") = Chr(CInt(.Rows(i).Item("dedo")) + 65)
 
-                ' A NULL type is shown as Nenhum.
+                ' A NULL type is shown as NaoInformado.
                 If .Rows(i).Item("tipo_biometria") Is DBNull.Value Then
-                    tipo_biometria = TiposBiometrias.Nenhum
+                    tipo_biometria = TiposBiometrias.NaoInformado
                 Else
                     ' The text is converted implicitly to the enum; a non-numeric value throws
                     ' here.
@@ -176,7 +176,7 @@ Partial Public Class frmPESSOA_DIGITAIS
                 End If
 
                 Select Case tipo_biometria
-                    Case TiposBiometrias.Nenhum
+                    Case TiposBiometrias.NaoInformado
                         .Rows(i).Item("biometria_nome") = "Não informado"
 
                     Case TiposBiometrias.Henry7x
@@ -191,7 +191,7 @@ Partial Public Class frmPESSOA_DIGITAIS
                     Case TiposBiometrias.DigiconSagem
                         .Rows(i).Item("biometria_nome") = "Digicon - Sagem"
 
-                    Case TiposBiometrias.Tecnibra
+                    Case TiposBiometrias.TecnibraIhm
                         .Rows(i).Item("biometria_nome") = "Tecnibra"
 
                     Case TiposBiometrias.TrixXTM
@@ -274,9 +274,9 @@ Partial Public Class frmPESSOA_DIGITAIS
 
             .Columns(9).Visible = False
 
-            If DLLSessao.TipoBancoDeDados = TiposBancoDeDados.PostgreSQL Or
-               DLLSessao.TipoBancoDeDados = TiposBancoDeDados.MySQL Or
-               DLLSessao.TipoBancoDeDados = TiposBancoDeDados.MultiWeb Then
+            If DLLSessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Or
+               DLLSessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Or
+               DLLSessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Then
                 ' Each checkbox column copies header, width, position and alignment from the bound
                 ' column of the same name, so those must be set before this block. The bound
                 ' column is then hidden.
@@ -398,8 +398,8 @@ Partial Public Class frmPESSOA_DIGITAIS
                 Return False
             End If
         Else
-            ' Type Nenhum has no limit check when several scanner types exist.
-            If Me.tipo_biometria_selecionada <> TiposBiometrias.Nenhum Then
+            ' Type NaoInformado has no limit check when several scanner types exist.
+            If Me.tipo_biometria_selecionada <> TiposBiometrias.NaoInformado Then
                 Dim total_mesmo_tipo As Integer = 0
 
                 Dim linha As Integer

@@ -10,8 +10,8 @@ Partial Public Class frmPESSOA_DIGITAIS
     Private Sub lnkCAPTURAR_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCAPTURAR.LinkClicked
 
         ' e is Nothing when this is called from code rather than by a real click. Tecnibra, or
-        ' several scanner types other than Camera, first need an equipment choice.
-        If (tipo_biometria_selecionada = TiposBiometrias.Tecnibra And e Is Nothing) OrElse (tipos_scanner.Length > 1 And e Is Nothing And tipo_biometria_selecionada <> TiposBiometrias.Camera) Then
+        ' several scanner types other than NaoInformado, first need an equipment choice.
+        If (tipo_biometria_selecionada = TiposBiometrias.TecnibraIhm And e Is Nothing) OrElse (tipos_scanner.Length > 1 And e Is Nothing And tipo_biometria_selecionada <> TiposBiometrias.NaoInformado) Then
 
             ' With Tecnibra as the only type and a single equipment there is nothing to choose, so
             ' the choice is confirmed directly.
@@ -23,7 +23,7 @@ Partial Public Class frmPESSOA_DIGITAIS
 
             cmbSEL_EQUIP.Enabled = True
 
-        ElseIf (Not e Is Nothing And tipo_biometria_selecionada = TiposBiometrias.Tecnibra And CInt(pnlDIGITAL.Tag) <> 0) Then
+        ElseIf (Not e Is Nothing And tipo_biometria_selecionada = TiposBiometrias.TecnibraIhm And CInt(pnlDIGITAL.Tag) <> 0) Then
 
             'Aqui eu teste, pois O evento LinkClicked só era executado uma vez
             If TestaSomenteTecnibraComUmEquipamento() Then Exit Sub
@@ -34,7 +34,7 @@ Partial Public Class frmPESSOA_DIGITAIS
             pnlSELECIONAR_EQUIP.BringToFront()
 
             For i As Integer = 0 To cmbSEL_EQUIP.Items.Count - 1
-                If CType(CType(cmbSEL_EQUIP.Items(i), DataRowView)("id"), TiposBiometrias) = TiposBiometrias.Tecnibra Then
+                If CType(CType(cmbSEL_EQUIP.Items(i), DataRowView)("id"), TiposBiometrias) = TiposBiometrias.TecnibraIhm Then
                     cmbSEL_EQUIP.SelectedIndex = i
                     Exit For
                 End If
@@ -42,8 +42,8 @@ Partial Public Class frmPESSOA_DIGITAIS
 
             cmbSEL_EQUIP.Enabled = False
 
-        ElseIf (tipo_biometria_selecionada = TiposBiometrias.SagemReader) Then
-            ' Sagem captures once and accepts at once, without the capture panel.
+        ElseIf (tipo_biometria_selecionada = TiposBiometrias.DigiconSagem) Then
+            ' DigiconSagem captures once and accepts at once, without the capture panel.
             CapturaSagem()
 
         Else
@@ -64,7 +64,7 @@ Partial Public Class frmPESSOA_DIGITAIS
         Dim scDig As New ScannersDigitais(DLLSessao)
         Dim templateSagem As TemplateScanner
 
-        templateSagem = scDig.CapturaUma(TiposBiometrias.SagemReader)
+        templateSagem = scDig.CapturaUma(TiposBiometrias.DigiconSagem)
 
         If templateSagem.Falha Then
             MsgBox(templateSagem.MensagemFalha, MsgBoxStyle.Critical)
@@ -85,7 +85,7 @@ Partial Public Class frmPESSOA_DIGITAIS
     End Sub
 
     Private Function TestaSomenteTecnibraComUmEquipamento() As Boolean
-        If CShort(cmbSEL_EQUIP.SelectedValue) = TiposBiometrias.Tecnibra And cmbCAP_EQUIP.Items.Count = 1 And cmbSEL_EQUIP.Items.Count = 1 Then
+        If CShort(cmbSEL_EQUIP.SelectedValue) = TiposBiometrias.TecnibraIhm And cmbCAP_EQUIP.Items.Count = 1 And cmbSEL_EQUIP.Items.Count = 1 Then
             cmdOK_SEL_EQUIP_Click(Nothing, Nothing)
             Return True
         Else
@@ -100,8 +100,8 @@ Partial Public Class frmPESSOA_DIGITAIS
 
         Dim dScan As New ScannersDigitais(DLLSessao)
 
-        ' Face keeps a single capture, so a second one is refused while one is kept.
-        If (tipo_biometria_selecionada = TiposBiometrias.Face And Not IsNothing(melhor_template.Template)) Then
+        ' NaoInformado keeps a single capture, so a second one is refused while one is kept.
+        If (tipo_biometria_selecionada = TiposBiometrias.NaoInformado And Not IsNothing(melhor_template.Template)) Then
             MsgBox(DLLSessao.TraduzPalavra("É possível capturar somente uma biometria"), MsgBoxStyle.Critical)
             Return
         End If
@@ -116,7 +116,7 @@ Partial Public Class frmPESSOA_DIGITAIS
 
         pnlDIG_CAPS.Refresh()
 
-        ' A non-Nothing Tag keeps the "continue" text set by the Henry7Fx repeat below.
+        ' A non-Nothing Tag keeps the "continue" text set by the Galnelia repeat below.
         If lblAVISO.Tag Is Nothing Then lblAVISO.Text = MSG_Insira_Biometria()
 
         Application.DoEvents()
@@ -128,12 +128,12 @@ Partial Public Class frmPESSOA_DIGITAIS
 
         Application.DoEvents()
 
-        If (tipo_biometria_selecionada = TiposBiometrias.Henry7Fx) Then
+        If (tipo_biometria_selecionada = TiposBiometrias.Galnelia) Then
             If Not t_captura.Falha Then
 
                 imgDIG_PRINC.Image = t_captura.Imagem
 
-                ' Henry7Fx quality is a level shown as translated text, not as a number.
+                ' Galnelia quality is a level shown as translated text, not as a number.
                 lblQUALIDADE.Text = DLLSessao.TraduzPalavra(TextoQualidadeBiometria(CType(t_captura.Qualidade, QualidadeBiometria)), False, False)
 
                 AdicionaDigital(t_captura)
@@ -164,10 +164,10 @@ Partial Public Class frmPESSOA_DIGITAIS
                 End If
             End If
         Else
-            ' Face, and Tecnibra with a non-zero equipment, keep the current main image. This is
+            ' NaoInformado, and Tecnibra with a non-zero equipment, keep the current main image. This is
             ' the same rule as in LimparDigitais.
-            If tipo_biometria_selecionada <> TiposBiometrias.Face AndAlso _
-                (tipo_biometria_selecionada <> TiposBiometrias.Tecnibra OrElse CInt(cmbCAP_EQUIP.SelectedValue) = 0) Then 'Scanner Tecnibra - Captura sem digital ele tem que exibir a imagem
+            If tipo_biometria_selecionada <> TiposBiometrias.NaoInformado AndAlso _
+                (tipo_biometria_selecionada <> TiposBiometrias.TecnibraIhm OrElse CInt(cmbCAP_EQUIP.SelectedValue) = 0) Then 'Scanner Tecnibra - Captura sem digital ele tem que exibir a imagem
 
                 imgDIG_PRINC.Image = t_captura.Imagem
 
@@ -186,9 +186,9 @@ Partial Public Class frmPESSOA_DIGITAIS
             End If
         End If
 
-        ' For Face, the first thumbnail, found by the name ListaDigitais gives it, is replaced
+        ' For NaoInformado, the first thumbnail, found by the name ListaDigitais gives it, is replaced
         ' with a fixed picture.
-        If tipo_biometria_selecionada = TiposBiometrias.Face And t_captura.Qualidade > 0 Then
+        If tipo_biometria_selecionada = TiposBiometrias.NaoInformado And t_captura.Qualidade > 0 Then
             Dim pictBox As PictureBox = Me.Controls.Find("PictureBoxDig0", True)(0)
 
             pictBox.Image = My.Resources.mao_pqn
@@ -250,7 +250,7 @@ Partial Public Class frmPESSOA_DIGITAIS
 
                 ' With a Tecnibra equipment chosen, a fixed picture stands in for every capture
                 ' image.
-                If (tipo_biometria_selecionada = TiposBiometrias.Tecnibra _
+                If (tipo_biometria_selecionada = TiposBiometrias.TecnibraIhm _
                     AndAlso CInt(cmbCAP_EQUIP.SelectedValue) <> 0) Then
 
                     .Image = My.Resources.biometria
@@ -264,9 +264,9 @@ Partial Public Class frmPESSOA_DIGITAIS
 
             pnlDIG_CAPS.Controls.Add(LPictureBox)
 
-            ' Henry7Fx always shows a quality row, translated from its level. Other types hide a
+            ' Galnelia always shows a quality row, translated from its level. Other types hide a
             ' zero quality.
-            If lstTEMPLATES(number).Qualidade <> 0 Or tipo_biometria_selecionada = TiposBiometrias.Henry7Fx Then
+            If lstTEMPLATES(number).Qualidade <> 0 Or tipo_biometria_selecionada = TiposBiometrias.Galnelia Then
                 Dim qualidade As New Label
 
                 With qualidade
@@ -285,7 +285,7 @@ Partial Public Class frmPESSOA_DIGITAIS
                     .Size = New Size(31, 23)
                     .TextAlign = ContentAlignment.TopRight
                     .Font = New Font(.Font, FontStyle.Bold)
-                    If tipo_biometria_selecionada = TiposBiometrias.Henry7Fx Then
+                    If tipo_biometria_selecionada = TiposBiometrias.Galnelia Then
                         .Text = DLLSessao.TraduzPalavra(TextoQualidadeBiometria(CType(lstTEMPLATES(number).Qualidade, QualidadeBiometria)), False, False)
                     Else
                         .Text = lstTEMPLATES(number).Qualidade.ToString()
@@ -351,7 +351,7 @@ Partial Public Class frmPESSOA_DIGITAIS
 
         melhor_template = Nothing
 
-        If tipo_biometria_selecionada <> TiposBiometrias.Face AndAlso (tipo_biometria_selecionada <> TiposBiometrias.Tecnibra OrElse CInt(cmbCAP_EQUIP.SelectedValue) = 0) Then
+        If tipo_biometria_selecionada <> TiposBiometrias.NaoInformado AndAlso (tipo_biometria_selecionada <> TiposBiometrias.TecnibraIhm OrElse CInt(cmbCAP_EQUIP.SelectedValue) = 0) Then
 
             imgDIG_PRINC.Image = Nothing
 
@@ -374,15 +374,15 @@ Partial Public Class frmPESSOA_DIGITAIS
         Dim strMin As String
         Dim scDigitais As New ScannersDigitais(DLLSessao)
 
-        If tipo_biometria_selecionada = TiposBiometrias.Tecnibra Then
+        If tipo_biometria_selecionada = TiposBiometrias.TecnibraIhm Then
 
             strMin = DLLSessao.LerConfig("IHM_Minimo_Cadastro")
 
-        ElseIf tipo_biometria_selecionada = TiposBiometrias.SagemReader Then
+        ElseIf tipo_biometria_selecionada = TiposBiometrias.DigiconSagem Then
 
             strMin = "1"
 
-        ElseIf tipo_biometria_selecionada = TiposBiometrias.TrixLeitorFacial Then
+        ElseIf tipo_biometria_selecionada = TiposBiometrias.TrixXTM Then
 
             strMin = DLLSessao.LerConfig("TRIX_Minimo_Captura")
 
@@ -390,12 +390,12 @@ Partial Public Class frmPESSOA_DIGITAIS
 
             strMin = DLLSessao.LerConfig("Anviz_Minimo_Captura")
 
-        ElseIf tipo_biometria_selecionada = TiposBiometrias.Henry7Fx Then
+        ElseIf tipo_biometria_selecionada = TiposBiometrias.Galnelia Then
 
             Dim biometria = (New BiometriaGalnelia(DLLSessao))
             Dim config = biometria.RetornaConfiguracaoGeral()
 
-            ' For Henry7Fx, a best capture below the minimum quality is never saved. The user may
+            ' For Galnelia, a best capture below the minimum quality is never saved. The user may
             ' restart or go back, and either way this exits.
             If melhor_template.Template IsNot Nothing AndAlso melhor_template.Qualidade < config.QualidadeMinima Then
                 If MsgBox(DLLSessao.TraduzPalavra("A biometria informada não é de boa qualidade. Deseja reiniciar o processo de captura?"), MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -413,9 +413,9 @@ Partial Public Class frmPESSOA_DIGITAIS
 
         End If
 
-        ' An empty setting falls back to 2. Face needs only 1.
+        ' An empty setting falls back to 2. NaoInformado needs only 1.
         If strMin.Length = 0 Then strMin = "2"
-        If tipo_biometria_selecionada = TiposBiometrias.Face Then strMin = "1"
+        If tipo_biometria_selecionada = TiposBiometrias.NaoInformado Then strMin = "1"
 
         ' Fewer captures than the minimum are refused: with a minimum of 3, two captures are not
         ' enough.
@@ -433,7 +433,7 @@ Partial Public Class frmPESSOA_DIGITAIS
 
                 EncheCombos()
 
-                If TiposBiometrias.Henry7Fx = tipo_biometria_selecionada Then
+                If TiposBiometrias.Galnelia = tipo_biometria_selecionada Then
                     Me.txtQUALIDADE.Text = DLLSessao.TraduzPalavra(TextoQualidadeBiometria(CType(melhor_template.Qualidade, QualidadeBiometria)), False, False)
                 Else
                     Me.txtQUALIDADE.Text = melhor_template.Qualidade.ToString()

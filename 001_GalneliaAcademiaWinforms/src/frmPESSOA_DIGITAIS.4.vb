@@ -8,7 +8,7 @@ Partial Public Class frmPESSOA_DIGITAIS
     Private Sub btnDIG_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDIG_OK.Click
         ' For Trix, a Tag above zero means an existing record is being edited. Its stored template
         ' is read back and passed to AdicionaDigital before the empty-capture check below.
-        Dim digital_reconhecida As Boolean = Me.tipo_biometria_selecionada = Galnelia.Comum.ScannersDigitais.TiposBiometrias.Trix AndAlso pnlDIGITAL.Tag > 0
+        Dim digital_reconhecida As Boolean = Me.tipo_biometria_selecionada = Galnelia.Comum.ScannersDigitais.TiposBiometrias.TrixXTM AndAlso pnlDIGITAL.Tag > 0
         If digital_reconhecida Then
             Dim template_reconhecido As New Galnelia.Comum.ScannersDigitais.TemplateScanner
 
@@ -26,8 +26,8 @@ Partial Public Class frmPESSOA_DIGITAIS
             End Using
         End If
 
-        ' Only iClass may be saved with no captured readings. Every other type needs at least one.
-        If Me.lstTEMPLATES.Count = 0 AndAlso Me.tipo_biometria_selecionada <> Galnelia.Comum.ScannersDigitais.TiposBiometrias.iClass Then
+        ' Only PrimmeArgos may be saved with no captured readings. Every other type needs at least one.
+        If Me.lstTEMPLATES.Count = 0 AndAlso Me.tipo_biometria_selecionada <> Galnelia.Comum.ScannersDigitais.TiposBiometrias.PrimmeArgos Then
             MsgBox(DLLSessao.TraduzPalavra("É necessário capturar biometrias para completar o cadastro"), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -101,7 +101,7 @@ Partial Public Class frmPESSOA_DIGITAIS
                     Me.btnDIG_OK.Enabled = True
                     Exit Sub
                 End If
-            ElseIf Me.tipo_biometria_selecionada = ScannersDigitais.TiposBiometrias.Topdata OrElse Me.tipo_biometria_selecionada = ScannersDigitais.TiposBiometrias.Handkey OrElse Me.tipo_biometria_selecionada = ScannersDigitais.TiposBiometrias.Tecnibra Then
+            ElseIf Me.tipo_biometria_selecionada = ScannersDigitais.TiposBiometrias.Topdata OrElse Me.tipo_biometria_selecionada = ScannersDigitais.TiposBiometrias.Handkey OrElse Me.tipo_biometria_selecionada = ScannersDigitais.TiposBiometrias.TecnibraIhm Then
                 codigo_template = stDIGITAL.MatriculaDigital
             ElseIf Me.tipo_biometria_selecionada = ScannersDigitais.TiposBiometrias.Anviz Then
                 ' For example, identifier 1234 and finger 2 give "Anviz-1234-2".
@@ -140,17 +140,17 @@ Partial Public Class frmPESSOA_DIGITAIS
 
             ' Results not listed here show no message.
             Select Case resultado
-                Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.NumeroExistente
+                Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.DigitalJaExiste
                     MsgBox(DLLSessao.TraduzPalavra("Digital já existe"), MsgBoxStyle.Exclamation)
-                Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.MatriculaInvalida
+                Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.MatriculaDigitalCaracsInvalidos
                     MsgBox(DLLSessao.TraduzPalavra("Matrícula") & " " & DLLSessao.TraduzPalavra("contém caracteres inválidos"), MsgBoxStyle.Exclamation)
-                Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.NIdentificadorInvalido
+                Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.MatriculaDigitalVazia
                     MsgBox(DLLSessao.TraduzPalavra("Preencha o") & " " & DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório") & " " & DLLSessao.TraduzPalavra("antes de cadastrar digitais"), MsgBoxStyle.Exclamation)
                 Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.RegistroNaoEncontrado
                     MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), MsgBoxStyle.Exclamation)
-                Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.CodigoInvalido
+                Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.TemplateCodigoCaracsInvalidos
                     MsgBox(DLLSessao.TraduzPalavra("Código do Template") & " " & DLLSessao.TraduzPalavra("contém caracteres inválidos"), MsgBoxStyle.Exclamation)
-                Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.UsuarioInvalido
+                Case Galnelia.Comum.PessoasDigitais.ResultadoGravacaoDigital.UsuarioNaoEncontrado
                     MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
             End Select
 
@@ -296,19 +296,19 @@ digerror:
             dtEquip.Rows.Add(ScannersDigitais.TiposBiometrias.DigiconSagem, "Digicon/Sagem")
         End If
 
-        If Array.IndexOf(Me.tipos_scanner, ScannersDigitais.TiposBiometrias.Tecnibra) > -1 Then
-            dt.Rows.Add(ScannersDigitais.TiposBiometrias.Tecnibra, "Tecnibra")
-            dtEquip.Rows.Add(ScannersDigitais.TiposBiometrias.Tecnibra, "Tecnibra")
+        If Array.IndexOf(Me.tipos_scanner, ScannersDigitais.TiposBiometrias.TecnibraIhm) > -1 Then
+            dt.Rows.Add(ScannersDigitais.TiposBiometrias.TecnibraIhm, "Tecnibra")
+            dtEquip.Rows.Add(ScannersDigitais.TiposBiometrias.TecnibraIhm, "Tecnibra")
         End If
 
-        If Array.IndexOf(Me.tipos_scanner, ScannersDigitais.TiposBiometrias.Trix) > -1 Then
-            dt.Rows.Add(ScannersDigitais.TiposBiometrias.Trix, "Trix XTM")
-            dtEquip.Rows.Add(ScannersDigitais.TiposBiometrias.Trix, "Trix XTM")
+        If Array.IndexOf(Me.tipos_scanner, ScannersDigitais.TiposBiometrias.TrixXTM) > -1 Then
+            dt.Rows.Add(ScannersDigitais.TiposBiometrias.TrixXTM, "Trix XTM")
+            dtEquip.Rows.Add(ScannersDigitais.TiposBiometrias.TrixXTM, "Trix XTM")
         End If
 
-        If Array.IndexOf(Me.tipos_scanner, ScannersDigitais.TiposBiometrias.iClass) > -1 Then
-            dt.Rows.Add(ScannersDigitais.TiposBiometrias.iClass, "Primme / Argos")
-            dtEquip.Rows.Add(ScannersDigitais.TiposBiometrias.iClass, "Primme / Argos")
+        If Array.IndexOf(Me.tipos_scanner, ScannersDigitais.TiposBiometrias.PrimmeArgos) > -1 Then
+            dt.Rows.Add(ScannersDigitais.TiposBiometrias.PrimmeArgos, "Primme / Argos")
+            dtEquip.Rows.Add(ScannersDigitais.TiposBiometrias.PrimmeArgos, "Primme / Argos")
         End If
 
         If Array.IndexOf(Me.tipos_scanner, ScannersDigitais.TiposBiometrias.Galnelia) > -1 Then
@@ -474,7 +474,7 @@ digerror:
                 Me.imgDIG_PRINC.Image = My.Resources.mao
                 Me.cmbIMAGENS.Enabled = False
                 Me.cmdABRIR_IMAGEM.Enabled = False
-            ElseIf Me.tipo_biometria_selecionada = Galnelia.Comum.ScannersDigitais.TiposBiometrias.Tecnibra And CInt(Me.cmbCAP_EQUIP.SelectedValue) = 0 Then
+            ElseIf Me.tipo_biometria_selecionada = Galnelia.Comum.ScannersDigitais.TiposBiometrias.TecnibraIhm And CInt(Me.cmbCAP_EQUIP.SelectedValue) = 0 Then
                 Me.imgDIG_PRINC.Image = My.Resources.biometria
                 Me.cmbIMAGENS.Enabled = False
                 Me.cmdABRIR_IMAGEM.Enabled = False

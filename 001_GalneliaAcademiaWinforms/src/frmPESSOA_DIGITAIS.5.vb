@@ -199,12 +199,12 @@ Partial Public Class frmPESSOA_DIGITAIS
             Dim consulta As New Consultas(DLLSessao)
 
             If pessoas.LocalizarPessoa(Me.PessoaID, pessoa) Then
-                ' Matriculado members go to every listed equipment. Pendente members go to every
+                ' Ativo members go to every listed equipment. Livre members go to every
                 ' equipment only when HorarioID > 1. Any other state, or a member not found,
                 ' leaves the list empty, and the thread still starts with no equipment.
-                If pessoa.Estado = TipoEstadoPessoa.Matriculado Then
+                If pessoa.Estado = TipoEstadoPessoa.Ativo Then
                     todosEquip = True
-                ElseIf pessoa.Estado = TipoEstadoPessoa.Pendente Then
+                ElseIf pessoa.Estado = TipoEstadoPessoa.Livre Then
                     If pessoa.HorarioID > 1 Then
                         todosEquip = True
                     Else
@@ -324,7 +324,7 @@ Partial Public Class frmPESSOA_DIGITAIS
             LimparDigitais()
         End If
 
-        If tipo_biometria_selecionada = TiposBiometrias.FOLHA_BIOMETRIA_IRISCAN Then
+        If tipo_biometria_selecionada = TiposBiometrias.TecnibraIhm Then
             ' Saved so cmbSEL_EQUIP_SelectedIndexChanged can preselect the same device next time.
             DLLSessao.SalvarConfig("IHM_Bio_Ult_Equip_Sel", cmbCAP_EQUIP.SelectedValue.ToString())
         End If
@@ -333,17 +333,17 @@ Partial Public Class frmPESSOA_DIGITAIS
         pnlDIGITAL.Visible = True
         pnlDIGITAL.BringToFront()
 
-        ' Sagem captures right away; other types wait for cmdCAPTURAR on pnlCAPTURA.
-        If tipo_biometria_selecionada = TiposBiometrias.SAGEM_MSO300 Then
+        ' DigiconSagem captures right away; other types wait for cmdCAPTURAR on pnlCAPTURA.
+        If tipo_biometria_selecionada = TiposBiometrias.DigiconSagem Then
             CapturaSagem()
         Else
             pnlCAPTURA.Visible = True
             pnlCAPTURA.BringToFront()
         End If
 
-        If tipo_biometria_selecionada = TiposBiometrias.FOLHA_BIOMETRIA_ID_A_BORDO Then
+        If tipo_biometria_selecionada = TiposBiometrias.HandKey Then
             imgDIG_PRINC.Image = My.Resources.mao
-        ElseIf (tipo_biometria_selecionada = TiposBiometrias.FOLHA_BIOMETRIA_IRISCAN And CInt(cmbCAP_EQUIP.SelectedValue) <> 0) Then
+        ElseIf (tipo_biometria_selecionada = TiposBiometrias.TecnibraIhm And CInt(cmbCAP_EQUIP.SelectedValue) <> 0) Then
             imgDIG_PRINC.Image = My.Resources.biometria
         End If
     End Sub
@@ -353,7 +353,7 @@ Partial Public Class frmPESSOA_DIGITAIS
     End Sub
 
     Private Function MSG_Insira_Biometria() As String
-        If tipo_biometria_selecionada = TiposBiometrias.FOLHA_BIOMETRIA_ID_A_BORDO Then
+        If tipo_biometria_selecionada = TiposBiometrias.HandKey Then
             Return "Coloque a mão no scanner"
         Else
             Return "Coloque o dedo no scanner"
@@ -365,7 +365,7 @@ Partial Public Class frmPESSOA_DIGITAIS
 
         ' Master is allowed only for these types. It is unchecked before being disabled so a
         ' hidden check is not kept.
-        If (tipo_biometria_selecionada = TiposBiometrias.ZK9500 Or tipo_biometria_selecionada = TiposBiometrias.FOLHA_BIOMETRIA_IRISCAN Or tipo_biometria_selecionada = TiposBiometrias.NÃO_IDENTIFICADA) Then
+        If (tipo_biometria_selecionada = TiposBiometrias.Henry7x Or tipo_biometria_selecionada = TiposBiometrias.TecnibraIhm Or tipo_biometria_selecionada = TiposBiometrias.NaoInformado) Then
             chkMASTER.Enabled = True
         Else
             chkMASTER.Checked = False
@@ -381,7 +381,7 @@ Partial Public Class frmPESSOA_DIGITAIS
 
         Dim TipoSelecionado As Comum.ScannersDigitais.TiposBiometrias = CShort(cmbSEL_EQUIP.SelectedValue)
 
-        If TipoSelecionado = TiposBiometrias.FOLHA_BIOMETRIA_ID_A_BORDO Then
+        If TipoSelecionado = TiposBiometrias.HandKey Then
 
             Dim resultado As DataTable = Consulta.RetornaTabela("SELECT ID, CODIGO, descricao from equipamentos where tipo = 14 order by codigo")
 
@@ -405,7 +405,7 @@ Partial Public Class frmPESSOA_DIGITAIS
             Me.cmbCAP_EQUIP.Enabled = True
             Me.lblCAP_EQUIP.Enabled = True
 
-        ElseIf TipoSelecionado = TiposBiometrias.FOLHA_BIOMETRIA_IRISCAN Then
+        ElseIf TipoSelecionado = TiposBiometrias.TecnibraIhm Then
 
             Dim resultado As DataTable = Consulta.RetornaTabela("SELECT ID, CODIGO, descricao from equipamentos where tipo = 12 order by codigo")
 
@@ -462,8 +462,8 @@ Partial Public Class frmPESSOA_DIGITAIS
             LimparDigitais()
             cmdCAPTURAR.Enabled = True
             cmdCAPTURAR.Tag = Nothing
-            ' Capture can only be cancelled from the button for IRITECH IS LAN.
-            btnCAP_CANCELAR.Visible = tipo_biometria_selecionada = TiposBiometrias.ySTR_IRITECH_IS_LAN
+            ' Capture can only be cancelled from the button for Galnelia.
+            btnCAP_CANCELAR.Visible = tipo_biometria_selecionada = TiposBiometrias.Galnelia
         Else
             ' Checks Enabled, not Visible, so hiding the panel also cancels when the button is
             ' hidden but enabled.

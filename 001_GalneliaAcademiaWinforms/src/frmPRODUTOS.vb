@@ -35,8 +35,8 @@ Public Class frmPRODUTOS
         Dim rc As Comum.RestricoesCadastros = New Comum.RestricoesCadastros(DLLSessao)
         ' Include and Delete are enabled only when the user has no restriction for that action on
         ' this screen.
-        Me.btnINCLUIR.Enabled = Not rc.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Produtos, Comum.RestricoesCadastros.TiposAcao.Incluir)
-        Me.btnEXCLUIR.Enabled = Not rc.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Produtos, Comum.RestricoesCadastros.TiposAcao.Excluir)
+        Me.btnINCLUIR.Enabled = Not rc.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.ConsumoProdutos, Comum.RestricoesCadastros.TiposAcao.Incluir)
+        Me.btnEXCLUIR.Enabled = Not rc.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.ConsumoProdutos, Comum.RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
     Public Sub AtualizaGrade()
@@ -93,7 +93,7 @@ Public Class frmPRODUTOS
 
             ' The password is checked before the confirmation, and a failed check leaves without
             ' deleting anything.
-            If Testa_Senha(Comum.Usuarios.TipoSenha.Excluir) = False Then
+            If Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao) = False Then
                 Exit Sub
             End If
 
@@ -109,14 +109,14 @@ Public Class frmPRODUTOS
                     ' The loop stops at the first product that cannot be deleted. Products already
                     ' deleted stay deleted, and the grid is reloaded either way.
                     Select Case cRegEx.ExcluirProduto(CInt(item.Cells("id").Value))
-                        Case Academia.Produtos.ResultadoExclusaoProduto.ExistemLancamentos
+                        Case Academia.Produtos.ResultadoExclusaoProduto.RegistrosEmConsumoEstoque
                             MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) + _
                              " '" + DLLSessao.TraduzPalavra("Produto", False, False) + "' " + DLLSessao.TraduzPalavra("pois existem", False, False) + _
                              " " + DLLSessao.TraduzPalavra("lançamentos no estoque", False, False) + _
                              " " + DLLSessao.TraduzPalavra("cadastrados nele", False, False), MsgBoxStyle.Exclamation)
                             Exit For
 
-                        Case Academia.Produtos.ResultadoExclusaoProduto.NaoEncontrado
+                        Case Academia.Produtos.ResultadoExclusaoProduto.RegistroNaoEncontrado
                             MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), MsgBoxStyle.Exclamation)
                             Exit For
 

@@ -69,7 +69,7 @@ Public Class frmPRODUTOS_DADOS
         Me.Top = 30
         Me.Left = 110
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         Text = Text & " " & DLLSessao.TraduzPalavra("Produtos")
 

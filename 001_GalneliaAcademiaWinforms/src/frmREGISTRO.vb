@@ -19,26 +19,26 @@ Public Class frmREGISTRO
         txtCHAVE.Text = ""
         btnREGISTRAR.Enabled = False
         Dim ERRO As String = ""
-        If situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.ErroDll Then
+        If situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.ErroAoCriarDLL Then
             ERRO = DLLSessao.TraduzPalavra("Houve um erro ao utilizar a DLL de registro. O registro não pode ser verificado", False, False)
-        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.ErroConexaoBanco Then
+        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.ErroAoConectar Then
             ERRO = DLLSessao.TraduzPalavra("Houve um erro ao conectar com o banco de dados. O registro não pode ser verificado", False, False)
-        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.NaoConfigurado Then
+        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.RegistroNaoConfigurado Then
             ERRO = DLLSessao.TraduzPalavra("O registro ainda não foi configurado corretamente, faça a configuração para poder registrar o sistema", False, False)
-        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.ExcedeuEquipamentos Then
+        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.LimiteEquipamentosExcedido Then
             ERRO = DLLSessao.TraduzPalavra("O limite de equipamentos foi excedido, configure o registro para suportar mais equipamentos ou exclua alguns", False, False)
-        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.ExcedeuPessoas Then
+        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.LimitePessoasExcedido Then
             ERRO = DLLSessao.TraduzPalavra("O limite de pessoas foi excedido, configure o registro para suportar mais pessoas ou exclua algumas", False, False)
-        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.ExcedeuVisitantes Then
+        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.LimiteVisitantesExcedido Then
             ERRO = DLLSessao.TraduzPalavra("O limite de visitantes foi excedido, configure o registro para suportar mais visitantes ou exclua alguns", False, False)
-        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.RegistroVencido Then
+        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.ValidadeExcedida Then
             ERRO = DLLSessao.TraduzPalavra("A validade do registro foi excedida", False, False)
-        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.DataWindowsAjustada Then
+        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.DataDoWindowsAlterada Then
             ERRO = DLLSessao.TraduzPalavra("A data do Windows foi alterada para uma data anterior à que estava sendo " & _
                    "utilizada. Isto não pode ocorrer quando se usa registro com validade. Será necessário reconfigurar e " & _
                    "registrar o sistema novamente.", False, False)
             objREG.LimparRegistro()
-        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.ExcedeuTentativas Then
+        ElseIf situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.LimiteDeTentativasExcedido Then
             ERRO = DLLSessao.TraduzPalavra("O limite de tentativas de registro foi excedido. O registro não pode ser verificado", False, False)
         Else
             With dgvGRADE
@@ -57,7 +57,7 @@ Public Class frmREGISTRO
         End If
 
         If ERRO.Length <> 0 Then
-            If tela_exibida OrElse situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.DataWindowsAjustada Then
+            If tela_exibida OrElse situacao = Galnelia.Comum.RegistroSistema.SituacoesRegistro.DataDoWindowsAlterada Then
                 MsgBox(DLLSessao.TraduzPalavra(ERRO, False, False), MsgBoxStyle.Critical)
             End If
             btnCONFIG_Click(Nothing, Nothing)

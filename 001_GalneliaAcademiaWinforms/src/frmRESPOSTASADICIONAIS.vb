@@ -183,17 +183,17 @@ Public Class frmRESPOSTASADICIONAIS
 
                 'Trata o erro na inclusão da resposta adicional 
                 Select Case result
-                    Case Comum.PessoasRespostas.ResultadoGravacaoResposta.PerguntaNaoEncontrada
+                    Case Comum.PessoasRespostas.ResultadoGravacaoResposta.PerguntaIDVazia
                         campoVazio = DLLSessao.TraduzPalavra("Erro na gravação : Pergunta não encontrada")
-                    Case Comum.PessoasRespostas.ResultadoGravacaoResposta.PessoaNaoEncontrada
+                    Case Comum.PessoasRespostas.ResultadoGravacaoResposta.PessoaIDVazia
                         campoVazio = DLLSessao.TraduzPalavra("Erro na gravação : Pessoa não encontrada")
                     Case Comum.PessoasRespostas.ResultadoGravacaoResposta.RegistroNaoEncontrado
                         campoVazio = DLLSessao.TraduzPalavra("Registro não Encontrado")
-                    Case Comum.PessoasRespostas.ResultadoGravacaoResposta.RespostaComCaracteresInvalidos
+                    Case Comum.PessoasRespostas.ResultadoGravacaoResposta.RespostaCaracsInvalidos
                         campoVazio = DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Resposta") & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos") & vbCr & MsgCaracteresInvalidos()
-                    Case Comum.PessoasRespostas.ResultadoGravacaoResposta.RespostaJaCadastrada
+                    Case Comum.PessoasRespostas.ResultadoGravacaoResposta.RespostaJaExiste
                         campoVazio = DLLSessao.TraduzPalavra("Resposta já cadastrada")
-                    Case Comum.PessoasRespostas.ResultadoGravacaoResposta.RespostaObrigatorio
+                    Case Comum.PessoasRespostas.ResultadoGravacaoResposta.RespostaVazia
                         ' lblNOME_CAMPO(i) matches txtCAMPO(i) because IncluiCampo adds both at
                         ' the same time.
                         campoVazio = DLLSessao.TraduzPalavra("Você deve responder o campo") & " " & lblNOME_CAMPO(i).Text
@@ -227,7 +227,7 @@ Public Class frmRESPOSTASADICIONAIS
 
         Me.Location = New System.Drawing.Point(10, 10)
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         Dim xRestricoesCadastros As New Comum.RestricoesCadastros(DLLSessao)
 

@@ -32,7 +32,7 @@ Public Class frmRESPOSTAS_ANAMNESE
 
     Private Sub AjustaTela()
         Me.Location = New Point(50, 50)
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         Dim _usuarios As New Usuarios(DLLSessao)
         Dim _restricoes As New RestricoesCadastros(DLLSessao)
@@ -87,7 +87,7 @@ Public Class frmRESPOSTAS_ANAMNESE
     Private Sub btnEXCLUIR_Click(sender As Object, e As EventArgs) Handles btnEXCLUIR.Click
         ' The password is asked before the selection is checked, so it is asked even when no row
         ' is selected.
-        If Not Testa_Senha(TipoSenha.Excluir) Then
+        If Not Testa_Senha(TipoSenha.Exclusao) Then
             Exit Sub
         End If
 

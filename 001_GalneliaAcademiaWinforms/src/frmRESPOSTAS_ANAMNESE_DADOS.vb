@@ -77,7 +77,7 @@ Public Class frmRESPOSTAS_ANAMNESE_DADOS
         'Verifica se pode salvar
         Dim rest As New Comum.RestricoesCadastros(DLLSessao)
         ' When this returns True, saving is disabled, but the form can still be opened and viewed.
-        If rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Pessoas, Comum.RestricoesCadastros.TiposAcao.Alteracao) = True Then
+        If rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Pessoas, Comum.RestricoesCadastros.TiposAcao.Alterar) = True Then
             btnCONCLUIR.Enabled = False
         End If
     End Sub
@@ -129,9 +129,9 @@ Public Class frmRESPOSTAS_ANAMNESE_DADOS
                 Select Case CType(dr("tipo_campo"), Academia.FichaAnamnese.TipoCampo)
                     Case Academia.FichaAnamnese.TipoCampo.CheckBox
                         ctr = CriaCheckBox(dr("alternativa").ToString)
-                    Case Academia.FichaAnamnese.TipoCampo.RadioButton
+                    Case Academia.FichaAnamnese.TipoCampo.OptionBox
                         ctr = CriaOptionBox(dr("alternativa").ToString)
-                    Case Academia.FichaAnamnese.TipoCampo.Numerico
+                    Case Academia.FichaAnamnese.TipoCampo.TextBox
                         ' A Numerico alternative with text gets that text as a caption before the
                         ' field. The caption has no Tag, and loading and saving skip Labels.
                         If dr("alternativa") IsNot DBNull.Value AndAlso String.IsNullOrEmpty(dr("alternativa").ToString) = False Then
@@ -237,7 +237,7 @@ Public Class frmRESPOSTAS_ANAMNESE_DADOS
     Private Sub btnINSTRUTOR_PROCURAR_Click(sender As System.Object, e As System.EventArgs) Handles btnINSTRUTOR_PROCURAR.Click
         Dim intructor_id As Integer
 
-        intructor_id = AbrePessoasProcura(False, False, PessoaTipo.TodasAsPessoas)
+        intructor_id = AbrePessoasProcura(False, False, 0)
 
         If intructor_id > 0 Then
             Dim pes As New Academia.Pessoas(DLLSessao)
@@ -254,7 +254,7 @@ Public Class frmRESPOSTAS_ANAMNESE_DADOS
 
         ' The password is checked before anything is written. If the check fails, the form stays
         ' open unchanged.
-        If Testa_Senha(Comum.Usuarios.TipoSenha.ManutencaoCad) = False Then Exit Sub
+        If Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) = False Then Exit Sub
 
         Dim fa As New Academia.FichaAnamnese(DLLSessao)
         Dim resgrav As Academia.FichaAnamnese.ResultadoGravacaoFichaAnamnese
@@ -281,13 +281,13 @@ Public Class frmRESPOSTAS_ANAMNESE_DADOS
 
 
         Select Case resgrav
-            Case Academia.FichaAnamnese.ResultadoGravacaoFichaAnamnese.ErroData
+            Case Academia.FichaAnamnese.ResultadoGravacaoFichaAnamnese.DataVazia
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Data") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                 mskDATA.Focus()
-            Case Academia.FichaAnamnese.ResultadoGravacaoFichaAnamnese.DataJaCadastrado
+            Case Academia.FichaAnamnese.ResultadoGravacaoFichaAnamnese.DataJaExiste
                 MsgBox(DLLSessao.TraduzPalavra("Já existe uma") & " '" & DLLSessao.TraduzPalavra("Ficha de Anamnese") & "' " & DLLSessao.TraduzPalavra("cadastrada nesta data para essa pessoa").ToLower, MsgBoxStyle.Exclamation)
                 mskDATA.Focus()
-            Case Academia.FichaAnamnese.ResultadoGravacaoFichaAnamnese.ErroPessoa
+            Case Academia.FichaAnamnese.ResultadoGravacaoFichaAnamnese.PessoaVazia
                 MsgBox(DLLSessao.TraduzPalavra("Seleciona uma") & " '" & DLLSessao.TraduzPalavra("Pessoa") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
             Case Academia.FichaAnamnese.ResultadoGravacaoFichaAnamnese.RegistroNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), MsgBoxStyle.Exclamation)

@@ -10,7 +10,7 @@ Public Class frmRESPOSTAS_AVALIACAO
 
         pessoa_id = PessoaID
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         Dim objPessoas As New Pessoas(DLLSessao)
         lblNOME.Text = objPessoas.RetornaNome(pessoa_id)
@@ -51,7 +51,7 @@ Public Class frmRESPOSTAS_AVALIACAO
         End If
 
         ' An inclusion restriction disables both Incluir and Excluir.
-        If (objRestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.FichaAvaliacao, RestricoesCadastros.TiposAcao.Inclusao)) Then
+        If (objRestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.FichaAvaliacao, RestricoesCadastros.TiposAcao.Incluir)) Then
 
             btnINCLUIR.Enabled = False
             btnEXCLUIR.Enabled = False
@@ -158,7 +158,7 @@ Public Class frmRESPOSTAS_AVALIACAO
     Private Sub btnEXCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEXCLUIR.Click
 
         'Testa a senha do usuário
-        If (Not Testa_Senha(Usuarios.TipoSenha.Relatórios_Ponto_Web)) Then Exit Sub
+        If (Not Testa_Senha(Usuarios.TipoSenha.Exclusao)) Then Exit Sub
 
         If (dgvGRADE.SelectedRows.Count = 0) Then
             Beep() : Exit Sub

@@ -67,7 +67,7 @@ Public Class frmRESPOSTAS_AVALIACAO_DADOS
 
         ' A Cliente/Alterar restriction for the current user disables saving, but the form still
         ' opens.
-        If objRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Cliente, RestricoesCadastros.TiposAcao.Alterar) Then
+        If objRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Pessoas, RestricoesCadastros.TiposAcao.Alterar) Then
             btnCONCLUIR.Enabled = False
         End If
     End Sub
@@ -281,7 +281,7 @@ Public Class frmRESPOSTAS_AVALIACAO_DADOS
         End If
 
         ' The password is asked for only after the answers pass validation.
-        If Not Testa_Senha(Usuarios.TipoSenha.Alterar_cadastros) Then Exit Sub
+        If Not Testa_Senha(Usuarios.TipoSenha.Cadastro) Then Exit Sub
 
         Dim objAvaliacao As New Academia.FichaAvaliacao(DLLSessao)
         Dim stAvaliacao As New Academia.FichaAvaliacao.stFichaAvaliacao
@@ -313,20 +313,20 @@ Public Class frmRESPOSTAS_AVALIACAO_DADOS
 
 
         Select Case strRETORNO
-            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.DATA_INVALIDA
+            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.DataInvalida
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & _
                        DLLSessao.TraduzPalavra("Data") & "' " & _
                        DLLSessao.TraduzPalavra("corretamente").ToLower, _
                        MsgBoxStyle.Exclamation)
                 mskDATA.Focus()
-            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.DATA_OBRIGATORIO
+            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.DataVazia
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & _
                        DLLSessao.TraduzPalavra("Data") & "' " & _
                        DLLSessao.TraduzPalavra("corretamente").ToLower, _
                        MsgBoxStyle.Exclamation)
                 mskDATA.Focus()
 
-            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.JA_EXISTE_AVALIACAO_NESTA_DATA
+            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.DataJaExiste
 
                 MsgBox(DLLSessao.TraduzPalavra("Já existe uma") & " '" & _
                     DLLSessao.TraduzPalavra("Ficha de Avaliação") & "' " & _
@@ -335,17 +335,17 @@ Public Class frmRESPOSTAS_AVALIACAO_DADOS
 
                 mskDATA.Focus()
 
-            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.PESSOA_INVALIDA
+            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.PessoaVazia
                 MsgBox(DLLSessao.TraduzPalavra("Seleciona uma") & " '" & _
                        DLLSessao.TraduzPalavra("Pessoa") & "' " & _
                        DLLSessao.TraduzPalavra("corretamente").ToLower, _
                        MsgBoxStyle.Exclamation)
 
-            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.REGISTRO_NAO_ENCONTRADO
+            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.RegistroNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), _
                        MsgBoxStyle.Exclamation)
 
-            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.USUARIO_NAO_ENCONTRADO
+            Case Academia.FichaAvaliacao.ResultadoGravacaoFichaAvaliacao.UsuarioNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), _
                        MsgBoxStyle.Exclamation)
 

@@ -64,7 +64,7 @@ Public Class frmSERVICOS_DADOS
         Me.Top = 30
         Me.Left = 110
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         Text = Text & " " & DLLSessao.TraduzPalavra("Serviços")
 

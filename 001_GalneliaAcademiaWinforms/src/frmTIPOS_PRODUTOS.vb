@@ -32,8 +32,8 @@ Public Class frmTIPOS_PRODUTOS
         ' Aplica restrições
         Dim Restricoes As New RestricoesCadastros(DLLSessao)
 
-        btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.TipoProduto, RestricoesCadastros.TiposAcao.Incluir)
-        btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.TipoProduto, RestricoesCadastros.TiposAcao.Excluir)
+        btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.ConsumoTiposProdutos, RestricoesCadastros.TiposAcao.Incluir)
+        btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.ConsumoTiposProdutos, RestricoesCadastros.TiposAcao.Excluir)
 
     End Sub
 
@@ -116,7 +116,7 @@ Public Class frmTIPOS_PRODUTOS
 
                     Select Case Produtos.ExcluirTipoProduto(CInt(r.Cells("id").Value))
 
-                        Case Galnelia.Academia.TiposProdutos.ResultadoExclusaoTipoProduto.TipoProdutoPossuiProdutos
+                        Case Galnelia.Academia.TiposProdutos.ResultadoExclusaoTipoProduto.RegistrosEmProdutos
 
                             MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) & " '" & DLLSessao.TraduzPalavra("Tipo de Produto", False, False) & "' " & _
                             DLLSessao.TraduzPalavra("pois existem", False, False) & " '" & DLLSessao.TraduzPalavra("Produtos", False, False) & "' " & _
@@ -124,7 +124,7 @@ Public Class frmTIPOS_PRODUTOS
 
                             Exit For
 
-                        Case Galnelia.Academia.TiposProdutos.ResultadoExclusaoTipoProduto.TipoProdutoNaoEncontrado
+                        Case Galnelia.Academia.TiposProdutos.ResultadoExclusaoTipoProduto.RegistroNaoEncontrado
 
                             MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), MsgBoxStyle.Exclamation)
 

@@ -23,7 +23,7 @@ Public Class frmTIPOS_PRODUTOS_DADOS
         ' The Alterar restriction disables saving for new and existing records alike, since it is
         ' checked whatever the lookup returned.
         btnCONCLUIR.Enabled = Not xCadastroRest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID,
-                                Comum.RestricoesCadastros.TiposTelasCadastro.TipoProduto,
+                                Comum.RestricoesCadastros.TiposTelasCadastro.ConsumoTiposProdutos,
                                 Comum.RestricoesCadastros.TiposAcao.Alterar)
 
         Cursor.Current = Cursors.Default
@@ -41,7 +41,7 @@ Public Class frmTIPOS_PRODUTOS_DADOS
         Me.Top = 30
         Me.Left = 110
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         Text = Text & " " & DLLSessao.TraduzPalavra("Tipos de Produtos")
 
@@ -56,7 +56,7 @@ Public Class frmTIPOS_PRODUTOS_DADOS
 
     Private Sub btnCONCLUIR_Click(sender As Object, e As EventArgs) Handles btnCONCLUIR.Click
         ' A failed password check leaves before anything is written.
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Normal) Then
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) Then
             Exit Sub
         End If
 
@@ -75,15 +75,15 @@ Public Class frmTIPOS_PRODUTOS_DADOS
         End If
 
         Select Case xResultadoGravacao
-            Case Academia.TiposProdutos.ResultadoGravacaoTipoProduto.CamposObrigatorios
+            Case Academia.TiposProdutos.ResultadoGravacaoTipoProduto.DescricaoVazia
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("Descrição"), vbExclamation + vbOKOnly)
                 txtDESCRICAO.Focus()
 
-            Case Academia.TiposProdutos.ResultadoGravacaoTipoProduto.DescricaoExistente
+            Case Academia.TiposProdutos.ResultadoGravacaoTipoProduto.DescricaoJaExiste
                 MsgBox(DLLSessao.TraduzPalavra("Já existe um") & " '" & DLLSessao.TraduzPalavra("Tipo de Produto") & "' " & DLLSessao.TraduzPalavra("cadastrado com esta descrição"), vbExclamation + vbOKOnly)
                 txtDESCRICAO.Focus()
 
-            Case Academia.TiposProdutos.ResultadoGravacaoTipoProduto.CaracteresInvalidos
+            Case Academia.TiposProdutos.ResultadoGravacaoTipoProduto.DescricaoCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Descrição") & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos") & vbCr & MsgCaracteresInvalidos(), vbExclamation + vbOKOnly)
                 txtDESCRICAO.Focus()
 

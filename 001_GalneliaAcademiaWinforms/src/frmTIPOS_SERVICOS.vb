@@ -28,8 +28,8 @@ Public Class frmTIPOS_SERVICOS
         Dim cRestricao As New Galnelia.Comum.RestricoesCadastros(DLLSessao)
 
         ' The restriction check returns True when the action is blocked, hence the Not.
-        btnINCLUIR.Enabled = Not cRestricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Tipo_Servico, RestricoesCadastros.TiposAcao.Incluir)
-        btnEXCLUIR.Enabled = Not cRestricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Tipo_Servico, RestricoesCadastros.TiposAcao.Excluir)
+        btnINCLUIR.Enabled = Not cRestricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.TiposDeServico, RestricoesCadastros.TiposAcao.Incluir)
+        btnEXCLUIR.Enabled = Not cRestricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.TiposDeServico, RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
     Public Sub AtualizaGrade()
@@ -77,7 +77,7 @@ Public Class frmTIPOS_SERVICOS
 
             ' The password is checked before the confirmation prompt. If it fails, nothing is
             ' deleted and the button stays enabled.
-            If (Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Deletar_Cadastro) = False) Then Exit Sub
+            If (Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Exclusao) = False) Then Exit Sub
             If (MessageBox.Show(sMsg, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
                 Cursor.Current = Cursors.WaitCursor
                 ' Disabling the button during deletion also makes the Delete key do nothing until
@@ -90,7 +90,7 @@ Public Class frmTIPOS_SERVICOS
                 ' and the grid is reloaded either way.
                 For Each row As DataGridViewRow In dgvGRADE.SelectedRows
                     Select Case cTiposServicos.ExcluirTipoServico(CInt(row.Cells("id").Value))
-                        Case Comum.TiposServicos.ResultadoExclusaoTipoServico.RegistroEmUso
+                        Case Comum.TiposServicos.ResultadoExclusaoTipoServico.RegistrosEmServicos
                             MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) & " '" & DLLSessao.TraduzPalavra("Tipo de Serviço", False, False) & "' " & DLLSessao.TraduzPalavra("pois existem", False, False) & " '" & DLLSessao.TraduzPalavra("Serviços", False, False) & "' " & DLLSessao.TraduzPalavra("associados a ele", False, False), MsgBoxStyle.Exclamation)
                             Exit For
 

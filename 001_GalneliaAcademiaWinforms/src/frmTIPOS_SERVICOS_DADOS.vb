@@ -40,7 +40,7 @@ Public Class frmTIPOS_SERVICOS_DADOS
         Me.Top = 30
         Me.Left = 110
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         Text = Text & " " & DLLSessao.TraduzPalavra("Tipos de Serviços")
 

@@ -14,7 +14,7 @@ Public Class frmTURMA
     Private Sub AjustaTela()
         Me.Top = 10
         Me.Left = 10
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         Me.Text = Me.Text + " " + DLLSessao.TraduzPalavra("Turmas")
         ' Placed after translation, because Label1 sizes itself to its translated text.
         Label2.Left = Label1.Left + Label1.Width + 8
@@ -61,7 +61,7 @@ Public Class frmTURMA
 
         ' The password is asked before the confirmation, so cancelling either one leaves every row
         ' untouched.
-        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Alterar) Then Exit Sub
+        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
         If MessageBox.Show(Msg, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Cursor.Current = Cursors.WaitCursor
@@ -74,7 +74,7 @@ Public Class frmTURMA
                 ' Column 0 is the hidden id because the query selects id first; reordering that
                 ' select would send names here.
                 Select Case objGrade.ExcluirTurma(linha.Cells(0).Value)
-                    Case Turmas.ResultadoExclusaoTurma.VinculoPessoas
+                    Case Turmas.ResultadoExclusaoTurma.RegistrosEmPessoas
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir esta") + " '" + DLLSessao.TraduzPalavra("Turma") + "' " + DLLSessao.TraduzPalavra("pois existem") + " '" + _
                         DLLSessao.TraduzPalavra("Pessoas") + "' " + DLLSessao.TraduzPalavra("associadas a ela"), MsgBoxStyle.Exclamation)
                         ' Stops at the first refused row, but rows deleted before it stay deleted

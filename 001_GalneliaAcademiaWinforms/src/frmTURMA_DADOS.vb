@@ -78,7 +78,7 @@ Public Class frmTURMA_DADOS
             ' Only existing groups are checked against the edit restriction here. Inserts rely on
             ' the password check in btnCONCLUIR_Click.
             btnCONCLUIR.Enabled = Not res.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, _
-                                                                     Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.TURMA, _
+                                                                     Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.Turmas, _
                                                                      Galnelia.Comum.RestricoesCadastros.TiposAcao.Alterar)
         End If
 
@@ -97,7 +97,7 @@ Public Class frmTURMA_DADOS
     Private Sub AjustaTela()
         Me.Top = 30
         Me.Left = 110
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         Me.Text &= " " & DLLSessao.TraduzPalavra("Turmas")
         ' This runs after TraduzTela because Label1 is AutoSize, so its width depends on the
@@ -182,7 +182,7 @@ Public Class frmTURMA_DADOS
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
 
         ' Nothing is read or saved unless the password check passes.
-        If (Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.senhaInclusao)) Then
+        If (Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Cadastro)) Then
             Return
         End If
 
@@ -230,7 +230,7 @@ Public Class frmTURMA_DADOS
 
         ' A result not listed here shows nothing and leaves the form open.
         Select Case resultadoTurma
-            Case Galnelia.Comum.Turmas.ResultadoGravacaoTurma.CampoNomeInvalido
+            Case Galnelia.Comum.Turmas.ResultadoGravacaoTurma.NomeCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & _
                     DLLSessao.TraduzPalavra("Nome") & "' " & _
                     DLLSessao.TraduzPalavra("possui caracteres inválidos") & vbCr & _
@@ -238,21 +238,21 @@ Public Class frmTURMA_DADOS
 
                 txtNOME.Focus()
 
-            Case Galnelia.Comum.Turmas.ResultadoGravacaoTurma.TurmaJaCadastrado
+            Case Galnelia.Comum.Turmas.ResultadoGravacaoTurma.NomeJaExiste
                 MsgBox(DLLSessao.TraduzPalavra("Já existe uma") & " " & _
                     DLLSessao.TraduzPalavra("Turma").ToLower & " " & _
                     DLLSessao.TraduzPalavra("cadastrada com este nome"), MsgBoxStyle.Exclamation)
 
                 txtNOME.Focus()
 
-            Case Galnelia.Comum.Turmas.ResultadoGravacaoTurma.CampoNomeVazio
+            Case Galnelia.Comum.Turmas.ResultadoGravacaoTurma.NomeVazio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & _
                        DLLSessao.TraduzPalavra("Nome") & "'", _
                        MsgBoxStyle.Exclamation)
 
                 txtNOME.Focus()
 
-            Case Galnelia.Comum.Turmas.ResultadoGravacaoTurma.QuantidadeMaximaZerada
+            Case Galnelia.Comum.Turmas.ResultadoGravacaoTurma.QuantidadeMaximaMenorIgualZero
 
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & _
                        DLLSessao.TraduzPalavra("Quantidade Máxima") & "' " & _
@@ -260,7 +260,7 @@ Public Class frmTURMA_DADOS
 
                 txtQUANTIDADE_MAX.Focus()
 
-            Case Galnelia.Comum.Turmas.ResultadoGravacaoTurma.SemHorario
+            Case Galnelia.Comum.Turmas.ResultadoGravacaoTurma.HorarioVazioComEquipamentos
                 MsgBox(DLLSessao.TraduzPalavra("Para selecionar uma lista de equipamentos, é necessário informar um horário"), MsgBoxStyle.Exclamation)
 
                 cboHORARIO.Focus()

@@ -80,7 +80,7 @@ Public Class frmVEICULOS
             msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
         End If
 
-        If Testa_Senha(TipoSenha.CadastroExclusao) = False Then Exit Sub
+        If Testa_Senha(TipoSenha.Exclusao) = False Then Exit Sub
 
         If MessageBox.Show(msg, ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Cursor.Current = Cursors.WaitCursor
@@ -90,10 +90,10 @@ Public Class frmVEICULOS
             ' deleted stay deleted. The grid is reloaded either way.
             For Each linha As DataGridViewRow In dgvGRADE.SelectedRows
                 Select Case objVeiculos.ExcluirVeiculo(CInt(linha.Cells(0).Value))
-                    Case Veiculos.ResultadoExclusaoVeiculo.VeiculoVinculadoPessoas
+                    Case Veiculos.ResultadoExclusaoVeiculo.RegistrosEmPessoas
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir este", False, False) & " " & DLLSessao.TraduzPalavra("veículo", False, False) & " " & DLLSessao.TraduzPalavra("pois há registros em", False, False) & " " & DLLSessao.TraduzPalavra("pessoas", False, False) & " " & DLLSessao.TraduzPalavra("ligados à ele", False, False), MsgBoxStyle.Exclamation)
                         Exit For
-                    Case Veiculos.ResultadoExclusaoVeiculo.NaoEncontrado
+                    Case Veiculos.ResultadoExclusaoVeiculo.RegistroNaoEncontrado
                         MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), MsgBoxStyle.Exclamation)
                         Exit For
                     Case Veiculos.ResultadoExclusaoVeiculo.UsuarioNaoEncontrado

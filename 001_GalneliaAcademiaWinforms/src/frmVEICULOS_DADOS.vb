@@ -61,7 +61,7 @@ Public Class frmVEICULOS_DADOS
             ' Verifica as restrições de acesso de inclusão/alteração
             Dim objRestricoes As New Comum.RestricoesCadastros(DLLSessao)
             ' Only checked when editing, so new vehicles always keep Concluir enabled.
-            Me.btnCONCLUIR.Enabled = Not objRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.VEICULOS, Comum.RestricoesCadastros.TiposAcao.Editar)
+            Me.btnCONCLUIR.Enabled = Not objRestricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.VEICULOS, Comum.RestricoesCadastros.TiposAcao.Alterar)
         End If
     End Sub
 
@@ -142,7 +142,7 @@ Public Class frmVEICULOS_DADOS
     End Sub
 
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
-        If Testa_Senha(Comum.Usuarios.TipoSenha.Tela) = False Then
+        If Testa_Senha(Comum.Usuarios.TipoSenha.Cadastro) = False Then
             Exit Sub
         End If
 
@@ -176,46 +176,46 @@ Public Class frmVEICULOS_DADOS
         Cursor.Current = Cursors.Default
 
         Select Case res
-            Case Comum.Veiculos.ResultadoGravacaoVeiculo.CampoCorInvalido
+            Case Comum.Veiculos.ResultadoGravacaoVeiculo.CorCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " 'Cor' " & DLLSessao.TraduzPalavra("possui caracteres inválidos", False, False), MsgBoxStyle.Exclamation)
                 Me.cboCOR.Focus()
 
-            Case Comum.Veiculos.ResultadoGravacaoVeiculo.CampoMarcaInvalido
+            Case Comum.Veiculos.ResultadoGravacaoVeiculo.MarcaCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Marca", False, False) & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos", False, False), MsgBoxStyle.Exclamation)
                 Me.cboMARCA.Focus()
 
-            Case Comum.Veiculos.ResultadoGravacaoVeiculo.CampoModeloInvalido
+            Case Comum.Veiculos.ResultadoGravacaoVeiculo.ModeloCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Modelo", False, False) & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos", False, False), MsgBoxStyle.Exclamation)
                 Me.cboMODELO.Focus()
 
-            Case Comum.Veiculos.ResultadoGravacaoVeiculo.CampoObsInvalido
+            Case Comum.Veiculos.ResultadoGravacaoVeiculo.ObsCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Observações", False, False) & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos", False, False), MsgBoxStyle.Exclamation)
                 Me.txtOBS.Focus()
 
-            Case Comum.Veiculos.ResultadoGravacaoVeiculo.CampoPlacaInvalido
+            Case Comum.Veiculos.ResultadoGravacaoVeiculo.PlacaCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Placa", False, False) & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos", False, False), MsgBoxStyle.Exclamation)
                 Me.txtPLACA.Focus()
 
-            Case Comum.Veiculos.ResultadoGravacaoVeiculo.PlacaJaCadastrada
+            Case Comum.Veiculos.ResultadoGravacaoVeiculo.PlacaJaExistente
                 MsgBox(DLLSessao.TraduzPalavra("Já existe um veículo cadastrado com esta placa", False, False), MsgBoxStyle.Exclamation)
                 Me.txtPLACA.Focus()
 
-            Case Comum.Veiculos.ResultadoGravacaoVeiculo.PlacaNaoPreenchida
+            Case Comum.Veiculos.ResultadoGravacaoVeiculo.PlacaVazia
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " '" & DLLSessao.TraduzPalavra("Placa", False, False) & "'", MsgBoxStyle.Exclamation)
                 Me.txtPLACA.Focus()
 
-            Case Comum.Veiculos.ResultadoGravacaoVeiculo.RegistroNaoEncontrato
+            Case Comum.Veiculos.ResultadoGravacaoVeiculo.RegistroNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), MsgBoxStyle.Exclamation)
 
-            Case Comum.Veiculos.ResultadoGravacaoVeiculo.UsuarioNaoEncontrato
+            Case Comum.Veiculos.ResultadoGravacaoVeiculo.UsuarioNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), MsgBoxStyle.Exclamation)
 
-            ' NaoDefinido is the outcome treated as success here. Every other value leaves the
+            ' OK is the outcome treated as success here. Every other value leaves the
             ' form open.
-            Case Comum.Veiculos.ResultadoGravacaoVeiculo.NaoDefinido
+            Case Comum.Veiculos.ResultadoGravacaoVeiculo.OK
                 If Me.VeiculoID = 0 Then
                     ' The insert does not return the ID, so it is fetched by plate. This relies on
-                    ' plates being unique, which PlacaJaCadastrada enforces.
+                    ' plates being unique, which PlacaJaExistente enforces.
                     Me.VeiculoID = objVeiculos.RetornaID(udtVeiculoNovo.Placa)
                 End If
 

@@ -83,7 +83,7 @@ Module modPRINCIPAL
         End If
 
         ' A UNC application path combined with this database type ends the program.
-        If DLLSessao.ExecutandoViaRede And DLLSessao.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.SQLiteCe Then
+        If DLLSessao.ExecutandoViaRede And DLLSessao.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.SQLServerCE Then
             MsgBox(DLLSessao.TraduzPalavra("Não é possível executar o sistema através de um computador remoto utilizando SQL Server Compact Edition", False), MsgBoxStyle.Exclamation)
             End
         End If
@@ -325,7 +325,7 @@ Module modPRINCIPAL
 
         ' The original column is hidden and replaced by a checkbox column. That column is bound to
         ' the same property and copies its header, width, position and alignment.
-        If DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Or DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.MySQL Or DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.PostgreSQL Then
+        If DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Or DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.FirebirdServer Or DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.NativeOracle10 Then
 
             Dim coluna As New DataGridViewCheckBoxColumn With _
             {

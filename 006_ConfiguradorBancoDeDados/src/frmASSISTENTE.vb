@@ -63,6 +63,7 @@ Public Class frmASSISTENTE
                     SalvaDados()
                 End If
 
+                frm.Dispose()
                 frm = Nothing
 
                 Me.Close()
@@ -336,6 +337,7 @@ Public Class frmASSISTENTE
                 frm.Close()
             End If
 
+            frm.Dispose()
             frm = Nothing
 
         ElseIf rdbCRIAR.Checked = True Then

@@ -532,6 +532,7 @@ Public Class frmCONFIG
         If fExec.CriouBancoComSucesso Then
             Call SalvaDados()
         End If
+        fExec.Dispose()
         fExec = Nothing
 
     End Sub
@@ -541,6 +542,7 @@ Public Class frmCONFIG
         CarregaVariavelConexao(False)
         Call fExec.InformaAcao(mSessao, frmEXEC_SCRIPT.TAcao.AtualizarBanco, dadosArquivo)
         Call fExec.ShowDialog()
+        fExec.Dispose()
         fExec = Nothing
     End Sub
 

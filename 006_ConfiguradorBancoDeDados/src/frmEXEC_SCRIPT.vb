@@ -209,6 +209,13 @@ Public Class frmEXEC_SCRIPT
         End If
     End Sub
 
+    ''' <summary>
+    ''' The results window lives as long as this form; it goes with it.
+    ''' </summary>
+    Private Sub frmEXEC_SCRIPT_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        j.Dispose()
+    End Sub
+
     Private Sub frmEXEC_SCRIPT_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim DLLSessao As New Sessao
         DLLSessao.CaminhoApp = My.Application.Info.DirectoryPath & "\"

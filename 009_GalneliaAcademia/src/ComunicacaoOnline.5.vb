@@ -516,7 +516,7 @@ Partial Public Class ComunicacaoOnline
 #End Region
 
     ''' <summary>
-    ''' The process and filter IDs are untyped because they may arrive as DBNull. A DBNull filter
+    ''' The process and filter IDs are Object because they may arrive as DBNull. A DBNull filter
     ''' leaves its record at default, so its process ID is 0 and is skipped.
     ''' </summary>
     Private Sub VerificaProcesso(ByRef Acesso As Galnelia.Comum.stuRESPOSTA_ONLINE, _

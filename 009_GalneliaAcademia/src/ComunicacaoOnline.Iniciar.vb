@@ -386,9 +386,53 @@ Partial Public Class ComunicacaoOnline
 
         mSERVICE_HOST = New ServiceHost(Me)
         mSERVICE_HOST.AddServiceEndpoint(GetType(IWCFServicoOnline), binding, "net.tcp://" & ip & ":" & porta)
-        mSERVICE_HOST.Open()
+
+        ' Under Mono, ServiceHost.Open leaves a TransactionScope current on the thread that opens
+        ' it, and the database connections opened later on that thread enlist in it and are never
+        ' committed; so the host is opened on a thread of its own.
+        Dim erroABERTURA As Exception = Nothing
+        Dim thrABRE As New System.Threading.Thread(Sub()
+                                                       Try
+                                                           mSERVICE_HOST.Open()
+                                                       Catch ex As Exception
+                                                           erroABERTURA = ex
+                                                       End Try
+                                                   End Sub)
+        thrABRE.Start()
+        thrABRE.Join()
+        If erroABERTURA IsNot Nothing Then Throw erroABERTURA
 
         minhaSESSAO.SalvarConfig(Comum.modPUBLICO.CONFIG_ServidorOnline_Ativo, "True")
+    End Sub
+
+#End Region
+
+#Region "Apoio"
+
+    ''' <summary>
+    ''' Thread of BeginCapturarUmaDigital: captures and hands the result to the client's callback.
+    ''' </summary>
+    Private Sub Capturar_UmaDigitalAsyncTh(ByVal tipoScanner As ScannersDigitais.TiposBiometrias, ByVal templateComparar() As Byte, ByVal callback As AsyncCallback, ByVal servidor As ComunicacaoOnline)
+        Dim resultado As New ResultadoCapturarDigitalAsync
+        Try
+            resultado.ResultadoCaptura = servidor.CapturarUmaDigital(tipoScanner, templateComparar)
+        Catch ex As Exception
+            RaiseEvent GerouException(ex)
+        End Try
+        If callback IsNot Nothing Then callback(resultado)
+    End Sub
+
+    ''' <summary>
+    ''' Thread started by an allowed access when automatic printing is on: prints the person's next
+    ''' training sheet as configured (type and printer).
+    ''' </summary>
+    Private Sub ImprimirFichaTreino(ByVal PessoaID As Object)
+        Try
+            Dim objREL As New Relatorios(minhaSESSAO)
+            objREL.ImprimirFichaTreino(stCONFIGIMPRESSAO.Impressao, True, 0, stCONFIGIMPRESSAO.NomeImpressora, 1, CInt(PessoaID))
+        Catch ex As Exception
+            RaiseEvent GerouException(ex)
+        End Try
     End Sub
 
 #End Region

@@ -34,6 +34,12 @@ Public Class AgendaComunicacao
         Public ControleReg As ControleDeRegistro
         Public ReceberDigitais As Boolean
         Public ReceberSomenteDigitaisNovas As Boolean
+
+        ' Values stored in digitais_tipo_acao: 0 clears the device and sends every fingerprint.
+        Public Enum TipoTransferenciaDigital As Byte
+            APAGAR_TODAS_E_ENVIAR_TODAS
+            ENVIAR_NOVAS_ALTERADAS
+        End Enum
     End Structure
 
     ''' <summary>

@@ -1,4 +1,4 @@
-Imports System.Data.Common
+﻿Imports System.Data.Common
 Imports System.Text
 Imports System.Text.RegularExpressions
 Imports FirebirdSql.Data.FirebirdClient
@@ -13,8 +13,10 @@ Public Class clsFIREBIRD
     ''' <summary>isc_io_error: the database file can't be opened (it does not exist).</summary>
     Private Const ERRO_ARQUIVO As Integer = 335544344
 
+    ''' <summary>Enlist=false: the connection takes no part in an ambient transaction (Mono's WCF leaves one open on the
+    ''' thread that hosts or calls a service, and a connection enlisted in it would never commit).</summary>
     Public Sub New(ByVal ConnectionString As String)
-        MyBase.New(ConnectionString)
+        MyBase.New(New FbConnectionStringBuilder(ConnectionString) With {.Enlist = False}.ToString())
     End Sub
 
     Protected Overrides ReadOnly Property Fabrica As DbProviderFactory
