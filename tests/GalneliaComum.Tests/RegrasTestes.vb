@@ -1,0 +1,26 @@
+Imports Galnelia.Comum
+Imports Xunit
+
+Public Class RegrasTestes
+
+    ''' <summary>The 16-character device display.</summary>
+    <Fact>
+    Public Sub CentralizaTextoNoVisor()
+        Assert.Equal("       ABC      ", modPUBLICO.CentralizaTexto(" ABC ", 16))
+        Assert.Equal("      ABCD      ", modPUBLICO.CentralizaTexto("ABCD", 16))
+        Assert.Equal("1234567890123456", modPUBLICO.CentralizaTexto("12345678901234567890", 16))
+    End Sub
+
+    ''' <summary>The amount in words on receipts.</summary>
+    <Fact>
+    Public Sub NumeroParaExtenso()
+        Dim e As New NumeroExtenso(New Sessao)
+        Assert.Equal("mil duzentos e trinta e quatro reais e cinquenta e seis centavos", e.NumeroParaExtenso(1234.56D))
+        Assert.Equal("um real e um centavo", e.NumeroParaExtenso(1.01D))
+        Assert.Equal("cem reais", e.NumeroParaExtenso(100D))
+        Assert.Equal("dois mil cento e dez reais", e.NumeroParaExtenso(2110D))
+        Assert.Equal("um milhão de reais", e.NumeroParaExtenso(1000000D))
+        Assert.Equal("cinquenta centavos", e.NumeroParaExtenso(0.5D))
+    End Sub
+
+End Class
