@@ -543,6 +543,29 @@ Public Class RegistroSistema
     End Function
 
     ''' <summary>
+    ''' Pessoas cadastradas (com Visitantes, as da classificação 1 com número) contadas como em
+    ''' RetornaConfigsDLL, e o limite de pessoas do registro. True quando o limite foi atingido.
+    ''' </summary>
+    Public Function ConsultaLimitePessoas(ByRef Quantidade As Integer, ByRef Limite As Integer, ByVal Visitantes As Boolean) As Boolean
+        Dim QtdPessoas As TiposQuantidadesPessoas, NEquip As Integer, MWeb As Boolean, DtValidade As Date, Mini As Boolean, TpMensalidade As Boolean
+
+        RetornaConfigRegistro(QtdPessoas, NEquip, 0, MWeb, DtValidade, Mini, TpMensalidade)
+        Limite = CQuantidadeInteira(QtdPessoas)
+
+        Dim DBRCFG As New Consultas(minhaSESSAO), DT As DataTable
+        If Visitantes Then
+            DT = DBRCFG.RetornaTabela("select count(id) from pessoas where classificacao_id = 1 and estado <> 3 and n_identificador is not null", 0, False)
+        Else
+            DT = DBRCFG.RetornaTabela("select count(id) from pessoas where classificacao_id <> 1 and estado <> 3", 0, False)
+        End If
+        Quantidade = 0
+        If Not IsDBNull(DT.Rows(0)(0)) Then Quantidade = CInt(DT.Rows(0)(0))
+        DT.Dispose()
+
+        Return Quantidade >= Limite
+    End Function
+
+    ''' <summary>
     ''' Maps a tier to its people limit. Ilimitado gives Integer.MaxValue, and a value outside
     ''' the enum gives 0.
     ''' </summary>

@@ -462,7 +462,7 @@ Public Class Sessao
                         strERRO = "Houve um erro inesperado durante a geração do arquivo de backup"
                     End Try
 
-                    myProcess.StartInfo = New ProcessStartInfo(strFirebirdPath & "nbackup.exe", ops & "-u " & Configuracao.NomeBanco)
+                    myProcess.StartInfo = New ProcessStartInfo(strFirebirdPath & "nbackup.exe", ops & "-n " & Configuracao.NomeBanco)
                     myProcess.Start()
                     myProcess.WaitForExit()
 
@@ -658,7 +658,7 @@ Public Class Sessao
         Return meuTradutor.TraduzPalavra(xPALAVRA, PrimeiraLetraMaiuscula, xCASE)
     End Function
 
-    Sub TraduzTela(ByRef Form As System.Windows.Forms.Form, ByRef ToolTip As System.Windows.Forms.ToolTip,
+    Sub TraduzTela(ByRef Form As System.Windows.Forms.Form, Optional ByRef ToolTip As System.Windows.Forms.ToolTip = Nothing,
                    Optional ByVal PrimeiraLetraMaiuscula As Boolean = False, Optional ByVal xCASE As Boolean = False)
         meuTradutor.TraduzTela(Form, ToolTip, PrimeiraLetraMaiuscula, xCASE)
     End Sub

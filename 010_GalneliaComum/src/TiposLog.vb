@@ -66,4 +66,6 @@ Public Enum TiposLog
     ExerciciosInclusao = 258
     ExerciciosAlteracao = 259
     ExerciciosExclusao = 260
+    NumerosEspeciaisInclusao = 261
+    NumerosEspeciaisAlteracao = 262
 End Enum
