@@ -34,7 +34,9 @@ Public Class frmAGENTE
         mNotifyIcon.Icon = Me.Icon
         mNotifyIcon.Text = Me.Text
         ' This must be set before the first tick, which only happens after Shown.
-        mServiceController.ServiceName = "AcademiaNetGerTarefas"
+        ' Made with the name: Mono's ServiceController throws on setting ServiceName (no service
+        ' manager), and the same controller comes out on Windows.
+        mServiceController = New ServiceController("AcademiaNetGerTarefas")
     End Sub
 
     Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles mTimer.Tick

@@ -466,6 +466,178 @@ Fim:
         Return xRetorno
     End Function
 
+    ''' <summary>
+    ''' Tables read at each step of PassosImportacaoDotNet, in the enum's order. Academia.Net and
+    ''' Acesso.Net databases share this schema.
+    ''' </summary>
+    Private Shared ReadOnly TabelasDotNet As String()() = {
+        New String() {"ambientes", "ambientes_empresas"}, New String() {"equipamentos_modelos"}, New String() {"equipamentos", "equipamentos_consistencia"},
+        New String() {"empresas"}, New String() {"feriados", "feriados_empresas"}, New String() {"classificacoes"}, New String() {"bancos"},
+        New String() {"contas_correntes"}, New String() {"cheques"},
+        New String() {"usuarios", "usuarios_menus", "usuarios_restricoes_classif", "usuarios_restricoes_empresa", "usuarios_restricoes_equips", "restricoes_cadastros"},
+        New String() {"plantas_baixas", "plantas_baixas_itens"}, New String() {"numeros_especiais"}, New String() {"layout_acesso_pessoal"},
+        New String() {"processos", "processos_itens"}, New String() {"eventos_registros"}, New String() {"agenda_comunicacao", "agenda_comunicacao_equips"},
+        New String() {"cameras"}, New String() {"eventos_imagens"}, New String() {"horarios", "horarios_itens", "horarios_itens_equips"},
+        New String() {"niveis", "niveis_itens", "niveis_cargos", "niveis_estruturas"}, New String() {"estado_civil"},
+        New String() {"filtro1", "filtro2", "filtro3", "filtro4", "filtro5"}, New String() {"fotos_cadastro"},
+        New String() {"pessoas", "pessoas_dependentes", "pessoas_niveis", "pessoas_hor_funcoes", "pessoas_padroes"}, New String() {"arquivo_fotos"},
+        New String() {"pessoas_digitais"}, New String() {"veiculos", "pessoas_veiculos"}, New String() {"perguntas_adicionais", "pessoas_respostas"},
+        New String() {"liberacoes_extras", "liberacoes_extras_grupo"}, New String() {"bloqueios_extras", "bloqueios_extras_grupo"},
+        New String() {"numeros_historico", "classificacao_historico"}, New String() {"equipamentos_funcoes"}, New String() {"eventos_acessos"},
+        New String() {"anamnese"}, New String() {"anamnese_questoes"}, New String() {"anamnese_alternativas"}, New String() {"anamnese_respostas"},
+        New String() {"tipos_servicos"}, New String() {"servicos"}, New String() {"pessoas_servicos"},
+        New String() {"boletos"}, New String() {"boletos_layouts"}, New String() {"boletos_historico"}, New String() {"ficha_inscricao"},
+        New String() {"produtos_tipos"}, New String() {"produtos"}, New String() {"produtos_estoque"},
+        New String() {"contas_receber", "contas_receber_pagtos"}, New String() {"contas_pagar"},
+        New String() {"turmas"}, New String() {"pessoas_turmas"}, New String() {"agenda", "agendas_pessoas"}, New String() {"agenda_tarefas"},
+        New String() {"exercicios", "exercicios_arquivos"}, New String() {"fichas_treino", "fichas_treino_itens"},
+        New String() {"avaliacao"}, New String() {"avaliacao_questoes"}, New String() {"avaliacao_respostas"}}
+
+    ''' <summary>
+    ''' Tables read at each step of PassosImportacaoAcessos1x, named as the steps.
+    ''' </summary>
+    Private Shared ReadOnly TabelasAcessos1x As String()() = {
+        New String() {"usuarios"}, New String() {"ambientes"}, New String() {"equipamentos"}, New String() {"equipamentos_consistencia"},
+        New String() {"empresas"}, New String() {"classificacoes"}, New String() {"horarios", "horarios_itens"}, New String() {"niveis", "niveis_itens"},
+        New String() {"estado_civil"}, New String() {"pessoas"}, New String() {"niveis_estruturas"}, New String() {"pessoas_digitais"},
+        New String() {"eventos_acessos"}, New String() {"servicos"}, New String() {"pessoas_servicos"},
+        New String() {"contas_receber", "contas_receber_pagtos"}, New String() {"empresas"}, New String() {"contas_pagar"},
+        New String() {"feriados"}, New String() {"eventos_registros"}}
+
+    Public Function ImportarAcademiaNet() As String
+        Return ImportaTabelas(TabelasDotNet, CInt(mPassoImportacaoDotNet), CInt(PassosImportacaoDotNet.Acessos))
+    End Function
+
+    Public Function ImportarAcessoNet() As String
+        Return ImportaTabelas(TabelasDotNet, 0, CInt(PassosImportacaoDotNet.Acessos))
+    End Function
+
+    Public Function ImportarAcessoEmpresa1x() As String
+        Return ImportaTabelas(TabelasAcessos1x, CInt(mPassoImportacaoAcesso), CInt(PassosImportacaoAcessos1x.Acessos))
+    End Function
+
+    Public Function ImportarAcessoAcademia1x() As String
+        Return ImportaTabelas(TabelasAcessos1x, CInt(mPassoImportacaoAcesso), CInt(PassosImportacaoAcessos1x.Acessos))
+    End Function
+
+    ''' <summary>
+    ''' Copies, step by step from PassoInicial, every row of the step's tables that both databases
+    ''' have, with the columns both have. A row whose id already exists here is updated, any other
+    ''' row is inserted with its id, so the references between tables stay as they were. The first
+    ''' step starts after LinhaImportacao rows. The access step runs only when ImportarAcessos is
+    ''' set. Returns "" on success, otherwise the message to show.
+    ''' </summary>
+    Private Function ImportaTabelas(ByVal Passos As String()(), ByVal PassoInicial As Integer, ByVal PassoAcessos As Integer) As String
+        Dim xRetorno As String = ""
+        Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+        Dim xDB_EXTERNO As IDBConnection
+        Dim i As Integer = 0
+        Dim Copiadas As New List(Of String)
+
+        mCancelar = False
+
+        Select Case mBancoExterno
+            Case TiposBancoDeDados.OracleMS
+                xDB_EXTERNO = New clsMS_ORACLE(RetornaConectionString)
+            Case TiposBancoDeDados.NativeOracle10
+                xDB_EXTERNO = New clsORACLE(RetornaConectionString)
+            Case TiposBancoDeDados.SQLSERVER
+                xDB_EXTERNO = New clsSQLSERVER(RetornaConectionString)
+            Case TiposBancoDeDados.FirebirdServer
+                xDB_EXTERNO = New clsFIREBIRD(RetornaConectionString)
+            Case TiposBancoDeDados.SQLServerCE
+                xDB_EXTERNO = New clsSQLCE(RetornaConectionString)
+            Case Else
+                xDB_EXTERNO = New clsACCESS(RetornaConectionString)
+        End Select
+
+        'Teste de conexão
+        Try
+            xDB_EXTERNO.RetornaTabela("select * from usuarios", 1).Dispose()
+        Catch ex As Exception
+            GravaErro(minhaSESSAO, ex)
+            Return minhaSESSAO.TraduzPalavra("Não foi possível conectar com o banco de dados", False, False)
+        End Try
+
+        For Passo As Integer = Math.Max(PassoInicial, 0) To Passos.Length - 1
+            If Passo = PassoAcessos AndAlso Not mImportarAcessos Then Continue For
+
+            For Each Tabela As String In Passos(Passo)
+                Dim Externa As DataTable
+                Dim Local As DataTable
+
+                ' A table missing on either side is skipped: older databases lack the newer tables.
+                Try
+                    Local = xDB.RetornaTabela("select * from " & Tabela, 1)
+                    Externa = xDB_EXTERNO.RetornaTabela("select * from " & Tabela, 0)
+                Catch ex As Exception
+                    Continue For
+                End Try
+
+                Try
+                    i = 0
+                    For Each xROW As DataRow In Externa.Rows
+                        i += 1
+                        If Passo = PassoInicial AndAlso i <= mLinhaImportacao Then Continue For
+
+                        RaiseEvent Progresso(minhaSESSAO.TraduzPalavra("Importando", False, False) & " " & Tabela, i, Externa.Rows.Count)
+                        If mCancelar Then Exit For
+
+                        Dim Existe As Boolean = False
+                        If Externa.Columns.Contains("id") AndAlso Local.Columns.Contains("id") Then
+                            xDB.PreparaSelectComando("select id from " & Tabela & " where id = @id", 1)
+                            xDB.Insere_Parametro("@id", xROW("id"), TiposCampos.Inteiro)
+                            Existe = xDB.RetornaSelectComando.Rows.Count > 0
+                        End If
+
+                        If Existe Then
+                            xDB.Inicia_Update(Tabela)
+                        Else
+                            xDB.Inicia_Insert(Tabela)
+                        End If
+
+                        For Each Coluna As DataColumn In Local.Columns
+                            If Existe AndAlso Coluna.ColumnName.ToLower = "id" Then Continue For
+                            If Externa.Columns.Contains(Coluna.ColumnName) Then
+                                xDB.Insere_Campo(Coluna.ColumnName.ToLower, xROW(Coluna.ColumnName), TipoCampo(Coluna.DataType))
+                            End If
+                        Next
+
+                        If Existe Then xDB.Insere_Where("id", xROW("id"), TiposCampos.Inteiro, "=")
+                        xDB.Atualiza()
+                    Next
+                    If Local.Columns.Contains("id") Then Copiadas.Add(Tabela)
+                Catch ex As Exception
+                    xRetorno = minhaSESSAO.TraduzPalavra("Houve um erro ao abrir tabela de", False, False) & " " & Tabela & " (" & minhaSESSAO.TraduzPalavra("Linha", False, False) & " " & i.ToString & ")"
+                    GravaErro(minhaSESSAO, ex)
+                End Try
+
+                If mCancelar Then xRetorno = minhaSESSAO.TraduzPalavra("Importação foi cancelada", False, False)
+                If xRetorno <> "" Then Exit For
+            Next
+            If xRetorno <> "" Then Exit For
+        Next
+
+        ' Rows came in with their own ids, so on Firebird each identity restarts after the highest
+        ' one, or the next insert made by the program would repeat an id.
+        If minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Then
+            For Each Tabela As String In Copiadas.Distinct
+                Dim Maximo As Integer = xDB.RetornaUltimoID(Tabela, "id")
+                If Maximo > 0 Then xDB.ExecutaScript("ALTER TABLE " & Tabela & " ALTER COLUMN id RESTART WITH " & Maximo.ToString & ";", "")
+            Next
+        End If
+
+        Return xRetorno
+    End Function
+
+    Private Shared Function TipoCampo(ByVal Tipo As Type) As TiposCampos
+        If Tipo Is GetType(String) Then Return TiposCampos.Texto
+        If Tipo Is GetType(DateTime) Then Return TiposCampos.DataHora
+        If Tipo Is GetType(Byte()) Then Return TiposCampos.Imagem
+        If Tipo Is GetType(Decimal) OrElse Tipo Is GetType(Double) OrElse Tipo Is GetType(Single) Then Return TiposCampos.Cifrao
+        Return TiposCampos.Inteiro
+    End Function
+
     Public Sub CancelarProcesso()
         mCancelar = True
     End Sub

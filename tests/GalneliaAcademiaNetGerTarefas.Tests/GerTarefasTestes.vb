@@ -1,0 +1,65 @@
+Imports Galnelia.Comum
+Imports Galnelia.DBA
+Imports Xunit
+
+''' <summary>
+''' O serviço GerTarefas rodando sob mono-service: a volta de 30 s do gerenciador executa uma tarefa
+''' da agenda que vence neste minuto (limpeza do banco) e a marca como executada.
+''' </summary>
+Public Class GerTarefasTestes
+
+    <Fact>
+    Public Sub TarefaDeLimpezaQueVenceAgoraEExecutadaEMarcada()
+        Dim conexao As String = BancoTeste.CriaBanco("gertarefas")
+        Try
+            Dim sessao As New Sessao()
+            sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
+            sessao.ConexaoBancoDeDados = conexao
+            ' Pessoas sem acesso há 30 dias são desligadas pela limpeza.
+            sessao.SalvarConfig("CfgLimpezaDesligarPessoasDias", "30")
+            Dim db As IDBConnection = modPUBLICO.Cria_Database(sessao)
+            db.Inicia_Insert("pessoas")
+            db.Insere_Campo("nome", "SEM ACESSOS", TiposCampos.Texto)
+            db.Insere_Campo("estado", TipoEstadoPessoa.Ativo, TiposCampos.Inteiro)
+            db.Atualiza()
+            Dim pessoaID As Integer = CInt(db.RetornaUltimoID("pessoas", "id"))
+
+            ' A tarefa vence quando a hora (HH:mm) é a de agora: o serviço precisa passar neste minuto.
+            If Now.Second > 40 Then Threading.Thread.Sleep((61 - Now.Second) * 1000)
+            db.Inicia_Insert("agenda_tarefas")
+            db.Insere_Campo("tipo_tarefa", 2, TiposCampos.Inteiro)
+            db.Insere_Campo("tipo_momento", 0, TiposCampos.Inteiro)
+            db.Insere_Campo("data", Now.Date, TiposCampos.Data)
+            db.Insere_Campo("hora", Now.ToString("HH:mm"), TiposCampos.Texto)
+            db.Insere_Campo("backup_remoto", False, TiposCampos.Logico)
+            db.Atualiza()
+
+            ServicoMono.GaranteFormatoData()
+            Using servico As New ServicoMono("GalneliaAcademiaNetGerTarefas.exe", conexao)
+                servico.Inicia()
+
+                Dim consultas As New Consultas(sessao)
+                Dim executada As Boolean
+                For i As Integer = 1 To 60
+                    Using t As DataTable = consultas.RetornaTabela("select ultima_execucao from agenda_tarefas", 0, False)
+                        executada = Not IsDBNull(t.Rows(0)(0))
+                    End Using
+                    If executada AndAlso servico.Log("Log-tarefas.txt").Contains("Fim da tarefa") Then Exit For
+                    Threading.Thread.Sleep(500)
+                Next
+
+                Assert.True(executada, "tarefa não executada. " & servico.Log("Log-Erros.txt"))
+                Assert.Contains("Limpeza concluída com êxito", servico.Log("Log-tarefas.txt"))
+                Using t As DataTable = consultas.RetornaTabela("select estado from pessoas where id = " & pessoaID.ToString, 0, False)
+                    Assert.Equal(CInt(TipoEstadoPessoa.Desligado), CInt(t.Rows(0)(0)))
+                End Using
+
+                Assert.True(servico.Para(30), "OnStop não terminou")
+                Assert.Equal("", servico.Log("Log-Erros.txt"))
+            End Using
+        Finally
+            BancoTeste.ApagaBanco(conexao)
+        End Try
+    End Sub
+
+End Class
