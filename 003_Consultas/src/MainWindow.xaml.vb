@@ -122,7 +122,7 @@ Partial Public Class MainWindow
 
                     ' The returned value is always searched as NUMERO, whatever search type is
                     ' chosen in the combo.
-                    LocalizaPessoa(Pessoas.CamposPesquisa.NUMERO, nome)
+                    LocalizaPessoa(Pessoas.CamposPesquisa.NIdentificador, nome)
 
                 Catch ex As ServiceModel.EndpointNotFoundException
 
@@ -206,8 +206,8 @@ Partial Public Class MainWindow
         _pessoaID = acessoPessoas.RetornaID(TipoBusca, Numero)
 
         ' AndAlso short-circuits, so LocalizarPessoa runs only for a positive ID. A member in
-        ' Estado_Ex is treated the same as not found.
-        If _pessoaID > 0 AndAlso acessoPessoas.LocalizarPessoa(_pessoaID, dadosPessoa) AndAlso dadosPessoa.Estado <> TipoEstadoPessoa.Estado_Ex Then
+        ' Desligado is treated the same as not found.
+        If _pessoaID > 0 AndAlso acessoPessoas.LocalizarPessoa(_pessoaID, dadosPessoa) AndAlso dadosPessoa.Estado <> TipoEstadoPessoa.Desligado Then
 
             txtN_IDENTIFICADOR.Text = dadosPessoa.NIdentificador
             txtN_FICHA.Text = dadosPessoa.NFolha
@@ -246,14 +246,14 @@ Partial Public Class MainWindow
 
             Dim acessoPessoas As New Pessoas(_sessao)
 
-            Dim bmp As Drawing.Bitmap
-            Dim img As Drawing.Image
+            Dim bmp As System.Drawing.Bitmap
+            Dim img As System.Drawing.Image
 
             img = acessoPessoas.AbreFoto(_pessoaID, 1)
 
             If img IsNot Nothing Then
 
-                bmp = New Drawing.Bitmap(img)
+                bmp = New System.Drawing.Bitmap(img)
 
                 ' GDI+ images cannot be used as a WPF Source directly. The copy goes through an
                 ' HBITMAP to become a BitmapSource.
@@ -589,7 +589,7 @@ Partial Public Class MainWindow
 
         If _arquivos Is Nothing Then _arquivos = New List(Of Exercicios.stMidia)
 
-        Ex.CarregaArquivos(ExercicioId, _arquivos, Exercicios.TipoMidia.Imagem)
+        Ex.CarregaArquivos(ExercicioId, _arquivos, Exercicios.TipoMidia.Foto)
 
         If _arquivos IsNot Nothing Then
 
@@ -598,7 +598,7 @@ Partial Public Class MainWindow
                 Dim bmp As New System.Windows.Media.Imaging.BitmapImage
                 Dim ImagemFinal As ImageSource
 
-                If arq.Tipo = Exercicios.TipoMidia.Imagem Then
+                If arq.Tipo = Exercicios.TipoMidia.Foto Then
                     bmp.BeginInit()
 
                     ' OnLoad reads the whole stream during EndInit, so the image no longer depends

@@ -40,7 +40,7 @@ Module modPRINCIPAL
     Public Sub IniciarPrograma()
         _sessao = New Sessao
 
-        _sessao.TipoSistema = TiposSistema.ConsultasAcademia
+        _sessao.TipoSistema = TiposSistema.ModuloConsultasAcademiaNet
         _sessao.CaminhoApp = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
         _sessao.LerArquivoIdioma()
         _sessao.NomeSistema = "Consultas Academia"
@@ -60,7 +60,7 @@ Module modPRINCIPAL
                 _sessao.ExecutandoViaRede = True
             End If
 
-            If _sessao.ExecutandoViaRede = True And _sessao.TipoBancoDeDados = TiposBancoDeDados.SqlServerCompactEdition Then
+            If _sessao.ExecutandoViaRede = True And _sessao.TipoBancoDeDados = TiposBancoDeDados.SQLServerCE Then
                 MsgBox("Não é possível executar o sistema através de um computador remoto utilizando SQL Server Compact Edition", MsgBoxStyle.Exclamation)
                 End
             End If

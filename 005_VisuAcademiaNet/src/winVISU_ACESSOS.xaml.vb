@@ -240,9 +240,9 @@ Partial Public Class winVISU_ACESSOS
     End Sub
 
     Private Sub CriaSessao()
-        Me.DLLSessao.TipoSistema = TiposSistema.Acesso_Net
+        Me.DLLSessao.TipoSistema = TiposSistema.SistemaPrincipal
         Me.DLLSessao.CaminhoApp = My.Application.Info.DirectoryPath + "\"
-        Me.DLLSessao.Idioma = Idiomas.PT_BR
+        Me.DLLSessao.Idioma = Idiomas.Portugues
         Me.DLLSessao.NomeSistema = "Visualizador de Acessos"
 
         ' End terminates the process at once, so nothing after this runs without the connection
@@ -370,9 +370,9 @@ Partial Public Class winVISU_ACESSOS
                     If Me.chkNaoLimpar.IsChecked = False Then Me.tmrLIMPAR.Start()
                 End If
 
-                ' Any result other than SemAcao asks for release, but LiberarAcesso only sends it
+                ' Any result other than Negado asks for release, but LiberarAcesso only sends it
                 ' when the equipment's Tipo is 19.
-                If resposta.Liberacao <> TiposRespostaOnline.SemAcao Then
+                If resposta.Liberacao <> TiposRespostaOnline.Negado Then
                     Me.LiberarAcesso(servico, idEquipamento)
                 End If
 

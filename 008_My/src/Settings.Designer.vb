@@ -55,9 +55,9 @@ Namespace My
     Friend Module MySettingsProperty
         
         <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
-        Friend ReadOnly Property Settings() As Global.My.MySettings
+        Friend ReadOnly Property Settings() As My.MySettings
             Get
-                Return Global.My.MySettings.Default
+                Return My.MySettings.Default
             End Get
         End Property
     End Module
