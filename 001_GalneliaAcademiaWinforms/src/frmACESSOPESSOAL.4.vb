@@ -314,7 +314,7 @@ Partial Public Class frmACESSOPESSOAL
         End If
 
         'PEDE A SENHA DO tecnico
-        If Not Testa_Senha(Usuarios.TipoSenha.Tecnico) Then Exit Sub
+        If Not Testa_Senha(Usuarios.TipoSenha.Tecnica) Then Exit Sub
 
         Result = MessageBox.Show("Tem certeza que deseja excluir o registro selecionado?", Me.ProductName,
                                  MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -361,7 +361,7 @@ Partial Public Class frmACESSOPESSOAL
         bLocalizarObj.LocalizarAcessos(pnlREGISTRO.Tag, stuACESSO)
 
         mskDATA.Text = stuACESSO.Data.ToString("dd/MM/yyyy")
-        mskHORA.Text = modPUBLICO.HoraSegundos(stuACESSO.Hora)
+        mskHORA.Text = Galnelia.Comum.modPUBLICO.HoraSegundos(stuACESSO.Hora)
         Procura_Item_Combo(cboEQUIPAMENTO, stuACESSO.EquipamentoID.ToString)
         txtDESC.Text = stuACESSO.Descricao
         ' The stored access type is used directly as the combo index, so the item order of
@@ -412,7 +412,7 @@ Partial Public Class frmACESSOPESSOAL
 
             ' The password is asked only after the fields pass validation, and before anything is
             ' written. A refused password leaves the panel open with the data typed.
-            If Not Testa_Senha(Usuarios.TipoSenha.Administrador) Then Exit Sub
+            If Not Testa_Senha(Usuarios.TipoSenha.Alteracao) Then Exit Sub
 
             'Grava o registro
             If IsNothing(pnlREGISTRO.Tag) Then
@@ -428,15 +428,15 @@ Partial Public Class frmACESSOPESSOAL
                     stMENSAGEM = "Preencha a data corretamente"
                     mskDATA.Focus()
 
-                Case Is = Acessos.ResultadoGravacaoAcesso.EquipamentoInvalido
+                Case Is = Acessos.ResultadoGravacaoAcesso.EquipamentoIDVazio
                     stMENSAGEM = "Informe o equipamento corretamente"
                     cboEQUIPAMENTO.Focus()
 
-                Case Is = Acessos.ResultadoGravacaoAcesso.HoraInvalida
+                Case Is = Acessos.ResultadoGravacaoAcesso.HoraVazia
                     stMENSAGEM = "Preencha a hora corretamente"
                     mskHORA.Focus()
 
-                Case Is = Acessos.ResultadoGravacaoAcesso.PessoaNaoSelecionada
+                Case Is = Acessos.ResultadoGravacaoAcesso.PessoaIDVazia
                     stMENSAGEM = "Nenhuma pessoa selecionada para salvar o registro"
                     cboNOME.Focus()
                     ' Without a person there is nothing to save, so the panel is closed and focus
@@ -446,7 +446,7 @@ Partial Public Class frmACESSOPESSOAL
                 Case Is = Acessos.ResultadoGravacaoAcesso.RegistroNaoEncontrado
                     stMENSAGEM = "Registro não Encontrado"
 
-                Case Is = Acessos.ResultadoGravacaoAcesso.CaracterDescricaoInvalido
+                Case Is = Acessos.ResultadoGravacaoAcesso.DescricaoCaracsInvalidos
                     stMENSAGEM = "O campo 'Descrição' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos()
                     txtDESC.Focus()
 

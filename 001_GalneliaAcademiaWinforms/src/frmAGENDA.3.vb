@@ -177,7 +177,7 @@ Partial Public Class frmAGENDA
                     StrWhere.Append("data = ")
                     StrWhere.Append(New Galnelia.Comum.Consultas(DLLSessao).DataSQL(Now.Date))
                     StrWhere.Append(" and hora > ")
-                    StrWhere.Append(modPUBLICO.Minutos(Now.ToString("HH:mm")))
+                    StrWhere.Append(Comum.modPUBLICO.Minutos(Now.ToString("HH:mm")))
                     StrWhere.Append(")")
 
                 Case 2
@@ -194,7 +194,7 @@ Partial Public Class frmAGENDA
                     StrWhere.Append("data = ")
                     StrWhere.Append(DLLConsulta.DataSQL(Now.Date))
                     StrWhere.Append(" and hora < ")
-                    StrWhere.Append(modPUBLICO.Minutos(Now.ToString("HH:mm")))
+                    StrWhere.Append(Comum.modPUBLICO.Minutos(Now.ToString("HH:mm")))
                     StrWhere.Append(")")
             End Select
         End If

@@ -210,23 +210,23 @@ Partial Public Class frmAGENDA
         End If
 
         Select Case resultado
-            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.Assunto_CaracteresInvalidos
+            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.AssuntoCaracInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Assunto", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & ChrW(13) & MsgCaracteresInvalidos(), vbExclamation)
-            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.Assunto_MuitoLongo
+            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.AssuntoMuitoExtenso
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Assunto", False, False) & "' " & DLLSessao.TraduzPalavra("é muito extenso", False, False))
-            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.Assunto_NaoInformado
+            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.AssuntoVazio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " '" & DLLSessao.TraduzPalavra("Assunto", False, False) & "' " & DLLSessao.TraduzPalavra("corretamente", False, False), vbExclamation)
-            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.Data_NaoInformada
+            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.DataInvalida
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " '" & DLLSessao.TraduzPalavra("Data", False, False) & "' " & DLLSessao.TraduzPalavra("corretamente", False, False), vbExclamation)
-            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.Hora_NaoInformada
+            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.HoraInvalida
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " '" & DLLSessao.TraduzPalavra("Hora", False, False) & "' " & DLLSessao.TraduzPalavra("corretamente", False, False), vbExclamation)
-            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.Texto_CaracteresInvalidos
+            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.TextoCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Texto", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & ChrW(13) & MsgCaracteresInvalidos(), vbExclamation)
-            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.Texto_MuitoLongo
+            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.TextoMuitoExtenso
                 MsgBox(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Texto", False, False) & "' " & DLLSessao.TraduzPalavra("é muito extenso", False, False))
-            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.Usuario_NaoEncontrado
+            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.UsuarioNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), vbExclamation)
-            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.Gravou
+            Case Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.OK
                 ' All existing links are deleted first and then re-added from dtRELAC. An id that
                 ' appears twice in dtRELAC is linked twice.
                 daoage.ExcluiPessoasAgenda(objIdAgenda)

@@ -122,20 +122,20 @@ Public Class frmAGENDA_TAREFAS
                 Label2.Text = DLLSessao.TraduzPalavra("Importar Pessoas")
                 ' Only Incluir and Excluir depend on permissions. Alterar stays enabled for all
                 ' types, and an unlisted type leaves the label and buttons unchanged.
-                btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.cadPRESENCA_Coparticipacao, Comum.RestricoesCadastros.TiposAcao.Incluir)
-                btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.cadPRESENCA_Coparticipacao, Comum.RestricoesCadastros.TiposAcao.Excluir)
+                btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.AgendamentoDeImportacaoDePessoas, Comum.RestricoesCadastros.TiposAcao.Incluir)
+                btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.AgendamentoDeImportacaoDePessoas, Comum.RestricoesCadastros.TiposAcao.Excluir)
             Case Comum.AgendaTarefas.TipoTarefa.GerarBackup
                 Label2.Text = DLLSessao.TraduzPalavra("Gerar Backup")
-                btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.utlBACKUP, Comum.RestricoesCadastros.TiposAcao.Incluir)
-                btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.utlBACKUP, Comum.RestricoesCadastros.TiposAcao.Excluir)
-            Case Comum.AgendaTarefas.TipoTarefa.LimpezaBD
+                btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.AgendamentoCopiaSeguranca, Comum.RestricoesCadastros.TiposAcao.Incluir)
+                btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.AgendamentoCopiaSeguranca, Comum.RestricoesCadastros.TiposAcao.Excluir)
+            Case Comum.AgendaTarefas.TipoTarefa.LimpezaDeBanco
                 Label2.Text = DLLSessao.TraduzPalavra("Limpeza do Banco de Dados")
-                btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.utlLIMPEZA, Comum.RestricoesCadastros.TiposAcao.Incluir)
-                btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.utlLIMPEZA, Comum.RestricoesCadastros.TiposAcao.Excluir)
+                btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.AgendamentoLimpezaBancoDeDados, Comum.RestricoesCadastros.TiposAcao.Incluir)
+                btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.AgendamentoLimpezaBancoDeDados, Comum.RestricoesCadastros.TiposAcao.Excluir)
             Case Comum.AgendaTarefas.TipoTarefa.GerarContasReceber
                 Label2.Text = DLLSessao.TraduzPalavra("Gerar Contas a Receber")
-                btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.cadCONTASRECEBER, Comum.RestricoesCadastros.TiposAcao.Incluir)
-                btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.cadCONTASRECEBER, Comum.RestricoesCadastros.TiposAcao.Excluir)
+                btnINCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.AgendamentoGerarContasReceber, Comum.RestricoesCadastros.TiposAcao.Incluir)
+                btnEXCLUIR.Enabled = Not Restricoes.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.AgendamentoGerarContasReceber, Comum.RestricoesCadastros.TiposAcao.Excluir)
 
         End Select
 

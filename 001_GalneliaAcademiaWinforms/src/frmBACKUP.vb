@@ -123,7 +123,7 @@ Public Class frmBACKUP
     End Sub
 
     Private Sub btnAGENDAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAGENDAR.Click
-        frmAGENDA_TAREFAS.Informa_Tipo(Comum.AgendaTarefas.TipoTarefa.Backup)
+        frmAGENDA_TAREFAS.Informa_Tipo(Comum.AgendaTarefas.TipoTarefa.GerarBackup)
 
         Abre_Form(frmAGENDA_TAREFAS)
     End Sub

@@ -83,7 +83,7 @@ Public Class frmCHEQUE_DADOS
 
     Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
 
-        If Testa_Senha(Usuarios.TipoSenha.HorarioDeVeraoPonto) = False Then Exit Sub
+        If Testa_Senha(Usuarios.TipoSenha.AlterarPagto) = False Then Exit Sub
 
         Dim clsCheque As New Galnelia.Comum.Cheques(modPRINCIPAL.DLLSessao)
         dadosCheque.n_cheque = txtNUMERO.Text.Trim
@@ -101,25 +101,25 @@ Public Class frmCHEQUE_DADOS
         ' field passes.
         Select Case clsCheque.Checa_Dados(dadosCheque, listaTemporaria)
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.JaExiste
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.ChequeJaExistente
                 MessageBox.Show(DLLSessao.TraduzPalavra("Já existe um cheque cadastrado com estes dados", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtNUMERO.Focus()
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.CadastroNaoExiste
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.RegistroNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Registro não encontrado", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.UsuarioNaoExiste
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.UsuarioNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.NumeroVazio
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.NChequeVazio
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " '" & DLLSessao.TraduzPalavra("Número", False, False) & "'", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtNUMERO.Focus()
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.NumeroComCaracterInvalido
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.NChequeCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Número", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtNUMERO.Focus()
                 Exit Sub
@@ -129,12 +129,12 @@ Public Class frmCHEQUE_DADOS
                 txtTITULAR.Focus()
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.TitularComCaracterInvalido
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.TitularCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Titular", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtTITULAR.Focus()
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.BancoNaoExiste
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.BancoIDVazio
                 MessageBox.Show(DLLSessao.TraduzPalavra("Selecione corretamente um banco", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 cboBANCO.Focus()
                 Exit Sub
@@ -144,27 +144,27 @@ Public Class frmCHEQUE_DADOS
                 txtAGENCIA.Focus()
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.AgenciaComCaracterInvalido
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.AgenciaCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Agência", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtAGENCIA.Focus()
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.ContaCorrenteVazio
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.NContaCorrenteVazio
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " '" & DLLSessao.TraduzPalavra("Conta Corrente", False, False) & "'", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtCONTA_CORRENTE.Focus()
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.ContaCorrenteComCaracterInvalido
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.NContaCorrenteCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Conta Corrente", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtCONTA_CORRENTE.Focus()
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.ValorInvalido
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.ValorMenorOuIgualAZero
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Valor", False, False) & "' " & DLLSessao.TraduzPalavra("deve ser maior do que zero", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtVALOR.Focus()
                 Exit Sub
 
-            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.PracaComCaracterInvalido
+            Case Galnelia.Comum.Cheques.ResultadoGravacaoCheque.PracaCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo", False, False) & " '" & DLLSessao.TraduzPalavra("Praça", False, False) & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) & Chr(13) & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtPRACA.Focus()
                 Exit Sub

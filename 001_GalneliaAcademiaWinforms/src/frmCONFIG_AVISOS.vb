@@ -99,15 +99,15 @@ Public Class frmCONFIG_AVISOS
         ' Only OK closes the window; the other listed results keep it open and move focus to the
         ' offending box, and any unlisted result does nothing visible.
         Select Case objAvisosSistema.SalvarAvisos(configAvisos)
-            Case Comum.AvisosSistema.ResultadoGravacaoAvisos.AvisoAniverOutraFilial
+            Case Comum.AvisosSistema.ResultadoGravacaoAvisos.DiasAnivesarioInvalido
                 MsgBox(DLLSessao.TraduzPalavra("Preencha a quantidade de dias corretamente", False, False), MsgBoxStyle.Exclamation)
                 txtDIAS_ANIVER.Focus()
-            Case Comum.AvisosSistema.ResultadoGravacaoAvisos.AvisoContasAtrasoOutraFilial
+            Case Comum.AvisosSistema.ResultadoGravacaoAvisos.DiasContasAtrasoInvalido
                 MsgBox(DLLSessao.TraduzPalavra("Preencha a quantidade de dias corretamente", False, False), MsgBoxStyle.Exclamation)
                 txtDIAS_CONTAS.Focus()
-            Case Comum.AvisosSistema.ResultadoGravacaoAvisos.ErroUsuarioNaoEncontrado
+            Case Comum.AvisosSistema.ResultadoGravacaoAvisos.UsuarioNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), MsgBoxStyle.Exclamation)
-            Case Comum.AvisosSistema.ResultadoGravacaoAvisos.AgendadosOutraFilial
+            Case Comum.AvisosSistema.ResultadoGravacaoAvisos.DiasAgendaInvalido
                 MsgBox(DLLSessao.TraduzPalavra("Preencha a quantidade de dias corretamente", False, False), MsgBoxStyle.Exclamation)
                 txtDIAS_AGENDA.Focus()
             Case Comum.AvisosSistema.ResultadoGravacaoAvisos.OK

@@ -195,16 +195,16 @@ Partial Public Class frmCONFIG_ESPECIAIS
             If objPessoas.CarregarPadroes(configPessoas) Then
                 Procura_Item_Combo(cboCLASSIF, configPessoas.ClassificacaoID.ToString())
                 Procura_Item_Combo(cboEMPRESA, configPessoas.EmpresaID.ToString())
-                ' The combo order must be Inactive, Active, Vacation, Temporary. Any other state
+                ' The combo order must be Ativo, Bloqueado, Livre, Desligado. Any other state
                 ' leaves the current selection as it is.
                 Select Case configPessoas.Estado
-                    Case TipoEstadoPessoa.Inativo
-                        cboESTADO.SelectedIndex = 0
                     Case TipoEstadoPessoa.Ativo
+                        cboESTADO.SelectedIndex = 0
+                    Case TipoEstadoPessoa.Bloqueado
                         cboESTADO.SelectedIndex = 1
-                    Case TipoEstadoPessoa.Férias
+                    Case TipoEstadoPessoa.Livre
                         cboESTADO.SelectedIndex = 2
-                    Case TipoEstadoPessoa.Temporario
+                    Case TipoEstadoPessoa.Desligado
                         cboESTADO.SelectedIndex = 3
                 End Select
                 Procura_Item_Combo(cboHORARIO, configPessoas.HorarioID.ToString())

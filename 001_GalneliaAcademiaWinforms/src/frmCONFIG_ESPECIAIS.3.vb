@@ -280,7 +280,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         Me.cboSECBIO_QUALIDADE_MINIMA.ValueMember = "id"
     End Sub
 
-    Private Sub btnCANCELAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCANCELAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCANCELAR.Click
         Me.Close()
     End Sub
 
@@ -315,7 +315,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         Call CentralizaObjeto(Me.pnlINCLUIR_CLASSIF, Me.pnlTELAS_PESSOAS)
         Call CentralizaObjeto(Me.pnlCONFIG_AVISOS_VENCIMENTO, Me)
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, ToolTip1)
 
         Dim objCon As Consultas = New Consultas(DLLSessao)
         Dim objListaEquipto As ListaEquipamentosDisponiveis = New ListaEquipamentosDisponiveis(DLLSessao, False)
@@ -348,7 +348,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
 
     End Sub
 
-    Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCONCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONCLUIR.Click
         ' When validation fails, nothing is sent and the dialog stays open.
         If ConsisteDados() = False Then
             Exit Sub

@@ -8,7 +8,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
     ' ------------------------------------------------------------------------------------------------
 #Region "Carregando dados"
 
-    Private Sub lstOPCOES_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub lstOPCOES_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles lstOPCOES.SelectedIndexChanged
 
         ' While lstOPCOES.Tag holds any value this handler does nothing, which lets code filling
         ' the list change the selection without switching panels.
@@ -64,7 +64,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
     End Sub
 
 
-    Private Sub cboTIPO_MSG_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboTIPO_MSG_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTIPO_MSG.SelectedIndexChanged
         ' An empty combo is skipped; otherwise the selected value is used as the config key.
         If cboTIPO_MSG.Items.Count > 0 Then
             Dim mscg = DLLSessao.LerConfig(cboTIPO_MSG.SelectedValue.ToString)
@@ -72,7 +72,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub btnSALVAR_MSG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSALVAR_MSG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSALVAR_MSG.Click
         Cursor.Current = Cursors.WaitCursor
 
         DLLSessao.SalvarConfig(cboTIPO_MSG.SelectedValue.ToString, txtMENSAGEM.Text)
@@ -80,7 +80,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub lnkH7X_REGISTRAR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkH7X_REGISTRAR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkH7X_REGISTRAR.LinkClicked
         If objH7X IsNot Nothing Then
             ' A message appears only when registration returns False; with no objH7X nothing
             ' happens.
@@ -94,7 +94,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
 
 #Region "Carga de dados da Integração com Biometria Henry7x"
 
-    Private Sub txtNIVEL_SEGURANCA_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtNIVEL_SEGURANCA_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNIVEL_SEGURANCA.LostFocus
         ' Any text that IsNumeric rejects, including an empty box, is replaced with "0", so the
         ' saved value is always numeric text.
         If IsNumeric(txtNIVEL_SEGURANCA.Text) = False Then
@@ -102,19 +102,19 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub txtTEMPO_PESQUISA_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtTEMPO_PESQUISA_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTEMPO_PESQUISA.LostFocus
         If IsNumeric(txtTEMPO_PESQUISA.Text) = False Then
             txtTEMPO_PESQUISA.Text = "0"
         End If
     End Sub
 
-    Private Sub txtQUALIDADE_MIN_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtQUALIDADE_MIN_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtQUALIDADE_MIN.LostFocus
         If IsNumeric(txtQUALIDADE_MIN.Text) = False Then
             txtQUALIDADE_MIN.Text = "0"
         End If
     End Sub
 
-    Private Sub txtMINIMO_CAPTURA_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtMINIMO_CAPTURA_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMINIMO_CAPTURA.LostFocus
         If IsNumeric(txtMINIMO_CAPTURA.Text) = False Then
             txtMINIMO_CAPTURA.Text = "0"
         End If
@@ -125,7 +125,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
 
 #Region "Carga de dados da Integração com DVR"
 
-    Private Sub chkUSAR_DVR_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkUSAR_DVR_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkUSAR_DVR.CheckedChanged
         If chkUSAR_DVR.Checked = True Then
             chkDVR_CAPTURA_FOTOS.Enabled = True
         Else
@@ -248,9 +248,9 @@ Partial Public Class frmCONFIG_ESPECIAIS
             ' An index outside 0 to 3 leaves Estado at the structure's default value.
             Select Case cboESTADO.SelectedIndex
                 Case 0 : mPadrao.Estado = Comum.TipoEstadoPessoa.Ativo
-                Case 1 : mPadrao.Estado = Comum.TipoEstadoPessoa.Inativo
-                Case 2 : mPadrao.Estado = Comum.TipoEstadoPessoa.Provisorio
-                Case 3 : mPadrao.Estado = Comum.TipoEstadoPessoa.Excluido
+                Case 1 : mPadrao.Estado = Comum.TipoEstadoPessoa.Bloqueado
+                Case 2 : mPadrao.Estado = Comum.TipoEstadoPessoa.Livre
+                Case 3 : mPadrao.Estado = Comum.TipoEstadoPessoa.Desligado
             End Select
 
             ' Horario and nivel are read from the combos only when Estado equals 0 and an item is
@@ -438,7 +438,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
 #End Region
 
 
-    Private Sub chkIP_SERVIDOR_ONLINE_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkIP_SERVIDOR_ONLINE_CheckedChanged(sender As Object, e As EventArgs) Handles chkIP_SERVIDOR_ONLINE.CheckedChanged
         ' The IP box is editable only when the address is entered by hand.
         txtIP_SERVIDOR_ONLINE.Enabled = Not chkIP_SERVIDOR_ONLINE.Checked
     End Sub

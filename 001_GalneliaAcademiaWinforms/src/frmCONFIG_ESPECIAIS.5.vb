@@ -5,7 +5,7 @@ Imports Galnelia.Comum
 Partial Public Class frmCONFIG_ESPECIAIS
     Inherits System.Windows.Forms.Form
 
-    Private Sub chkPessoas_Padroes_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkPessoas_Padroes_CheckedChanged(sender As Object, e As EventArgs) Handles chkPessoas_Padroes.CheckedChanged
         Me.cboCLASSIF.Enabled = Me.chkPessoas_Padroes.Checked
         Me.cboEMPRESA.Enabled = Me.chkPessoas_Padroes.Checked
         Me.cboESTADO.Enabled = Me.chkPessoas_Padroes.Checked
@@ -50,7 +50,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         Me.cboESTADO_SelectedIndexChanged(Nothing, Nothing)
     End Sub
 
-    Private Sub btnM_HORA_Click(sender As Object, e As EventArgs)
+    Private Sub btnM_HORA_Click(sender As Object, e As EventArgs) Handles btnM_HORA.Click
         ' Skips index 0 as well as no selection. The level button below skips only -1.
         If Me.cboHORARIO.SelectedIndex <= 0 Then Exit Sub
         Dim frm As New frmMINI_HOR
@@ -58,14 +58,14 @@ Partial Public Class frmCONFIG_ESPECIAIS
         frm.ShowDialog()
     End Sub
 
-    Private Sub btnM_NIVEL_Click(sender As Object, e As EventArgs)
+    Private Sub btnM_NIVEL_Click(sender As Object, e As EventArgs) Handles btnM_NIVEL.Click
         If Me.cboNIVEL.SelectedIndex = -1 Then Exit Sub
         Dim frm As New frmMINI_NIVEL
         frm.Carrega_nivel(CInt(Me.cboNIVEL.SelectedValue))
         frm.ShowDialog()
     End Sub
 
-    Private Sub btnVALIDADE_INICIO_Click(sender As Object, e As EventArgs)
+    Private Sub btnVALIDADE_INICIO_Click(sender As Object, e As EventArgs) Handles btnVALIDADE_INICIO.Click
         mc.Left = 212
         mc.Top = 157
         If IsDate(Me.mskDATA_INI.Text) = True Then mc.SetDate(CDate(Me.mskDATA_INI.Text))
@@ -73,7 +73,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         mc.Tag = "ini"
     End Sub
 
-    Private Sub btnVALIDADE_FIM_Click(sender As Object, e As EventArgs)
+    Private Sub btnVALIDADE_FIM_Click(sender As Object, e As EventArgs) Handles btnVALIDADE_FIM.Click
         mc.Left = 212
         mc.Top = 157
         If IsDate(Me.mskDATA_FIM.Text) = True Then mc.SetDate(CDate(Me.mskDATA_FIM.Text))
@@ -81,7 +81,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         mc.Tag = "fim"
     End Sub
 
-    Private Sub mc_DateSelected(sender As Object, e As DateRangeEventArgs)
+    Private Sub mc_DateSelected(sender As Object, e As DateRangeEventArgs) Handles mc.DateSelected
         ' Relies on Tag having been set by one of the two date buttons, because both dates share
         ' one calendar. Any other Tag value changes no field and just hides the calendar.
         Dim Cod As String = mc.Tag.ToString()
@@ -95,12 +95,12 @@ Partial Public Class frmCONFIG_ESPECIAIS
         mc.Visible = False
     End Sub
 
-    Private Sub mc_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub mc_VisibleChanged(sender As Object, e As EventArgs) Handles mc.VisibleChanged
         ' Keeps the calendar drawn above the panels it overlaps.
         mc.BringToFront()
     End Sub
 
-    Private Sub cboESTADO_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboESTADO_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboESTADO.SelectedIndexChanged
         If Me.cboESTADO.SelectedIndex = 0 Then
             Me.cboHORARIO.Enabled = True
             Me.btnM_HORA.Enabled = True
@@ -118,7 +118,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub cboHORARIO_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboHORARIO_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboHORARIO.SelectedIndexChanged
         ' Level is available only when both ESTADO and HORARIO are on their first item. Anything
         ' else clears it.
         If Me.cboHORARIO.SelectedIndex = 0 And Me.cboESTADO.SelectedIndex = 0 Then
@@ -131,37 +131,37 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub lnkINST_GER_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkINST_GER_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkINST_GER.LinkClicked
         ExecutarPrograma("InstGerNet.exe", "")
     End Sub
 
-    Private Sub lnkREM_GER_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkREM_GER_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkREM_GER.LinkClicked
         ExecutarPrograma("RemGerNet.exe", "")
     End Sub
 
-    Private Sub lnkGER_AGENTE_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkGER_AGENTE_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkGER_AGENTE.LinkClicked
         ' The path is quoted so an install folder containing spaces still starts. The agent
         ' receives "1" as its argument.
         Process.Start("""" & DLLSessao.CaminhoApp & "AcademiaNetGerTarefas_Agente.exe""", "1")
     End Sub
 
-    Private Sub btnMODELOS_Click(sender As Object, e As EventArgs)
+    Private Sub btnMODELOS_Click(sender As Object, e As EventArgs) Handles btnMODELOS.Click
         Abre_Form(frmEQUIPAMENTOS_MODELOS)
     End Sub
 
-    Private Sub btnINCLUIR_Click(sender As Object, e As EventArgs)
+    Private Sub btnINCLUIR_Click(sender As Object, e As EventArgs) Handles btnINCLUIR.Click
         pnlINCLUIR_CLASSIF.BringToFront()
         pnlINCLUIR_CLASSIF.Visible = True
     End Sub
 
-    Private Sub btnREMOVER_Click(sender As Object, e As EventArgs)
+    Private Sub btnREMOVER_Click(sender As Object, e As EventArgs) Handles btnREMOVER.Click
         If lstCLASSIFICACOES.SelectedIndex < 0 Then Exit Sub
         ' Removes by list position, so this relies on the list showing the table's rows in table
         ' order.
         Me.dtConfigTelasClassif.Rows.RemoveAt(lstCLASSIFICACOES.SelectedIndex)
     End Sub
 
-    Private Sub lstCLASSIFICACOES_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lstCLASSIFICACOES_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstCLASSIFICACOES.SelectedIndexChanged
         If lstCLASSIFICACOES.SelectedIndex > -1 Then
             Dim linha As DataRowView = lstCLASSIFICACOES.SelectedItem
 
@@ -182,7 +182,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub btnSEL_COR_FUNDO_Click(sender As Object, e As EventArgs)
+    Private Sub btnSEL_COR_FUNDO_Click(sender As Object, e As EventArgs) Handles btnSEL_COR_FUNDO.Click
         If lstCLASSIFICACOES.SelectedIndex < 0 Then Exit Sub
 
         Using dialog As New ColorDialog
@@ -195,7 +195,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End Using
     End Sub
 
-    Private Sub chkBLOQUEIA_FILTRO1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkBLOQUEIA_FILTRO1_CheckedChanged(sender As Object, e As EventArgs) Handles chkBLOQUEIA_FILTRO1.CheckedChanged
         ' No category selected means no row to write to, so the change is ignored.
         If lstCLASSIFICACOES.SelectedIndex < 0 Then Exit Sub
 
@@ -203,39 +203,39 @@ Partial Public Class frmCONFIG_ESPECIAIS
         linha("bloqueia_filtro1") = chkBLOQUEIA_FILTRO1.Checked
     End Sub
 
-    Private Sub chkBLOQUEIA_FILTRO2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkBLOQUEIA_FILTRO2_CheckedChanged(sender As Object, e As EventArgs) Handles chkBLOQUEIA_FILTRO2.CheckedChanged
         If lstCLASSIFICACOES.SelectedIndex < 0 Then Exit Sub
 
         Dim linha As DataRowView = lstCLASSIFICACOES.SelectedItem
         linha("bloqueia_filtro2") = chkBLOQUEIA_FILTRO2.Checked
     End Sub
 
-    Private Sub chkBLOQUEIA_FILTRO3_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkBLOQUEIA_FILTRO3_CheckedChanged(sender As Object, e As EventArgs) Handles chkBLOQUEIA_FILTRO3.CheckedChanged
         If lstCLASSIFICACOES.SelectedIndex < 0 Then Exit Sub
 
         Dim linha As DataRowView = lstCLASSIFICACOES.SelectedItem
         linha("bloqueia_filtro3") = chkBLOQUEIA_FILTRO3.Checked
     End Sub
 
-    Private Sub chkBLOQUEIA_FILTRO4_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkBLOQUEIA_FILTRO4_CheckedChanged(sender As Object, e As EventArgs) Handles chkBLOQUEIA_FILTRO4.CheckedChanged
         If lstCLASSIFICACOES.SelectedIndex < 0 Then Exit Sub
 
         Dim linha As DataRowView = lstCLASSIFICACOES.SelectedItem
         linha("bloqueia_filtro4") = chkBLOQUEIA_FILTRO4.Checked
     End Sub
 
-    Private Sub chkBLOQUEIA_FILTRO5_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkBLOQUEIA_FILTRO5_CheckedChanged(sender As Object, e As EventArgs) Handles chkBLOQUEIA_FILTRO5.CheckedChanged
         If lstCLASSIFICACOES.SelectedIndex < 0 Then Exit Sub
 
         Dim linha As DataRowView = lstCLASSIFICACOES.SelectedItem
         linha("bloqueia_filtro5") = chkBLOQUEIA_FILTRO5.Checked
     End Sub
 
-    Private Sub btnINCLUIR_CLASSIF_FECHAR_Click(sender As Object, e As EventArgs)
+    Private Sub btnINCLUIR_CLASSIF_FECHAR_Click(sender As Object, e As EventArgs) Handles btnINCLUIR_CLASSIF_FECHAR.Click
         pnlINCLUIR_CLASSIF.Visible = False
     End Sub
 
-    Private Sub btnINCLUIR_CLASSIF_OK_Click(sender As Object, e As EventArgs)
+    Private Sub btnINCLUIR_CLASSIF_OK_Click(sender As Object, e As EventArgs) Handles btnINCLUIR_CLASSIF_OK.Click
         If cboCLASSIFICACAO_INCLUIR.SelectedIndex > -1 Then
             ' A category can appear only once, and matching is by classificacao_id.
             For Each linha As DataRowView In lstCLASSIFICACOES.Items
@@ -260,7 +260,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         pnlINCLUIR_CLASSIF.Visible = False
     End Sub
 
-    Private Sub lnkLIB_EQUIP_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkLIB_EQUIP_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkLIB_EQUIP.LinkClicked
         If MsgBox("Este procedimento irá desbloquear equipamentos que atualmente estão sendo utilizado por outros usuários. Deseja continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' Disabled while the unlock runs so it cannot be clicked twice. The Catch does not
             ' rethrow, so the link is re-enabled even after a failure.
@@ -276,7 +276,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub chkHABILITAR_SUGESTAO_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkHABILITAR_SUGESTAO_CheckedChanged(sender As Object, e As EventArgs) Handles chkHABILITAR_SUGESTAO.CheckedChanged
         Me.chkSUGESTAO_N_DIGITOS.Enabled = chkHABILITAR_SUGESTAO.Checked
         Me.chkSUGESTAO_COPIAR_N_FOLHA.Enabled = chkHABILITAR_SUGESTAO.Checked
         ' Unchecked sub-options are cleared so they are not saved as set while disabled.
@@ -286,7 +286,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub chkSUGESTAO_N_DIGITOS_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkSUGESTAO_N_DIGITOS_CheckedChanged(sender As Object, e As EventArgs) Handles chkSUGESTAO_N_DIGITOS.CheckedChanged
         Me.txtSUGESTAO_N_DIGITOS.Enabled = chkSUGESTAO_N_DIGITOS.Checked
         If chkSUGESTAO_N_DIGITOS.Checked = False Then
             Me.txtSUGESTAO_N_DIGITOS.Text = ""
@@ -297,7 +297,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub txtSUGESTAO_N_DIGITOS_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtSUGESTAO_N_DIGITOS_LostFocus(sender As Object, e As EventArgs) Handles txtSUGESTAO_N_DIGITOS.LostFocus
         Dim i As Integer
         ' Anything that is not an Int32 reverts to "0", for example "abc" or "2.5". "-3" is kept.
         If Integer.TryParse(txtSUGESTAO_N_DIGITOS.Text, i) = False Then
@@ -365,27 +365,27 @@ Partial Public Class frmCONFIG_ESPECIAIS
         Return True
     End Function
 
-    Private Sub txtMENSAGEM_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtMENSAGEM_TextChanged(sender As Object, e As EventArgs) Handles txtMENSAGEM.TextChanged
         ' Any edit to the message shows the tip panel.
         Me.pnlDICA.Visible = True
     End Sub
 
-    Private Sub chkPERMITEVISUALIZAR_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkPERMITEVISUALIZAR_CheckedChanged(sender As Object, e As EventArgs) Handles chkPERMITEVISUALIZAR.CheckedChanged
         cboEQUIPAMENTOS.Enabled = chkPERMITEVISUALIZAR.Checked
         ' Toggling either way clears the chosen device.
         cboEQUIPAMENTOS.SelectedIndex = -1
     End Sub
 
-    Private Sub lnkCONFIGURAR_AVISOS_VENCIMENTO_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lnkCONFIGURAR_AVISOS_VENCIMENTO_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkCONFIGURAR_AVISOS_VENCIMENTO.LinkClicked
         pnlCONFIG_AVISOS_VENCIMENTO.Visible = True
         pnlCONFIG_AVISOS_VENCIMENTO.BringToFront()
     End Sub
 
-    Private Sub btnAVISO_VENCIMENTO_FECHAR_Click(sender As Object, e As EventArgs)
+    Private Sub btnAVISO_VENCIMENTO_FECHAR_Click(sender As Object, e As EventArgs) Handles btnAVISO_VENCIMENTO_FECHAR.Click
         pnlCONFIG_AVISOS_VENCIMENTO.Visible = False
     End Sub
 
-    Private Sub chkEXIBIR_AVISO_VENCIMENTO_ANTES_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkEXIBIR_AVISO_VENCIMENTO_ANTES_CheckedChanged(sender As Object, e As EventArgs) Handles chkEXIBIR_AVISO_VENCIMENTO_ANTES.CheckedChanged
 
         If chkEXIBIR_AVISO_VENCIMENTO_ANTES.Checked Then
 
@@ -400,7 +400,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub chkAVISO_VENCIMENTO_ANTES_MSG_ESPECIFICA_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkAVISO_VENCIMENTO_ANTES_MSG_ESPECIFICA_CheckedChanged(sender As Object, e As EventArgs) Handles chkAVISO_VENCIMENTO_ANTES_MSG_ESPECIFICA.CheckedChanged
         If chkAVISO_VENCIMENTO_ANTES_MSG_ESPECIFICA.Checked Then
             txtAVISO_VENCIMENTO_ANTES_MSG_ESPECIFICA.Enabled = True
         Else
@@ -409,7 +409,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub chkEXIBIR_AVISO_VENCIMENTO_TOLERANCIA_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkEXIBIR_AVISO_VENCIMENTO_TOLERANCIA_CheckedChanged(sender As Object, e As EventArgs) Handles chkEXIBIR_AVISO_VENCIMENTO_TOLERANCIA.CheckedChanged
         If chkEXIBIR_AVISO_VENCIMENTO_TOLERANCIA.Checked Then
             chkAVISO_VENCIMENTO_TOLERANCIA_MSG_ESPECIFICA.Enabled = True
         Else
@@ -418,7 +418,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub chkAVISO_VENCIMENTO_TOLERANCIA_MSG_ESPECIFICA_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkAVISO_VENCIMENTO_TOLERANCIA_MSG_ESPECIFICA_CheckedChanged(sender As Object, e As EventArgs) Handles chkAVISO_VENCIMENTO_TOLERANCIA_MSG_ESPECIFICA.CheckedChanged
         If chkAVISO_VENCIMENTO_TOLERANCIA_MSG_ESPECIFICA.Checked Then
             txtAVISO_VENCIMENTO_TOLERANCIA_MSG_ESPECIFICA.Enabled = True
         Else
@@ -427,7 +427,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub optFICHA_SELECIONAR_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optFICHA_SELECIONAR_CheckedChanged(sender As Object, e As EventArgs) Handles optFICHA_SELECIONAR.CheckedChanged
         If optFICHA_SELECIONAR.Checked = True Then
             lstFICHA_EQUIPAMENTOS.Enabled = True
             btnIMP_EQUIP_MARCAR.Enabled = True
@@ -442,7 +442,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub chkFICHA_IMPRIMIRACESSO_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkFICHA_IMPRIMIRACESSO_CheckedChanged(sender As Object, e As EventArgs) Handles chkFICHA_IMPRIMIRACESSO.CheckedChanged
         HabilitarDesabilitarComponentes(chkFICHA_IMPRIMIRACESSO.Checked)
     End Sub
 
@@ -466,19 +466,19 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub btnIMP_EQUIP_MARCAR_Click(sender As Object, e As EventArgs)
+    Private Sub btnIMP_EQUIP_MARCAR_Click(sender As Object, e As EventArgs) Handles btnIMP_EQUIP_MARCAR.Click
         For Contador As Integer = 0 To Me.lstFICHA_EQUIPAMENTOS.Items.Count - 1
             lstFICHA_EQUIPAMENTOS.SetItemChecked(Contador, True)
         Next
     End Sub
 
-    Private Sub btnIMP_EQUIP_DESMARCAR_Click(sender As Object, e As EventArgs)
+    Private Sub btnIMP_EQUIP_DESMARCAR_Click(sender As Object, e As EventArgs) Handles btnIMP_EQUIP_DESMARCAR.Click
         For Contador As Integer = 0 To Me.lstFICHA_EQUIPAMENTOS.Items.Count - 1
             lstFICHA_EQUIPAMENTOS.SetItemChecked(Contador, False)
         Next
     End Sub
 
-    Private Sub nudSECBIO_MINIMO_CAPTURAS_Leave(sender As Object, e As EventArgs)
+    Private Sub nudSECBIO_MINIMO_CAPTURAS_Leave(sender As Object, e As EventArgs) Handles nudSECBIO_MINIMO_CAPTURAS.Leave
         ' Controls(1) is the inner edit box. When it is emptied, Value keeps its old number, so
         ' both the text and Value are reset to 3.
         If nudSECBIO_MINIMO_CAPTURAS.Controls(1).Text = "" Then
@@ -487,7 +487,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         End If
     End Sub
 
-    Private Sub nudSECBIO_TOLERANCIA_Leave(sender As Object, e As EventArgs)
+    Private Sub nudSECBIO_TOLERANCIA_Leave(sender As Object, e As EventArgs) Handles nudSECBIO_TOLERANCIA.Leave
         If nudSECBIO_TOLERANCIA.Controls(1).Text = "" Then
             ' Same empty-text reset as above, with a default of 70.
             nudSECBIO_TOLERANCIA.Controls(1).Text = "70"

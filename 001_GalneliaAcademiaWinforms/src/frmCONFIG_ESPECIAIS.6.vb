@@ -4,7 +4,7 @@ Imports Galnelia.Comum
 Partial Public Class frmCONFIG_ESPECIAIS
     Inherits System.Windows.Forms.Form
 
-    Private Sub nudSECBIO_ROTACAO_MAXIMA_Leave(sender As Object, e As EventArgs)
+    Private Sub nudSECBIO_ROTACAO_MAXIMA_Leave(sender As Object, e As EventArgs) Handles nudSECBIO_ROTACAO_MAXIMA.Leave
         ' Controls(1) is the spin box's inner text box. An emptied box can still keep the old
         ' Value, so the text is checked instead.
         If nudSECBIO_ROTACAO_MAXIMA.Controls(1).Text = "" Then
@@ -15,14 +15,14 @@ Partial Public Class frmCONFIG_ESPECIAIS
 
 #Region "GALNELIA BIOMETRIA"
 
-    Private Sub lnkREGISTRAR_BIO_GALNELIA_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkREGISTRAR_BIO_GALNELIA_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkREGISTRAR_BIO_GALNELIA.LinkClicked
         Dim biometria As New BiometriaGalnelia(DLLSessao)
         biometria.InstalarLicenca(txtSECBIO_CHAVELICENCA.Text)
     End Sub
 
 #End Region
 
-    Private Sub lnkGERENCIADOR_GRIAULE_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkGERENCIADOR_GRIAULE_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkGERENCIADOR_GRIAULE.LinkClicked
         Dim StartInfo As New ProcessStartInfo
         Try
             StartInfo.FileName = DLLSessao.CaminhoApp & "GriauleLicenseManager.exe"

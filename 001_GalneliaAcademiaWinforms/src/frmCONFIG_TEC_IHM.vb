@@ -129,7 +129,7 @@ Public Class frmCONFIG_TEC_IHM
 
     End Function
 
-    Private Sub Ganha_Foco_Senha(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Ganha_Foco_Senha(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSenha.GotFocus
 
         txtSenha.SelectAll()
 

@@ -259,16 +259,16 @@ Public Class frmCONFIG_TRIX_STD
         Dim consultas As New Galnelia.Comum.Consultas(DLLSessao)
         ' DataSource is cleared before Items.Clear, because WinForms does not allow Items to be
         ' changed while a DataSource is set.
-        cboEQUIPAMENTO.DataSource = Nothing
-        cboEQUIPAMENTO.Items.Clear()
-        With cboEQUIPAMENTO
+        cboOUTRASCFGS.DataSource = Nothing
+        cboOUTRASCFGS.Items.Clear()
+        With cboOUTRASCFGS
             ' The list excludes the equipment being edited, so it cannot be copied onto itself.
             .DataSource = consultas.RetornaTabela("select id, descricao from equipamentos where tipo = 11 and id <> " & idEquipTrix & " order by descricao", 0, False)
             .ValueMember = "id"
             .DisplayMember = "descricao"
         End With
         ' No preselection, so SecBOTAO1 can tell that the user has not chosen a source.
-        cboEQUIPAMENTO.SelectedIndex = -1
+        cboOUTRASCFGS.SelectedIndex = -1
 
         pnlCOPIAR_ABRIR.Visible = True
     End Sub
@@ -277,15 +277,15 @@ Public Class frmCONFIG_TRIX_STD
         'abrir config; executa a mesma rotina de inserir com parâmetro
         'para carregar dados
 
-        If cboEQUIPAMENTO.SelectedIndex = -1 Then
+        If cboOUTRASCFGS.SelectedIndex = -1 Then
             MsgBox(DLLSessao.TraduzPalavra("Selecione um equipamento corretamente", False, False), MsgBoxStyle.Question)
             Exit Sub
         End If
-        idEquipTemp = Convert.ToInt32(cboEQUIPAMENTO.SelectedValue)
+        idEquipTemp = Convert.ToInt32(cboOUTRASCFGS.SelectedValue)
 
         Me.Cursor = Cursors.WaitCursor
         btnCOPIAR_OK.Enabled = False
-        AbreConfiguracoes(CInt(cboEQUIPAMENTO.SelectedValue))
+        AbreConfiguracoes(CInt(cboOUTRASCFGS.SelectedValue))
         ' Reset so later AbreConfiguracoes calls treat their argument as this form's own
         ' equipment.
         idEquipTemp = 0

@@ -163,7 +163,7 @@ Public Class frmCONSUMO_PRINCIPAL
 
         PessoaID = Pessoas.RetornaID(TipoBusca, Numero)
 
-        If PessoaID > 0 AndAlso Pessoas.LocalizarPessoa(PessoaID, xPESSOA) AndAlso xPESSOA.Estado <> Galnelia.Comum.TipoEstadoPessoa.Inativa Then
+        If PessoaID > 0 AndAlso Pessoas.LocalizarPessoa(PessoaID, xPESSOA) AndAlso xPESSOA.Estado <> Galnelia.Comum.TipoEstadoPessoa.Desligado Then
             txtN_IDENTIFICADOR.Text = xPESSOA.NIdentificador
             txtN_FOLHA.Text = xPESSOA.NFolha
             txtNOME.Text = xPESSOA.Nome
@@ -546,12 +546,12 @@ Public Class frmCONSUMO_PRINCIPAL
             FormFormaPagto.InformaPadrao(Configs.FormaPagamento)
 
             If FormFormaPagto.ShowDialog() = DialogResult.OK Then
-                xDADOS.Quitado = (FormFormaPagto.FormaDePagamento = Galnelia.Academia.ConfigConsumo.TFormaPagamento.A_Vista)
+                xDADOS.Quitado = (FormFormaPagto.FormaDePagamento = Galnelia.Academia.ConfigConsumo.TFormaPagamento.AVista)
             Else
                 Return False
             End If
         Else
-            xDADOS.Quitado = (Configs.FormaPagamento = Galnelia.Academia.ConfigConsumo.TFormaPagamento.A_Vista)
+            xDADOS.Quitado = (Configs.FormaPagamento = Galnelia.Academia.ConfigConsumo.TFormaPagamento.AVista)
         End If
 
         '4) Dados do produto corretos?
@@ -608,7 +608,7 @@ Public Class frmCONSUMO_PRINCIPAL
 
         Empresas.LocalizarEmpresa(1, xEMPRESA)
 
-        Impressoras.DesativarLog()
+        Impressoras.DesativarLog(Comum.Diebold.TLogCamada.TodasCamdas)
 
         Linha = Impressoras.AbrirComunicacao(Galnelia.Comum.Diebold.TComunicacao.Serial, 0)
 
@@ -619,7 +619,7 @@ Public Class frmCONSUMO_PRINCIPAL
             Impressoras.IniciaImpressao()
 
             'Cabeçalho da empresa
-            Impressoras.Escrever(xEMPRESA.Nome, Comum.Diebold.TEstiloFonte.NormalNegrito)
+            Impressoras.Escrever(xEMPRESA.Nome, Comum.Diebold.TEstiloFonte.Enfatizado)
             Impressoras.NovaLinha()
 
             Impressoras.Escrever(xEMPRESA.Endereco, Comum.Diebold.TEstiloFonte.Normal)
@@ -650,7 +650,7 @@ Public Class frmCONSUMO_PRINCIPAL
             Linha &= FormataCampo(DLLSessao.TraduzPalavra("Qtde"), 7)
             Linha &= FormataCampo(DLLSessao.TraduzPalavra("Total"), 7)
 
-            Impressoras.Escrever(Linha, Comum.Diebold.TEstiloFonte.Normal_24_Negrito)
+            Impressoras.Escrever(Linha, Comum.Diebold.TEstiloFonte.Enfatizado)
             Impressoras.NovaLinha()
 
             For Each ITEM As DataRow In dtITENS.Rows
@@ -674,12 +674,12 @@ Public Class frmCONSUMO_PRINCIPAL
             ' characters, so 48 − (7 + 7) = 34 spaces.
             Linha &= StrDup(48 - (Linha.Length + 7), " ")
 
-            Impressoras.Escrever(Linha, Comum.Diebold.TEstiloFonte.Normal_24_Negrito)
-            Impressoras.Escrever(AcertaSeparador(TotalValores), Comum.Diebold.TEstiloFonte.Normal_24_Negrito)
+            Impressoras.Escrever(Linha, Comum.Diebold.TEstiloFonte.Enfatizado)
+            Impressoras.Escrever(AcertaSeparador(TotalValores), Comum.Diebold.TEstiloFonte.Enfatizado)
             Impressoras.NovaLinha()
             Impressoras.NovaLinha()
 
-            Impressoras.Escrever(DLLSessao.TraduzPalavra("Atendente") + ": ", Comum.Diebold.TEstiloFonte.Normal_24_Negrito)
+            Impressoras.Escrever(DLLSessao.TraduzPalavra("Atendente") + ": ", Comum.Diebold.TEstiloFonte.Enfatizado)
             Impressoras.Escrever(DLLSessao.DadosUsuario.Nome, Comum.Diebold.TEstiloFonte.Normal)
             Impressoras.NovaLinha()
 
@@ -736,11 +736,11 @@ Public Class frmCONSUMO_PRINCIPAL
 
                 ' A non-Normal result only shows a message. The loop continues with the next item.
                 Select Case Resultado
-                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.PessoaInvalida
+                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.PessoaIDVazio
                         MsgBox(DLLSessao.TraduzPalavra("Selecione uma pessoa corretamente"), vbExclamation + vbOKOnly)
                         txtBUSCA_NUMERO.Focus()
 
-                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.ValorInvalido
+                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.ValorDeveSerPositivo
                         MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Valor") + "' " + DLLSessao.TraduzPalavra("deve ser positivo").ToLower, vbExclamation + vbOKOnly)
                         txtQUANTIDADE.Focus()
 
@@ -750,7 +750,7 @@ Public Class frmCONSUMO_PRINCIPAL
                     Case Comum.ContasReceber.ResultadoGravacaoContaReceber.RegistroNaoEncontrado
                         MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), vbExclamation + vbOKOnly)
 
-                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.Normal
+                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.OK
                         ' The new receivable's id is taken as the highest id in contas_receber, on
                         ' the assumption that the row just inserted is the newest.
                         Using tab As DataTable = New Galnelia.Comum.Consultas(DLLSessao).RetornaTabela("select id from contas_receber order by id desc", 1)
@@ -760,7 +760,7 @@ Public Class frmCONSUMO_PRINCIPAL
                         If xDADOS.Quitado Then
                             'Marca a parcela como paga
                             xPAGAMENTO.ContaReceberID = ContaID
-                            xPAGAMENTO.PagtoTipo = Galnelia.Comum.ContasReceberPagamento.TipoPagto.Automatico
+                            xPAGAMENTO.PagtoTipo = Galnelia.Comum.ContasReceberPagamento.TipoPagto.Dinheiro
                             xPAGAMENTO.PagtoData = Now.Date
                             xPAGAMENTO.PagtoValor = xDADOS.Valor
                             xPAGAMENTO.ContaCorrenteID = 1
@@ -773,7 +773,7 @@ Public Class frmCONSUMO_PRINCIPAL
                         xESTOQUE.Hora = Now.ToString("HH:mm:ss")
                         xESTOQUE.ProdutoID = xDADOS.ProdutoID
                         xESTOQUE.Quantidade = CDbl(Linha("quantidade")) * -1 'Valor negativo para verdadeiramente subtrair do estoque
-                        xESTOQUE.TipoOrigem = Academia.Estoque.TiposDeOrigemEstoque.FrenteLoja
+                        xESTOQUE.TipoOrigem = Academia.Estoque.TiposDeOrigemEstoque.Venda
                         xESTOQUE.ValorUnitario = CSng(Linha("valor"))
                         xESTOQUE.PessoaID = PessoaID
 

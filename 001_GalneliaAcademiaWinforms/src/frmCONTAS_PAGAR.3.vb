@@ -118,6 +118,12 @@ Partial Public Class frmCONTAS_PAGAR
 
     cboVIAS.SelectedIndex = 0
     cboTIPO_IMPRESSAO_RECIBO.SelectedIndex = 0
+
+    ' tipo impressão do painel Imprimir Recibo
+    cboTIPO_IMPRESSAO.Items.Clear()
+    cboTIPO_IMPRESSAO.Items.Add(DLLSessao.TraduzPalavra("Matricial"))
+    cboTIPO_IMPRESSAO.Items.Add(DLLSessao.TraduzPalavra("Convencional"))
+    cboTIPO_IMPRESSAO.SelectedIndex = 0
   End Sub
 
   Private Sub EncheComboCredor()
@@ -181,7 +187,7 @@ Partial Public Class frmCONTAS_PAGAR
   End Sub
 
   Private Sub mc_DateSelected(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles mc.DateSelected
-    ' One calendar serves four date fields. The Tag set by the button that opened it decides which
+    ' One calendar serves five date fields. The Tag set by the button that opened it decides which
     ' mask gets the chosen date.
     Select Case mc.Tag.ToString
       Case "ini"
@@ -192,6 +198,8 @@ Partial Public Class frmCONTAS_PAGAR
         mskDATA.Text = mc.SelectionStart.ToString("dd/MM/yyyy")
       Case "pago"
         mskDATA_PAGO.Text = mc.SelectionStart.ToString("dd/MM/yyyy")
+      Case "parcela"
+        mskDATA_PARCELA.Text = mc.SelectionStart.ToString("dd/MM/yyyy")
     End Select
     mc.Visible = False
   End Sub
@@ -341,6 +349,7 @@ Partial Public Class frmCONTAS_PAGAR
     lnkALTERAR.Enabled = acao
     lnkEXCLUIR.Enabled = acao
     lnkCOPIAR_CONTAS.Enabled = acao
+    lnkPARCELAR_CONTA.Enabled = acao
   End Sub
 
   Private Sub btnATUALIZAR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnATUALIZAR.Click

@@ -122,7 +122,7 @@ Partial Public Class frmCONTAS_PAGAR
 
     Private Sub btnREG_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnREG_OK.Click
 
-        If Testa_Senha(Usuarios.TipoSenha.ContasPagar) = False Then Exit Sub
+        If Testa_Senha(Usuarios.TipoSenha.IncluirConta) = False Then Exit Sub
 
         Dim DadosContaPagar As New ContasPagar(DLLSessao)
         Dim stContaPagar As ContasPagar.stuCONTA_PAGAR = Nothing
@@ -179,45 +179,45 @@ Partial Public Class frmCONTAS_PAGAR
         ' Only a successful save refreshes the lists and closes the panel. Every other result
         ' leaves the panel open for correction.
         Select Case Resultado
-            Case ContasPagar.ResultadoGravacaoContaPagar.ContaCorrenteNaoInformada
+            Case ContasPagar.ResultadoGravacaoContaPagar.ContaCorrenteIDVazia
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Conta Corrente") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower,
                        MsgBoxStyle.Exclamation)
                 cboCONTA_CORRENTE.Focus()
-            Case ContasPagar.ResultadoGravacaoContaPagar.CredorNaoInformado
+            Case ContasPagar.ResultadoGravacaoContaPagar.CredorIDVazio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Credor") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower,
                        MsgBoxStyle.Exclamation)
-            Case ContasPagar.ResultadoGravacaoContaPagar.VencimentoNaoInformado
+            Case ContasPagar.ResultadoGravacaoContaPagar.PrevisaoDataVazia
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Vencimento") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower,
                        MsgBoxStyle.Exclamation)
                 mskDATA.Focus()
-            Case ContasPagar.ResultadoGravacaoContaPagar.ValorPrevisaoNaoInformado
+            Case ContasPagar.ResultadoGravacaoContaPagar.PrevisaoValorVazio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Previsão Valor") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower,
                        MsgBoxStyle.Exclamation)
                 txtVALOR.Focus()
-            Case ContasPagar.ResultadoGravacaoContaPagar.DescontoMenorQueZero
+            Case ContasPagar.ResultadoGravacaoContaPagar.DescontoMenorZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Desconto") & "' " & DLLSessao.TraduzPalavra("não pode ser menor do que zero").ToLower,
                        MsgBoxStyle.Exclamation)
                 txtDESCONTO.Focus()
-            Case ContasPagar.ResultadoGravacaoContaPagar.JurosMenorQueZero
+            Case ContasPagar.ResultadoGravacaoContaPagar.JurosMenorZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Juros") & "' " & DLLSessao.TraduzPalavra("não pode ser menor do que zero").ToLower,
                        MsgBoxStyle.Exclamation)
                 txtJUROS.Focus()
-            Case ContasPagar.ResultadoGravacaoContaPagar.MultaMenorQueZero
+            Case ContasPagar.ResultadoGravacaoContaPagar.MultaMenorZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Multa") & "' " & DLLSessao.TraduzPalavra("não pode ser menor do que zero").ToLower,
                        MsgBoxStyle.Exclamation)
                 txtMULTA.Focus()
-            Case ContasPagar.ResultadoGravacaoContaPagar.ValorTotalMenorQueZero
+            Case ContasPagar.ResultadoGravacaoContaPagar.ValorTotalMenorZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Valor Total") & "' " & DLLSessao.TraduzPalavra("não pode ser menor do que zero").ToLower,
                        MsgBoxStyle.Exclamation)
                 txtVALOR_PAGO.Focus()
-            Case ContasPagar.ResultadoGravacaoContaPagar.CaracterInvalidoNoCampoObservacoes
+            Case ContasPagar.ResultadoGravacaoContaPagar.ObservacoesCaracteresInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Observações") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & vbNewLine & modPRINCIPAL.MsgCaracteresInvalidos.ToLower, MsgBoxStyle.Exclamation)
                 txtOBS.Focus()
-            Case ContasPagar.ResultadoGravacaoContaPagar.RegistroPrincipalNaoEncontrado
+            Case ContasPagar.ResultadoGravacaoContaPagar.RegistroNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), MsgBoxStyle.Exclamation)
             Case ContasPagar.ResultadoGravacaoContaPagar.UsuarioNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
-            Case ContasPagar.ResultadoGravacaoContaPagar.ContaPagamentoGravadaComSucesso
+            Case ContasPagar.ResultadoGravacaoContaPagar.OK
                 EncheComboCredor()
                 CarregaDados(False)
                 pnlCONTA.Visible = False
@@ -322,7 +322,7 @@ Partial Public Class frmCONTAS_PAGAR
 
         If dgvGRADE.SelectedRows.Count = 0 Then Exit Sub
 
-        If Testa_Senha(Usuarios.TipoSenha.ExcluiContasContasPagar) = False Then Exit Sub
+        If Testa_Senha(Usuarios.TipoSenha.ExcluirConta) = False Then Exit Sub
 
         If MsgBox(DLLSessao.TraduzPalavra("Tem certeza que deseja excluir os registros selecionados?"), MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Cursor.Current = Cursors.WaitCursor
@@ -334,7 +334,7 @@ Partial Public Class frmCONTAS_PAGAR
                 ' Deletion stops at the first failure. Rows handled before it are already gone, so
                 ' the grid is reloaded below in every case.
                 Select Case DadosContaPagar.ExcluirContaPagar(row.Cells("id").Value)
-                    Case ContasPagar.ResultadoExclusaoContaPagar.RegistroPrincipalNaoEncontrado
+                    Case ContasPagar.ResultadoExclusaoContaPagar.RegistroNaoEncontrado
                         MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), MsgBoxStyle.Exclamation)
                         Exit For
                     Case ContasPagar.ResultadoExclusaoContaPagar.UsuarioNaoEncontrado

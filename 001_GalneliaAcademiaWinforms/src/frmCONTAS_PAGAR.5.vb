@@ -155,7 +155,7 @@ Partial Public Class frmCONTAS_PAGAR
                 strTipoPagto = DLLSessao.TraduzPalavra("Cheque", False, False)
             Case ContasReceberPagamento.TipoPagto.Dinheiro
                 strTipoPagto = DLLSessao.TraduzPalavra("Dinheiro", False, False)
-            Case ContasReceberPagamento.TipoPagto.Transferencia
+            Case ContasReceberPagamento.TipoPagto.TransferenciaBancaria
                 ' The raw text receipt (type 0) uses the shorter label; the formatted report uses
                 ' the full one.
                 If Me.cboTIPO_IMPRESSAO_RECIBO.SelectedIndex = 0 Then
@@ -164,7 +164,7 @@ Partial Public Class frmCONTAS_PAGAR
                     strTipoPagto = DLLSessao.TraduzPalavra("Transferência Bancária", False, False)
 
                 End If
-            Case ContasReceberPagamento.TipoPagto.Outros
+            Case ContasReceberPagamento.TipoPagto.Outro
                 strTipoPagto = DLLSessao.TraduzPalavra("Outro", False, False)
         End Select
 

@@ -77,6 +77,7 @@ Partial Class frmCONTAS_PAGAR
         Me.lnkALTERAR = New System.Windows.Forms.LinkLabel
         Me.lnkINCLUIR = New System.Windows.Forms.LinkLabel
         Me.lnkCOPIAR_CONTAS = New System.Windows.Forms.LinkLabel
+        Me.lnkPARCELAR_CONTA = New System.Windows.Forms.LinkLabel
         Me.pnlPARCELAMENTOS = New Galnelia.ControlsNet.secPANEL
         Me.pnlPARCELAMENTO_INCLUIR = New Galnelia.ControlsNet.secPANEL
         Me.txtVALOR_PARCELA = New Galnelia.ControlsNet.secTEXT
@@ -976,6 +977,19 @@ Partial Class frmCONTAS_PAGAR
         Me.lnkCOPIAR_CONTAS.TabStop = True
         Me.lnkCOPIAR_CONTAS.Text = "Copiar Contas"
         '
+        'lnkPARCELAR_CONTA
+        '
+        Me.lnkPARCELAR_CONTA.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lnkPARCELAR_CONTA.AutoSize = True
+        Me.lnkPARCELAR_CONTA.Enabled = False
+        Me.lnkPARCELAR_CONTA.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lnkPARCELAR_CONTA.Location = New System.Drawing.Point(669, 330)
+        Me.lnkPARCELAR_CONTA.Name = "lnkPARCELAR_CONTA"
+        Me.lnkPARCELAR_CONTA.Size = New System.Drawing.Size(95, 13)
+        Me.lnkPARCELAR_CONTA.TabIndex = 8
+        Me.lnkPARCELAR_CONTA.TabStop = True
+        Me.lnkPARCELAR_CONTA.Text = "Parcelar Conta"
+        '
         'pnlPARCELAMENTOS
         '
         Me.pnlPARCELAMENTOS.Controls.Add(Me.pnlPARCELAMENTO_INCLUIR)
@@ -1713,6 +1727,7 @@ Partial Class frmCONTAS_PAGAR
         Me.Controls.Add(Me.pnlIMPRIMIR)
         Me.Controls.Add(Me.pnlPARCELAMENTOS)
         Me.Controls.Add(Me.lnkCOPIAR_CONTAS)
+        Me.Controls.Add(Me.lnkPARCELAR_CONTA)
         Me.Controls.Add(Me.lblREAL_VALOR)
         Me.Controls.Add(Me.mc)
         Me.Controls.Add(Me.lblPREV_VALOR)

@@ -41,6 +41,7 @@ Partial Class frmCONTAS_PAGAR
     Friend WithEvents lnkALTERAR As System.Windows.Forms.LinkLabel
     Friend WithEvents lnkINCLUIR As System.Windows.Forms.LinkLabel
     Friend WithEvents lnkCOPIAR_CONTAS As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkPARCELAR_CONTA As System.Windows.Forms.LinkLabel
     Friend WithEvents txtVALOR As Galnelia.ControlsNet.secTEXT
     Friend WithEvents txtALTERACAO As Galnelia.ControlsNet.secTEXT
     Friend WithEvents Label33 As System.Windows.Forms.Label

@@ -309,8 +309,8 @@ Partial Public Class frmCONTAS_RECEBER
 
     Private Sub lnkINCLUIR_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkINCLUIR.LinkClicked
 
-        ' Without the ACADEMIA_RECEBER password the panel never opens.
-        If Not Testa_Senha(Usuarios.TipoSenha.ACADEMIA_RECEBER) Then
+        ' Without the IncluirConta password the panel never opens.
+        If Not Testa_Senha(Usuarios.TipoSenha.IncluirConta) Then
             Exit Sub
         End If
 

@@ -91,22 +91,22 @@ Partial Public Class frmCONTAS_RECEBER
                 ' field at fault.
                 Select Case resultado
 
-                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.PessoaInvalida
+                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.PessoaIDVazio
                         MsgBox(DLLSessao.TraduzPalavra("Selecione uma pessoa corretamente"), MsgBoxStyle.Exclamation)
                         cboNOME.Focus()
                         Exit Sub
 
-                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.DataInvalida
+                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.VencimentoVazio
                         MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Data") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                         mskDATA.Focus()
                         Exit Sub
 
-                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.ValorInvalido
+                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.ValorDeveSerPositivo
                         MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Valor") & "' " & DLLSessao.TraduzPalavra("deve ser positivo").ToLower, MsgBoxStyle.Exclamation)
                         txtVALOR.Focus()
                         Exit Sub
 
-                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.ObsInvalida
+                    Case Comum.ContasReceber.ResultadoGravacaoContaReceber.ObservacoesCaracteresInvalidos
                         MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Observações") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos").ToLower & vbNewLine & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                         txtOBS.Focus()
                         Exit Sub
@@ -139,7 +139,7 @@ Partial Public Class frmCONTAS_RECEBER
                             stuProduto.Hora = Now.ToString("HH:mm:ss")
                             stuProduto.ProdutoID = stuCONTA.ProdutoID
                             stuProduto.Quantidade = qtd_estoque
-                            stuProduto.TipoOrigem = Academia.Estoque.TiposDeOrigemEstoque.VendaProduto
+                            stuProduto.TipoOrigem = Academia.Estoque.TiposDeOrigemEstoque.Venda
                             stuProduto.ValorUnitario = CSng(txtPRODUTO_VALOR_UNITARIO.Text)
                             stuProduto.PessoaID = stuCONTA.PessoaID
 
@@ -265,7 +265,7 @@ Partial Public Class frmCONTAS_RECEBER
 
         If dgvGRADE.CurrentRow Is Nothing Then Exit Sub
 
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Altera) Then Exit Sub
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.AlterarConta) Then Exit Sub
 
         Dim objContasReceber As New Comum.ContasReceber(DLLSessao)
         Dim stuCONTA As New Comum.ContasReceber.stuCONTA_RECEBER
@@ -405,7 +405,7 @@ Partial Public Class frmCONTAS_RECEBER
 
         If dgvGRADE.CurrentRow Is Nothing Then Exit Sub
 
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Exclui) Then Exit Sub
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.ExcluirConta) Then Exit Sub
 
         If MsgBox(DLLSessao.TraduzPalavra("Tem certeza que deseja excluir os registros selecionados?"), MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
 
@@ -427,7 +427,7 @@ Partial Public Class frmCONTAS_RECEBER
                     stuEstoque.Hora = Now.ToString("HH:mm:ss")
                     stuEstoque.ProdutoID = stuCONTA.ProdutoID
                     stuEstoque.Quantidade = stuCONTA.Quantidade
-                    stuEstoque.TipoOrigem = Academia.Estoque.TiposDeOrigemEstoque.DevolucaoProduto
+                    stuEstoque.TipoOrigem = Academia.Estoque.TiposDeOrigemEstoque.Deposito
                     stuEstoque.ValorUnitario = stuCONTA.ValorUnitario
                     stuEstoque.PessoaID = stuCONTA.PessoaID
 
@@ -445,7 +445,7 @@ Partial Public Class frmCONTAS_RECEBER
                     Case Comum.ContasReceber.ResultadoExclusaoContaReceber.UsuarioNaoEncontrado
                         MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
 
-                    Case Comum.ContasReceber.ResultadoExclusaoContaReceber.PossuiPagtoOutroUsu
+                    Case Comum.ContasReceber.ResultadoExclusaoContaReceber.UsuarioSemPermissaoParaContaCorrente
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir essa conta, pois existem pagamentos associados à contas correntes que o usuário não possui permissão."),
                                MsgBoxStyle.Exclamation)
 

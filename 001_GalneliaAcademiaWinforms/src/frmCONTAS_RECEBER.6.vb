@@ -341,7 +341,7 @@ Partial Public Class frmCONTAS_RECEBER
         valor_lancto = 0
         valor_pago = 0
         ' The password is asked only after the account is known not to be fully paid.
-        If Not Testa_Senha(Usuarios.TipoSenha.IncluirPagamentoContasAReceberJaReceber) Then Exit Sub
+        If Not Testa_Senha(Usuarios.TipoSenha.IncluirPagto) Then Exit Sub
 
         Double.TryParse(txtVALOR.Text, valor_lancto)
         Double.TryParse(lblPAGAMENTOS_TOTAL.Text, valor_pago)
@@ -423,7 +423,7 @@ Partial Public Class frmCONTAS_RECEBER
             Exit Sub
         End If
 
-        If Not Testa_Senha(Usuarios.TipoSenha.ExcluirPagamentoContasAReceberJaReceber) Then Exit Sub
+        If Not Testa_Senha(Usuarios.TipoSenha.ExcluirPagto) Then Exit Sub
 
         btnREMOVER.Enabled = False
 

@@ -70,7 +70,7 @@ Partial Public Class frmCONTAS_RECEBER
         End If
 
         ' Editing a payment requires the financial password.
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Financeiras) Then
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.AlterarPagto) Then
             Exit Sub
         End If
 

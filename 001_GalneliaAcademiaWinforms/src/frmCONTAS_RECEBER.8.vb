@@ -44,7 +44,7 @@ Partial Public Class frmCONTAS_RECEBER
         ' disposes the enumerator.
         Dim dr As IEnumerator = Nothing
         Try
-            dr = dgvGRADE.Rows.GetEnumerator
+            dr = CType(dgvGRADE.Rows, IEnumerable).GetEnumerator
             While dr.MoveNext = True
                 With CType(dr.Current, DataGridViewRow)
                     If .Selected Then
@@ -79,7 +79,7 @@ Partial Public Class frmCONTAS_RECEBER
                         End If
 
                         dadosBoleto.Data = dadosContaReceber.Vencimento
-                        dadosBoleto.Status = Boletos.TipoStatus.AguardandoPagamento
+                        dadosBoleto.Status = Boletos.TipoStatus.AEnviar
                         dadosBoleto.Valor = dadosContaReceber.Valor
                         dadosBoleto.ContaCorrenteID = ContaCorrenteID
 
@@ -88,7 +88,7 @@ Partial Public Class frmCONTAS_RECEBER
                         Select Case Boletos.IncluirBoleto(dadosBoleto, True)
                             Case ResultadoGravacaoBoleto.RegistroNaoEncontrado
                                 MotivoErro = DLLSessao.TraduzPalavra("registro não encontrado")
-                            Case ResultadoGravacaoBoleto.Sucesso
+                            Case ResultadoGravacaoBoleto.OK
                                 ' The new slip's ID is read right after the insert and written
                                 ' back to the account, which is what the BoletoID check above
                                 ' relies on.
@@ -100,7 +100,7 @@ Partial Public Class frmCONTAS_RECEBER
                 End With
             End While
         Finally
-            If dr IsNot Nothing Then
+            If TypeOf dr Is IDisposable Then
                 CType(dr, IDisposable).Dispose()
             End If
         End Try
@@ -371,7 +371,7 @@ Partial Public Class frmCONTAS_RECEBER
 
     Private Sub AbreParcelamento()
         ' Nothing is reset or shown unless the password check passes.
-        If Testa_Senha(Usuarios.TipoSenha.CONTAS_RECEBER) = False Then Exit Sub
+        If Testa_Senha(Usuarios.TipoSenha.IncluirConta) = False Then Exit Sub
 
         dtPARCELAS.Rows.Clear()
         If cboPARCELA_SERVICO.Items.Count > 0 Then cboPARCELA_SERVICO.SelectedIndex = 0

@@ -363,7 +363,7 @@ Public Class frmENVIAR_RECEBER
 
     Private Sub AbreRejeitados(ByRef dtREJEITADOS As DataTableRejeitados)
         'Abre a tela de acessos rejeitados...
-        With New frmREJEITADAS
+        With New frmPESSOAS_REJEITADAS
             .RecebeDados(dtREJEITADOS)
             .Show()
         End With

@@ -141,7 +141,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
                 AjustaTipoComunicacaoVelocidades(dados.Tipo, cboVERSAO.Text)
             End If
 
-            cboCOMUNICACAO.SelectedValue = dados.TipoComunicacao
+            cboCOMUNICACAO.SelectedValue = CInt(dados.TipoComunicacao)
             Ajusta_Comunicacao(cboCOMUNICACAO.Text)
             If dados.Velocidade > 0 Then cboVELOCIDADE.SelectedIndex = cboVELOCIDADE.FindStringExact(dados.Velocidade.ToString)
             txtPORTA.Text = If(dados.PortaCOM > 0, dados.PortaCOM.ToString, "")
@@ -264,16 +264,16 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
         Dim atual As Object = cboCOMUNICACAO.SelectedValue
 
         Dim tabela As New DataTable
-        tabela.Columns.Add("id", GetType(TipoComunicacao))
+        tabela.Columns.Add("id", GetType(Integer))
         tabela.Columns.Add("descricao", GetType(String))
         For Each tipo As TipoComunicacao In tipos
-            tabela.Rows.Add(tipo, NomeComunicacao(tipo))
+            tabela.Rows.Add(CInt(tipo), NomeComunicacao(tipo))
         Next
 
         cboCOMUNICACAO.DisplayMember = "descricao"
         cboCOMUNICACAO.ValueMember = "id"
         cboCOMUNICACAO.DataSource = tabela
-        If atual IsNot Nothing AndAlso tipos.Contains(CType(atual, TipoComunicacao)) Then cboCOMUNICACAO.SelectedValue = atual
+        If atual IsNot Nothing AndAlso IsNumeric(atual) AndAlso tipos.Contains(CType(CInt(atual), TipoComunicacao)) Then cboCOMUNICACAO.SelectedValue = CInt(atual)
         cboCOMUNICACAO.Enabled = tipos.Count > 1 OrElse tipos(0) <> TipoComunicacao.Nenhum
 
         ' The speed list is filled by code; Tag keeps its change handler from marking an edit.
@@ -347,7 +347,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
         dados.Tipo = CByte(cboMODELO.SelectedValue)
         dados.Online = chkONLINE.Checked
         dados.VersaoEpron = If(cboVERSAO.Enabled AndAlso cboVERSAO.Text.Length > 0, CInt(Val(cboVERSAO.Text)), 0)
-        dados.TipoComunicacao = If(cboCOMUNICACAO.SelectedValue Is Nothing, TipoComunicacao.Nenhum, CType(cboCOMUNICACAO.SelectedValue, TipoComunicacao))
+        dados.TipoComunicacao = If(cboCOMUNICACAO.SelectedValue Is Nothing, TipoComunicacao.Nenhum, CType(CInt(cboCOMUNICACAO.SelectedValue), TipoComunicacao))
         dados.Velocidade = If(cboVELOCIDADE.Enabled, CInt(Val(cboVELOCIDADE.Text)), 0)
         dados.PortaCOM = CShort(Val(txtPORTA.Text))
         dados.IP = txtIP.Text.Trim

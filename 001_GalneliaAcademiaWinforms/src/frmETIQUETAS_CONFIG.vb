@@ -645,68 +645,68 @@ Partial Public Class frmETIQUETAS_CONFIG
 
         Select Case xRET
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroNomeObrigatorio
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.NomeVazio
                 MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") + " '" + DLLSessao.TraduzPalavra("Nome") + "' " + DLLSessao.TraduzPalavra("corretamente"), MsgBoxStyle.Exclamation)
                 txtADD_LAYOUT.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroNomeDuplicado
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.NomeJaExiste
                 MsgBox(DLLSessao.TraduzPalavra("Já existe um") + " '" + DLLSessao.TraduzPalavra("Layout") + "' " + DLLSessao.TraduzPalavra("cadastrado com este") + _
                           " '" + DLLSessao.TraduzPalavra("Nome") + "'", MsgBoxStyle.Exclamation)
                 txtADD_LAYOUT.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroNomeInvalido
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.NomeCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Nome") + "' " + DLLSessao.TraduzPalavra("possui caracteres inválidos") + vbCrLf + _
                        MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 txtADD_LAYOUT.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroFolhaAlturaInvalida
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.FolhaAlturaMenorSeis
                 MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Folha Altura") + "' " + DLLSessao.TraduzPalavra("deve ser preenchido com um valor maior ou igual a seis"), MsgBoxStyle.Exclamation)
                 txtFOLHA_ALTURA.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroFolhaLarguraInvalida
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.FolhaLarguraMenorIgualZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Folha Largura") + "' " + DLLSessao.TraduzPalavra("deve ser preenchido com um valor maior do que zero"), MsgBoxStyle.Exclamation)
                 txtFOLHA_LARGURA.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroMargemSuperiorInvalida
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.MargemSuperiorMenorZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Margem Superior") + "' " + DLLSessao.TraduzPalavra("deve ser preenchido com um valor maior ou igual a zero"), MsgBoxStyle.Exclamation)
                 txtMARGEM_SUPERIOR.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroMargemEsquerdaInvalida
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.MargemEsquerdaMenorZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Margem Esquerda") + "' " + DLLSessao.TraduzPalavra("deve ser preenchido com um valor maior ou igual a zero"), MsgBoxStyle.Exclamation)
                 txtMARGEM_ESQUERDA.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroEtiquetaAlturaInvalida
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.AlturaMenorIgualZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Altura da Etiqueta") + "' " + DLLSessao.TraduzPalavra("deve ser preenchido com um valor maior do que zero"), MsgBoxStyle.Exclamation)
                 txtALTURA.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroEtiquetaLarguraInvalida
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.LarguraMenorIgualZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Largura da Etiqueta") + "' " + DLLSessao.TraduzPalavra("deve ser preenchido com um valor maior do que zero"), MsgBoxStyle.Exclamation)
                 txtLARGURA.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroEtiquetasHorizontaisInvalido
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.NumeroEtiquetasHorizontalMenorIgualZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Nº de Etiquetas na Horizontal") + "' " + DLLSessao.TraduzPalavra("deve ser preenchido com um valor maior do que zero"), MsgBoxStyle.Exclamation)
                 txtETIQUETAS_HORIZONTAL.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroEtiquetasVerticaisInvalido
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.NumeroEtiquetasVerticalMenorIgualZero
                 MsgBox(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Nº de Etiquetas na Vertical") + "' " + DLLSessao.TraduzPalavra("deve ser preenchido com um valor maior do que zero"), MsgBoxStyle.Exclamation)
                 txtETIQUETAS_VERTICAL.Focus()
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroRegistro404
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.RegistroNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), MsgBoxStyle.Exclamation)
                 Return False
 
-            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.ErroUsuario404
+            Case Academia.ConfigEtiquetas.ResultadoGravacaoEtiqueta.UsuarioNaoEncontrado
                 MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
                 Return False
 
@@ -806,7 +806,7 @@ Partial Public Class frmETIQUETAS_CONFIG
                         ctlNovo = New ImagemMovel(pnlETIQUETA)
                     Else
 
-                        If cont.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.CodigoBarras_Codabar Then
+                        If cont.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.CodigoDeBarras Then
                             ctlNovo = New CodigoBarrasMovel(pnlETIQUETA)
                         Else
                             ctlNovo = New LabelMovel(pnlETIQUETA)
@@ -814,17 +814,17 @@ Partial Public Class frmETIQUETAS_CONFIG
 
                     End If
 
-                    If cont.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.Texto_Fixo Then
+                    If cont.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.TextoFixo Then
                         ctlNovo.Text = cont.Texto
                         ctlNovo.ForeColor = cont.CorFonte
                         ctlNovo.Font = cont.Fonte
                     Else
 
-                        If cont.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.Imagem Then
+                        If cont.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.ImagemFixa Then
                             DirectCast(ctlNovo, ImagemMovel).SetImage(cont.Imagem)
                         Else
 
-                            If cont.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.CodigoBarras_Codabar Then
+                            If cont.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.CodigoDeBarras Then
                                 DirectCast(ctlNovo, CodigoBarrasMovel).Digitos = cont.QuantidadeDigitos
                             Else
 
@@ -1003,14 +1003,14 @@ Partial Public Class frmETIQUETAS_CONFIG
         Dim tipo As Academia.ConfigEtiquetas.TCampoEtiqueta = CByte(Me.cboCAMPO.SelectedValue)
         Dim util As New Academia.ConfigEtiquetas(DLLSessao)
 
-        If tipo = Academia.ConfigEtiquetas.TCampoEtiqueta.Texto_Fixo Then
+        If tipo = Academia.ConfigEtiquetas.TCampoEtiqueta.TextoFixo Then
 
             Me.txtTEXTO_FIXO.Clear()
             Me.pnlTEXTO_FIXO.BringToFront()
             Me.pnlTEXTO_FIXO.Visible = True
             Me.txtTEXTO_FIXO.Focus()
 
-        ElseIf tipo = Academia.ConfigEtiquetas.TCampoEtiqueta.Imagem Then
+        ElseIf tipo = Academia.ConfigEtiquetas.TCampoEtiqueta.ImagemFixa Then
 
             Using Dialog As New OpenFileDialog
 
@@ -1036,7 +1036,7 @@ Partial Public Class frmETIQUETAS_CONFIG
         Else
             Dim ctlNovo As Control
 
-            If tipo = Academia.ConfigEtiquetas.TCampoEtiqueta.CodigoBarras_Codabar Then
+            If tipo = Academia.ConfigEtiquetas.TCampoEtiqueta.CodigoDeBarras Then
                 ctlNovo = New CodigoBarrasMovel(pnlETIQUETA)
 
             Else
@@ -1085,7 +1085,7 @@ Partial Public Class frmETIQUETAS_CONFIG
             Dim label As New LabelMovel(pnlETIQUETA)
 
             label.Text = Me.txtTEXTO_FIXO.Text
-            label.Tag = Academia.ConfigEtiquetas.TCampoEtiqueta.Texto_Fixo
+            label.Tag = Academia.ConfigEtiquetas.TCampoEtiqueta.TextoFixo
             label.Location = New Point(10, 10)
 
             Me.pnlETIQUETA.Controls.Add(label)
@@ -1130,10 +1130,10 @@ Partial Public Class frmETIQUETAS_CONFIG
             etiq.Largura = cont.Size.Width / (gCAM.DpiX / CM_PER_INCH)
             etiq.Altura = cont.Size.Height / (gCAM.DpiY / CM_PER_INCH)
 
-            If etiq.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.Imagem Then
+            If etiq.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.ImagemFixa Then
                 etiq.Imagem = DirectCast(cont, ImagemMovel).BackgroundImage
 
-            ElseIf etiq.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.CodigoBarras_Codabar Then
+            ElseIf etiq.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.CodigoDeBarras Then
                 etiq.QuantidadeDigitos = DirectCast(cont, CodigoBarrasMovel).Digitos
 
             Else
@@ -1145,7 +1145,7 @@ Partial Public Class frmETIQUETAS_CONFIG
                     etiq.Fonte = label.Font
                     etiq.CorFonte = label.ForeColor
 
-                    If etiq.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.Texto_Fixo Then etiq.Texto = label.Text
+                    If etiq.TipoCampo = Academia.ConfigEtiquetas.TCampoEtiqueta.TextoFixo Then etiq.Texto = label.Text
 
                 End If
 

@@ -27,7 +27,7 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
             Dim RSTR As New Galnelia.Comum.RestricoesCadastros(DllSessao)
             ' When the check returns True, every button that writes data is disabled, leaving the
             ' form read-only for saving.
-            If RSTR.VerificaRestricaoCadastro(DllSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.incluir_edit_fichasAnamnese, Comum.RestricoesCadastros.TiposAcao.permitirRestricao) Then
+            If RSTR.VerificaRestricaoCadastro(DllSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.FichaAnamnese, Comum.RestricoesCadastros.TiposAcao.Alterar) Then
                 btnCONCLUIR.Enabled = False
                 btnADICIONAR.Enabled = False
                 btnREMOVER.Enabled = False
@@ -53,7 +53,7 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
             .Top = 30
             .Left = 110
 
-            modPRINCIPAL.DLLSessao.TraduzTela(Me)
+            modPRINCIPAL.DLLSessao.TraduzTela(Me, ToolTip)
             Text &= " " & modPRINCIPAL.DLLSessao.TraduzPalavra("Questões da Fichas de Anamnese")
 
             ' Centres the hidden alternative panel once at load; Adicionar and double-click only
@@ -68,9 +68,9 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
         dt.Columns.Add("id", GetType(Academia.FichaAnamnese.TipoCampo))
         dt.Columns.Add("descricao", GetType(String))
 
-        dt.Rows.Add(Academia.FichaAnamnese.TipoCampo.texto, DllSessao.TraduzPalavra("Campo Texto"))
-        dt.Rows.Add(Academia.FichaAnamnese.TipoCampo.selecao, DllSessao.TraduzPalavra("Caixa de Seleção"))
-        dt.Rows.Add(Academia.FichaAnamnese.TipoCampo.opcao, DllSessao.TraduzPalavra("Caixa de Opção"))
+        dt.Rows.Add(Academia.FichaAnamnese.TipoCampo.TextBox, DllSessao.TraduzPalavra("Campo Texto"))
+        dt.Rows.Add(Academia.FichaAnamnese.TipoCampo.CheckBox, DllSessao.TraduzPalavra("Caixa de Seleção"))
+        dt.Rows.Add(Academia.FichaAnamnese.TipoCampo.OptionBox, DllSessao.TraduzPalavra("Caixa de Opção"))
 
         With cboALTER_TIPO
             ' `ValueMember` is set before `DataSource` so that, while binding, `SelectedValue` is
@@ -126,7 +126,7 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
         End If
     End Sub
     Private Function EnviaDados() As Boolean
-        If (Not Testa_Senha(Usuarios.TipoSenha.Configuracao)) Then
+        If (Not Testa_Senha(Usuarios.TipoSenha.Cadastro)) Then
             Return False
         Else
             Dim objFichaAnamnese As New FichaAnamnese(DllSessao)
@@ -148,19 +148,19 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
             End If
 
             Select Case xResultado
-                Case FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.DescricaoInvalida
+                Case FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.DescricaoVazia
 
                     MsgBox(DllSessao.TraduzPalavra("Preencha o campo") & " '" & DllSessao.TraduzPalavra("Descrição") & "' " & DllSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                     txtDESCRICAO.Focus()
                     Return False
 
-                Case FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.CaracteresInvalidos
+                Case FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.DescricaoCaracteresInvalidos
 
                     MsgBox(DllSessao.TraduzPalavra("O campo") & " '" & DllSessao.TraduzPalavra("Descrição") & "' " & DllSessao.TraduzPalavra("possui caracteres inválidos") & vbCrLf & vbCrLf & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                     txtDESCRICAO.Focus()
                     Return False
 
-                Case FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.QuestaoJaExiste
+                Case FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.DescricaoJaExiste
 
                     MsgBox(DllSessao.TraduzPalavra("Já existe uma") & " '" & DllSessao.TraduzPalavra("Questão") & "' " & DllSessao.TraduzPalavra("cadastrada com esta") & " '" & DllSessao.TraduzPalavra("Descrição") & "'", MsgBoxStyle.Exclamation)
                     txtDESCRICAO.Focus()
@@ -176,7 +176,7 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
                     MsgBox(DllSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
                     Return False
 
-                Case FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.Sucesso
+                Case FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.OK
 
                     If (questao_id = 0) Then
                         ' The new id is looked up by description, so this finds the right question
@@ -221,7 +221,7 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
     Private Sub cboALTER_TIPO_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboALTER_TIPO.SelectedIndexChanged
         ' Only text fields use a size. Other types clear the box, so the parse at 687 leaves
         ' `Tamanho` at 0 for them.
-        If (DirectCast(cboALTER_TIPO.SelectedValue, FichaAnamnese.TipoCampo) = FichaAnamnese.TipoCampo.texto) Then
+        If (DirectCast(cboALTER_TIPO.SelectedValue, FichaAnamnese.TipoCampo) = FichaAnamnese.TipoCampo.TextBox) Then
             txtALTER_TAMANHO.Enabled = True
         Else
             txtALTER_TAMANHO.Enabled = False
@@ -251,18 +251,18 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
 
         Select Case xResultado
 
-            Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.QuestaoNaoEncontrada
+            Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.AnamneseQuestaoVazia
                 MsgBox(DllSessao.TraduzPalavra("Questão não encontrada"), MsgBoxStyle.Exclamation)
 
-            Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.CaracteresInvalidos
+            Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.DescricaoCaracteresInvalidos
                 MsgBox(DllSessao.TraduzPalavra("O campo") & " '" & DllSessao.TraduzPalavra("Descrição") & "' " & DllSessao.TraduzPalavra("possui caracteres inválidos") & vbCrLf & vbCrLf & MsgCaracteresInvalidos, MsgBoxStyle.Exclamation)
                 txtALTER_DESCRICAO.Focus()
 
-            Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.DescricaoInvalida
+            Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.DescricaoVazia
                 MsgBox(DllSessao.TraduzPalavra("Preencha o campo") & " '" & DllSessao.TraduzPalavra("Descrição") & "' " & DllSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                 txtALTER_DESCRICAO.Focus()
 
-            Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.TamanhoInvalido
+            Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.TamanhoVazio
                 MsgBox(DllSessao.TraduzPalavra("Preencha o campo") & " '" & DllSessao.TraduzPalavra("Tamanho") & "' " & DllSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
                 txtALTER_TAMANHO.Focus()
 
@@ -272,7 +272,7 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
             Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.UsuarioNaoEncontrado
                 MsgBox(DllSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
 
-            Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.Sucesso
+            Case FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.OK
                 Call CarregaAlternativas()
                 ' The panel closes only on success. On any other result it stays open with the
                 ' typed values so they can be corrected.
@@ -294,7 +294,7 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
         For Each row As DataGridViewRow In dgvGRADE.SelectedRows
             Select Case objFichaAnamnese.ExcluirFichaAnamneseAlternativa(CInt(row.Cells("id").Value))
 
-                Case FichaAnamnese.ResultadoExclusaoFichaAnamneseAlternativa.AlternativaEmUso
+                Case FichaAnamnese.ResultadoExclusaoFichaAnamneseAlternativa.RegistrosEmAnamneseRespostas
                     MsgBox(DllSessao.TraduzPalavra("Não foi possível excluir a") & " " & DllSessao.TraduzPalavra("alternativa").ToLower & " '" & row.Cells("descricao").Value.ToString & "' " & DllSessao.TraduzPalavra("pois existem respostas lançadas para ela"), MsgBoxStyle.Exclamation)
                     Exit For
 
@@ -332,7 +332,7 @@ Public Class frmFICHA_ANAMNESE_QUESTOES_DADOS
                 End If
             Next
 
-            If (xFicha.TipoCampo = FichaAnamnese.TipoCampo.texto) Then
+            If (xFicha.TipoCampo = FichaAnamnese.TipoCampo.TextBox) Then
                 txtALTER_TAMANHO.Text = xFicha.Tamanho.ToString
             Else
                 txtALTER_TAMANHO.Text = ""

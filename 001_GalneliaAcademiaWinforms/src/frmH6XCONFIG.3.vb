@@ -26,7 +26,12 @@ Partial Public Class frmH6XCONFIG
     ''' Selects the item of a bound combo whose value (the "id" column) is Valor.
     ''' </summary>
     Private Sub ProcuraItem(ByVal Combo As Galnelia.ControlsNet.secCOMBOBOX, ByVal Valor As Object)
-        Combo.SelectedValue = Valor
+        For i As Integer = 0 To Combo.Items.Count - 1
+            If CInt(CType(Combo.Items(i), DataRowView)("id")) = CInt(Valor) Then
+                Combo.SelectedIndex = i
+                Exit Sub
+            End If
+        Next
     End Sub
 
     Private Sub optDIGITOS_AUTOMATICOS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDIGITOS_AUTOMATICOS.CheckedChanged

@@ -71,7 +71,7 @@ Partial Public Class frmH7XCONFIG
 
     End Sub
 
-    Private Sub btnMSG_ENVIAR_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnMSG_ENVIAR_Click(sender As System.Object, e As System.EventArgs) Handles btnMSG_ENVIAR.Click
         Dim th As Thread
 
         ' The send runs on its own thread so the form, and Cancel, stay responsive. It is a
@@ -117,7 +117,7 @@ Partial Public Class frmH7XCONFIG
 
     End Sub
 
-    Private Sub btnMSG_RECEBER_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnMSG_RECEBER_Click(sender As System.Object, e As System.EventArgs) Handles btnMSG_RECEBER.Click
         Dim th As Thread
 
         th = New Thread(AddressOf RecebeMSGPadrao)
@@ -154,7 +154,7 @@ Partial Public Class frmH7XCONFIG
 
     End Sub
 
-    Private Sub btnDESC_USB_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnDESC_USB_Click(sender As System.Object, e As System.EventArgs) Handles btnDESC_USB.Click
         Dim th As Thread
 
         btnDESC_USB.Enabled = False

@@ -24,15 +24,15 @@ Public Class frmIMPORTAR_BANCOS
         Cursor.Current = Cursors.WaitCursor
 
         If selectedIndice = 0 Then
-            objIMPORTAR.BancoExterno = TiposBancoDeDados.AcessoExclusivoAcesso
+            objIMPORTAR.BancoExterno = TiposBancoDeDados.ADONet
         ElseIf selectedIndice = 1 Then
-            objIMPORTAR.BancoExterno = TiposBancoDeDados.BancoSQLClientServer
+            objIMPORTAR.BancoExterno = TiposBancoDeDados.SQLServer
         ElseIf selectedIndice = 2 Then
-            objIMPORTAR.BancoExterno = TiposBancoDeDados.BancoOracle
+            objIMPORTAR.BancoExterno = TiposBancoDeDados.OracleMS
         ElseIf selectedIndice = 3 Then
-            objIMPORTAR.BancoExterno = TiposBancoDeDados.BancoFirebird
+            objIMPORTAR.BancoExterno = TiposBancoDeDados.FirebirdServer
         ElseIf selectedIndice = 4 Then
-            objIMPORTAR.BancoExterno = TiposBancoDeDados.BancoSQLServerCE
+            objIMPORTAR.BancoExterno = TiposBancoDeDados.SQLServerCE
         End If
 
         objIMPORTAR.NomeBanco = txtBANCO.Text
@@ -360,7 +360,7 @@ Public Class frmIMPORTAR_BANCOS
 
             ' The SQL Server CE source is left out when this session itself runs on SQL Server CE.
             ' Because it is the last entry, removing it does not shift the other indices.
-            If Not DLLSessao.TipoBancoDeDados = TiposBancoDeDados.BancoSQLServerCE Then
+            If Not DLLSessao.TipoBancoDeDados = TiposBancoDeDados.SQLServerCE Then
                 tiposBancoProg.Add("SQL Server CE")
             End If
 

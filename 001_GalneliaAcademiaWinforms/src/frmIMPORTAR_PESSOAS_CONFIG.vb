@@ -223,9 +223,9 @@ Public Class frmIMPORTAR_PESSOAS_CONFIG
         ' Only these two results count as failure. Any other result is treated as saved and
         ' refreshes the grid.
         Select Case Resultado
-            Case ImportacaoPessoas.ResultadoGravacaoLayout.LayoutExistente
+            Case ImportacaoPessoas.ResultadoGravacaoLayout.UsuarioNaoEncontrado
                 Return False
-            Case ImportacaoPessoas.ResultadoGravacaoLayout.CampoNaoEncontrado
+            Case ImportacaoPessoas.ResultadoGravacaoLayout.RegistroNaoEncontrado
                 Return False
         End Select
         Return True

@@ -436,8 +436,7 @@ Partial Public Class frmMCANET_CONFIG
     ''' A disabled sensor (index 0) has no state, so the state combo is locked to its first entry
     ''' (Acionado).
     ''' </summary>
-    Private Sub cboSENSOR1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub cboSENSOR1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSENSOR1.SelectedIndexChanged
         If cboSENSOR1.SelectedIndex = 0 Then
             cboESTADO_SENSOR1.Enabled = False
             cboESTADO_SENSOR1.SelectedIndex = 0
@@ -452,8 +451,7 @@ Partial Public Class frmMCANET_CONFIG
     ''' <summary>
     ''' This follows the same rule as sensor 1, for the second sensor's state combo.
     ''' </summary>
-    Private Sub cboSENSOR2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub cboSENSOR2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSENSOR2.SelectedIndexChanged
         If cboSENSOR2.SelectedIndex = 0 Then
             cboESTADO_SENSOR2.Enabled = False
             cboESTADO_SENSOR2.SelectedIndex = 0

@@ -25,8 +25,8 @@ Public Class frmNUMEROSESPECIAIS
         Dim RestricoesCadastros As New RestricoesCadastros(DLLSessao)
         ' Each button is enabled only when the user has no restriction for that action on this
         ' screen.
-        btnINCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.frmNUMEROSESPECIAIS, RestricoesCadastros.TiposAcao.Incluir)
-        btnEXCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.frmNUMEROSESPECIAIS, RestricoesCadastros.TiposAcao.Excluir)
+        btnINCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.NumerosEspeciais, RestricoesCadastros.TiposAcao.Incluir)
+        btnEXCLUIR.Enabled = Not RestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.NumerosEspeciais, RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
     Public Sub Atualiza_Grade()

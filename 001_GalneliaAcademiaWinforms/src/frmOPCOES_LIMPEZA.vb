@@ -118,7 +118,7 @@ Public Class frmOPCOES_LIMPEZA
     End Sub
 
     Private Sub lnkAGENDAR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAGENDAR.LinkClicked
-        frmAGENDA_TAREFAS.Informa_Tipo(AgendaTarefas.TipoTarefa.LimpezaBanco)
+        frmAGENDA_TAREFAS.Informa_Tipo(AgendaTarefas.TipoTarefa.LimpezaDeBanco)
         Abre_Form(frmAGENDA_TAREFAS)
     End Sub
 End Class

@@ -36,7 +36,7 @@ Public Class frmPERGUNTASADICIONAIS_DADOS
             xRestricoesCadastros = New Galnelia.Comum.RestricoesCadastros(DLLSessao)
             ' The edit restriction is checked only for a loaded question, so Concluir stays
             ' enabled when adding a new one.
-            btnCONCLUIR.Enabled = Not xRestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.Perguntas_de_Pessoas, Galnelia.Comum.RestricoesCadastros.TiposAcao.Alterar)
+            btnCONCLUIR.Enabled = Not xRestricoesCadastros.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.PerguntasAdicionais, Galnelia.Comum.RestricoesCadastros.TiposAcao.Alterar)
         End If
         Cursor.Current = Cursors.Default
     End Sub
@@ -50,7 +50,7 @@ Public Class frmPERGUNTASADICIONAIS_DADOS
     Private Sub Ajusta_Tela()
         Me.Top = 30
         Me.Left = 110
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         Me.Text = Me.Text & " " & DLLSessao.TraduzPalavra("Perguntas Adicionais")
     End Sub
     Private Sub btnCANCELAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCANCELAR.Click
@@ -66,7 +66,7 @@ Public Class frmPERGUNTASADICIONAIS_DADOS
         Dim xPerguntas As Galnelia.Comum.PerguntasAdicionais
 
         ' Verifica se o Usuario conectado tem permissão para acessar esta rotina
-        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Níveis) Then Exit Sub
+        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Cadastro) Then Exit Sub
 
         If Not IsNumeric(txtTAMANHO.Text) Then
             MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("tamanho") & "' " & DLLSessao.TraduzPalavra("corretamente"), MsgBoxStyle.Exclamation)
@@ -97,30 +97,30 @@ Public Class frmPERGUNTASADICIONAIS_DADOS
         End If
 
         Select Case xResultadoGravacao
-            Case ResultadoGravacaoPergunta.ExisteRegistro
+            Case ResultadoGravacaoPergunta.DescricaoJaExiste
                 MessageBox.Show(DLLSessao.TraduzPalavra("Já existe uma pergunta cadastrada com esta descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
 
-            Case ResultadoGravacaoPergunta.DescricaoNaoPreenchida
+            Case ResultadoGravacaoPergunta.DescricaoVazia
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("descrição"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
 
-            Case ResultadoGravacaoPergunta.CaracteresInvalidosDescricao
+            Case ResultadoGravacaoPergunta.DescricaoCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Descrição") & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos") & vbCr & modPRINCIPAL.MsgCaracteresInvalidos, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
 
-            Case ResultadoGravacaoPergunta.CaracteresInvalidosGrupo
+            Case ResultadoGravacaoPergunta.GrupoCaracsInvalidos
                 MessageBox.Show(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Grupo") & "' " & DLLSessao.TraduzPalavra("contém caracteres inválidos") & vbCr & modPRINCIPAL.MsgCaracteresInvalidos, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtGRUPO.Focus()
 
             Case ResultadoGravacaoPergunta.RegistroNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Registro não Encontrado"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
-            Case ResultadoGravacaoPergunta.TamanhoNaoPreenchido
+            Case ResultadoGravacaoPergunta.TamanhoVazio
                 MessageBox.Show(DLLSessao.TraduzPalavra("Preencha o campo") & " " & DLLSessao.TraduzPalavra("tamanho"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtTAMANHO.Focus()
 
-            Case ResultadoGravacaoPergunta.UsuarioNaoLocalizado
+            Case ResultadoGravacaoPergunta.UsuarioNaoEncontrado
                 MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não Encontrado"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             ' Covers success and any result not listed above.

@@ -260,7 +260,7 @@ Public Class frmPLANTA_BAIXA
         ' Setting the image raises pnlPLANTA_BackgroundImageChanged, which sizes the panel to the
         ' image's own size, even when the layout is Zoom.
         Me.pnlPLANTA.BackgroundImage = planta.ImagemPlanta
-        If planta.TamanhoImagem = PlantasBaixas.TipoTamanhoImagem.TamanhoOriginal Then
+        If planta.TamanhoImagem = PlantasBaixas.TipoTamanhoImagem.TamanhoExato Then
             Me.pnlPLANTA.BackgroundImageLayout = ImageLayout.None
         Else
             Me.pnlPLANTA.BackgroundImageLayout = ImageLayout.Zoom
@@ -268,7 +268,7 @@ Public Class frmPLANTA_BAIXA
 
         item = bd.RetornaItensPlantaBaixa(planta.ID)
         For i = 0 To item.Length - 1
-            If item(i).Tipo = PlantasBaixas.TipoItemPlantaBaixa.equipamento Then
+            If item(i).Tipo = PlantasBaixas.TipoItemPlantaBaixa.EquipamentoAcesso Then
                 AdicionaEquipamento(item(i).Localizacao, bd.RetornaConfigEquipamento(item(i).Config))
             ElseIf item(i).Tipo = PlantasBaixas.TipoItemPlantaBaixa.camera Then
                 AdicionaCamera(item(i).Localizacao, bd.RetornaConfigCamera(item(i).Config))
@@ -491,12 +491,12 @@ Public Class frmPLANTA_BAIXA
                     sentidos_OK = (liEQUIPS(k).config.EquipamentoID = LocalID)
 
                     Select Case liEQUIPS(k).config.ExibirSentido
-                        Case PlantasBaixas.PlantaConfigEquipSentidos.Entrada
+                        Case PlantasBaixas.PlantaConfigEquipSentidos.SomenteEntrada
                             If CInt(tab.Rows(i).Item("tipo_acesso")) <> 1 Then
                                 sentidos_OK = False
                             End If
 
-                        Case PlantasBaixas.PlantaConfigEquipSentidos.Saida
+                        Case PlantasBaixas.PlantaConfigEquipSentidos.SomenteSaida
                             If CInt(tab.Rows(i).Item("tipo_acesso")) <> 2 Then
                                 sentidos_OK = False
                             End If

@@ -490,18 +490,18 @@ Public Class frmPLANTA_BAIXA_DADOS
         End If
 
         Select Case Acao
-            Case Comum.PlantasBaixas.ResultadoGravacaoPlantasBaixas.NomeEmBranco
+            Case Comum.PlantasBaixas.ResultadoGravacaoPlantasBaixas.NomeVazio
                 MsgBox("Configure um nome para a planta baixa", MsgBoxStyle.Exclamation)
                 ' The config panel is reopened so the user can correct the name and save again.
                 btnCONFIG_Click(Nothing, Nothing)
                 Return False
 
-            Case Comum.PlantasBaixas.ResultadoGravacaoPlantasBaixas.NomeDuplicado
+            Case Comum.PlantasBaixas.ResultadoGravacaoPlantasBaixas.NomeJaExistente
                 MsgBox("Já existe uma planta cadastrada com este nome", MsgBoxStyle.Exclamation)
                 btnCONFIG_Click(Nothing, Nothing)
                 Return False
 
-            Case Comum.PlantasBaixas.ResultadoGravacaoPlantasBaixas.CaracterInvalido
+            Case Comum.PlantasBaixas.ResultadoGravacaoPlantasBaixas.NomeCaracsInvalidos
                 MsgBox("O campo 'Nome' contém caracteres inválidos " & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 btnCONFIG_Click(Nothing, Nothing)
                 Return False
@@ -532,7 +532,7 @@ Public Class frmPLANTA_BAIXA_DADOS
                     liNewITEM = New Comum.PlantasBaixas.stuITEM_PLANTA
                     liNewITEM.PlantaBaixaID = dadosPLANTA.ID
                     liNewITEM.Localizacao = liEQUIPS(i).controle.Location
-                    liNewITEM.Tipo = Comum.PlantasBaixas.TipoItemPlantaBaixa.Equipamento
+                    liNewITEM.Tipo = Comum.PlantasBaixas.TipoItemPlantaBaixa.EquipamentoAcesso
                     liNewITEM.Config = objPLANTA.RetornaStringConfig(liEQUIPS(i).config)
                     objPLANTA.IncluiItensPlantaBaixa(liNewITEM)
                 End If

@@ -23,7 +23,7 @@ Public Class frmPROCESSOS
 
         Dim rest As New RestricoesCadastros(DLLSessao)
 
-        btnINCLUIR.Enabled = Not rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Processos, RestricoesCadastros.TiposAcao.Inserir)
+        btnINCLUIR.Enabled = Not rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Processos, RestricoesCadastros.TiposAcao.Incluir)
         btnEXCLUIR.Enabled = Not rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Processos, RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
@@ -81,7 +81,7 @@ Public Class frmPROCESSOS
 
         ' The password is checked before the confirmation, so a failed password exits without
         ' asking and without deleting.
-        If Testa_Senha(Usuarios.TipoSenha.ExclusaoCadastros) = False Then Exit Sub
+        If Testa_Senha(Usuarios.TipoSenha.Exclusao) = False Then Exit Sub
 
         If MessageBox.Show(msg, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
             Cursor.Current = Cursors.WaitCursor

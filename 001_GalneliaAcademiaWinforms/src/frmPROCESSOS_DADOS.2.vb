@@ -86,7 +86,7 @@ Partial Public Class frmPROCESSOS_DADOS
         Me.tvwACOES.Nodes(0).Nodes.Add(New TreeNode(palavra_aguardar_segundos) With {.Tag = Processos.TiposAcoes.AguardarSegundos})
         Me.tvwACOES.Nodes(0).Nodes.Add(New TreeNode(palavra_enviar_email) With {.Tag = Processos.TiposAcoes.EnviarEmail})
         Me.tvwACOES.Nodes(0).Nodes.Add(New TreeNode(palavra_enviar_sms) With {.Tag = Processos.TiposAcoes.EnviarSMS})
-        Me.tvwACOES.Nodes(0).Nodes.Add(New TreeNode(palavra_gravar_aviso) With {.Tag = Processos.TiposAcoes.GravarEvento})
+        Me.tvwACOES.Nodes(0).Nodes.Add(New TreeNode(palavra_gravar_aviso) With {.Tag = Processos.TiposAcoes.GravarAviso})
         Me.tvwACOES.Nodes(0).Nodes.Add(New TreeNode(palavra_gravar_imagem) With {.Tag = Processos.TiposAcoes.GravarImagem})
         Me.tvwACOES.Nodes(0).Nodes.Add(New TreeNode(palavra_executar_programa) With {.Tag = Processos.TiposAcoes.ExecutarPrograma})
 
@@ -149,7 +149,7 @@ Partial Public Class frmPROCESSOS_DADOS
                         Me.InsereRetangulo(palavra_enviar_sms, item.Esquerda, item.Topo)
                         ReDim Preserve lstConfigs(lstConfigs.Length)
                         Me.lstConfigs(lstConfigs.Length - 1) = New stConfigItem With {.Numero = (Me.cont - 1).ToString, .EstruturaConfig = objProcessos.RetornaConfigAcaoEnviarSMS(item.Config)}
-                    Case Processos.TiposAcoes.GravarEvento
+                    Case Processos.TiposAcoes.GravarAviso
                         Me.InsereRetangulo(palavra_gravar_aviso, item.Esquerda, item.Topo)
                         ReDim Preserve lstConfigs(lstConfigs.Length)
                         Me.lstConfigs(lstConfigs.Length - 1) = New stConfigItem With {.Numero = (Me.cont - 1).ToString, .EstruturaConfig = objProcessos.RetornaConfigAcaoGravarEvento(item.Config)}
@@ -161,9 +161,9 @@ Partial Public Class frmPROCESSOS_DADOS
                         Me.InsereRetangulo(palavra_executar_programa, item.Esquerda, item.Topo)
                         ReDim Preserve lstConfigs(lstConfigs.Length)
                         Me.lstConfigs(lstConfigs.Length - 1) = New stConfigItem With {.Numero = (Me.cont - 1).ToString, .EstruturaConfig = objProcessos.RetornaConfigAcaoExecutaPrograma(item.Config)}
-                    ' An Iniciar item holds the saved position of the stop ellipse. The start
+                    ' A PararProcesso item holds the saved position of the stop ellipse. The start
                     ' ellipse keeps its computed position.
-                    Case Processos.TiposAcoes.Iniciar
+                    Case Processos.TiposAcoes.PararProcesso
                         For Each element As BaseElement In Me.dgmFLUXOGRAMA.Document.Elements
                             If TypeOf element Is ElipseNode Then
                                 If DirectCast(element, ElipseNode).Label.Text = palavra_parar_processo Then

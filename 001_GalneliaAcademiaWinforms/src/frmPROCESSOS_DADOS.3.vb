@@ -267,9 +267,9 @@ Partial Public Class frmPROCESSOS_DADOS
 
                     ' Only Informativo and Advertencia map to combo indices 0 and 1. Any other
                     ' type leaves the current selection unchanged.
-                    If stuGA.Tipo = TipoEventoRegistro.Informativo Then
+                    If stuGA.Tipo = TipoEventoRegistro.Normal Then
                         cboCFG_GRAVAR_AVISO_TIPO.SelectedIndex = 0
-                    ElseIf stuGA.Tipo = TipoEventoRegistro.Advertencia Then
+                    ElseIf stuGA.Tipo = TipoEventoRegistro.Urgente Then
                         cboCFG_GRAVAR_AVISO_TIPO.SelectedIndex = 1
                     End If
 
@@ -371,7 +371,7 @@ Partial Public Class frmPROCESSOS_DADOS
     Private Sub cmdCONCLUIR_Click(sender As Object, e As EventArgs) Handles cmdCONCLUIR.Click
 
         ' Nothing is validated or written unless the process password is accepted.
-        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Processos) Then
+        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Cadastro) Then
             Return
         End If
 
@@ -409,22 +409,22 @@ Partial Public Class frmPROCESSOS_DADOS
             ' Every listed failure returns before any item is written. Other results fall through
             ' to saving the steps.
             Select Case enmResultado
-                Case Processos.ResultadoGravacaoProcessos.DadosInvalidosCaracteresInvalidos
+                Case Processos.ResultadoGravacaoProcessos.DescricaoCaracsInvalidos
                     MessageBox.Show("O campo 'Descrição' contém caracteres inválidos " & vbCr & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtDESCRICAO.Focus()
                     Return
-                Case Processos.ResultadoGravacaoProcessos.JaExiste
+                Case Processos.ResultadoGravacaoProcessos.DescricaoJaExistente
                     MessageBox.Show("Já existe um processo cadastrado com esta descrição", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtDESCRICAO.Focus()
                     Return
-                Case Processos.ResultadoGravacaoProcessos.DadosInvalidos
+                Case Processos.ResultadoGravacaoProcessos.DescricaoVazia
                     MessageBox.Show("Preencha a campo descrição", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtDESCRICAO.Focus()
                     Return
-                Case Processos.ResultadoGravacaoProcessos.NaoEncontrado
+                Case Processos.ResultadoGravacaoProcessos.RegistroNaoEncontrado
                     MessageBox.Show("Registro não Encontrado", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return
-                Case Processos.ResultadoGravacaoProcessos.UsuarioIncorreto
+                Case Processos.ResultadoGravacaoProcessos.UsuarioNaoEncontrado
                     MessageBox.Show("Usuário não Encontrado", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return
             End Select

@@ -217,9 +217,9 @@ Partial Public Class frmPROCESSOS_DADOS
         ' Index 1 means critical. Any other index, including -1 for no selection, is saved as a
         ' plain notice.
         If cboCFG_GRAVAR_AVISO_TIPO.SelectedIndex = 1 Then
-            dadosConfig.Tipo = EventosRegistros.TipoEventoRegistro.Critica
+            dadosConfig.Tipo = EventosRegistros.TipoEventoRegistro.Urgente
         Else
-            dadosConfig.Tipo = EventosRegistros.TipoEventoRegistro.Aviso
+            dadosConfig.Tipo = EventosRegistros.TipoEventoRegistro.Normal
         End If
         dadosConfig.Mensagem = txtCFG_GRAVAR_AVISO_MENSAGEM.Text
 
@@ -330,41 +330,41 @@ Partial Public Class frmPROCESSOS_DADOS
 
         For Each item As stuITEM_PROCESSO In RetornaEstruturasItemProcesso()
             Select Case item.Tipo
-                Case TiposAcoes.Acionar_Rele
+                Case TiposAcoes.AcionarRele
                     If Equals(oProc.RetornaConfigAcaoAcionarRele(item.Config), dadosRele) Then
                         acaoNaoConfig = palavra_acionar_rele
                         ' Exit For inside Select Case leaves the For Each, so only the first
                         ' unconfigured action is named in the message.
                         Exit For
                     End If
-                Case TiposAcoes.Aguardar_Tempo
+                Case TiposAcoes.AguardarSegundos
                     ' A wait stored as "" or "0" is rejected. The OK handler writes "0" when the
                     ' text does not parse.
                     If item.Config = "" OrElse item.Config = "0" Then
                         acaoNaoConfig = palavra_aguardar_segundos
                         Exit For
                     End If
-                Case TiposAcoes.Enviar_Email
+                Case TiposAcoes.EnviarEmail
                     If Equals(oProc.RetornaConfigAcaoEnviarEmail(item.Config), dadosEmail) Then
                         acaoNaoConfig = palavra_enviar_email
                         Exit For
                     End If
-                Case TiposAcoes.Enviar_SMS
+                Case TiposAcoes.EnviarSMS
                     If Equals(oProc.RetornaConfigAcaoEnviarSMS(item.Config), dadosSms) Then
                         acaoNaoConfig = palavra_enviar_sms
                         Exit For
                     End If
-                Case TiposAcoes.Executar_Programa
+                Case TiposAcoes.ExecutarPrograma
                     If Equals(oProc.RetornaConfigAcaoExecutaPrograma(item.Config), dadosPrograma) Then
                         acaoNaoConfig = palavra_executar_programa
                         Exit For
                     End If
-                Case TiposAcoes.Gravar_Aviso
+                Case TiposAcoes.GravarAviso
                     If Equals(oProc.RetornaConfigAcaoGravarEvento(item.Config), dadosAviso) Then
                         acaoNaoConfig = palavra_gravar_aviso
                         Exit For
                     End If
-                Case TiposAcoes.Gravar_Imagem
+                Case TiposAcoes.GravarImagem
                     If Equals(oProc.RetornaConfigAcaoGravarImagem(item.Config), dadosImagem) Then
                         acaoNaoConfig = palavra_gravar_imagem
                         Exit For

@@ -34,6 +34,24 @@ Public Class frmP_BACKUP
 
     End Sub
 
+    ''' <summary>
+    ''' Whether the question is due when the user leaves the system: never after "Não perguntar
+    ''' novamente"; otherwise always, once a day or once a week (BackupAgenda 0, 1, 2) counted from
+    ''' the last time it was asked (BackupData, saved on every close).
+    ''' </summary>
+    Public Function PerguntaAoSair() As Boolean
+        Dim Ultima As Date
+
+        If DLLSessao.LerConfig("BackupPergunta").Equals("True") Then Return False
+        If Not Date.TryParse(DLLSessao.LerConfig("BackupData"), Ultima) Then Return True
+
+        Select Case DLLSessao.LerConfig("BackupAgenda")
+            Case "1" : Return Ultima < Today
+            Case "2" : Return Ultima <= Today.AddDays(-7)
+            Case Else : Return True
+        End Select
+    End Function
+
     Private Sub frmP_BACKUP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         AjustaTela()
     End Sub

@@ -3,7 +3,7 @@ Public Class frmREL_CHEQUES
 
     Private Sub frmREL_CHEQUES_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'TRADUZ TELA
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
         EncheCombos()
     End Sub
 

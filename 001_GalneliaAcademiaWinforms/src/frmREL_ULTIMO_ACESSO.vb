@@ -30,7 +30,7 @@ Public Class frmREL_ULTIMO_ACESSO
         Dim intContFiltros As Integer = 0
         Dim intAlturaFiltros As Integer = 27
 
-        DLLSessao.TraduzTela(Me)
+        DLLSessao.TraduzTela(Me, Nothing)
 
         'Centraliza controles
         CentralizaObjeto(pnlPROCESSANDO, Me)

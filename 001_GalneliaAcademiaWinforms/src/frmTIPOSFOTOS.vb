@@ -24,8 +24,8 @@ Public Class frmTIPOSFOTOS
         Dim restricao As New Comum.RestricoesCadastros(DLLSessao)
 
         ' Only Incluir and Excluir are gated by the user's restrictions here.
-        btnINCLUIR.Enabled = Not restricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.CadastroTipoFoto, Comum.RestricoesCadastros.TiposAcao.Inclusao)
-        btnEXCLUIR.Enabled = Not restricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.CadastroTipoFoto, Comum.RestricoesCadastros.TiposAcao.Exclusao)
+        btnINCLUIR.Enabled = Not restricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.TiposFotosCadastro, Comum.RestricoesCadastros.TiposAcao.Incluir)
+        btnEXCLUIR.Enabled = Not restricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.TiposFotosCadastro, Comum.RestricoesCadastros.TiposAcao.Excluir)
     End Sub
 
     Public Sub Atualiza_Grade()
@@ -79,7 +79,7 @@ Public Class frmTIPOSFOTOS
 
         ' The password is asked after the selection check and before the confirmation, so nothing
         ' is deleted unless both pass.
-        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao_Cadastro) Then
+        If Not Testa_Senha(Comum.Usuarios.TipoSenha.Exclusao) Then
             Exit Sub
         End If
 
@@ -93,14 +93,14 @@ Public Class frmTIPOSFOTOS
                 ' Deletion stops at the first failing row. Rows already deleted stay deleted, and
                 ' the grid is reloaded either way.
                 Select Case tipos_fotos.ExcluirTipoFoto(CInt(lin.Cells(0).Value))
-                    Case Comum.TiposFotos.ResultadoExclusaoTiposFotos.Sucesso
-                    Case Comum.TiposFotos.ResultadoExclusaoTiposFotos.ExcluidoComFotos
+                    Case Comum.TiposFotos.ResultadoExclusaoTiposFotos.OK
+                    Case Comum.TiposFotos.ResultadoExclusaoTiposFotos.FotosJaCadastradas
                         MsgBox("Já existem fotos cadastradas para este tipo de foto", MsgBoxStyle.Exclamation)
                         Exit For
-                    Case Comum.TiposFotos.ResultadoExclusaoTiposFotos.TipoFotoNaoExiste
+                    Case Comum.TiposFotos.ResultadoExclusaoTiposFotos.ExcluirID1
                         MsgBox("Não é possível excluir este registro pois ele é utilizado pelo sistema", MsgBoxStyle.Exclamation)
                         Exit For
-                    Case Comum.TiposFotos.ResultadoExclusaoTiposFotos.FuncionarioNaoExiste
+                    Case Comum.TiposFotos.ResultadoExclusaoTiposFotos.RegistroNaoEncontrado
                         MsgBox("Registro não encontrado", MsgBoxStyle.Exclamation)
                         Exit For
                     Case Comum.TiposFotos.ResultadoExclusaoTiposFotos.UsuarioNaoEncontrado

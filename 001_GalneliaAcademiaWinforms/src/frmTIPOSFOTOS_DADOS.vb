@@ -44,7 +44,7 @@ Public Class frmTIPOSFOTOS_DADOS
 
             cls_rest = New RestricoesCadastros(DLLSessao)
             ' The edit restriction is checked only here, so a new record keeps Concluir enabled.
-            btnCONCLUIR.Enabled = Not cls_rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.TiposDeFoto, RestricoesCadastros.TiposAcao.Alteração)
+            btnCONCLUIR.Enabled = Not cls_rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.TiposFotosCadastro, RestricoesCadastros.TiposAcao.Alterar)
 
         End If
 
@@ -93,7 +93,7 @@ Public Class frmTIPOSFOTOS_DADOS
         Dim Resultado As TiposFotos.ResultadoGravacaoTiposFotos
 
         ' The password check runs before any validation, so a refused user sees no field messages.
-        If Not Testa_Senha(Usuarios.TipoSenha.Alteração) Then Exit Sub
+        If Not Testa_Senha(Usuarios.TipoSenha.Alteracao) Then Exit Sub
 
         If optCAPTURA_DVR.Checked Then
             If cmbCAMERA.SelectedValue Is Nothing Then
@@ -111,7 +111,7 @@ Public Class frmTIPOSFOTOS_DADOS
         If optCAPTURA_WEBCAM.Checked Then
             tipoFOTO.TipoCaptura = TiposFotos.TipoCaptura.WebCam
         Else
-            tipoFOTO.TipoCaptura = TiposFotos.TipoCaptura.DVR
+            tipoFOTO.TipoCaptura = TiposFotos.TipoCaptura.CameraDVR
 
             ' CameraID is set only for DVR capture; WebCam types keep the structure's default.
             tipoFOTO.CameraID = CType(cmbCAMERA.SelectedValue, Integer)
@@ -134,12 +134,12 @@ Public Class frmTIPOSFOTOS_DADOS
 
         ' Any result not listed here counts as saved, refreshes the grid and closes.
         Select Case Resultado
-            Case TiposFotos.ResultadoGravacaoTiposFotos.CaracteresInvalidos
+            Case TiposFotos.ResultadoGravacaoTiposFotos.DescricaoCaracsInvalidos
                 MessageBox.Show("O campo 'Descrição' contém caracteres inválidos " & Chr(13) & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
 
                 Exit Sub
-            Case TiposFotos.ResultadoGravacaoTiposFotos.Duplicado
+            Case TiposFotos.ResultadoGravacaoTiposFotos.DescricaoJaExistente
                 MessageBox.Show("Já existe um tipo de foto cadastrado com esta descrição", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtDESCRICAO.Focus()
 
@@ -149,7 +149,7 @@ Public Class frmTIPOSFOTOS_DADOS
                 txtDESCRICAO.Focus()
 
                 Exit Sub
-            Case TiposFotos.ResultadoGravacaoTiposFotos.NaoEncontrado
+            Case TiposFotos.ResultadoGravacaoTiposFotos.RegistroNaoEncontrado
                 MessageBox.Show("Registro não Encontrado", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                 Exit Sub

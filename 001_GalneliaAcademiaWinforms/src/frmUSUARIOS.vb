@@ -62,9 +62,7 @@ Partial Public Class frmUSUARIOS
         Me.dgvGRADE.Columns(2).Width = 80
         Me.dgvGRADE.Columns(3).Width = 150
 
-        If (DLLSessao.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.SqlServer) Or _
-           (DLLSessao.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.VistaDB5) Or _
-           (DLLSessao.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.VistaDB4) Then
+        If (DLLSessao.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.SqlServer) Then
             ' Substitui o CheckBoxColumn para o colocado pela interface do Linear das versões antigas
             Dim coluna As New DataGridViewCheckBoxColumn
             coluna.DataPropertyName = "administrador"
@@ -123,7 +121,7 @@ Partial Public Class frmUSUARIOS
         End If
 
         ' The password is asked before the confirmation, so cancelling either one deletes nothing.
-        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.TelaGerenciamento) Then Exit Sub
+        If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Exclusao) Then Exit Sub
 
         If MessageBox.Show(xMsg, Me.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then Exit Sub
 
@@ -149,13 +147,13 @@ Partial Public Class frmUSUARIOS
                 Case Galnelia.Comum.Usuarios.ResultadoExclusaoUsuario.RegistroNaoEncontrado
                     MessageBox.Show("Registro não encontrado", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit For
-                Case Galnelia.Comum.Usuarios.ResultadoExclusaoUsuario.UsuarioExecutouOperacoes
+                Case Galnelia.Comum.Usuarios.ResultadoExclusaoUsuario.RegistrosRelacionados
                     MessageBox.Show("Não foi possível excluir este usuário pois ele executou operações no sistema", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit For
                 Case Galnelia.Comum.Usuarios.ResultadoExclusaoUsuario.UsuarioNaoEncontrado
                     MessageBox.Show("Usuário não encontrado", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit For
-                Case Galnelia.Comum.Usuarios.ResultadoExclusaoUsuario.UsuarioExistenteNaConfiguracaoDeAutoAtendimento
+                Case Galnelia.Comum.Usuarios.ResultadoExclusaoUsuario.RegistrosEmConfigAutoAtendimento
                     MessageBox.Show("Não foi possível excluir este usuário, pois existem registros dele nas configurações de auto atendimento", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit For
             End Select

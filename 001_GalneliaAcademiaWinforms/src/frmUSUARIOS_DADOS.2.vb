@@ -147,7 +147,7 @@ Partial Public Class frmUSUARIOS_DADOS
 
             Rest = New RestricoesCadastros(DLLSessao)
             ' A True result disables both save buttons, and the data is still shown read-only.
-            If Rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.USUARIOS, RestricoesCadastros.TiposAcao.Editar) Then
+            If Rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.USUARIOS, RestricoesCadastros.TiposAcao.Alterar) Then
                 btnCONCLUIR.Enabled = False
                 btnSalvar.Enabled = False
             End If

@@ -68,40 +68,40 @@ Partial Public Class frmUSUARIOS_DADOS
             ' The hint belongs to the entry password. It can only be edited while index 0 is
             ' selected (see cboTIPO_SENHA_SelectedIndexChanged), so the panel is switched to index
             ' 0 before focusing it.
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.DIC_SENHA_ENTRADA_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.DicaSenhaEntradaCaracsInvalidos
                 MessageBox.Show("O campo 'Dica de senha' contém caracteres inválidos. " & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 pnlSENHAS.Visible = True
                 cboTIPO_SENHA.SelectedIndex = 0
                 txtDICA.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.NOME_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.NomeCaracsInvalidos
                 MessageBox.Show("O campo 'nome' contém caracteres inválidos. " & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtNOME.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.NOME_JA_EXISTE_CADASTRO
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.NomeJaExistente
                 MessageBox.Show("Já existe um usuário cadastrado com este nome", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtNOME.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.NOME_NAO_PREENCHIDO
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.NomeVazio
                 MessageBox.Show("Preencha o campo nome", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtNOME.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.REGISTRO_NAO_ENCONTRADO_ACADEMIA
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.RegistroNaoEncontrado
                 MessageBox.Show("Registro não encontrado", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_ALTERACAO_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaAlteracaoCaracsInvalidos
                 MessageBox.Show("O campo 'Senha de Alteração de acesso' contém caracteres inválidos. " & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 pnlSENHAS.Visible = True
                 cboTIPO_SENHA.SelectedIndex = 1
                 txtNOVA_SENHA.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_CADASTRAMENTO_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaCadastroCaracsInvalidos
                 MessageBox.Show("O campo 'Senha de Cadastramento' contém caracteres inválidos. " & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 pnlSENHAS.Visible = True
                 cboTIPO_SENHA.SelectedIndex = 2
                 txtNOVA_SENHA.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_COMUNICACAO_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaComunicacaoCaracsInvalidos
                 MessageBox.Show("O campo 'Senha de comunicação' contém caracteres inválidos. " & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 pnlSENHAS.Visible = True
                 cboTIPO_SENHA.SelectedIndex = 3
@@ -109,25 +109,25 @@ Partial Public Class frmUSUARIOS_DADOS
                 Exit Sub
             ' Entry password errors select index 0 so the hint, validity and date controls are
             ' enabled alongside it.
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_ENTRADA_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaEntradaCaracsInvalidos
                 MessageBox.Show("O campo 'Senha de entrada' contém caracteres inválidos " & vbCr & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 pnlSENHAS.Visible = True
                 cboTIPO_SENHA.SelectedIndex = 0
                 txtNOVA_SENHA.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_EXCLUSAO_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaExclusaoCaracsInvalidos
                 MessageBox.Show("O campo 'Senha de exclusão' contém caracteres inválidos " & vbCr & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 pnlSENHAS.Visible = True
                 cboTIPO_SENHA.SelectedIndex = 4
                 txtNOVA_SENHA.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_ENTRADA_NAO_PREENCHIDA
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaEntradaVazia
                 MessageBox.Show("Preencha o campo 'Senha de entrada'", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 pnlSENHAS.Visible = True
                 cboTIPO_SENHA.SelectedIndex = 0
                 txtNOVA_SENHA.Focus()
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_INCLUIR_CONTAS_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaIncluirContasCaracsInvalidos
                 ' The index passed to AlterarSenhaContas follows the same 0 to 5 order as the
                 ' pnlALTERAR_SENHA.Tag cases in btnALT_SENHA_OK_Click: include, alter, delete
                 ' accounts, then include, alter, delete payments. The link handler is called
@@ -136,32 +136,32 @@ Partial Public Class frmUSUARIOS_DADOS
                 lnkRESTRI_CONTA_RECEBER_LinkClicked(sender, Nothing)
                 AlterarSenhaContas(0)
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_ALT_CONTAS_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaAlterarContasCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Senha de Alteração de Contas a Receber") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & " " & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 lnkRESTRI_CONTA_RECEBER_LinkClicked(sender, Nothing)
                 AlterarSenhaContas(1)
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_EXCLUIR_CONTAS_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaExcluirContasCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Senha de Exclusão de Contas a Receber") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & " " & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 lnkRESTRI_CONTA_RECEBER_LinkClicked(sender, Nothing)
                 AlterarSenhaContas(2)
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_INCLUIR_PAGTOS_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaIncluirPagtosCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Senha de Inclusão de Pagamentos") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & " " & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 lnkRESTRI_CONTA_RECEBER_LinkClicked(sender, Nothing)
                 AlterarSenhaContas(3)
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_ALTERAR_PAGTOS_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaAlterarPagtosCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Senha de Alteração de Pagamentos") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & " " & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 lnkRESTRI_CONTA_RECEBER_LinkClicked(sender, Nothing)
                 AlterarSenhaContas(4)
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SENHA_EXCLUIR_PAGTOS_CARACTERES_INVALIDOS
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaExcluirPagtosCaracsInvalidos
                 MsgBox(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Senha de Exclusão de Pagamentos") & "' " & DLLSessao.TraduzPalavra("possui caracteres inválidos") & " " & vbCr & MsgCaracteresInvalidos(), MsgBoxStyle.Exclamation)
                 lnkRESTRI_CONTA_RECEBER_LinkClicked(sender, Nothing)
                 AlterarSenhaContas(5)
                 Exit Sub
-            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.REGISTRO_NAO_ENCONTRADO
+            Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.UsuarioNaoEncontrado
                 MessageBox.Show("Usuário não encontrado", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
         End Select

@@ -464,4 +464,27 @@ Public Class PlantasBaixas
         If Resultado = 0 Then Return True Else Return False
     End Function
 
+    ''' <summary>
+    ''' Os itens gravados de uma planta (equipamentos, câmeras), na ordem em que foram incluídos.
+    ''' </summary>
+    Public Function RetornaItensPlantaBaixa(PlantaBaixaID As Integer) As stuITEM_PLANTA()
+        Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
+        Dim Itens As New List(Of stuITEM_PLANTA)
+
+        xDB.PreparaSelectComando("select id, planta_baixa_id, pos_esquerda, pos_topo, tipo, config from plantas_baixas_itens where planta_baixa_id = @planta_baixa_id order by id")
+        xDB.Insere_Parametro("@planta_baixa_id", PlantaBaixaID, TiposCampos.Inteiro)
+        Using xDT As DataTable = xDB.RetornaSelectComando()
+            For Each Linha As DataRow In xDT.Rows
+                Dim Item As New stuITEM_PLANTA
+                Item.ID = CInt(Linha("id"))
+                Item.PlantaBaixaID = CInt(Linha("planta_baixa_id"))
+                Item.Localizacao = New Point(CInt(Linha("pos_esquerda")), CInt(Linha("pos_topo")))
+                Item.Tipo = CType(CInt(Linha("tipo")), TipoItemPlantaBaixa)
+                Item.Config = Linha("config").ToString
+                Itens.Add(Item)
+            Next
+        End Using
+        Return Itens.ToArray
+    End Function
+
 End Class

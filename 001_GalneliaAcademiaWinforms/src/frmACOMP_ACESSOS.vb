@@ -1,0 +1,157 @@
+Imports Galnelia.Comum
+Imports Galnelia.Academia
+
+''' <summary>
+''' Acompanhamento dos acessos: os últimos acessos confirmados e os eventos do sistema, mais novos no
+''' topo; com "Atualizar automaticamente" a grade recebe a cada 3 segundos o que chegou depois
+''' (Relatorios.dtAcompanhamentos / AcompanhamentosDtAvisos). Um acesso liberado de quem tem mensagem
+''' de aviso mostra essa mensagem. Também aberto das Plantas Baixas, já com o equipamento escolhido.
+''' </summary>
+Public Class frmACOMP_ACESSOS
+
+    Private WithEvents cRel As Relatorios
+    Private dtGrade As DataTable
+    Private UltimoAcesso As Integer
+    Private UltimoRegEvento As Integer
+
+    Private Sub frmACOMP_ACESSOS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DLLSessao.TraduzTela(Me, Nothing)
+        lblSUBTITULO.Left = lblTITULO.Left + lblTITULO.Width + 5
+        Location = New Point(10, 10)
+
+        cRel = New Relatorios(DLLSessao)
+        EncheListaEquipamentos(lstEQUIPAMENTOS)
+        With lstAMBIENTES
+            .DataSource = (New Consultas(DLLSessao)).RetornaTabela("select id, descricao from ambientes order by descricao", 0, False)
+            .DisplayMember = "descricao"
+            .ValueMember = "id"
+        End With
+        txtREGISTROS.Text = "50"
+        chkATUALIZAR.Checked = True
+
+        Atualiza()
+    End Sub
+
+    ''' <summary>Marca só o equipamento pedido e recarrega a grade com os acessos dele.</summary>
+    Public Sub SelecionaEquipamento(ByVal EquipamentoID As Integer)
+        For i As Integer = 0 To lstEQUIPAMENTOS.Items.Count - 1
+            lstEQUIPAMENTOS.SetItemChecked(i, CInt(CType(lstEQUIPAMENTOS.Items(i), DataRowView)("id")) = EquipamentoID)
+        Next
+        Atualiza()
+    End Sub
+
+    Private Function NroRegistros() As Integer
+        Dim Nro As Integer
+        If Not Integer.TryParse(txtREGISTROS.Text, Nro) OrElse Nro <= 0 Then
+            Nro = 50
+            txtREGISTROS.Text = "50"
+        End If
+        Return Nro
+    End Function
+
+    Private Function UsarMascara() As Boolean
+        Return DLLSessao.LerConfig("UsarMascaraNIdentificador").Equals("True")
+    End Function
+
+    ''' <summary>Carrega de novo os últimos acessos e eventos com os filtros da tela.</summary>
+    Private Sub Atualiza()
+        tmrATUALIZA.Enabled = False
+        Cursor.Current = Cursors.WaitCursor
+
+        UltimoAcesso = cRel.AcompanhamentosUltimoAcesso()
+        UltimoRegEvento = cRel.AcompanhamentosUltimoRegEventos()
+        dtGrade = cRel.dtAcompanhamentos(chkNAO_LIBERADOS.Checked, String.Join(",", ItensMarcados(lstEQUIPAMENTOS)),
+                                         String.Join(",", ItensMarcados(lstAMBIENTES)), UltimoAcesso, NroRegistros())
+        If UsarMascara() Then OcultaColuna(dtGrade, "n_identificador")
+        MostraGrade()
+
+        Cursor.Current = Cursors.Default
+        tmrATUALIZA.Enabled = chkATUALIZAR.Checked
+    End Sub
+
+    Private Sub MostraGrade()
+        dgvGRADE.DataSource = dtGrade
+        For Each Coluna As DataGridViewColumn In dgvGRADE.Columns
+            Select Case Coluna.Name.ToLower
+                Case "data"
+                    Coluna.HeaderText = DLLSessao.TraduzPalavra("Data")
+                    Coluna.DefaultCellStyle.Format = "dd/MM/yyyy"
+                Case "hora_formatada"
+                    Coluna.HeaderText = DLLSessao.TraduzPalavra("Hora")
+                Case "n_identificador"
+                    Coluna.HeaderText = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório")
+                Case "nome"
+                    Coluna.HeaderText = DLLSessao.TraduzPalavra("Nome")
+                Case "tipo"
+                    Coluna.HeaderText = DLLSessao.TraduzPalavra("Descrição")
+                Case "equipamento"
+                    Coluna.HeaderText = DLLSessao.TraduzPalavra("Equipamento")
+                Case Else
+                    Coluna.Visible = False
+            End Select
+        Next
+        If dgvGRADE.Columns.Contains("hora_formatada") Then dgvGRADE.Columns("hora_formatada").DisplayIndex = 1
+    End Sub
+
+    Private Sub tmrATUALIZA_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrATUALIZA.Tick
+        Dim Novos As DataTable
+
+        tmrATUALIZA.Enabled = False
+        Try
+            Novos = cRel.dtAcompanhamentos(chkNAO_LIBERADOS.Checked, String.Join(",", ItensMarcados(lstEQUIPAMENTOS)),
+                                           String.Join(",", ItensMarcados(lstAMBIENTES)), UltimoAcesso, NroRegistros(), True)
+            ' Os novos vêm do mais antigo para o mais novo: o último é o maior id.
+            If Novos.Rows.Count > 0 Then UltimoAcesso = CInt(Novos.Rows(Novos.Rows.Count - 1)("id"))
+            dtGrade = cRel.AcompanhamentosDtAvisos(dtGrade, Novos, UsarMascara(), UltimoRegEvento, NroRegistros())
+            If dgvGRADE.DataSource IsNot dtGrade Then MostraGrade()
+        Catch ex As Exception
+            GravaErro(ex)
+        End Try
+        tmrATUALIZA.Enabled = chkATUALIZAR.Checked
+    End Sub
+
+    ''' <summary>Um acesso liberado chegou: mostra a mensagem de aviso da pessoa nesse equipamento, se houver.</summary>
+    Private Sub cRel_GeraAviso(ByVal id As Integer) Handles cRel.GeraAviso
+        Dim MensagemID As Integer = cRel.AcompanhamentosTestaMostraAviso(id)
+        Dim Mensagem As New MensagensEspecificas.stuMensagemEspecifica
+
+        If MensagemID > 0 AndAlso (New MensagensEspecificas(DLLSessao)).LocalizarMensagem(MensagemID, Mensagem) Then
+            lblAVISO.Text = Mensagem.MensagemPopup
+        End If
+    End Sub
+
+    Private Sub cRel_UltimoRegistroID(ByVal id As Integer) Handles cRel.UltimoRegistroID
+        UltimoRegEvento = id
+    End Sub
+
+    Private Sub dgvGRADE_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvGRADE.CellFormatting
+        ' Negados em vermelho; eventos do sistema em azul, os urgentes em laranja.
+        Dim Linha As DataRowView = TryCast(dgvGRADE.Rows(e.RowIndex).DataBoundItem, DataRowView)
+        If Linha Is Nothing Then Exit Sub
+        If Linha.Row.Table.Columns.Contains("urgente") AndAlso Linha("urgente") IsNot DBNull.Value AndAlso CBool(Linha("urgente")) Then
+            e.CellStyle.ForeColor = Color.DarkOrange
+        ElseIf Linha.Row.Table.Columns.Contains("evento") AndAlso Linha("evento") IsNot DBNull.Value AndAlso CBool(Linha("evento")) Then
+            e.CellStyle.ForeColor = Color.SteelBlue
+        ElseIf Linha("negado") IsNot DBNull.Value AndAlso CBool(Linha("negado")) Then
+            e.CellStyle.ForeColor = Color.Red
+        End If
+    End Sub
+
+    Private Sub chkATUALIZAR_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkATUALIZAR.CheckedChanged
+        If cRel IsNot Nothing Then tmrATUALIZA.Enabled = chkATUALIZAR.Checked
+    End Sub
+
+    Private Sub btnATUALIZAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnATUALIZAR.Click
+        lblAVISO.Text = ""
+        Atualiza()
+    End Sub
+
+    Private Sub btnFECHAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFECHAR.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frmACOMP_ACESSOS_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        tmrATUALIZA.Enabled = False
+    End Sub
+
+End Class

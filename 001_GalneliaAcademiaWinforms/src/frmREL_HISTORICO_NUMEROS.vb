@@ -1,0 +1,69 @@
+Imports Galnelia.Comum
+Imports Galnelia.Academia
+Imports Stimulsoft.Report
+
+''' <summary>
+''' Histórico dos números (identificador ou provisório) que cada pessoa usou, com o período de uso
+''' de cada um (Relatorios.DtRelNumerosUtilizados).
+''' </summary>
+Public Class frmREL_HISTORICO_NUMEROS
+
+    Private Sub frmREL_HISTORICO_NUMEROS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DLLSessao.TraduzTela(Me, Nothing)
+        lblSUBTITULO.Left = lblTITULO.Left + lblTITULO.Width + 5
+        Location = New Point(10, 10)
+
+        ' Posição 0 filtra pela data em que o número passou a valer; 1, pela data em que deixou de valer.
+        cboTIPO_DATA.DataSource = New String() {DLLSessao.TraduzPalavra("Data Inicial"), DLLSessao.TraduzPalavra("Data Final")}
+        ' A posição é o TiposNumero: 0 identificador, 1 provisório.
+        cboTIPO_NUMERO.DataSource = New String() {DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório"),
+                                                  DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NProvisorio", "Nº Provisório")}
+        EncheComboPessoas(cboPESSOA)
+
+        mskDATA_INI.Text = New Date(Date.Today.Year, Date.Today.Month, 1).ToString("dd/MM/yyyy")
+        mskDATA_FIM.Text = Date.Today.ToString("dd/MM/yyyy")
+    End Sub
+
+    Private Sub btnDATA_INI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDATA_INI.Click
+        AbreCalendario(mc, mskDATA_INI)
+    End Sub
+
+    Private Sub btnDATA_FIM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDATA_FIM.Click
+        AbreCalendario(mc, mskDATA_FIM)
+    End Sub
+
+    Private Sub mc_DateSelected(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles mc.DateSelected
+        DataEscolhida(mc)
+    End Sub
+
+    Private Sub btnIMPRIMIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIMPRIMIR.Click
+        Dim DataIni, DataFim As Date
+        Dim cRel As New Relatorios(DLLSessao)
+        Dim Dados As Relatorios.stuRELATORIO
+        Dim Pessoa As Object = Nothing
+
+        If Not ConsistePeriodo(mskDATA_INI, mskDATA_FIM, DataIni, DataFim) Then Exit Sub
+
+        btnIMPRIMIR.Enabled = False
+        Cursor.Current = Cursors.WaitCursor
+
+        If ValorCombo(cboPESSOA) > 0 Then Pessoa = ValorCombo(cboPESSOA)
+        Dados = cRel.DtRelNumerosUtilizados(CByte(cboTIPO_DATA.SelectedIndex), CType(cboTIPO_NUMERO.SelectedIndex, TiposNumero), DataIni, DataFim,
+                                            Pessoa, cboPESSOA.Text, txtNUMERO.Text, chkINCLUIR_DESLIGADOS.Checked)
+
+        Using report As New StiReport
+            report.Load(My.Resources.rel_historico_numeros)
+            report.RegData("datatable", Dados.DT)
+            report.Dictionary.Variables("SubTitulo").Value = Dados.Subtitulo
+            Cursor.Current = Cursors.Default
+            MostraRelatorio(report, Dados.Logo, False)
+        End Using
+
+        btnIMPRIMIR.Enabled = True
+    End Sub
+
+    Private Sub btnFECHAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFECHAR.Click
+        Me.Close()
+    End Sub
+
+End Class
