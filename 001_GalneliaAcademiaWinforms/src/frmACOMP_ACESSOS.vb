@@ -91,6 +91,7 @@ Public Class frmACOMP_ACESSOS
             End Select
         Next
         If dgvGRADE.Columns.Contains("hora_formatada") Then dgvGRADE.Columns("hora_formatada").DisplayIndex = 1
+        dgvGRADE.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
     End Sub
 
     Private Sub tmrATUALIZA_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrATUALIZA.Tick

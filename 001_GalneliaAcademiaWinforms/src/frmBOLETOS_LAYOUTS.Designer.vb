@@ -95,14 +95,14 @@ Partial Class frmBOLETOS_LAYOUTS
         Me.lstLAYOUTS.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.lstLAYOUTS.Location = New System.Drawing.Point(12, 75)
         Me.lstLAYOUTS.Name = "lstLAYOUTS"
-        Me.lstLAYOUTS.Size = New System.Drawing.Size(180, 290)
+        Me.lstLAYOUTS.Size = New System.Drawing.Size(180, 210)
         Me.lstLAYOUTS.TabIndex = 3
         '
         'btnNOVO
         '
         Me.btnNOVO.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnNOVO.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
-        Me.btnNOVO.Location = New System.Drawing.Point(12, 371)
+        Me.btnNOVO.Location = New System.Drawing.Point(12, 291)
         Me.btnNOVO.Name = "btnNOVO"
         Me.btnNOVO.Size = New System.Drawing.Size(87, 20)
         Me.btnNOVO.TabIndex = 4
@@ -113,7 +113,7 @@ Partial Class frmBOLETOS_LAYOUTS
         '
         Me.btnRENOMEAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnRENOMEAR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
-        Me.btnRENOMEAR.Location = New System.Drawing.Point(105, 371)
+        Me.btnRENOMEAR.Location = New System.Drawing.Point(105, 291)
         Me.btnRENOMEAR.Name = "btnRENOMEAR"
         Me.btnRENOMEAR.Size = New System.Drawing.Size(87, 20)
         Me.btnRENOMEAR.TabIndex = 5
@@ -124,7 +124,7 @@ Partial Class frmBOLETOS_LAYOUTS
         '
         Me.btnEXCLUIR_LAYOUT.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnEXCLUIR_LAYOUT.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
-        Me.btnEXCLUIR_LAYOUT.Location = New System.Drawing.Point(12, 397)
+        Me.btnEXCLUIR_LAYOUT.Location = New System.Drawing.Point(12, 317)
         Me.btnEXCLUIR_LAYOUT.Name = "btnEXCLUIR_LAYOUT"
         Me.btnEXCLUIR_LAYOUT.Size = New System.Drawing.Size(87, 20)
         Me.btnEXCLUIR_LAYOUT.TabIndex = 6
@@ -135,7 +135,7 @@ Partial Class frmBOLETOS_LAYOUTS
         '
         Me.btnIMPORTAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnIMPORTAR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
-        Me.btnIMPORTAR.Location = New System.Drawing.Point(105, 397)
+        Me.btnIMPORTAR.Location = New System.Drawing.Point(105, 317)
         Me.btnIMPORTAR.Name = "btnIMPORTAR"
         Me.btnIMPORTAR.Size = New System.Drawing.Size(87, 20)
         Me.btnIMPORTAR.TabIndex = 7
@@ -146,7 +146,7 @@ Partial Class frmBOLETOS_LAYOUTS
         '
         Me.chkMAIUSCULO.AutoSize = True
         Me.chkMAIUSCULO.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chkMAIUSCULO.Location = New System.Drawing.Point(12, 425)
+        Me.chkMAIUSCULO.Location = New System.Drawing.Point(12, 345)
         Me.chkMAIUSCULO.Name = "chkMAIUSCULO"
         Me.chkMAIUSCULO.TabIndex = 8
         Me.chkMAIUSCULO.Text = "Textos em maiúsculo"
@@ -172,7 +172,7 @@ Partial Class frmBOLETOS_LAYOUTS
         Me.dgvGRADE.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvGRADE.Location = New System.Drawing.Point(200, 75)
         Me.dgvGRADE.Name = "dgvGRADE"
-        Me.dgvGRADE.Size = New System.Drawing.Size(578, 200)
+        Me.dgvGRADE.Size = New System.Drawing.Size(578, 150)
         Me.dgvGRADE.TabIndex = 9
         '
         'pnlCOMANDO
@@ -189,7 +189,7 @@ Partial Class frmBOLETOS_LAYOUTS
         Me.pnlCOMANDO.Controls.Add(Me.btnSALVAR)
         Me.pnlCOMANDO.Controls.Add(Me.btnEXCLUIR)
         Me.pnlCOMANDO.BackColor = System.Drawing.Color.White
-        Me.pnlCOMANDO.Location = New System.Drawing.Point(200, 281)
+        Me.pnlCOMANDO.Location = New System.Drawing.Point(200, 231)
         Me.pnlCOMANDO.Name = "pnlCOMANDO"
         Me.pnlCOMANDO.Size = New System.Drawing.Size(578, 84)
         Me.pnlCOMANDO.TabIndex = 10
@@ -307,7 +307,7 @@ Partial Class frmBOLETOS_LAYOUTS
         '
         Me.Label7.AutoSize = True
         Me.Label7.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label7.Location = New System.Drawing.Point(200, 371)
+        Me.Label7.Location = New System.Drawing.Point(200, 321)
         Me.Label7.Name = "Label7"
         Me.Label7.TabIndex = 22
         Me.Label7.Text = "Exemplo"
@@ -319,9 +319,9 @@ Partial Class frmBOLETOS_LAYOUTS
         Me.rtbEXEMPLO.ReadOnly = True
         Me.rtbEXEMPLO.WordWrap = False
         Me.rtbEXEMPLO.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rtbEXEMPLO.Location = New System.Drawing.Point(200, 389)
+        Me.rtbEXEMPLO.Location = New System.Drawing.Point(200, 339)
         Me.rtbEXEMPLO.Name = "rtbEXEMPLO"
-        Me.rtbEXEMPLO.Size = New System.Drawing.Size(578, 110)
+        Me.rtbEXEMPLO.Size = New System.Drawing.Size(578, 75)
         Me.rtbEXEMPLO.TabIndex = 23
         '
         'pnlNOME
@@ -333,7 +333,7 @@ Partial Class frmBOLETOS_LAYOUTS
         Me.pnlNOME.BackColor = System.Drawing.Color.White
         Me.pnlNOME.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.pnlNOME.Visible = False
-        Me.pnlNOME.Location = New System.Drawing.Point(200, 150)
+        Me.pnlNOME.Location = New System.Drawing.Point(200, 120)
         Me.pnlNOME.Name = "pnlNOME"
         Me.pnlNOME.Size = New System.Drawing.Size(360, 90)
         Me.pnlNOME.TabIndex = 24
@@ -382,7 +382,7 @@ Partial Class frmBOLETOS_LAYOUTS
         '
         Me.btnFECHAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnFECHAR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
-        Me.btnFECHAR.Location = New System.Drawing.Point(12, 508)
+        Me.btnFECHAR.Location = New System.Drawing.Point(12, 420)
         Me.btnFECHAR.Name = "btnFECHAR"
         Me.btnFECHAR.Size = New System.Drawing.Size(84, 20)
         Me.btnFECHAR.TabIndex = 29
@@ -394,7 +394,7 @@ Partial Class frmBOLETOS_LAYOUTS
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(246, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(790, 540)
+        Me.ClientSize = New System.Drawing.Size(790, 450)
         Me.Controls.Add(Me.btnFECHAR)
         Me.Controls.Add(Me.pnlNOME)
         Me.Controls.Add(Me.rtbEXEMPLO)

@@ -88,9 +88,9 @@ Partial Class frmCONFIG_AVISOS_EMAIL
         Me.grpATRASO.Controls.Add(Me.Label4)
         Me.grpATRASO.Controls.Add(Me.txtATRASO_TEXTO)
         Me.grpATRASO.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.grpATRASO.Location = New System.Drawing.Point(12, 57)
+        Me.grpATRASO.Location = New System.Drawing.Point(12, 52)
         Me.grpATRASO.Name = "grpATRASO"
-        Me.grpATRASO.Size = New System.Drawing.Size(536, 170)
+        Me.grpATRASO.Size = New System.Drawing.Size(536, 140)
         Me.grpATRASO.TabIndex = 2
         Me.grpATRASO.Text = "Pagamentos em atraso"
         '
@@ -155,7 +155,7 @@ Partial Class frmCONFIG_AVISOS_EMAIL
         Me.txtATRASO_TEXTO.Multiline = True
         Me.txtATRASO_TEXTO.Location = New System.Drawing.Point(90, 71)
         Me.txtATRASO_TEXTO.Name = "txtATRASO_TEXTO"
-        Me.txtATRASO_TEXTO.Size = New System.Drawing.Size(430, 88)
+        Me.txtATRASO_TEXTO.Size = New System.Drawing.Size(430, 60)
         Me.txtATRASO_TEXTO.TabIndex = 9
         '
         'grpSEM_ACESSO
@@ -168,9 +168,9 @@ Partial Class frmCONFIG_AVISOS_EMAIL
         Me.grpSEM_ACESSO.Controls.Add(Me.Label7)
         Me.grpSEM_ACESSO.Controls.Add(Me.txtSEM_ACESSO_TEXTO)
         Me.grpSEM_ACESSO.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.grpSEM_ACESSO.Location = New System.Drawing.Point(12, 233)
+        Me.grpSEM_ACESSO.Location = New System.Drawing.Point(12, 196)
         Me.grpSEM_ACESSO.Name = "grpSEM_ACESSO"
-        Me.grpSEM_ACESSO.Size = New System.Drawing.Size(536, 170)
+        Me.grpSEM_ACESSO.Size = New System.Drawing.Size(536, 140)
         Me.grpSEM_ACESSO.TabIndex = 10
         Me.grpSEM_ACESSO.Text = "Pessoas sem acesso"
         '
@@ -235,7 +235,7 @@ Partial Class frmCONFIG_AVISOS_EMAIL
         Me.txtSEM_ACESSO_TEXTO.Multiline = True
         Me.txtSEM_ACESSO_TEXTO.Location = New System.Drawing.Point(90, 71)
         Me.txtSEM_ACESSO_TEXTO.Name = "txtSEM_ACESSO_TEXTO"
-        Me.txtSEM_ACESSO_TEXTO.Size = New System.Drawing.Size(430, 88)
+        Me.txtSEM_ACESSO_TEXTO.Size = New System.Drawing.Size(430, 60)
         Me.txtSEM_ACESSO_TEXTO.TabIndex = 17
         '
         'grpAGENDA
@@ -247,7 +247,7 @@ Partial Class frmCONFIG_AVISOS_EMAIL
         Me.grpAGENDA.Controls.Add(Me.Label10)
         Me.grpAGENDA.Controls.Add(Me.mskHORA)
         Me.grpAGENDA.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.grpAGENDA.Location = New System.Drawing.Point(12, 409)
+        Me.grpAGENDA.Location = New System.Drawing.Point(12, 340)
         Me.grpAGENDA.Name = "grpAGENDA"
         Me.grpAGENDA.Size = New System.Drawing.Size(536, 52)
         Me.grpAGENDA.TabIndex = 18
@@ -315,7 +315,7 @@ Partial Class frmCONFIG_AVISOS_EMAIL
         '
         Me.btnCONCLUIR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnCONCLUIR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
-        Me.btnCONCLUIR.Location = New System.Drawing.Point(20, 480)
+        Me.btnCONCLUIR.Location = New System.Drawing.Point(20, 405)
         Me.btnCONCLUIR.Name = "btnCONCLUIR"
         Me.btnCONCLUIR.Size = New System.Drawing.Size(84, 20)
         Me.btnCONCLUIR.TabIndex = 25
@@ -326,7 +326,7 @@ Partial Class frmCONFIG_AVISOS_EMAIL
         '
         Me.btnCANCELAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnCANCELAR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
-        Me.btnCANCELAR.Location = New System.Drawing.Point(110, 480)
+        Me.btnCANCELAR.Location = New System.Drawing.Point(110, 405)
         Me.btnCANCELAR.Name = "btnCANCELAR"
         Me.btnCANCELAR.Size = New System.Drawing.Size(84, 20)
         Me.btnCANCELAR.TabIndex = 26
@@ -337,7 +337,7 @@ Partial Class frmCONFIG_AVISOS_EMAIL
         '
         Me.btnENVIAR_AGORA.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnENVIAR_AGORA.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
-        Me.btnENVIAR_AGORA.Location = New System.Drawing.Point(400, 480)
+        Me.btnENVIAR_AGORA.Location = New System.Drawing.Point(400, 405)
         Me.btnENVIAR_AGORA.Name = "btnENVIAR_AGORA"
         Me.btnENVIAR_AGORA.Size = New System.Drawing.Size(148, 20)
         Me.btnENVIAR_AGORA.TabIndex = 27
@@ -349,7 +349,7 @@ Partial Class frmCONFIG_AVISOS_EMAIL
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(246, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(560, 520)
+        Me.ClientSize = New System.Drawing.Size(560, 450)
         Me.Controls.Add(Me.btnENVIAR_AGORA)
         Me.Controls.Add(Me.btnCANCELAR)
         Me.Controls.Add(Me.btnCONCLUIR)

@@ -195,8 +195,14 @@ Public Class frmINNERCONFIG
 
         Dim resposta As stuRESPOSTA_OFFLINE = Nothing
         Dim th As New Thread(Sub()
-                                 resposta = objINNER.EnviaConfiguracoes(stEQUIP)
-                                 If Not resposta.ErroComunicacao Then resposta = objINNER.EnviaMensagens(stEQUIP)
+                                 Try
+                                     resposta = objINNER.EnviaConfiguracoes(stEQUIP)
+                                     If Not resposta.ErroComunicacao Then resposta = objINNER.EnviaMensagens(stEQUIP)
+                                 Catch ex As Exception
+                                     ' Inner reports a missing or old EasyInner.dll by throwing.
+                                     resposta.ErroComunicacao = True
+                                     resposta.MensagemErro = ex.Message
+                                 End Try
                              End Sub)
         th.Start()
         While th.IsAlive

@@ -185,7 +185,7 @@ Partial Class frmLOG
         Me.dgvGRADE.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgvGRADE.Location = New System.Drawing.Point(12, 125)
         Me.dgvGRADE.Name = "dgvGRADE"
-        Me.dgvGRADE.Size = New System.Drawing.Size(736, 300)
+        Me.dgvGRADE.Size = New System.Drawing.Size(736, 245)
         Me.dgvGRADE.TabIndex = 11
         '
         'Label4
@@ -193,7 +193,7 @@ Partial Class frmLOG
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.Label4.Location = New System.Drawing.Point(12, 438)
+        Me.Label4.Location = New System.Drawing.Point(12, 383)
         Me.Label4.Name = "Label4"
         Me.Label4.TabIndex = 12
         Me.Label4.Text = "Excluir os registros até"
@@ -204,7 +204,7 @@ Partial Class frmLOG
         Me.dtpLIMITE.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.dtpLIMITE.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.dtpLIMITE.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.dtpLIMITE.Location = New System.Drawing.Point(170, 435)
+        Me.dtpLIMITE.Location = New System.Drawing.Point(170, 380)
         Me.dtpLIMITE.Name = "dtpLIMITE"
         Me.dtpLIMITE.Size = New System.Drawing.Size(100, 20)
         Me.dtpLIMITE.TabIndex = 13
@@ -214,7 +214,7 @@ Partial Class frmLOG
         Me.btnEXCLUIR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnEXCLUIR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.btnEXCLUIR.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnEXCLUIR.Location = New System.Drawing.Point(280, 435)
+        Me.btnEXCLUIR.Location = New System.Drawing.Point(280, 380)
         Me.btnEXCLUIR.Name = "btnEXCLUIR"
         Me.btnEXCLUIR.Size = New System.Drawing.Size(84, 20)
         Me.btnEXCLUIR.TabIndex = 14
@@ -226,7 +226,7 @@ Partial Class frmLOG
         Me.btnFECHAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnFECHAR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.btnFECHAR.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnFECHAR.Location = New System.Drawing.Point(12, 468)
+        Me.btnFECHAR.Location = New System.Drawing.Point(12, 410)
         Me.btnFECHAR.Name = "btnFECHAR"
         Me.btnFECHAR.Size = New System.Drawing.Size(84, 20)
         Me.btnFECHAR.TabIndex = 15
@@ -238,7 +238,7 @@ Partial Class frmLOG
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(246, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(760, 500)
+        Me.ClientSize = New System.Drawing.Size(760, 440)
         Me.Controls.Add(Me.btnFECHAR)
         Me.Controls.Add(Me.btnEXCLUIR)
         Me.Controls.Add(Me.dtpLIMITE)

@@ -95,6 +95,9 @@ Public Class frmLOGIN
   Private Sub EsconderTela()
 
     Me.Visible = False
+    ' Aberta com ShowDialog (Trocar Usuário): escondida a tela termina o diálogo no Windows, mas no
+    ' Mono a janela principal continua desabilitada até o diálogo ser fechado.
+    If TelaJaAberta Then Me.Close()
 
     If Not TelaJaAberta Then My.Forms.frmSPLASH.Show() : Application.DoEvents()
 

@@ -22,7 +22,16 @@ Partial Public Class frmMCANET_CONFIG
     End Sub
 
     Private Sub Executa(ByVal processo As ThreadStart)
-        Dim th As New Thread(processo)
+        ' A device class that throws (missing SDK) ends in a message, not in the worker thread.
+        Dim th As New Thread(Sub()
+                                 Try
+                                     processo()
+                                 Catch ex As Exception
+                                     GravaErro(ex)
+                                     MensagemProcesso(False, "")
+                                     MsgBox(ex.Message, MsgBoxStyle.Critical)
+                                 End Try
+                             End Sub)
         th.Start()
         While th.IsAlive
             Application.DoEvents()

@@ -27,20 +27,21 @@ Public Class frmMENSAGENS_USUARIOS
 
         dgvGRADE.DataSource = consulta.RetornaSelectComando()
 
+        ' Os índices seguem a ordem do select: id, data, remetente, assunto, lido.
         With dgvGRADE
-            .Columns("id").Visible = False
-            .Columns("lido").Visible = False
-            .Columns("data").HeaderText = "Data"
-            .Columns("data").Width = 120
-            .Columns("remetente").HeaderText = "Remetente"
-            .Columns("remetente").Width = 150
-            .Columns("assunto").HeaderText = "Assunto"
-            .Columns("assunto").Width = 260
+            .Columns(0).Visible = False
+            .Columns(4).Visible = False
+            .Columns(1).HeaderText = "Data"
+            .Columns(1).Width = 120
+            .Columns(2).HeaderText = "Remetente"
+            .Columns(2).Width = 150
+            .Columns(3).HeaderText = "Assunto"
+            .Columns(3).Width = 260
         End With
 
         ' As não lidas ficam em negrito.
         For Each row As DataGridViewRow In dgvGRADE.Rows
-            If Not CBool(row.Cells("lido").Value) Then
+            If Not CBool(row.Cells(4).Value) Then
                 row.DefaultCellStyle.Font = New Font(dgvGRADE.Font, FontStyle.Bold)
             End If
         Next
@@ -57,7 +58,7 @@ Public Class frmMENSAGENS_USUARIOS
 
         Dim msgs As New UsuariosMensagens(DLLSessao)
         Dim msg As New UsuariosMensagens.stUsuarioMensagem
-        Dim id As Integer = CInt(dgvGRADE.CurrentRow.Cells("id").Value)
+        Dim id As Integer = CInt(dgvGRADE.CurrentRow.Cells(0).Value)
 
         If msgs.LocalizarMensagem(id, msg) Then
             txtTEXTO.Text = msg.Texto
@@ -77,7 +78,7 @@ Public Class frmMENSAGENS_USUARIOS
         If dgvGRADE.CurrentRow Is Nothing Then Exit Sub
 
         Dim form As New frmMENSAGENS_USUARIOS_DADOS
-        form.InformaID(CInt(dgvGRADE.CurrentRow.Cells("id").Value))
+        form.InformaID(CInt(dgvGRADE.CurrentRow.Cells(0).Value))
         Abre_Form(form)
     End Sub
 

@@ -83,7 +83,7 @@ Partial Class frmMENUS
         Me.trvMENUS.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.trvMENUS.Location = New System.Drawing.Point(12, 99)
         Me.trvMENUS.Name = "trvMENUS"
-        Me.trvMENUS.Size = New System.Drawing.Size(339, 363)
+        Me.trvMENUS.Size = New System.Drawing.Size(339, 293)
         Me.trvMENUS.TabIndex = 4
         '
         'btnCONCLUIR
@@ -91,7 +91,7 @@ Partial Class frmMENUS
         Me.btnCONCLUIR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnCONCLUIR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.btnCONCLUIR.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnCONCLUIR.Location = New System.Drawing.Point(12, 468)
+        Me.btnCONCLUIR.Location = New System.Drawing.Point(12, 398)
         Me.btnCONCLUIR.Name = "btnCONCLUIR"
         Me.btnCONCLUIR.Size = New System.Drawing.Size(84, 20)
         Me.btnCONCLUIR.TabIndex = 5
@@ -103,7 +103,7 @@ Partial Class frmMENUS
         Me.btnCANCELAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnCANCELAR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.btnCANCELAR.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnCANCELAR.Location = New System.Drawing.Point(102, 468)
+        Me.btnCANCELAR.Location = New System.Drawing.Point(102, 398)
         Me.btnCANCELAR.Name = "btnCANCELAR"
         Me.btnCANCELAR.Size = New System.Drawing.Size(84, 20)
         Me.btnCANCELAR.TabIndex = 6
@@ -115,7 +115,7 @@ Partial Class frmMENUS
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(246, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(363, 500)
+        Me.ClientSize = New System.Drawing.Size(363, 430)
         Me.Controls.Add(Me.btnCANCELAR)
         Me.Controls.Add(Me.btnCONCLUIR)
         Me.Controls.Add(Me.trvMENUS)
@@ -126,7 +126,7 @@ Partial Class frmMENUS
         Me.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.MinimumSize = New System.Drawing.Size(379, 538)
+        Me.MinimumSize = New System.Drawing.Size(379, 468)
         Me.Name = "frmMENUS"
         Me.Text = "Restrições aos Menus"
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()

@@ -70,14 +70,15 @@ Public Class frmPESSOA_BUSCA
 
         dgvGRADE.DataSource = obj.RetornaSelectComando()
 
+        ' Os índices seguem a ordem do select: id, n_identificador, nome, classificacao.
         With dgvGRADE
-            .Columns("id").Visible = False
-            .Columns("n_identificador").HeaderText = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório")
-            .Columns("n_identificador").Width = 110
-            .Columns("nome").HeaderText = "Nome"
-            .Columns("nome").Width = 260
-            .Columns("classificacao").HeaderText = "Classificação"
-            .Columns("classificacao").Width = 120
+            .Columns(0).Visible = False
+            .Columns(1).HeaderText = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório")
+            .Columns(1).Width = 110
+            .Columns(2).HeaderText = "Nome"
+            .Columns(2).Width = 260
+            .Columns(3).HeaderText = "Classificação"
+            .Columns(3).Width = 120
         End With
 
         DLLSessao.TraduzGrid(dgvGRADE, False)
@@ -91,7 +92,7 @@ Public Class frmPESSOA_BUSCA
         If dgvGRADE.CurrentRow Is Nothing Then
             Beep()
         Else
-            PESSOA_ID = CInt(dgvGRADE.CurrentRow.Cells("id").Value)
+            PESSOA_ID = CInt(dgvGRADE.CurrentRow.Cells(0).Value)
             Me.Close()
         End If
     End Sub

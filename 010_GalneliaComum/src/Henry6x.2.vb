@@ -16,7 +16,8 @@ Partial Public Class Henry6x
         ' Reads the fields in the order ConfiguracoesParaString writes them. An empty or short
         ' string leaves the missing fields at their defaults, so a device never configured gets
         ' an all-default structure.
-        Dim configs As New stuConfig
+        ' The three messages are two 16-character lines (the configuration screen reads both).
+        Dim configs As New stuConfig With {.DigitosSelecionados = "", .MsgPadrao = Space(32), .MsgEntrada = Space(32), .MsgSaida = Space(32)}
         If String.IsNullOrEmpty(Config) Then Return configs
 
         Dim campos As String() = Config.Split("|"c)
@@ -55,12 +56,12 @@ Partial Public Class Henry6x
         configs.PercentualRevista = CByte(numero(19))
         configs.SenhaEquipamento = CUShort(numero(20))
         configs.TipoMsgPadrao = CType(numero(21), TipoMensagemPadrao)
-        configs.MsgPadrao = valor(22)
+        configs.MsgPadrao = valor(22).PadRight(32)
         configs.TipoMsgEntrada = CType(numero(23), TipoMensagemPadrao)
-        configs.MsgEntrada = valor(24)
+        configs.MsgEntrada = valor(24).PadRight(32)
         configs.TempoMsgEntrada = CByte(numero(25))
         configs.TipoMsgSaida = CType(numero(26), TipoMensagemPadrao)
-        configs.MsgSaida = valor(27)
+        configs.MsgSaida = valor(27).PadRight(32)
         configs.TempoMsgSaida = CByte(numero(28))
         configs.VeraoInicio = data(29)
         configs.VeraoFim = data(30)

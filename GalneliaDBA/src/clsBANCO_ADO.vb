@@ -1,4 +1,4 @@
-Imports System.Data.Common
+﻿Imports System.Data.Common
 Imports System.Globalization
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -389,9 +389,11 @@ Public MustInherit Class clsBANCO_ADO
         Return Comando
     End Function
 
-    ''' <summary>Nothing is NULL; a Boolean is 1/0 (Logico columns are SMALLINT/bit); any other value is sent as given.</summary>
+    ''' <summary>Nothing is NULL, and so is an empty Date (Nothing, Date.MinValue, which the callers use for "no
+    ''' date"); a Boolean is 1/0 (Logico columns are SMALLINT/bit); any other value is sent as given.</summary>
     Private Shared Function ValorParametro(ByVal Valor As Object, ByVal Tipo As TiposCampos) As Object
         If Valor Is Nothing Then Return DBNull.Value
+        If TypeOf Valor Is Date AndAlso CDate(Valor) = Date.MinValue Then Return DBNull.Value
         If TypeOf Valor Is Boolean Then Return CShort(If(CBool(Valor), 1, 0))
         Return Valor
     End Function
@@ -424,6 +426,15 @@ Public MustInherit Class clsBANCO_ADO
                 Adaptador.Fill(Tabela)
             End Using
         End Using
+        ' Firebird gives unquoted names back folded to upper case. They are named as SQL Server names them:
+        ' an alias as the SQL writes it ("AS Nome"), a column as the schema defines it (lower case), because a
+        ' DataGridView under Mono finds a column by its exact name.
+        For Each Coluna As DataColumn In Tabela.Columns
+            If Coluna.ColumnName = Coluna.ColumnName.ToUpperInvariant() Then
+                Dim Apelido As Match = Regex.Match(ComandoSQL, "\bas\s+(" & Regex.Escape(Coluna.ColumnName) & ")(?![\w$])", RegexOptions.IgnoreCase)
+                Coluna.ColumnName = If(Apelido.Success, Apelido.Groups(1).Value, Coluna.ColumnName.ToLowerInvariant())
+            End If
+        Next
         Return Tabela
     End Function
 

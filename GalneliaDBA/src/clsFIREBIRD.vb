@@ -26,7 +26,7 @@ Public Class clsFIREBIRD
     End Property
 
     ''' <summary>
-    ''' What the callers write and Firebird can't parse: ucase(), len(), day()/month()/year(), getdate(),
+    ''' What the callers write and Firebird can't parse: ucase(), len(), day()/month()/year(), getdate(), current_date - column,
     ''' N'...' literals, "+" joining text, and the row limit TopRegs (SELECT FIRST n). A "+" becomes "||" when
     ''' one operand is a text literal; otherwise, unless SinalMaisNumero marks the SQL as arithmetic, when
     ''' no operand is a number. Text inside quotes is never touched.
@@ -38,6 +38,8 @@ Public Class clsFIREBIRD
         Substitui(SQL, Mascara, "\bucase\s*\(", Function(m) "upper(")
         Substitui(SQL, Mascara, "\blen\s*\(", Function(m) "char_length(")
         Substitui(SQL, Mascara, "\bgetdate\s*\(\s*\)", Function(m) "current_timestamp")
+        ' DATE minus a TIMESTAMP column is no Firebird arithmetic: "current_date - coluna" becomes the whole days between them.
+        Substitui(SQL, Mascara, "\bcurrent_date\s*-\s*([a-z_][\w$]*(?:\.[a-z_][\w$]*)?)", Function(m) "datediff(day from " & m.Groups(1).Value & " to current_date)")
         Substitui(SQL, Mascara, "(?<!\.)\b(day|month|year)\s*\(", Function(m) "extract(" & m.Groups(1).Value & " from ")
         Substitui(SQL, Mascara, "\+", Function(m) If(EConcatenacao(Mascara, m.Index, SinalMaisNumero), "||", "+"))
         If TopRegs > 0 Then

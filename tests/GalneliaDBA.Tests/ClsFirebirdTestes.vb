@@ -1,4 +1,4 @@
-Imports Galnelia.DBA
+﻿Imports Galnelia.DBA
 Imports Xunit
 
 Public Class ClsFirebirdTestes
@@ -63,6 +63,9 @@ Public Class ClsFirebirdTestes
         db.Insere_Parametro("@nome", "JOÃO; DA SILVA", TiposCampos.Texto)
         db.Insere_Parametro("@ativo", True, TiposCampos.Logico)
         Assert.Equal("João; da Silva", db.RetornaSelectComando().Rows.Cast(Of DataRow).Single()("nome"))
+        ' Columns are named as SQL Server names them (a grid under Mono finds a column by its exact name).
+        Dim Colunas = db.RetornaTabela("select id, nome as NomePessoa from pessoas").Columns
+        Assert.Equal({"id", "NomePessoa"}, {Colunas(0).ColumnName, Colunas(1).ColumnName})
     End Sub
 
     <Fact>
