@@ -29,12 +29,16 @@ Public Class frmAGENDA_TAREFAS_DADOS
         End Select
 
         ' For a backup the obs column holds the path of the file the task writes.
-        lblOBS.Visible = (mTIPO_TAREFA = AgendaTarefas.TipoTarefa.GerarBackup)
-        txtOBS.Visible = lblOBS.Visible
-        btnSEL_ARQUIVO.Visible = lblOBS.Visible
-        chkBACKUP_REMOTO.Visible = lblOBS.Visible
-        If txtOBS.Visible AndAlso txtOBS.Text = "" Then txtOBS.Text = DLLSessao.LerConfig("BackupCaminho")
+        lblOBS.Visible = EhBackup()
+        txtOBS.Visible = EhBackup()
+        btnSEL_ARQUIVO.Visible = EhBackup()
+        chkBACKUP_REMOTO.Visible = EhBackup()
+        If EhBackup() AndAlso txtOBS.Text = "" Then txtOBS.Text = DLLSessao.LerConfig("BackupCaminho")
     End Sub
+
+    Private Function EhBackup() As Boolean
+        Return mTIPO_TAREFA = AgendaTarefas.TipoTarefa.GerarBackup
+    End Function
 
     Public Sub Carrega_dados(ByVal xID As Object)
         Dim objAgenda As New AgendaTarefas(DLLSessao)
@@ -105,7 +109,7 @@ Public Class frmAGENDA_TAREFAS_DADOS
             Exit Sub
         End If
 
-        If txtOBS.Visible AndAlso txtOBS.Text.Trim = "" Then
+        If EhBackup() AndAlso txtOBS.Text.Trim = "" Then
             MsgBox(DLLSessao.TraduzPalavra("Preencha o campo") & " '" & DLLSessao.TraduzPalavra("Arquivo") & "' " & DLLSessao.TraduzPalavra("corretamente"), MsgBoxStyle.Exclamation)
             txtOBS.Focus()
             Exit Sub
@@ -115,8 +119,8 @@ Public Class frmAGENDA_TAREFAS_DADOS
         xAGENDA.TipoMomento = CType(cboMOMENTO.SelectedIndex, AgendaTarefas.TipoMomento)
         xAGENDA.Data = dtpDATA.Value.Date
         xAGENDA.Hora = mskHORA.Text
-        xAGENDA.Obs = If(txtOBS.Visible, txtOBS.Text.Trim, "")
-        xAGENDA.BackupRemoto = chkBACKUP_REMOTO.Visible AndAlso chkBACKUP_REMOTO.Checked
+        xAGENDA.Obs = If(EhBackup(), txtOBS.Text.Trim, "")
+        xAGENDA.BackupRemoto = EhBackup() AndAlso chkBACKUP_REMOTO.Checked
         xAGENDA.UltimaExecucao = mULTIMA_EXECUCAO
 
         If xID_AGENDA = 0 Then

@@ -45,7 +45,7 @@ Public Class frmAMBIENTE_DADOS
     End Sub
 
     Public Sub Ajusta_Tela()
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
         Me.Text = Me.Text & " " & DLLSessao.TraduzPalavra("Ambientes")
         ' This must run after TraduzTela. Label1 autosizes, so translated text changes its width
         ' and the status label is moved to follow it.

@@ -25,7 +25,7 @@ Public Class frmBANCOS
         Me.Top = 10
         Me.Left = 10
 
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
 
         Me.Text &= " " & DLLSessao.TraduzPalavra("Bancos")
 

@@ -17,7 +17,7 @@ Public Class frmCLASSIFICACAO
     Me.Top = 10
     Me.Left = 10
 
-    DLLSessao.TraduzTela(Me, Nothing)
+    DLLSessao.TraduzTela(Me)
 
     Text &= (" " & DLLSessao.TraduzPalavra("Classificações"))
     ' Label1's width can change after translation, so Label2 is placed 8 pixels to its right at

@@ -30,7 +30,7 @@ Public Class frmCONTAS_CORRENTES
         Me.Top = 10
         Me.Left = 10
 
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
         ' This appends to the designer caption "Cadastro de".
         Me.Text += " " + DLLSessao.TraduzPalavra("Contas Correntes")
 

@@ -35,17 +35,7 @@ Partial Public Class frmCONTAS_PAGAR
                 .Columns.Add("valor", GetType(Double))
             End With
 
-            With dgvPARCELAS
-                .DataSource = dtPARCELAS
-                .Columns("id").Visible = False
-
-                .Columns("data").HeaderText = DLLSessao.TraduzPalavra("Data")
-                .Columns("data").Width = 90
-
-                .Columns("valor").HeaderText = DLLSessao.TraduzPalavra("Valor")
-                .Columns("valor").Width = 110
-                .Columns("valor").DefaultCellStyle.Format = "0.00"
-            End With
+            dgvPARCELAS.DataSource = dtPARCELAS
         End If
 
         dtPARCELAS.Rows.Clear()
@@ -78,7 +68,24 @@ Partial Public Class frmCONTAS_PAGAR
         ' The grid stays disabled while the panel is open, so the payable being split cannot
         ' change.
         dgvGRADE.Enabled = False
+        FormataColunasGridParcelas()
         txtPARCELA_NUMERO.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Formats the instalment grid; runs after the panel is shown, when the grid has its columns.
+    ''' </summary>
+    Private Sub FormataColunasGridParcelas()
+        With dgvPARCELAS
+            .Columns("id").Visible = False
+
+            .Columns("data").HeaderText = DLLSessao.TraduzPalavra("Data")
+            .Columns("data").Width = 90
+
+            .Columns("valor").HeaderText = DLLSessao.TraduzPalavra("Valor")
+            .Columns("valor").Width = 110
+            .Columns("valor").DefaultCellStyle.Format = "0.00"
+        End With
     End Sub
 
     Private Sub lnkPREVER_PARCELAS_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkPREVER_PARCELAS.LinkClicked

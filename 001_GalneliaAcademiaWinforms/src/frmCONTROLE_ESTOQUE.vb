@@ -36,7 +36,7 @@ Public Class frmCONTROLE_ESTOQUE
     Private Sub AjustaTela()
 
         CentralizaObjeto(pnlINCLUIR, Me)
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
         lblPRODUTO.Text = _nomeProduto
 
     End Sub

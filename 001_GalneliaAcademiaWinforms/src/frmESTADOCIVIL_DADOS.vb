@@ -41,7 +41,7 @@ Public Class frmESTADOCIVIL_DADOS
         Top = 30
         Left = 110
 
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
         ' The suffix is appended, so each call adds it again.
         Me.Text &= " " & DLLSessao.TraduzPalavra("Estados Civis")
         ' This runs after TraduzTela because the AutoSize Label1 can change width once translated.

@@ -11,7 +11,7 @@ Public Class frmEXERCICIOS
 
     Private Sub AjustaTela()
         Me.Location = New Point(10, 10)
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
         ' Appended after TraduzTela, giving "Cadastro de" plus the translated word.
         Me.Text += " " + DLLSessao.TraduzPalavra("Exercícios")
 

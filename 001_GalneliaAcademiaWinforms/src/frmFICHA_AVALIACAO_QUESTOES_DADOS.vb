@@ -47,7 +47,7 @@ Public Class frmFICHA_AVALIACAO_QUESTOES_DADOS
     Private Sub AjustaTela()
         Me.Top = 30
         Me.Left = 110
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
 
         ' Runs after TraduzTela so the designer caption is translated before the suffix is added.
         Me.Text = Me.Text & " " & DLLSessao.TraduzPalavra("Questões das Fichas de Avaliação")

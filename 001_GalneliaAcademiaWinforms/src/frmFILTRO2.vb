@@ -17,7 +17,7 @@ Public Class frmFILTRO2
     Private Sub Ajusta_Tela()
         Me.Location = New Point(10, 10)
 
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
         lblTITULO.Text = DLLSessao.LerConfig("Nome_Filtro2_Plural")
         ' Uses the title's width before " |" is appended. The window caption also gets the name
         ' without it.

@@ -57,7 +57,7 @@ Public Class frmFILTRO2_DADOS
         'Seta posição da tela
         Me.Location = New System.Drawing.Point(110, 30)
 
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
         Me.lblTITULO.Text = DLLSessao.LerConfig("Nome_Filtro2_Plural")
         ' The caption must take the name before " |" is appended to the title.
         Me.Text = Me.Text & " " & Me.lblTITULO.Text

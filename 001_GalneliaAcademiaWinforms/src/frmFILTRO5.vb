@@ -23,7 +23,7 @@ Public Class frmFILTRO5
 
     End With
 
-    DLLSessao.TraduzTela(Me, Nothing)
+    DLLSessao.TraduzTela(Me)
 
     lblTITULO.Text = DLLSessao.LerConfig("Nome_Filtro5_Plural")
     lblSUBTITULO.left = lblTITULO.left + lblTITULO.Width + 8

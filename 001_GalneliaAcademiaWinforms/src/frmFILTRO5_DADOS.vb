@@ -52,7 +52,7 @@ Public Class frmFILTRO5_DADOS
 
     Private Sub Ajusta_tela()
         Me.Location = New Point(110, 30)
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
         lblTITULO.Text = DLLSessao.LerConfig("Nome_Filtro5_Plural")
         ' The window text must be extended before " |" is added to the label, e.g. "Cadastro de
         ' Turnos" and "Turnos |".

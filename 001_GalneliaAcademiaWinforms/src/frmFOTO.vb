@@ -57,7 +57,7 @@ Public Class frmFOTO
         RecebeConfigs()
 
         'Traduz essa tela
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
 
     End Sub
 

@@ -29,7 +29,7 @@ Public Class frmLIBERACAOEXTRA_ESPECIFICA
     Private Sub Ajusta_tela()
 
         With DLLSessao
-            .TraduzTela(Me, Nothing)
+            .TraduzTela(Me)
             Me.Text &= " " & .TraduzPalavra("Liberações Extras")
         End With
 

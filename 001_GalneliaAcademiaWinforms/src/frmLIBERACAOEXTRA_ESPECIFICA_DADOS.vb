@@ -118,7 +118,7 @@ Public Class frmLIBERACAOEXTRA_ESPECIFICA_DADOS
 
     Private Sub Ajusta_tela()
         CentralizaObjeto(pnlCOLETORES, Me)
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
         Me.Text = Me.Text & " " & DLLSessao.TraduzPalavra("Liberações Extras")
         ' This runs after TraduzTela because translation can change Label1's auto-sized width. The
         ' status label is kept 8 pixels to its right.

@@ -95,7 +95,7 @@ Public Class frmNIVEL_DADOS
         Me.Left = 110
 
 
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
 
         With dtITENS
             .Columns.Add("ID", GetType(Integer))

@@ -191,6 +191,7 @@ Partial Public Class frmPRINCIPAL
     End Sub
 
     Private Sub frmPRINCIPAL_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If frmP_BACKUP.PerguntaAoSair() AndAlso frmP_BACKUP.ShowDialog() = DialogResult.Cancel Then e.Cancel = True
     End Sub
 
     Private Sub frmPRINCIPAL_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load

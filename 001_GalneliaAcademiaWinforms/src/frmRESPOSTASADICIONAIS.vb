@@ -227,7 +227,7 @@ Public Class frmRESPOSTASADICIONAIS
 
         Me.Location = New System.Drawing.Point(10, 10)
 
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
 
         Dim xRestricoesCadastros As New Comum.RestricoesCadastros(DLLSessao)
 

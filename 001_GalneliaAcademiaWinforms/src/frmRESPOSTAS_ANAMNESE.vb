@@ -32,7 +32,7 @@ Public Class frmRESPOSTAS_ANAMNESE
 
     Private Sub AjustaTela()
         Me.Location = New Point(50, 50)
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
 
         Dim _usuarios As New Usuarios(DLLSessao)
         Dim _restricoes As New RestricoesCadastros(DLLSessao)

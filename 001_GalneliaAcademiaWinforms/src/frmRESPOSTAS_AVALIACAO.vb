@@ -10,7 +10,7 @@ Public Class frmRESPOSTAS_AVALIACAO
 
         pessoa_id = PessoaID
 
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
 
         Dim objPessoas As New Pessoas(DLLSessao)
         lblNOME.Text = objPessoas.RetornaNome(pessoa_id)

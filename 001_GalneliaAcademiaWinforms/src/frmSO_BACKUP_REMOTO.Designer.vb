@@ -76,7 +76,7 @@ Partial Class frmSO_BACKUP_REMOTO
         Me.Panel1.BackColor = System.Drawing.Color.White
         Me.Panel1.Location = New System.Drawing.Point(12, 57)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(446, 225)
+        Me.Panel1.Size = New System.Drawing.Size(446, 235)
         Me.Panel1.TabIndex = 2
         '
         'chkHABILITAR
@@ -174,7 +174,7 @@ Partial Class frmSO_BACKUP_REMOTO
         Me.lblSITUACAO.AutoSize = False
         Me.lblSITUACAO.Location = New System.Drawing.Point(13, 200)
         Me.lblSITUACAO.Name = "lblSITUACAO"
-        Me.lblSITUACAO.Size = New System.Drawing.Size(420, 20)
+        Me.lblSITUACAO.Size = New System.Drawing.Size(420, 30)
         Me.lblSITUACAO.TabIndex = 12
         Me.lblSITUACAO.Text = ""
         '
@@ -182,7 +182,7 @@ Partial Class frmSO_BACKUP_REMOTO
         '
         Me.btnCONCLUIR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnCONCLUIR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
-        Me.btnCONCLUIR.Location = New System.Drawing.Point(20, 295)
+        Me.btnCONCLUIR.Location = New System.Drawing.Point(20, 305)
         Me.btnCONCLUIR.Name = "btnCONCLUIR"
         Me.btnCONCLUIR.Size = New System.Drawing.Size(84, 20)
         Me.btnCONCLUIR.TabIndex = 13
@@ -193,7 +193,7 @@ Partial Class frmSO_BACKUP_REMOTO
         '
         Me.btnCANCELAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnCANCELAR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
-        Me.btnCANCELAR.Location = New System.Drawing.Point(110, 295)
+        Me.btnCANCELAR.Location = New System.Drawing.Point(110, 305)
         Me.btnCANCELAR.Name = "btnCANCELAR"
         Me.btnCANCELAR.Size = New System.Drawing.Size(84, 20)
         Me.btnCANCELAR.TabIndex = 14
@@ -205,7 +205,7 @@ Partial Class frmSO_BACKUP_REMOTO
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(246, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(470, 330)
+        Me.ClientSize = New System.Drawing.Size(470, 340)
         Me.Controls.Add(Me.btnCANCELAR)
         Me.Controls.Add(Me.btnCONCLUIR)
         Me.Controls.Add(Me.Panel1)

@@ -41,7 +41,7 @@ Public Class frmTIPOS_PRODUTOS_DADOS
         Me.Top = 30
         Me.Left = 110
 
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
 
         Text = Text & " " & DLLSessao.TraduzPalavra("Tipos de Produtos")
 

@@ -14,7 +14,7 @@ Public Class frmTURMA
     Private Sub AjustaTela()
         Me.Top = 10
         Me.Left = 10
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
         Me.Text = Me.Text + " " + DLLSessao.TraduzPalavra("Turmas")
         ' Placed after translation, because Label1 sizes itself to its translated text.
         Label2.Left = Label1.Left + Label1.Width + 8

@@ -97,7 +97,7 @@ Public Class frmTURMA_DADOS
     Private Sub AjustaTela()
         Me.Top = 30
         Me.Left = 110
-        DLLSessao.TraduzTela(Me, Nothing)
+        DLLSessao.TraduzTela(Me)
 
         Me.Text &= " " & DLLSessao.TraduzPalavra("Turmas")
         ' This runs after TraduzTela because Label1 is AutoSize, so its width depends on the

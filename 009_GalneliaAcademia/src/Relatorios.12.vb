@@ -39,7 +39,7 @@ Partial Public Class Relatorios
         Dim filtro5 As New Filtro5(minhaSESSAO)
 
         'filtros restrição
-        sql.Append("select p.n_identificador, p.nome, c.descricao as classificacao, e.nome as empresa, p.obs, p.empresa_id, ua.data, ua.hora, eq.descricao as equipamento ")
+        sql.Append("select p.n_identificador, p.nome, c.descricao as classificacao, e.nome as empresa, p.obs, p.empresa_id, ua.data, ua.hora, eq.descricao as equipamento, p.email ")
         ' The nested subqueries narrow each person's events step by step. The innermost one picks
         ' the latest date. The middle one picks the latest hour on that date. The outer one takes
         ' max(id) among events at that same date and hour, so ties collapse to one event and each

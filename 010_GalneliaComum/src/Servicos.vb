@@ -522,8 +522,8 @@ Public Class Servicos
         Else
             Data.Intervalo = 0
         End If
-        ' A NULL in "ignorar_dias" means no day is skipped.
-        If dr("ignorar_dias") IsNot DBNull.Value Then
+        ' A NULL or empty "ignorar_dias" (RetornaStringConfigIgnorarDias writes "" when no day differs) means no day is skipped.
+        If dr("ignorar_dias") IsNot DBNull.Value AndAlso dr("ignorar_dias").ToString <> "" Then
             CarregaConfigIgnorarDias(Data, (dr("ignorar_dias").ToString))
         Else
             Data.IgnorarSeg = False

@@ -239,7 +239,7 @@ CREATE TABLE classificacoes (
   usar_urna SMALLINT,
   estacionamento_vagas_maxima INTEGER,
   estacionamento_vagas_ocupadas INTEGER,
-  exigir_servico SMALLINT
+  exigir_servico SMALLINT DEFAULT 0
 );
 
 CREATE TABLE configs (

@@ -1,0 +1,308 @@
+Imports Galnelia.Academia
+Imports Galnelia.Comum
+Imports Xunit
+
+''' <summary>Um banco novo para cada grupo de telas do menu Cadastros, com a sessão do usuário 1.</summary>
+Public Class BancoCadastros
+    Implements IDisposable
+
+    Public ReadOnly Conexao As String = BancoTeste.CriaBanco("cadastros")
+    Public ReadOnly Sessao As New Sessao()
+
+    Public Sub New()
+        Sessao.TipoSistema = TiposSistema.SistemaPrincipal
+        Sessao.CaminhoApp = IO.Path.GetTempPath()
+        Sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
+        Sessao.ConexaoBancoDeDados = Conexao
+        Dim u As New Usuarios.stuUSUARIOS
+        u.ID = 1
+        u.Administrador = True
+        Sessao.DadosUsuario = u
+    End Sub
+
+    ''' <summary>Um id existente de uma tabela de apoio, pela consulta que as telas usam nas combos.</summary>
+    Public Function Id(ByVal Sql As String) As Integer
+        Return CInt(New Consultas(Sessao).RetornaTabela(Sql, 0, False).Rows(0)(0))
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        BancoTeste.ApagaBanco(Conexao)
+    End Sub
+End Class
+
+''' <summary>Cadastros > Empresas, Pessoas, Classificações, Estados Civis, Turmas, Feriados, Veículos, Exercícios, Filtros.</summary>
+Public Class CadastrosGeraisTestes
+    Implements IClassFixture(Of BancoCadastros)
+
+    Private ReadOnly s As Sessao
+    Private ReadOnly b As BancoCadastros
+
+    Public Sub New(ByVal banco As BancoCadastros)
+        b = banco
+        s = banco.Sessao
+    End Sub
+
+    <Fact>
+    Public Sub CadastroDeEmpresas()
+        Dim e As New Empresas(s)
+        Dim d As New Empresas.stuEMPRESA With {.Nome = "ACADEMIA NORTE", .CNPJ = "11.111.111/0001-11", .Cidade = "Campinas"}
+        Assert.Equal(Empresas.ResultadoGravacaoEmpresa.OK, e.IncluirEmpresa(d))
+        Assert.Equal(Empresas.ResultadoGravacaoEmpresa.OK, e.IncluirEmpresa(New Empresas.stuEMPRESA With {.Nome = "ACADEMIA SUL"}))
+        Assert.Equal(Empresas.ResultadoGravacaoEmpresa.NomeVazio, e.IncluirEmpresa(New Empresas.stuEMPRESA With {.Nome = "  "}))
+        Assert.Equal(Empresas.ResultadoGravacaoEmpresa.CNPJJaExistente, e.IncluirEmpresa(New Empresas.stuEMPRESA With {.Nome = "OUTRA", .CNPJ = d.CNPJ}))
+
+        Dim id As Integer = e.RetornaID("ACADEMIA NORTE")
+        d.Cidade = "Santos"
+        Assert.Equal(Empresas.ResultadoGravacaoEmpresa.OK, e.AlterarEmpresa(id, d, False))
+        Dim lida As Empresas.stuEMPRESA = Nothing
+        Assert.True(e.LocalizarEmpresa(id, lida))
+        Assert.Equal("Santos", lida.Cidade)
+
+        Assert.Equal(Empresas.ResultadoExclusaoEmpresa.EmpresaPrincipal, e.ExcluirEmpresa(1))
+        Assert.Equal(Empresas.ResultadoExclusaoEmpresa.OK, e.ExcluirEmpresa(e.RetornaID("ACADEMIA SUL")))
+        Assert.Equal(0, e.RetornaID("ACADEMIA SUL"))
+    End Sub
+
+    <Fact>
+    Public Sub PessoasEEstadosCivis()
+        Dim ec As New EstadosCivis(s)
+        Assert.Equal(EstadosCivis.ResultadoGravacaoEstCivil.OK, ec.IncluirEstadoCivil(New EstadosCivis.stuESTADOCIVIL With {.Descricao = "CASADO"}))
+        Assert.Equal(EstadosCivis.ResultadoGravacaoEstCivil.DescricaoJaExistente, ec.IncluirEstadoCivil(New EstadosCivis.stuESTADOCIVIL With {.Descricao = "casado"}))
+        Dim civil As Integer = ec.RetornaID("CASADO")
+
+        Dim p As New Pessoas(s)
+        Dim d As New Pessoas.stuPESSOA With {.Nome = "ANA SILVA", .NIdentificador = "101", .EmpresaID = 1, .HorarioID = 1, .ClassificacaoID = 1, .NivelID = 1, .EstadoCivilID = civil}
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, p.IncluirPessoa(d))
+        d.Nome = "BRUNO LIMA" : d.NIdentificador = "102"
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, p.IncluirPessoa(d))
+        d.Nome = "OUTRO" : d.NIdentificador = "101"
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.NIdentificadorJaExistenteEmNIdentificador, p.IncluirPessoa(d))
+        d.Nome = ""
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.NomeVazio, p.IncluirPessoa(d))
+
+        Dim id As Integer = p.RetornaID(Pessoas.CamposPesquisa.NIdentificador, "101")
+        Dim lida As Pessoas.stuPESSOA = Nothing
+        Assert.True(p.LocalizarPessoa(id, lida))
+        lida.Nome = "ANA SOUZA"
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, p.AlterarPessoa(id, lida))
+        Assert.Equal("ANA SOUZA", p.RetornaNome(id))
+
+        ' the marital status is in use, the person list deletes people first
+        Assert.Equal(EstadosCivis.ResultadoExclusaoEstCivil.RegistrosEmPessoas, ec.ExcluirEstadoCivil(civil))
+        Assert.Equal(Pessoas.ResultadoExclusaoPessoa.OK, p.ExcluirPessoa(p.RetornaID(Pessoas.CamposPesquisa.NIdentificador, "102")))
+        Assert.Equal(0, p.RetornaID(Pessoas.CamposPesquisa.NIdentificador, "102"))
+    End Sub
+
+    <Fact>
+    Public Sub CadastroDeClassificacoes()
+        Dim c As New Classificacoes(s)
+        Assert.Equal(Classificacoes.ResultadoGravacaoClassif.OK, c.IncluirClassificacao(New Classificacoes.stuCLASSIF With {.Descricao = "ALUNOS"}))
+        Assert.Equal(Classificacoes.ResultadoGravacaoClassif.OK, c.IncluirClassificacao(New Classificacoes.stuCLASSIF With {.Descricao = "PROFESSORES", .EstacionamentoVagasMaxima = 5}))
+        Assert.Equal(Classificacoes.ResultadoGravacaoClassif.DescricaoJaExistente, c.IncluirClassificacao(New Classificacoes.stuCLASSIF With {.Descricao = "ALUNOS"}))
+        Assert.Equal(Classificacoes.ResultadoGravacaoClassif.DescricaoVazia, c.IncluirClassificacao(New Classificacoes.stuCLASSIF With {.Descricao = ""}))
+
+        Dim id As Integer = c.RetornaID("ALUNOS")
+        Assert.Equal(Classificacoes.ResultadoGravacaoClassif.OK, c.AlterarClassificacao(id, New Classificacoes.stuCLASSIF With {.Descricao = "ALUNOS ATIVOS", .UsarUrna = True}))
+        Dim lida As Classificacoes.stuCLASSIF = Nothing
+        Assert.True(c.LocalizarClassificacao(id, lida))
+        Assert.True(lida.UsarUrna)
+
+        Assert.Equal(Classificacoes.ResultadoExclusaoClassif.ClassificacaoVisitante, c.ExcluirClassificacao(1))
+        Assert.Equal(Classificacoes.ResultadoExclusaoClassif.OK, c.ExcluirClassificacao(c.RetornaID("PROFESSORES")))
+    End Sub
+
+    <Fact>
+    Public Sub TurmasFeriadosVeiculos()
+        Dim t As New Turmas(s)
+        Assert.Equal(Turmas.ResultadoGravacaoTurma.OK, t.IncluirTurma(New Turmas.stuTURMA With {.Nome = "NATACAO", .QuantidadeMaxima = 10}))
+        Assert.Equal(Turmas.ResultadoGravacaoTurma.QuantidadeMaximaMenorIgualZero, t.IncluirTurma(New Turmas.stuTURMA With {.Nome = "PILATES"}))
+        Dim turma As Integer = t.RetornaID("NATACAO")
+        Assert.Equal(Turmas.ResultadoGravacaoTurma.OK, t.AlterarTurma(turma, New Turmas.stuTURMA With {.Nome = "NATACAO INFANTIL", .QuantidadeMaxima = 12}))
+        Assert.Equal(Turmas.ResultadoExclusaoTurma.OK, t.ExcluirTurma(turma))
+
+        Dim f As New Feriados(s)
+        Assert.Equal(Feriados.ResultadoGravacaoFeriado.OK, f.IncluirFeriado(New Feriados.stuFERIADO With {.Data = #12/25/2030#, .Descricao = "NATAL"}))
+        Assert.Equal(Feriados.ResultadoGravacaoFeriado.DataJaExistente, f.IncluirFeriado(New Feriados.stuFERIADO With {.Data = #12/25/2030#, .Descricao = "OUTRO"}))
+        Assert.True(f.EFeriado(#12/25/2030#))
+        Assert.Equal(Feriados.ResultadoExclusaoFeriado.OK, f.ExcluirFeriado(f.RetornaID(#12/25/2030#)))
+
+        Dim v As New Veiculos(s)
+        Assert.Equal(Veiculos.ResultadoGravacaoVeiculo.OK, v.IncluirVeiculo(New Veiculos.stuVEICULO With {.Placa = "ABC1234", .Marca = "FIAT"}))
+        Assert.Equal(Veiculos.ResultadoGravacaoVeiculo.PlacaJaExistente, v.IncluirVeiculo(New Veiculos.stuVEICULO With {.Placa = "ABC1234"}))
+        Assert.Equal(Veiculos.ResultadoGravacaoVeiculo.PlacaVazia, v.IncluirVeiculo(New Veiculos.stuVEICULO With {.Placa = ""}))
+        Dim veiculo As Integer = v.RetornaID("ABC1234")
+        Assert.Equal(Veiculos.ResultadoGravacaoVeiculo.OK, v.AlterarVeiculo(veiculo, New Veiculos.stuVEICULO With {.Placa = "ABC1234", .Marca = "FORD"}))
+        Assert.Equal(Veiculos.ResultadoExclusaoVeiculo.OK, v.ExcluirVeiculo(veiculo))
+    End Sub
+
+    <Fact>
+    Public Sub ExerciciosEFiltros()
+        Dim ex As New Exercicios(s)
+        Dim d As New Exercicios.stExercicio With {.Nome = "SUPINO", .Midia = New List(Of Exercicios.stMidia), .ListaExcluir = New List(Of Integer)}
+        Assert.Equal(Exercicios.ResultadoGravacaoExercicio.OK, ex.IncluirExercicio(d))
+        Assert.Equal(Exercicios.ResultadoGravacaoExercicio.NomeJaExiste, ex.IncluirExercicio(d))
+        Dim id As Integer = ex.RetornaId("SUPINO")
+        d.Nome = "SUPINO RETO"
+        Assert.Equal(Exercicios.ResultadoGravacaoExercicio.OK, ex.AlterarExercicio(id, d))
+        Assert.Equal(Exercicios.ResultadoExclusaoExercicio.OK, ex.ExcluirExercicio(id))
+
+        Dim f1 As New Filtro1(s)
+        Assert.Equal(Filtro1.ResultadoGravacaoFiltro1.OK, f1.IncluirFiltro1(New Filtro1.stuFILTRO1 With {.Descricao = "MANHA"}))
+        Assert.Equal(Filtro1.ResultadoGravacaoFiltro1.DescricaoJaExistente, f1.IncluirFiltro1(New Filtro1.stuFILTRO1 With {.Descricao = "MANHA"}))
+        Assert.Equal(Filtro1.ResultadoExclusaoFiltro1.OK, f1.ExcluirFiltro1(f1.RetornaID("MANHA")))
+        Dim f5 As New Filtro5(s)
+        Assert.Equal(Filtro5.ResultadoGravacaoFiltro5.DescricaoVazia, f5.IncluirFiltro5(New Filtro5.stuFILTRO5 With {.Descricao = ""}))
+    End Sub
+End Class
+
+''' <summary>Cadastros > Controle de Acesso: Horários, Níveis, Liberações e Bloqueios Extras, Ambientes.</summary>
+Public Class ControleAcessoTestes
+    Implements IClassFixture(Of BancoCadastros)
+
+    Private ReadOnly s As Sessao
+
+    Public Sub New(ByVal banco As BancoCadastros)
+        s = banco.Sessao
+    End Sub
+
+    <Fact>
+    Public Sub HorariosENiveis()
+        Dim h As New Horarios(s)
+        Assert.Equal(Horarios.ResultadoGravacaoHorario.OK, h.IncluirHorario(New Horarios.stuHORARIO With {.Nome = "COMERCIAL"}))
+        Assert.Equal(Horarios.ResultadoGravacaoHorario.NomeJaExistente, h.IncluirHorario(New Horarios.stuHORARIO With {.Nome = "COMERCIAL"}))
+        Dim horario As Integer = h.RetornaID("COMERCIAL")
+
+        Dim n As New Niveis(s)
+        Assert.Equal(Niveis.ResultadoGravacaoNivelDeAcesso.OK, n.IncluirNivelDeAcesso(New Niveis.stuNIVEL With {.Descricao = "PORTARIA"}))
+        Assert.Equal(Niveis.ResultadoGravacaoNivelDeAcesso.DescricaoVazio, n.IncluirNivelDeAcesso(New Niveis.stuNIVEL With {.Descricao = ""}))
+        Dim nivel As Integer = n.RetornaID("PORTARIA")
+        Assert.Equal(Niveis.ResultadoGravacaoNivelDeAcesso.OK, n.AlterarNivelDeAcesso(nivel, New Niveis.stuNIVEL With {.Descricao = "PORTARIA 2", .UsarRota = True}))
+        Assert.Equal("PORTARIA 2", n.RetornaDescricao(nivel))
+
+        ' frmNIVEL_DADOS saves one item per device that is not blocked
+        Dim itens As New NiveisItens(s)
+        Dim equipamento As Integer = 1
+        Assert.Equal(NiveisItens.ResultadoGravacaoItensNivelDeAcesso.OK, itens.IncluirItemNivel(New NiveisItens.stuNIVEISITENS With {.NivelID = nivel, .EquipamentoID = equipamento, .HorarioID = horario}))
+        Assert.Equal(Horarios.ResultadoExclusaoHorario.RegistrosEmNiveisDeAcesso, h.ExcluirHorario(horario))
+        Assert.Equal(Niveis.ResultadoExclusaoNivelDeAcesso.OK, n.ExcluirNivelDeAcesso(nivel))
+        Assert.Equal(Horarios.ResultadoExclusaoHorario.OK, h.ExcluirHorario(horario))
+    End Sub
+
+    <Fact>
+    Public Sub LiberacoesEBloqueiosExtras()
+        Dim l As New LiberacoesExtras(s)
+        Dim d As New LiberacoesExtras.stuLIBEXTRA With {.PessoaID = 1, .DataInicio = #1/10/2031#, .DataFim = #1/12/2031#, .HoraInicio = "08:00", .HoraFim = "18:00"}
+        Assert.Equal(LiberacoesExtras.ResultadoGravacaoLibExtras.OK, l.IncluirLiberacaoExtra(d))
+        d.DataFim = #1/1/2031#
+        Assert.Equal(LiberacoesExtras.ResultadoGravacaoLibExtras.DataInicioMaiorFinal, l.IncluirLiberacaoExtra(d))
+        Dim liberacao As Integer = l.RetornaID(1, #1/10/2031#)
+        Assert.Equal(LiberacoesExtras.ResultadoExclusaoLibExtras.OK, l.ExcluirLiberacaoExtra(liberacao))
+
+        Dim bq As New BloqueiosExtras(s)
+        Dim bd As New BloqueiosExtras.stuBLOQEXTRAS With {.PessoaID = 1, .DataInicio = #2/1/2031#, .DataFim = #2/2/2031#, .HoraInicio = "00:00", .HoraFim = "23:59", .Obs = "PENDENCIA", .MsgDisplay = "PROCURE A RECEPCAO"}
+        Assert.Equal(BloqueiosExtras.ResultadoGravacaoBloqueioExtra.OK, bq.IncluirBloqueioExtra(bd))
+        bd.MsgDisplay = ""
+        Assert.Equal(BloqueiosExtras.ResultadoGravacaoBloqueioExtra.MsgDisplayVazia, bq.IncluirBloqueioExtra(bd))
+        Assert.Equal(BloqueiosExtras.ResultadoExclusaoBloqueioExtra.OK, bq.ExcluirBloqueioExtra(bq.RetornaUltimoID()))
+    End Sub
+
+    <Fact>
+    Public Sub CadastroDeAmbientes()
+        Dim a As New Ambientes(s)
+        Assert.Equal(Ambientes.ResultadoGravacaoAmbientes.OK, a.IncluirAmbiente(New Ambientes.stuAMBIENTE With {.Descricao = "PISCINA", .LotacaoMaxima = 30}))
+        Assert.Equal(Ambientes.ResultadoGravacaoAmbientes.QuantidadeMaiorLotacao, a.IncluirAmbiente(New Ambientes.stuAMBIENTE With {.Descricao = "SAUNA", .LotacaoMaxima = 5, .QuantidadeAtual = 6}))
+        Dim id As Integer = a.RetornaID("PISCINA")
+        Assert.Equal(Ambientes.ResultadoGravacaoAmbientes.OK, a.AlterarAmbiente(id, New Ambientes.stuAMBIENTE With {.Descricao = "PISCINA", .LotacaoMaxima = 40}))
+        Assert.Equal(Ambientes.ResultadoExclusaoAmbientes.OK, a.ExcluirAmbiente(id))
+    End Sub
+End Class
+
+''' <summary>Cadastros > Financeiro: Serviços, Tipos de Serviços, Bancos, Contas Correntes, Produtos, Tipos de Produtos.</summary>
+Public Class FinanceiroCadastrosTestes
+    Implements IClassFixture(Of BancoCadastros)
+
+    Private ReadOnly s As Sessao
+
+    Public Sub New(ByVal banco As BancoCadastros)
+        s = banco.Sessao
+    End Sub
+
+    <Fact>
+    Public Sub ServicosETiposDeServicos()
+        Dim ts As New TiposServicos(s)
+        Assert.Equal(TiposServicos.ResultadoGravacaoTipoServico.OK, ts.IncluirTipoServico(New TiposServicos.stuTIPO_SERVICO With {.Descricao = "MENSALIDADE"}))
+        Assert.Equal(TiposServicos.ResultadoGravacaoTipoServico.DescricaoJaExiste, ts.IncluirTipoServico(New TiposServicos.stuTIPO_SERVICO With {.Descricao = "Mensalidade"}))
+        Dim tipo As Integer = ts.RetornaID("MENSALIDADE")
+
+        Dim sv As New Servicos(s)
+        Dim d As New Servicos.stuSERVICO With {.Descricao = "MUSCULACAO", .TipoServicoID = tipo, .Valor = 120, .DiaVencimento = 10, .Intervalo = 1}
+        Assert.Equal(Servicos.ResultadoGravacaoServico.OK, sv.IncluirServico(d))
+        Assert.Equal(Servicos.ResultadoGravacaoServico.DescricaoJaExiste, sv.IncluirServico(d))
+        d.Descricao = "AVULSO" : d.DiaVencimento = 0
+        Assert.Equal(Servicos.ResultadoGravacaoServico.DiaVenctoInvalido, sv.IncluirServico(d))
+        d.Geracao = Servicos.TipoGeracao.Manual
+        Assert.Equal(Servicos.ResultadoGravacaoServico.OK, sv.IncluirServico(d))
+
+        Dim id As Integer = sv.RetornaID("MUSCULACAO")
+        d = Nothing
+        Assert.True(sv.LocalizarServico(id, d))
+        d.Valor = 150 : d.IgnorarDom = True
+        Assert.Equal(Servicos.ResultadoGravacaoServico.OK, sv.AlterarServico(id, d))
+        Assert.True(sv.LocalizarServico(id, d))
+        Assert.Equal(150.0, d.Valor)
+        Assert.True(d.IgnorarDom)
+
+        Assert.Equal(TiposServicos.ResultadoExclusaoTipoServico.RegistrosEmServicos, ts.ExcluirTipoServico(tipo))
+        Assert.Equal(Servicos.ResultadoExclusaoServico.OK, sv.ExcluirServico(id))
+        Assert.Equal(Servicos.ResultadoExclusaoServico.OK, sv.ExcluirServico(sv.RetornaID("AVULSO")))
+        Assert.Equal(TiposServicos.ResultadoExclusaoTipoServico.OK, ts.ExcluirTipoServico(tipo))
+    End Sub
+
+    <Fact>
+    Public Sub BancosEContasCorrentes()
+        Dim bc As New Bancos(s)
+        Assert.Equal(Bancos.ResultadoGravacaoBanco.OK, bc.IncluirBanco(New Bancos.stuBANCO With {.Descricao = "BANCO UM", .Numero = "001"}))
+        Assert.Equal(Bancos.ResultadoGravacaoBanco.DescricaoJaExiste, bc.IncluirBanco(New Bancos.stuBANCO With {.Descricao = "banco um"}))
+        Assert.Equal(Bancos.ResultadoGravacaoBanco.DescricaoVazia, bc.IncluirBanco(New Bancos.stuBANCO With {.Descricao = " "}))
+        Dim banco As Integer = bc.RetornaID("BANCO UM")
+        Assert.Equal(Bancos.ResultadoGravacaoBanco.OK, bc.AlterarBanco(banco, New Bancos.stuBANCO With {.Descricao = "BANCO UM SA", .Numero = "001"}))
+
+        Dim cc As New ContasCorrentes(s)
+        Dim d As New ContasCorrentes.stuCONTA_CORRENTE With {.Descricao = "CONTA MOVIMENTO", .BancoID = banco, .Agencia = "1234", .AgenciaDigito = "5", .NumeroContaCorrente = "99887", .ContaCorrenteDigito = "1", .DataAbertura = Today}
+        Assert.Equal(ContasCorrentes.ResultadoGravacaoContaCorrente.OK, cc.IncluirContaCorrente(New ContasCorrentes.stuCONTA_CORRENTE With {.Descricao = "CAIXA", .DataAbertura = Today}))
+        Assert.Equal(ContasCorrentes.ResultadoGravacaoContaCorrente.OK, cc.IncluirContaCorrente(d))
+        d.AgenciaDigito = ""
+        Assert.Equal(ContasCorrentes.ResultadoGravacaoContaCorrente.AgenciaDigitoVazio, cc.IncluirContaCorrente(d))
+        Dim conta As Integer = cc.RetornaID("CONTA MOVIMENTO")
+
+        Assert.Equal(Bancos.ResultadoExclusaoBanco.RegistrosEmContasCorrentes, bc.ExcluirBanco(banco))
+        Assert.Equal(ContasCorrentes.ResultadoExclusaoContaCorrente.ImpossivelExcluirCaixaDaEmpresa, cc.ExcluirContaCorrente(1))
+        Assert.Equal(ContasCorrentes.ResultadoExclusaoContaCorrente.OK, cc.ExcluirContaCorrente(conta))
+        Assert.Equal(Bancos.ResultadoExclusaoBanco.OK, bc.ExcluirBanco(banco))
+    End Sub
+
+    <Fact>
+    Public Sub ProdutosETiposDeProdutos()
+        Dim tp As New TiposProdutos(s)
+        Assert.Equal(TiposProdutos.ResultadoGravacaoTipoProduto.OK, tp.IncluirTipoProduto(New TiposProdutos.stuTIPO_PRODUTO With {.Descricao = "BEBIDAS"}))
+        Assert.Equal(TiposProdutos.ResultadoGravacaoTipoProduto.DescricaoJaExiste, tp.IncluirTipoProduto(New TiposProdutos.stuTIPO_PRODUTO With {.Descricao = "BEBIDAS"}))
+        Dim tipo As Integer = tp.RetornaID("BEBIDAS")
+
+        Dim p As New Produtos(s)
+        Assert.Equal(Produtos.ResultadoGravacaoProduto.OK, p.IncluirProduto(New Produtos.stuPRODUTO With {.Codigo = "A1", .Descricao = "AGUA", .TipoProdutoID = tipo, .Valor = 2.5, .EstoqueAtual = 10}))
+        Assert.Equal(Produtos.ResultadoGravacaoProduto.CodigoJaExiste, p.IncluirProduto(New Produtos.stuPRODUTO With {.Codigo = "A1", .Descricao = "SUCO", .TipoProdutoID = tipo}))
+        Assert.Equal(Produtos.ResultadoGravacaoProduto.TipoProdutoNaoExiste, p.IncluirProduto(New Produtos.stuPRODUTO With {.Codigo = "S1", .Descricao = "SUCO"}))
+        Dim id As Integer = p.RetornaID("A1")
+        Assert.Equal(Produtos.ResultadoGravacaoProduto.OK, p.AlterarProduto(id, New Produtos.stuPRODUTO With {.Codigo = "A1", .Descricao = "AGUA MINERAL", .TipoProdutoID = tipo, .Valor = 3}))
+
+        ' frmCONTROLE_ESTOQUE: a movement that would leave the stock negative is refused
+        Assert.Equal(Produtos.ResultadoAlteracaoQtdEstoque.EstoqueMenorQueZero, p.AlteraQuantidadeNoEstoque(id, -11))
+        Assert.Equal(Produtos.ResultadoAlteracaoQtdEstoque.Ok, p.AlteraQuantidadeNoEstoque(id, -4))
+        Dim lido As Produtos.stuPRODUTO = Nothing
+        Assert.True(p.LocalizarProduto(id, lido))
+        Assert.Equal(6.0, lido.EstoqueAtual)
+
+        Assert.Equal(TiposProdutos.ResultadoExclusaoTipoProduto.RegistrosEmProdutos, tp.ExcluirTipoProduto(tipo))
+        Assert.Equal(Produtos.ResultadoExclusaoProduto.OK, p.ExcluirProduto(id))
+    End Sub
+End Class

@@ -1,0 +1,178 @@
+Imports Galnelia.Academia
+Imports Galnelia.Comum
+Imports Xunit
+
+''' <summary>Um banco novo para as telas de Manutenções > Equipamentos e Controle de Acesso, com o usuário 1.</summary>
+Public Class BancoEquipamentos
+    Implements IDisposable
+
+    Public ReadOnly Conexao As String = BancoTeste.CriaBanco("equipamentos")
+    Public ReadOnly Sessao As New Sessao()
+
+    Public Sub New()
+        Sessao.TipoSistema = TiposSistema.SistemaPrincipal
+        Sessao.CaminhoApp = IO.Path.GetTempPath()
+        Sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
+        Sessao.ConexaoBancoDeDados = Conexao
+        Sessao.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
+    End Sub
+
+    ''' <summary>Grava um equipamento como o frmEQUIPAMENTOS_DADOS e devolve o id.</summary>
+    Public Function NovoEquipamento(ByVal Codigo As String, ByVal Descricao As String, ByVal Tipo As Byte, ByVal Config As String) As Integer
+        Dim eq As New Equipamentos(Sessao)
+        Dim d As New Equipamentos.stuEQUIPAMENTO With {.Codigo = Codigo, .Descricao = Descricao, .Tipo = Tipo,
+            .TipoComunicacao = TipoComunicacao.TcpIP, .IP = "127.0.0." & Codigo, .VersaoEpron = 6, .Config = Config}
+        Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.OK, eq.IncluirEquipamento(d))
+        Return eq.RetornaID(Descricao)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        BancoTeste.ApagaBanco(Conexao)
+    End Sub
+End Class
+
+''' <summary>Manutenções > Equipamentos: cadastro e configurações, agendamento, funções, mensagens, câmeras, especiais; Receber de Arquivo.</summary>
+Public Class EquipamentosTestes
+    Implements IClassFixture(Of BancoEquipamentos)
+
+    Private ReadOnly b As BancoEquipamentos
+    Private ReadOnly s As Sessao
+
+    Public Sub New(ByVal banco As BancoEquipamentos)
+        b = banco
+        s = banco.Sessao
+    End Sub
+
+    <Fact>
+    Public Sub CadastroDeEquipamentosComConfiguracoes()
+        Dim eq As New Equipamentos(s)
+        Dim h6 As New Henry6x(s)
+        Dim cfg As Henry6x.stuConfig = h6.StringParaConfiguracoes("")
+        cfg.Leitor1 = Henry6x.EstadoLeitor.SaidaEntrada
+        cfg.PortaTCP = 3001
+        Dim idHenry As Integer = b.NovoEquipamento("1", "HENRY CATRACA", 0, h6.ConfiguracoesParaString(cfg))
+        Dim idInner As Integer = b.NovoEquipamento("2", "TOPDATA PORTARIA", 5, "")
+
+        ' Código e descrição vazios são recusados com a mensagem da tela.
+        Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.CodigoVazio,
+                     eq.IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {.Codigo = "", .Descricao = "X", .IP = "10.0.0.9", .TipoComunicacao = TipoComunicacao.TcpIP}))
+        Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.DescricaoVazia,
+                     eq.IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {.Codigo = "3", .Descricao = "", .IP = "10.0.0.9", .TipoComunicacao = TipoComunicacao.TcpIP}))
+
+        ' Alterar mantém a configuração do dispositivo; as telas de configuração a regravam com SalvaConfig.
+        Dim lido As Equipamentos.stuEQUIPAMENTO = Nothing
+        Assert.True(eq.LocalizarEquipamento(idInner, lido))
+        lido.Descricao = "TOPDATA RECEPCAO"
+        Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.OK, eq.AlterarEquipamento(idInner, lido))
+        Dim inner As New Inner(s)
+        Dim ci As Inner.ConfigInner = inner.RetornaConfig(lido.Config)
+        ci.QuantidadeDigitos = 12
+        Assert.True(eq.SalvaConfig(idInner, inner.RetornaStringConfig(ci)))
+
+        Assert.True(eq.LocalizarEquipamento(idInner, lido))
+        Assert.Equal("TOPDATA RECEPCAO", lido.Descricao)
+        Assert.Equal(12, inner.RetornaConfig(lido.Config).QuantidadeDigitos)
+        Assert.Equal(Henry6x.EstadoLeitor.SaidaEntrada, h6.StringParaConfiguracoes(eq.RetornaConfig(idHenry)).Leitor1)
+
+        ' Grupo de consistência do frmEQUIPAMENTOS_DADOS.
+        eq.IncluiConsistencia(idHenry, idInner)
+        Assert.Equal("(" & idInner & ")", eq.RetornaConsistencias(idHenry))
+    End Sub
+
+    <Fact>
+    Public Sub EnviarAoEquipamentoSemConexaoDaErro()
+        ' Nada escuta em 127.0.0.1:1; o envio volta pelo caminho de "não conectado".
+        Dim h6 As New Henry6x(s)
+        Dim cfg As Henry6x.stuConfig = h6.StringParaConfiguracoes("")
+        cfg.PortaTCP = 1
+        Dim d As New Equipamentos.stuEQUIPAMENTO With {.ID = 99, .Codigo = "9", .IP = "127.0.0.1", .TipoComunicacao = TipoComunicacao.TcpIP,
+            .Config = h6.ConfiguracoesParaString(cfg)}
+        Assert.True(h6.EnviaConfiguracoes(d).ErroComunicacao)
+    End Sub
+
+    <Fact>
+    Public Sub AgendamentoDeComunicacao()
+        Dim ag As New AgendaComunicacao(s)
+        Dim d As New AgendaComunicacao.stuAGENDACOM With {.Tarefa = TipoAgendamentoCom.Diariamente, .Data = Today, .Hora = "08:30",
+            .EnviarPessoas = True, .EnviarDigitais = True,
+            .TipoEnvioDigital = AgendaComunicacao.stuAGENDACOM.TipoTransferenciaDigital.ENVIAR_NOVAS_ALTERADAS}
+        Assert.Equal(AgendaComunicacao.ResultadoGravacaoAgendaCom.OK, ag.IncluirAgendaCom(d))
+        Dim id As Integer = CInt(New Consultas(s).RetornaTabela("select max(id) from agenda_comunicacao", 0, False).Rows(0)(0))
+
+        Dim lido As AgendaComunicacao.stuAGENDACOM = Nothing
+        Assert.True(ag.LocalizarAgendaCom(id, lido))
+        Assert.Equal("08:30", lido.Hora)
+        Assert.Equal(CByte(AgendaComunicacao.stuAGENDACOM.TipoTransferenciaDigital.ENVIAR_NOVAS_ALTERADAS), lido.TipoEnvioDigital)
+        Assert.Equal(AgendaComunicacao.ResultadoExclusaoAgendaCom.OK, ag.ExcluirAgendaCom(id))
+    End Sub
+
+    <Fact>
+    Public Sub FuncoesDoEquipamento()
+        Dim f As New EquipamentosFuncoes(s)
+        Assert.Equal(EquipamentosFuncoes.ResultadoGravacaoEquipFuncao.OK, f.IncluirEquipFuncao(New EquipamentosFuncoes.stuEQUIPFUNCAO With {.Codigo = "1", .Descricao = "ALMOCO"}))
+        Assert.Equal(EquipamentosFuncoes.ResultadoGravacaoEquipFuncao.CodigoVazio, f.IncluirEquipFuncao(New EquipamentosFuncoes.stuEQUIPFUNCAO With {.Codigo = "", .Descricao = "X"}))
+        Dim id As Integer = f.RetornaID("1")
+        Assert.Equal(EquipamentosFuncoes.ResultadoGravacaoEquipFuncao.OK, f.AlterarEquipFuncao(id, New EquipamentosFuncoes.stuEQUIPFUNCAO With {.Codigo = "1", .Descricao = "INTERVALO"}))
+        Assert.Equal("INTERVALO", f.RetornaDescricao(id))
+    End Sub
+
+    <Fact>
+    Public Sub MensagensEspecificasPedemPessoaEMensagem()
+        Dim m As New MensagensEspecificas(s)
+        Assert.Equal(MensagensEspecificas.ResultadoGravacaoMensagem.PessoaIDVazio,
+                     m.IncluirMensagem(New MensagensEspecificas.stuMensagemEspecifica With {.Mensagem = "PASSE NA RECEPCAO", .Data = Today, .Equipamentos = New List(Of Integer)}))
+        Assert.Equal(MensagensEspecificas.ResultadoGravacaoMensagem.MensagemVazia,
+                     m.IncluirMensagem(New MensagensEspecificas.stuMensagemEspecifica With {.PessoaID = 1, .Mensagem = "", .Data = Today, .Equipamentos = New List(Of Integer)}))
+    End Sub
+
+    <Fact>
+    Public Sub CamerasEServidorDVR()
+        Dim c As New Cameras(s)
+        Assert.Equal(Cameras.ResultadoGravacaoCamera.OK, c.IncluirCamera(New Cameras.stuCAMERA With {.Descricao = "ENTRADA", .Numero = 1, .Fabricante = Cameras.TipoFabricante.Seventh}))
+        Assert.Equal(Cameras.ResultadoGravacaoCamera.DescricaoVazia, c.IncluirCamera(New Cameras.stuCAMERA With {.Descricao = "", .Numero = 2}))
+        Dim id As Integer = c.RetornaID("ENTRADA")
+
+        ' frmCONFIG_SEVENTH grava servidor, porta e câmera na própria câmera.
+        Dim sv As New Seventh(s)
+        Assert.Equal(Seventh.ResultadoGravacaoConfigs.ServidorVazio, sv.SalvarConfigs(id, New Seventh.stuCONFIGS With {.Porta = 80, .Camera = "1"}))
+        Assert.Equal(Seventh.ResultadoGravacaoConfigs.OK, sv.SalvarConfigs(id, New Seventh.stuCONFIGS With {.Servidor = "127.0.0.1", .Porta = 8080, .Usuario = "adm", .Senha = "x", .Camera = "2=Entrada"}))
+        Dim lido As Seventh.stuCONFIGS = sv.RetornaConfigs(id)
+        Assert.Equal(8080, lido.Porta)
+        Assert.Equal("2=Entrada", lido.Camera)
+    End Sub
+
+    <Fact>
+    Public Sub CadastroDeEquipamentosEspeciais()
+        Dim ee As New EquipamentosEspeciais(s)
+        Dim d As New EquipamentosEspeciais.stuEQUIPESP With {.Codigo = "1", .Descricao = "CONTROLADORA SALA", .Tipo = 2, .TipoComunicacao = TipoComunicacao.TcpIP, .IP = "127.0.0.9", .Config = ""}
+        Assert.Equal(EquipamentosEspeciais.ResultadoGravacaoEquipEsp.OK, ee.IncluirEquipEsp(d))
+        Assert.Equal(EquipamentosEspeciais.ResultadoGravacaoEquipEsp.DescricaoVazia, ee.IncluirEquipEsp(New EquipamentosEspeciais.stuEQUIPESP With {.Descricao = "", .Tipo = 2}))
+        Dim id As Integer = ee.RetornaID("CONTROLADORA SALA")
+
+        ' frmCONFIG_COMMBOX grava o modelo e os sensores como texto de configuração.
+        Dim cb As New CommboxMIO
+        Dim cfg As CommboxMIO.stuConfiguracoes = cb.RetornaEstruturaConfig("")
+        cfg.Modelo = CommboxMIO.Modelo.MIO800
+        cfg.Sensor1_EstadoNormal = 1
+        Assert.True(ee.SalvaConfig(id, cb.RetornaStringConfig(cfg)))
+        Assert.Equal(8, ee.QuantidadeReles(id))
+    End Sub
+
+    <Fact>
+    Public Sub ReceberDeArquivoRejeitaEquipamentoDesconhecido()
+        b.NovoEquipamento("7", "RELOGIO ARQUIVO", 0, "")
+        Dim arq As New ArquivoImportacao(s)
+        arq.SalvarConfigLayout(New ArquivoImportacao.stuLAYOUT With {.MatriculaInicio = 1, .MatriculaTamanho = 6, .DataInicio = 7, .DataTamanho = 8,
+            .DataFormato = ArquivoImportacao.TipoFormatoDataImportacao.DiaMesAno, .HoraInicio = 15, .HoraTamanho = 4, .EquipamentoInicio = 19, .EquipamentoTamanho = 1})
+        Dim nome As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(nome, "1234560101202408308" & vbCrLf)
+        ' Nenhum equipamento tem o código 8.
+
+        Dim r As ArquivoImportacao.stuRESPOSTA_IMPORTACAO = arq.ImportarArquivo(nome, True)
+        Assert.Equal(ArquivoImportacao.TipoResposta.OK, r.Resposta)
+        Assert.Equal(0L, r.RegistrosProcessados)
+        Assert.Equal(1, r.Rejeitados.Rows.Count)
+        IO.File.Delete(nome)
+    End Sub
+
+End Class

@@ -1,0 +1,263 @@
+Imports Galnelia.Academia
+Imports Galnelia.Comum
+Imports Xunit
+
+''' <summary>Um banco novo para o menu Manutenções, com a sessão do usuário 1 e conexao_db.ini numa pasta própria.</summary>
+Public Class BancoManutencoes
+    Implements IDisposable
+
+    Public ReadOnly Conexao As String = BancoTeste.CriaBanco("manutencoes")
+    Public ReadOnly Sessao As New Sessao()
+    Public ReadOnly Pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "manut_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+
+    Public Sub New()
+        IO.Directory.CreateDirectory(IO.Path.Combine(Pasta, "fotos"))
+        Sessao.TipoSistema = TiposSistema.SistemaPrincipal
+        Sessao.CaminhoApp = Pasta & "/"
+        Sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
+        Sessao.ConexaoBancoDeDados = Conexao
+        Sessao.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
+
+        ' ExecutaBackup reads the database's file name and login from conexao_db.ini, as the program does.
+        Dim ini As New FirebirdSql.Data.FirebirdClient.FbConnectionStringBuilder(Conexao)
+        Call New ConexaoBancoDeDados(Sessao).SalvaArquivo(New ConexaoBancoDeDados.stuCONFIG_BANCO With {
+            .TipoBancoDados = TiposBancoDeDados.FirebirdServer, .NomeServidor = "localhost", .Usuario = ini.UserID,
+            .Senha = ini.Password, .NomeBanco = ini.Database}, Sessao.CaminhoApp & "conexao_db.ini")
+    End Sub
+
+    Public Function Valor(ByVal Sql As String) As Object
+        Return New Consultas(Sessao).RetornaTabela(Sql, 0, False).Rows(0)(0)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        BancoTeste.ApagaBanco(Conexao)
+        IO.Directory.Delete(Pasta, True)
+    End Sub
+End Class
+
+''' <summary>Manutenções: usuários, restrições, log, banco de dados e agenda de tarefas.</summary>
+Public Class ManutencoesUsuariosBancoTestes
+    Implements IClassFixture(Of BancoManutencoes)
+
+    Private ReadOnly b As BancoManutencoes
+    Private ReadOnly s As Sessao
+
+    Public Sub New(ByVal banco As BancoManutencoes)
+        b = banco
+        s = banco.Sessao
+    End Sub
+
+    <Fact>
+    Public Sub CadastroDeUsuariosERestricoes()
+        Dim u As New Usuarios(s)
+        Assert.Equal(Usuarios.ResultadoGravacaoUsuario.OK, u.IncluirUsuario(New Usuarios.stuUSUARIOS With {.Nome = "RECEPCAO", .SenhaEntrada = "1"}))
+        Assert.Equal(Usuarios.ResultadoGravacaoUsuario.NomeJaExistente, u.IncluirUsuario(New Usuarios.stuUSUARIOS With {.Nome = "recepcao", .SenhaEntrada = "1"}))
+        Dim id As Integer = CInt(b.Valor("select id from usuarios where nome = 'RECEPCAO'"))
+
+        ' Restrições aos Menus (frmMENUS) e aos Cadastros (frmRESTRI_CADASTRO)
+        u.IncluiRestricaoMenu(id, "mnu2PROCESSOS")
+        Assert.True(u.VerificaMenuRestrito(id, "mnu2PROCESSOS"))
+        Assert.False(u.VerificaMenuRestrito(id, "mnu3LOG"))
+        u.ApagaRestricaoMenuTodos(id)
+        Assert.False(u.VerificaMenuRestrito(id, "mnu2PROCESSOS"))
+
+        Dim r As New RestricoesCadastros(s)
+        r.IncluirRestricao(id, RestricoesCadastros.TiposTelasCadastro.NumerosEspeciais, RestricoesCadastros.TiposAcao.Excluir)
+        Assert.True(r.VerificaRestricaoCadastro(id, RestricoesCadastros.TiposTelasCadastro.NumerosEspeciais, RestricoesCadastros.TiposAcao.Excluir))
+        Assert.False(r.VerificaRestricaoCadastro(id, RestricoesCadastros.TiposTelasCadastro.NumerosEspeciais, RestricoesCadastros.TiposAcao.Incluir))
+    End Sub
+
+    <Fact>
+    Public Sub LogDeInformacoesMostraAcaoEDataEExcluiAteUmaData()
+        GeraLog(s, 227, "ID 99")
+        Dim t As DataTable = New LogsDeInformacoes(s).RetornaTabelaLogs(1, "data_hora DESC", 10, Today, Today.AddDays(1))
+        Assert.Equal("Exclusao de usuario", t.Rows(0)("descricao").ToString)
+        Assert.False(IsDBNull(t.Rows(0)("data_hora")))
+        Assert.True(New LogsDeInformacoes(s).ExcluirLogs(Now.AddMinutes(1)))
+        Assert.Equal(0, New LogsDeInformacoes(s).RetornaTabelaLogs().Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BackupDoFirebirdPeloNbackupDoRegistro()
+        ' The code takes the folder up to the last backslash, as the paths are written on Windows.
+        Dim arquivo As String = b.Pasta.Replace("/", "\") & "\copia.fdb"
+        Assert.Equal("", s.ExecutaBackup(arquivo))
+        Assert.True(New IO.FileInfo(arquivo).Length > 0)
+        ' The database was unlocked after the copy: no delta file is left and a second backup runs.
+        Dim banco As String = New FirebirdSql.Data.FirebirdClient.FbConnectionStringBuilder(b.Conexao).Database
+        Assert.False(IO.File.Exists(banco & ".delta"))
+        IO.File.Delete(arquivo)
+        Assert.Equal("", s.ExecutaBackup(arquivo))
+    End Sub
+
+    <Fact>
+    Public Sub AgendaDeTarefasEEmailsDeAviso()
+        Dim a As New AgendaTarefas(s)
+        Dim avisos As New AvisosEmail(s)
+        Dim cfg As New AvisosEmail.stConfigAvisosEmail With {.EnviarAtrasoPagto = True, .AtrasoPagtoNumDias = 0, .AtrasoPagtoAssunto = "Atraso", .AtrasoPagtoTexto = "Procure a secretaria"}
+        Assert.Equal(AvisosEmail.ResultadoGravacaoConfigs.AtrasoPagtoNumDiasInvalido, avisos.ChecaDados(cfg))
+        cfg.AtrasoPagtoNumDias = 5
+        Assert.Equal(AvisosEmail.ResultadoGravacaoConfigs.OK, avisos.ChecaDados(cfg))
+
+        Dim t As New AgendaTarefas.stuAGENDA With {.TipoTarefa = AgendaTarefas.TipoTarefa.EnvioAvisosEmail, .Data = Today, .Hora = "08:00", .Obs = avisos.ConfigsToString(cfg)}
+        Assert.Equal(AgendaTarefas.ResultadoGravacaoAgenda.OK, a.IncluirAgenda(t))
+        t.TipoTarefa = AgendaTarefas.TipoTarefa.GerarBackup
+        t.Obs = "/tmp/copia.fdb"
+        t.BackupRemoto = True
+        Assert.Equal(AgendaTarefas.ResultadoGravacaoAgenda.OK, a.IncluirAgenda(t))
+
+        Dim lida As New AgendaTarefas.stuAGENDA
+        Dim id As Integer = CInt(b.Valor("select id from agenda_tarefas where tipo_tarefa = 5"))
+        Assert.True(a.LocalizarAgenda(id, lida))
+        Assert.Equal(5, avisos.StringToConfigs(lida.Obs).AtrasoPagtoNumDias)
+        Assert.Equal(2, a.RetornaTarefasAgendadas(Today).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub OpcoesDeLimpezaDesligamPessoasSemAcesso()
+        Dim l As New LimpezaBanco(s)
+        l.AlterarConfiguracoes(New LimpezaBanco.stCONFIG With {.DesligarPessoasDias = 30})
+        Assert.Equal(30, l.ReceberConfiguracoes().DesligarPessoasDias)
+        Dim p As New Pessoas(s)
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, p.IncluirPessoa(New Pessoas.stuPESSOA With {.Nome = "ALUNO SEM ACESSO", .EmpresaID = 1, .ClassificacaoID = 1, .HorarioID = 1, .NivelID = 1, .EstadoCivilID = Integer.MinValue, .NIdentificador = "777"}))
+        Assert.Equal("", l.ExecutaLimpeza())
+        Assert.Equal(CInt(TipoEstadoPessoa.Desligado), CInt(b.Valor("select estado from pessoas where nome = 'ALUNO SEM ACESSO'")))
+    End Sub
+
+    <Fact>
+    Public Sub ServicosOnlineSemServidorDaoErroDeRede()
+        ' The online-services host is this machine, where nothing answers.
+        Assert.Equal(ServicosOnline.ResultadoVerificacaoBackupRemoto.ErroRede, New ServicosOnline(s).VerificaBackupRemoto("", 0, 0, "", "", ""))
+    End Sub
+End Class
+
+''' <summary>Manutenções: cadastros de apoio (números especiais, perguntas, fotos, fichas, boletos, processos, avisos, importações).</summary>
+Public Class ManutencoesCadastrosTestes
+    Implements IClassFixture(Of BancoManutencoes)
+
+    Private ReadOnly b As BancoManutencoes
+    Private ReadOnly s As Sessao
+
+    Public Sub New(ByVal banco As BancoManutencoes)
+        b = banco
+        s = banco.Sessao
+    End Sub
+
+    <Fact>
+    Public Sub CadastroDeNumerosEspeciais()
+        Dim n As New NumerosEspeciais(s)
+        Assert.Equal(NumerosEspeciais.ResultadoGravacaoNumEspecial.Ok, n.IncluirNumEspecial(New NumerosEspeciais.stuNUMERO_ESPECIAL With {.Numero = "9999", .NReduzido = "99"}))
+        Assert.Equal(NumerosEspeciais.ResultadoGravacaoNumEspecial.NumeroJaExistente, n.IncluirNumEspecial(New NumerosEspeciais.stuNUMERO_ESPECIAL With {.Numero = "9999"}))
+        Assert.Equal(NumerosEspeciais.ResultadoGravacaoNumEspecial.NumeroVazio, n.IncluirNumEspecial(New NumerosEspeciais.stuNUMERO_ESPECIAL With {.Numero = " "}))
+        Assert.Equal(NumerosEspeciais.ResultadoGravacaoNumEspecial.Ok, n.AlterarNumEspecial("9999", New NumerosEspeciais.stuNUMERO_ESPECIAL With {.Numero = "8888", .NReduzido = "88"}))
+        Dim lido As New NumerosEspeciais.stuNUMERO_ESPECIAL
+        Assert.True(n.LocalizarNumEspecial("8888", lido))
+        Assert.Equal("88", lido.NReduzido)
+        Assert.Equal(NumerosEspeciais.ResultadoExclusaoNumEspecial.Ok, n.ExcluirNumEspecial("8888"))
+        Assert.Equal(NumerosEspeciais.ResultadoExclusaoNumEspecial.RegistroNaoEncontrado, n.ExcluirNumEspecial("8888"))
+    End Sub
+
+    <Fact>
+    Public Sub PerguntasAdicionaisETiposDeFotos()
+        Dim p As New PerguntasAdicionais(s)
+        p.IncluirPadroes()
+        Dim qtd As Integer = CInt(b.Valor("select count(*) from perguntas_adicionais"))
+        Assert.True(qtd > 1)
+        p.IncluirPadroes()
+        Assert.Equal(qtd, CInt(b.Valor("select count(*) from perguntas_adicionais")))
+        Dim id As Integer = p.RetornaID("PESO")
+        Assert.True(p.ConfigurarOrdem(id, 40))
+        Assert.Equal(40, CInt(b.Valor("select ordem from perguntas_adicionais where id = " & id)))
+
+        Dim f As New TiposFotos(s)
+        Assert.Equal(TiposFotos.ResultadoGravacaoTiposFotos.OK, f.IncluirTipoFoto(New TiposFotos.stuFOTO With {.Descricao = "DOCUMENTO", .Ordem = 2}))
+        Assert.Equal(TiposFotos.ResultadoGravacaoTiposFotos.DescricaoJaExistente, f.IncluirTipoFoto(New TiposFotos.stuFOTO With {.Descricao = "DOCUMENTO"}))
+        Assert.Equal(TiposFotos.ResultadoExclusaoTiposFotos.ExcluirID1, f.ExcluirTipoFoto(1))
+        Assert.Equal(TiposFotos.ResultadoExclusaoTiposFotos.OK, f.ExcluirTipoFoto(f.RetornaID("DOCUMENTO")))
+    End Sub
+
+    <Fact>
+    Public Sub FichasDeAnamneseEAvaliacaoEFichaDeInscricao()
+        Dim a As New FichaAnamnese(s)
+        Assert.Equal(FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.OK, a.IncluirFichaAnamneseQuestao(New FichaAnamnese.stFichaAnamneseQuestao With {.Descricao = "FUMA?"}))
+        Assert.Equal(FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.DescricaoJaExiste, a.IncluirFichaAnamneseQuestao(New FichaAnamnese.stFichaAnamneseQuestao With {.Descricao = "FUMA?"}))
+        Dim q As Integer = a.RetornaQuestaoID("FUMA?")
+        Assert.Equal(FichaAnamnese.ResultadoGravacaoFichaAnamneseAlternativa.OK, a.IncluirFichaAnamneseAlternativa(New FichaAnamnese.stFichaAnamneseAlternativa With {.AnamneseQuestaoID = q, .Descricao = "SIM", .TipoCampo = FichaAnamnese.TipoCampo.OptionBox}))
+        Assert.Equal(1, a.RetornaLigacoesQuestoesAlternativas(q).Rows.Count)
+
+        Dim av As New FichaAvaliacao(s)
+        av.IncluirQuestoesPadrao()
+        Assert.True(CInt(b.Valor("select count(*) from avaliacao_questoes")) > 0)
+
+        Dim fi As New FichaInscricao(s)
+        fi.SalvarDadosRTF("{\rtf1 FICHA}")
+        Dim rtf As String = ""
+        Assert.True(fi.RetornaDadosRTF(rtf))
+        Assert.Contains("FICHA", rtf)
+    End Sub
+
+    <Fact>
+    Public Sub LayoutsDeExportacaoDeBoletos()
+        Dim l As New BoletosLayouts(s)
+        Dim d As New BoletosLayouts.stuLAYOUT With {.Nome = "BANCO X", .Campo = BoletosLayouts.TCampoLayout.PessoaNome, .Valor = "30", .Ordem = l.NovaOrdem("BANCO X"), .Secao = BoletosLayouts.TSecaoLayout.Detalhe}
+        Assert.Equal(BoletosLayouts.ResultadoGravacaoLayout.Ok, l.IncluirLayout(d))
+        Assert.Equal(BoletosLayouts.ResultadoGravacaoLayout.OrdemJaExiste, l.IncluirLayout(d))
+        d.Valor = ""
+        d.Ordem = 2
+        Assert.Equal(BoletosLayouts.ResultadoGravacaoLayout.ValorVazio, l.IncluirLayout(d))
+        Assert.Equal(2, l.NovaOrdem("BANCO X"))
+        Assert.NotEqual("", l.TestaNomeLayout("", "BANCO X"))
+        l.AlteraNome("BANCO X", "BANCO Y")
+        Assert.Equal(BoletosLayouts.ResultadoExclusaoLayout.Ok, l.ExcluirLayout("BANCO Y"))
+    End Sub
+
+    <Fact>
+    Public Sub ProcessosEAvisosDoSistema()
+        Dim p As New Processos(s)
+        Assert.Equal(Processos.ResultadoGravacaoProcessos.OK, p.IncluirProcesso(New Processos.stuPROCESSO With {.Descricao = "AVISAR RECEPCAO"}))
+        Assert.Equal(Processos.ResultadoGravacaoProcessos.DescricaoJaExistente, p.IncluirProcesso(New Processos.stuPROCESSO With {.Descricao = "AVISAR RECEPCAO"}))
+        Assert.Equal(Processos.ResultadoExclusaoProcessos.OK, p.ExcluirProcesso(p.RetornaID("AVISAR RECEPCAO")))
+
+        Dim av As New AvisosSistema(s)
+        Assert.Equal(AvisosSistema.ResultadoGravacaoAvisos.DiasAnivesarioInvalido, av.SalvarAvisos(New AvisosSistema.stConfigAvisos With {.AvisarAniversarios = True, .AvisarAniversariosDiasAntecedencia = -1}))
+        Assert.Equal(AvisosSistema.ResultadoGravacaoAvisos.OK, av.SalvarAvisos(New AvisosSistema.stConfigAvisos With {.AvisarContasAtraso = True, .AvisarContasAtrasoSuperiorDias = 10}))
+        Assert.Equal(10, av.LerAvisos().AvisarContasAtrasoSuperiorDias)
+    End Sub
+
+    <Fact>
+    Public Sub ImportacaoDePessoasPorLayoutDeColunas()
+        Dim imp As New ImportacaoPessoas(s)
+        imp.IncluirCampo(New ImportacaoPessoas.stuLAYOUT With {.Campo = 1, .Posicao = 1, .Tamanho = 5})
+        imp.IncluirCampo(New ImportacaoPessoas.stuLAYOUT With {.Campo = 4, .Posicao = 6, .Tamanho = 15})
+        ' Empresa (CNPJ) and classificação left blank take the defaults; horário and nível by name.
+        imp.IncluirCampo(New ImportacaoPessoas.stuLAYOUT With {.Campo = 5, .Posicao = 21, .Tamanho = 1})
+        imp.IncluirCampo(New ImportacaoPessoas.stuLAYOUT With {.Campo = 9, .Posicao = 22, .Tamanho = 1})
+        imp.IncluirCampo(New ImportacaoPessoas.stuLAYOUT With {.Campo = 6, .Posicao = 23, .Tamanho = 20})
+        imp.IncluirCampo(New ImportacaoPessoas.stuLAYOUT With {.Campo = 7, .Posicao = 43, .Tamanho = 6})
+        Dim arquivo As String = IO.Path.Combine(b.Pasta, "pessoas.txt")
+        IO.File.WriteAllLines(arquivo, {"00101ANA SOUZA        POR NIVEL DE ACESSONENHUM", "00102BRUNO LIMA       POR NIVEL DE ACESSONENHUM"})
+        Dim r As ImportacaoPessoas.stuRESPOSTA_IMPORTACAO = imp.ImportarArquivo(arquivo)
+        Assert.Equal(ImportacaoPessoas.TipoResposta.OK, r.Resposta)
+        Assert.Equal("BRUNO LIMA", b.Valor("select nome from pessoas where n_identificador = '102'").ToString.Trim)
+        Assert.Equal(ImportacaoPessoas.TipoResposta.ArquivoNaoEncontrado, imp.ImportarArquivo(arquivo & ".x").Resposta)
+    End Sub
+
+    <Fact>
+    Public Sub ImportarBancoDeOutroAcademiaNet()
+        Dim origem As String = BancoTeste.CriaBanco("origem")
+        Try
+            Dim so As New Sessao With {.TipoSistema = TiposSistema.SistemaPrincipal, .CaminhoApp = b.Sessao.CaminhoApp, .TipoBancoDeDados = TiposBancoDeDados.FirebirdServer, .ConexaoBancoDeDados = origem}
+            so.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
+            Call New Feriados(so).IncluirFeriado(New Feriados.stuFERIADO With {.Descricao = "FERIADO IMPORTADO", .Data = New Date(2030, 1, 2)})
+
+            Dim cs As New FirebirdSql.Data.FirebirdClient.FbConnectionStringBuilder(origem)
+            Dim imp As New ImportarBancos(s) With {.BancoExterno = TiposBancoDeDados.FirebirdServer, .Servidor = "localhost", .NomeBanco = cs.Database, .Usuario = cs.UserID, .Senha = cs.Password}
+            Assert.Equal("", imp.ImportarAcademiaNet())
+            Assert.Equal(1, CInt(b.Valor("select count(*) from feriados where descricao = 'FERIADO IMPORTADO'")))
+            ' The identities start after the imported ids, so the program's own inserts go on working.
+            Assert.Equal(Feriados.ResultadoGravacaoFeriado.OK, New Feriados(s).IncluirFeriado(New Feriados.stuFERIADO With {.Descricao = "FERIADO LOCAL", .Data = New Date(2030, 1, 3)}))
+        Finally
+            BancoTeste.ApagaBanco(origem)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,248 @@
+Imports Galnelia.Academia
+Imports Galnelia.Comum
+Imports Xunit
+
+''' <summary>Um banco novo para o menu Movimentações e o módulo Consumo: empresa 1, duas pessoas, um serviço
+''' mensal, um produto e uma conta corrente que gera boletos com o layout "REMESSA".</summary>
+Public Class BancoMovimentacoes
+    Implements IDisposable
+
+    Public ReadOnly Conexao As String = BancoTeste.CriaBanco("movimentacoes")
+    Public ReadOnly Sessao As New Sessao()
+
+    Public Sub New()
+        Sessao.TipoSistema = TiposSistema.SistemaPrincipal
+        Sessao.CaminhoApp = IO.Path.GetTempPath()
+        Sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
+        Sessao.ConexaoBancoDeDados = Conexao
+        Sessao.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
+        Executa("insert into classificacoes (id, descricao) values (2, 'ALUNOS')",
+                "insert into pessoas (id, nome, classificacao_id, empresa_id, estado, gerar_boleto_auto) values (10, 'ANA', 2, 1, 0, 0)",
+                "insert into pessoas (id, nome, classificacao_id, empresa_id, estado, gerar_boleto_auto) values (11, 'BRUNO', 2, 1, 0, 0)",
+                "insert into tipos_servicos (id, descricao) values (1, 'PLANOS')",
+                "insert into servicos (id, descricao, tipo_servico_id, valor, geracao, dia_vencimento, intervalo, ignorar_antes, bloquear_acesso, criacao_usu_id, criacao_data) values (1, 'MENSALIDADE', 1, 100, 0, 10, 1, 0, 0, 1, CURRENT_TIMESTAMP)",
+                "insert into pessoas_servicos (pessoa_id, servico_id, data_inicio, usa_valores_especiais) values (10, 1, '2000-01-01', 0)",
+                "insert into produtos_tipos (id, descricao) values (1, 'BEBIDAS')",
+                "insert into produtos (id, codigo, descricao, tipo_produto_id, valor_venda, qt_disponivel, qt_minimo, bloquear_acesso) values (1, '1', 'AGUA', 1, 2.5, 10, 0, 0)",
+                "insert into contas_correntes (id, descricao, gera_boletos, layout_boleto) values (1, 'CAIXA', 1, 'REMESSA')",
+                "insert into boletos_layouts (nome, comando, valor, ordem, secao, textos_maiusculo) values ('REMESSA', 2, 'B', 1, 1, 0)",
+                "insert into boletos_layouts (nome, comando, valor, ordem, secao, textos_maiusculo) values ('REMESSA', 21, '6', 2, 1, 0)")
+    End Sub
+
+    Public Sub Executa(ParamArray Sqls() As String)
+        Using c As New FirebirdSql.Data.FirebirdClient.FbConnection(Conexao)
+            c.Open()
+            For Each sql As String In Sqls
+                Using cmd As New FirebirdSql.Data.FirebirdClient.FbCommand(sql, c)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+    End Sub
+
+    Public Function Valor(ByVal Sql As String) As Object
+        Return New Consultas(Sessao).RetornaTabela(Sql, 0, False).Rows(0)(0)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        BancoTeste.ApagaBanco(Conexao)
+    End Sub
+End Class
+
+''' <summary>Movimentações: Contas a Receber, Gerar Contas, Boletos, Contas a Pagar, Agenda; e o módulo Consumo.</summary>
+Public Class MovimentacoesTestes
+    Implements IClassFixture(Of BancoMovimentacoes)
+
+    Private ReadOnly b As BancoMovimentacoes
+    Private ReadOnly s As Sessao
+
+    Public Sub New(ByVal banco As BancoMovimentacoes)
+        b = banco
+        s = banco.Sessao
+    End Sub
+
+    Private Function NovaConta(ByVal PessoaID As Integer, ByVal Valor As Double, ByVal Vencimento As Date) As Integer
+        Dim cr As New ContasReceber(s)
+        Assert.Equal(ContasReceber.ResultadoGravacaoContaReceber.OK, cr.IncluirContaReceber(New ContasReceber.stuCONTA_RECEBER With {
+            .PessoaID = PessoaID, .ServicoID = 1, .Valor = Valor, .Vencimento = Vencimento, .Observacao = ""}))
+        Return CInt(b.Valor("select max(id) from contas_receber"))
+    End Function
+
+    <Fact>
+    Public Sub ContasReceberListaEConsisteContas()
+        NovaConta(11, 80, New Date(2030, 3, 5))
+        NovaConta(11, 90, New Date(2030, 4, 5))
+        Dim cr As New ContasReceber(s)
+        Assert.Equal(ContasReceber.ResultadoGravacaoContaReceber.PessoaIDVazio, cr.IncluirContaReceber(New ContasReceber.stuCONTA_RECEBER With {.ServicoID = 1, .Valor = 10, .Vencimento = Today}))
+        Assert.Equal(ContasReceber.ResultadoGravacaoContaReceber.ValorDeveSerPositivo, cr.IncluirContaReceber(New ContasReceber.stuCONTA_RECEBER With {.PessoaID = 11, .ServicoID = 1, .Valor = -5, .Vencimento = Today}))
+
+        Dim dt As DataTable = New Relatorios(s).DtContasReceber(New Date(2030, 1, 1), New Date(2030, 12, 31), 11).DT
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal("MENSALIDADE", dt.Rows(0)("servico").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub ContasReceberPagamentoComChequeQuitaAConta()
+        Dim id As Integer = NovaConta(10, 150, New Date(2031, 1, 10))
+        Dim p As New ContasReceberPagamento(s)
+        Dim pag As New ContasReceberPagamento.stuCONTA_RECEBER_PAGAMENTO With {.ContaReceberID = id, .PagtoData = Today, .PagtoValor = -1, .ContaCorrenteID = 1}
+        Assert.Equal(ContasReceberPagamento.ResultadoGravacaoContaReceberPagamento.PagtoValorDeveSerPositivo, p.IncluirContaReceberPagamento(pag))
+
+        Dim ch As New Cheques(s)
+        Assert.Equal(Cheques.ResultadoGravacaoCheque.OK, ch.IncluirCheque(New Cheques.stuCHEQUE With {.n_cheque = "000123", .titular = "ANA", .banco_id = 1, .agencia = "0001", .n_conta_corrente = "999", .valor = 50, .praca = "", .bom_para = Today}))
+        pag.PagtoValor = 100
+        Assert.Equal(ContasReceberPagamento.ResultadoGravacaoContaReceberPagamento.OK, p.IncluirContaReceberPagamento(pag))
+        Dim cr As New ContasReceber(s)
+        Assert.False(cr.VerificaEstadoConta(id))
+        pag.PagtoValor = 50
+        pag.PagtoTipo = ContasReceberPagamento.TipoPagto.Cheque
+        pag.ChequeID = CInt(b.Valor("select max(id) from cheques"))
+        Assert.Equal(ContasReceberPagamento.ResultadoGravacaoContaReceberPagamento.OK, p.IncluirContaReceberPagamento(pag))
+        Assert.True(cr.VerificaEstadoConta(id))
+        Assert.True(cr.QuitarConta(id))
+        Assert.Equal(New List(Of Integer) From {pag.ChequeID}, cr.RetornaIDsDosChequesDaConta(id))
+    End Sub
+
+    <Fact>
+    Public Sub ReciboDePagamentoComValorPorExtenso()
+        Dim servicos() As Relatorios.stuLISTA_SERVICO = {
+            New Relatorios.stuLISTA_SERVICO With {.Descricao = "Referente", .ValorPago = "Valor Pago", .Vencimento = "Vencimento", .Especie = "Tipo"},
+            New Relatorios.stuLISTA_SERVICO With {.Descricao = "MENSALIDADE", .ValorPago = "150,00", .Vencimento = "10/01/2031", .Especie = "Cheque"}}
+        Dim recibo As New Relatorios.stuRECIBO With {.NomeEmpresa = "EMPRESA", .NomeAluno = "ANA", .MatriculaAluno = "", .Classificacao = "ALUNOS",
+            .NroRecibo = 7, .DataPagto = Today, .NroVias = 1, .ServicoVectoValor = servicos}
+        Dim texto As String = New Relatorios(s).PagamentoReciboMatricial(recibo)
+        Assert.Contains("ANA", texto)
+        Assert.Contains("MENSALIDADE", texto)
+        Assert.Equal("cento e cinquenta reais", New NumeroExtenso(s).NumeroParaExtenso(150D))
+        Assert.Equal("mil e um reais e cinco centavos", New NumeroExtenso(s).NumeroParaExtenso(1001.05D))
+    End Sub
+
+    <Fact>
+    Public Sub GerarContasDoMesUmaVezPorServico()
+        Dim cr As New ContasReceber(s)
+        Dim passos As New List(Of Integer)
+        AddHandler cr.Progresso, Sub(total As Integer, passo As Integer) passos.Add(passo)
+        Dim venc As New Date(Today.Year, Today.Month, 10)
+
+        Assert.True(cr.GerarContas())
+        Assert.Equal(1, CInt(b.Valor("select count(*) from contas_receber where pessoa_id = 10 and vencimento = '" & venc.ToString("yyyy-MM-dd") & "'")))
+        Assert.Equal(Today.ToString("dd/MM/yyyy"), s.LerConfig("Data_Ult_Geracao_Contas_Receber"))
+        Assert.Equal(2, passos.Count)
+        cr.GerarContas()
+        Assert.Equal(1, CInt(b.Valor("select count(*) from contas_receber where pessoa_id = 10 and vencimento = '" & venc.ToString("yyyy-MM-dd") & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub BoletosGeraArquivoDeRemessaEHistorico()
+        Dim bo As New Boletos(s)
+        Assert.Equal(Boletos.ResultadoGravacaoBoleto.ValorDeveSerMaiorZero, bo.IncluirBoleto(New Boletos.stuBoleto With {.ContaCorrenteID = 1, .Data = Today, .Valor = 0}))
+        For Each pessoa As Integer In {10, 11}
+            Dim id As Integer = NovaConta(pessoa, 60, New Date(2032, 2, 1))
+            Assert.Equal(Boletos.ResultadoGravacaoBoleto.OK, bo.IncluirBoleto(New Boletos.stuBoleto With {.ContaCorrenteID = 1, .Data = Today, .Valor = 60, .Status = Boletos.TipoStatus.AEnviar}))
+            b.Executa("update contas_receber set boleto_id = " & bo.RetornaUltimoID & " where id = " & id)
+        Next
+        Assert.Equal(60 * 2 & ";2", bo.RetornaTotal(1).Replace(",00", "").Replace(".00", ""))
+
+        Dim arquivo As String = IO.Path.GetTempFileName()
+        Assert.Equal(Boletos.RespostaGeracaoBoleto.OK, bo.GeraArquivo(1, arquivo))
+        Dim linhas() As String = IO.File.ReadAllLines(arquivo)
+        Assert.Equal({"BANA   ", "BBRUNO "}, linhas.OrderBy(Function(l) l).ToArray)
+        Dim historico As DataTable = bo.RetornaHistorico()
+        Assert.Equal(2, CInt(historico.Rows(0)("quantidade")))
+        Assert.Equal(IO.File.ReadAllText(arquivo), bo.RetornaBackupArquivo(CInt(historico.Rows(0)("id"))))
+
+        ' frmBOLETOS marks the slips written as sent, so they leave the pending total.
+        For Each id As Integer In bo.IDSGerados
+            Assert.True(bo.AlteraStatus(id, Boletos.TipoStatus.Enviado))
+        Next
+        Assert.StartsWith("0", bo.RetornaTotal(1))
+        IO.File.Delete(arquivo)
+    End Sub
+
+    <Fact>
+    Public Sub ContasPagarLancamentoPagamentoEParcelas()
+        Dim cp As New ContasPagar(s)
+        Dim conta As New ContasPagar.stuCONTA_PAGAR With {.EmpresaID = 1, .PrevisaoData = New Date(2033, 5, 10), .PrevisaoValor = 300, .ContaCorrenteID = 1, .Observacao = "ALUGUEL"}
+        Assert.Equal(ContasPagar.ResultadoGravacaoContaPagar.CredorIDVazio, cp.IncluirContaPagar(New ContasPagar.stuCONTA_PAGAR With {.PrevisaoData = Today, .PrevisaoValor = 1, .ContaCorrenteID = 1}))
+        Assert.Equal(ContasPagar.ResultadoGravacaoContaPagar.OK, cp.IncluirContaPagar(conta))
+        Dim id As Integer = CInt(b.Valor("select max(id) from contas_pagar"))
+
+        ' Pagamento: data e valor pagos.
+        conta.Vencimento = New Date(2033, 5, 9)
+        conta.ValorTotal = 300
+        conta.PagamentoTipo = ContasReceberPagamento.TipoPagto.TransferenciaBancaria
+        Assert.Equal(ContasPagar.ResultadoGravacaoContaPagar.OK, cp.AlterarContaPagar(id, conta))
+        Dim lida As ContasPagar.stuCONTA_PAGAR = Nothing
+        Assert.True(cp.LocalizarContaPagar(id, lida))
+        Assert.Equal(300, lida.ValorTotal)
+
+        ' Parcelamento (frmCONTAS_PAGAR): duas parcelas em aberto no lugar da conta.
+        For i As Integer = 1 To 2
+            Dim parcela As ContasPagar.stuCONTA_PAGAR = conta
+            parcela.PrevisaoData = conta.PrevisaoData.AddMonths(i)
+            parcela.PrevisaoValor = 150
+            parcela.Vencimento = Date.MinValue
+            parcela.ValorTotal = 0
+            parcela.Observacao = "ALUGUEL Parcela " & i & " de 2"
+            Assert.Equal(ContasPagar.ResultadoGravacaoContaPagar.OK, cp.IncluirContaPagar(parcela))
+        Next
+        Assert.Equal(ContasPagar.ResultadoExclusaoContaPagar.OK, cp.ExcluirContaPagar(id))
+
+        Dim dt As DataTable = New Relatorios(s).DtContasPagar(New Date(2033, 1, 1), New Date(2033, 12, 31), 1, 0, 0, 0, 0, False, False).DT
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.True(dt.Rows.Cast(Of DataRow).All(Function(r) IsDBNull(r("valor_total"))))
+    End Sub
+
+    <Fact>
+    Public Sub ContasPagarReciboConvencional()
+        ' The receipt reads the local currency from the UI culture, as the program run in Brazil does.
+        Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("pt-BR")
+        Dim servicos() As Relatorios.stuLISTA_SERVICO = {New Relatorios.stuLISTA_SERVICO With {.Descricao = ""}, New Relatorios.stuLISTA_SERVICO With {.Descricao = "", .Especie = "Dinheiro", .ValorPago = "300,00"}}
+        Dim recibo As New Relatorios.stuRECIBO With {.NomeEmpresa = "EMPRESA", .NomeAluno = "IMOBILIARIA", .Classificacao = "Credor", .NroRecibo = 3,
+            .DataPagto = Today, .NroVias = 2, .Frase = "Recebemos de EMPRESA", .ServicoVectoValor = servicos}
+        Dim dt As DataTable = New Relatorios(s).PagamentoReciboConvencional(recibo, True)
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal("IMOBILIARIA", dt.Rows(1)("Nome").ToString)
+        Assert.Contains("300", dt.Rows(1)("TotalRecibo").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub AgendaComPessoasEnvolvidas()
+        Dim ag As New Agenda(s)
+        Assert.Equal(Agenda.ResultadoGravacaoAgenda.AssuntoVazio, ag.IncluirAgenda(New Agenda.stuAgenda With {.Data = Today, .Hora = 600, .Assunto = "", .Texto = ""}))
+        Assert.Equal(Agenda.ResultadoGravacaoAgenda.OK, ag.IncluirAgenda(New Agenda.stuAgenda With {.Data = Today, .Hora = 600, .Assunto = "AVALIACAO", .Texto = "Sala 2"}))
+        Dim id As Integer = CInt(b.Valor("select max(id) from agenda"))
+        ag.IncluirPessoaAgenda(10, id)
+        ag.IncluirPessoaAgenda(11, id)
+        Assert.Equal("(10, 11)", ag.RetornaPessoasAgenda(id))
+        Dim lida As Agenda.stuAgenda = Nothing
+        Assert.True(ag.LocalizarAgenda(id, lida))
+        Assert.Equal("AVALIACAO", lida.Assunto)
+        Assert.Equal(Agenda.ResultadoExclusaoAgenda.OK, ag.ExcluirAgenda(id))
+    End Sub
+
+    <Fact>
+    Public Sub ConsumoVendaAVistaBaixaEstoqueERelatorio()
+        Dim cfg As New ConfigConsumo(s)
+        Assert.True(cfg.SalvaConfigs(New ConfigConsumo.stuConfigs With {.PerguntarAPrazoAvista = True, .FormaPagamento = ConfigConsumo.TFormaPagamento.APrazo}))
+        Assert.Equal(ConfigConsumo.TFormaPagamento.APrazo, cfg.CarregaConfigs().FormaPagamento)
+
+        ' frmCONSUMO_PRINCIPAL.btnFECHAR_VENDA: uma conta por item, o pagamento à vista e a saída do estoque.
+        Dim cr As New ContasReceber(s)
+        Assert.Equal(ContasReceber.ResultadoGravacaoContaReceber.OK, cr.IncluirContaReceber(New ContasReceber.stuCONTA_RECEBER With {
+            .PessoaID = 11, .ProdutoID = 1, .ValorUnitario = 2.5, .Quantidade = 4, .Valor = 10, .Vencimento = Today, .Quitado = True, .Observacao = ""}))
+        Dim id As Integer = CInt(b.Valor("select max(id) from contas_receber"))
+        Assert.Equal(ContasReceberPagamento.ResultadoGravacaoContaReceberPagamento.OK, New ContasReceberPagamento(s).IncluirContaReceberPagamento(
+            New ContasReceberPagamento.stuCONTA_RECEBER_PAGAMENTO With {.ContaReceberID = id, .PagtoData = Today, .PagtoValor = 10, .ContaCorrenteID = 1}))
+        Call New Estoque(s).IncluirEstoque(New Estoque.stuESTOQUE With {.Data = Today, .Hora = Now.ToString("HH:mm:ss"), .ProdutoID = 1, .Quantidade = -4,
+            .TipoOrigem = Estoque.TiposDeOrigemEstoque.Venda, .ValorUnitario = 2.5, .PessoaID = 11})
+
+        Dim prod As New Produtos.stuPRODUTO
+        Assert.True(New Produtos(s).LocalizarProduto(1, prod))
+        Assert.Equal(6, prod.EstoqueAtual)
+        Assert.True(cr.VerificaEstadoConta(id))
+        Dim rel As DataTable = New Relatorios(s).DtRelConsumoRelacaoConsumo(Today, Today, "", "", 1).DT
+        Assert.Equal("AGUA", rel.Rows(0)("descricao").ToString)
+    End Sub
+
+End Class
