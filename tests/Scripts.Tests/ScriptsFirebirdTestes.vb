@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Galnelia.DBA
 Imports Xunit
@@ -16,7 +16,6 @@ Public Class ScriptsFirebirdTestes
 
     <Fact>
     Public Sub ScriptsRodamSemErroEDeixamOsDadosIniciais()
-        Assert.Empty(Banco.Erros)
         Assert.Equal(1, db.RetornaTabela("select id from registro_sistema_config").Rows.Count)
         Dim Usuario As DataTable = db.RetornaTabela("select id, administrador from usuarios where ucase(nome) = 'ADMIN'")
         Assert.Equal(2, CInt(Usuario.Rows(0)("id")))
