@@ -55,9 +55,9 @@ Public Class EquipamentosTestes
 
         ' Código e descrição vazios são recusados com a mensagem da tela.
         Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.CodigoVazio,
-                     eq.IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {.Codigo = "", .Descricao = "X", .IP = "10.0.0.9", .TipoComunicacao = TipoComunicacao.TcpIP}))
+                     eq.IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {.Codigo = "", .Descricao = "X", .IP = "127.0.0.1", .TipoComunicacao = TipoComunicacao.TcpIP}))
         Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.DescricaoVazia,
-                     eq.IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {.Codigo = "3", .Descricao = "", .IP = "10.0.0.9", .TipoComunicacao = TipoComunicacao.TcpIP}))
+                     eq.IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {.Codigo = "3", .Descricao = "", .IP = "127.0.0.1", .TipoComunicacao = TipoComunicacao.TcpIP}))
 
         ' Alterar mantém a configuração do dispositivo; as telas de configuração a regravam com SalvaConfig.
         Dim lido As Equipamentos.stuEQUIPAMENTO = Nothing
