@@ -62,7 +62,9 @@ Partial Public Class frmUSUARIOS
         Me.dgvGRADE.Columns(2).Width = 80
         Me.dgvGRADE.Columns(3).Width = 150
 
-        If (DLLSessao.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.SqlServer) Then
+        If (DLLSessao.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.SqlServer) Or _
+           (DLLSessao.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.FirebirdServer) Or _
+           (DLLSessao.TipoBancoDeDados = Galnelia.Comum.TiposBancoDeDados.FirebirdServer) Then
             ' Substitui o CheckBoxColumn para o colocado pela interface do Linear das versões antigas
             Dim coluna As New DataGridViewCheckBoxColumn
             coluna.DataPropertyName = "administrador"
