@@ -404,7 +404,8 @@ Partial Public Class frmPRINCIPAL
             Call System.Diagnostics.Process.Start("""" & DLLSessao.CaminhoApp & "AcademiaNet_SOnline_Agente.exe""", "1")
 
         Catch ex As Exception
-
+            ' Without the Online service's agent beside the program, the communication runs here.
+            Abre_Form(frmONLINE)
         End Try
 
     End Sub

@@ -2,18 +2,19 @@ Imports FirebirdSql.Data.FirebirdClient
 Imports Galnelia.Comum
 Imports Galnelia.Academia
 Imports Simuladores
+Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
 ''' Uma catraca Digicon MCA Net online em 127.0.0.1, gravada como o cadastro de equipamentos a grava,
 ''' com o simulador do terminal escutando na porta da sua configuração; a comunicação online iniciada
-''' como o serviço Online e o "Ligar Online" do 001 a iniciam (ComunicacaoOnline.Iniciar(0)).
+''' como o serviço Online a inicia (ComunicacaoOnline.Iniciar(0)) e pelo "Ligar Online" do 001.
 ''' </summary>
 Public Class AcessoCatracaTestes
 
-    <Fact>
-    Public Sub CatracaMcaNetLiberaQuemPodeENegaOBloqueadoEODesconhecido()
-        Dim conexao As String = BancoTeste.CriaBanco("catraca")
+    ''' <summary>O banco de cada teste: a catraca numa porta livre e as pessoas 2001 (liberada), 2002 (bloqueada) e 2003 (sem horário).</summary>
+    Private Function Prepara(ByRef conexao As String, ByRef porta As Integer, ByRef equipamentoID As Integer, ByRef pessoas() As Integer) As Sessao
+        conexao = BancoTeste.CriaBanco("catraca")
         Dim sessao As New Sessao()
         sessao.TipoSistema = TiposSistema.AcademiaNet
         sessao.CaminhoApp = AppDomain.CurrentDomain.BaseDirectory
@@ -25,7 +26,7 @@ Public Class AcessoCatracaTestes
         sessao.SalvarConfig("IPServidorOnline", "127.0.0.1:" & PortaLivre().ToString)
 
         ' A porta do MCA Net é um Short na configuração: uma livre abaixo de 32768.
-        Dim porta As Integer = 3000
+        porta = 3000
         Do Until PortaLivre(porta)
             porta += 1
         Loop
@@ -39,12 +40,19 @@ Public Class AcessoCatracaTestes
             .Config = mca.RetornaString(cfg)}
         Dim objEQP As New Equipamentos(sessao)
         Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.OK, objEQP.IncluirEquipamento(eqp))
-        Dim equipamentoID As Integer = objEQP.RetornaID("CATRACA MCA")
+        equipamentoID = objEQP.RetornaID("CATRACA MCA")
 
         Dim nivel As Integer = Insere(conexao, "insert into niveis (descricao, usar_rota, rota_sem_funcao) values ('LIVRE', 0, 0) returning id")
         Insere(conexao, "insert into niveis_itens (nivel_id, equipamento_id, horario_id) values (" & nivel & ", " & equipamentoID & ", 1) returning id")
-        Dim liberado As Integer = Pessoa(conexao, "2001", 0, nivel)
-        Dim bloqueado As Integer = Pessoa(conexao, "2002", 1, nivel)
+        Dim semHorario As Integer = Insere(conexao, "insert into horarios (nome) values ('NENHUM PERIODO') returning id")
+        pessoas = {Pessoa(conexao, "2001", 0, 1, nivel), Pessoa(conexao, "2002", 1, 1, nivel), Pessoa(conexao, "2003", 0, semHorario, nivel)}
+        Return sessao
+    End Function
+
+    <Fact>
+    Public Sub CatracaMcaNetLiberaQuemPodeENegaOBloqueadoEODesconhecido()
+        Dim conexao As String = Nothing, porta, equipamentoID As Integer, pessoas() As Integer = Nothing
+        Dim sessao As Sessao = Prepara(conexao, porta, equipamentoID, pessoas)
 
         Dim comunicacao As New ComunicacaoOnline(sessao, False)
         Using terminal As New SimuladorMcaNet(porta)
@@ -57,13 +65,13 @@ Public Class AcessoCatracaTestes
                 Assert.NotNull(r)
                 Assert.Equal(CByte(TiposRespostaOnline.Entrada), r.Sentido)
                 Assert.Contains("LIBERADO", r.Mensagem)
-                AssertAcesso(sessao, liberado, equipamentoID, 0)
+                AssertAcesso(sessao, pessoas(0), equipamentoID, 0)
 
                 r = terminal.PassaCartao("2002")
                 Assert.NotNull(r)
                 Assert.Equal(CByte(TiposRespostaOnline.Negado), r.Sentido)
                 Assert.Contains("Pessoa bloqueada", r.Mensagem, StringComparison.OrdinalIgnoreCase)
-                AssertAcesso(sessao, bloqueado, equipamentoID, 1)
+                AssertAcesso(sessao, pessoas(1), equipamentoID, 1)
 
                 r = terminal.PassaCartao("999999")
                 Assert.NotNull(r)
@@ -75,6 +83,62 @@ Public Class AcessoCatracaTestes
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Movimentações > Controle de Acesso > Ligar Online do 001: sem o agente do serviço Online ao lado do
+    ''' programa, o frmONLINE liga a comunicação e mostra cada passagem.
+    ''' </summary>
+    <Fact>
+    Public Sub LigarOnlineDo001AbreAComunicacaoEMostraOAcesso()
+        Dim conexao As String = Nothing, porta, equipamentoID As Integer, pessoas() As Integer = Nothing
+        Dim sessao As Sessao = Prepara(conexao, porta, equipamentoID, pessoas)
+        ' Sem a janela principal aberta, a tela não pode ser filha MDI dela: o Abre_Form a abre sozinha, como fora do SistemaPrincipal.
+        Dim programa As Reflection.Assembly = GetType(Galnelia.AcademiaWinforms.frmPRINCIPAL).Assembly
+        programa.GetType("Galnelia.AcademiaWinforms.modPRINCIPAL").GetField("DLLSessao").SetValue(Nothing, sessao)
+
+        Using terminal As New SimuladorMcaNet(porta)
+            terminal.Escutar()
+            Try
+                Dim principal As New Galnelia.AcademiaWinforms.frmPRINCIPAL
+                GetType(Galnelia.AcademiaWinforms.frmPRINCIPAL).GetMethod("mnu2ONLINE_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                    Invoke(principal, {Nothing, EventArgs.Empty})
+                Dim monitor As Form = Application.OpenForms("frmONLINE")
+                Assert.NotNull(monitor)
+                Assert.True(terminal.AguardaComputador(30), "o Ligar Online não conectou ao terminal")
+
+                Dim liberacao As Control = monitor.Controls.Find("txtLIBERACAO", True)(0)
+                Dim r As SimuladorMcaNet.Resposta = Passa(terminal, "2001")
+                Assert.True(r.Liberado)
+                Assert.Equal("Entrada", liberacao.Text)
+                AssertAcesso(sessao, pessoas(0), equipamentoID, 0)
+
+                r = Passa(terminal, "2003")
+                Assert.Equal(CByte(TiposRespostaOnline.Negado), r.Sentido)
+                Assert.Contains("Fora do hor", r.Mensagem, StringComparison.OrdinalIgnoreCase)
+                Assert.Equal("Acesso negado", liberacao.Text)
+                AssertAcesso(sessao, pessoas(2), equipamentoID, 1)
+
+                monitor.Close()
+                principal.Dispose()
+            Finally
+                BancoTeste.ApagaBanco(conexao)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>O frmONLINE mostra a passagem pela thread da tela: ela é atendida enquanto o terminal espera a resposta.</summary>
+    Private Function Passa(ByVal terminal As SimuladorMcaNet, ByVal Cartao As String) As SimuladorMcaNet.Resposta
+        Dim passagem As Task(Of SimuladorMcaNet.Resposta) = Task.Run(Function() terminal.PassaCartao(Cartao))
+        Dim limite As Date = Now.AddSeconds(30)
+        Do Until passagem.IsCompleted OrElse Now > limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Application.DoEvents()
+        Assert.True(passagem.IsCompleted, "o terminal não teve resposta para " & Cartao)
+        Assert.NotNull(passagem.Result)
+        Return passagem.Result
+    End Function
+
     Private Sub AssertAcesso(ByVal sessao As Sessao, ByVal PessoaID As Integer, ByVal EquipamentoID As Integer, ByVal Negado As Integer)
         Dim acessos As DataTable = New Consultas(sessao).RetornaTabela("select equipamento_id, negado from eventos_acessos where pessoa_id = " & PessoaID, 0, False)
         Assert.Equal(1, acessos.Rows.Count)
@@ -82,9 +146,9 @@ Public Class AcessoCatracaTestes
         Assert.Equal(Negado, CInt(acessos.Rows(0)("negado")))
     End Sub
 
-    Private Function Pessoa(ByVal conexao As String, ByVal Cartao As String, ByVal Estado As Integer, ByVal NivelID As Integer) As Integer
+    Private Function Pessoa(ByVal conexao As String, ByVal Cartao As String, ByVal Estado As Integer, ByVal HorarioID As Integer, ByVal NivelID As Integer) As Integer
         Return Insere(conexao, "insert into pessoas (estado, n_identificador, nome, classificacao_id, horario_id, nivel_id, master, ultimo_acesso_entrada, liberacao_imediata) " &
-                      "values (" & Estado & ", '" & Cartao & "', 'PESSOA " & Cartao & "', 1, 1, " & NivelID & ", 0, 0, 0) returning id")
+                      "values (" & Estado & ", '" & Cartao & "', 'PESSOA " & Cartao & "', 1, " & HorarioID & ", " & NivelID & ", 0, 0, 0) returning id")
     End Function
 
     Private Function Insere(ByVal conexao As String, ByVal sql As String) As Integer
