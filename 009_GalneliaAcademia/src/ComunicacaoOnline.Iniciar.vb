@@ -43,7 +43,14 @@ Partial Public Class ComunicacaoOnline
 
                 ' Objetos que atendem varios equipamentos iniciam uma vez, depois de receber todos
                 If objTOPDATA IsNot Nothing Then
-                    Dim thrTOPDATA As New System.Threading.Thread(AddressOf objTOPDATA.IniciarOnline)
+                    ' Um erro na thread (a EasyInner.dll ausente) vira GerouException em vez de encerrar o programa
+                    Dim thrTOPDATA As New System.Threading.Thread(Sub()
+                                                                      Try
+                                                                          objTOPDATA.IniciarOnline()
+                                                                      Catch ex As Exception
+                                                                          RaiseEvent GerouException(ex)
+                                                                      End Try
+                                                                  End Sub)
                     thrTOPDATA.IsBackground = True
                     thrTOPDATA.Start()
                 End If
@@ -237,6 +244,7 @@ Partial Public Class ComunicacaoOnline
             AddHandler objT.GirouBraco, AddressOf objTEC_Girou
             AddHandler objT.DepositouCartaoCofre, AddressOf objTEC_DepositouCartao
             objT.InformaEquipamento(stuEQP)
+            objT.ParametrosConfiguracao = TecnibraTCAIHM.RetornaConfig(If(stuEQP.Config, ""))
             objTEC.Add(objT)
             If objT.ParametrosConfiguracao.BiometriaOnline <> TecnibraTCAIHM.tBiometriaOnline.Desativada Then
                 bioOnlineTecnibraIHM = True

@@ -54,7 +54,12 @@ Public Class AcessoCatracaTestes
         Dim conexao As String = Nothing, porta, equipamentoID As Integer, pessoas() As Integer = Nothing
         Dim sessao As Sessao = Prepara(conexao, porta, equipamentoID, pessoas)
 
+        ' Uma Inner (Topdata) online ao lado, sem a EasyInner.dll aqui: a comunicação avisa o erro e a catraca segue.
+        Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.OK, New Equipamentos(sessao).IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {
+            .Codigo = "2", .Descricao = "TOPDATA PORTARIA", .Tipo = 5, .Online = True, .TipoComunicacao = TipoComunicacao.TcpIP, .IP = "127.0.0.2", .Config = ""}))
         Dim comunicacao As New ComunicacaoOnline(sessao, False)
+        Dim erros As New Concurrent.ConcurrentQueue(Of String)
+        AddHandler comunicacao.GerouException, Sub(ex As Exception) erros.Enqueue(ex.Message)
         Using terminal As New SimuladorMcaNet(porta)
             terminal.Escutar()
             Try
@@ -76,6 +81,7 @@ Public Class AcessoCatracaTestes
                 r = terminal.PassaCartao("999999")
                 Assert.NotNull(r)
                 Assert.False(r.Liberado)
+                Assert.Contains(erros, Function(m) m.Contains("EasyInner.dll"))
             Finally
                 comunicacao.Finalizar(0)
                 BancoTeste.ApagaBanco(conexao)
