@@ -1,4 +1,3 @@
-Imports FirebirdSql.Data.FirebirdClient
 Imports Galnelia.Comum
 Imports Galnelia.Academia
 Imports Simuladores
@@ -42,9 +41,9 @@ Public Class AcessoCatracaTestes
         Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.OK, objEQP.IncluirEquipamento(eqp))
         equipamentoID = objEQP.RetornaID("CATRACA MCA")
 
-        Dim nivel As Integer = Insere(conexao, "insert into niveis (descricao, usar_rota, rota_sem_funcao) values ('LIVRE', 0, 0) returning id")
-        Insere(conexao, "insert into niveis_itens (nivel_id, equipamento_id, horario_id) values (" & nivel & ", " & equipamentoID & ", 1) returning id")
-        Dim semHorario As Integer = Insere(conexao, "insert into horarios (nome) values ('NENHUM PERIODO') returning id")
+        Dim nivel As Integer = BancoTeste.Insere(conexao, "insert into niveis (descricao, usar_rota, rota_sem_funcao) values ('LIVRE', 0, 0) returning id")
+        BancoTeste.Insere(conexao, "insert into niveis_itens (nivel_id, equipamento_id, horario_id) values (" & nivel & ", " & equipamentoID & ", 1) returning id")
+        Dim semHorario As Integer = BancoTeste.Insere(conexao, "insert into horarios (nome) values ('NENHUM PERIODO') returning id")
         pessoas = {Pessoa(conexao, "2001", 0, 1, nivel), Pessoa(conexao, "2002", 1, 1, nivel), Pessoa(conexao, "2003", 0, semHorario, nivel)}
         Return sessao
     End Function
@@ -153,17 +152,8 @@ Public Class AcessoCatracaTestes
     End Sub
 
     Private Function Pessoa(ByVal conexao As String, ByVal Cartao As String, ByVal Estado As Integer, ByVal HorarioID As Integer, ByVal NivelID As Integer) As Integer
-        Return Insere(conexao, "insert into pessoas (estado, n_identificador, nome, classificacao_id, horario_id, nivel_id, master, ultimo_acesso_entrada, liberacao_imediata) " &
+        Return BancoTeste.Insere(conexao, "insert into pessoas (estado, n_identificador, nome, classificacao_id, horario_id, nivel_id, master, ultimo_acesso_entrada, liberacao_imediata) " &
                       "values (" & Estado & ", '" & Cartao & "', 'PESSOA " & Cartao & "', 1, " & HorarioID & ", " & NivelID & ", 0, 0, 0) returning id")
-    End Function
-
-    Private Function Insere(ByVal conexao As String, ByVal sql As String) As Integer
-        Using c As New FbConnection(conexao)
-            c.Open()
-            Using cmd As New FbCommand(sql, c)
-                Return CInt(cmd.ExecuteScalar())
-            End Using
-        End Using
     End Function
 
     Private Function PortaLivre(ByVal porta As Integer) As Boolean

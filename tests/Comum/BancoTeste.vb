@@ -40,6 +40,16 @@ Public Module BancoTeste
         Return StringConexao(arquivo)
     End Function
 
+    ''' <summary>Runs an insert that ends in "returning id" and gives back the id.</summary>
+    Public Function Insere(ByVal conexao As String, ByVal sql As String) As Integer
+        Using c As New FirebirdSql.Data.FirebirdClient.FbConnection(conexao)
+            c.Open()
+            Using cmd As New FirebirdSql.Data.FirebirdClient.FbCommand(sql, c)
+                Return CInt(cmd.ExecuteScalar())
+            End Using
+        End Using
+    End Function
+
     Public Sub ApagaBanco(ByVal conexao As String)
         FirebirdSql.Data.FirebirdClient.FbConnection.ClearAllPools()
         FirebirdSql.Data.FirebirdClient.FbConnection.DropDatabase(conexao)

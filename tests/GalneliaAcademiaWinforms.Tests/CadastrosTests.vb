@@ -4,29 +4,10 @@ Imports Xunit
 
 ''' <summary>Um banco novo para cada grupo de telas do menu Cadastros, com a sessão do usuário 1.</summary>
 Public Class BancoCadastros
-    Implements IDisposable
-
-    Public ReadOnly Conexao As String = BancoTeste.CriaBanco("cadastros")
-    Public ReadOnly Sessao As New Sessao()
+    Inherits BancoSessao
 
     Public Sub New()
-        Sessao.TipoSistema = TiposSistema.SistemaPrincipal
-        Sessao.CaminhoApp = IO.Path.GetTempPath()
-        Sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
-        Sessao.ConexaoBancoDeDados = Conexao
-        Dim u As New Usuarios.stuUSUARIOS
-        u.ID = 1
-        u.Administrador = True
-        Sessao.DadosUsuario = u
-    End Sub
-
-    ''' <summary>Um id existente de uma tabela de apoio, pela consulta que as telas usam nas combos.</summary>
-    Public Function Id(ByVal Sql As String) As Integer
-        Return CInt(New Consultas(Sessao).RetornaTabela(Sql, 0, False).Rows(0)(0))
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        BancoTeste.ApagaBanco(Conexao)
+        MyBase.New("cadastros")
     End Sub
 End Class
 

@@ -4,17 +4,10 @@ Imports Xunit
 
 ''' <summary>Um banco novo para as telas de Manutenções > Equipamentos e Controle de Acesso, com o usuário 1.</summary>
 Public Class BancoEquipamentos
-    Implements IDisposable
-
-    Public ReadOnly Conexao As String = BancoTeste.CriaBanco("equipamentos")
-    Public ReadOnly Sessao As New Sessao()
+    Inherits BancoSessao
 
     Public Sub New()
-        Sessao.TipoSistema = TiposSistema.SistemaPrincipal
-        Sessao.CaminhoApp = IO.Path.GetTempPath()
-        Sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
-        Sessao.ConexaoBancoDeDados = Conexao
-        Sessao.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
+        MyBase.New("equipamentos")
     End Sub
 
     ''' <summary>Grava um equipamento como o frmEQUIPAMENTOS_DADOS e devolve o id.</summary>
@@ -25,10 +18,6 @@ Public Class BancoEquipamentos
         Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.OK, eq.IncluirEquipamento(d))
         Return eq.RetornaID(Descricao)
     End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        BancoTeste.ApagaBanco(Conexao)
-    End Sub
 End Class
 
 ''' <summary>Manutenções > Equipamentos: cadastro e configurações, agendamento, funções, mensagens, câmeras, especiais; Receber de Arquivo.</summary>

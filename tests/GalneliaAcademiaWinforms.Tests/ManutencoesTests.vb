@@ -4,19 +4,14 @@ Imports Xunit
 
 ''' <summary>Um banco novo para o menu Manutenções, com a sessão do usuário 1 e conexao_db.ini numa pasta própria.</summary>
 Public Class BancoManutencoes
-    Implements IDisposable
+    Inherits BancoSessao
 
-    Public ReadOnly Conexao As String = BancoTeste.CriaBanco("manutencoes")
-    Public ReadOnly Sessao As New Sessao()
     Public ReadOnly Pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "manut_" & Guid.NewGuid().ToString("N").Substring(0, 8))
 
     Public Sub New()
+        MyBase.New("manutencoes")
         IO.Directory.CreateDirectory(IO.Path.Combine(Pasta, "fotos"))
-        Sessao.TipoSistema = TiposSistema.SistemaPrincipal
         Sessao.CaminhoApp = Pasta & "/"
-        Sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
-        Sessao.ConexaoBancoDeDados = Conexao
-        Sessao.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
 
         ' ExecutaBackup reads the database's file name and login from conexao_db.ini, as the program does.
         Dim ini As New FirebirdSql.Data.FirebirdClient.FbConnectionStringBuilder(Conexao)
@@ -25,12 +20,8 @@ Public Class BancoManutencoes
             .Senha = ini.Password, .NomeBanco = ini.Database}, Sessao.CaminhoApp & "conexao_db.ini")
     End Sub
 
-    Public Function Valor(ByVal Sql As String) As Object
-        Return New Consultas(Sessao).RetornaTabela(Sql, 0, False).Rows(0)(0)
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        BancoTeste.ApagaBanco(Conexao)
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         IO.Directory.Delete(Pasta, True)
     End Sub
 End Class

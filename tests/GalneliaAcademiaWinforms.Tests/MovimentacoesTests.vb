@@ -5,17 +5,10 @@ Imports Xunit
 ''' <summary>Um banco novo para o menu Movimentações e o módulo Consumo: empresa 1, duas pessoas, um serviço
 ''' mensal, um produto e uma conta corrente que gera boletos com o layout "REMESSA".</summary>
 Public Class BancoMovimentacoes
-    Implements IDisposable
-
-    Public ReadOnly Conexao As String = BancoTeste.CriaBanco("movimentacoes")
-    Public ReadOnly Sessao As New Sessao()
+    Inherits BancoSessao
 
     Public Sub New()
-        Sessao.TipoSistema = TiposSistema.SistemaPrincipal
-        Sessao.CaminhoApp = IO.Path.GetTempPath()
-        Sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
-        Sessao.ConexaoBancoDeDados = Conexao
-        Sessao.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
+        MyBase.New("movimentacoes")
         Executa("insert into classificacoes (id, descricao) values (2, 'ALUNOS')",
                 "insert into pessoas (id, nome, classificacao_id, empresa_id, estado, gerar_boleto_auto) values (10, 'ANA', 2, 1, 0, 0)",
                 "insert into pessoas (id, nome, classificacao_id, empresa_id, estado, gerar_boleto_auto) values (11, 'BRUNO', 2, 1, 0, 0)",
@@ -38,14 +31,6 @@ Public Class BancoMovimentacoes
                 End Using
             Next
         End Using
-    End Sub
-
-    Public Function Valor(ByVal Sql As String) As Object
-        Return New Consultas(Sessao).RetornaTabela(Sql, 0, False).Rows(0)(0)
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        BancoTeste.ApagaBanco(Conexao)
     End Sub
 End Class
 

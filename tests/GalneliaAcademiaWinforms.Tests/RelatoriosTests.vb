@@ -11,20 +11,14 @@ Imports Xunit
 ''' e um veículo de cada.
 ''' </summary>
 Public Class BancoRelatorios
-    Implements IDisposable
+    Inherits BancoSessao
 
     Public Shared ReadOnly Dia As New Date(2024, 3, 15)
-    Public ReadOnly Conexao As String = BancoTeste.CriaBanco("relatorios")
-    Public ReadOnly Sessao As New Sessao()
     Public ReadOnly Pessoas As New List(Of Integer)
     Public ReadOnly ContaCorrente As Integer
 
     Public Sub New()
-        Sessao.TipoSistema = TiposSistema.SistemaPrincipal
-        Sessao.CaminhoApp = IO.Path.GetTempPath()
-        Sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
-        Sessao.ConexaoBancoDeDados = Conexao
-        Sessao.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
+        MyBase.New("relatorios")
 
         Dim equip As Integer = Insere("equipamentos", "codigo", "01", "descricao", "CATRACA RELATORIO", "tipo", 0)
         Dim camera As Integer = Insere("cameras", "descricao", "CAMERA RELATORIO")
@@ -71,10 +65,6 @@ Public Class BancoRelatorios
             End Using
         End Using
     End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        BancoTeste.ApagaBanco(Conexao)
-    End Sub
 End Class
 
 ''' <summary>Cada relatório do menu Relatórios, pela função de Relatorios que a sua tela chama, até o texto do relatório.</summary>
