@@ -4,8 +4,8 @@ Imports Galnelia.Academia
 Imports Stimulsoft.Report
 
 ''' <summary>
-''' Relatório dos acessos de um dia: a listagem (retrato ou paisagem) de Relatorios.DtAcessosDiario, ou a
-''' folha de presença (entradas e saídas em pares, com o tempo de cada pessoa) de DtAcessosDiarioRelPresenca.
+''' Report of one day's accesses: the listing (portrait or landscape) from Relatorios.DtAcessosDiario, or the
+''' attendance sheet (entries and exits in pairs, with each person's time) from DtAcessosDiarioRelPresenca.
 ''' </summary>
 Public Class frmACESSODIARIO
 
@@ -28,8 +28,8 @@ Public Class frmACESSODIARIO
         EncheComboClassificacoes(cboCLASSIFICACAO)
         EncheListaEquipamentos(lstEQUIPAMENTOS)
 
-        ' A posição de cada item é o valor que DtAcessosDiario recebe: tipo 1 negados, 2 permitidos;
-        ' sentido 1 entrada, 2 saída, 3 bilhetes.
+        ' Each item's position is the value DtAcessosDiario receives: tipo 1 denied, 2 allowed;
+        ' sentido 1 entry, 2 exit, 3 tickets.
         cboTIPO.DataSource = New String() {DLLSessao.TraduzPalavra("Todos"), DLLSessao.TraduzPalavra("Bloqueados"), DLLSessao.TraduzPalavra("Liberados")}
         cboSENTIDO.DataSource = New String() {DLLSessao.TraduzPalavra("Todos"), DLLSessao.TraduzPalavra("Entradas"), DLLSessao.TraduzPalavra("Saídas"), DLLSessao.TraduzPalavra("Registros")}
 
@@ -52,12 +52,12 @@ Public Class frmACESSODIARIO
         End With
     End Sub
 
-    ''' <summary>Paisagem vale só para a listagem; totais e incompletos, só para a presença.</summary>
+    ''' <summary>Landscape applies only to the listing; totals and incomplete ones, only to the attendance sheet.</summary>
     Private Sub AjustaModelo()
         chkPAISAGEM.Enabled = optLISTAGEM.Checked
         chkSOMENTE_TOTAIS.Enabled = optPRESENCA.Checked
         chkSOMENTE_INCOMPLETOS.Enabled = optPRESENCA.Checked
-        ' A presença conta só os acessos liberados, em todos os sentidos.
+        ' The attendance sheet counts only the allowed accesses, in every direction.
         cboTIPO.Enabled = optLISTAGEM.Checked
         cboSENTIDO.Enabled = optLISTAGEM.Checked
         If Not chkPAISAGEM.Enabled Then chkPAISAGEM.Checked = False
@@ -101,7 +101,7 @@ Public Class frmACESSODIARIO
 
         Equipamentos = String.Join(",", ItensMarcados(lstEQUIPAMENTOS))
 
-        'Subtítulo com os filtros usados
+        'Subtitle with the filters used
         Subtitulo.Append(DLLSessao.TraduzPalavra("Data")).Append(": ").Append(Data.ToString("dd/MM/yyyy")).Append(". ")
         If HoraIni <> "" Then
             Subtitulo.Append(DLLSessao.TraduzPalavra("Horário")).Append(": ").Append(HoraIni).Append(" ").Append(DLLSessao.TraduzPalavra("até").ToLower).Append(" ").Append(HoraFim).Append(". ")

@@ -4,8 +4,8 @@ Imports Galnelia.Academia
 Imports Stimulsoft.Report
 
 ''' <summary>
-''' Relatório dos acessos de um período por equipamento (Relatorios.DtAcessosEquipamentos), em ordem de
-''' data e hora, opcionalmente só os liberados e agrupado por classificação.
+''' Report of a period's accesses by equipment (Relatorios.DtAcessosEquipamentos), in order of
+''' date and time, optionally only the allowed ones and grouped by classification.
 ''' </summary>
 Public Class frmACESSOEQUIP
 
@@ -63,7 +63,7 @@ Public Class frmACESSOEQUIP
         Using report As New StiReport
             report.Load(My.Resources.rel_acessos_equipamentos)
             If chkAGRUPAR_CLASSIF.Checked Then
-                ' Agrupado, a ordem é a da classificação e, dentro dela, a de data e hora.
+                ' Grouped, the order is the classification's and, within it, date and time.
                 Dados.DT.DefaultView.Sort = "nome_classif, data, hora"
                 Dados.DT = Dados.DT.DefaultView.ToTable
             End If

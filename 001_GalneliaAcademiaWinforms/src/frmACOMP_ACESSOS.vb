@@ -2,10 +2,10 @@ Imports Galnelia.Comum
 Imports Galnelia.Academia
 
 ''' <summary>
-''' Acompanhamento dos acessos: os últimos acessos confirmados e os eventos do sistema, mais novos no
-''' topo; com "Atualizar automaticamente" a grade recebe a cada 3 segundos o que chegou depois
-''' (Relatorios.dtAcompanhamentos / AcompanhamentosDtAvisos). Um acesso liberado de quem tem mensagem
-''' de aviso mostra essa mensagem. Também aberto das Plantas Baixas, já com o equipamento escolhido.
+''' Access monitoring: the latest confirmed accesses and the system events, newest at the
+''' top; with "Atualizar automaticamente" the grid receives every 3 seconds what arrived since
+''' (Relatorios.dtAcompanhamentos / AcompanhamentosDtAvisos). An allowed access of someone with a notice
+''' message shows that message. Also opened from the floor plans, with the equipment already chosen.
 ''' </summary>
 Public Class frmACOMP_ACESSOS
 
@@ -32,7 +32,7 @@ Public Class frmACOMP_ACESSOS
         Atualiza()
     End Sub
 
-    ''' <summary>Marca só o equipamento pedido e recarrega a grade com os acessos dele.</summary>
+    ''' <summary>Checks only the requested equipment and reloads the grid with its accesses.</summary>
     Public Sub SelecionaEquipamento(ByVal EquipamentoID As Integer)
         For i As Integer = 0 To lstEQUIPAMENTOS.Items.Count - 1
             lstEQUIPAMENTOS.SetItemChecked(i, CInt(CType(lstEQUIPAMENTOS.Items(i), DataRowView)("id")) = EquipamentoID)
@@ -53,7 +53,7 @@ Public Class frmACOMP_ACESSOS
         Return DLLSessao.LerConfig("UsarMascaraNIdentificador").Equals("True")
     End Function
 
-    ''' <summary>Carrega de novo os últimos acessos e eventos com os filtros da tela.</summary>
+    ''' <summary>Loads the latest accesses and events again with the screen's filters.</summary>
     Private Sub Atualiza()
         tmrATUALIZA.Enabled = False
         Cursor.Current = Cursors.WaitCursor
@@ -101,7 +101,7 @@ Public Class frmACOMP_ACESSOS
         Try
             Novos = cRel.dtAcompanhamentos(chkNAO_LIBERADOS.Checked, String.Join(",", ItensMarcados(lstEQUIPAMENTOS)),
                                            String.Join(",", ItensMarcados(lstAMBIENTES)), UltimoAcesso, NroRegistros(), True)
-            ' Os novos vêm do mais antigo para o mais novo: o último é o maior id.
+            ' The new ones come from the oldest to the newest: the last one has the highest id.
             If Novos.Rows.Count > 0 Then UltimoAcesso = CInt(Novos.Rows(Novos.Rows.Count - 1)("id"))
             dtGrade = cRel.AcompanhamentosDtAvisos(dtGrade, Novos, UsarMascara(), UltimoRegEvento, NroRegistros())
             If dgvGRADE.DataSource IsNot dtGrade Then MostraGrade()
@@ -111,7 +111,7 @@ Public Class frmACOMP_ACESSOS
         tmrATUALIZA.Enabled = chkATUALIZAR.Checked
     End Sub
 
-    ''' <summary>Um acesso liberado chegou: mostra a mensagem de aviso da pessoa nesse equipamento, se houver.</summary>
+    ''' <summary>An allowed access arrived: shows the person's notice message on that equipment, if any.</summary>
     Private Sub cRel_GeraAviso(ByVal id As Integer) Handles cRel.GeraAviso
         Dim MensagemID As Integer = cRel.AcompanhamentosTestaMostraAviso(id)
         Dim Mensagem As New MensagensEspecificas.stuMensagemEspecifica
@@ -126,7 +126,7 @@ Public Class frmACOMP_ACESSOS
     End Sub
 
     Private Sub dgvGRADE_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvGRADE.CellFormatting
-        ' Negados em vermelho; eventos do sistema em azul, os urgentes em laranja.
+        ' Denied ones in red; system events in blue, the urgent ones in orange.
         Dim Linha As DataRowView = TryCast(dgvGRADE.Rows(e.RowIndex).DataBoundItem, DataRowView)
         If Linha Is Nothing Then Exit Sub
         If Linha.Row.Table.Columns.Contains("urgente") AndAlso Linha("urgente") IsNot DBNull.Value AndAlso CBool(Linha("urgente")) Then

@@ -2,8 +2,8 @@ Imports System.Collections.Generic
 Imports Galnelia.Comum
 
 ''' <summary>
-''' Layouts de exportação de boletos (tabela boletos_layouts): cada layout é o conjunto de comandos
-''' com o mesmo nome, em ordem, divididos em cabeçalho, detalhe e rodapé.
+''' Slip export layouts (table boletos_layouts): each layout is the set of commands
+''' with the same name, in order, split into header, detail and footer.
 ''' </summary>
 Public Class frmBOLETOS_LAYOUTS
 

@@ -28,7 +28,7 @@ Public Class frmCLASSIFICACAO_DADOS
             lblSTATUS.Text = DLLSessao.TraduzPalavra("Editar")
             txtDESCRICAO.Focus()
 
-            ' Testa permissões
+            ' Checks permissions
             Dim Controle As New RestricoesCadastros(DLLSessao)
             btnCONCLUIR.Enabled = Not Controle.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Classificacoes, RestricoesCadastros.TiposAcao.Alterar)
 

@@ -2,8 +2,8 @@ Imports Galnelia.Academia
 Imports Galnelia.Comum
 
 ''' <summary>
-''' Avisos por e-mail (pagamentos em atraso e pessoas sem acesso). As configurações ficam no campo
-''' obs da tarefa agendada EnvioAvisosEmail, que o Gerenciador de Tarefas executa.
+''' E-mail notices (overdue payments and people without access). The settings are kept in the
+''' obs field of the scheduled task EnvioAvisosEmail, which the Task Manager runs.
 ''' </summary>
 Public Class frmCONFIG_AVISOS_EMAIL
 

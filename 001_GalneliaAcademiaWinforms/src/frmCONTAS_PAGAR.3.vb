@@ -119,7 +119,7 @@ Partial Public Class frmCONTAS_PAGAR
     cboVIAS.SelectedIndex = 0
     cboTIPO_IMPRESSAO_RECIBO.SelectedIndex = 0
 
-    ' tipo impressão do painel Imprimir Recibo
+    ' print type of the Imprimir Recibo panel
     cboTIPO_IMPRESSAO.Items.Clear()
     cboTIPO_IMPRESSAO.Items.Add(DLLSessao.TraduzPalavra("Matricial"))
     cboTIPO_IMPRESSAO.Items.Add(DLLSessao.TraduzPalavra("Convencional"))

@@ -45,7 +45,7 @@ Public Class frmEMPRESA_DADOS
             lblSTATUS.Text = DLLSessao.TraduzPalavra("Editar")
             txtNOME.Focus()
 
-            ' Testa permissões
+            ' Checks permissions
             Dim Controle As New RestricoesCadastros(DLLSessao)
             btnCONCLUIR.Enabled = Not Controle.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.Empresas, RestricoesCadastros.TiposAcao.Alterar)
 

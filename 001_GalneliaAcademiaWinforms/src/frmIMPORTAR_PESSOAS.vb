@@ -2,8 +2,8 @@ Imports Galnelia.Academia
 Imports Galnelia.Comum
 
 ''' <summary>
-''' Importa pessoas de um arquivo de colunas fixas com o layout de frmIMPORTAR_PESSOAS_CONFIG. O
-''' arquivo escolhido fica na config ImpPesArquivo, que a importação agendada também lê.
+''' Imports people from a fixed-column file with the layout of frmIMPORTAR_PESSOAS_CONFIG. The
+''' chosen file is kept in the config ImpPesArquivo, which the scheduled import also reads.
 ''' </summary>
 Public Class frmIMPORTAR_PESSOAS
 

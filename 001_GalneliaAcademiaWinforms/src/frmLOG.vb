@@ -1,8 +1,8 @@
 Imports Galnelia.Comum
 
 ''' <summary>
-''' Consulta do log de informações (tabela logs) por usuário e período, e exclusão dos registros até
-''' uma data (somente administradores).
+''' Query of the information log (table logs) by user and period, and deletion of the records up to
+''' a date (administrators only).
 ''' </summary>
 Public Class frmLOG
 

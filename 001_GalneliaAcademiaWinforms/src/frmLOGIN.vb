@@ -95,8 +95,8 @@ Public Class frmLOGIN
   Private Sub EsconderTela()
 
     Me.Visible = False
-    ' Aberta com ShowDialog (Trocar Usuário): escondida a tela termina o diálogo no Windows, mas no
-    ' Mono a janela principal continua desabilitada até o diálogo ser fechado.
+    ' Opened with ShowDialog (Trocar Usuário): on Windows hiding the screen ends the dialog, but on
+    ' Mono the main window stays disabled until the dialog is closed.
     If TelaJaAberta Then Me.Close()
 
     If Not TelaJaAberta Then My.Forms.frmSPLASH.Show() : Application.DoEvents()

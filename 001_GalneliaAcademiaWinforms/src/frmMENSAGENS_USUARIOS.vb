@@ -13,7 +13,7 @@ Public Class frmMENSAGENS_USUARIOS
         AtualizaGrade()
     End Sub
 
-    ' **** MENSAGENS RECEBIDAS PELO USUÁRIO ATUAL, AS MAIS NOVAS PRIMEIRO ****
+    ' **** MESSAGES RECEIVED BY THE CURRENT USER, NEWEST FIRST ****
     Public Sub AtualizaGrade()
         Dim consulta As New Consultas(DLLSessao)
         Dim SQL As New StringBuilder
@@ -27,7 +27,7 @@ Public Class frmMENSAGENS_USUARIOS
 
         dgvGRADE.DataSource = consulta.RetornaSelectComando()
 
-        ' Os índices seguem a ordem do select: id, data, remetente, assunto, lido.
+        ' The indexes follow the order of the select: id, data, remetente, assunto, lido.
         With dgvGRADE
             .Columns(0).Visible = False
             .Columns(4).Visible = False
@@ -39,7 +39,7 @@ Public Class frmMENSAGENS_USUARIOS
             .Columns(3).Width = 260
         End With
 
-        ' As não lidas ficam em negrito.
+        ' Unread ones are in bold.
         For Each row As DataGridViewRow In dgvGRADE.Rows
             If Not CBool(row.Cells(4).Value) Then
                 row.DefaultCellStyle.Font = New Font(dgvGRADE.Font, FontStyle.Bold)
@@ -52,7 +52,7 @@ Public Class frmMENSAGENS_USUARIOS
         If dgvGRADE.Rows.Count = 0 Then txtTEXTO.Clear()
     End Sub
 
-    ' **** MOSTRA O TEXTO DA MENSAGEM ESCOLHIDA E A MARCA COMO LIDA ****
+    ' **** SHOWS THE TEXT OF THE CHOSEN MESSAGE AND MARKS IT AS READ ****
     Private Sub dgvGRADE_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvGRADE.CellClick
         If dgvGRADE.CurrentRow Is Nothing Then Exit Sub
 

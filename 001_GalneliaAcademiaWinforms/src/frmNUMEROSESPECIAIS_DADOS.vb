@@ -1,8 +1,8 @@
 Imports Galnelia.Comum
 
 ''' <summary>
-''' Inclusão e alteração de um número especial. xNUMERO = "" inclui; outro valor é o número gravado
-''' que será alterado.
+''' Adding and editing a special number. xNUMERO = "" adds; any other value is the stored number
+''' that will be edited.
 ''' </summary>
 Public Class frmNUMEROSESPECIAIS_DADOS
 

@@ -1,30 +1,30 @@
 ''' <summary>
-''' Cadastro das perguntas adicionais das pessoas, com a ordem em que aparecem nas respostas.
+''' Register of the people's additional questions, with the order in which they appear in the answers.
 ''' </summary>
 Public Class frmPERGUNTASADICIONAIS
 
     ''' <summary>
-    ''' Evento executado durante o fechamento da tela.
+    ''' Event run while the screen is closing.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub frmPERGUNTASADICIONAIS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' Limpando a memória
+        ' Freeing memory
         GC.Collect()
     End Sub
 
     ''' <summary>
-    ''' Evento executado durante o carregamento da tela.
+    ''' Event run while the screen is loading.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub frmPERGUNTASADICIONAIS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AjustaTela()
         Atualiza_Grade()
     End Sub
 
     ''' <summary>
-    ''' Traduz, posição da tela e restrições de acesso.
+    ''' Translation, screen position and access restrictions.
     ''' </summary>
     Private Sub AjustaTela()
 
@@ -59,7 +59,7 @@ Public Class frmPERGUNTASADICIONAIS
     End Sub
 
     ''' <summary>
-    ''' Permite atualizar a grade com os dados.
+    ''' Refreshes the grid with the data.
     ''' </summary>
     Public Sub Atualiza_Grade()
 
@@ -85,10 +85,10 @@ Public Class frmPERGUNTASADICIONAIS
     End Sub
 
     ''' <summary>
-    ''' Evento executado ao clicar duas vezes na grade de resultados.
+    ''' Event run on a double click on the results grid.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub dgvGRADE_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvGRADE.CellDoubleClick
 
         ' This uses the selected row rather than e.RowIndex, which lets btnALTERAR call it with
@@ -105,28 +105,28 @@ Public Class frmPERGUNTASADICIONAIS
     End Sub
 
     ''' <summary>
-    ''' Evento executado ao clicar no botão para Incluir.
+    ''' Event run on a click on the Incluir button.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub btnINCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnINCLUIR.Click
         Abre_Form(frmPERGUNTASADICIONAIS_DADOS)
     End Sub
 
     ''' <summary>
-    ''' Evento executado ao clicar no botão para Alterar.
+    ''' Event run on a click on the Alterar button.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub btnALTERAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnALTERAR.Click
         dgvGRADE_CellDoubleClick(Nothing, Nothing)
     End Sub
 
     ''' <summary>
-    ''' Evento executado ao clicar no botão para Excluir.
+    ''' Event run on a click on the Excluir button.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub btnEXCLUIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEXCLUIR.Click
 
         ' The password is asked before the selection is checked, so an empty selection still
@@ -180,10 +180,10 @@ Public Class frmPERGUNTASADICIONAIS
     End Sub
 
     ''' <summary>
-    ''' Evento executado ao clicar no botão para incluir questões padrão.
+    ''' Event run on a click on the button to add the standard questions.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub btnPADROES_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPADROES.Click
 
         If Not Testa_Senha(Galnelia.Comum.Usuarios.TipoSenha.Cadastro) Then
@@ -210,10 +210,10 @@ Public Class frmPERGUNTASADICIONAIS
 #Region " Evento dos Botões CIMA/BAIXO "
 
     ''' <summary>
-    ''' Evento executado ao clicar no botão para mudar de posição.
+    ''' Event run on a click on the button to change position.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub btnCIMA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCIMA.Click
 
         If dgvGRADE.SelectedRows.Count = 0 Then Exit Sub
@@ -251,10 +251,10 @@ Public Class frmPERGUNTASADICIONAIS
     End Sub
 
     ''' <summary>
-    ''' Evento executado ao clicar no botão para mudar de posição.
+    ''' Event run on a click on the button to change position.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub btnBAIXO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBAIXO.Click
 
         If dgvGRADE.SelectedRows.Count = 0 Then Exit Sub
@@ -291,19 +291,19 @@ Public Class frmPERGUNTASADICIONAIS
 #End Region
 
     ''' <summary>
-    ''' Evento executado ao clicar no botão para fechar a tela.
+    ''' Event run on a click on the button to close the screen.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub btnFECHAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFECHAR.Click
         Me.Close()
     End Sub
 
     ''' <summary>
-    ''' Evento executado ao pressionar uma tecla no grid.
+    ''' Event run on a key press in the grid.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub dgvGRADE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvGRADE.KeyDown
         ' Checking the button's state means the delete restriction from AjustaTela also blocks the
         ' Delete key.
@@ -315,16 +315,16 @@ Public Class frmPERGUNTASADICIONAIS
     End Sub
 
     ''' <summary>
-    ''' Evento executado ao pesquisar no campo de pesquisa rápida.
+    ''' Event run on a search in the quick search field.
     ''' </summary>
-    ''' <param name="sender">Objeto que causou o evento.</param>
-    ''' <param name="e">Argumentos adicionais do evento.</param>
+    ''' <param name="sender">Object that raised the event.</param>
+    ''' <param name="e">Additional arguments of the event.</param>
     Private Sub txtPESQUISA_RAPIDA_Pesquisa(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPESQUISA_RAPIDA.Pesquisa
         AplicaFiltro()
     End Sub
 
     ''' <summary>
-    ''' Aplica o filtro no grid com as informações da pesquisa rápida.
+    ''' Applies the filter to the grid with the quick search's information.
     ''' </summary>
     Private Sub AplicaFiltro()
         ' This assumes the grid is bound directly to a DataTable, as AtualizaGrade does.

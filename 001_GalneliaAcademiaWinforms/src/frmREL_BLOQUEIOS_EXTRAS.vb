@@ -3,8 +3,8 @@ Imports Galnelia.Academia
 Imports Stimulsoft.Report
 
 ''' <summary>
-''' Relatório dos bloqueios extras de um período, pela data inicial, final ou de vencimento, por
-''' classificação, pessoa ou turma. Relatorios.DtRelBloqueiosExtras preenche o próprio relatório.
+''' Report of a period's extra blocks, by start, end or due date, by
+''' classification, person or class. Relatorios.DtRelBloqueiosExtras fills the report itself.
 ''' </summary>
 Public Class frmREL_BLOQUEIOS_EXTRAS
 
@@ -13,7 +13,7 @@ Public Class frmREL_BLOQUEIOS_EXTRAS
         lblSUBTITULO.Left = lblTITULO.Left + lblTITULO.Width + 5
         Location = New Point(10, 10)
 
-        ' A posição é o Relatorios.TipoDataBloqueiosExtras: 0 data inicial, 1 data final, 2 vencimento.
+        ' The position is Relatorios.TipoDataBloqueiosExtras: 0 start date, 1 end date, 2 due date.
         cboTIPO_DATA.DataSource = New String() {DLLSessao.TraduzPalavra("Data Inicial"), DLLSessao.TraduzPalavra("Data Final"), DLLSessao.TraduzPalavra("Vencimento")}
         EncheComboClassificacoes(cboCLASSIFICACAO)
         EncheComboPessoas(cboPESSOA)
@@ -50,7 +50,7 @@ Public Class frmREL_BLOQUEIOS_EXTRAS
                                       cboCLASSIFICACAO.Text, ValorCombo(cboCLASSIFICACAO), cboPESSOA.Text, ValorCombo(cboPESSOA), report, ValorCombo(cboTURMA))
             report.Dictionary.Variables("NomeNIdentificador").Value = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório").ToUpper
             Cursor.Current = Cursors.Default
-            ' O logotipo já vem na variável LogoEmpresa que DtRelBloqueiosExtras preencheu.
+            ' The logo already comes in the LogoEmpresa variable that DtRelBloqueiosExtras filled.
             MostraRelatorio(report, Nothing, False)
         End Using
 

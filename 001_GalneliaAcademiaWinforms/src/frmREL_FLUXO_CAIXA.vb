@@ -3,8 +3,8 @@ Imports Galnelia.Academia
 Imports Stimulsoft.Report
 
 ''' <summary>
-''' Fluxo de caixa de uma conta corrente num período, previsto ou realizado: analítico (cada conta),
-''' simples (por dia) ou gráfico do saldo (Relatorios.DtRelFluxoCaixaAnalitico / Simples / Grafico).
+''' Cash flow of a checking account over a period, forecast or realised: analytic (each account),
+''' simple (per day) or balance chart (Relatorios.DtRelFluxoCaixaAnalitico / Simples / Grafico).
 ''' </summary>
 Public Class frmREL_FLUXO_CAIXA
 
@@ -13,8 +13,8 @@ Public Class frmREL_FLUXO_CAIXA
         lblSUBTITULO.Left = lblTITULO.Left + lblTITULO.Width + 5
         Location = New Point(10, 10)
 
-        ' As posições são os valores passados a Relatorios: tipo de período 0 previsto, 1 realizado;
-        ' movimentação 0 todas, 1 só contas a receber, 2 só contas a pagar.
+        ' The positions are the values passed to Relatorios: period type 0 forecast, 1 realised;
+        ' movements 0 all, 1 receivables only, 2 payables only.
         cboTIPO_PERIODO.DataSource = New String() {DLLSessao.TraduzPalavra("Previsto"), DLLSessao.TraduzPalavra("Realizado")}
         cboMOVIMENTACAO.DataSource = New String() {DLLSessao.TraduzPalavra("Todas"),
                                                    DLLSessao.TraduzPalavra("Somente Contas a Receber"),
@@ -34,7 +34,7 @@ Public Class frmREL_FLUXO_CAIXA
     End Sub
 
     Private Sub cboTIPO_PERIODO_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTIPO_PERIODO.SelectedIndexChanged
-        ' O "Bom Para" dos cheques só muda a data dos recebimentos realizados.
+        ' The cheques' "Bom Para" only changes the date of realised receipts.
         chkBOM_PARA.Enabled = (cboTIPO_PERIODO.SelectedIndex = 1)
         If Not chkBOM_PARA.Enabled Then chkBOM_PARA.Checked = False
     End Sub

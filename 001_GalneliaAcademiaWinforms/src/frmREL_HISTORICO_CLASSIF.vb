@@ -3,7 +3,7 @@ Imports Galnelia.Academia
 Imports Stimulsoft.Report
 
 ''' <summary>
-''' Histórico das classificações pelas quais cada pessoa passou, com o período de cada uma
+''' History of the classifications each person went through, with the period of each one
 ''' (Relatorios.DtRelHistoricoClassificacao).
 ''' </summary>
 Public Class frmREL_HISTORICO_CLASSIF
@@ -13,7 +13,7 @@ Public Class frmREL_HISTORICO_CLASSIF
         lblSUBTITULO.Left = lblTITULO.Left + lblTITULO.Width + 5
         Location = New Point(10, 10)
 
-        ' Posição 0 filtra pela data em que a classificação começou; 1, pela data em que terminou.
+        ' Position 0 filters by the date the classification began; 1, by the date it ended.
         cboTIPO_DATA.DataSource = New String() {DLLSessao.TraduzPalavra("Data Inicial"), DLLSessao.TraduzPalavra("Data Final")}
         EncheComboPessoas(cboPESSOA)
         EncheComboClassificacoes(cboCLASSIFICACAO)

@@ -3,8 +3,8 @@ Imports Galnelia.Academia
 Imports Stimulsoft.Report
 
 ''' <summary>
-''' Histórico dos números (identificador ou provisório) que cada pessoa usou, com o período de uso
-''' de cada um (Relatorios.DtRelNumerosUtilizados).
+''' History of the numbers (identifier or provisional) each person used, with the period of use
+''' of each one (Relatorios.DtRelNumerosUtilizados).
 ''' </summary>
 Public Class frmREL_HISTORICO_NUMEROS
 
@@ -13,9 +13,9 @@ Public Class frmREL_HISTORICO_NUMEROS
         lblSUBTITULO.Left = lblTITULO.Left + lblTITULO.Width + 5
         Location = New Point(10, 10)
 
-        ' Posição 0 filtra pela data em que o número passou a valer; 1, pela data em que deixou de valer.
+        ' Position 0 filters by the date the number became valid; 1, by the date it stopped being valid.
         cboTIPO_DATA.DataSource = New String() {DLLSessao.TraduzPalavra("Data Inicial"), DLLSessao.TraduzPalavra("Data Final")}
-        ' A posição é o TiposNumero: 0 identificador, 1 provisório.
+        ' The position is TiposNumero: 0 identifier, 1 provisional.
         cboTIPO_NUMERO.DataSource = New String() {DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório"),
                                                   DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NProvisorio", "Nº Provisório")}
         EncheComboPessoas(cboPESSOA)

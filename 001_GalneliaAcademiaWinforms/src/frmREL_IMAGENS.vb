@@ -4,8 +4,8 @@ Imports Galnelia.Academia
 Imports Stimulsoft.Report
 
 ''' <summary>
-''' Relatório das imagens que as câmeras gravaram nos acessos (tabela eventos_imagens), duas ou quatro
-''' por página. Também aberto de Acesso Pessoal ("Consultar Imagens"), com os filtros de lá.
+''' Report of the images the cameras recorded at accesses (table eventos_imagens), two or four
+''' per page. Also opened from Acesso Pessoal ("Consultar Imagens"), with the filters from there.
 ''' </summary>
 Public Class frmREL_IMAGENS
 
@@ -22,7 +22,7 @@ Public Class frmREL_IMAGENS
         mskDATA_FIM.Text = Date.Today.ToString("dd/MM/yyyy")
     End Sub
 
-    ''' <summary>Recebe o período, a pessoa e o horário escolhidos em outra tela.</summary>
+    ''' <summary>Receives the period, person and time chosen on another screen.</summary>
     Public Sub InformaFiltros(ByVal DataIni As String, ByVal DataFim As String, ByVal Nome As String, ByVal PessoaID As Object,
                               ByVal HoraIni As String, ByVal HoraFim As String)
         mskDATA_INI.Text = DataIni
@@ -47,7 +47,7 @@ Public Class frmREL_IMAGENS
         DataEscolhida(mc)
     End Sub
 
-    ''' <summary>As imagens do período (e do horário, pessoa e câmera escolhidos), com a hora em texto.</summary>
+    ''' <summary>The images of the period (and of the chosen time, person and camera), with the time as text.</summary>
     Private Function DtImagens(ByVal DataIni As Date, ByVal DataFim As Date, ByVal HoraIni As String, ByVal HoraFim As String,
                                ByVal PessoaID As Integer, ByVal CameraID As Integer) As DataTable
         Dim cConsulta As New Consultas(DLLSessao)
@@ -114,7 +114,7 @@ Public Class frmREL_IMAGENS
         If ValorCombo(cboPESSOA) > 0 Then Subtitulo.Append(DLLSessao.TraduzPalavra("Pessoa")).Append(": ").Append(cboPESSOA.Text).Append(". ")
         If ValorCombo(cboCAMERA) > 0 Then Subtitulo.Append(DLLSessao.TraduzPalavra("Câmera")).Append(": ").Append(cboCAMERA.Text).Append(". ")
 
-        ' O logotipo é o da empresa da primeira pessoa listada (a 1 quando não há nenhuma).
+        ' The logo is that of the first listed person's company (company 1 when there is none).
         If Tabela.Rows.Count > 0 AndAlso Tabela.Rows(0)("empresa_id") IsNot DBNull.Value Then EmpresaID = CInt(Tabela.Rows(0)("empresa_id"))
 
         Using report As New StiReport

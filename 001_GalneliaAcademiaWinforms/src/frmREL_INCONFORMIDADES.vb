@@ -3,8 +3,8 @@ Imports Galnelia.Academia
 Imports Stimulsoft.Report
 
 ''' <summary>
-''' Relatório das passagens não confirmadas (Relatorios.DtRelInconformidades), por equipamento, num
-''' período e, se preenchido, num horário.
+''' Report of the unconfirmed passages (Relatorios.DtRelInconformidades), by equipment, over a
+''' period and, if filled in, within a time range.
 ''' </summary>
 Public Class frmREL_INCONFORMIDADES
 
@@ -45,7 +45,7 @@ Public Class frmREL_INCONFORMIDADES
         btnIMPRIMIR.Enabled = False
         Cursor.Current = Cursors.WaitCursor
 
-        ' Nothing como pessoa lista todas, dentro das restrições do usuário.
+        ' Nothing as the person lists everyone, within the user's restrictions.
         If ValorCombo(cboPESSOA) > 0 Then Pessoa = ValorCombo(cboPESSOA)
         Dados = cRel.DtRelInconformidades(DataIni, DataFim, Pessoa, cboPESSOA.Text, ItensMarcados(lstEQUIPAMENTOS), HoraIni, HoraFim)
 

@@ -4,8 +4,8 @@ Imports Galnelia.Academia
 Imports Stimulsoft.Report
 
 ''' <summary>
-''' Relatório das liberações extras (acesso fora do horário) que começam ou terminam num período
-''' (Relatorios.DtRelLiberacoesExtras), por classificação, pessoa ou turma.
+''' Report of the extra releases (access outside the schedule) that begin or end within a period
+''' (Relatorios.DtRelLiberacoesExtras), by classification, person or class.
 ''' </summary>
 Public Class frmREL_LIBERACOES_EXTRAS
 
@@ -14,7 +14,7 @@ Public Class frmREL_LIBERACOES_EXTRAS
         lblSUBTITULO.Left = lblTITULO.Left + lblTITULO.Width + 5
         Location = New Point(10, 10)
 
-        ' A posição é o Relatorios.TipoDataLiberacoesExtras: 0 data inicial, 1 data final.
+        ' The position is Relatorios.TipoDataLiberacoesExtras: 0 start date, 1 end date.
         cboTIPO_DATA.DataSource = New String() {DLLSessao.TraduzPalavra("Data Inicial"), DLLSessao.TraduzPalavra("Data Final")}
         EncheComboClassificacoes(cboCLASSIFICACAO)
         EncheComboPessoas(cboPESSOA)

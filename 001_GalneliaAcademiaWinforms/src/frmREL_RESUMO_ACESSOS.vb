@@ -4,8 +4,8 @@ Imports Galnelia.Academia
 Imports Stimulsoft.Report
 
 ''' <summary>
-''' Resumo dos acessos de cada pessoa num período (Relatorios.DtRelResumoDeAcessos): número de acessos e
-''' tempo total, com os limites que deixam de fora quem não passa deles, e as pessoas sem acesso.
+''' Summary of each person's accesses over a period (Relatorios.DtRelResumoDeAcessos): number of accesses and
+''' total time, with the limits that leave out whoever does not exceed them, and the people without access.
 ''' </summary>
 Public Class frmREL_RESUMO_ACESSOS
 
@@ -17,7 +17,7 @@ Public Class frmREL_RESUMO_ACESSOS
         EncheComboEmpresas(cboEMPRESA)
         EncheComboClassificacoes(cboCLASSIFICACAO)
 
-        ' A posição é o valor de Mostrar: 0 todas as pessoas, 1 só as que têm acessos, 2 só as sem acessos.
+        ' The position is the value of Mostrar: 0 every person, 1 only those with accesses, 2 only those without.
         cboMOSTRAR.DataSource = New String() {DLLSessao.TraduzPalavra("Todas as pessoas"),
                                               DLLSessao.TraduzPalavra("Somente pessoas com acessos"),
                                               DLLSessao.TraduzPalavra("Somente pessoas sem acessos")}
@@ -28,7 +28,7 @@ Public Class frmREL_RESUMO_ACESSOS
     End Sub
 
     Private Sub cboMOSTRAR_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMOSTRAR.SelectedIndexChanged
-        ' Sem acessos não há número nem tempo a limitar.
+        ' Without accesses there is no number or time to limit.
         txtLIMITE_ACESSOS.Enabled = (cboMOSTRAR.SelectedIndex <> 2)
         txtLIMITE_TEMPO.Enabled = (cboMOSTRAR.SelectedIndex <> 2)
         chkBATIDAS_IMPARES.Enabled = (cboMOSTRAR.SelectedIndex <> 2)
@@ -59,7 +59,7 @@ Public Class frmREL_RESUMO_ACESSOS
         Dim Subtitulo As New StringBuilder
 
         If Not ConsistePeriodo(mskDATA_INI, mskDATA_FIM, DataIni, DataFim) Then Exit Sub
-        ' Um limite vazio é 0, que não limita.
+        ' An empty limit is 0, which does not limit.
         If txtLIMITE_ACESSOS.Enabled AndAlso txtLIMITE_ACESSOS.Text.Trim <> "" Then LimiteAcessos = CInt(txtLIMITE_ACESSOS.Text)
         If txtLIMITE_TEMPO.Enabled AndAlso txtLIMITE_TEMPO.Text.Trim <> "" Then LimiteTempo = CInt(txtLIMITE_TEMPO.Text)
 

@@ -3,13 +3,13 @@ Imports Galnelia.Comum
 Public Class frmSENHA_USUARIO
 
     ''' <summary>
-    ''' True só depois que a senha digitada confere; fechar a tela de outro modo deixa False.
+    ''' True only after the typed password matches; closing the screen any other way leaves False.
     ''' </summary>
     Public LoginSucceeded As Boolean
 
     Private xTIPO As Usuarios.TipoSenha
     ''' <summary>
-    ''' Quando informada, a senha digitada é comparada com ela em vez da senha do tipo no cadastro.
+    ''' When given, the typed password is compared with it instead of the stored password of the type.
     ''' </summary>
     Private xSENHA_ANTIGA As String = Nothing
 
@@ -18,8 +18,8 @@ Public Class frmSENHA_USUARIO
     End Sub
 
     ''' <summary>
-    ''' Guarda o tipo de senha pedido e diz se o usuário atual tem essa senha cadastrada, ou seja,
-    ''' se a tela precisa ser mostrada.
+    ''' Keeps the requested password type and tells whether the current user has that password stored, that is,
+    ''' whether the screen needs to be shown.
     ''' </summary>
     Public Function InformarTipoSenha(ByVal tipo As Usuarios.TipoSenha) As Boolean
         Dim Us As New Usuarios(DLLSessao)

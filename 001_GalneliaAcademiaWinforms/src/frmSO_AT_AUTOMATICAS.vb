@@ -1,8 +1,8 @@
 Imports Galnelia.Comum
 
 ''' <summary>
-''' Serviços Online: liga as atualizações automáticas (config HabilitaAtAuto, lida pelo Gerenciador
-''' de Tarefas), consulta o serviço e agenda a tarefa de atualização.
+''' Online Services: turns on the automatic updates (config HabilitaAtAuto, read by the Task
+''' Manager), queries the service and schedules the update task.
 ''' </summary>
 Public Class frmSO_AT_AUTOMATICAS
 

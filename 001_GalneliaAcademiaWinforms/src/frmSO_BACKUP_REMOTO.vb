@@ -1,9 +1,9 @@
 Imports Galnelia.Comum
 
 ''' <summary>
-''' Serviços Online: configura o envio da cópia de segurança ao servidor remoto, feito pelo
-''' Gerenciador de Tarefas depois de cada backup agendado com backup remoto (configs
-''' HabilitaBacRemoto, BacRemotoSemEspaco e BacRemotoArquivoExiste).
+''' Online Services: sets up sending the backup copy to the remote server, done by the
+''' Task Manager after each scheduled backup with remote backup (configs
+''' HabilitaBacRemoto, BacRemotoSemEspaco and BacRemotoArquivoExiste).
 ''' </summary>
 Public Class frmSO_BACKUP_REMOTO
 

@@ -6,7 +6,7 @@ Partial Public Class ComunicacaoOnline
 
 #Region "Iniciar"
 
-    ' Nomes das mensagens online (configs) na ordem da tela de configurações
+    ' Names of the online messages (configs) in the order of the settings screen
     Private Shared ReadOnly MENSAGENS_ONLINE() As String = {"MSG_Acesso_Limit", "MSG_Acesso_Restr", "MSG_Aguardar_Rev", "MSG_Amb_Lotado",
                                                           "MSG_Entrada_Neg", "MSG_Equip_N_Existe", "MSG_Fora_Rota", "MSG_Fora_Validade",
                                                           "MSG_Fora_Horario", "MSG_Liberado", "MSG_N_Prov_Bloq", "MSG_Nao_encontrado",
@@ -41,9 +41,9 @@ Partial Public Class ComunicacaoOnline
                     End If
                 Next
 
-                ' Objetos que atendem varios equipamentos iniciam uma vez, depois de receber todos
+                ' Objects that serve several equipments start once, after receiving all of them
                 If objTOPDATA IsNot Nothing Then
-                    ' Um erro na thread (a EasyInner.dll ausente) vira GerouException em vez de encerrar o programa
+                    ' An error in the thread (EasyInner.dll missing) becomes GerouException instead of ending the program
                     Dim thrTOPDATA As New System.Threading.Thread(Sub()
                                                                       Try
                                                                           objTOPDATA.IniciarOnline()
@@ -82,7 +82,7 @@ Partial Public Class ComunicacaoOnline
                     End If
                 Next
 
-                ' Equipamento ainda nao carregado: entra no fim das duas listas
+                ' Equipment not loaded yet: it goes at the end of both lists
                 If indice = -1 Then
                     Dim objEQP As New Equipamentos(minhaSESSAO)
                     Dim stuEQP As stuEQUIPAMENTO = Nothing
@@ -178,7 +178,7 @@ Partial Public Class ComunicacaoOnline
 
         ReDim arrCONFIGS(lstEQUIPAMENTOS.Count - 1)
         For i As Integer = 0 To arrCONFIGS.Length - 1
-            ' Sem placa no kernel 7x
+            ' No card in the 7x kernel
             arrCONFIGS(i).H7xIndice = -1
         Next
     End Sub
@@ -272,7 +272,7 @@ Partial Public Class ComunicacaoOnline
             objSECBIO.AdicionarEquipamentoOnline(stuEQP)
             If Not Inicial Then objSECBIO.IniciarOnline()
         Else
-            ' Marca sem comunicacao online
+            ' Brand without online communication
             arrCONFIGS(indice).TentouConectar = False
             Return False
         End If

@@ -551,7 +551,7 @@ Fim:
                 xDB_EXTERNO = New clsACCESS(RetornaConectionString)
         End Select
 
-        'Teste de conexão
+        'Connection test
         Try
             xDB_EXTERNO.RetornaTabela("select * from usuarios", 1).Dispose()
         Catch ex As Exception

@@ -11,7 +11,7 @@ Partial Public Class Henry6x
     ''' </summary>
     Private Const TAMANHO_REGISTRO As Byte = 27
 
-    ' Converte a string armazenada no banco de dados no Objeto de Configurações
+    ' Converts the string stored in the database into the Settings object
     Public Function StringParaConfiguracoes(ByVal Config As String) As stuConfig
         ' Reads the fields in the order ConfiguracoesParaString writes them. An empty or short
         ' string leaves the missing fields at their defaults, so a device never configured gets
@@ -72,7 +72,7 @@ Partial Public Class Henry6x
         Return configs
     End Function
 
-    ' Recebe data e hora, o horário de verão e a quantidade de registros do equipamento
+    ' Receives the date and time, the daylight saving time and the number of records of the device
     Private Function RecebeDataHora(ByRef DataHora As Date, ByRef VeraoIni As Date, ByRef VeraoFim As Date, ByRef Quantidade As UShort) As stuRESPOSTA_OFFLINE
         ' The reply carries the 14-byte block EnviaDataHora writes: year (two digits), month,
         ' day, hour, minute, DST start and end as year, month and day, and in bytes 11 and 12
@@ -110,7 +110,7 @@ Partial Public Class Henry6x
         Return Resp
     End Function
 
-    ' Recebe os registros offline que estão no equipamento
+    ' Receives the offline records that are in the device
     Public Function RecebeRegistrosOffline(ByVal DadosEquip As stuEQUIPAMENTO, Optional ByVal NaoConectar As Boolean = False) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.RecebeRegistrosOffline
         ' Asks for the record count first and then for the records, which the device sends in
         ' one reply. Records go both to the punch file and to lstDADOS_OFF. With NaoConectar the

@@ -465,7 +465,7 @@ Public Class PlantasBaixas
     End Function
 
     ''' <summary>
-    ''' Os itens gravados de uma planta (equipamentos, câmeras), na ordem em que foram incluídos.
+    ''' The stored items of a floor plan (equipment, cameras), in the order they were added.
     ''' </summary>
     Public Function RetornaItensPlantaBaixa(PlantaBaixaID As Integer) As stuITEM_PLANTA()
         Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)

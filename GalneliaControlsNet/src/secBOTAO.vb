@@ -1,5 +1,5 @@
 ''' <summary>
-''' Botão padrão das telas: um Button comum.
+''' Standard button of the screens: a plain Button.
 ''' </summary>
 Public Class secBOTAO
     Inherits Button

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Caixa de combinação padrão das telas: um ComboBox comum.
+''' Standard combo box of the screens: a plain ComboBox.
 ''' </summary>
 Public Class secCOMBOBOX
     Inherits ComboBox

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Botão plano (imagem e cor de fundo, sem relevo): um Button que já nasce com FlatStyle.Flat.
+''' Flat button (image and background colour, no relief): a Button that starts with FlatStyle.Flat.
 ''' </summary>
 Public Class secFLATBOTAO
     Inherits Button

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Caixa de texto com máscara (datas, horas, CPF...): um MaskedTextBox comum.
+''' Masked text box (dates, times, CPF...): a plain MaskedTextBox.
 ''' </summary>
 Public Class secMASKED
     Inherits MaskedTextBox

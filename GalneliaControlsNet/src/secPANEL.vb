@@ -1,5 +1,5 @@
 ''' <summary>
-''' Painel padrão das telas: um Panel comum.
+''' Standard panel of the screens: a plain Panel.
 ''' </summary>
 Public Class secPANEL
     Inherits Panel

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Caixa de texto padrão das telas: um TextBox comum.
+''' Standard text box of the screens: a plain TextBox.
 ''' </summary>
 Public Class secTEXT
     Inherits TextBox

@@ -1,24 +1,24 @@
 Imports System.ComponentModel
 
 ''' <summary>
-''' Caixa da pesquisa rápida das telas de cadastro. Enquanto vazia e sem foco mostra TextoPadrao
-''' em cinza; Text devolve então "" (o texto padrão nunca entra no filtro). Levanta Pesquisa a cada
-''' mudança do texto digitado e quando o usuário tecla Enter.
+''' Quick search box of the record screens. While empty and without focus it shows TextoPadrao
+''' in grey; Text then returns "" (the default text never goes into the filter). Raises Pesquisa on every
+''' change of the typed text and when the user presses Enter.
 ''' </summary>
 Public Class secTEXT_PESQUISA
     Inherits TextBox
 
-    ''' <summary>O usuário pediu a pesquisa (mudou o texto ou teclou Enter).</summary>
+    ''' <summary>The user asked for the search (changed the text or pressed Enter).</summary>
     Public Event Pesquisa(ByVal sender As Object, ByVal e As EventArgs)
 
-    ' Os designers das telas gravam Text = "Pesquisa Rápida", e nem toda tela informa
-    ' TextoPadrao: por isso este é o valor inicial.
+    ' The screens' designers store Text = "Pesquisa Rápida", and not every screen sets
+    ' TextoPadrao: hence this is the initial value.
     Private _textoPadrao As String = "Pesquisa Rápida"
     Private _mostrandoPadrao As Boolean = False
     Private _trocandoPadrao As Boolean = False
     Private _corTexto As Color
 
-    ''' <summary>Texto mostrado enquanto a caixa está vazia e sem foco.</summary>
+    ''' <summary>Text shown while the box is empty and without focus.</summary>
     <DefaultValue("Pesquisa Rápida")>
     Public Property TextoPadrao() As String
         Get
@@ -31,7 +31,7 @@ Public Class secTEXT_PESQUISA
         End Set
     End Property
 
-    ''' <summary>O texto digitado; "" enquanto o texto padrão está à mostra.</summary>
+    ''' <summary>The typed text; "" while the default text is showing.</summary>
     Public Overrides Property Text() As String
         Get
             If _mostrandoPadrao AndAlso Not _trocandoPadrao Then Return ""
@@ -48,7 +48,7 @@ Public Class secTEXT_PESQUISA
         End Set
     End Property
 
-    ' Troca o texto do TextBox sem que isso conte como mudança do texto digitado.
+    ' Changes the TextBox's text without it counting as a change of the typed text.
     Private Sub TrocaTextoBase(ByVal texto As String)
         _trocandoPadrao = True
         Try
@@ -65,7 +65,7 @@ Public Class secTEXT_PESQUISA
         _mostrandoPadrao = True
         TrocaTextoBase(_textoPadrao)
         Me.ForeColor = SystemColors.GrayText
-        ' Texto digitado apagado por código: a pesquisa passa a ser pelo texto vazio.
+        ' Typed text cleared by code: the search is now by the empty text.
         If tinhaTexto Then OnTextChanged(EventArgs.Empty)
     End Sub
 

@@ -3,7 +3,7 @@ Imports Galnelia.Comum
 Imports Galnelia.Academia
 Imports Xunit
 
-''' <summary>Um banco novo dos scripts do configurador para a consulta de fichas de treino.</summary>
+''' <summary>A new database from the configurator's scripts for the training sheet query.</summary>
 Public Class BancoConsultas
     Implements IDisposable
 
@@ -39,9 +39,9 @@ Public Class BancoConsultas
 End Class
 
 ''' <summary>
-''' O início do 003 (modPRINCIPAL.IniciarPrograma) e o que a MainWindow chama nas bibliotecas,
-''' com os mesmos argumentos: localizar a pessoa, as fichas não vencidas, a ficha e seus itens,
-''' e as mídias do exercício.
+''' The start of 003 (modPRINCIPAL.IniciarPrograma) and what MainWindow calls in the libraries,
+''' with the same arguments: finding the person, the sheets not expired, the sheet and its items,
+''' and the exercise's media.
 ''' </summary>
 Public Class ConsultasTestes
     Implements IClassFixture(Of BancoConsultas)
@@ -63,8 +63,8 @@ Public Class ConsultasTestes
         dados.NomeBanco = b.Conexao.Split(";"c)(0).Substring("Database=".Length)
         Call New ConexaoBancoDeDados(b.Sessao).SalvaArquivo(dados, arquivo)
         Try
-            ' IniciarPrograma encerra o processo (End) se não acha o arquivo pelo caminho que monta
-            ' com "\": isso pede MONO_IOMAP=all, como o .ci/run define.
+            ' IniciarPrograma ends the process (End) if it does not find the file by the path it builds
+            ' with "\": this needs MONO_IOMAP=all, as .ci/run sets it.
             Dim caminho As New Sessao With {.CaminhoApp = IO.Path.GetDirectoryName(arquivo)}
             Assert.True(IO.File.Exists(caminho.CaminhoApp & "conexao_db.ini"), "MONO_IOMAP=all")
             Global.Consultas.modPRINCIPAL.IniciarPrograma()
@@ -90,7 +90,7 @@ Public Class ConsultasTestes
         b.Insere("insert into fichas_treino_itens (ficha_treino_id, tipo_treino, ordem, exercicio_id, serie, repeticoes, carga) values (@p0, 1, 1, @p1, '3', '12', '20kg')", nova, supino)
         b.Insere("insert into fichas_treino_itens (ficha_treino_id, tipo_treino, ordem, exercicio_id, serie, repeticoes, carga) values (@p0, 0, 1, @p1, '1', '10min', '')", nova, esteira)
 
-        ' Localizar: os zeros à esquerda do N. Identificador não contam.
+        ' Localizar: the leading zeros of the N. Identificador do not count.
         Dim acessoPessoas As New Pessoas(b.Sessao)
         Assert.Equal(pessoa, acessoPessoas.RetornaID(Pessoas.CamposPesquisa.NIdentificador, "0042"))
 
@@ -119,7 +119,7 @@ Public Class ConsultasTestes
         b.Insere("insert into exercicios_arquivos (exercicio_id, ordem, nome, tipo, arquivo) values (@p0, 1, 'agacha.png', 0, @p1)", ex, New Byte() {1, 2, 3})
         Dim video As Integer = b.Insere("insert into exercicios_arquivos (exercicio_id, ordem, nome, tipo, arquivo) values (@p0, 2, 'agacha.mp4', 1, @p1)", ex, New Byte() {9, 8})
 
-        ' Duplo clique no exercício: LocalizarExercicio, depois CarregaArquivos só das fotos.
+        ' Double click on the exercise: LocalizarExercicio, then CarregaArquivos of the photos only.
         Dim acessoExercicio As New Exercicios(b.Sessao)
         Dim dados As New Exercicios.stExercicio
         Assert.True(acessoExercicio.LocalizarExercicio(ex, dados))
@@ -129,7 +129,7 @@ Public Class ConsultasTestes
         Assert.Equal(New Byte() {1, 2, 3}, arquivos(0).Dados)
         Assert.Null(arquivos(1).Dados)
 
-        ' Duplo clique na mídia: os bytes pelo id.
+        ' Double click on the media: the bytes by id.
         Assert.Equal(New Byte() {9, 8}, acessoExercicio.RetornaBytesArquivo(arquivos(1).Id))
         Assert.Equal(video, arquivos(1).Id)
     End Sub

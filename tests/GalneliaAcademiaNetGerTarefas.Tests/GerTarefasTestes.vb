@@ -3,8 +3,8 @@ Imports Galnelia.DBA
 Imports Xunit
 
 ''' <summary>
-''' O serviço GerTarefas rodando sob mono-service: a volta de 30 s do gerenciador executa uma tarefa
-''' da agenda que vence neste minuto (limpeza do banco) e a marca como executada.
+''' The GerTarefas service running under mono-service: the manager's 30 s loop runs a scheduled
+''' task due this minute (database cleanup) and marks it as run.
 ''' </summary>
 Public Class GerTarefasTestes
 
@@ -15,7 +15,7 @@ Public Class GerTarefasTestes
             Dim sessao As New Sessao()
             sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
             sessao.ConexaoBancoDeDados = conexao
-            ' Pessoas sem acesso há 30 dias são desligadas pela limpeza.
+            ' People without access for 30 days are switched off by the cleanup.
             sessao.SalvarConfig("CfgLimpezaDesligarPessoasDias", "30")
             Dim db As IDBConnection = modPUBLICO.Cria_Database(sessao)
             db.Inicia_Insert("pessoas")
@@ -24,7 +24,7 @@ Public Class GerTarefasTestes
             db.Atualiza()
             Dim pessoaID As Integer = CInt(db.RetornaUltimoID("pessoas", "id"))
 
-            ' A tarefa vence quando a hora (HH:mm) é a de agora: o serviço precisa passar neste minuto.
+            ' The task is due when its time (HH:mm) is now: the service has to pass in this minute.
             If Now.Second > 40 Then Threading.Thread.Sleep((61 - Now.Second) * 1000)
             db.Inicia_Insert("agenda_tarefas")
             db.Insere_Campo("tipo_tarefa", 2, TiposCampos.Inteiro)

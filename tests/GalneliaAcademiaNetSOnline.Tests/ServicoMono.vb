@@ -2,8 +2,8 @@ Imports System.IO
 Imports Galnelia.Comum
 
 ''' <summary>
-''' Um serviço como o README o roda aqui: mono-service (MONO_IOMAP=all) numa pasta com os programas de bin/
-''' e o conexao_db.ini de um banco de teste, gravado por ConexaoBancoDeDados.SalvaArquivo.
+''' A service as the README runs it here: mono-service (MONO_IOMAP=all) in a folder with the programs of bin/
+''' and the conexao_db.ini of a test database, written by ConexaoBancoDeDados.SalvaArquivo.
 ''' </summary>
 Public Class ServicoMono
     Implements IDisposable
@@ -20,7 +20,7 @@ Public Class ServicoMono
         Directory.CreateDirectory(Pasta)
 
         Dim bin As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", ".."))
-        ' Só os programas e bibliotecas: logs e conexao_db.ini de outras execuções ficam em bin/.
+        ' Only the programs and libraries: logs and conexao_db.ini of other runs stay in bin/.
         For Each arquivo As String In Directory.GetFiles(bin)
             If {".exe", ".dll", ".config"}.Contains(Path.GetExtension(arquivo).ToLower) Then
                 File.Copy(arquivo, Path.Combine(Pasta, Path.GetFileName(arquivo)))
@@ -48,7 +48,7 @@ Public Class ServicoMono
         Process.Start(info).WaitForExit()
     End Sub
 
-    ''' <summary>O processo do serviço, pelo pid que o mono-service grava na trava (e apaga ao terminar).</summary>
+    ''' <summary>The service's process, by the pid that mono-service writes in the lock file (and deletes when it ends).</summary>
     Public Function Processo() As Process
         If pid = 0 Then
             For i As Integer = 1 To 50
@@ -60,12 +60,12 @@ Public Class ServicoMono
         Return Process.GetProcessById(pid)
     End Function
 
-    ''' <summary>TERM ao pid da trava: o mono-service chama OnStop. True quando o processo termina no prazo.</summary>
+    ''' <summary>TERM to the lock file's pid: mono-service calls OnStop. True when the process ends in time.</summary>
     Public Function Para(ByVal Segundos As Integer) As Boolean
         Dim p As Process = Processo()
         If p Is Nothing Then Return True
         Process.Start("kill", "-TERM " & p.Id.ToString).WaitForExit()
-        ' O processo não é filho deste (o mono-service vai para o fundo): espera o /proc dele sumir.
+        ' The process is not a child of this one (mono-service goes to the background): waits for its /proc to go away.
         For i As Integer = 1 To Segundos * 10
             If Not Directory.Exists("/proc/" & p.Id.ToString) Then Return True
             Threading.Thread.Sleep(100)
@@ -88,14 +88,14 @@ Public Class ServicoMono
     End Sub
 
     ''' <summary>
-    ''' OnStart lê (e corrige) o formato de data do perfil padrão no registro do Mono
-    ''' (/etc/mono/registry/Users): sem o valor, o serviço para. Grava o valor só se faltar.
+    ''' OnStart reads (and corrects) the date format of the default profile in Mono's registry
+    ''' (/etc/mono/registry/Users): without the value, the service stops. Writes the value only if it is missing.
     ''' </summary>
     Public Shared Sub GaranteFormatoData()
         Const chave As String = "HKEY_USERS\.DEFAULT\Control Panel\International"
         If Microsoft.Win32.Registry.GetValue(chave, "sShortDate", Nothing) Is Nothing Then
             Microsoft.Win32.Registry.SetValue(chave, "sShortDate", "dd/MM/yyyy")
-            ' O Mono grava o registro em disco 3 s depois da alteração; só então o serviço o lê.
+            ' Mono writes the registry to disk 3 s after the change; only then does the service read it.
             Threading.Thread.Sleep(4000)
         End If
     End Sub

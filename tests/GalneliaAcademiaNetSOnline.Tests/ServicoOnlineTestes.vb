@@ -3,9 +3,9 @@ Imports Galnelia.Comum
 Imports Xunit
 
 ''' <summary>
-''' O serviço Online rodando sob mono-service: OnStart (registro, banco, login, registro do sistema,
-''' ComunicacaoOnline.Iniciar) hospeda IWCFServicoOnline em IPServidorOnline, que atende como o
-''' "Status da Comunicação" do 001 o chama; o TERM roda OnStop, que faz o logout.
+''' The Online service running under mono-service: OnStart (registry, database, login, system registration,
+''' ComunicacaoOnline.Iniciar) hosts IWCFServicoOnline at IPServidorOnline, which answers as 001's
+''' "Status da Comunicação" calls it; the TERM runs OnStop, which does the logout.
 ''' </summary>
 Public Class ServicoOnlineTestes
 
@@ -34,13 +34,13 @@ Public Class ServicoOnlineTestes
                         CType(canal, ICommunicationObject).Close()
                         Exit For
                     Catch ex As Exception When TypeOf ex Is CommunicationException OrElse TypeOf ex Is Net.Sockets.SocketException
-                        ' Até o host abrir: sob o Mono, CreateChannel já conecta e recusa com SocketException.
+                        ' Until the host opens: under Mono, CreateChannel already connects and refuses with SocketException.
                         Threading.Thread.Sleep(500)
                     End Try
                 Next
 
                 Assert.True(status.HasValue, "sem resposta do serviço. " & servico.Log("Log-Erros.txt"))
-                ' Nenhum equipamento online cadastrado: o equipamento 1 não está conectado.
+                ' No online equipment registered: equipment 1 is not connected.
                 Assert.False(status.Value)
 
                 Assert.True(servico.Para(30), "OnStop não terminou")

@@ -13,9 +13,9 @@ Option Explicit On
 
 Namespace My
 
-    'O formulário inicial é o frmLOGIN. Depois do login ele fica escondido e abre o frmPRINCIPAL
-    '(ou o frmCONSUMO_PRINCIPAL com -con), que encerra o aplicativo ao ser fechado; fechar o
-    'próprio login também encerra, por isso o aplicativo termina com o formulário inicial.
+    'The startup form is frmLOGIN. After the login it stays hidden and opens frmPRINCIPAL
+    '(or frmCONSUMO_PRINCIPAL with -con), which ends the application when it is closed; closing the
+    'login itself also ends it, so the application shuts down with the startup form.
     Partial Friend Class MyApplication
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _

@@ -1,19 +1,19 @@
 Namespace My
 
-    ' Os seguintes eventos estão disponíveis para MyApplication:
+    ' The following events are available for MyApplication:
     '
-    ' Startup: Gerado quando o aplicativo é iniciado, antes que o formulário de inicialização seja criado.
-    ' Shutdown: Gerado depois que todos os formulários do aplicativo são fechados.
+    ' Startup: Raised when the application starts, before the startup form is created.
+    ' Shutdown: Raised after all application forms are closed.
     Partial Friend Class MyApplication
 
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
-            ' Splash, conexao_db.ini, registro e título; sem o arquivo de conexão o Inicia_APP
-            ' abre o configurador e encerra o processo.
+            ' Splash, conexao_db.ini, registration and title; without the connection file Inicia_APP
+            ' opens the configurator and ends the process.
             Inicia_APP()
         End Sub
 
         Private Sub MyApplication_Shutdown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shutdown
-            ' Registra o logout do usuário que estava no sistema.
+            ' Records the logout of the user who was in the system.
             If Not DLLSessao Is Nothing Then Finaliza_APP()
         End Sub
 
