@@ -125,6 +125,16 @@ Partial Public Class frmMCANET_CONFIG
         cboESTADO_SENSOR1.SelectedIndex = CfgMcda.EstadoSensor1
         cboESTADO_SENSOR2.SelectedIndex = CfgMcda.EstadoSensor2
 
+        ' Each style handler resets its lines first, so the stored text follows the style.
+        cboMENSPADRAO.SelectedIndex = CfgMcda.TipoMsgPadrao
+        CarregaMensagem(CfgMcda.MsgPadrao, txtPADRAOLINHA1, txtPADRAOLINHA2)
+        cboMENSENTRADA.SelectedIndex = CfgMcda.TipoMsgEntrada
+        CarregaMensagem(CfgMcda.MsgEntrada, txtENTRADALINHA1, txtENTRADALINHA2)
+        nudMENSENTRADA.Value = CfgMcda.TempoMsgEntrada
+        cboMENSSAIDA.SelectedIndex = CfgMcda.TipoMsgSaida
+        CarregaMensagem(CfgMcda.MsgSaida, txtSAIDALINHA1, txtSAIDALINHA2)
+        nudMENSSAIDA.Value = CfgMcda.TempoMsgSaida
+
         ' Setting the indexes above fires the change handlers, which set alterou_dados. It is
         ' cleared here so a freshly loaded form does not count as edited.
         alterou_dados = False
@@ -174,6 +184,15 @@ Partial Public Class frmMCANET_CONFIG
         CfgMcda.EstadoRele = cboESTADO_RELE.SelectedIndex
         CfgMcda.EstadoSensor1 = cboESTADO_SENSOR1.SelectedIndex
         CfgMcda.EstadoSensor2 = cboESTADO_SENSOR2.SelectedIndex
+
+        CfgMcda.TipoMsgPadrao = cboMENSPADRAO.SelectedIndex
+        CfgMcda.MsgPadrao = txtPADRAOLINHA1.Text.PadRight(16) & txtPADRAOLINHA2.Text.PadRight(16)
+        CfgMcda.TipoMsgEntrada = cboMENSENTRADA.SelectedIndex
+        CfgMcda.MsgEntrada = txtENTRADALINHA1.Text.PadRight(16) & txtENTRADALINHA2.Text.PadRight(16)
+        CfgMcda.TempoMsgEntrada = nudMENSENTRADA.Value
+        CfgMcda.TipoMsgSaida = cboMENSSAIDA.SelectedIndex
+        CfgMcda.MsgSaida = txtSAIDALINHA1.Text.PadRight(16) & txtSAIDALINHA2.Text.PadRight(16)
+        CfgMcda.TempoMsgSaida = nudMENSSAIDA.Value
 
         ' This only rebuilds the settings text in Config. Nothing is written back to storage here.
         Config.Config = objMCANET.RetornaString(CfgMcda)
@@ -461,6 +480,51 @@ Partial Public Class frmMCANET_CONFIG
 
         alterou_dados = True
 
+    End Sub
+
+    ''' <summary>
+    ''' The default list has no Matrícula, so its Data / Hora and Personalizado are the entry
+    ''' list's positions 2 and 3.
+    ''' </summary>
+    Private Sub cboMENSPADRAO_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMENSPADRAO.SelectedIndexChanged
+        MudaEstiloMensagem(If(cboMENSPADRAO.SelectedIndex > 0, cboMENSPADRAO.SelectedIndex + 1, 0), txtPADRAOLINHA1, txtPADRAOLINHA2)
+    End Sub
+
+    Private Sub cboMENSENTRADA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMENSENTRADA.SelectedIndexChanged
+        MudaEstiloMensagem(cboMENSENTRADA.SelectedIndex, txtENTRADALINHA1, txtENTRADALINHA2)
+    End Sub
+
+    Private Sub cboMENSSAIDA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMENSSAIDA.SelectedIndexChanged
+        MudaEstiloMensagem(cboMENSSAIDA.SelectedIndex, txtSAIDALINHA1, txtSAIDALINHA2)
+    End Sub
+
+    ''' <summary>
+    ''' As frmH6XCONFIG does: both lines are reset, then each style of the entry list (Desativado,
+    ''' Matrícula, Data / Hora, Personalizado, Saudação) enables the lines it uses. Matrícula and
+    ''' Data / Hora show a sample in the first line; Saudação leaves it to the device.
+    ''' </summary>
+    Private Sub MudaEstiloMensagem(ByVal Estilo As Integer, ByVal Linha1 As TextBox, ByVal Linha2 As TextBox)
+        alterou_dados = True
+
+        Linha1.Enabled = False
+        Linha1.Clear()
+        Linha2.Enabled = (Estilo > 0)
+        Linha2.Clear()
+
+        Select Case Estilo
+            Case 1 : Linha1.Text = "1".PadLeft(16, "0"c)
+            Case 2 : Linha1.Text = Now.ToString("HH:mm  ddd dd/MM")
+            Case 3 : Linha1.Enabled = True
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Puts the stored 32 characters into the lines the chosen style leaves open.
+    ''' </summary>
+    Private Sub CarregaMensagem(ByVal Mensagem As String, ByVal Linha1 As TextBox, ByVal Linha2 As TextBox)
+        Mensagem = Mensagem.PadRight(32)
+        If Linha1.Enabled Then Linha1.Text = Mensagem.Substring(0, 16).TrimEnd
+        If Linha2.Enabled Then Linha2.Text = Mensagem.Substring(16, 16).TrimEnd
     End Sub
 
 End Class

@@ -5,9 +5,6 @@ Partial Public Class frmMCANET_CONFIG
     Inherits System.Windows.Forms.Form
 
     Private Sub frmMCANET_CONFIG_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' DigiconMCANet keeps no standard messages (neither in its settings nor as a command), so
-        ' the messages tab has nothing to send or receive.
-        tbcGERAL.TabPages.Remove(tbpMENSAGENS)
         CentralizaObjeto(pnlCOPIAR_ABRIR, Me)
         alterou_dados = False
     End Sub
@@ -85,6 +82,44 @@ Partial Public Class frmMCANET_CONFIG
         Else
             Me.Invoke(New dlgCHAMA_SUB_SIMPLES(AddressOf CarregaDados))
             MsgBox(DLLSessao.TraduzPalavra("Configurações recebidas com êxito", False, False), MsgBoxStyle.Information)
+        End If
+    End Sub
+
+    Private Sub btnMSG_ENVIAR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMSG_ENVIAR.Click
+        If Not ConsisteDados() Then Exit Sub
+        PreparaEstrutura()
+        Executa(AddressOf EnviaMSGPadrao)
+    End Sub
+
+    Private Sub EnviaMSGPadrao()
+        MensagemProcesso(True, DLLSessao.TraduzPalavra("Enviando mensagem padrão", False, False))
+        Dim resp As stuRESPOSTA_OFFLINE = objMCANET.EnviaMsgPadrao(Config)
+        MensagemProcesso(False, "")
+
+        If resp.ErroComunicacao Then
+            MsgBox(resp.MensagemErro, MsgBoxStyle.Critical)
+        Else
+            ' The configuration is saved only after the device accepted the messages.
+            Dim equipamento As New Equipamentos(DLLSessao)
+            equipamento.SalvaConfig(Config.ID, Config.Config)
+            MsgBox(DLLSessao.TraduzPalavra("Comunicação concluída com êxito", False, False), MsgBoxStyle.Information)
+        End If
+    End Sub
+
+    Private Sub btnMSG_RECEBER_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMSG_RECEBER.Click
+        Executa(AddressOf RecebeMSGPadrao)
+    End Sub
+
+    Private Sub RecebeMSGPadrao()
+        MensagemProcesso(True, DLLSessao.TraduzPalavra("Recebendo mensagem padrão", False, False))
+        Dim resp As stuRESPOSTA_OFFLINE = objMCANET.RecebeMsgPadrao(Config)
+        MensagemProcesso(False, "")
+
+        If resp.ErroComunicacao Then
+            MsgBox(resp.MensagemErro, MsgBoxStyle.Critical)
+        Else
+            Me.Invoke(New dlgCHAMA_SUB_SIMPLES(AddressOf CarregaDados))
+            MsgBox(DLLSessao.TraduzPalavra("Comunicação concluída com êxito", False, False), MsgBoxStyle.Information)
         End If
     End Sub
 

@@ -776,7 +776,7 @@ Partial Class frmMCANET_CONFIG
         'btnMSG_ENVIAR
         '
         Me.btnMSG_ENVIAR.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnMSG_ENVIAR.Enabled = False
+        Me.btnMSG_ENVIAR.Enabled = True
         Me.btnMSG_ENVIAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnMSG_ENVIAR.Location = New System.Drawing.Point(461, 302)
         Me.btnMSG_ENVIAR.Name = "btnMSG_ENVIAR"
@@ -788,7 +788,7 @@ Partial Class frmMCANET_CONFIG
         'btnMSG_RECEBER
         '
         Me.btnMSG_RECEBER.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnMSG_RECEBER.Enabled = False
+        Me.btnMSG_RECEBER.Enabled = True
         Me.btnMSG_RECEBER.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnMSG_RECEBER.Location = New System.Drawing.Point(551, 302)
         Me.btnMSG_RECEBER.Name = "btnMSG_RECEBER"

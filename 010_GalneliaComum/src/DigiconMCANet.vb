@@ -14,7 +14,7 @@ Partial Public Class DigiconMCANet
 #Region "COMANDOS"
     ''' <summary>
     ''' Stored as a backslash-separated string by RetornaString and read back by
-    ''' RetornaConfigEquipamento. A new field needs both, after index 27.
+    ''' RetornaConfigEquipamento. A new field needs both, after index 35.
     ''' </summary>
     Public Structure McaNetConfig
         'Configuração de Rede
@@ -47,6 +47,16 @@ Partial Public Class DigiconMCANet
         Public EstadoRele As DigiconMCANet.McaNetEstadoRele
         Public EstadoSensor1 As DigiconMCANet.McaNetEstadoGerarEventoSensor
         Public EstadoSensor2 As DigiconMCANet.McaNetEstadoGerarEventoSensor
+        ' Standard messages: each style is the list position in the configuration window, each
+        ' text the two display lines of 16 characters.
+        Public TipoMsgPadrao As Byte
+        Public MsgPadrao As String
+        Public TipoMsgEntrada As Byte
+        Public MsgEntrada As String
+        Public TempoMsgEntrada As Byte
+        Public TipoMsgSaida As Byte
+        Public MsgSaida As String
+        Public TempoMsgSaida As Byte
     End Structure
 
     Public Enum McaNetTipoCom As Byte
@@ -130,7 +140,7 @@ Partial Public Class DigiconMCANet
     End Enum
 
     ''' <summary>
-    ''' Values are the command bytes on the wire. Codes 0 to 11 are answered with an acknowledgement
+    ''' Values are the command bytes on the wire. Codes 0 to 12 are answered with an acknowledgement
     ''' only. Codes from 170 are requested and answered with data under the same code, and 171, 172
     ''' and 175 arrive unrequested in the polling loop.
     ''' </summary>
@@ -148,6 +158,7 @@ Partial Public Class DigiconMCANet
         EnviarFirmware = 9
         EnviarPessoas = 10
         EnviarHorarios = 11
+        EnviarMensagens = 12
         ' RESPOSTAS
         ReceberConfiguracoes = 170
         RegistroOnline = 171
@@ -159,6 +170,7 @@ Partial Public Class DigiconMCANet
         ReceberDigital = 177
         ReceberVersaoFirmware = 178
         ReceberInformacoesBiometria = 179
+        ReceberMensagens = 180
     End Enum
 
     Public Enum TipoBiometria As Byte
@@ -334,6 +346,12 @@ Partial Public Class DigiconMCANet
         RetornaConfigEquipamento.EstadoRele = McaNetEstadoRele.NormalmenteAberto
         RetornaConfigEquipamento.EstadoSensor1 = McaNetEstadoGerarEventoSensor.Acionado
         RetornaConfigEquipamento.EstadoSensor2 = McaNetEstadoGerarEventoSensor.Acionado
+        RetornaConfigEquipamento.TipoMsgPadrao = 1
+        RetornaConfigEquipamento.MsgPadrao = ""
+        RetornaConfigEquipamento.TipoMsgEntrada = 1
+        RetornaConfigEquipamento.MsgEntrada = ""
+        RetornaConfigEquipamento.TipoMsgSaida = 1
+        RetornaConfigEquipamento.MsgSaida = ""
         '
         If IsNothing(Config) OrElse (Config.Length = 0) Then
             Exit Function
@@ -383,14 +401,24 @@ Partial Public Class DigiconMCANet
         If V.Length > 27 Then
             RetornaConfigEquipamento.EstadoSensor2 = CByte(V(27))
         End If
+        If V.Length > 35 Then
+            RetornaConfigEquipamento.TipoMsgPadrao = CByte(V(28))
+            RetornaConfigEquipamento.MsgPadrao = V(29)
+            RetornaConfigEquipamento.TipoMsgEntrada = CByte(V(30))
+            RetornaConfigEquipamento.MsgEntrada = V(31)
+            RetornaConfigEquipamento.TempoMsgEntrada = CByte(V(32))
+            RetornaConfigEquipamento.TipoMsgSaida = CByte(V(33))
+            RetornaConfigEquipamento.MsgSaida = V(34)
+            RetornaConfigEquipamento.TempoMsgSaida = CByte(V(35))
+        End If
     End Function
 
     ''' <summary>
-    ''' Writes all 28 fields in the order RetornaConfigEquipamento reads them, so the two must
+    ''' Writes all 36 fields in the order RetornaConfigEquipamento reads them, so the two must
     ''' change together.
     ''' </summary>
     Public Function RetornaString(ByVal stuCONFIG As McaNetConfig) As String
-        Dim V(27) As String
+        Dim V(35) As String
         '
         V(0) = stuCONFIG.SenhaTecnica
         V(1) = CByte(stuCONFIG.TipoComunicacao)
@@ -420,6 +448,14 @@ Partial Public Class DigiconMCANet
         V(25) = CByte(stuCONFIG.EstadoRele)
         V(26) = CByte(stuCONFIG.EstadoSensor1)
         V(27) = CByte(stuCONFIG.EstadoSensor2)
+        V(28) = stuCONFIG.TipoMsgPadrao
+        V(29) = stuCONFIG.MsgPadrao
+        V(30) = stuCONFIG.TipoMsgEntrada
+        V(31) = stuCONFIG.MsgEntrada
+        V(32) = stuCONFIG.TempoMsgEntrada
+        V(33) = stuCONFIG.TipoMsgSaida
+        V(34) = stuCONFIG.MsgSaida
+        V(35) = stuCONFIG.TempoMsgSaida
         '
         Return Join(V, "\")
     End Function
@@ -1277,6 +1313,98 @@ Partial Public Class DigiconMCANet
         Return RESP
     End Function
 
+    ''' <summary>
+    ''' Sends the standard messages kept in DadosEquip.Config, 101 bytes: the default message's
+    ''' style and text, then the entry and the exit message's style, time and text. Each text is
+    ''' the 32 display characters as EnviaRespostaOnline packs them.
+    ''' </summary>
+    Public Function EnviaMsgPadrao(ByVal DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE
+        Dim DADOS As New List(Of Byte)
+        Dim RESP As New stuRESPOSTA_OFFLINE
+        '
+        'CONECTA
+        '
+        stuEQUIP = DadosEquip
+        If Conectar() = False Then
+            RESP.ErroComunicacao = True
+            RESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o equipamento", False, False)
+            Return RESP
+        End If
+        '
+        Try
+            DADOS.Add(stuMCANETCFG.TipoMsgPadrao)
+            DADOS.AddRange(TextoDisplay(stuMCANETCFG.MsgPadrao))
+            DADOS.Add(stuMCANETCFG.TipoMsgEntrada)
+            DADOS.Add(stuMCANETCFG.TempoMsgEntrada)
+            DADOS.AddRange(TextoDisplay(stuMCANETCFG.MsgEntrada))
+            DADOS.Add(stuMCANETCFG.TipoMsgSaida)
+            DADOS.Add(stuMCANETCFG.TempoMsgSaida)
+            DADOS.AddRange(TextoDisplay(stuMCANETCFG.MsgSaida))
+            '
+            Call EnviaRecebePacote(McaNetComandos.EnviarMensagens, DADOS.ToArray, RESP)
+        Catch ex As Exception
+            GravaErro(minhaSESSAO, ex)
+            RESP.ErroComunicacao = True
+            RESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro inesperado", False, False) & " " & minhaSESSAO.TraduzPalavra("na comunicação", False, False) & ": " & ex.Message
+        End Try
+        '
+        'DESCONECTAR
+        '
+        Desconectar()
+        '
+        'RETORNO
+        '
+        Return RESP
+    End Function
+
+    ''' <summary>
+    ''' Reads the standard messages in the layout EnviaMsgPadrao sends and writes them back into
+    ''' DadosEquip.Config.
+    ''' </summary>
+    Public Function RecebeMsgPadrao(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE
+        Dim DADOS() As Byte
+        Dim RESP As New stuRESPOSTA_OFFLINE
+        '
+        'CONECTA
+        '
+        stuEQUIP = DadosEquip
+        If Conectar() = False Then
+            RESP.ErroComunicacao = True
+            RESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o equipamento", False, False)
+            Return RESP
+        End If
+        '
+        Try
+            DADOS = EnviaRecebePacote(McaNetComandos.ReceberMensagens, Nothing, RESP)
+            If RESP.ErroComunicacao = False AndAlso DADOS.Length < 101 Then
+                RESP.ErroComunicacao = True
+                RESP.MensagemErro = minhaSESSAO.TraduzPalavra("Erro ao receber dados restantes do equipamento", False, False)
+            ElseIf RESP.ErroComunicacao = False Then
+                stuMCANETCFG.TipoMsgPadrao = DADOS(0)
+                stuMCANETCFG.MsgPadrao = System.Text.Encoding.ASCII.GetString(DADOS, 1, 32)
+                stuMCANETCFG.TipoMsgEntrada = DADOS(33)
+                stuMCANETCFG.TempoMsgEntrada = DADOS(34)
+                stuMCANETCFG.MsgEntrada = System.Text.Encoding.ASCII.GetString(DADOS, 35, 32)
+                stuMCANETCFG.TipoMsgSaida = DADOS(67)
+                stuMCANETCFG.TempoMsgSaida = DADOS(68)
+                stuMCANETCFG.MsgSaida = System.Text.Encoding.ASCII.GetString(DADOS, 69, 32)
+                DadosEquip.Config = RetornaString(stuMCANETCFG)
+            End If
+        Catch ex As Exception
+            GravaErro(minhaSESSAO, ex)
+            RESP.ErroComunicacao = True
+            RESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro inesperado", False, False) & " " & minhaSESSAO.TraduzPalavra("na comunicação", False, False) & ": " & ex.Message
+        End Try
+        '
+        'DESCONECTAR
+        '
+        Desconectar()
+        '
+        'RETORNO
+        '
+        Return RESP
+    End Function
+
     Public Function ReceberInformacoesBiometria( _
                 ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO, _
                 ByRef Tipo As TipoBiometria, _
@@ -2100,6 +2228,19 @@ LIMPA_BUFFER:
         Return ""
     End Function
 
+    ''' <summary>
+    ''' The 32 display characters (two lines of 16) as EnviaRespostaOnline packs them, without
+    ''' accents.
+    ''' </summary>
+    Private Function TextoDisplay(ByVal Mensagem As String) As Byte()
+        Dim DADOS(31) As Byte
+        Mensagem = Tira_Acentos(Mensagem).PadRight(32)
+        For i As Integer = 0 To 31
+            DADOS(i) = Asc(Mensagem.Chars(i))
+        Next
+        Return DADOS
+    End Function
+
     Private Sub GeraRegistroOnline(ByVal obj As Object)
         RaiseEvent RegistroOnline(obj)
     End Sub
@@ -2128,9 +2269,6 @@ LIMPA_BUFFER:
 
 #Region "PRIVATE FUNCTIONS"
 
-    ''' <summary>
-    ''' Reads the stored punch count as a 4-byte big-endian value; qtd stays 0 on any error.
-    ''' </summary>
     ''' <summary>
     ''' Reads one packet of offline punches. Each punch has the layout of the online punch payload
     ''' (identifier text up to a zero byte, day, month, year minus 2000, hour, minute, second,
@@ -2179,6 +2317,9 @@ LIMPA_BUFFER:
         Return RESP
     End Function
 
+    ''' <summary>
+    ''' Reads the stored punch count as a 4-byte big-endian value; qtd stays 0 on any error.
+    ''' </summary>
     Private Function RecebeQuantidadeRegistrosOffline(ByRef qtd As Integer) As stuRESPOSTA_OFFLINE
         Dim DADOS() As Byte
         Dim RESP As New stuRESPOSTA_OFFLINE

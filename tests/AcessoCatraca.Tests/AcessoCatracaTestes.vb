@@ -5,13 +5,13 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Uma catraca Digicon MCA Net online em 127.0.0.1, gravada como o cadastro de equipamentos a grava,
-''' com o simulador do terminal escutando na porta da sua configuração; a comunicação online iniciada
-''' como o serviço Online a inicia (ComunicacaoOnline.Iniciar(0)) e pelo "Ligar Online" do 001.
+''' A Digicon MCA Net turnstile online at 127.0.0.1, saved as the equipment register saves it, with the
+''' terminal stand-in listening on the port of its configuration; online communication started as the
+''' Online service starts it (ComunicacaoOnline.Iniciar(0)) and through 001's "Ligar Online".
 ''' </summary>
 Public Class AcessoCatracaTestes
 
-    ''' <summary>O banco de cada teste: a catraca numa porta livre e as pessoas 2001 (liberada), 2002 (bloqueada) e 2003 (sem horário).</summary>
+    ''' <summary>Each test's database: the turnstile on a free port and people 2001 (allowed), 2002 (blocked) and 2003 (no schedule).</summary>
     Private Function Prepara(ByRef conexao As String, ByRef porta As Integer, ByRef equipamentoID As Integer, ByRef pessoas() As Integer) As Sessao
         conexao = BancoTeste.CriaBanco("catraca")
         Dim sessao As New Sessao()
@@ -24,7 +24,7 @@ Public Class AcessoCatracaTestes
         sessao.DadosUsuario = usuario
         sessao.SalvarConfig("IPServidorOnline", "127.0.0.1:" & PortaLivre().ToString)
 
-        ' A porta do MCA Net é um Short na configuração: uma livre abaixo de 32768.
+        ' The MCA Net port is a Short in the configuration: a free one below 32768.
         porta = 3000
         Do Until PortaLivre(porta)
             porta += 1
@@ -53,7 +53,7 @@ Public Class AcessoCatracaTestes
         Dim conexao As String = Nothing, porta, equipamentoID As Integer, pessoas() As Integer = Nothing
         Dim sessao As Sessao = Prepara(conexao, porta, equipamentoID, pessoas)
 
-        ' Uma Inner (Topdata) online ao lado, sem a EasyInner.dll aqui: a comunicação avisa o erro e a catraca segue.
+        ' A Topdata Inner online beside it, without EasyInner.dll here: the communication reports the error and the turnstile goes on.
         Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.OK, New Equipamentos(sessao).IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {
             .Codigo = "2", .Descricao = "TOPDATA PORTARIA", .Tipo = 5, .Online = True, .TipoComunicacao = TipoComunicacao.TcpIP, .IP = "127.0.0.2", .Config = ""}))
         Dim comunicacao As New ComunicacaoOnline(sessao, False)
@@ -89,14 +89,14 @@ Public Class AcessoCatracaTestes
     End Sub
 
     ''' <summary>
-    ''' Movimentações > Controle de Acesso > Ligar Online do 001: sem o agente do serviço Online ao lado do
-    ''' programa, o frmONLINE liga a comunicação e mostra cada passagem.
+    ''' 001's Movimentações > Controle de Acesso > Ligar Online: without the Online service's agent beside the
+    ''' program, frmONLINE starts the communication and shows each passage.
     ''' </summary>
     <Fact>
     Public Sub LigarOnlineDo001AbreAComunicacaoEMostraOAcesso()
         Dim conexao As String = Nothing, porta, equipamentoID As Integer, pessoas() As Integer = Nothing
         Dim sessao As Sessao = Prepara(conexao, porta, equipamentoID, pessoas)
-        ' Sem a janela principal aberta, a tela não pode ser filha MDI dela: o Abre_Form a abre sozinha, como fora do SistemaPrincipal.
+        ' Without the main window open, the form cannot be its MDI child: Abre_Form opens it on its own, as outside SistemaPrincipal.
         Dim programa As Reflection.Assembly = GetType(Galnelia.AcademiaWinforms.frmPRINCIPAL).Assembly
         programa.GetType("Galnelia.AcademiaWinforms.modPRINCIPAL").GetField("DLLSessao").SetValue(Nothing, sessao)
 
@@ -130,7 +130,40 @@ Public Class AcessoCatracaTestes
         End Using
     End Sub
 
-    ''' <summary>O frmONLINE mostra a passagem pela thread da tela: ela é atendida enquanto o terminal espera a resposta.</summary>
+    ''' <summary>
+    ''' The messages tab's Enviar and Receber: DigiconMCANet sends the standard messages kept in the
+    ''' equipment's config, and after they changed on screen reads back from the terminal the ones sent.
+    ''' </summary>
+    <Fact>
+    Public Sub MensagensPadraoEnviadasVoltamDoTerminal()
+        Dim mca As New DigiconMCANet(New Sessao())
+        Dim porta As Integer = 3000
+        Do Until PortaLivre(porta)
+            porta += 1
+        Loop
+        Dim cfg As DigiconMCANet.McaNetConfig = mca.RetornaConfigEquipamento("")
+        cfg.PortaCom = CShort(porta)
+        cfg.SenhaTecnica = "" : cfg.TcpIPSubRede = "" : cfg.TcpIPGateway = ""
+        Dim tela As String = mca.RetornaString(cfg)
+        cfg.TipoMsgPadrao = 2 : cfg.MsgPadrao = "BEM-VINDO       ACADEMIA"
+        cfg.TipoMsgEntrada = 3 : cfg.TempoMsgEntrada = 4 : cfg.MsgEntrada = "ENTRADA         LIBERADA"
+        cfg.TipoMsgSaida = 4 : cfg.TempoMsgSaida = 2 : cfg.MsgSaida = "                ATÉ LOGO"
+        Dim eqp As New Equipamentos.stuEQUIPAMENTO With {.Codigo = "1", .IP = "127.0.0.1", .Config = mca.RetornaString(cfg)}
+
+        Using terminal As New SimuladorMcaNet(porta)
+            terminal.Escutar()
+            Assert.False(mca.EnviaMsgPadrao(eqp).ErroComunicacao)
+            eqp.Config = tela
+            Assert.False(mca.RecebeMsgPadrao(eqp).ErroComunicacao)
+        End Using
+
+        Dim volta As DigiconMCANet.McaNetConfig = mca.RetornaConfigEquipamento(eqp.Config)
+        Assert.Equal(New Object() {CByte(2), "BEM-VINDO       ACADEMIA        ", CByte(3), CByte(4), "ENTRADA         LIBERADA        ", CByte(4), CByte(2), "                ATE LOGO        "},
+                     New Object() {volta.TipoMsgPadrao, volta.MsgPadrao, volta.TipoMsgEntrada, volta.TempoMsgEntrada, volta.MsgEntrada, volta.TipoMsgSaida, volta.TempoMsgSaida, volta.MsgSaida})
+        Assert.Equal(porta, CInt(volta.PortaCom))
+    End Sub
+
+    ''' <summary>frmONLINE shows the passage through the UI thread: it is served while the terminal waits for the answer.</summary>
     Private Function Passa(ByVal terminal As SimuladorMcaNet, ByVal Cartao As String) As SimuladorMcaNet.Resposta
         Dim passagem As Task(Of SimuladorMcaNet.Resposta) = Task.Run(Function() terminal.PassaCartao(Cartao))
         Dim limite As Date = Now.AddSeconds(30)
