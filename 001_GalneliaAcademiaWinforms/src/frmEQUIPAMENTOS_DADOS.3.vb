@@ -255,7 +255,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
                 tipos.AddRange({TipoComunicacao.Serial, TipoComunicacao.TcpIP, TipoComunicacao.Modem})
             Case 19
                 tipos.Add(TipoComunicacao.Nenhum)
-            Case 8, 11, 15, 17, 20
+            Case 8, 11, 15, 16, 17, 18, 20
                 tipos.Add(TipoComunicacao.TcpIP)
             Case Else
                 tipos.AddRange({TipoComunicacao.TcpIP, TipoComunicacao.Serial})

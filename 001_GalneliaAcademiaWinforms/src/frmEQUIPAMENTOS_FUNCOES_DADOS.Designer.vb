@@ -2,7 +2,7 @@
 Partial Class frmEQUIPAMENTOS_FUNCOES_DADOS
     Inherits System.Windows.Forms.Form
 
-    'Descartar substituições de formulário para limpar a lista de componentes.
+    'Form overrides Dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
@@ -11,7 +11,7 @@ Partial Class frmEQUIPAMENTOS_FUNCOES_DADOS
         MyBase.Dispose(disposing)
     End Sub
 
-    'Exigido pelo Windows Form Designer
+    'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerStepThrough()> _

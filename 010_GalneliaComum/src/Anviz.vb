@@ -52,14 +52,14 @@ Public Class Anviz
 #Region "IEquipamentoOffline"
 
     ''' <summary>
-    ''' The terminal keeps no configuration the program sets; nothing is sent.
+    ''' The terminal keeps no configuration the program sets or reads; both are refused.
     ''' </summary>
     Public Function EnviaConfiguracoes(ByVal DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.EnviaConfiguracoes
-        Return New stuRESPOSTA_OFFLINE
+        Return Falha("Operação não suportada por este equipamento")
     End Function
 
     Public Function RecebeConfiguracoes(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.RecebeConfiguracoes
-        Return New stuRESPOSTA_OFFLINE
+        Return Falha("Operação não suportada por este equipamento")
     End Function
 
     Public Function EnviaDataHora(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.EnviaDataHora

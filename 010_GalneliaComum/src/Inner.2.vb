@@ -229,11 +229,11 @@ Partial Public Class Inner
     End Function
 
     ''' <summary>
-    ''' The Inner's configuration is only sent (EnviaConfiguracoes); nothing is read back from the
-    ''' device, so DadosEquip is left as it is.
+    ''' The Inner's configuration is only sent (EnviaConfiguracoes); reading it back is refused and
+    ''' DadosEquip is left as it is.
     ''' </summary>
     Public Function RecebeConfiguracoes(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.RecebeConfiguracoes
-        Return New stuRESPOSTA_OFFLINE
+        Return New stuRESPOSTA_OFFLINE With {.ErroComunicacao = True, .MensagemErro = mSessao.TraduzPalavra("Operação não suportada por este equipamento", False, False)}
     End Function
 
     ''' <summary>

@@ -76,14 +76,14 @@ Public Class ListaEquipamentosDisponiveis
         Adiciona(New stuMODELO_EQUIPAMENTO With {.ID = 11, .Marca = "Trix", .Modelo = "XTM", .Pacote = CFG_EQUIP_TRIX,
                  .Online = True, .Offline = True, .EnvConfig = True, .PossivelCatraca = True, .UsaTempoOnline = True, .Digital = True,
                  .EnvDataHora = True, .EnvListaAcesso = True, .RecRegistros = True, .EnvRecDigitais = True})
-        ' Tecnibra TCA IHM (TecnibraTCAIHM).
+        ' Tecnibra TCA IHM (TecnibraTCAIHM); it takes no person list.
         Adiciona(New stuMODELO_EQUIPAMENTO With {.ID = 12, .Marca = "Tecnibra", .Modelo = "TCA IHM", .Pacote = CFG_EQUIP_TECNIBRA,
                  .Online = True, .Offline = True, .EnvConfig = True, .PossivelCatraca = True, .UsaTempoOnline = True, .Digital = True,
-                 .EnvDataHora = True, .EnvListaAcesso = True, .RecRegistros = True, .EnvRecDigitais = True})
-        ' IR/Schlage HandKey hand reader (IRHandKey); it keeps no configuration.
+                 .EnvDataHora = True, .RecRegistros = True, .EnvRecDigitais = True})
+        ' IR/Schlage HandKey hand reader (IRHandKey); it keeps no configuration and takes no person list.
         Adiciona(New stuMODELO_EQUIPAMENTO With {.ID = 14, .Marca = "IR/Schlage", .Modelo = "HandKey", .Pacote = CFG_EQUIP_IR,
                  .Online = True, .Offline = True, .UsaTempoOnline = True, .Digital = True,
-                 .EnvDataHora = True, .EnvListaAcesso = True, .RecRegistros = True, .EnvRecDigitais = True})
+                 .EnvDataHora = True, .RecRegistros = True, .EnvRecDigitais = True})
         ' Maxtel UTRM (MaxtelUTRM), cards only.
         Adiciona(New stuMODELO_EQUIPAMENTO With {.ID = 15, .Marca = "Maxtel", .Modelo = "UTRM", .Pacote = CFG_EQUIP_MAXTEL,
                  .Online = True, .Offline = True, .EnvConfig = True, .PossivelCatraca = True, .UsaTempoOnline = True,
@@ -92,10 +92,20 @@ Public Class ListaEquipamentosDisponiveis
         ' the database.
         Adiciona(New stuMODELO_EQUIPAMENTO With {.ID = 19, .Marca = "Galnelia", .Modelo = "Biometria", .Pacote = "",
                  .Online = True, .EnvConfig = True, .PossivelCatraca = True, .Digital = True})
-        ' Anviz (Anviz), offline only.
+        ' Anviz (Anviz), offline only. EnvConfig opens its configuration screen, which reads the
+        ' terminal's status; the terminal takes no configuration.
         Adiciona(New stuMODELO_EQUIPAMENTO With {.ID = 20, .Marca = "Anviz", .Modelo = "Anviz", .Pacote = CFG_EQUIP_ANVIZ,
                  .Offline = True, .EnvConfig = True, .Digital = True,
                  .EnvDataHora = True, .EnvListaAcesso = True, .RecRegistros = True, .EnvRecDigitais = True})
+        ' Proveu (ProveuAcesso): its settings go with the person list and its fingerprints are kept
+        ' by the terminal's own biometric manager.
+        Adiciona(New stuMODELO_EQUIPAMENTO With {.ID = 16, .Marca = "Proveu", .Modelo = "Acesso", .Pacote = CFG_EQUIP_PROVEU,
+                 .Online = True, .Offline = True, .EnvConfig = True, .PossivelCatraca = True, .UsaTempoOnline = True, .Digital = True,
+                 .EnvDataHora = True, .EnvListaAcesso = True, .RecRegistros = True})
+        ' Virdi AC2100 (VirdiAC2100), offline only: fingerprints are enrolled and kept in the terminal,
+        ' the class neither lists nor transfers them, and it does not set the clock.
+        Adiciona(New stuMODELO_EQUIPAMENTO With {.ID = 18, .Marca = "Virdi", .Modelo = "AC2100", .Pacote = CFG_EQUIP_VIRDI,
+                 .Offline = True, .EnvConfig = True, .EnvListaAcesso = True, .RecRegistros = True})
     End Sub
 
     ''' <summary>

@@ -591,11 +591,11 @@ Partial Public Class MaxtelUTRM
         Return retorno
     End Function
     ''' <summary>
-    ''' The UTRM's configuration is only sent (EnviaConfiguracoes); nothing is read back from the
-    ''' device, so DadosEquip is left as it is.
+    ''' The UTRM's configuration is only sent (EnviaConfiguracoes); reading it back is refused and
+    ''' DadosEquip is left as it is.
     ''' </summary>
     Public Function RecebeConfiguracoes(ByRef DadosEquip As stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.RecebeConfiguracoes
-        Return New stuRESPOSTA_OFFLINE
+        Return New stuRESPOSTA_OFFLINE With {.ErroComunicacao = True, .MensagemErro = "Operação não suportada por este equipamento"}
     End Function
 
     ''' <summary>

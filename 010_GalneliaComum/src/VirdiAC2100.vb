@@ -229,11 +229,10 @@ Partial Public Class VirdiAC2100
     End Function
 
     ''' <summary>
-    ''' No clock command is sent to the terminal through the UCSAPI here; nothing is sent and a
-    ''' default response comes back.
+    ''' The class sends no clock command to the terminal, so the date and time are refused.
     ''' </summary>
     Public Function EnviaDataHora(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.EnviaDataHora
-        Return New stuRESPOSTA_OFFLINE
+        Return New stuRESPOSTA_OFFLINE With {.ErroComunicacao = True, .MensagemErro = minhaSessao.TraduzPalavra("Operação não suportada por este equipamento")}
     End Function
 
     Public Sub ApagaListaDadosOffline() Implements IEquipamentoOffline.ApagaListaDadosOffline

@@ -2,7 +2,7 @@ Imports Galnelia.Academia
 Imports Galnelia.Comum
 Imports Xunit
 
-''' <summary>Um banco novo para as telas de Manutenções > Equipamentos e Controle de Acesso, com o usuário 1.</summary>
+''' <summary>A new database for the Manutenções > Equipamentos and Controle de Acesso screens, with user 1.</summary>
 Public Class BancoEquipamentos
     Inherits BancoSessao
 
@@ -10,7 +10,7 @@ Public Class BancoEquipamentos
         MyBase.New("equipamentos")
     End Sub
 
-    ''' <summary>Grava um equipamento como o frmEQUIPAMENTOS_DADOS e devolve o id.</summary>
+    ''' <summary>Saves an equipment as frmEQUIPAMENTOS_DADOS does and returns its id.</summary>
     Public Function NovoEquipamento(ByVal Codigo As String, ByVal Descricao As String, ByVal Tipo As Byte, ByVal Config As String) As Integer
         Dim eq As New Equipamentos(Sessao)
         Dim d As New Equipamentos.stuEQUIPAMENTO With {.Codigo = Codigo, .Descricao = Descricao, .Tipo = Tipo,
@@ -20,7 +20,7 @@ Public Class BancoEquipamentos
     End Function
 End Class
 
-''' <summary>Manutenções > Equipamentos: cadastro e configurações, agendamento, funções, mensagens, câmeras, especiais; Receber de Arquivo.</summary>
+''' <summary>Manutenções > Equipamentos: registration and settings, scheduling, functions, messages, cameras, special equipment; Receber de Arquivo.</summary>
 Public Class EquipamentosTestes
     Implements IClassFixture(Of BancoEquipamentos)
 
@@ -42,13 +42,13 @@ Public Class EquipamentosTestes
         Dim idHenry As Integer = b.NovoEquipamento("1", "HENRY CATRACA", 0, h6.ConfiguracoesParaString(cfg))
         Dim idInner As Integer = b.NovoEquipamento("2", "TOPDATA PORTARIA", 5, "")
 
-        ' Código e descrição vazios são recusados com a mensagem da tela.
+        ' An empty code or description is refused with the screen's message.
         Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.CodigoVazio,
                      eq.IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {.Codigo = "", .Descricao = "X", .IP = "127.0.0.1", .TipoComunicacao = TipoComunicacao.TcpIP}))
         Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.DescricaoVazia,
                      eq.IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {.Codigo = "3", .Descricao = "", .IP = "127.0.0.1", .TipoComunicacao = TipoComunicacao.TcpIP}))
 
-        ' Alterar mantém a configuração do dispositivo; as telas de configuração a regravam com SalvaConfig.
+        ' Alterar keeps the device's configuration; the configuration screens write it again with SalvaConfig.
         Dim lido As Equipamentos.stuEQUIPAMENTO = Nothing
         Assert.True(eq.LocalizarEquipamento(idInner, lido))
         lido.Descricao = "TOPDATA RECEPCAO"
@@ -63,20 +63,29 @@ Public Class EquipamentosTestes
         Assert.Equal(12, inner.RetornaConfig(lido.Config).QuantidadeDigitos)
         Assert.Equal(Henry6x.EstadoLeitor.SaidaEntrada, h6.StringParaConfiguracoes(eq.RetornaConfig(idHenry)).Leitor1)
 
-        ' Grupo de consistência do frmEQUIPAMENTOS_DADOS.
+        ' The consistency group of frmEQUIPAMENTOS_DADOS.
         eq.IncluiConsistencia(idHenry, idInner)
         Assert.Equal("(" & idInner & ")", eq.RetornaConsistencias(idHenry))
     End Sub
 
     <Fact>
     Public Sub EnviarAoEquipamentoSemConexaoDaErro()
-        ' Nada escuta em 127.0.0.1:1; o envio volta pelo caminho de "não conectado".
+        ' Nothing listens on 127.0.0.1:1; the send comes back through the "not connected" path.
         Dim h6 As New Henry6x(s)
         Dim cfg As Henry6x.stuConfig = h6.StringParaConfiguracoes("")
         cfg.PortaTCP = 1
         Dim d As New Equipamentos.stuEQUIPAMENTO With {.ID = 99, .Codigo = "9", .IP = "127.0.0.1", .TipoComunicacao = TipoComunicacao.TcpIP,
             .Config = h6.ConfiguracoesParaString(cfg)}
         Assert.True(h6.EnviaConfiguracoes(d).ErroComunicacao)
+    End Sub
+
+    <Fact>
+    Public Sub ProveuEVirdiComunicamPorSuasClasses()
+        ' The offline communication picks the device class by the catalogue's brand; a type the
+        ' catalogue does not know is answered as done without any device. Neither terminal is there.
+        Dim comu As New ComunicacaoOffline(s)
+        Assert.True(comu.EnviarDataHora(b.NovoEquipamento("16", "PROVEU CATRACA", 16, "")).ErroComunicacao)
+        Assert.True(comu.EnviarPessoas(b.NovoEquipamento("18", "VIRDI PORTA", 18, ""), False, False).ErroComunicacao)
     End Sub
 
     <Fact>
@@ -121,7 +130,7 @@ Public Class EquipamentosTestes
         Assert.Equal(Cameras.ResultadoGravacaoCamera.DescricaoVazia, c.IncluirCamera(New Cameras.stuCAMERA With {.Descricao = "", .Numero = 2}))
         Dim id As Integer = c.RetornaID("ENTRADA")
 
-        ' frmCONFIG_SEVENTH grava servidor, porta e câmera na própria câmera.
+        ' frmCONFIG_SEVENTH saves server, port and camera in the camera itself.
         Dim sv As New Seventh(s)
         Assert.Equal(Seventh.ResultadoGravacaoConfigs.ServidorVazio, sv.SalvarConfigs(id, New Seventh.stuCONFIGS With {.Porta = 80, .Camera = "1"}))
         Assert.Equal(Seventh.ResultadoGravacaoConfigs.OK, sv.SalvarConfigs(id, New Seventh.stuCONFIGS With {.Servidor = "127.0.0.1", .Porta = 8080, .Usuario = "adm", .Senha = "x", .Camera = "2=Entrada"}))
@@ -138,7 +147,7 @@ Public Class EquipamentosTestes
         Assert.Equal(EquipamentosEspeciais.ResultadoGravacaoEquipEsp.DescricaoVazia, ee.IncluirEquipEsp(New EquipamentosEspeciais.stuEQUIPESP With {.Descricao = "", .Tipo = 2}))
         Dim id As Integer = ee.RetornaID("CONTROLADORA SALA")
 
-        ' frmCONFIG_COMMBOX grava o modelo e os sensores como texto de configuração.
+        ' frmCONFIG_COMMBOX saves the model and the sensors as configuration text.
         Dim cb As New CommboxMIO
         Dim cfg As CommboxMIO.stuConfiguracoes = cb.RetornaEstruturaConfig("")
         cfg.Modelo = CommboxMIO.Modelo.MIO800
@@ -155,7 +164,7 @@ Public Class EquipamentosTestes
             .DataFormato = ArquivoImportacao.TipoFormatoDataImportacao.DiaMesAno, .HoraInicio = 15, .HoraTamanho = 4, .EquipamentoInicio = 19, .EquipamentoTamanho = 1})
         Dim nome As String = IO.Path.GetTempFileName()
         IO.File.WriteAllText(nome, "1234560101202408308" & vbCrLf)
-        ' Nenhum equipamento tem o código 8.
+        ' No equipment has code 8.
 
         Dim r As ArquivoImportacao.stuRESPOSTA_IMPORTACAO = arq.ImportarArquivo(nome, True)
         Assert.Equal(ArquivoImportacao.TipoResposta.OK, r.Resposta)
