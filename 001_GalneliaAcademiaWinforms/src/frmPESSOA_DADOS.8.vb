@@ -382,6 +382,11 @@ Partial Public Class frmPESSOA_DADOS
             Case ResultadoGravacaoPessoa.RGSSPCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("SSP") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtSSP)
                 Exit Select
+            ' This result and the two schedule and filter results show no message, but they still
+            ' stop the save below.
+            Case ResultadoGravacaoPessoa.SenhaCaracsInvalidos
+
+                Exit Select
             Case ResultadoGravacaoPessoa.TelefoneCaracsInvalidos
                 Mens_erro(DLLSessao.TraduzPalavra("O campo") + " '" + DLLSessao.TraduzPalavra("Telefone") + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos") + Chr(13) + MsgCaracteresInvalidos(), True, txtTELEFONE)
                 Exit Select
@@ -390,6 +395,10 @@ Partial Public Class frmPESSOA_DADOS
                 Exit Select
             Case ResultadoGravacaoPessoa.UsuarioNaoEncontrado
                 Mens_erro(DLLSessao.TraduzPalavra("Usuário não encontrado"), False, Nothing)
+            Case ResultadoGravacaoPessoa.ValidadeHoraFimCaracsInvalidos
+
+            Case ResultadoGravacaoPessoa.ValidadeHoraIniCaracsInvalidos
+
             Case ResultadoGravacaoPessoa.NFolhaVazio
                 Mens_erro(DLLSessao.TraduzPalavra("Preencha o campo") + " '" + DLLSessao.TraduzPalavra(DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NFolha", "Nº Provisório")) + "' " + DLLSessao.TraduzPalavra("corretamente"), True, txtFOLHA)
                 Exit Select
@@ -541,10 +550,10 @@ Partial Public Class frmPESSOA_DADOS
             For Each r As DataGridViewRow In dgvFUNCOES_HORARIOS.Rows
                 ' Rows set to NENHUM_HORARIO are not stored. After the delete above, those roles
                 ' end up with no schedule.
-                If r.Cells("horario").Value.ToString <> NENHUM_HORARIO Then
+                If r.Cells("combo_horario").Value.ToString <> NENHUM_HORARIO Then
                     ' The schedule is looked up by its displayed name, so the grid text must match
                     ' a schedule name exactly.
-                    DadosPessoas.IncluiHorarioFuncao(xID_PESSOA, horarios.RetornaID(r.Cells("horario").Value.ToString), r.Cells("funcao_id").Value)
+                    DadosPessoas.IncluiHorarioFuncao(xID_PESSOA, horarios.RetornaID(r.Cells("combo_horario").Value.ToString), r.Cells("funcao_id").Value)
                 End If
             Next
 

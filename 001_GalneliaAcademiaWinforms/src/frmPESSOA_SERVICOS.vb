@@ -514,7 +514,7 @@ Public Class frmPESSOA_SERVICOS
         Dim stServico As New stuSERVICO
 
         Dim iRET As ResultadoExclusaoPessoasServicos = PESSOAS_SERVICOS.ExcluirPessoaServico(xID_PESSOA)
-        If iRET = ResultadoExclusaoPessoasServicos.RegistroNaoEncontrado Then
+        If iRET = ResultadoExclusaoPessoasServicos.UsuarioNaoEncontrado Then
             MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), MsgBoxStyle.Critical)
         Else
             For Each REG As stuPESSOAS_SERVICOS In ListaEnvio

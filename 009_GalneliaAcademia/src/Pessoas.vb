@@ -1166,7 +1166,11 @@ Public Class Pessoas
                 IncluirImagemBD(minhaSESSAO, Caminho, Foto)
             Else
                 If File.Exists(Caminho) Then File.Delete(Caminho)
-                If IsNothing(Foto) = False Then Foto.Save(Caminho, Imaging.ImageFormat.Jpeg)
+                If IsNothing(Foto) = False Then
+                    Using Arquivo As New FileStream(Caminho, FileMode.Create)
+                        Foto.Save(Arquivo, Imaging.ImageFormat.Jpeg)
+                    End Using
+                End If
             End If
         Catch ex As Exception
         End Try

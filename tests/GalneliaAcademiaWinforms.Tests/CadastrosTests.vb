@@ -2,7 +2,7 @@ Imports Galnelia.Academia
 Imports Galnelia.Comum
 Imports Xunit
 
-''' <summary>Um banco novo para cada grupo de telas do menu Cadastros, com a sessão do usuário 1.</summary>
+''' <summary>A new database for each group of screens of the Cadastros menu, with the session of user 1.</summary>
 Public Class BancoCadastros
     Inherits BancoSessao
 
@@ -75,6 +75,45 @@ Public Class CadastrosGeraisTestes
     End Sub
 
     <Fact>
+    Public Sub PrimeirosServicosDeUmaPessoaGeramContas()
+        Dim c As New Classificacoes(s)
+        Assert.Equal(Classificacoes.ResultadoGravacaoClassif.OK, c.IncluirClassificacao(New Classificacoes.stuCLASSIF With {.Descricao = "MEMBROS"}))
+        Dim p As New Pessoas(s)
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, p.IncluirPessoa(New Pessoas.stuPESSOA With {.Nome = "CARLOS MEMBRO", .NIdentificador = "301", .EmpresaID = 1, .HorarioID = 1, .ClassificacaoID = c.RetornaID("MEMBROS"), .NivelID = 1, .EstadoCivilID = Integer.MinValue}))
+        Dim id As Integer = p.RetornaID(Pessoas.CamposPesquisa.NIdentificador, "301")
+        Dim ts As New TiposServicos(s)
+        ts.IncluirTipoServico(New TiposServicos.stuTIPO_SERVICO With {.Descricao = "PLANOS"})
+        Dim sv As New Servicos(s)
+        Assert.Equal(Servicos.ResultadoGravacaoServico.OK, sv.IncluirServico(New Servicos.stuSERVICO With {.Descricao = "PILATES", .TipoServicoID = ts.RetornaID("PLANOS"), .Valor = 90, .DiaVencimento = CByte(Today.Day), .Intervalo = 1}))
+
+        ' frmPESSOA_SERVICOS.btnCONCLUIR deletes the person's services first: a person with none
+        ' gives RegistroNaoEncontrado, and only UsuarioNaoEncontrado stops the save
+        Dim ps As New PessoasServicos(s)
+        Assert.Equal(PessoasServicos.ResultadoExclusaoPessoasServicos.RegistroNaoEncontrado, ps.ExcluirPessoaServico(id))
+        Assert.Equal(PessoasServicos.ResultadoGravacaoPessoasServicos.OK, ps.IncluirPessoaServico(New PessoasServicos.stuPESSOAS_SERVICOS With {.PessoaID = id, .ServicoID = sv.RetornaID("PILATES"), .DataInicio = Today, .DiaVencimento = CByte(Today.Day)}))
+        Assert.True(New ContasReceber(s).GerarContas(id))
+        Assert.Equal(90D, CDec(b.Valor("select sum(valor) from contas_receber where pessoa_id = " & id)))
+    End Sub
+
+    <Fact>
+    Public Sub FotoSalvaOndeAbreFotoLe()
+        Dim p As New Pessoas(s)
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, p.IncluirPessoa(New Pessoas.stuPESSOA With {.Nome = "DORA FOTO", .NIdentificador = "401", .EmpresaID = 1, .HorarioID = 1, .ClassificacaoID = 1, .NivelID = 1, .EstadoCivilID = Integer.MinValue}))
+        Dim id As Integer = p.RetornaID(Pessoas.CamposPesquisa.NIdentificador, "401")
+        ' frmPESSOA_DADOS saves a photo taken from a file with SalvaFoto; reopening reads it with AbreFoto
+        Dim pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "fotos_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(pasta)
+        s.SalvarConfig("PastaFotos", pasta)
+        Using foto As New Drawing.Bitmap(40, 30)
+            p.SalvaFoto(id, 1, foto)
+        End Using
+        Dim lida As Drawing.Image = p.AbreFoto(id, 1)
+        IO.Directory.Delete(pasta, True)
+        Assert.NotNull(lida)
+        Assert.Equal(40, lida.Width)
+    End Sub
+
+    <Fact>
     Public Sub CadastroDeClassificacoes()
         Dim c As New Classificacoes(s)
         Assert.Equal(Classificacoes.ResultadoGravacaoClassif.OK, c.IncluirClassificacao(New Classificacoes.stuCLASSIF With {.Descricao = "ALUNOS"}))
@@ -136,7 +175,7 @@ Public Class CadastrosGeraisTestes
     End Sub
 End Class
 
-''' <summary>Cadastros > Controle de Acesso: Horários, Níveis, Liberações e Bloqueios Extras, Ambientes.</summary>
+''' <summary>Cadastros > Controle de Acesso: Horários, Níveis, Liberações Extras, Bloqueios Extras, Ambientes.</summary>
 Public Class ControleAcessoTestes
     Implements IClassFixture(Of BancoCadastros)
 
