@@ -157,10 +157,10 @@ Public Class Boletos
 
             Case BoletosLayouts.TCampoLayout.ContaReceberNumero
                 coluna = "conta_numero"
-            Case BoletosLayouts.TCampoLayout.ContaReceberValorInteiro
+            Case BoletosLayouts.TCampoLayout.ContaReceberValorDecimal
                 coluna = "valor"
                 ehNumerico = True
-            Case BoletosLayouts.TCampoLayout.ContaReceberValorDecimal
+            Case BoletosLayouts.TCampoLayout.ContaReceberValorInteiro
                 coluna = "valor"
                 ehMoeda = True
             Case BoletosLayouts.TCampoLayout.ContaReceberVencimentoTitulo

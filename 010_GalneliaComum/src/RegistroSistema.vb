@@ -543,8 +543,8 @@ Public Class RegistroSistema
     End Function
 
     ''' <summary>
-    ''' Pessoas cadastradas (com Visitantes, as da classificação 1 com número) contadas como em
-    ''' RetornaConfigsDLL, e o limite de pessoas do registro. True quando o limite foi atingido.
+    ''' The people registered (with Visitantes, those of classification 1 with a number), counted as in
+    ''' RetornaConfigsDLL, and the registration's people limit. True when the limit is reached.
     ''' </summary>
     Public Function ConsultaLimitePessoas(ByRef Quantidade As Integer, ByRef Limite As Integer, ByVal Visitantes As Boolean) As Boolean
         Dim QtdPessoas As TiposQuantidadesPessoas, NEquip As Integer, MWeb As Boolean, DtValidade As Date, Mini As Boolean, TpMensalidade As Boolean

@@ -4,10 +4,10 @@ Imports System.Text
 Public Class ServicosOnline
 #Region "CONSTANTES"
     ''' <summary>
-    ''' Address of the online-services host, from the program's setting URL_SERVICOS_ONLINE
-    ''' (appSettings). Without it the calls go to this machine, where no such service answers.
+    ''' Address of the online-services host: the program's setting URL_SERVICOS_ONLINE (appSettings)
+    ''' where it is set, else the maker's host.
     ''' </summary>
-    Private Shared ReadOnly URL_SITE_GALNELIA As String = RetornaUrlServicosOnline()
+    Private Shared ReadOnly URL_SITE_GALNELIA As String = If(System.Configuration.ConfigurationManager.AppSettings("URL_SERVICOS_ONLINE"), "http://www.servicos-online.example/ws_so/")
     Private Const FORMATO_CHAVE As String = "HHddssmmyyMM"
 #End Region
 
@@ -353,12 +353,6 @@ Public Class ServicosOnline
             xTEXTO = xTEXTO.Substring(3)
         End While
         Return pd.ToString
-    End Function
-
-    Private Shared Function RetornaUrlServicosOnline() As String
-        Dim strURL As String = System.Configuration.ConfigurationManager.AppSettings("URL_SERVICOS_ONLINE")
-        If String.IsNullOrEmpty(strURL) Then strURL = "http://127.0.0.1/ws_so/"
-        Return strURL
     End Function
 
     Private Function RetornaCodigoSistema() As String

@@ -559,7 +559,10 @@ Public Module modPUBLICO
         Dim buf As New System.Text.StringBuilder(256)
         Dim ReturnedBuffer As New System.Text.StringBuilder(256)
         Dim serial As Integer = 0
-        Dim res As Boolean = GetVolumeInformation(Caminho.Substring(0, 3), buf, 256, serial, namelen, flags, ReturnedBuffer, 256)
+        Try
+            Dim res As Boolean = GetVolumeInformation(Caminho.Substring(0, 3), buf, 256, serial, namelen, flags, ReturnedBuffer, 256)
+        Catch ex As TypeLoadException ' the call is not to be had (DllNotFound/EntryPointNotFound): serial 0, as a failed lookup
+        End Try
         Return serial.ToString("0000000000")
     End Function
     ''' <summary>

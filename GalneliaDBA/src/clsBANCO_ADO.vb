@@ -292,8 +292,8 @@ Public MustInherit Class clsBANCO_ADO
                 Try
                     If Regex.IsMatch(ComandoSQL, "^\s*\(?\s*(select|with)\b", RegexOptions.IgnoreCase) Then
                         Dim Tabela As DataTable = PreencheTabela(Conexao, ComandoSQL, Nothing)
-                        RaiseEvent RecebeTabela(Tabela)
                         RaiseEvent Mensagem(ComandoSQL, Tabela.Rows.Count.ToString & " registro(s) retornado(s)", False)
+                        RaiseEvent RecebeTabela(Tabela)
                     Else
                         Using Comando As DbCommand = CriaComando(Conexao, ComandoSQL, Nothing)
                             Dim Linhas As Integer = Comando.ExecuteNonQuery()
@@ -389,11 +389,13 @@ Public MustInherit Class clsBANCO_ADO
         Return Comando
     End Function
 
-    ''' <summary>Nothing is NULL, and so is an empty Date (Nothing, Date.MinValue, which the callers use for "no
-    ''' date"); a Boolean is 1/0 (Logico columns are SMALLINT/bit); any other value is sent as given.</summary>
+    ''' <summary>Nothing is NULL, and so are an empty Date (Nothing, Date.MinValue) and Integer.MinValue, which the
+    ''' callers use for "no date" / "none chosen"; a Boolean is 1/0 (Logico columns are SMALLINT/bit); any other
+    ''' value is sent as given.</summary>
     Private Shared Function ValorParametro(ByVal Valor As Object, ByVal Tipo As TiposCampos) As Object
         If Valor Is Nothing Then Return DBNull.Value
         If TypeOf Valor Is Date AndAlso CDate(Valor) = Date.MinValue Then Return DBNull.Value
+        If TypeOf Valor Is Integer AndAlso CInt(Valor) = Integer.MinValue Then Return DBNull.Value
         If TypeOf Valor Is Boolean Then Return CShort(If(CBool(Valor), 1, 0))
         Return Valor
     End Function

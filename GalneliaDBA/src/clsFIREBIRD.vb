@@ -91,7 +91,7 @@ Public Class clsFIREBIRD
     Private Shared Function EConcatenacao(ByVal Mascara As String, ByVal Posicao As Integer, ByVal SinalMaisNumero As Boolean) As Boolean
         Dim Antes As String = Mascara.Substring(0, Posicao).TrimEnd()
         Dim Depois As String = Mascara.Substring(Posicao + 1).TrimStart()
-        If Antes = "" OrElse "(,=<>+-*/|".IndexOf(Antes(Antes.Length - 1)) >= 0 Then Return False ' sinal unário
+        If Antes = "" OrElse "(,=<>+-*/|".IndexOf(Antes(Antes.Length - 1)) >= 0 Then Return False ' unary sign
         If Antes.EndsWith("'") OrElse Depois.StartsWith("'") Then Return True
         If SinalMaisNumero Then Return False
         Return Not (Regex.IsMatch(Antes, "(^|[^\w.])\d+(\.\d+)?$") OrElse Regex.IsMatch(Depois, "^\d"))

@@ -23,4 +23,10 @@ Public Class RegrasTestes
         Assert.Equal("cinquenta centavos", e.NumeroParaExtenso(0.5D))
     End Sub
 
+    ''' <summary>The disk serial the registration screen shows: without kernel32's call, the failed lookup's zeros.</summary>
+    <Fact>
+    Public Sub SerialHDSemAChamadaDoWindows()
+        Assert.Equal("0000000000", modPUBLICO.Serial_HD(IO.Path.GetTempPath()))
+    End Sub
+
 End Class

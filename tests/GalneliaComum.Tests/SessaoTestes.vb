@@ -1,7 +1,7 @@
 Imports Galnelia.Comum
 Imports Xunit
 
-''' <summary>Sessao on a Firebird database made from the configurator's scripts.</summary>
+''' <summary>Sessao and the 010 classes on a Firebird database made from the configurator's scripts.</summary>
 Public Class SessaoTestes
     Implements IClassFixture(Of SessaoTestes.Banco)
 
@@ -59,6 +59,22 @@ Public Class SessaoTestes
         Dim Antes As Integer = CInt(db.RetornaTabela("select acessos from registro_sistema_config").Rows(0)(0))
         Sessao.TestaRegistroSistema()
         Assert.Equal((Antes + 1).ToString & " ", db.RetornaTabela("select acessos from registro_sistema_config").Rows(0)(0))
+    End Sub
+
+    ''' <summary>The bank remittance file (Boletos.GeraArquivo): "Valor Inteiro" writes the whole reais, "Valor Decimal" the cents.</summary>
+    <Fact>
+    Public Sub RemessaEscreveValorInteiroEDecimal()
+        modPUBLICO.Cria_Database(Sessao).ExecutaScript(
+            "update contas_correntes set gera_boletos = 1, layout_boleto = 'VALORES' where id = 1;" &
+            "insert into boletos_layouts (nome, comando, valor, ordem, secao, textos_maiusculo) values ('VALORES', 18, '0000', 1, 1, 0);" &
+            "insert into boletos_layouts (nome, comando, valor, ordem, secao, textos_maiusculo) values ('VALORES', 19, '00', 2, 1, 0);" &
+            "insert into pessoas (id, nome, classificacao_id, empresa_id, estado) values (50, 'ANA', 1, 1, 0);" &
+            "insert into boletos (id, conta_corrente_id, data, valor, status) values (50, 1, current_date, 40.5, 0);" &
+            "insert into contas_receber (pessoa_id, valor, vencimento, boleto_id) values (50, 40.5, current_date, 50)", "")
+        Dim Arquivo As String = IO.Path.GetTempFileName()
+        Assert.Equal(Boletos.RespostaGeracaoBoleto.OK, New Boletos(Sessao).GeraArquivo(1, Arquivo))
+        Assert.Equal("004050", IO.File.ReadAllText(Arquivo).Trim())
+        IO.File.Delete(Arquivo)
     End Sub
 
 End Class

@@ -42,6 +42,7 @@ Public Class ClsFirebirdTestes
 
         db.Inicia_Update("pessoas")
         db.Insere_Campo("ativo", False, TiposCampos.Logico)
+        db.Insere_Campo("acessos", Integer.MinValue, TiposCampos.Inteiro) ' "none chosen", as the forms pass it
         db.Insere_Where("id", "(" & id & ", -1)", TiposCampos.Inteiro, "in")
         Assert.Equal(1, db.Atualiza())
         Dim Linha As DataRow = db.RetornaTabela("select * from pessoas where id = " & id).Rows(0)

@@ -25,6 +25,12 @@ Public Class ScriptsFirebirdTestes
         db.Insere_Campo("nome", "TESTE", TiposCampos.Texto)
         db.Atualiza()
         Assert.Equal(3, db.RetornaUltimoID("horarios"))
+        ' account 1 is the company's cash account (ContasCorrentes, the consumption module's sales)
+        Assert.Equal("CAIXA DA EMPRESA", db.RetornaTabela("select descricao from contas_correntes where id = 1").Rows(0)(0))
+        db.Inicia_Insert("contas_correntes")
+        db.Insere_Campo("descricao", "BANCO", TiposCampos.Texto)
+        db.Atualiza()
+        Assert.Equal(2, db.RetornaUltimoID("contas_correntes"))
     End Sub
 
     ''' <summary>Each table the code writes (Inicia_Insert / Inicia_Update), with the columns it sets, exists.</summary>

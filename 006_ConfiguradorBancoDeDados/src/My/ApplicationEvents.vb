@@ -1,14 +1,14 @@
 Namespace My
 
-    ' Os seguintes eventos estão disponíveis para MyApplication:
+    ' The following events are available for MyApplication:
     '
-    ' Startup: Gerado quando o aplicativo é iniciado, antes que o formulário de inicialização seja criado.
-    ' Shutdown: Gerado depois que todos os formulários do aplicativo são fechados.
+    ' Startup: Raised when the application starts, before the startup form is created.
+    ' Shutdown: Raised after all application forms are closed.
     Partial Friend Class MyApplication
 
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
-            ' "-s" (atualização silenciosa) é tratado no Load do frmCONFIG, que então é o primeiro
-            ' formulário. Os demais parâmetros (-forcasqlce, -criacao) são lidos pelo assistente.
+            ' "-s" (silent update) is handled in frmCONFIG's Load, which is then the first form.
+            ' The other switches (-forcasqlce, -criacao) are read by the wizard.
             If e.CommandLine.Count > 0 Then
                 If e.CommandLine(0).ToLower = "-s" Then
                     Me.MainForm = Global.ConfiguradorBancoDeDados.frmCONFIG

@@ -1,4 +1,4 @@
-/* Criacao do banco de dados Firebird 3 (charset WIN1252). O arquivo do banco e criado pela camada de dados. */
+/* Creation of the Firebird 3 database (charset WIN1252). The database file is created by the data layer. */
 
 ALTER CHARACTER SET WIN1252 SET DEFAULT COLLATION WIN_PTBR;
 
@@ -1320,6 +1320,8 @@ INSERT INTO niveis (id, descricao, usar_rota, rota_sem_funcao, criacao_usu_id, c
 
 INSERT INTO fotos_cadastro (id, descricao, ordem, tipo_captura, mostrar_visu) VALUES (1, 'FOTO', 1, 0, 1);
 
+INSERT INTO contas_correntes (id, descricao, saldo_inicial, gera_boletos) VALUES (1, 'CAIXA DA EMPRESA', 0, 0);
+
 INSERT INTO usuarios (id, nome, administrador, mensalidade_alterar, mensalidade_excluir, bloqueado, desativado, bloquear_estado_pessoas, bloquear_principal, somente_liberacoes_extras, habilitar_liberacao_manual, incluir_conta, alterar_conta, excluir_conta, incluir_pagto, alterar_pagto, excluir_pagto, criacao_data)
 VALUES (1, 'SYSTEM', 1, 1, 1, 0, 0, 0, 0, 0, 0, 1, 1, 1, 1, 1, 1, CURRENT_TIMESTAMP);
 INSERT INTO usuarios (id, nome, administrador, senha_entrada, mensalidade_alterar, mensalidade_excluir, bloqueado, desativado, bloquear_estado_pessoas, bloquear_principal, somente_liberacoes_extras, habilitar_liberacao_manual, incluir_conta, alterar_conta, excluir_conta, incluir_pagto, alterar_pagto, excluir_pagto, criacao_usu_id, criacao_data)
@@ -1333,4 +1335,5 @@ ALTER TABLE classificacoes ALTER COLUMN id RESTART WITH 1;
 ALTER TABLE horarios ALTER COLUMN id RESTART WITH 2;
 ALTER TABLE niveis ALTER COLUMN id RESTART WITH 1;
 ALTER TABLE fotos_cadastro ALTER COLUMN id RESTART WITH 1;
+ALTER TABLE contas_correntes ALTER COLUMN id RESTART WITH 1;
 ALTER TABLE usuarios ALTER COLUMN id RESTART WITH 2;

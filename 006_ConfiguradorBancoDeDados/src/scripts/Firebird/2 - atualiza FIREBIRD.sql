@@ -1,14 +1,14 @@
-/* Atualizacao do banco de dados Firebird 3. */
+/* Update of the Firebird 3 database. */
 
 UPDATE configs SET valor = valor WHERE 1 = 0;
 
-/* Endereco (ip:porta) do Servico Online (WCF net.tcp), que os programas chamam: esta maquina. */
+/* Address (ip:port) of the Online service (WCF net.tcp) the programs call: this machine. */
 INSERT INTO configs (nome, valor) VALUES ('IPServidorOnline', '127.0.0.1:8733');
 
-/* Data e hora de cada registro do log de informacoes, que GeraLog nao informa. */
+/* Date and time of each information log row, which GeraLog does not give. */
 ALTER TABLE logs ALTER COLUMN data_hora SET DEFAULT CURRENT_TIMESTAMP;
 
-/* Descricoes das acoes do log de informacoes (logs.acao_id), mostradas em Manutencoes > Usuarios > Log de Informacoes. */
+/* Descriptions of the information log's actions (logs.acao_id), shown in Manutencoes > Usuarios > Log de Informacoes. */
 UPDATE OR INSERT INTO logs_acoes (id, descricao) VALUES (1, 'Login') MATCHING (id);
 UPDATE OR INSERT INTO logs_acoes (id, descricao) VALUES (2, 'Logout') MATCHING (id);
 UPDATE OR INSERT INTO logs_acoes (id, descricao) VALUES (3, 'Configuracao salva') MATCHING (id);
