@@ -73,15 +73,10 @@ Public Class clsWEBCAM
     ''' </summary>
     Public Sub initCam(ByVal parentH As Integer)
         If iRunning = True Then Exit Sub
-        Try
-            hHwnd = capCreateCaptureWindowA(iDevice, WS_VISIBLE Or WS_CHILD, _
-                                0, 0, OutputWidth, OutputHeight, parentH, 0)
-            If setCam() = False Then
-            End If
-        Catch ex As DllNotFoundException
-            ' No capture driver on this system (avicap32/user32): the same as a camera that is not
-            ' there, iRunning stays False and the picture stays empty.
-        End Try
+        hHwnd = capCreateCaptureWindowA(iDevice, WS_VISIBLE Or WS_CHILD, _
+                            0, 0, OutputWidth, OutputHeight, parentH, 0)
+        If setCam() = False Then
+        End If
 
     End Sub
 

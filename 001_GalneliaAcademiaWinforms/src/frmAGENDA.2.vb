@@ -51,6 +51,7 @@ Partial Public Class frmAGENDA
         dgvENVOLVIDOS.Columns(3).HeaderText = DLLSessao.TraduzPalavra("Telefone", False, False)
         ' The id column stays in the grid's source so each row keeps its key, but it is not shown.
         dgvENVOLVIDOS.Columns("id").Visible = False
+        dgvENVOLVIDOS.Columns("id").Width = dgvENVOLVIDOS.Columns("id").MinimumWidth
 
         ListaPessoas()
 

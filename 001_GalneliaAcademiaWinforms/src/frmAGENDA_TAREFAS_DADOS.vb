@@ -1,8 +1,8 @@
 Imports Galnelia.Comum
 
 ''' <summary>
-''' Inclusão e alteração de uma tarefa agendada do tipo informado por Informa_Tipo. xID_AGENDA = 0
-''' inclui; outro valor é a tarefa carregada por Carrega_dados.
+''' Adds or edits a scheduled task of the type given by Informa_Tipo. xID_AGENDA = 0 adds; any
+''' other value is the task loaded by Carrega_dados.
 ''' </summary>
 Public Class frmAGENDA_TAREFAS_DADOS
 

@@ -29,6 +29,7 @@ Partial Class frmGERAR_CONTAS_RECEBER
         Me.lblULTIMA_GERACAO = New System.Windows.Forms.Label()
         Me.btnGERAR = New Galnelia.ControlsNet.secBOTAO()
         Me.btnFECHAR = New Galnelia.ControlsNet.secBOTAO()
+        Me.btnAGENDAR = New Galnelia.ControlsNet.secBOTAO()
         Me.pnlPROCESSANDO = New Galnelia.ControlsNet.secPANEL()
         Me.btnCANCELAR = New Galnelia.ControlsNet.secBOTAO()
         Me.prbPROC = New System.Windows.Forms.ProgressBar()
@@ -107,6 +108,16 @@ Partial Class frmGERAR_CONTAS_RECEBER
         Me.btnFECHAR.Text = "Fechar"
         Me.btnFECHAR.UseVisualStyleBackColor = True
         '
+        'btnAGENDAR
+        '
+        Me.btnAGENDAR.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnAGENDAR.Location = New System.Drawing.Point(12, 145)
+        Me.btnAGENDAR.Name = "btnAGENDAR"
+        Me.btnAGENDAR.Size = New System.Drawing.Size(81, 20)
+        Me.btnAGENDAR.TabIndex = 7
+        Me.btnAGENDAR.Text = "Agendar"
+        Me.btnAGENDAR.UseVisualStyleBackColor = True
+        '
         'pnlPROCESSANDO
         '
         Me.pnlPROCESSANDO.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(246, Byte), Integer))
@@ -152,6 +163,7 @@ Partial Class frmGERAR_CONTAS_RECEBER
         Me.ClientSize = New System.Drawing.Size(446, 180)
         Me.Controls.Add(Me.pnlPROCESSANDO)
         Me.Controls.Add(Me.btnFECHAR)
+        Me.Controls.Add(Me.btnAGENDAR)
         Me.Controls.Add(Me.btnGERAR)
         Me.Controls.Add(Me.lblULTIMA_GERACAO)
         Me.Controls.Add(Me.Label2)
@@ -177,6 +189,7 @@ Partial Class frmGERAR_CONTAS_RECEBER
     Friend WithEvents lblULTIMA_GERACAO As System.Windows.Forms.Label
     Friend WithEvents btnGERAR As Galnelia.ControlsNet.secBOTAO
     Friend WithEvents btnFECHAR As Galnelia.ControlsNet.secBOTAO
+    Friend WithEvents btnAGENDAR As Galnelia.ControlsNet.secBOTAO
     Friend WithEvents pnlPROCESSANDO As Galnelia.ControlsNet.secPANEL
     Friend WithEvents btnCANCELAR As Galnelia.ControlsNet.secBOTAO
     Friend WithEvents prbPROC As System.Windows.Forms.ProgressBar

@@ -95,6 +95,11 @@ Public Class frmGERAR_CONTAS_RECEBER
         If pnlPROCESSANDO.Visible Then btnCANCELAR_Click(Nothing, Nothing)
     End Sub
 
+    Private Sub btnAGENDAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAGENDAR.Click
+        frmAGENDA_TAREFAS.Informa_Tipo(AgendaTarefas.TipoTarefa.GerarContasReceber)
+        Abre_Form(frmAGENDA_TAREFAS)
+    End Sub
+
     Private Sub btnFECHAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFECHAR.Click
         Me.Close()
     End Sub

@@ -1,8 +1,8 @@
 Option Strict On
 
 ''' <summary>
-''' Menus da janela principal escondidos por usuário (usuarios_menus, lido por
-''' frmPRINCIPAL.VerificaMenus). Um item marcado fica escondido para o usuário escolhido.
+''' Main-window menus hidden per user (usuarios_menus, read by frmPRINCIPAL.VerificaMenus). A
+''' checked item is hidden from the chosen user.
 ''' </summary>
 Public Class frmMENUS
 
@@ -41,7 +41,9 @@ Public Class frmMENUS
                 .DisplayMember = "nome"
                 .ValueMember = "id"
                 ' The list leaves out user 1 and the logged-in user.
-                .DataSource = objCon.RetornaTabela("select id, nome from usuarios where id <> 1 and id <> " & DLLSessao.DadosUsuario.ID.ToString() & " order by id", 0, False)
+                objCon.PreparaSelectComando("select id, nome from usuarios where id <> 1 and id <> @usuario_id order by id")
+                objCon.Insere_Parametro("@usuario_id", DLLSessao.DadosUsuario.ID, Galnelia.DBA.TiposCampos.Inteiro)
+                .DataSource = objCon.RetornaSelectComando()
 
                 If .Items.Count > 0 Then
                     .SelectedIndex = 0

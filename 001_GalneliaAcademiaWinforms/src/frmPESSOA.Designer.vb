@@ -2,7 +2,7 @@
 Partial Class frmPESSOA
     Inherits System.Windows.Forms.Form
 
-    'Descartar substituições de formulário para limpar a lista de componentes.
+    'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
@@ -11,12 +11,12 @@ Partial Class frmPESSOA
         MyBase.Dispose(disposing)
     End Sub
 
-    'Exigido pelo Windows Form Designer
+    'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    'OBSERVAÇÃO: o procedimento a seguir é exigido pelo Windows Form Designer
-    'Pode ser modificado usando o Windows Form Designer.  
-    'Não o modifique usando o editor de códigos.
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle

@@ -65,7 +65,7 @@ Public Class frmPESSOA
         ' another screen; a grid that was never shown has nothing to refresh.
         If Not Me.IsHandleCreated Then Exit Sub
 
-        Dim consultas As New Consultas(DLLSessao)
+        Dim Parametros As New Dictionary(Of String, Integer)
         Dim sql As New Text.StringBuilder
 
         sql.Append("SELECT pessoas.id, pessoas.n_identificador, pessoas.nome, classificacoes.descricao AS classificacao, empresas.nome AS empresa ")
@@ -77,15 +77,16 @@ Public Class frmPESSOA
         Dim Restricoes As String = objUsuarios.RetornaRestricoesClassif(DLLSessao.DadosUsuario.ID)
 
         If xClassifID <> 0 Then
-            sql.Append("WHERE pessoas.classificacao_id = " & xClassifID.ToString & " ")
+            sql.Append("WHERE pessoas.classificacao_id = @classificacao_id ")
+            Parametros.Add("@classificacao_id", xClassifID)
         ElseIf Restricoes <> "" Then
             ' Same rule as the classification list: the user sees only the listed classifications.
-            sql.Append("WHERE pessoas.classificacao_id IN " & Restricoes & " ")
+            sql.Append(RestricaoIDs(Restricoes, "pessoas.classificacao_id", "WHERE", Parametros) & " ")
         End If
 
         sql.Append("ORDER BY pessoas.nome")
 
-        dgvGRADE.DataSource = consultas.RetornaTabela(sql.ToString, 0, False)
+        dgvGRADE.DataSource = RetornaTabelaParametros(sql.ToString, Parametros)
 
         ' Column 0 holds the ID. It is hidden but read through Cells(0) when editing and deleting.
         dgvGRADE.Columns(0).Visible = False

@@ -4,16 +4,16 @@ Imports Galnelia.Comum
 Public Class frmPESSOA_BUSCA
 
     ''' <summary>
-    ''' Fica 0 quando a tela é fechada sem escolher ninguém.
+    ''' Stays 0 when the screen is closed without choosing anyone.
     ''' </summary>
     Public PESSOA_ID As Integer = 0
     ''' <summary>
-    ''' Visitante é a pessoa cuja classificação tem "visitante" na descrição.
+    ''' A visitor is a person whose classification has "visitante" in its description.
     ''' </summary>
     Public SemVisitantes As Boolean
     Public SomenteVisitante As Boolean
     ''' <summary>
-    ''' Com 0 todas as classificações aparecem.
+    ''' With 0 every classification is listed.
     ''' </summary>
     Public ClassificacaoID As Integer
 
@@ -36,6 +36,7 @@ Public Class frmPESSOA_BUSCA
         Dim sql As New StringBuilder
         Dim Us As New Usuarios(DLLSessao)
         Dim restricao As String
+        Dim Parametros As New Dictionary(Of String, Integer)
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
@@ -53,12 +54,12 @@ Public Class frmPESSOA_BUSCA
             sql.Append(" and p.classificacao_id = @pclassificacao")
         End If
 
-        ' As mesmas restrições de classificação e empresa do usuário que valem nas outras telas.
+        ' The same classification and company restrictions of the user as on the other screens.
         restricao = Us.RetornaRestricoesClassif(DLLSessao.DadosUsuario.ID)
-        If restricao <> "" Then sql.Append(" and p.classificacao_id in " & restricao)
+        sql.Append(RestricaoIDs(restricao, "p.classificacao_id", "and", Parametros))
 
         restricao = Us.RetornaRestricoesEmpresas(DLLSessao.DadosUsuario.ID)
-        If restricao <> "" Then sql.Append(" and p.empresa_id in " & restricao)
+        sql.Append(RestricaoIDs(restricao, "p.empresa_id", "and", Parametros))
 
         sql.Append(" order by p.nome")
 
@@ -67,10 +68,13 @@ Public Class frmPESSOA_BUSCA
         If ClassificacaoID <> 0 Then
             obj.Insere_Parametro("@pclassificacao", ClassificacaoID, Galnelia.DBA.TiposCampos.Inteiro)
         End If
+        For Each Parametro As KeyValuePair(Of String, Integer) In Parametros
+            obj.Insere_Parametro(Parametro.Key, Parametro.Value, Galnelia.DBA.TiposCampos.Inteiro)
+        Next
 
         dgvGRADE.DataSource = obj.RetornaSelectComando()
 
-        ' Os índices seguem a ordem do select: id, n_identificador, nome, classificacao.
+        ' The indexes follow the order of the select: id, n_identificador, nome, classificacao.
         With dgvGRADE
             .Columns(0).Visible = False
             .Columns(1).HeaderText = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório")

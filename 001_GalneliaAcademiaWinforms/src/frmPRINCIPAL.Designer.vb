@@ -1304,6 +1304,7 @@ Partial Class frmPRINCIPAL
         Me.ForeColor = System.Drawing.Color.FromArgb(CType(CType(83, Byte), Integer), CType(CType(85, Byte), Integer), CType(CType(100, Byte), Integer))
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.IsMdiContainer = True
+        Me.MainMenuStrip = Me.MenuStrip
         Me.Name = "frmPRINCIPAL"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = " "

@@ -162,6 +162,7 @@ Partial Class frmPROCESSOS_DADOS
         '
         Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList1.Images.SetKeyName(0, "acao.gif")
         '
         'cmdCONCLUIR
         '

@@ -3,16 +3,15 @@ Imports Galnelia.Comum
 Imports Galnelia.ControlsNet
 
 ''' <summary>
-''' Rotinas comuns das telas de relatório: os combos de filtro (empresas, classificações, pessoas,
-''' turmas, equipamentos, filtros 1 a 5), o calendário das datas e a consistência de período e horário.
-''' Um item "Todos"/"Todas" de id 0 abre cada combo: id 0 é o "sem filtro" das funções de Relatorios.
+''' Routines shared by the report screens: the filter combos (companies, classifications, people,
+''' classes, equipment, filters 1 to 5), the date calendar and the period and time checks.
+''' Each combo starts with an "All" item of id 0: id 0 is the "no filter" of the Relatorios functions.
 ''' </summary>
 Module modRELATORIOS
 
-    ''' <summary>Liga o combo à tabela (id, campo) com o item de id 0 no topo.</summary>
-    Public Sub EncheComboRelatorio(ByVal Combo As secCOMBOBOX, ByVal SQL As String, ByVal Campo As String, ByVal Todos As String)
-        Dim cConsulta As New Consultas(DLLSessao)
-        Dim Tabela As DataTable = cConsulta.RetornaTabela(SQL, 0, False)
+    ''' <summary>Binds the combo to the table (id, field) with the item of id 0 on top.</summary>
+    Public Sub EncheComboRelatorio(ByVal Combo As secCOMBOBOX, ByVal SQL As String, ByVal Campo As String, ByVal Todos As String, Optional ByVal Parametros As Dictionary(Of String, Integer) = Nothing)
+        Dim Tabela As DataTable = RetornaTabelaParametros(SQL, If(Parametros, New Dictionary(Of String, Integer)))
         Dim Linha As DataRow = Tabela.NewRow
 
         Linha("id") = 0
@@ -27,33 +26,54 @@ Module modRELATORIOS
         End With
     End Sub
 
-    ''' <summary>" where id in (...)" com as restrições do usuário, ou "" quando ele não tem restrição.</summary>
-    Private Function RestricaoIDs(ByVal Restricao As String, ByVal Campo As String, ByVal Juncao As String) As String
+    ''' <summary>
+    ''' " where id in (@restricao0, @restricao1 ...)" for the user's restriction list "(3, 7)", one parameter
+    ''' per value added to Parametros; "" when the user has no restriction.
+    ''' </summary>
+    Public Function RestricaoIDs(ByVal Restricao As String, ByVal Campo As String, ByVal Juncao As String, ByVal Parametros As Dictionary(Of String, Integer)) As String
         If String.IsNullOrEmpty(Restricao) Then Return ""
-        Return " " & Juncao & " " & Campo & " in " & Restricao
+        Dim Marcas As New List(Of String)
+        For Each Valor As String In Restricao.Trim("("c, ")"c).Split(","c)
+            Marcas.Add("@restricao" & Parametros.Count.ToString)
+            Parametros.Add(Marcas(Marcas.Count - 1), CInt(Valor))
+        Next
+        Return " " & Juncao & " " & Campo & " in (" & String.Join(", ", Marcas) & ")"
+    End Function
+
+    ''' <summary>Runs the select with its parameters (name, value) through Insere_Parametro.</summary>
+    Public Function RetornaTabelaParametros(ByVal SQL As String, ByVal Parametros As Dictionary(Of String, Integer)) As DataTable
+        Dim cConsulta As New Consultas(DLLSessao)
+        cConsulta.PreparaSelectComando(SQL)
+        For Each Parametro As KeyValuePair(Of String, Integer) In Parametros
+            cConsulta.Insere_Parametro(Parametro.Key, Parametro.Value, Galnelia.DBA.TiposCampos.Inteiro)
+        Next
+        Return cConsulta.RetornaSelectComando()
     End Function
 
     Public Sub EncheComboEmpresas(ByVal Combo As secCOMBOBOX)
         Dim cUsuarios As New Usuarios(DLLSessao)
+        Dim Parametros As New Dictionary(Of String, Integer)
         EncheComboRelatorio(Combo, "select id, nome from empresas" &
-                            RestricaoIDs(cUsuarios.RetornaRestricoesEmpresas(DLLSessao.DadosUsuario.ID), "id", "where") &
-                            " order by nome", "nome", "Todas")
+                            RestricaoIDs(cUsuarios.RetornaRestricoesEmpresas(DLLSessao.DadosUsuario.ID), "id", "where", Parametros) &
+                            " order by nome", "nome", "Todas", Parametros)
     End Sub
 
     Public Sub EncheComboClassificacoes(ByVal Combo As secCOMBOBOX)
         Dim cUsuarios As New Usuarios(DLLSessao)
+        Dim Parametros As New Dictionary(Of String, Integer)
         EncheComboRelatorio(Combo, "select id, descricao from classificacoes" &
-                            RestricaoIDs(cUsuarios.RetornaRestricoesClassif(DLLSessao.DadosUsuario.ID), "id", "where") &
-                            " order by descricao", "descricao", "Todas")
+                            RestricaoIDs(cUsuarios.RetornaRestricoesClassif(DLLSessao.DadosUsuario.ID), "id", "where", Parametros) &
+                            " order by descricao", "descricao", "Todas", Parametros)
     End Sub
 
-    ''' <summary>As pessoas que não estão excluídas (estado 3), dentro das restrições do usuário.</summary>
+    ''' <summary>The people who are not deleted (estado 3), within the user's restrictions.</summary>
     Public Sub EncheComboPessoas(ByVal Combo As secCOMBOBOX)
         Dim cUsuarios As New Usuarios(DLLSessao)
+        Dim Parametros As New Dictionary(Of String, Integer)
         EncheComboRelatorio(Combo, "select id, nome from pessoas where estado <> 3" &
-                            RestricaoIDs(cUsuarios.RetornaRestricoesClassif(DLLSessao.DadosUsuario.ID), "classificacao_id", "and") &
-                            RestricaoIDs(cUsuarios.RetornaRestricoesEmpresas(DLLSessao.DadosUsuario.ID), "empresa_id", "and") &
-                            " order by nome", "nome", "Todas")
+                            RestricaoIDs(cUsuarios.RetornaRestricoesClassif(DLLSessao.DadosUsuario.ID), "classificacao_id", "and", Parametros) &
+                            RestricaoIDs(cUsuarios.RetornaRestricoesEmpresas(DLLSessao.DadosUsuario.ID), "empresa_id", "and", Parametros) &
+                            " order by nome", "nome", "Todas", Parametros)
     End Sub
 
     Public Sub EncheComboTurmas(ByVal Combo As secCOMBOBOX)
@@ -62,25 +82,26 @@ Module modRELATORIOS
 
     Public Sub EncheComboEquipamentos(ByVal Combo As secCOMBOBOX)
         Dim cUsuarios As New Usuarios(DLLSessao)
+        Dim Parametros As New Dictionary(Of String, Integer)
         EncheComboRelatorio(Combo, "select id, descricao from equipamentos" &
-                            RestricaoIDs(cUsuarios.RetornaRestricoesEquipamentos(DLLSessao.DadosUsuario.ID), "id", "where") &
-                            " order by descricao", "descricao", "Todos")
+                            RestricaoIDs(cUsuarios.RetornaRestricoesEquipamentos(DLLSessao.DadosUsuario.ID), "id", "where", Parametros) &
+                            " order by descricao", "descricao", "Todos", Parametros)
     End Sub
 
-    ''' <summary>Os equipamentos que o usuário pode ver, todos desmarcados (nenhum marcado = todos).</summary>
+    ''' <summary>The equipment the user may see, all unchecked (none checked = all).</summary>
     Public Sub EncheListaEquipamentos(ByVal Lista As CheckedListBox)
         Dim cUsuarios As New Usuarios(DLLSessao)
-        Dim cConsulta As New Consultas(DLLSessao)
+        Dim Parametros As New Dictionary(Of String, Integer)
         With Lista
-            .DataSource = cConsulta.RetornaTabela("select id, descricao from equipamentos" &
-                                                  RestricaoIDs(cUsuarios.RetornaRestricoesEquipamentos(DLLSessao.DadosUsuario.ID), "id", "where") &
-                                                  " order by descricao", 0, False)
+            .DataSource = RetornaTabelaParametros("select id, descricao from equipamentos" &
+                                                  RestricaoIDs(cUsuarios.RetornaRestricoesEquipamentos(DLLSessao.DadosUsuario.ID), "id", "where", Parametros) &
+                                                  " order by descricao", Parametros)
             .DisplayMember = "descricao"
             .ValueMember = "id"
         End With
     End Sub
 
-    ''' <summary>Os ids (texto) dos itens marcados de uma lista ligada a uma tabela (id, descricao).</summary>
+    ''' <summary>The ids (as text) of the checked items of a list bound to a table (id, descricao).</summary>
     Public Function ItensMarcados(ByVal Lista As CheckedListBox) As List(Of String)
         Dim Ids As New List(Of String)
         For Each Item As Object In Lista.CheckedItems
@@ -90,8 +111,8 @@ Module modRELATORIOS
     End Function
 
     ''' <summary>
-    ''' Dá a cada filtro o nome configurado (Nome_Filtro1..5) e enche o seu combo. Um filtro sem nome
-    ''' some: as linhas do painel abaixo dele sobem, e o painel, os botões e a tela encolhem na mesma medida.
+    ''' Gives each filter its configured name (Nome_Filtro1..5) and fills its combo. A filter without a name
+    ''' is hidden: the panel rows below it move up, and the panel, the buttons and the screen shrink by as much.
     ''' </summary>
     Public Sub AjustaFiltrosRelatorio(ByVal Tela As Form, ByVal Painel As Control, ByVal Rotulos As Label(), ByVal Combos As secCOMBOBOX())
         For i As Integer = Rotulos.Length - 1 To 0 Step -1
@@ -116,7 +137,7 @@ Module modRELATORIOS
         Next
     End Sub
 
-    ''' <summary>"Nome do filtro: escolhido. " de cada filtro 1 a 5 escolhido, para o subtítulo.</summary>
+    ''' <summary>"Filter name: chosen. " for each of the filters 1 to 5 that has a choice, for the subtitle.</summary>
     Public Function TextoFiltrosRelatorio(ByVal Rotulos As Label(), ByVal Combos As secCOMBOBOX()) As String
         Dim Texto As New StringBuilder
         For i As Integer = 0 To Combos.Length - 1
@@ -125,13 +146,13 @@ Module modRELATORIOS
         Return Texto.ToString
     End Function
 
-    ''' <summary>O valor escolhido num combo de filtro (0 quando o combo está escondido ou vazio).</summary>
+    ''' <summary>The value chosen in a filter combo (0 when the combo is hidden or empty).</summary>
     Public Function ValorCombo(ByVal Combo As secCOMBOBOX) As Integer
         If Not Combo.Visible OrElse Combo.SelectedValue Is Nothing Then Return 0
         Return CInt(Combo.SelectedValue)
     End Function
 
-    ''' <summary>Mostra o calendário ao lado do campo de data; a data escolhida volta ao campo guardado no Tag.</summary>
+    ''' <summary>Shows the calendar beside the date field; the chosen date goes back to the field kept in Tag.</summary>
     Public Sub AbreCalendario(ByVal Calendario As MonthCalendar, ByVal Campo As secMASKED)
         Dim Posicao As Point = Calendario.Parent.PointToClient(Campo.Parent.PointToScreen(Campo.Location))
         Calendario.Left = Math.Max(0, Math.Min(Posicao.X, Calendario.Parent.ClientSize.Width - Calendario.Width))
@@ -149,7 +170,7 @@ Module modRELATORIOS
         Calendario.Visible = False
     End Sub
 
-    ''' <summary>Uma data preenchida e válida no campo; senão avisa, põe o foco nele e devolve False.</summary>
+    ''' <summary>A filled and valid date in the field; otherwise warns, focuses it and returns False.</summary>
     Public Function ConsisteData(ByVal Campo As secMASKED, ByVal NomeCampo As String, ByRef Data As Date) As Boolean
         If Not IsDate(Campo.Text) OrElse Not TestaPeriodoSmallDate(CDate(Campo.Text)) Then
             MsgBox(DLLSessao.TraduzPalavra("Preencha a") & " '" & DLLSessao.TraduzPalavra(NomeCampo) & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)
@@ -160,7 +181,7 @@ Module modRELATORIOS
         Return True
     End Function
 
-    ''' <summary>As duas datas do período preenchidas e a final não antes da inicial.</summary>
+    ''' <summary>Both dates of the period filled and the final one not before the initial one.</summary>
     Public Function ConsistePeriodo(ByVal CampoIni As secMASKED, ByVal CampoFim As secMASKED, ByRef DataIni As Date, ByRef DataFim As Date) As Boolean
         If Not ConsisteData(CampoIni, "Data Inicial", DataIni) Then Return False
         If Not ConsisteData(CampoFim, "Data Final", DataFim) Then Return False
@@ -173,8 +194,8 @@ Module modRELATORIOS
     End Function
 
     ''' <summary>
-    ''' O horário é opcional: vazio nos dois campos devolve "" e "". Preenchido, as duas horas devem ser
-    ''' válidas e a final não antes da inicial.
+    ''' The time is optional: both fields empty return "" and "". When filled, both times must be
+    ''' valid and the final one not before the initial one.
     ''' </summary>
     Public Function ConsisteHorario(ByVal CampoIni As secMASKED, ByVal CampoFim As secMASKED, ByRef HoraIni As String, ByRef HoraFim As String) As Boolean
         HoraIni = ""
@@ -201,8 +222,8 @@ Module modRELATORIOS
     End Function
 
     ''' <summary>
-    ''' Mostra o relatório já carregado com os dados: logotipo, autor e as opções do visualizador
-    ''' (BloquearImpressao desliga imprimir, salvar e enviar), tradução dos textos fixos.
+    ''' Shows the report already loaded with its data: logo, author and the viewer options
+    ''' (BloquearImpressao turns off print, save and send), and the translation of the fixed texts.
     ''' </summary>
     Public Sub MostraRelatorio(ByVal Report As Stimulsoft.Report.StiReport, ByVal Logo As Image, ByVal BloquearImpressao As Boolean)
         Report.Dictionary.Synchronize()

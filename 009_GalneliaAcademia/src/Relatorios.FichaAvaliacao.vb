@@ -15,9 +15,13 @@ Partial Public Class Relatorios
 
         sql.Append("SELECT avaliacao.id, avaliacao.data, pessoas.nome, pessoas.n_folha, pessoas.empresa_id ")
         sql.Append("FROM avaliacao LEFT JOIN pessoas ON pessoas.id = avaliacao.pessoa_id ")
-        sql.Append("WHERE avaliacao.id IN (" & String.Join(", ", Avaliacoes) & ") ")
+        sql.Append("WHERE avaliacao.id IN (" & String.Join(", ", Avaliacoes.Select(Function(a, n) "@avaliacao" & n)) & ") ")
         sql.Append("ORDER BY avaliacao.data, avaliacao.id")
-        Dim dtAvaliacoes As DataTable = xDB.RetornaTabela(sql.ToString, 12)
+        xDB.PreparaSelectComando(sql.ToString, 12)
+        For n As Integer = 0 To Avaliacoes.Count - 1
+            xDB.Insere_Parametro("@avaliacao" & n, Avaliacoes(n), DBA.TiposCampos.Inteiro)
+        Next
+        Dim dtAvaliacoes As DataTable = xDB.RetornaSelectComando()
 
         ReDim DatasFichas(Math.Max(dtAvaliacoes.Rows.Count, 1) - 1)
 
@@ -37,7 +41,9 @@ Partial Public Class Relatorios
                 q.Repostas.Add(Nothing)
             Next
 
-            Dim dtRespostas As DataTable = xDB.RetornaTabela("SELECT questao_id, resposta FROM avaliacao_respostas WHERE avaliacao_id = " & CInt(dtAvaliacoes.Rows(i)("id")).ToString, 0)
+            xDB.PreparaSelectComando("SELECT questao_id, resposta FROM avaliacao_respostas WHERE avaliacao_id = @avaliacao_id")
+            xDB.Insere_Parametro("@avaliacao_id", CInt(dtAvaliacoes.Rows(i)("id")), DBA.TiposCampos.Inteiro)
+            Dim dtRespostas As DataTable = xDB.RetornaSelectComando()
             For Each r As DataRow In dtRespostas.Rows
                 If indice.ContainsKey(CInt(r("questao_id"))) AndAlso Not IsDBNull(r("resposta")) Then
                     questoes(indice(CInt(r("questao_id")))).Repostas(i) = CDec(r("resposta"))

@@ -1,6 +1,6 @@
 Imports Galnelia.Comum
 
-''' <summary>Um banco novo dos scripts do configurador e a sessão do SistemaPrincipal com o usuário 1, como as telas a recebem.</summary>
+''' <summary>A new database from the configurator's scripts and the SistemaPrincipal session of user 1, as the screens receive it.</summary>
 Public MustInherit Class BancoSessao
     Implements IDisposable
 
@@ -16,9 +16,27 @@ Public MustInherit Class BancoSessao
         Sessao.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
     End Sub
 
-    ''' <summary>O primeiro valor de uma consulta, pela Consultas que as telas usam.</summary>
+    ''' <summary>The first value of a query, through the Consultas the screens use.</summary>
     Public Function Valor(ByVal Sql As String) As Object
         Return New Consultas(Sessao).RetornaTabela(Sql, 0, False).Rows(0)(0)
+    End Function
+
+    ''' <summary>
+    ''' Opens a screen as the program does (modPRINCIPAL.Abre_Form: a child of the main window) with this session,
+    ''' and shows the main window without its Load and Shown handlers, whose start-up checks (registration,
+    ''' notices) open modal dialogs. Returns the main window.
+    ''' </summary>
+    Public Shared Function AbreNaJanelaPrincipal(ByVal Sessao As Sessao, ByVal Tela As Windows.Forms.Form) As Windows.Forms.Form
+        Dim modulo As Type = GetType(Galnelia.AcademiaWinforms.frmPRINCIPAL).Assembly.GetType("Galnelia.AcademiaWinforms.modPRINCIPAL")
+        modulo.GetField("DLLSessao").SetValue(Nothing, Sessao)
+        modulo.GetMethod("Abre_Form").Invoke(Nothing, {Tela})
+        Dim principal As Windows.Forms.Form = Tela.MdiParent
+        For Each evento As String In {"Load", "Shown"}
+            Dim tratador As Reflection.MethodInfo = principal.GetType().GetMethod("frmPRINCIPAL_" & evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            GetType(Windows.Forms.Form).GetEvent(evento).RemoveEventHandler(principal, [Delegate].CreateDelegate(GetType(EventHandler), principal, tratador))
+        Next
+        principal.Show()
+        Return principal
     End Function
 
     Public Overridable Sub Dispose() Implements IDisposable.Dispose

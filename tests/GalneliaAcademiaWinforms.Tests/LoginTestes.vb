@@ -1,13 +1,13 @@
 Imports Galnelia.Comum
 Imports Xunit
 
-''' <summary>Um banco novo dos scripts do configurador para os testes do programa principal.</summary>
+''' <summary>A new database from the configurator's scripts for the main program's tests.</summary>
 Public Class BancoPrincipal
     Implements IDisposable
 
     Public ReadOnly Conexao As String = BancoTeste.CriaBanco("principal")
 
-    ''' <summary>A sessão como modPRINCIPAL.Inicia_APP a monta (com -con: ModuloConsumo).</summary>
+    ''' <summary>The session as modPRINCIPAL.Inicia_APP builds it (with -con: ModuloConsumo).</summary>
     Public Function Sessao(ByVal Tipo As TiposSistema) As Sessao
         Dim s As New Sessao()
         s.TipoSistema = Tipo
@@ -22,7 +22,7 @@ Public Class BancoPrincipal
     End Sub
 End Class
 
-''' <summary>O botão OK do frmLOGIN: Usuarios.TentaLogin com o primeiro usuário dos scripts.</summary>
+''' <summary>frmLOGIN's OK button: Usuarios.TentaLogin with the scripts' first user.</summary>
 Public Class LoginTestes
     Implements IClassFixture(Of BancoPrincipal)
 
@@ -47,13 +47,26 @@ Public Class LoginTestes
         Assert.Equal(Usuarios.ResultadoLoginUsuario.SenhaIncorreta, us.TentaLogin(PrimeiroUsuario, SenhaPrimeiroUsuario & "x", outro))
         Assert.Equal(0, outro.ID)
 
-        ' O primeiro usuário dos scripts, SYSTEM, não entra.
+        ' The scripts' first user, SYSTEM, cannot log in.
         Assert.Equal(Usuarios.ResultadoLoginUsuario.NomeIncorreto, us.TentaLogin("system", "", outro))
     End Sub
 
     <Fact>
+    Public Sub JanelaListaATelaAberta()
+        Dim s As Sessao = banco.Sessao(TiposSistema.SistemaPrincipal)
+        s.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 2, .Administrador = True}
+        Dim tela As New Galnelia.AcademiaWinforms.frmGERAR_CONTAS_RECEBER
+        Dim menu As Windows.Forms.MenuStrip = CType(BancoSessao.AbreNaJanelaPrincipal(s, tela).Controls("MenuStrip"), Windows.Forms.MenuStrip)
+        Dim janela As Windows.Forms.ToolStripMenuItem = CType(menu.Items("mnu1JANELA"), Windows.Forms.ToolStripMenuItem)
+        janela.ShowDropDown()
+        Assert.Contains(janela.DropDownItems.Cast(Of Windows.Forms.ToolStripItem), Function(i) i.Text.EndsWith(tela.Text))
+        janela.HideDropDown()
+        tela.Close()
+    End Sub
+
+    <Fact>
     Public Sub ConsumoSemControleDeContaCorrenteERecusado()
-        ' -con: o módulo consumo só aceita login com o controle de contas correntes ligado.
+        ' -con: the consumption module accepts a login only with current-account control switched on.
         Dim us As New Usuarios(banco.Sessao(TiposSistema.ModuloConsumo))
         Dim dados As Usuarios.stuUSUARIOS = Nothing
 

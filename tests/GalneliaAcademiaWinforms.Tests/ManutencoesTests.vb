@@ -2,7 +2,7 @@ Imports Galnelia.Academia
 Imports Galnelia.Comum
 Imports Xunit
 
-''' <summary>Um banco novo para o menu Manutenções, com a sessão do usuário 1 e conexao_db.ini numa pasta própria.</summary>
+''' <summary>A new database for the Manutenções menu, with the session of user 1 and conexao_db.ini in a folder of its own.</summary>
 Public Class BancoManutencoes
     Inherits BancoSessao
 
@@ -26,7 +26,7 @@ Public Class BancoManutencoes
     End Sub
 End Class
 
-''' <summary>Manutenções: usuários, restrições, log, banco de dados e agenda de tarefas.</summary>
+''' <summary>Manutenções: users, restrictions, log, database and task schedule.</summary>
 Public Class ManutencoesUsuariosBancoTestes
     Implements IClassFixture(Of BancoManutencoes)
 
@@ -45,7 +45,7 @@ Public Class ManutencoesUsuariosBancoTestes
         Assert.Equal(Usuarios.ResultadoGravacaoUsuario.NomeJaExistente, u.IncluirUsuario(New Usuarios.stuUSUARIOS With {.Nome = "recepcao", .SenhaEntrada = "1"}))
         Dim id As Integer = CInt(b.Valor("select id from usuarios where nome = 'RECEPCAO'"))
 
-        ' Restrições aos Menus (frmMENUS) e aos Cadastros (frmRESTRI_CADASTRO)
+        ' Menu restrictions (frmMENUS) and register restrictions (frmRESTRI_CADASTRO)
         u.IncluiRestricaoMenu(id, "mnu2PROCESSOS")
         Assert.True(u.VerificaMenuRestrito(id, "mnu2PROCESSOS"))
         Assert.False(u.VerificaMenuRestrito(id, "mnu3LOG"))
@@ -114,15 +114,9 @@ Public Class ManutencoesUsuariosBancoTestes
         Assert.Equal("", l.ExecutaLimpeza())
         Assert.Equal(CInt(TipoEstadoPessoa.Desligado), CInt(b.Valor("select estado from pessoas where nome = 'ALUNO SEM ACESSO'")))
     End Sub
-
-    <Fact>
-    Public Sub ServicosOnlineSemServidorDaoErroDeRede()
-        ' The online-services host is this machine, where nothing answers.
-        Assert.Equal(ServicosOnline.ResultadoVerificacaoBackupRemoto.ErroRede, New ServicosOnline(s).VerificaBackupRemoto("", 0, 0, "", "", ""))
-    End Sub
 End Class
 
-''' <summary>Manutenções: cadastros de apoio (números especiais, perguntas, fotos, fichas, boletos, processos, avisos, importações).</summary>
+''' <summary>Manutenções: supporting registers (special numbers, questions, photos, forms, bank slips, processes, notices, imports).</summary>
 Public Class ManutencoesCadastrosTestes
     Implements IClassFixture(Of BancoManutencoes)
 

@@ -2,8 +2,8 @@ Imports Galnelia.Academia
 Imports Galnelia.Comum
 Imports Xunit
 
-''' <summary>Um banco novo para o menu Movimentações e o módulo Consumo: empresa 1, duas pessoas, um serviço
-''' mensal, um produto e uma conta corrente que gera boletos com o layout "REMESSA".</summary>
+''' <summary>A new database for the Movimentações menu and the Consumo module: company 1, two people, a monthly
+''' service, a product and a current account that issues bank slips with the "REMESSA" layout.</summary>
 Public Class BancoMovimentacoes
     Inherits BancoSessao
 
@@ -34,7 +34,7 @@ Public Class BancoMovimentacoes
     End Sub
 End Class
 
-''' <summary>Movimentações: Contas a Receber, Gerar Contas, Boletos, Contas a Pagar, Agenda; e o módulo Consumo.</summary>
+''' <summary>Movimentações: Contas a Receber, Gerar Contas, Boletos, Contas a Pagar, Agenda; and the Consumo module.</summary>
 Public Class MovimentacoesTestes
     Implements IClassFixture(Of BancoMovimentacoes)
 
@@ -118,6 +118,26 @@ Public Class MovimentacoesTestes
     End Sub
 
     <Fact>
+    Public Sub GerarContasAgendarSalvaATarefaNaAgenda()
+        ' Gerar Contas a Receber > Agendar opens the task schedule on its task, then Incluir and Concluir.
+        Dim tela As New Galnelia.AcademiaWinforms.frmGERAR_CONTAS_RECEBER
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        Clica(tela, "btnAGENDAR")
+        Dim agenda As Windows.Forms.Form = Windows.Forms.Application.OpenForms("frmAGENDA_TAREFAS")
+        Clica(agenda, "btnINCLUIR")
+        Dim dados As Windows.Forms.Form = Windows.Forms.Application.OpenForms("frmAGENDA_TAREFAS_DADOS")
+        dados.Controls.Find("mskHORA", True)(0).Text = "07:00"
+        Clica(dados, "btnCONCLUIR")
+        agenda.Close()
+        tela.Close()
+        Assert.Equal(CInt(AgendaTarefas.TipoTarefa.GerarContasReceber), CInt(b.Valor("select tipo_tarefa from agenda_tarefas where hora = '07:00'")))
+    End Sub
+
+    Private Shared Sub Clica(ByVal Tela As Windows.Forms.Form, ByVal Botao As String)
+        Tela.GetType().GetMethod(Botao & "_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, {Nothing, EventArgs.Empty})
+    End Sub
+
+    <Fact>
     Public Sub BoletosGeraArquivoDeRemessaEHistorico()
         Dim bo As New Boletos(s)
         Assert.Equal(Boletos.ResultadoGravacaoBoleto.ValorDeveSerMaiorZero, bo.IncluirBoleto(New Boletos.stuBoleto With {.ContaCorrenteID = 1, .Data = Today, .Valor = 0}))
@@ -152,7 +172,7 @@ Public Class MovimentacoesTestes
         Assert.Equal(ContasPagar.ResultadoGravacaoContaPagar.OK, cp.IncluirContaPagar(conta))
         Dim id As Integer = CInt(b.Valor("select max(id) from contas_pagar"))
 
-        ' Pagamento: data e valor pagos.
+        ' Payment: date and amount paid.
         conta.Vencimento = New Date(2033, 5, 9)
         conta.ValorTotal = 300
         conta.PagamentoTipo = ContasReceberPagamento.TipoPagto.TransferenciaBancaria
@@ -161,7 +181,7 @@ Public Class MovimentacoesTestes
         Assert.True(cp.LocalizarContaPagar(id, lida))
         Assert.Equal(300, lida.ValorTotal)
 
-        ' Parcelamento (frmCONTAS_PAGAR): duas parcelas em aberto no lugar da conta.
+        ' Instalments (frmCONTAS_PAGAR): two open instalments in place of the account.
         For i As Integer = 1 To 2
             Dim parcela As ContasPagar.stuCONTA_PAGAR = conta
             parcela.PrevisaoData = conta.PrevisaoData.AddMonths(i)
@@ -212,7 +232,7 @@ Public Class MovimentacoesTestes
         Assert.True(cfg.SalvaConfigs(New ConfigConsumo.stuConfigs With {.PerguntarAPrazoAvista = True, .FormaPagamento = ConfigConsumo.TFormaPagamento.APrazo}))
         Assert.Equal(ConfigConsumo.TFormaPagamento.APrazo, cfg.CarregaConfigs().FormaPagamento)
 
-        ' frmCONSUMO_PRINCIPAL.btnFECHAR_VENDA: uma conta por item, o pagamento à vista e a saída do estoque.
+        ' frmCONSUMO_PRINCIPAL.btnFECHAR_VENDA: one receivable per item, the cash payment and the stock withdrawal.
         Dim cr As New ContasReceber(s)
         Assert.Equal(ContasReceber.ResultadoGravacaoContaReceber.OK, cr.IncluirContaReceber(New ContasReceber.stuCONTA_RECEBER With {
             .PessoaID = 11, .ProdutoID = 1, .ValorUnitario = 2.5, .Quantidade = 4, .Valor = 10, .Vencimento = Today, .Quitado = True, .Observacao = ""}))

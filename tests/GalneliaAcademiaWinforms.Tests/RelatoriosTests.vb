@@ -5,10 +5,10 @@ Imports Stimulsoft.Report
 Imports Xunit
 
 ''' <summary>
-''' Um banco com duas pessoas (ANA e BRUNO) e, para cada relatório do menu Relatórios, dois registros
-''' delas em 15/03/2024: acessos confirmados (entrada e saída), passagens não confirmadas, números,
-''' classificações, liberações, bloqueios, imagens, contas a pagar e a receber (pagas em cheque), um produto
-''' e um veículo de cada.
+''' A database with two people (ANA and BRUNO) and, for each report of the Relatórios menu, two records
+''' of theirs on 15/03/2024: confirmed accesses (entry and exit), unconfirmed passages, numbers,
+''' classifications, releases, blocks, images, payables and receivables (paid by cheque), and a product
+''' and a vehicle each.
 ''' </summary>
 Public Class BancoRelatorios
     Inherits BancoSessao
@@ -31,7 +31,7 @@ Public Class BancoRelatorios
             Dim id As Integer = Insere("pessoas", "estado", 0, "nome", p.Nome, "n_identificador", p.Num, "empresa_id", 1, "horario_id", horario,
                                        "classificacao_id", 1, "nivel_id", 1, "n_provisorio", "P" & p.Num, "provisorio_inicio", Dia.AddDays(-10), "provisorio_fim", Dia.AddDays(-1))
             Pessoas.Add(id)
-            ' Entrada às 8h (ou 9h) e saída duas horas depois; uma passagem não confirmada ao meio-dia.
+            ' Entry at 8h (or 9h) and exit two hours later; an unconfirmed passage at noon.
             Insere("eventos_acessos", "pessoa_id", id, "data", Dia, "hora", p.Ent * 3600, "equipamento_id", equip, "tipo_acesso", 1, "negado", 0, "confirmado", 1, "descricao", "LIBERADO", "periferico", 0)
             Insere("eventos_acessos", "pessoa_id", id, "data", Dia, "hora", (p.Ent + 2) * 3600, "equipamento_id", equip, "tipo_acesso", 2, "negado", 0, "confirmado", 1, "descricao", "LIBERADO", "periferico", 0)
             Insere("eventos_acessos", "pessoa_id", id, "data", Dia, "hora", 12 * 3600, "equipamento_id", equip, "tipo_acesso", 1, "negado", 0, "confirmado", 0, "descricao", "NAO PASSOU", "periferico", 0)
@@ -49,7 +49,7 @@ Public Class BancoRelatorios
         Next
     End Sub
 
-    ''' <summary>INSERT com os valores como parâmetros (nome, valor, nome, valor...); devolve o id gerado.</summary>
+    ''' <summary>INSERT with the values as parameters (name, value, name, value...); returns the generated id.</summary>
     Public Function Insere(ByVal Tabela As String, ParamArray Campos() As Object) As Integer
         Using con As New FbConnection(Conexao)
             con.Open()
@@ -67,7 +67,7 @@ Public Class BancoRelatorios
     End Function
 End Class
 
-''' <summary>Cada relatório do menu Relatórios, pela função de Relatorios que a sua tela chama, até o texto do relatório.</summary>
+''' <summary>Each report of the Relatórios menu, through the Relatorios function its screen calls, down to the report's text.</summary>
 Public Class RelatoriosTestes
     Implements IClassFixture(Of BancoRelatorios)
 
@@ -80,7 +80,7 @@ Public Class RelatoriosTestes
         r = New Relatorios(banco.Sessao)
     End Sub
 
-    ''' <summary>O texto que o relatório produz (o stand-in do Stimulsoft grava os dados registrados).</summary>
+    ''' <summary>The text the report produces (the Stimulsoft stand-in writes the registered data).</summary>
     Private Shared Function Texto(ByVal report As StiReport) As String
         Dim arquivo As String = IO.Path.GetTempFileName()
         report.ExportDocument(New Stimulsoft.Report.Export.StiPdfExportService, arquivo)
@@ -144,7 +144,7 @@ Public Class RelatoriosTestes
         End Using
     End Sub
 
-    ''' <summary>Bloqueios Extras: a função preenche o próprio relatório, com o subtítulo do período.</summary>
+    ''' <summary>Bloqueios Extras: the function fills the report itself, with the period as its subtitle.</summary>
     <Fact>
     Public Sub BloqueiosExtrasPreencheORelatorio()
         Using report As New StiReport
@@ -156,7 +156,25 @@ Public Class RelatoriosTestes
         End Using
     End Sub
 
-    ''' <summary>A presença junta entrada e saída de cada pessoa: duas horas cada, quatro no total.</summary>
+    ''' <summary>Ficha de Avaliação (frmRESPOSTAS_AVALIACAO > Imprimir): the chosen evaluations side by side, oldest first.</summary>
+    <Fact>
+    Public Sub FichaDeAvaliacaoComparaAsAvaliacoesEscolhidas()
+        Dim questao As Integer = b.Insere("avaliacao_questoes", "descricao", "PESO", "ordem", 1)
+        Dim recente As Integer = b.Insere("avaliacao", "pessoa_id", b.Pessoas(0), "data", Dia)
+        Dim antiga As Integer = b.Insere("avaliacao", "pessoa_id", b.Pessoas(0), "data", Dia.AddMonths(-6))
+        b.Insere("avaliacao_respostas", "avaliacao_id", recente, "questao_id", questao, "resposta", 68.5)
+        b.Insere("avaliacao_respostas", "avaliacao_id", antiga, "questao_id", questao, "resposta", 72.0)
+        b.Insere("avaliacao_respostas", "avaliacao_id", b.Insere("avaliacao", "pessoa_id", b.Pessoas(1), "data", Dia), "questao_id", questao, "resposta", 90.0)
+
+        Dim datas() As Date = Nothing
+        Dim dt As DataTable = r.DtRelFichaAvaliacao(Relatorios.TipoRelatorioFichaAvaliacao.DadosEGrafico, New List(Of Integer) From {recente, antiga}, datas).DT
+        Assert.Equal({Dia.AddMonths(-6), Dia}, datas)
+        Dim peso As DataRow = dt.Rows.Cast(Of DataRow).Single(Function(l) l("questao").ToString = "PESO")
+        Assert.Equal({72D, 68.5D}, {CDec(peso("resposta1")), CDec(peso("resposta2"))})
+        Assert.False(dt.Columns.Contains("resposta3"))
+    End Sub
+
+    ''' <summary>Presence pairs each person's entry and exit: two hours each, four in all.</summary>
     <Fact>
     Public Sub PresencaSomaOTempoDeCadaPessoa()
         Dim dt As DataTable = r.DtAcessosDiarioRelPresenca(Dia).DT
