@@ -17,7 +17,7 @@ Public Class BancoMovimentacoes
                 "insert into pessoas_servicos (pessoa_id, servico_id, data_inicio, usa_valores_especiais) values (10, 1, '2000-01-01', 0)",
                 "insert into produtos_tipos (id, descricao) values (1, 'BEBIDAS')",
                 "insert into produtos (id, codigo, descricao, tipo_produto_id, valor_venda, qt_disponivel, qt_minimo, bloquear_acesso) values (1, '1', 'AGUA', 1, 2.5, 10, 0, 0)",
-                "insert into contas_correntes (id, descricao, gera_boletos, layout_boleto) values (1, 'CAIXA', 1, 'REMESSA')",
+                "update contas_correntes set gera_boletos = 1, layout_boleto = 'REMESSA' where id = 1",
                 "insert into boletos_layouts (nome, comando, valor, ordem, secao, textos_maiusculo) values ('REMESSA', 2, 'B', 1, 1, 0)",
                 "insert into boletos_layouts (nome, comando, valor, ordem, secao, textos_maiusculo) values ('REMESSA', 21, '6', 2, 1, 0)")
     End Sub
