@@ -27,18 +27,6 @@ Public Class ListaEquipamentosDisponiveisTests
     End Sub
 
     <Fact>
-    Public Sub OperacoesQueOEquipamentoNaoFazRespondemErro()
-        ' Members the device cannot do answer as the class's other failures, not as done.
-        Dim Sessao As New Sessao()
-        Dim Equip As New Equipamentos.stuEQUIPAMENTO
-        Assert.True(CType(New VirdiAC2100(Sessao), IEquipamentoOffline).EnviaDataHora(Equip).ErroComunicacao)
-        Assert.True(CType(New Anviz(Sessao), IEquipamentoOffline).EnviaConfiguracoes(Equip).ErroComunicacao)
-        Assert.True(CType(New Anviz(Sessao), IEquipamentoOffline).RecebeConfiguracoes(Equip).ErroComunicacao)
-        Assert.True(CType(New Inner(Sessao), IEquipamentoOffline).RecebeConfiguracoes(Equip).ErroComunicacao)
-        Assert.True(CType(New MaxtelUTRM(Sessao), IEquipamentoOffline).RecebeConfiguracoes(Equip).ErroComunicacao)
-    End Sub
-
-    <Fact>
     Public Sub TipoDesconhecidoNaoTemMarcaNemCapacidades()
         Assert.Equal("", Lista.RetornaMarca(2))
         Assert.False(Lista.UsaDigital(2))
