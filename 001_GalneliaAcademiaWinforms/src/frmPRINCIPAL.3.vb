@@ -49,8 +49,10 @@ Partial Public Class frmPRINCIPAL
 
             If FAIXA_QTD < TotalAcessos Then
                 ' Modal, so the main window closes only after the registration dialog is
-                ' dismissed. It closes whatever the dialog's outcome.
+                ' dismissed. It closes whatever the dialog's outcome: the backup question, whose
+                ' Cancelar would keep the window, is not asked here.
                 frmREGISTRO.ShowDialog()
+                RemoveHandler Me.FormClosing, AddressOf frmPRINCIPAL_FormClosing
                 Me.Close()
 
             Else

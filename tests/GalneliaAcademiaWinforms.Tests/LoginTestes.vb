@@ -65,6 +65,32 @@ Public Class LoginTestes
     End Sub
 
     <Fact>
+    Public Sub RegistroForcadoFechaAJanelaComCancelarNoBackup()
+        ' Start 41 of an unregistered copy: frmREGISTRO is dismissed, then the main window must close even though
+        ' the backup question (BackupPergunta not set) would be answered Cancelar.
+        Using c As New FirebirdSql.Data.FirebirdClient.FbConnection(banco.Conexao), cmd As New FirebirdSql.Data.FirebirdClient.FbCommand("update registro_sistema_config set acessos = @a", c)
+            cmd.Parameters.AddWithValue("@a", "41 ")
+            c.Open() : cmd.ExecuteNonQuery()
+        End Using
+        Dim s As Sessao = banco.Sessao(TiposSistema.SistemaPrincipal)
+        s.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 2, .Administrador = True}
+        GetType(Galnelia.AcademiaWinforms.frmPRINCIPAL).Assembly.GetType("Galnelia.AcademiaWinforms.modPRINCIPAL").GetField("DLLSessao").SetValue(Nothing, s)
+        ' Answers the modal dialogs as a user would: Fechar on the registration, Cancelar on the backup question.
+        Dim responde As EventHandler = Sub()
+                                           For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
+                                               If TypeOf f Is Galnelia.AcademiaWinforms.frmREGISTRO Then f.Close()
+                                               If TypeOf f Is Galnelia.AcademiaWinforms.frmP_BACKUP Then CType(f.Controls.Find("btnCANCELAR", True)(0), Windows.Forms.Button).PerformClick()
+                                           Next
+                                       End Sub
+        AddHandler Windows.Forms.Application.Idle, responde
+        Dim principal As New Galnelia.AcademiaWinforms.frmPRINCIPAL
+        principal.Show()
+        Windows.Forms.Application.DoEvents()
+        RemoveHandler Windows.Forms.Application.Idle, responde
+        Assert.True(principal.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub ConsumoSemControleDeContaCorrenteERecusado()
         ' -con: the consumption module accepts a login only with current-account control switched on.
         Dim us As New Usuarios(banco.Sessao(TiposSistema.ModuloConsumo))
