@@ -1381,13 +1381,13 @@ Partial Public Class DigiconMCANet
                 RESP.MensagemErro = minhaSESSAO.TraduzPalavra("Erro ao receber dados restantes do equipamento", False, False)
             ElseIf RESP.ErroComunicacao = False Then
                 stuMCANETCFG.TipoMsgPadrao = DADOS(0)
-                stuMCANETCFG.MsgPadrao = System.Text.Encoding.ASCII.GetString(DADOS, 1, 32)
+                stuMCANETCFG.MsgPadrao = TextoDisplay(DADOS, 1)
                 stuMCANETCFG.TipoMsgEntrada = DADOS(33)
                 stuMCANETCFG.TempoMsgEntrada = DADOS(34)
-                stuMCANETCFG.MsgEntrada = System.Text.Encoding.ASCII.GetString(DADOS, 35, 32)
+                stuMCANETCFG.MsgEntrada = TextoDisplay(DADOS, 35)
                 stuMCANETCFG.TipoMsgSaida = DADOS(67)
                 stuMCANETCFG.TempoMsgSaida = DADOS(68)
-                stuMCANETCFG.MsgSaida = System.Text.Encoding.ASCII.GetString(DADOS, 69, 32)
+                stuMCANETCFG.MsgSaida = TextoDisplay(DADOS, 69)
                 DadosEquip.Config = RetornaString(stuMCANETCFG)
             End If
         Catch ex As Exception
@@ -2229,16 +2229,27 @@ LIMPA_BUFFER:
     End Function
 
     ''' <summary>
-    ''' The 32 display characters (two lines of 16) as EnviaRespostaOnline packs them, without
-    ''' accents.
+    ''' The 32 display characters (two lines of 16) as EnviaRespostaOnline packs them.
     ''' </summary>
     Private Function TextoDisplay(ByVal Mensagem As String) As Byte()
         Dim DADOS(31) As Byte
-        Mensagem = Tira_Acentos(Mensagem).PadRight(32)
+        Mensagem = Mensagem.PadRight(32)
         For i As Integer = 0 To 31
             DADOS(i) = Asc(Mensagem.Chars(i))
         Next
         Return DADOS
+    End Function
+
+    ''' <summary>
+    ''' The 32 display characters from Inicio, one Chr per byte as RecebeConfiguracoes reads the
+    ''' password.
+    ''' </summary>
+    Private Function TextoDisplay(ByVal DADOS() As Byte, ByVal Inicio As Integer) As String
+        Dim Mensagem As String = ""
+        For i As Integer = 0 To 31
+            Mensagem &= Chr(DADOS(Inicio + i))
+        Next
+        Return Mensagem
     End Function
 
     Private Sub GeraRegistroOnline(ByVal obj As Object)

@@ -131,8 +131,9 @@ Public Class AcessoCatracaTestes
     End Sub
 
     ''' <summary>
-    ''' The messages tab's Enviar and Receber: DigiconMCANet sends the standard messages kept in the
-    ''' equipment's config, and after they changed on screen reads back from the terminal the ones sent.
+    ''' Enviar and Receber of the configuration tab and of the messages tab: DigiconMCANet sends the configuration
+    ''' and the standard messages kept in the equipment's config, and after they changed on screen reads back from
+    ''' the terminal the ones sent.
     ''' </summary>
     <Fact>
     Public Sub MensagensPadraoEnviadasVoltamDoTerminal()
@@ -145,22 +146,26 @@ Public Class AcessoCatracaTestes
         cfg.PortaCom = CShort(porta)
         cfg.SenhaTecnica = "" : cfg.TcpIPSubRede = "" : cfg.TcpIPGateway = ""
         Dim tela As String = mca.RetornaString(cfg)
-        cfg.TipoMsgPadrao = 2 : cfg.MsgPadrao = "BEM-VINDO       ACADEMIA"
-        cfg.TipoMsgEntrada = 3 : cfg.TempoMsgEntrada = 4 : cfg.MsgEntrada = "ENTRADA         LIBERADA"
-        cfg.TipoMsgSaida = 4 : cfg.TempoMsgSaida = 2 : cfg.MsgSaida = "                ATÉ LOGO"
+        cfg.SenhaTecnica = "12345" : cfg.TipoComunicacao = DigiconMCANet.McaNetTipoCom.OnOff : cfg.UtilizaLista = True
+        cfg.CfgTeclado = 0 : cfg.CfgBarras = 2 : cfg.CfgProximidade = 3 : cfg.CfgMifare = 1 : cfg.CfgBiometria = 2
+        cfg.Acionamento1Config = 3 : cfg.Acionamento1Tempo = 6 : cfg.ReleConfig = 5 : cfg.ReleTempo = 9
+        cfg.Sensor1Config = 1 : cfg.Sensor2Config = 4 : cfg.EstadoRele = 1 : cfg.EstadoSensor2 = 1
+        ' Two lines of 16 each, as the window joins them.
+        cfg.TipoMsgPadrao = 2 : cfg.MsgPadrao = "BEM-VINDO       ACADEMIA        "
+        cfg.TipoMsgEntrada = 3 : cfg.TempoMsgEntrada = 4 : cfg.MsgEntrada = "ENTRADA         LIBERADA        "
+        cfg.TipoMsgSaida = 4 : cfg.TempoMsgSaida = 2 : cfg.MsgSaida = "                ATÉ LOGO        "
         Dim eqp As New Equipamentos.stuEQUIPAMENTO With {.Codigo = "1", .IP = "127.0.0.1", .Config = mca.RetornaString(cfg)}
 
         Using terminal As New SimuladorMcaNet(porta)
             terminal.Escutar()
+            Assert.False(mca.EnviaConfiguracoes(eqp).ErroComunicacao)
             Assert.False(mca.EnviaMsgPadrao(eqp).ErroComunicacao)
             eqp.Config = tela
+            Assert.False(mca.RecebeConfiguracoes(eqp).ErroComunicacao)
             Assert.False(mca.RecebeMsgPadrao(eqp).ErroComunicacao)
         End Using
 
-        Dim volta As DigiconMCANet.McaNetConfig = mca.RetornaConfigEquipamento(eqp.Config)
-        Assert.Equal(New Object() {CByte(2), "BEM-VINDO       ACADEMIA        ", CByte(3), CByte(4), "ENTRADA         LIBERADA        ", CByte(4), CByte(2), "                ATE LOGO        "},
-                     New Object() {volta.TipoMsgPadrao, volta.MsgPadrao, volta.TipoMsgEntrada, volta.TempoMsgEntrada, volta.MsgEntrada, volta.TipoMsgSaida, volta.TempoMsgSaida, volta.MsgSaida})
-        Assert.Equal(porta, CInt(volta.PortaCom))
+        Assert.Equal(mca.RetornaString(cfg), eqp.Config)
     End Sub
 
     ''' <summary>frmONLINE shows the passage through the UI thread: it is served while the terminal waits for the answer.</summary>
