@@ -86,12 +86,24 @@ Public Class CadastrosGeraisTestes
         Dim sv As New Servicos(s)
         Assert.Equal(Servicos.ResultadoGravacaoServico.OK, sv.IncluirServico(New Servicos.stuSERVICO With {.Descricao = "PILATES", .TipoServicoID = ts.RetornaID("PLANOS"), .Valor = 90, .DiaVencimento = CByte(Today.Day), .Intervalo = 1}))
 
-        ' frmPESSOA_SERVICOS.btnCONCLUIR deletes the person's services first: a person with none
-        ' gives RegistroNaoEncontrado, and only UsuarioNaoEncontrado stops the save
-        Dim ps As New PessoasServicos(s)
-        Assert.Equal(PessoasServicos.ResultadoExclusaoPessoasServicos.RegistroNaoEncontrado, ps.ExcluirPessoaServico(id))
-        Assert.Equal(PessoasServicos.ResultadoGravacaoPessoasServicos.OK, ps.IncluirPessoaServico(New PessoasServicos.stuPESSOAS_SERVICOS With {.PessoaID = id, .ServicoID = sv.RetornaID("PILATES"), .DataInicio = Today, .DiaVencimento = CByte(Today.Day)}))
-        Assert.True(New ContasReceber(s).GerarContas(id))
+        ' Pessoas > Serviços (frmPESSOA_DADOS.lnkSERVICOS) for a person with none yet: Incluir, the service, OK, Concluir.
+        ' The screen reads its day-first start date in the culture of the program, run in Brazil.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Dim tela As New Galnelia.AcademiaWinforms.frmPESSOA_SERVICOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        tela.InformaPessoa(id)
+        Dim clica = Sub(botao As String) CType(tela.Controls.Find(botao, True)(0), Windows.Forms.Button).PerformClick()
+        clica("btnINCLUIR")
+        CType(tela.Controls.Find("cboTIPO_SERVICO", True)(0), Windows.Forms.ComboBox).SelectedValue = sv.RetornaID("PILATES")
+        clica("btnINC_VEI_OK")
+        ' A message box (a refused save) is closed, so the test ends instead of waiting on it.
+        Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
+            AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(f) f.Modal)?.Close()
+            clica("btnCONCLUIR")
+        End Using
+        Threading.Thread.CurrentThread.CurrentCulture = cultura
+        Assert.Equal(sv.RetornaID("PILATES"), CInt(b.Valor("select servico_id from pessoas_servicos where pessoa_id = " & id)))
         Assert.Equal(90D, CDec(b.Valor("select sum(valor) from contas_receber where pessoa_id = " & id)))
     End Sub
 
