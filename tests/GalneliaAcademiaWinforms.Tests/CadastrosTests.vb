@@ -114,6 +114,27 @@ Public Class CadastrosGeraisTestes
     End Sub
 
     <Fact>
+    Public Sub HorarioDaFuncaoEscolhidoNaGradeESalvo()
+        Assert.Equal(EquipamentosFuncoes.ResultadoGravacaoEquipFuncao.OK, New EquipamentosFuncoes(s).IncluirEquipFuncao(New EquipamentosFuncoes.stuEQUIPFUNCAO With {.Codigo = "1", .Descricao = "PORTARIA"}))
+        Dim h As New Horarios(s)
+        Assert.Equal(Horarios.ResultadoGravacaoHorario.OK, h.IncluirHorario(New Horarios.stuHORARIO With {.Nome = "NOTURNO"}))
+        Dim p As New Pessoas(s)
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, p.IncluirPessoa(New Pessoas.stuPESSOA With {.Nome = "EVA FUNCAO", .NIdentificador = "501", .EmpresaID = 1, .HorarioID = h.RetornaID("NOTURNO"), .ClassificacaoID = 1, .NivelID = 1, .EstadoCivilID = Integer.MinValue}))
+        Dim id As Integer = p.RetornaID(Pessoas.CamposPesquisa.NIdentificador, "501")
+        ' Pessoas > Alterar, the Funções link, a schedule picked in the role's combo, Concluir.
+        ' The form reads modPRINCIPAL.DLLSessao as it is created.
+        GetType(Galnelia.AcademiaWinforms.frmPRINCIPAL).Assembly.GetType("Galnelia.AcademiaWinforms.modPRINCIPAL").GetField("DLLSessao").SetValue(Nothing, s)
+        Dim tela As New Galnelia.AcademiaWinforms.frmPESSOA_DADOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        tela.Carrega_dados(id)
+        Dim f As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        tela.GetType().GetMethod("lnkFUNCOES_HORARIOS_LinkClicked", f).Invoke(tela, {Nothing, Nothing})
+        CType(tela.Controls.Find("dgvFUNCOES_HORARIOS", True)(0), Windows.Forms.DataGridView).Rows(0).Cells("combo_horario").Value = "NOTURNO"
+        tela.GetType().GetMethod("btnCONCLUIR_Click", f).Invoke(tela, {Nothing, EventArgs.Empty})
+        Assert.Equal(h.RetornaID("NOTURNO"), CInt(b.Valor("select horario_id from pessoas_hor_funcoes where pessoa_id = " & id)))
+    End Sub
+
+    <Fact>
     Public Sub CadastroDeClassificacoes()
         Dim c As New Classificacoes(s)
         Assert.Equal(Classificacoes.ResultadoGravacaoClassif.OK, c.IncluirClassificacao(New Classificacoes.stuCLASSIF With {.Descricao = "ALUNOS"}))
