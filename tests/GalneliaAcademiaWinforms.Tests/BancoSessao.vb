@@ -21,15 +21,20 @@ Public MustInherit Class BancoSessao
         Return New Consultas(Sessao).RetornaTabela(Sql, 0, False).Rows(0)(0)
     End Function
 
+    ''' <summary>Makes Sessao the program's session (modPRINCIPAL.DLLSessao), which forms read as they are created. Returns the module.</summary>
+    Public Shared Function DefineSessao(ByVal Sessao As Sessao) As Type
+        Dim modulo As Type = GetType(Galnelia.AcademiaWinforms.frmPRINCIPAL).Assembly.GetType("Galnelia.AcademiaWinforms.modPRINCIPAL")
+        modulo.GetField("DLLSessao").SetValue(Nothing, Sessao)
+        Return modulo
+    End Function
+
     ''' <summary>
     ''' Opens a screen as the program does (modPRINCIPAL.Abre_Form: a child of the main window) with this session,
     ''' and shows the main window without its Load and Shown handlers, whose start-up checks (registration,
     ''' notices) open modal dialogs. Returns the main window.
     ''' </summary>
     Public Shared Function AbreNaJanelaPrincipal(ByVal Sessao As Sessao, ByVal Tela As Windows.Forms.Form) As Windows.Forms.Form
-        Dim modulo As Type = GetType(Galnelia.AcademiaWinforms.frmPRINCIPAL).Assembly.GetType("Galnelia.AcademiaWinforms.modPRINCIPAL")
-        modulo.GetField("DLLSessao").SetValue(Nothing, Sessao)
-        modulo.GetMethod("Abre_Form").Invoke(Nothing, {Tela})
+        DefineSessao(Sessao).GetMethod("Abre_Form").Invoke(Nothing, {Tela})
         Dim principal As Windows.Forms.Form = Tela.MdiParent
         For Each evento As String In {"Load", "Shown"}
             Dim tratador As Reflection.MethodInfo = principal.GetType().GetMethod("frmPRINCIPAL_" & evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

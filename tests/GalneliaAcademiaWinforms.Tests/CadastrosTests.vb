@@ -135,7 +135,7 @@ Public Class CadastrosGeraisTestes
         Dim id As Integer = p.RetornaID(Pessoas.CamposPesquisa.NIdentificador, "501")
         ' Pessoas > Alterar, the Funções link, a schedule picked in the role's combo, Concluir.
         ' The form reads modPRINCIPAL.DLLSessao as it is created.
-        GetType(Galnelia.AcademiaWinforms.frmPRINCIPAL).Assembly.GetType("Galnelia.AcademiaWinforms.modPRINCIPAL").GetField("DLLSessao").SetValue(Nothing, s)
+        BancoSessao.DefineSessao(s)
         Dim tela As New Galnelia.AcademiaWinforms.frmPESSOA_DADOS
         BancoSessao.AbreNaJanelaPrincipal(s, tela)
         tela.Carrega_dados(id)

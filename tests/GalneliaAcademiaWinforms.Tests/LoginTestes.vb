@@ -74,7 +74,7 @@ Public Class LoginTestes
         End Using
         Dim s As Sessao = banco.Sessao(TiposSistema.SistemaPrincipal)
         s.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 2, .Administrador = True}
-        GetType(Galnelia.AcademiaWinforms.frmPRINCIPAL).Assembly.GetType("Galnelia.AcademiaWinforms.modPRINCIPAL").GetField("DLLSessao").SetValue(Nothing, s)
+        BancoSessao.DefineSessao(s)
         ' Answers the modal dialogs as a user would: Fechar on the registration, Cancelar on the backup question.
         Dim responde As EventHandler = Sub()
                                            For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
