@@ -60,9 +60,10 @@ Public Class clsWEBCAM
 
     Public Sub resetCam()
         If iRunning Then
-            closeCam()
+            SendMessage(hHwnd, WM_CAP_DRIVER_DISCONNECT, 0, "0")
             Application.DoEvents()
             If Not setCam() Then
+                DestroyWindow(hHwnd)
             End If
         End If
     End Sub
@@ -76,6 +77,7 @@ Public Class clsWEBCAM
         hHwnd = capCreateCaptureWindowA(iDevice, WS_VISIBLE Or WS_CHILD, _
                             0, 0, OutputWidth, OutputHeight, parentH, 0)
         If setCam() = False Then
+            DestroyWindow(hHwnd)
         End If
 
     End Sub
