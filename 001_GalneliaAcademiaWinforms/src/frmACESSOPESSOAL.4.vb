@@ -487,7 +487,7 @@ Partial Public Class frmACESSOPESSOAL
         txtDESC.Clear()
 
         cboEQUIPAMENTO.SelectedIndex = -1
-        cboSENTIDO.SelectedIndex = -1
+        cboREG_SENTIDO.SelectedIndex = 0
 
         pnlREGISTRO.Visible = True
         mskDATA.Focus()
