@@ -12,7 +12,7 @@ Partial Public Class frmACESSOPESSOAL
 
         ' The button is disabled so a second click cannot start another report while this one is
         ' built.
-        Me.btnOK.Enabled = False
+        Me.btnIMP_OK.Enabled = False
         Cursor.Current = Cursors.WaitCursor
 
         Dim Filtro1, Filtro2, Filtro3, Filtro4, Filtro5 As Integer
@@ -189,7 +189,7 @@ Partial Public Class frmACESSOPESSOAL
 
         ' This runs after Show returns, and the button is enabled again only at this point.
         MsgTestaSistemaRegistrado()
-        Me.btnOK.Enabled = True
+        Me.btnIMP_OK.Enabled = True
         Cursor.Current = Cursors.Default
 
 
@@ -311,6 +311,7 @@ Partial Public Class frmACESSOPESSOAL
                     Exit Sub
                 End Try
 
+                Try
                 For i As Integer = 0 To Me.lstEQUIPAMENTOS.Items.Count - 1
                     If Me.lstEQUIPAMENTOS.GetItemChecked(i) Then
                         Me.lstEQUIPAMENTOS.SelectedIndex = i
@@ -342,12 +343,14 @@ Partial Public Class frmACESSOPESSOAL
                 ' after it. Unlike the on-screen report, the export also passes the denied-access
                 ' checkbox.
                 arquivo.WriteLine(objRel.ArquivoExportacaoAcessosPessoal(CDate(Me.mskDATA_INI.Text), CDate(Me.mskDATA_FIM.Text), PessoaId, Me.mskHORA_INI.Text, Me.mskHORA_FIM.Text, Me.cboTIPO.SelectedIndex, Me.cboSENTIDO.SelectedIndex, sbEQUIPAMENTOS.ToString(), CInt(Me.cboEMPRESA.SelectedValue), CInt(Me.cboCLASSIF.SelectedValue), Filtro1, Filtro2, Filtro3, Filtro4, Filtro5, CInt(Me.cboFUNCAO.SelectedValue), Me.chkPRIMEIRO_ULTIMO.Checked, Me.chkNEGADOS.Checked, CByte(Me.cboPERIFERICO.SelectedValue)))
+                Finally
                 ' Close flushes the appended text to disk; calling Dispose after it does nothing
                 ' more.
                 arquivo.Close()
                 arquivo.Dispose()
                 Cursor.Current = Cursors.Default
                 Me.btnGERAR.Enabled = True
+                End Try
                 MsgBox("Arquivo gerado com êxito", MsgBoxStyle.Information)
             End If
         End If
@@ -361,13 +364,13 @@ Partial Public Class frmACESSOPESSOAL
     End Sub
 
     Private Sub mskDATA_INI_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mskDATA_INI.TextChanged
-        If Not IsDate(Me.mskDATA_INI) Then
+        If Not IsDate(Me.mskDATA_INI.Text) Then
             AtivarDados(False)
         End If
     End Sub
 
     Private Sub mskDATA_FIM_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mskDATA_FIM.TextChanged
-        If Not IsDate(Me.mskDATA_FIM) Then
+        If Not IsDate(Me.mskDATA_FIM.Text) Then
             AtivarDados(False)
         End If
     End Sub
