@@ -170,7 +170,7 @@ Partial Public Class frmAGENDA
                 ' Upcoming means not concluded and dated after today, or dated today with hora
                 ' later than the current time, both compared in the minutes returned by Minutos.
                 Case 0
-                    StrWhere.Append(" concluido is null ")
+                    StrWhere.Append(" ( concluido is null ")
                     StrWhere.Append(" and data > ")
                     StrWhere.Append(New Galnelia.Comum.Consultas(DLLSessao).DataSQL(Now.Date))
                     StrWhere.Append(" or ( concluido is null and ")
@@ -178,7 +178,7 @@ Partial Public Class frmAGENDA
                     StrWhere.Append(New Galnelia.Comum.Consultas(DLLSessao).DataSQL(Now.Date))
                     StrWhere.Append(" and hora > ")
                     StrWhere.Append(Comum.modPUBLICO.Minutos(Now.ToString("HH:mm")))
-                    StrWhere.Append(")")
+                    StrWhere.Append("))")
 
                 Case 2
                     StrWhere.Append(" concluido is not null ")
@@ -186,7 +186,7 @@ Partial Public Class frmAGENDA
                 ' Overdue uses the same rule as the overdue count in FormataDTGrid: not concluded
                 ' and dated before today, or today with hora before the current minute.
                 Case 1
-                    StrWhere.Append(" data < ")
+                    StrWhere.Append(" ( data < ")
                     StrWhere.Append(DLLConsulta.DataSQL(Now.Date))
                     StrWhere.Append(" and concluido is null ")
 
@@ -195,7 +195,7 @@ Partial Public Class frmAGENDA
                     StrWhere.Append(DLLConsulta.DataSQL(Now.Date))
                     StrWhere.Append(" and hora < ")
                     StrWhere.Append(Comum.modPUBLICO.Minutos(Now.ToString("HH:mm")))
-                    StrWhere.Append(")")
+                    StrWhere.Append("))")
             End Select
         End If
 
@@ -217,7 +217,7 @@ Partial Public Class frmAGENDA
         cmdSQL.Append(DLLConsulta.DataSQL(CDate(mskDATA_FIM.Text)))
 
         If AgendasPessoa Then
-            cmdSQL.Append(" and id in ")
+            cmdSQL.Append(" and agenda.id in ")
             cmdSQL.Append(IN_ids)
         End If
 
