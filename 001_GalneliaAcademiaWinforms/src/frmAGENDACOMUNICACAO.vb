@@ -189,17 +189,17 @@ Public Class frmAGENDACOMUNICACAO
     End Sub
 
     Private Sub AplicaFiltro()
+        Dim textoPesquisa As String = txtPESQUISA_RAPIDA.Text
         For Each row As DataGridViewRow In dgvGRADE.Rows
             Dim visible As Boolean = False
 
-            txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
-            If String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+            If String.IsNullOrEmpty(textoPesquisa) Then
                 visible = True
             Else
                 ' All cells are searched, including the hidden ID, so typing a number can match a
                 ' row by its ID. Matching ignores case through ToUpper.
                 For Each cell As DataGridViewCell In row.Cells
-                    If cell.Value.ToString.ToUpper().Contains(txtPESQUISA_RAPIDA.Text.ToUpper()) Then
+                    If cell.Value.ToString.ToUpper().Contains(textoPesquisa.ToUpper()) Then
                         visible = True
                         Exit For
                     End If
