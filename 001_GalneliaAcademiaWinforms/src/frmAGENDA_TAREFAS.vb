@@ -169,7 +169,7 @@ Public Class frmAGENDA_TAREFAS
         End If
 
         If dgvGRADE.SelectedRows.Count = 1 Then
-            Mensagem = "Deseja excluir o '" + dgvGRADE.CurrentRow.Cells.Item(1).Value.ToString + "' ? "
+            Mensagem = "Deseja excluir o '" + dgvGRADE.SelectedRows(0).Cells.Item(1).Value.ToString + "' ? "
         Else
             Mensagem = "Deseja excluir todos os registros selecionados?"
         End If
@@ -285,24 +285,24 @@ Public Class frmAGENDA_TAREFAS
     End Sub
     Private Sub AplicaFiltro()
 
+        Dim textoPesquisa As String = txtPESQUISA_RAPIDA.Text
         For Each linha As DataGridViewRow In dgvGRADE.Rows
 
             Dim Visivel As Boolean = False
 
-            ' The adjusted text is written back into the box, so the text matched is the text
-            ' shown.
-            txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
-
-            If String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+            If String.IsNullOrEmpty(textoPesquisa) Then
                 Visivel = True
             Else
                 For Each coluna As DataGridViewCell In linha.Cells
                     ' The match ignores case and checks every cell, including the hidden id.
-                    If coluna.Value.ToString.ToUpper.Contains(txtPESQUISA_RAPIDA.Text.ToUpper) Then
+                    If coluna.Value.ToString.ToUpper.Contains(textoPesquisa.ToUpper) Then
                         Visivel = True
                         Exit For
                     End If
                 Next
+            End If
+            If Not Visivel AndAlso linha Is dgvGRADE.CurrentRow Then
+                dgvGRADE.CurrentCell = Nothing
             End If
             linha.Visible = Visivel
 
