@@ -94,7 +94,7 @@ Public Class frmAMBIENTE
         If dgvGRADE.SelectedRows.Count = 0 Then Beep() : Exit Sub
 
         If dgvGRADE.SelectedRows.Count = 1 Then
-            msg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+            msg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
         Else
             msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
         End If
@@ -166,11 +166,11 @@ Public Class frmAMBIENTE
     Private Sub AplicaFiltro()
 
         Dim dtRegistros As DataTable = CType(dgvGRADE.DataSource, DataTable)
-        ' The search text is escaped and written back into the box before use, so the quoted LIKE
+        ' The search text is escaped into a local copy before use, so the quoted LIKE
         ' pattern stays valid for RowFilter.
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        Dim textoBusca As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoBusca) Then
             Dim relDeBusca As New System.Text.StringBuilder
             For Each col As DataColumn In dtRegistros.Columns
                 If col.DataType Is GetType(System.String) Then
@@ -180,7 +180,7 @@ Public Class frmAMBIENTE
                     ' Only string columns are searched, so the hidden ID never matches. For
                     ' example, "sala" gives "descricao like '%sala%'", and further text columns
                     ' would be joined with " or ".
-                    relDeBusca.Append(col.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    relDeBusca.Append(col.ColumnName & " like '%" & textoBusca & "%'")
                 End If
             Next
             dtRegistros.DefaultView.RowFilter = relDeBusca.ToString
