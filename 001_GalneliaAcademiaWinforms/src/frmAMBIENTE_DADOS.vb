@@ -71,10 +71,16 @@ Public Class frmAMBIENTE_DADOS
 
         DADOS.Descricao = Me.txtDESCRICAO.Text
 
-        ' TryParse sets 0 on failure, so blank or non-numeric text such as "abc" is saved as 0 and
-        ' left to Ambientes to reject. The 7-character limit keeps values within Integer range.
+        ' TryParse sets 0 on failure, so blank or non-numeric text such as "abc" in the lotação is
+        ' saved as 0 and left to Ambientes to reject. A blank current quantity is saved as 0 (an
+        ' empty area); non-numeric text in it is rejected here.
+        ' The 7-character limit keeps values within Integer range.
         Integer.TryParse(Me.txtMAX.Text, DADOS.LotacaoMaxima)
-        Integer.TryParse(Me.txtATUAL.Text, DADOS.QuantidadeAtual)
+        If Not Integer.TryParse(Me.txtATUAL.Text, DADOS.QuantidadeAtual) AndAlso Me.txtATUAL.Text.Trim <> "" Then
+            MessageBox.Show(DLLSessao.TraduzPalavra("O campo") & " '" & DLLSessao.TraduzPalavra("Quantidade Atual") & "' " & DLLSessao.TraduzPalavra("deve ser maior ou igual a que zero"), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            txtATUAL.Focus()
+            Exit Sub
+        End If
 
         Dim resultado As Ambientes.ResultadoGravacaoAmbientes
 
