@@ -95,7 +95,7 @@ Public Class frmBLOQUEIOEXTRA
 
         If dgvGRADE.SelectedRows.Count = 1 Then
 
-            Mensagem = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+            Mensagem = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
 
         Else
             Mensagem = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
@@ -171,9 +171,9 @@ Public Class frmBLOQUEIOEXTRA
         ' Atualiza_Grade has set the DataSource.
         Dim dataTable = CType(dgvGRADE.DataSource, DataTable)
 
-        ' The escaped text is written back into the search box, so the filter below is built only
-        ' from what the box now shows.
-        txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The escaped text is kept apart from the search box, so the filter below is built from
+        ' an escaped copy of what the box shows.
+        Dim textoFiltro As String = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
         If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
 
@@ -186,7 +186,7 @@ Public Class frmBLOQUEIOEXTRA
                     End If
                     ' Every string column gets its own LIKE test, joined with OR, so a row shows
                     ' if any text column contains the search text.
-                    sql.Append(col.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sql.Append(col.ColumnName & " like '%" & textoFiltro & "%'")
                 End If
             Next
 
