@@ -27,6 +27,7 @@ Public Class frmBLOQUEIOEXTRA_DADOS
         If tela.filtro_pessoas <> "" Then
             AdicionaPessoa(tela.filtro_pessoas)
         End If
+        tela.Dispose()
         tela = Nothing
     End Sub
 
@@ -276,7 +277,7 @@ Public Class frmBLOQUEIOEXTRA_DADOS
                 Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraFimCaracsInvalidos
                     msg = DLLSessao.TraduzPalavra("O campo", False, False) + " '" + DLLSessao.TraduzPalavra("Hora Fim", False, False) + "' " + DLLSessao.TraduzPalavra("contém caracteres inválidos", False, False) + Chr(13) +
                       MsgCaracteresInvalidos()
-                    mskHORA_INI.Focus()
+                    mskHORA_FIM.Focus()
 
                 Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraFimVazia
                     msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Hora Fim", False, False)
