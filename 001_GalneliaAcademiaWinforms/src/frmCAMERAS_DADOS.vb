@@ -102,9 +102,10 @@ Public Class frmCAMERAS_DADOS
         ' Saving first gives a new camera its ID, and the capture form then reads the stored
         ' record rather than the unsaved fields.
         If EnviaDados() Then
-            Dim f As New frmDVR_CAPTURAR
-            f.AbrirCamera(xID_CAMERA, False, False, False)
-            f.ShowDialog()
+            Using f As New frmDVR_CAPTURAR
+                f.AbrirCamera(xID_CAMERA, False, False, False)
+                f.ShowDialog()
+            End Using
         End If
     End Sub
 
