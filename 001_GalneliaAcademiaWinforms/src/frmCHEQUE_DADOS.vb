@@ -199,10 +199,10 @@ Public Class frmCHEQUE_DADOS
 
     Private Sub txtVALOR_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVALOR.LostFocus
         Me.txtVALOR.Text = AcertaSeparador(Me.txtVALOR.Text)
-        ' This keeps the last 10 characters to respect MaxLength 10. For example, "1234567,890"
-        ' becomes "234567,890".
+        ' This keeps the first 10 characters to respect MaxLength 10. For example, "1234567890,00"
+        ' becomes "1234567890".
         If Me.txtVALOR.Text.Length > 10 Then
-            Me.txtVALOR.Text = Me.txtVALOR.Text.Substring(Me.txtVALOR.Text.Length - 10, 10)
+            Me.txtVALOR.Text = Me.txtVALOR.Text.Substring(0, 10)
         End If
     End Sub
 
