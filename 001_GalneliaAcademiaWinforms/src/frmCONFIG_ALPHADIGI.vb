@@ -95,11 +95,11 @@ Public Class frmCONFIG_ALPHADIGI
         ' Non-numeric port text leaves Porta at 0, which is passed on as is.
         Integer.TryParse(RetornaTextoControle(txtPORTA), Porta)
 
-        objALPHADIGI.IP = txtSERVIDOR.Text
+        objALPHADIGI.IP = RetornaTextoControle(txtSERVIDOR)
         objALPHADIGI.Porta = Porta
-        objALPHADIGI.Usuario = txtUSUARIO.Text
-        objALPHADIGI.Senha = txtSENHA.Text
-        objALPHADIGI.Camera = nudCAMERA.Value.ToString
+        objALPHADIGI.Usuario = RetornaTextoControle(txtUSUARIO)
+        objALPHADIGI.Senha = RetornaTextoControle(txtSENHA)
+        objALPHADIGI.Camera = CStr(Me.Invoke(New Func(Of String)(Function() nudCAMERA.Value.ToString)))
 
         Return objALPHADIGI.TestaConexao()
     End Function
@@ -162,13 +162,13 @@ Public Class frmCONFIG_ALPHADIGI
     Private Function EnviaDados() As Boolean
 
         Dim stuALPHADIGI As New AlphaDigi.stuCONFIGS
-        stuALPHADIGI.Servidor = txtSERVIDOR.Text
+        stuALPHADIGI.Servidor = RetornaTextoControle(txtSERVIDOR)
         ' Non-numeric port text is stored as 0, and SalvarConfigs decides between PortaVazia and
         ' PortaInvalida.
-        Integer.TryParse(txtPORTA.Text, stuALPHADIGI.Porta)
-        stuALPHADIGI.Usuario = txtUSUARIO.Text
-        stuALPHADIGI.Senha = txtSENHA.Text
-        stuALPHADIGI.Camera = nudCAMERA.Value.ToString
+        Integer.TryParse(RetornaTextoControle(txtPORTA), stuALPHADIGI.Porta)
+        stuALPHADIGI.Usuario = RetornaTextoControle(txtUSUARIO)
+        stuALPHADIGI.Senha = RetornaTextoControle(txtSENHA)
+        stuALPHADIGI.Camera = CStr(Me.Invoke(New Func(Of String)(Function() nudCAMERA.Value.ToString)))
 
         Select Case objALPHADIGI.SalvarConfigs(xID_CAMERA, stuALPHADIGI)
 
