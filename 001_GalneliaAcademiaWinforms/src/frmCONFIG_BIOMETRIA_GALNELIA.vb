@@ -236,7 +236,7 @@ Public Class frmCONFIG_BIOMETRIA_GALNELIA
         Me.cboSENTIDO1.Enabled = Valor
         Me.cboSENTIDO2.Enabled = Valor
         Me.cboTIPO_ACIONAMENTO.Enabled = Valor
-        Me.cboTIPO_COMUNICACAO.Enabled = Valor
+        Me.cboTIPO_COMUNICACAO.Enabled = Valor AndAlso CType(CByte(Me.cboTIPO_ACIONAMENTO.SelectedValue), BiometriaGalnelia.TipoCatraca) <> BiometriaGalnelia.TipoCatraca.Desativado
     End Sub
 
     Private Sub EncheCombosLeitores()
