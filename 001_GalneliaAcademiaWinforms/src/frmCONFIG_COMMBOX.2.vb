@@ -149,6 +149,7 @@ Partial Public Class frmCONFIG_COMMBOX
             EncheCombos()
             Procura_Item_Combo(cmb, f.ProcessoID.ToString())
         End If
+        f.Dispose()
 
     End Sub
 
