@@ -122,6 +122,7 @@ Public Class frmCONFIG_HENRY_CONTROLADORA
             ' for the new process is moved to it, by its ID.
             modPRINCIPAL.Procura_Item_Combo(cmb, Form.ProcessoID.ToString)
         End If
+        Form.Dispose()
     End Sub
 
     Private Sub btnADD_PROCESSO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnADD_PROCESSO.Click
