@@ -316,7 +316,9 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         configs.GravacaoCiclica = Me.chkARMAZENAMENTO_CICLICO.Checked
 
         ' Porta TCP
-        UInt16.TryParse(Me.txtPORTA.Text, configs.PortaTCP)
+        ' Keeps the stored port when the text is not a valid port number.
+        Dim porta As UInt16
+        If UInt16.TryParse(Me.txtPORTA.Text, porta) Then configs.PortaTCP = porta
 
         ' Gateway, Mascara e Dns
         configs.MascaraSubRede = Me.txtMASCARA.Text
