@@ -211,6 +211,7 @@ Public Class frmCONFIG_TEC_IHM
         '------------
 
         'Item de segurança 
+        cboBRACO_LIBERADO.Items.Clear()
         cboBRACO_LIBERADO.Items.Add("Desativado")
         cboBRACO_LIBERADO.Items.Add("Entrada")
         cboBRACO_LIBERADO.Items.Add("Saída")
@@ -220,9 +221,12 @@ Public Class frmCONFIG_TEC_IHM
         '------------
 
         'Leitor proximidade 2
+        Dim idxProx2 As Integer = cboSENTIDO_LEITOR_PROX_2.SelectedIndex
+        cboSENTIDO_LEITOR_PROX_2.Items.Clear()
         cboSENTIDO_LEITOR_PROX_2.Items.Add("Entrada")
         cboSENTIDO_LEITOR_PROX_2.Items.Add("Saída")
         cboSENTIDO_LEITOR_PROX_2.Items.Add("Ambos os lados")
+        cboSENTIDO_LEITOR_PROX_2.SelectedIndex = idxProx2
 
         '-----------
 
@@ -319,7 +323,7 @@ Public Class frmCONFIG_TEC_IHM
 
         If ok Then
             ok = Conexao.EnviarDataHora
-            If ok Then ok = Conexao.MensagemVirada(txtMSG1.Text, txtMSG2.Text)
+            If ok Then ok = Conexao.MensagemVirada(stuConfig.MensagemVirada1, stuConfig.MensagemVirada2)
         End If
 
         If ok Then
