@@ -67,8 +67,11 @@ Public Class frmCONFIG_TRIX_STD
 
         stuConfigTRX_STD.Rele1 = cboRELE1.SelectedIndex
         stuConfigTRX_STD.Rele2 = cboRELE2.SelectedIndex
-        stuConfigTRX_STD.Tempo1 = CDbl(txtTEMPO1.Text)
-        stuConfigTRX_STD.Tempo2 = CDbl(txtTEMPO2.Text)
+        Dim tempo As Double
+        If Not Double.TryParse(txtTEMPO1.Text, tempo) Then tempo = 0
+        stuConfigTRX_STD.Tempo1 = tempo
+        If Not Double.TryParse(txtTEMPO2.Text, tempo) Then tempo = 0
+        stuConfigTRX_STD.Tempo2 = tempo
 
         ' Set to True only by a successful upload in lnkEnviarPrograma_LinkClicked, and persisted
         ' on the next save.
@@ -94,7 +97,7 @@ Public Class frmCONFIG_TRIX_STD
     End Function
 
     ''' <summary>
-    ''' A nonzero idEquipTemp loads another equipment's record into stuEquip. idEquipTrix is kept,
+    ''' A nonzero idEquipTemp loads another equipment's config into stuEquip. idEquipTrix is kept,
     ''' so Salva_Configs still writes to the equipment this form was opened for.
     ''' </summary>
     Public Sub AbreConfiguracoes(ByVal idEquipamento As Integer)
@@ -104,7 +107,9 @@ Public Class frmCONFIG_TRIX_STD
             idEquipTrix = idEquipamento
             objEquipamentos.LocalizarEquipamento(idEquipamento, stuEquip)
         Else
-            objEquipamentos.LocalizarEquipamento(idEquipTemp, stuEquip)
+            Dim stuOrigem As Galnelia.Comum.Equipamentos.stuEQUIPAMENTO = Nothing
+            objEquipamentos.LocalizarEquipamento(idEquipTemp, stuOrigem)
+            stuEquip.Config = stuOrigem.Config
         End If
 
         CarregaDados()
