@@ -9,7 +9,7 @@ Public Class frmCONSUMO_BUSCA_PRODUTO
     ''' </summary>
     Public ProdutoID As Integer = 0
     ''' <summary>
-    ''' Nothing until the first query runs; a search stopped by validation leaves the previous
+    ''' Nothing until the first query runs; a type search stopped by validation leaves the previous
     ''' result in place.
     ''' </summary>
     Private dtITENS As DataTable
@@ -132,7 +132,7 @@ Public Class frmCONSUMO_BUSCA_PRODUTO
 
             dtITENS = obj.RetornaTabela(sql.ToString, 0, False)
 
-            Me.btnPROCURAR.Enabled = True
+            Me.btnPROCURAR.Enabled = Not optPOR_DESCRICAO.Checked
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         End If
     End Sub
@@ -168,6 +168,7 @@ Public Class frmCONSUMO_BUSCA_PRODUTO
     End Sub
 
     Private Sub RetornaProdutosPorDescricao()
+        dtITENS = Nothing
         ProcuraProdutos()
         If dtITENS Is Nothing Then Exit Sub
         If dtITENS.Rows.Count > 0 Then
