@@ -184,7 +184,7 @@ Public Class frmCONSUMO_PRINCIPAL
         Dim binding As ServiceModel.NetTcpBinding
         Dim Resultado As String
         Dim ServidorOnline As Galnelia.Comum.IWCFServicoOnline
-        Dim ServidorFactory As ServiceModel.ChannelFactory(Of Galnelia.Comum.IWCFServicoOnline)
+        Dim ServidorFactory As ServiceModel.ChannelFactory(Of Galnelia.Comum.IWCFServicoOnline) = Nothing
 
         If Template.Falha Then
             MsgBox(Template.MensagemFalha, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
@@ -243,6 +243,7 @@ Public Class frmCONSUMO_PRINCIPAL
                 ' After "not found" the close button stays visible and the panel stays up so the
                 ' operator can read the message. In every other case the panel is hidden here.
                 If Not btnPROC_BIO_FECHAR.Visible Then pnlPROC_DIGITAL.Visible = False
+                If ServidorFactory IsNot Nothing Then ServidorFactory.Abort()
             End Try
         End If
     End Sub
@@ -369,9 +370,9 @@ Public Class frmCONSUMO_PRINCIPAL
 
         txtQUANTIDADE.Text = AcertaSeparador(txtQUANTIDADE.Text)
 
-        ' Keeps only the rightmost 10 characters, matching MaxLength. For example, 11 characters
-        ' lose the first one.
-        If txtQUANTIDADE.TextLength > tamLIMITE Then txtQUANTIDADE.Text = txtQUANTIDADE.Text.Substring(txtQUANTIDADE.TextLength - tamLIMITE)
+        ' Keeps only the first 10 characters, matching MaxLength. For example, 11 characters
+        ' lose the last one.
+        If txtQUANTIDADE.TextLength > tamLIMITE Then txtQUANTIDADE.Text = txtQUANTIDADE.Text.Substring(0, tamLIMITE)
 
         CalculaTotal()
     End Sub
@@ -826,11 +827,11 @@ Public Class frmCONSUMO_PRINCIPAL
                 imgMensagemAviso.Visible = True
 
                 lnkMENSAGENS.Text &= " (" + qtdMSGS.ToString + ")"
-                lnkMENSAGENS.Font = New Font(lnkMENSAGENS.Font, FontStyle.Bold)
+                If Not lnkMENSAGENS.Font.Bold Then lnkMENSAGENS.Font = New Font(lnkMENSAGENS.Font, FontStyle.Bold)
             Else
                 imgMensagemAviso.Visible = False
                 lnkMENSAGENS.Text = "Mensagens"
-                lnkMENSAGENS.Font = New Font(lnkMENSAGENS.Font, FontStyle.Regular)
+                If lnkMENSAGENS.Font.Style <> FontStyle.Regular Then lnkMENSAGENS.Font = New Font(lnkMENSAGENS.Font, FontStyle.Regular)
             End If
         End Using
 
