@@ -111,6 +111,7 @@ Public Class frmCONSUMO_RELATORIOS
         ' Show(True) blocks until the preview closes, so OK stays disabled for the whole build and
         ' preview.
         btnOK.Enabled = False
+        Try
         Using report As New Stimulsoft.Report.StiReport()
             stuRel = objRelatorios.DtRelConsumoRelacaoConsumo(CDate(mskDATA_INI.Text), CDate(mskDATA_FIM.Text), mskHORA_INI.Text, mskHORA_FIM.Text, modPRINCIPAL.DLLSessao.DadosUsuario.ID)
 
@@ -124,7 +125,8 @@ Public Class frmCONSUMO_RELATORIOS
             TraduzRelatorio(report, modPRINCIPAL.DLLSessao)
             report.Show(True)
         End Using
-
-        btnOK.Enabled = True
+        Finally
+            btnOK.Enabled = True
+        End Try
     End Sub
 End Class
