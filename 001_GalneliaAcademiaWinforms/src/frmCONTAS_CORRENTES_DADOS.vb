@@ -412,9 +412,9 @@ Public Class frmCONTAS_CORRENTES_DADOS
         With txtSALDO_INICIAL
             .Text = AcertaSeparador(.Text)
             If .Text.Length > .MaxLength Then
-                ' Keeps the rightmost 10 characters. For example, "12345678901,00" (14 characters)
-                ' becomes "5678901,00".
-                .Text = .Text.Substring(.Text.Length - .MaxLength, .MaxLength)
+                ' Keeps the leftmost 10 characters, so only decimals are cut. For example,
+                ' "1234567890,00" (13 characters) becomes "1234567890".
+                .Text = .Text.Substring(0, .MaxLength)
             End If
         End With
     End Sub
