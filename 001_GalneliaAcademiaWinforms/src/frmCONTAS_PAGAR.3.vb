@@ -100,7 +100,7 @@ Partial Public Class frmCONTAS_PAGAR
     Me.cboCONTA_CORRENTE.DataSource = Combo
     Me.cboCONTA_CORRENTE.DisplayMember = "descricao"
     Me.cboCONTA_CORRENTE.ValueMember = "id"
-    Me.cboCONTA_CORRENTE.SelectedIndex = 0
+    If Me.cboCONTA_CORRENTE.Items.Count > 0 Then Me.cboCONTA_CORRENTE.SelectedIndex = 0
 
     ' tipo credor
     cboTIPO_CREDOR.Items.Clear()
@@ -116,7 +116,7 @@ Partial Public Class frmCONTAS_PAGAR
     cboTIPO_IMPRESSAO_RECIBO.Items.Add(DLLSessao.TraduzPalavra("Convencional"))
     cboTIPO_IMPRESSAO_RECIBO.SelectedIndex = 0
 
-    cboVIAS.SelectedIndex = 0
+    If cboVIAS.SelectedIndex = -1 Then cboVIAS.SelectedIndex = 0
     cboTIPO_IMPRESSAO_RECIBO.SelectedIndex = 0
 
     ' print type of the Imprimir Recibo panel
@@ -139,7 +139,7 @@ Partial Public Class frmCONTAS_PAGAR
     ' tipo 0 marks a company row and tipo 1 a person row. CarregaDados, MostraPanelConta and the
     ' cadastro link pick the ID kind from this column.
     strSQLEmpresas = "select id, nome, 0 as tipo from empresas" & CondicaoUsuario
-    strSQLPessoas = "select pessoas.id, nome, 1 as tipo from pessoas inner join contas_pagar on contas_pagar.pessoa_id = pessoas.id"
+    strSQLPessoas = "select distinct pessoas.id, nome, 1 as tipo from pessoas inner join contas_pagar on contas_pagar.pessoa_id = pessoas.id"
 
     Rst = "select credores.* from (" &
           strSQLEmpresas &
