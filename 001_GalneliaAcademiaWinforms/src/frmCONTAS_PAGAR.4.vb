@@ -9,10 +9,10 @@ Partial Public Class frmCONTAS_PAGAR
 
         With txtVALOR
             .Text = AcertaSeparador(.Text)
-            ' Text longer than MaxLength keeps only its rightmost characters. With MaxLength 5,
-            ' "123456" becomes "23456".
+            ' Text longer than MaxLength keeps only its first characters. With MaxLength 5,
+            ' "123456" becomes "12345".
             If .Text.Length > .MaxLength Then
-                .Text = .Text.Substring(.Text.Length - .MaxLength, .MaxLength)
+                .Text = .Text.Substring(0, .MaxLength)
             End If
         End With
 
@@ -71,7 +71,7 @@ Partial Public Class frmCONTAS_PAGAR
         With txtVALOR_PAGO
             .Text = AcertaSeparador(.Text)
             If .Text.Length > .MaxLength Then
-                .Text = .Text.Substring(.Text.Length - .MaxLength, .MaxLength)
+                .Text = .Text.Substring(0, .MaxLength)
             End If
         End With
 
@@ -82,7 +82,7 @@ Partial Public Class frmCONTAS_PAGAR
         With txtMULTA
             .Text = AcertaSeparador(.Text)
             If .Text.Length > .MaxLength Then
-                .Text = .Text.Substring(.Text.Length - .MaxLength, .MaxLength)
+                .Text = .Text.Substring(0, .MaxLength)
             End If
         End With
 
@@ -93,7 +93,7 @@ Partial Public Class frmCONTAS_PAGAR
         With txtJUROS
             .Text = AcertaSeparador(.Text)
             If .Text.Length > .MaxLength Then
-                .Text = .Text.Substring(.Text.Length - .MaxLength, .MaxLength)
+                .Text = .Text.Substring(0, .MaxLength)
             End If
         End With
 
@@ -104,7 +104,7 @@ Partial Public Class frmCONTAS_PAGAR
         With txtDESCONTO
             .Text = AcertaSeparador(.Text)
             If .Text.Length > .MaxLength Then
-                .Text = .Text.Substring(.Text.Length - .MaxLength, .MaxLength)
+                .Text = .Text.Substring(0, .MaxLength)
             End If
         End With
 
@@ -434,15 +434,16 @@ Partial Public Class frmCONTAS_PAGAR
                         ' with an interval of 30: that lands on 9 Feb, Dif is -1, so the copy
                         ' moves to 10 Feb.
                         Dim Dif As Integer = (stContaPagar.PrevisaoData.Day - DataOriginal.Day)
-                        ' A day gap over 15 is taken as a month boundary having been crossed. A
-                        ' month is added or removed first, so subtracting Dif moves the date back
-                        ' toward the intended month.
+                        ' A day gap over 15 is taken as a month boundary having been crossed. For
+                        ' a positive gap Dif is subtracted before the month is added; for a
+                        ' negative gap the month is removed first, then Dif is subtracted.
                         If Dif > 15 Then
-                            stContaPagar.PrevisaoData = stContaPagar.PrevisaoData.AddMonths(1)
+                            stContaPagar.PrevisaoData = stContaPagar.PrevisaoData.AddDays(Dif * -1).AddMonths(1)
                         ElseIf Dif < -15 Then
-                            stContaPagar.PrevisaoData = stContaPagar.PrevisaoData.AddMonths(-1)
+                            stContaPagar.PrevisaoData = stContaPagar.PrevisaoData.AddMonths(-1).AddDays(Dif * -1)
+                        Else
+                            stContaPagar.PrevisaoData = stContaPagar.PrevisaoData.AddDays(Dif * -1)
                         End If
-                        stContaPagar.PrevisaoData = stContaPagar.PrevisaoData.AddDays(Dif * -1)
                     End If
                     ' The same structure is reused for every insert. Only the notes, forecast
                     ' date, paid date and paid amount differ from the original.
