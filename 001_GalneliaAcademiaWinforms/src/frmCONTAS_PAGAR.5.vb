@@ -212,6 +212,7 @@ Partial Public Class frmCONTAS_PAGAR
                     End If
                     RawPrinterHelper.EndDocPrinter(hPrinter)
                 End If
+                RawPrinterHelper.ClosePrinter(hPrinter)
             End If
 
         Else
