@@ -168,7 +168,7 @@ Partial Public Class frmCONTAS_RECEBER
         If DLLSessao.DadosUsuario.ContaCorrente <> 0 Then
             cboCONTA_CORRENTE.Enabled = False
         End If
-        cboCONTA_GERACAO.DataSource = ConsultaCombos
+        cboCONTA_GERACAO.DataSource = ConsultaCombos.Copy
         cboCONTA_GERACAO.DisplayMember = "descricao"
         cboCONTA_GERACAO.ValueMember = "id"
 
@@ -492,24 +492,26 @@ Partial Public Class frmCONTAS_RECEBER
         ' then look up id 0.
         id = CInt(cboNOME.SelectedValue)
 
-        ' Any failure loading the photo or the identifier is swallowed. The form keeps whatever
-        ' image or text it already had.
+        ' Any failure loading the photo or the identifier is swallowed. The photo and the
+        ' identifier are then cleared.
         Try
             imgFOTO.Image = objPessoasDll.AbreFoto(CInt(cboNOME.SelectedValue), 1)
 
             dt = outConsultas.RetornaTabela("select n_identificador from pessoas where id = " & id.ToString, 0, False)
             Try
-                ' With no row or a null identifier the text box is not cleared, so it keeps the
-                ' previous person's number.
+                ' With no row or a null identifier the text box is cleared.
                 If dt.Rows.Count > 0 AndAlso dt.Rows(0)("n_identificador") IsNot DBNull.Value Then
                     txtN_IDENTIFICADOR.Text = dt.Rows(0)("n_identificador").ToString
+                Else
+                    txtN_IDENTIFICADOR.Text = ""
                 End If
             Finally
                 If dt IsNot Nothing Then dt.Dispose()
             End Try
 
         Catch ex
-
+            imgFOTO.Image = Nothing
+            txtN_IDENTIFICADOR.Text = ""
         End Try
 
         ' Runs after the Try, so the picture is redrawn even when loading failed.
