@@ -360,7 +360,6 @@ Partial Public Class frmCONTAS_RECEBER
 
     Private Sub txtVALOR_LostFocus(sender As Object, e As EventArgs) Handles txtVALOR.LostFocus
         txtVALOR.Text = AcertaSeparador(txtVALOR.Text)
-        If txtVALOR.Text.Length > 10 Then txtVALOR.Text = txtVALOR.Text.Substring(txtVALOR.Text.Length - 10, 10)
     End Sub
 
 End Class
