@@ -33,7 +33,7 @@ Partial Public Class frmCONTAS_RECEBER
         ' With no change flagged, the panel just closes and nothing is written.
         If alterou_conta OrElse alterou_pagtos Then
 
-            If alterou_conta Then
+            If alterou_conta OrElse pnlCONTA.Tag Is Nothing Then
 
                 ' Failed validation stops everything, including saving the payments.
                 If ConsisteDados() = False Then
@@ -153,8 +153,8 @@ Partial Public Class frmCONTAS_RECEBER
 
             If alterou_pagtos Then
 
-                ' Payments can change on a bill that was never saved, so the same highest-id
-                ' lookup gives them a bill to attach to.
+                ' A bill that was never saved is inserted above first, so the same highest-id
+                ' lookup is only a fallback here.
                 If pnlCONTA.Tag Is Nothing Then
                     Using dtID As DataTable = Consultas.RetornaTabela("select id from contas_receber order by id desc", 1)
                         pnlCONTA.Tag = CInt(dtID.Rows(0)("id"))
@@ -187,7 +187,7 @@ Partial Public Class frmCONTAS_RECEBER
                     ' cheque.
                     stuContasReceberPagto.ChequeID = 0
 
-                    If dtl("cheque") IsNot Nothing Then
+                    If dtl("cheque") IsNot Nothing AndAlso Not dtl("cheque").Equals(New Comum.Cheques.stuCHEQUE) Then
 
                         stuChequePnlPagamento = dtl("cheque")
 
@@ -284,7 +284,7 @@ Partial Public Class frmCONTAS_RECEBER
         If stuCONTA.ProdutoID > 0 Then
 
             cboTIPO_CONTA.SelectedIndex = 1
-            cboPRODUTO.Visible = True : cboSERVICO.Enabled = True
+            cboPRODUTO.Visible = True : cboPRODUTO.Enabled = True
 
             Procura_Item_Combo(cboPRODUTO, stuCONTA.ProdutoID.ToString)
             If stuCONTA.ValorUnitario > 0 Then
@@ -419,9 +419,10 @@ Partial Public Class frmCONTAS_RECEBER
 
             For Each dgvlINHAS As DataGridViewRow In dgvGRADE.SelectedRows
 
-                ' The stored quantity is booked back to stock as a return before the bill is
-                ' deleted, while its data can still be read.
-                If objContasReceber.LocalizarContaReceber(dgvlINHAS.Cells("id").Value, stuCONTA) Then
+                ' The stored quantity is read before the bill is deleted, while its data can
+                ' still be read, and booked back to stock as a return once the deletion succeeds.
+                Dim devolver As Boolean = False
+                If objContasReceber.LocalizarContaReceber(dgvlINHAS.Cells("id").Value, stuCONTA) AndAlso stuCONTA.ProdutoID > 0 Then
 
                     stuEstoque.Data = Now.Date
                     stuEstoque.Hora = Now.ToString("HH:mm:ss")
@@ -431,7 +432,7 @@ Partial Public Class frmCONTAS_RECEBER
                     stuEstoque.ValorUnitario = stuCONTA.ValorUnitario
                     stuEstoque.PessoaID = stuCONTA.PessoaID
 
-                    objEstoque.IncluirEstoque(stuEstoque)
+                    devolver = True
 
                 End If
 
@@ -448,6 +449,11 @@ Partial Public Class frmCONTAS_RECEBER
                     Case Comum.ContasReceber.ResultadoExclusaoContaReceber.UsuarioSemPermissaoParaContaCorrente
                         MsgBox(DLLSessao.TraduzPalavra("Não é possível excluir essa conta, pois existem pagamentos associados à contas correntes que o usuário não possui permissão."),
                                MsgBoxStyle.Exclamation)
+
+                    Case Else
+                        If devolver Then
+                            objEstoque.IncluirEstoque(stuEstoque)
+                        End If
 
                 End Select
 
@@ -485,7 +491,7 @@ Partial Public Class frmCONTAS_RECEBER
 
     Private Sub mskDATA_INI_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles mskDATA_INI.TextChanged
 
-        If Not IsDate(mskDATA_INI) Then
+        If Not IsDate(mskDATA_INI.Text) Then
             AtivarDados(False)
         End If
 
@@ -493,7 +499,7 @@ Partial Public Class frmCONTAS_RECEBER
 
     Private Sub mskDATA_FIM_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles mskDATA_FIM.TextChanged
 
-        If Not IsDate(mskDATA_FIM) Then
+        If Not IsDate(mskDATA_FIM.Text) Then
             AtivarDados(False)
         End If
 
