@@ -98,6 +98,8 @@ Partial Public Class frmCONTAS_RECEBER
         If Not dgvPAGAMENTOS.CurrentRow.Cells("alteracao_usu_id").Value Is DBNull.Value Then
             objUsuarios = New Comum.Usuarios(DLLSessao)
             txtALTERADO.Text = objUsuarios.RetornaNome(CInt(dgvPAGAMENTOS.CurrentRow.Cells("alteracao_usu_id").Value)) & " - " & CDate(dgvPAGAMENTOS.CurrentRow.Cells("alteracao_data").Value).ToString("dd/MM/yyyy HH:mm:ss")
+        Else
+            txtALTERADO.Text = String.Empty
         End If
 
         TesteUsuarioDataPagto()
@@ -148,10 +150,6 @@ Partial Public Class frmCONTAS_RECEBER
     Private Sub txtVALOR_PAGO_LostFocus(sender As Object, e As EventArgs) Handles txtVALOR_PAGO.LostFocus
 
         txtVALOR_PAGO.Text = AcertaSeparador(txtVALOR_PAGO.Text)
-        ' Only the rightmost 10 characters are kept, so "12345678901,00" becomes "5678901,00".
-        If txtVALOR_PAGO.Text.Length > 10 Then
-            txtVALOR_PAGO.Text = txtVALOR_PAGO.Text.Substring(txtVALOR_PAGO.Text.Length - 10, 10)
-        End If
 
     End Sub
 
@@ -410,6 +408,7 @@ Partial Public Class frmCONTAS_RECEBER
                     ' Fim da impressão RAW:
                     RawPrinterHelper.EndDocPrinter(hPrinter)
                 End If
+                RawPrinterHelper.ClosePrinter(hPrinter)
             End If
 
         Else
