@@ -14,14 +14,12 @@ Partial Public Class frmCONTAS_RECEBER
 #Region "Eventos TextBox"
     Private Sub txtPRODUTO_VALOR_UNITARIO_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPRODUTO_VALOR_UNITARIO.LostFocus
         txtPRODUTO_VALOR_UNITARIO.Text = AcertaSeparador(txtPRODUTO_VALOR_UNITARIO.Text)
-        If txtPRODUTO_VALOR_UNITARIO.Text.Length > 10 Then
-            ' Keeps the rightmost 10 characters, so a 12-character entry loses its first two.
-            txtPRODUTO_VALOR_UNITARIO.Text = txtPRODUTO_VALOR_UNITARIO.Text.Substring(txtPRODUTO_VALOR_UNITARIO.Text.Length - 10, 10)
-        End If
 
-        ' Total is unit price times quantity, e.g. 2.5 and 3 give 7.5. CDbl throws if either box
-        ' is empty or not numeric for the current culture.
-        txtVALOR.Text = AcertaSeparador(CDbl(txtPRODUTO_VALOR_UNITARIO.Text) * CDbl(txtPRODUTO_QUANTIDADE.Text))
+        ' Total is unit price times quantity, e.g. 2.5 and 3 give 7.5. It is left unchanged while
+        ' either box is empty or not numeric for the current culture.
+        If IsNumeric(txtPRODUTO_VALOR_UNITARIO.Text) AndAlso IsNumeric(txtPRODUTO_QUANTIDADE.Text) Then
+            txtVALOR.Text = AcertaSeparador(CDbl(txtPRODUTO_VALOR_UNITARIO.Text) * CDbl(txtPRODUTO_QUANTIDADE.Text))
+        End If
     End Sub
 
     Private Sub txtPRODUTO_VALOR_UNITARIO_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPRODUTO_VALOR_UNITARIO.TextChanged
@@ -32,10 +30,9 @@ Partial Public Class frmCONTAS_RECEBER
 
     Private Sub txtPRODUTO_QUANTIDADE_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPRODUTO_QUANTIDADE.LostFocus
         txtPRODUTO_QUANTIDADE.Text = AcertaSeparador(txtPRODUTO_QUANTIDADE.Text)
-        If txtPRODUTO_QUANTIDADE.Text.Length > 10 Then
-            txtPRODUTO_QUANTIDADE.Text = txtPRODUTO_QUANTIDADE.Text.Substring(txtPRODUTO_QUANTIDADE.Text.Length - 10, 10)
+        If IsNumeric(txtPRODUTO_VALOR_UNITARIO.Text) AndAlso IsNumeric(txtPRODUTO_QUANTIDADE.Text) Then
+            txtVALOR.Text = AcertaSeparador(CDbl(txtPRODUTO_VALOR_UNITARIO.Text) * CDbl(txtPRODUTO_QUANTIDADE.Text))
         End If
-        txtVALOR.Text = AcertaSeparador(CDbl(txtPRODUTO_VALOR_UNITARIO.Text) * CDbl(txtPRODUTO_QUANTIDADE.Text))
     End Sub
 
     Private Sub txtPRODUTO_QUANTIDADE_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPRODUTO_QUANTIDADE.TextChanged
@@ -130,6 +127,7 @@ Partial Public Class frmCONTAS_RECEBER
             txtCHEQUE.Text = chequeEXT.RetornaLabel(stuChequePnlPagamento)
             Me.ToolTip.SetToolTip(btnINCLUI_ALTERA_CHEQUE, DLLSessao.TraduzPalavra("Editar cheque", False, False))
         End If
+        tela_cheque.Dispose()
     End Sub
     Private Sub btnLIMPA_CHEQUE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLIMPA_CHEQUE.Click
         If stuChequePnlPagamento.id <> -1 Then
