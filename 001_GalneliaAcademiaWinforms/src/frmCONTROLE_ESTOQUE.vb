@@ -103,12 +103,6 @@ Public Class frmCONTROLE_ESTOQUE
 
         txtQUANTIDADE.Text = AcertaSeparador(txtQUANTIDADE.Text)
 
-        ' Mid is 1-based, so starting at TextLength - 9 keeps the last 10 characters, matching
-        ' MaxLength 10. With 12 characters it starts at 3 and keeps characters 3 to 12.
-        If txtQUANTIDADE.TextLength > 10 Then
-            txtQUANTIDADE.Text = Mid(txtQUANTIDADE.Text, txtQUANTIDADE.TextLength - 9)
-        End If
-
     End Sub
 
     Private Sub btnINCLUIR_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnINCLUIR_OK.Click
