@@ -336,10 +336,10 @@ Public Class frmENVIAR_RECEBER
                 GravaErro(ex)
                 MensagemComu(DLLSessao.TraduzPalavra("Houve um erro inesperado") & ":", Color.Red)
                 MensagemComu(ex.Message, Color.Red)
+            Finally
+                objCOMU.Dispose()
+                objCOMU = Nothing
             End Try
-
-            objCOMU.Dispose()
-            objCOMU = Nothing
 
         Next
 
@@ -491,8 +491,8 @@ Public Class frmENVIAR_RECEBER
 
         Dim tipo As Integer
         For linha As Integer = 0 To dgvGRADE.SelectedRows.Count - 1
-            ' Cells("t") matches the T column regardless of case. Each selected type must have a
-            ' row in the offline list, because objDV(0) is read below.
+            ' Cells("t") matches the T column regardless of case. A selected type with no row in
+            ' the offline list is skipped, because objDV(0) is read below.
             tipo = dgvGRADE.SelectedRows.Item(linha).Cells("t").Value
 
             ' ComuDigitais stays True only when every selected type is above 100. With nothing
@@ -501,6 +501,7 @@ Public Class frmENVIAR_RECEBER
 
             objDV = objDT.DefaultView
             objDV.RowFilter = "id = " & tipo.ToString
+            If objDV.Count = 0 Then Continue For
 
             ' An option is enabled if any selected equipment supports it.
             If CBool(objDV(0)("EnvDataHora")) = True Then
@@ -524,6 +525,9 @@ Public Class frmENVIAR_RECEBER
             Me.chkPESSOAS.Text = DLLSessao.TraduzPalavra("Enviar dados")
             Me.chkDATAHORA.Visible = False
         End If
+
+        If ComuDigitais OrElse Not chkDATAHORA.Enabled Then chkDATAHORA.Checked = False
+        If Not chkPESSOAS.Enabled Then chkPESSOAS.Checked = False
 
         objDT.Dispose()
 
@@ -550,7 +554,7 @@ Public Class frmENVIAR_RECEBER
         If dgvGRADE.SelectedRows Is Nothing Then Exit Sub
         If dgvGRADE.SelectedRows.Count = 0 Then Exit Sub
         Dim oEq As New Equipamentos(DLLSessao)
-        Dim linhaATIVA As DataGridViewRow = dgvGRADE.SelectedRows(0)
+        Dim linhaATIVA As DataGridViewRow = dgvGRADE.Rows(e.RowIndex)
         ' If reading versao_epron or tipo_com fails, the button keeps its previous visibility.
         Dim tipo As Integer = linhaATIVA.Cells("T").Value
         Try
