@@ -206,7 +206,7 @@ Public Class frmEQUIPAMENTOS
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
             ' With one row selected, the message names it by its description, column 2.
-            str_msg_conf_exc = "Deseja excluir o '" + dgvGRADE.CurrentRow.Cells(2).Value.ToString + "' ? "
+            str_msg_conf_exc = "Deseja excluir o '" + dgvGRADE.SelectedRows(0).Cells(2).Value.ToString + "' ? "
         Else
             str_msg_conf_exc = "Deseja excluir todos os registros selecionados?"
         End If
@@ -314,8 +314,8 @@ Public Class frmEQUIPAMENTOS
     Private Sub AplicaFiltro()
         Dim tabelaFiltro As DataTable = CType(dgvGRADE.DataSource, DataTable)
 
-        ' The corrected text replaces what the user typed before it is used in the filter.
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The corrected text is used in the filter, while the search box keeps what the user typed.
+        Dim textoFiltro As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
         If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
             Dim sbRowFilter As New System.Text.StringBuilder
@@ -329,7 +329,7 @@ Public Class frmEQUIPAMENTOS
                         sbRowFilter.Append(" or ")
                     End If
 
-                    sbRowFilter.Append(column.ColumnName + " like '%" + txtPESQUISA_RAPIDA.Text + "%'")
+                    sbRowFilter.Append(column.ColumnName + " like '%" + textoFiltro + "%'")
                 End If
             Next
 
