@@ -326,11 +326,11 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
 
         ' An online device is disconnected while its configuration screen is open and reconnected
         ' afterwards. Both steps depend on chkONLINE, so the box must not change in between.
-        If chkONLINE.Checked = True Then
-            X.EnviaComandoDescontectar(xID_EQUIPAMENTOS)
-        End If
-
         Try
+            If chkONLINE.Checked = True Then
+                X.EnviaComandoDescontectar(xID_EQUIPAMENTOS)
+            End If
+
             ' The brand is upper-cased, so every comparison below uses capitals. A brand that
             ' matches none of them opens nothing, but the device is still locked and released.
             Dim Codigo_modelo = dtEQUIP.RetornaMarca(Convert.ToInt32(cboMODELO.SelectedValue), False, True).ToUpper()
@@ -340,41 +340,49 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
                 ' to the 6x or 7x screen by version text, and the 7x screen gets True only for
                 ' model 3.
                 If CInt(cboMODELO.SelectedValue) = 10 Then
-                    Dim frmH7XRelogio As New frmH7X_MOD_CONTROLADORA
-                    frmH7XRelogio.AbreConfiguracoes(xID_EQUIPAMENTOS)
-                    frmH7XRelogio.ShowDialog()
+                    Using frmH7XRelogio As New frmH7X_MOD_CONTROLADORA
+                        frmH7XRelogio.AbreConfiguracoes(xID_EQUIPAMENTOS)
+                        frmH7XRelogio.ShowDialog()
+                    End Using
                 ElseIf CInt(cboMODELO.SelectedValue) = 17 Then
-                    Dim frmConfigPrimmeacess As New frmCONFIG_PRIMMEACESSO
-                    frmConfigPrimmeacess.AbreConfiguracoes(xID_EQUIPAMENTOS)
-                    frmConfigPrimmeacess.ShowDialog()
+                    Using frmConfigPrimmeacess As New frmCONFIG_PRIMMEACESSO
+                        frmConfigPrimmeacess.AbreConfiguracoes(xID_EQUIPAMENTOS)
+                        frmConfigPrimmeacess.ShowDialog()
+                    End Using
                 ElseIf (cboVERSAO.Text = "6x") Then
-                    Dim H6XConfig As New frmH6XCONFIG
-                    H6XConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
-                    H6XConfig.ShowDialog()
+                    Using H6XConfig As New frmH6XCONFIG
+                        H6XConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
+                        H6XConfig.ShowDialog()
+                    End Using
                 Else
-                    Dim H7XConfig As New frmH7XCONFIG(CInt(cboMODELO.SelectedValue) = 3)
-                    H7XConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
-                    H7XConfig.ShowDialog()
+                    Using H7XConfig As New frmH7XCONFIG(CInt(cboMODELO.SelectedValue) = 3)
+                        H7XConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
+                        H7XConfig.ShowDialog()
+                    End Using
                 End If
             ElseIf Codigo_modelo = "TOPDATA" Then
-                Dim frmInnerConfig As New frmINNERCONFIG
-                frmInnerConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
-                frmInnerConfig.ShowDialog()
+                Using frmInnerConfig As New frmINNERCONFIG
+                    frmInnerConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
+                    frmInnerConfig.ShowDialog()
+                End Using
 
             ElseIf Codigo_modelo = "DIGICON" Then
-                Dim frmMCANETConfig As New frmMCANET_CONFIG
-                frmMCANETConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
-                frmMCANETConfig.ShowDialog()
+                Using frmMCANETConfig As New frmMCANET_CONFIG
+                    frmMCANETConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
+                    frmMCANETConfig.ShowDialog()
+                End Using
 
             ElseIf Codigo_modelo = "TECNIBRA" Then
-                Dim frmTECIHMConfig As New frmCONFIG_TEC_IHM
-                frmTECIHMConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
-                frmTECIHMConfig.ShowDialog()
+                Using frmTECIHMConfig As New frmCONFIG_TEC_IHM
+                    frmTECIHMConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
+                    frmTECIHMConfig.ShowDialog()
+                End Using
 
             ElseIf Codigo_modelo = "TRIX" Then
-                Dim frmTRIXConfig As New frmCONFIG_TRIX_STD
-                frmTRIXConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
-                frmTRIXConfig.ShowDialog()
+                Using frmTRIXConfig As New frmCONFIG_TRIX_STD
+                    frmTRIXConfig.AbreConfiguracoes(xID_EQUIPAMENTOS)
+                    frmTRIXConfig.ShowDialog()
+                End Using
 
             ElseIf Codigo_modelo = "MAXTEL" Then
                 Using frmMaxtelConfig As New frmCONFIG_MAXTEL_UTRM
@@ -423,6 +431,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
             MsgBox(DLLSessao.TraduzPalavra("Houve um erro durante a configuração", False, False) & ": " & vbNewLine & ex.Message,
                                            MsgBoxStyle.Critical)
             GravaErro(ex)
+            lnkCONFIG.Enabled = True
 
         End Try
 
@@ -523,6 +532,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
             Exit Sub
         End If
 
+        Try
         lnkDIGITAIS.Enabled = False
         Dim Proveu As New Galnelia.Comum.ProveuAcesso(DLLSessao)
 
@@ -534,8 +544,10 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
             Proveu.ExecutaGerenciadorBiometrico(infoEquipamento)
         End If
 
+        Finally
         Y.MarcaComunicando(xID_EQUIPAMENTOS, False)
         lnkDIGITAIS.Enabled = True
+        End Try
     End Sub
 
 #Region " Rotinas para marcar/desmarcar catracas "
