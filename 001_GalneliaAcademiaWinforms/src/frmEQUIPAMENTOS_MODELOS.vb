@@ -76,8 +76,8 @@ Public Class frmEQUIPAMENTOS_MODELOS
             Exit Sub
         Else
             If dgvGRADE.SelectedRows.Count = 1 Then
-                ' The single-row message reads CurrentRow, not SelectedRows(0).
-                sMsg = "Deseja excluir o '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & " - " & dgvGRADE.CurrentRow.Cells(2).Value.ToString & "' ? "
+                ' The single-row message reads SelectedRows(0), not CurrentRow.
+                sMsg = "Deseja excluir o '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & " - " & dgvGRADE.SelectedRows(0).Cells(2).Value.ToString & "' ? "
             Else
                 sMsg = "Deseja excluir todos os registros selecionados?"
             End If
@@ -134,9 +134,8 @@ Public Class frmEQUIPAMENTOS_MODELOS
 
     Private Sub AplicaFiltro()
         Dim tabela As DataTable = dgvGRADE.DataSource
-        ' The corrected text is written back into the box, so the filter always uses what the user
-        ' sees.
-        txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The corrected text is used in the filter, while the box keeps what the user typed.
+        Dim sTexto As String = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
         If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
             Dim builder As New Text.StringBuilder()
@@ -145,7 +144,7 @@ Public Class frmEQUIPAMENTOS_MODELOS
             For Each column As DataColumn In tabela.Columns
                 If column.DataType Is GetType(String) Then
                     If builder.Length > 0 Then builder.Append(" or ")
-                    builder.Append(column.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    builder.Append(column.ColumnName & " like '%" & sTexto & "%'")
                 End If
 
             Next
