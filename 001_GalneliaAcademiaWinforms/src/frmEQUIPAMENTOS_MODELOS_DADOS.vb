@@ -114,11 +114,12 @@ Public Class frmEQUIPAMENTOS_MODELOS_DADOS
     End Sub
 
     ''' <summary>
-    ''' This accepts anything IsNumeric accepts. On failure it opens the hidden layout panel before
+    ''' This accepts only text that parses as an Integer. On failure it opens the hidden layout panel before
     ''' focusing, because a control on a hidden panel cannot receive focus.
     ''' </summary>
     Private Function Consiste_Campo_Layout(ByVal Ctrl As Control) As Boolean
-        If IsNumeric(Ctrl.Text) = False Then
+        Dim xValor As Integer
+        If Integer.TryParse(Ctrl.Text, xValor) = False Then
             MsgBox("Preencha a configuração do arquivo de coleta corretamente", MsgBoxStyle.Information)
             lnkCONFIG_COLETA_LinkClicked(Nothing, Nothing)
             Ctrl.Focus()
@@ -129,8 +130,8 @@ Public Class frmEQUIPAMENTOS_MODELOS_DADOS
     End Function
 
     Private Function Consiste_Dados() As Boolean
-        ' The layout fields are checked only when a punch file name is given. With a blank name
-        ' nothing in the panel is validated here.
+        ' The layout fields are fully checked only when a punch file name is given. With a blank
+        ' name only the layout boxes that are not empty are validated here.
         If txtARQUIVO_COLETA.Text.Trim.Length > 0 Then
             'configuração do arquivo de coleta
             If Not Consiste_Campo_Layout(txtMAT_INI) Then
@@ -189,13 +190,18 @@ Public Class frmEQUIPAMENTOS_MODELOS_DADOS
                     Return False
                 End If
             End If
+        Else
+            For Each xCampo As Control In New Control() {txtMAT_INI, txtMAT_TAM, txtDATA_INI, txtDATA_TAM, txtHORA_INI, txtHORA_TAM, txtEQUIP_INI, txtEQUIP_TAM, txtSENTIDO_INI, txtSENTIDO_TAM, txtFUNCAO_INI, txtFUNCAO_TAM}
+                If xCampo.Text <> "" AndAlso Not Consiste_Campo_Layout(xCampo) Then
+                    Return False
+                End If
+            Next
         End If
         Return True
     End Function
 
     Private Function Envia_Dados() As Boolean
-        ' Validation runs before any field is read, so the CInt calls below see only checked text
-        ' whenever a file name is given.
+        ' Validation runs before any field is read, so the CInt calls below see only checked text.
         If Consiste_Dados() = False Then Return False
 
         Dim clsMODELO As New EquipamentosModelos(DLLSessao)
