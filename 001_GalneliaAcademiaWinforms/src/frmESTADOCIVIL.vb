@@ -77,8 +77,8 @@ Public Class frmESTADOCIVIL
             Beep()
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-            ' With a single selection, the message names the current row's description.
-            msg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+            ' With a single selection, the message names the selected row's description.
+            msg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
         Else
             msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
         End If
@@ -144,9 +144,9 @@ Public Class frmESTADOCIVIL
 
     Private Sub AplicaFiltro()
         Dim dtLista As DataTable = CType(dgvGRADE.DataSource, DataTable)
-        ' The cleaned text is written back into the box before it is placed inside the RowFilter
-        ' expression.
-        txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The cleaned text is placed inside the RowFilter expression, while the box keeps what
+        ' the user typed.
+        Dim sTexto As String = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
         If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
             Dim sb As New System.Text.StringBuilder
@@ -155,7 +155,7 @@ Public Class frmESTADOCIVIL
                 ' Only string-typed columns join the OR filter.
                 If dc.DataType Is GetType(String) Then
                     If sb.Length > 0 Then sb.Append(" or ")
-                    sb.Append(dc.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sb.Append(dc.ColumnName & " like '%" & sTexto & "%'")
                 End If
             Next
 
