@@ -102,6 +102,7 @@ Partial Public Class frmESTATISTICAS
         ' OK stays disabled while the report is built, so a second click cannot start another one.
         btnOK.Enabled = False
         Cursor.Current = Cursors.WaitCursor
+        Try
 
         Dim objRel As New Relatorios(DLLSessao)
         Dim dadosRelatorio As stuRELATORIO
@@ -217,8 +218,10 @@ Partial Public Class frmESTATISTICAS
 
         MsgTestaSistemaRegistrado()
 
+        Finally
         btnOK.Enabled = True
         Cursor.Current = Cursors.Default
+        End Try
     End Sub
 
     Private Sub Ajusta_Tela()
