@@ -23,6 +23,7 @@ Partial Public Class frmETIQUETAS
 
         frmCONFIG = New frmETIQUETAS_CONFIG
         frmCONFIG.ShowDialog()
+        frmCONFIG.Dispose()
 
         ' Reloads the layouts after the dialog closes, keeping the current one selected if its id
         ' still exists.
