@@ -93,7 +93,7 @@ Public Class frmFERIADO
             Beep()
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-            msg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.CurrentRow.Cells(2).Value.ToString & "' ? "
+            msg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells(2).Value.ToString & "' ? "
         Else
             msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
         End If
@@ -186,9 +186,8 @@ Public Class frmFERIADO
 
         Dim dt = CType(dgvGRADE.DataSource, DataTable)
 
-        ' The escaped text is written back into the box, so the user sees what the filter actually
-        ' uses.
-        txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The escaped text is kept apart from the box, so the box keeps what the user typed.
+        Dim sTexto As String = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
         If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
             Dim builder = New System.Text.StringBuilder
@@ -202,7 +201,7 @@ Public Class frmFERIADO
                         builder.Append(" or ")
                     End If
 
-                    builder.Append(column.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    builder.Append(column.ColumnName & " like '%" & sTexto & "%'")
                 End If
             Next
 
