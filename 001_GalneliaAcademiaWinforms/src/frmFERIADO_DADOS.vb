@@ -122,10 +122,6 @@ Public Class frmFERIADO_DADOS
             Resultado = objBLL.IncluirFeriado(objFeriado)
         Else
 
-            ' The old company links are removed before the update and rewritten further down from
-            ' the current checks, which happens only if the save succeeds.
-            objBLL.ApagaFeriadosEmpresas(xID_FERIADO)
-
             Resultado = objBLL.AlterarFeriado(xID_FERIADO, objFeriado)
 
         End If
@@ -155,6 +151,10 @@ Public Class frmFERIADO_DADOS
             ' A new holiday's ID is looked up by its date text, so this relies on the date
             ' identifying the row just inserted.
             xID_FERIADO = objBLL.RetornaID(mskDATA.Text)
+        Else
+            ' The old company links are removed once the update has succeeded and rewritten
+            ' further down from the current checks.
+            objBLL.ApagaFeriadosEmpresas(xID_FERIADO)
         End If
 
         ' When no companies or all of them are checked, no link rows are written. Clearing
@@ -199,8 +199,8 @@ Public Class frmFERIADO_DADOS
 
     Private Sub lstEMPRESA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstEMPRESA.Click
         ' Tag holds the last index toggled here, so one click toggles an item only once. Tag
-        ' starts as Nothing, which CInt turns into 0.
-        If lstEMPRESA.SelectedIndex <> -1 AndAlso lstEMPRESA.SelectedIndex <> CInt(lstEMPRESA.Tag) Then
+        ' starts as Nothing, which counts as -1.
+        If lstEMPRESA.SelectedIndex <> -1 AndAlso lstEMPRESA.SelectedIndex <> If(lstEMPRESA.Tag Is Nothing, -1, CInt(lstEMPRESA.Tag)) Then
             If lstEMPRESA.GetItemChecked(lstEMPRESA.SelectedIndex) Then
                 lstEMPRESA.SetItemChecked(lstEMPRESA.SelectedIndex, False)
             Else
