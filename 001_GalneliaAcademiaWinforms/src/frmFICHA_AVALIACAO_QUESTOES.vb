@@ -219,11 +219,14 @@ Public Class frmFICHA_AVALIACAO_QUESTOES
         btnCIMA.Enabled = False
 
         Dim FichaAvaliacao As New Academia.FichaAvaliacao(DLLSessao)
-        ' The selected question takes ordem = Indice and the one above takes Indice + 1, so this
-        ' assumes ordem equals grid position + 1. For example, moving the row at index 3 up writes
-        ' ordem 3 to it and ordem 4 to the row at index 2.
-        FichaAvaliacao.AlteraOrdemQuestao(dgvGRADE.SelectedRows(0).Cells("id").Value, Indice)
-        FichaAvaliacao.AlteraOrdemQuestao(dgvGRADE.Rows(Indice - 1).Cells("id").Value, Indice + 1)
+        ' The two questions swap ordem values taken from their positions in the unfiltered table,
+        ' so this assumes ordem equals table position + 1. For example, moving the row at table
+        ' position 3 up writes ordem 3 to it and ordem 4 to the row at table position 2.
+        Dim dttRESULTADO As DataTable = dgvGRADE.DataSource
+        Dim PosAtual As Integer = dttRESULTADO.Rows.IndexOf(CType(dgvGRADE.SelectedRows(0).DataBoundItem, DataRowView).Row)
+        Dim PosAcima As Integer = dttRESULTADO.Rows.IndexOf(CType(dgvGRADE.Rows(Indice - 1).DataBoundItem, DataRowView).Row)
+        FichaAvaliacao.AlteraOrdemQuestao(dgvGRADE.SelectedRows(0).Cells("id").Value, PosAcima + 1)
+        FichaAvaliacao.AlteraOrdemQuestao(dgvGRADE.Rows(Indice - 1).Cells("id").Value, PosAtual + 1)
 
         ' Rebinding the grid drops the selection, so the moved row is reselected below at its new
         ' index.
@@ -261,10 +264,13 @@ Public Class frmFICHA_AVALIACAO_QUESTOES
         btnBAIXO.Enabled = False
 
         Dim FichaAvaliacao As New Academia.FichaAvaliacao(DLLSessao)
-        ' Mirror of moving up: the selected row at index 2 gets ordem 4 and the row below it gets
-        ' ordem 3, so they swap positions in the "order by ordem" query.
-        FichaAvaliacao.AlteraOrdemQuestao(dgvGRADE.SelectedRows(0).Cells("id").Value, Indice + 2)
-        FichaAvaliacao.AlteraOrdemQuestao(dgvGRADE.Rows(Indice + 1).Cells("id").Value, Indice + 1)
+        ' Mirror of moving up: the two questions swap ordem values taken from their positions in
+        ' the unfiltered table, so they swap positions in the "order by ordem" query.
+        Dim dttRESULTADO As DataTable = dgvGRADE.DataSource
+        Dim PosAtual As Integer = dttRESULTADO.Rows.IndexOf(CType(dgvGRADE.SelectedRows(0).DataBoundItem, DataRowView).Row)
+        Dim PosAbaixo As Integer = dttRESULTADO.Rows.IndexOf(CType(dgvGRADE.Rows(Indice + 1).DataBoundItem, DataRowView).Row)
+        FichaAvaliacao.AlteraOrdemQuestao(dgvGRADE.SelectedRows(0).Cells("id").Value, PosAbaixo + 1)
+        FichaAvaliacao.AlteraOrdemQuestao(dgvGRADE.Rows(Indice + 1).Cells("id").Value, PosAtual + 1)
 
         AtualizaGrade()
 
@@ -323,9 +329,8 @@ Public Class frmFICHA_AVALIACAO_QUESTOES
         ' This assumes the grid is bound directly to a DataTable, as AtualizaGrade does.
         Dim dttRESULTADO As DataTable = dgvGRADE.DataSource
 
-        ' The cleaned text is written back into the box, so the user sees what was actually
-        ' searched.
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The cleaned text is used in the filter, while the box keeps what the user typed.
+        Dim strTEXTO As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
         If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
             Dim strBUSCA As New System.Text.StringBuilder
@@ -335,7 +340,7 @@ Public Class frmFICHA_AVALIACAO_QUESTOES
                 If dtcCOLUNA.DataType Is GetType(System.String) Then
                     If strBUSCA.Length > 0 Then strBUSCA.Append(" or ")
 
-                    strBUSCA.Append(dtcCOLUNA.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    strBUSCA.Append(dtcCOLUNA.ColumnName & " like '%" & strTEXTO & "%'")
                 End If
             Next
 
