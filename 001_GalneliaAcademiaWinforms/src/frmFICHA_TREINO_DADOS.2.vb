@@ -57,11 +57,11 @@ Partial Public Class frmFICHA_TREINO_DADOS
             txtOBSERVACAO.Text = FichaTreinoC.Observacoes
             chkVENCIDO.Checked = FichaTreinoC.Vencida
 
-            mskDATA.Text = FichaTreinoC.Data.ToString
+            mskDATA.Text = FichaTreinoC.Data.ToString("dd/MM/yyyy")
             ' An unset re-evaluation date leaves the field blank instead of showing a placeholder
             ' date.
             If FichaTreinoC.Reavaliacao <> Nothing Then
-                mskREAVALIACAO.Text = FichaTreinoC.Reavaliacao.ToString
+                mskREAVALIACAO.Text = FichaTreinoC.Reavaliacao.ToString("dd/MM/yyyy")
             Else
                 mskREAVALIACAO.Text = ""
             End If
