@@ -71,15 +71,15 @@ Partial Public Class frmFICHA_TREINO_DADOS
     End Sub
 
     Private Sub btnDESCERORDEMTREINO_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDESCERORDEMTREINO.Click
-        Me.btnSUBIRORDEMTREINO.Enabled = False
+        Me.btnDESCERORDEMTREINO.Enabled = False
         TrocarOrdem(1, False)
-        Me.btnSUBIRORDEMTREINO.Enabled = True
+        Me.btnDESCERORDEMTREINO.Enabled = True
     End Sub
 
     Private Sub btnDESCERORDEMPOS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDESCERORDEMPOS.Click
-        Me.btnSUBIRORDEMPOS.Enabled = False
+        Me.btnDESCERORDEMPOS.Enabled = False
         TrocarOrdem(2, False)
-        Me.btnSUBIRORDEMPOS.Enabled = True
+        Me.btnDESCERORDEMPOS.Enabled = True
     End Sub
 
     Private Sub btnDATA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDATA.Click
@@ -164,16 +164,16 @@ Partial Public Class frmFICHA_TREINO_DADOS
             Beep() : Exit Sub
         End If
 
-        Me.cboExercicio.SelectedValue = CInt(Me.DtTreinoPre.Rows(Me.dgvGRADEPRE.CurrentRow.Index).Item("exercicio_id"))
-        Me.txtSERIE.Text = Me.DtTreinoPre.Rows(Me.dgvGRADEPRE.CurrentRow.Index).Item("serie").ToString
-        Me.txtCARGA.Text = Me.DtTreinoPre.Rows(Me.dgvGRADEPRE.CurrentRow.Index).Item("carga").ToString
-        Me.txtREPETICOES.Text = Me.DtTreinoPre.Rows(Me.dgvGRADEPRE.CurrentRow.Index).Item("repeticoes").ToString
+        Me.cboExercicio.SelectedValue = CInt(Me.DtTreinoPre.Rows.Find(Me.dgvGRADEPRE.CurrentRow.Cells("ordem").Value).Item("exercicio_id"))
+        Me.txtSERIE.Text = Me.DtTreinoPre.Rows.Find(Me.dgvGRADEPRE.CurrentRow.Cells("ordem").Value).Item("serie").ToString
+        Me.txtCARGA.Text = Me.DtTreinoPre.Rows.Find(Me.dgvGRADEPRE.CurrentRow.Cells("ordem").Value).Item("carga").ToString
+        Me.txtREPETICOES.Text = Me.DtTreinoPre.Rows.Find(Me.dgvGRADEPRE.CurrentRow.Cells("ordem").Value).Item("repeticoes").ToString
 
         Me.pnlExercicio.Visible = True
         ' The Tag records which list (0, 1 or 2) the loaded exercise came from. OrdemGrid records
         ' its position within that list.
         pnlExercicio.Tag = 0
-        OrdemGrid = Me.DtTreinoPre.Rows(Me.dgvGRADEPRE.CurrentRow.Index).Item("ordem").ToString
+        OrdemGrid = Me.DtTreinoPre.Rows.Find(Me.dgvGRADEPRE.CurrentRow.Cells("ordem").Value).Item("ordem").ToString
     End Sub
 
     Private Sub dgvGRADETREINO_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvGRADETREINO.CellDoubleClick
@@ -182,14 +182,14 @@ Partial Public Class frmFICHA_TREINO_DADOS
             Beep() : Exit Sub
         End If
 
-        Me.cboExercicio.SelectedValue = CInt(Me.DtTreino.Rows(Me.dgvGRADETREINO.CurrentRow.Index).Item("exercicio_id"))
-        Me.txtSERIE.Text = Me.DtTreino.Rows(Me.dgvGRADETREINO.CurrentRow.Index).Item("serie").ToString
-        Me.txtCARGA.Text = Me.DtTreino.Rows(Me.dgvGRADETREINO.CurrentRow.Index).Item("carga").ToString
-        Me.txtREPETICOES.Text = Me.DtTreino.Rows(Me.dgvGRADETREINO.CurrentRow.Index).Item("repeticoes").ToString
+        Me.cboExercicio.SelectedValue = CInt(Me.DtTreino.Rows.Find(Me.dgvGRADETREINO.CurrentRow.Cells("ordem").Value).Item("exercicio_id"))
+        Me.txtSERIE.Text = Me.DtTreino.Rows.Find(Me.dgvGRADETREINO.CurrentRow.Cells("ordem").Value).Item("serie").ToString
+        Me.txtCARGA.Text = Me.DtTreino.Rows.Find(Me.dgvGRADETREINO.CurrentRow.Cells("ordem").Value).Item("carga").ToString
+        Me.txtREPETICOES.Text = Me.DtTreino.Rows.Find(Me.dgvGRADETREINO.CurrentRow.Cells("ordem").Value).Item("repeticoes").ToString
 
         Me.pnlExercicio.Visible = True
         pnlExercicio.Tag = 1
-        OrdemGrid = Me.DtTreino.Rows(Me.dgvGRADETREINO.CurrentRow.Index).Item("ordem").ToString
+        OrdemGrid = Me.DtTreino.Rows.Find(Me.dgvGRADETREINO.CurrentRow.Cells("ordem").Value).Item("ordem").ToString
     End Sub
 
     Private Sub dgvGRADEPOS_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvGRADEPOS.CellDoubleClick
@@ -198,14 +198,14 @@ Partial Public Class frmFICHA_TREINO_DADOS
             Beep() : Exit Sub
         End If
 
-        Me.cboExercicio.SelectedValue = CInt(Me.DtTreinoPos.Rows(Me.dgvGRADEPOS.CurrentRow.Index).Item("exercicio_id"))
-        Me.txtSERIE.Text = Me.DtTreinoPos.Rows(Me.dgvGRADEPOS.CurrentRow.Index).Item("serie").ToString
-        Me.txtCARGA.Text = Me.DtTreinoPos.Rows(Me.dgvGRADEPOS.CurrentRow.Index).Item("carga").ToString
-        Me.txtREPETICOES.Text = Me.DtTreinoPos.Rows(Me.dgvGRADEPOS.CurrentRow.Index).Item("repeticoes").ToString
+        Me.cboExercicio.SelectedValue = CInt(Me.DtTreinoPos.Rows.Find(Me.dgvGRADEPOS.CurrentRow.Cells("ordem").Value).Item("exercicio_id"))
+        Me.txtSERIE.Text = Me.DtTreinoPos.Rows.Find(Me.dgvGRADEPOS.CurrentRow.Cells("ordem").Value).Item("serie").ToString
+        Me.txtCARGA.Text = Me.DtTreinoPos.Rows.Find(Me.dgvGRADEPOS.CurrentRow.Cells("ordem").Value).Item("carga").ToString
+        Me.txtREPETICOES.Text = Me.DtTreinoPos.Rows.Find(Me.dgvGRADEPOS.CurrentRow.Cells("ordem").Value).Item("repeticoes").ToString
 
         Me.pnlExercicio.Visible = True
         pnlExercicio.Tag = 2
-        OrdemGrid = Me.DtTreinoPos.Rows(Me.dgvGRADEPOS.CurrentRow.Index).Item("ordem").ToString
+        OrdemGrid = Me.DtTreinoPos.Rows.Find(Me.dgvGRADEPOS.CurrentRow.Cells("ordem").Value).Item("ordem").ToString
     End Sub
 
     Private Sub dgvGRADEPRE_ColumnAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgvGRADEPRE.ColumnAdded
