@@ -82,7 +82,7 @@ Public Class frmFILTRO3
         If dgvGRADE.SelectedRows.Count = 1 Then
             ' With a single selection, the prompt names the current row's description from column
             ' 1.
-            mensagem = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) + " '" + dgvGRADE.CurrentRow.Cells(1).Value.ToString + "' ? "
+            mensagem = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) + " '" + dgvGRADE.SelectedRows(0).Cells(1).Value.ToString + "' ? "
         Else
             mensagem = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
         End If
@@ -156,12 +156,12 @@ Public Class frmFILTRO3
 
         tabela = dgvGRADE.DataSource
 
-        ' The search box text is replaced by its corrected form before the filter is built, so the
-        ' user sees the rewritten text.
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The search box text is corrected into a local copy before the filter is built, and the
+        ' box itself keeps what the user typed.
+        Dim textoPesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
         ' An empty search clears the filter and shows every row.
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             filtro = New System.Text.StringBuilder
 
             For Each column In tabela.Columns
@@ -171,7 +171,7 @@ Public Class frmFILTRO3
                     End If
                     ' Builds one LIKE clause per string column, joined by OR. The hidden ID column
                     ' is skipped. Example: typing "yoga" gives "descricao like '%yoga%'".
-                    filtro.Append(column.ColumnName + " like '%" + txtPESQUISA_RAPIDA.Text + "%'")
+                    filtro.Append(column.ColumnName + " like '%" + textoPesquisa + "%'")
                 End If
             Next
 
