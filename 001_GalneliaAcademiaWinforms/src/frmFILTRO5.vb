@@ -85,7 +85,7 @@ Public Class frmFILTRO5
       Beep()
       Exit Sub
     ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-      Msg = DLLSessao.TraduzPalavra("Deseja excluir o") & " '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+      Msg = DLLSessao.TraduzPalavra("Deseja excluir o") & " '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
     Else
       Msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?")
     End If
@@ -168,11 +168,10 @@ Public Class frmFILTRO5
     ' applied to that table's DefaultView.
     Dim Tabela As DataTable = dgvGRADE.DataSource
 
-    ' The corrected search text is written back to the box, so the user sees exactly what was
-    ' matched.
-    txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+    ' The corrected search text is kept apart from the box, so the box keeps the text as typed.
+    Dim Pesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-    If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+    If Not String.IsNullOrEmpty(Pesquisa) Then
 
       Dim Sql As New Text.StringBuilder
 
@@ -181,7 +180,7 @@ Public Class frmFILTRO5
       For Each Col As DataColumn In Tabela.Columns
         If Col.DataType Is GetType(String) Then
           If Sql.Length > 0 Then Sql.Append(" or ")
-          Sql.Append(Col.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+          Sql.Append(Col.ColumnName & " like '%" & Pesquisa & "%'")
         End If
       Next
 
