@@ -45,6 +45,7 @@ Public Class frmFOTO
     Private Sub frmFOTO_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         'Fecha classe
+        webcam.closeCam()
         webcam = Nothing
 
     End Sub
@@ -72,7 +73,7 @@ Public Class frmFOTO
         Dim DispName As String = ""
         Dim VideoHeight As String = ""
         Dim VideoWidth As String = ""
-        Dim Reg As Microsoft.Win32.RegistryKey
+        Dim Reg As Microsoft.Win32.RegistryKey = Nothing
 
         Try
 
@@ -83,6 +84,7 @@ Public Class frmFOTO
             DispName = Reg.GetValue("WebCamDeviceID").ToString()
             VideoHeight = Reg.GetValue("WebCamAltura").ToString()
             VideoWidth = Reg.GetValue("WebCamLargura").ToString()
+            Reg.Close()
             Reg = Nothing
             If DispName.Length <> 0 Then Me.txtN_DISPOSITIVO.Text = DispName
             If VideoHeight.Length <> 0 Then Me.txtALTURA.Text = VideoHeight
@@ -92,6 +94,7 @@ Public Class frmFOTO
 
             'Nao foi possivel acessar registro para verificar as configuracoes
             'do componente de camera
+            If Reg IsNot Nothing Then Reg.Close()
 
         End Try
 
@@ -217,6 +220,7 @@ Public Class frmFOTO
 
         'Inicia camera
         webcam.initCam(Me.picFOTO.Handle.ToInt32)
+        cmdACAO.Text = DLLSessao.TraduzPalavra("Pausar")
 
         'Oculta painel
         Me.pnlCONFIG.Visible = False
