@@ -81,6 +81,7 @@ Partial Public Class frmH6XCONFIG
                     optPADRAO_HENRY.Checked = True
                 Case TipoCodigoBarras.Livre
                     optDIGITOS_MANUAL.Checked = True
+                    cboDIGITOS.Text = Config.QuantidadeDigitos.ToString()
 
                     ' DigitosSelecionados holds one '1' or '0' per digit position, and character
                     ' nr selects list item nr. For example, "0011" selects items "3" and "4".
