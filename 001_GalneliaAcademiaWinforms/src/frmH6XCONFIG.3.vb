@@ -302,13 +302,19 @@ Partial Public Class frmH6XCONFIG
 
         If alterou_dados Then
             btnENVIAR_Click(sender, e)
+            ' The flag stays set when the send did not complete. The form stays open so the edits
+            ' are kept.
+            If alterou_dados Then
+                HabilitaBotoes(True)
+                Exit Sub
+            End If
         Else
             ' This save runs even when nothing changed, so the database always ends with the
             ' screen contents.
             SalvaConfigs()
         End If
 
-        ' The form closes right after the send or the save. The buttons are enabled again only
+        ' The form closes right after a completed send or the save. The buttons are enabled again only
         ' after Close returns.
         Me.Close()
 
