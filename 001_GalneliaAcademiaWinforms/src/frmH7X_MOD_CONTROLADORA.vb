@@ -39,11 +39,14 @@ Public Class frmH7X_MOD_CONTROLADORA
         Dim daoEqui As New Equipamentos(DLLSessao)
         Dim cnfh7x As Config7xControladora
 
-        ' Byte.TryParse leaves the relay at 0 when text is empty or not a number, so a cleared or
-        ' mistyped box is saved as 0 rather than rejected.
-        Byte.TryParse(txtRELE1.Text, cnfh7x.Rele1)
-        Byte.TryParse(txtRELE2.Text, cnfh7x.Rele2)
-        Byte.TryParse(txtRELE3.Text, cnfh7x.Rele3)
+        ' Byte.TryParse fails when text is empty or not a number, so a cleared or
+        ' mistyped box is rejected rather than saved as 0.
+        If Not Byte.TryParse(txtRELE1.Text, cnfh7x.Rele1) OrElse _
+           Not Byte.TryParse(txtRELE2.Text, cnfh7x.Rele2) OrElse _
+           Not Byte.TryParse(txtRELE3.Text, cnfh7x.Rele3) Then
+            MsgBox(DLLSessao.TraduzPalavra("Informe valores entre 0 e 255 para os relés", False, False), MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
 
         ' The whole saved config string is rebuilt from the three relay times alone.
         Config.Config = daoH7x.RetornaString(cnfh7x)
