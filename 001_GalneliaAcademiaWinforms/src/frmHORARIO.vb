@@ -78,7 +78,7 @@ Public Class frmHORARIO
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
 
-            quest = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+            quest = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
         Else
             quest = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
         End If
@@ -155,10 +155,10 @@ Public Class frmHORARIO
     Private Sub AplicaFiltro()
         Dim fonte As DataTable = DirectCast(dgvGRADE.DataSource, DataTable)
 
-        ' The filter is built from the corrected text, and the box shows that corrected text.
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoFiltro As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) = False Then
+        If String.IsNullOrEmpty(textoFiltro) = False Then
             Dim filtro As New Text.StringBuilder
 
             ' Only string columns go into the filter, so the integer id is skipped. For example,
@@ -168,7 +168,7 @@ Public Class frmHORARIO
                     If filtro.Length > 0 Then
                         filtro.Append(" or ")
                     End If
-                    filtro.Append(coluna.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    filtro.Append(coluna.ColumnName & " like '%" & textoFiltro & "%'")
                 End If
             Next
             ' An empty filter string shows all rows again.
