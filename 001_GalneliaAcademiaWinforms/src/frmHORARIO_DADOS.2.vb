@@ -139,6 +139,8 @@ Partial Public Class frmHORARIO_DADOS
                         TextoDiasSemana.Append(linha("dias_escala").ToString)
                         TextoDiasSemana.Append(" ")
                         TextoDiasSemana.Append(modPRINCIPAL.DLLSessao.TraduzPalavra("dia") & "(s)")
+                    Else
+                        stuHORARIOITENS.DiasEscala = 0
                     End If
                 End If
 
