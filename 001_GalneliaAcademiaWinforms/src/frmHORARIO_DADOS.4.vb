@@ -117,6 +117,7 @@ Partial Public Class frmHORARIO_DADOS
         Dim i As Integer
         For i = 0 To xGrid.Rows.Count - 1
             If CInt(xGrid.Item(0, i).Value) = id Then
+                xGrid.CurrentCell = xGrid.Rows.Item(i).Cells(xGrid.Columns.GetFirstColumn(DataGridViewElementStates.Visible).Index)
                 xGrid.Rows.Item(i).Selected = True
             Else
                 xGrid.Rows.Item(i).Selected = False
@@ -312,8 +313,10 @@ Partial Public Class frmHORARIO_DADOS
         ' An empty or non-numeric value, or one of 0 or less, is treated as cycle 1.
         Dim ciclo As Short = 1
 
-        If IsNumeric(txtCICLO.Text) AndAlso Short.Parse(txtCICLO.Text) > 0 Then
-            ciclo = Short.Parse(txtCICLO.Text)
+        Dim valor As Short
+
+        If Short.TryParse(txtCICLO.Text, valor) AndAlso valor > 0 Then
+            ciclo = valor
         End If
 
         ' Copies DiasEscala from the first rule that has the same cycle. If no rule matches, the
