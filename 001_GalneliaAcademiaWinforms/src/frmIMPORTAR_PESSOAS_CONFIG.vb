@@ -217,7 +217,7 @@ Public Class frmIMPORTAR_PESSOAS_CONFIG
         If dgvGRADE.CurrentRow.Cells.Item(0).Value Is "" Then
             Resultado = Rotina.IncluirCampo(dadosLayout)
         Else
-            Resultado = Rotina.AlterarLayout(CInt(cboCAMPO.SelectedValue), dadosLayout)
+            Resultado = Rotina.AlterarLayout(CInt(dgvGRADE.CurrentRow.Cells.Item(0).Value), dadosLayout)
         End If
 
         ' Only these two results count as failure. Any other result is treated as saved and
@@ -268,7 +268,9 @@ Public Class frmIMPORTAR_PESSOAS_CONFIG
             Exit Sub
         End If
 
-        If Not Rotina.ExcluirLayout(CInt(cboCAMPO.SelectedValue)) Then
+        If Not Rotina.ExcluirLayout(CInt(dgvGRADE.CurrentRow.Cells.Item(0).Value)) Then
+            MsgBox("Não foi possível excluir o campo.")
+            Exit Sub
         End If
 
         cboCAMPO.SelectedIndex = -1
