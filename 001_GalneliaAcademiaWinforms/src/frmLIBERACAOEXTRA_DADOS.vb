@@ -146,10 +146,6 @@ Public Class frmLIBERACAOEXTRA_DADOS
 
         Tabela = xConsultas.RetornaTabela("select id from liberacoes_extras where grupo_extra_id = " + xID_LIBERACAO.ToString(), 0, False)
 
-        For Each xDr As DataRow In Tabela.Rows
-            xLiberacaoExtra.ExcluirLiberacaoExtra(Convert.ToInt32(xDr(0)))
-        Next
-
         If IsDate(mskDATA_INI.Text) Then
             xStuLiberacaoExtra.DataInicio = mskDATA_INI.Text
         Else
@@ -240,6 +236,10 @@ Public Class frmLIBERACAOEXTRA_DADOS
                 MsgBox(Mensagem, MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
+        Next
+
+        For Each xDr As DataRow In Tabela.Rows
+            xLiberacaoExtra.ExcluirLiberacaoExtra(Convert.ToInt32(xDr(0)))
         Next
 
         frmLIBERACAOEXTRA.Atualiza_Grade()
