@@ -49,7 +49,7 @@ Public Class frmLIBERACAOEXTRA_ESPECIFICA
 
         sql.Append("select id, data_inicio, data_fim, hora_inicio, hora_fim, obs, grupo_extra_id ")
         sql.Append("from liberacoes_extras ")
-        sql.Append("where pessoa_id = " & pessoa_id.ToString)
+        sql.Append("where pessoa_id = " & pessoa_id.ToString & " ")
         sql.Append("order by data_inicio DESC, hora_inicio DESC")
 
         With dgvGRADE
