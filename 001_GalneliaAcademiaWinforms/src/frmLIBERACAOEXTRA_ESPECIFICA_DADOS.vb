@@ -63,9 +63,9 @@ Public Class frmLIBERACAOEXTRA_ESPECIFICA_DADOS
         End If
 
         Dim rest As New Comum.RestricoesCadastros(DLLSessao)
-        ' The button is enabled only when the user has no Alterar restriction on the
-        ' LiberacoesExtras screen.
-        btnCONCLUIR.Enabled = Not rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.LiberacoesExtras, Galnelia.Comum.RestricoesCadastros.TiposAcao.Alterar)
+        ' The button is enabled only for a release outside a group, when the user has no Alterar
+        ' restriction on the LiberacoesExtras screen.
+        btnCONCLUIR.Enabled = (dados.GrupoExtraID = 0) AndAlso Not rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Galnelia.Comum.RestricoesCadastros.TiposTelasCadastro.LiberacoesExtras, Galnelia.Comum.RestricoesCadastros.TiposAcao.Alterar)
 
     End Sub
 
