@@ -82,6 +82,7 @@ Partial Public Class frmLIBERA_CATRACA
         Dim ContaLiberados As Integer = 0
         Dim drv As DataRowView
         Dim qtdeMinima As Integer
+        Dim Trava As New Object
 
         pnlPROCESSANDO.Visible = True
         btnLIBERAR.Enabled = False
@@ -112,11 +113,15 @@ Partial Public Class frmLIBERA_CATRACA
         qtdeNaoLiberados = 0
         qtdeMinima = 0
         For Each drv In lstEQUIPAMENTOS.CheckedItems
+            If (rbtLIBERA_CONTINUO.Checked Or rbtCANCELA_LIBERA_CONTINUO.Checked) And ((EquipDisponiveis.RetornaMarca(CInt(drv.Item("tipo")), False, False).ToUpper = "TOPDATA") Or (EquipDisponiveis.RetornaMarca(CInt(drv.Item("tipo")), False, False).ToUpper = "PROVEU")) Then
+                Continue For
+            End If
             Dim dlgLibAces As dlgLiberarAcesso
             dlgLibAces = New dlgLiberarAcesso(AddressOf LiberarAcesso)
             dlgLibAces.BeginInvoke(CInt(drv.Item("id")), _
                                    New AsyncCallback(Sub(ar As IAsyncResult)
                                                          Dim Retorno As Boolean = dlgLibAces.EndInvoke(ar)
+                                                         SyncLock Trava
 
                                                          If Not Retorno Then
                                                              qtdeNaoLiberados += 1
@@ -127,9 +132,10 @@ Partial Public Class frmLIBERA_CATRACA
                                                          End If
 
                                                          qtdeMinima += 1
+                                                         End SyncLock
                                                      End Sub), drv.Item("descricao"))
         Next
-        While qtdeMinima <> lstEQUIPAMENTOS.CheckedItems.Count()
+        While qtdeMinima <> lstEQUIPAMENTOS.CheckedItems.Count() - ContaLiberados
             Application.DoEvents()
             Threading.Thread.Sleep(100)
         End While
@@ -171,6 +177,7 @@ Partial Public Class frmLIBERA_CATRACA
     Private Function LiberarAcesso(EquipamentoId As Integer) As Boolean
 
         Dim Retorno As Boolean = False
+        Dim ChannelFactory As ChannelFactory(Of IWCFServicoOnline) = Nothing
 
         Try
             Dim ParamIPServidor As String = ""
@@ -182,7 +189,7 @@ Partial Public Class frmLIBERA_CATRACA
             NetTcpBinding.SendTimeout = New TimeSpan(0, 0, 30)
             NetTcpBinding.ReceiveTimeout = New TimeSpan(0, 0, 30)
             Dim URLServidorOnline As String = "net.tcp://" & ParamIPServidor & ":" & ParamPortaServidor
-            Dim ChannelFactory As New ChannelFactory(Of IWCFServicoOnline)(NetTcpBinding, URLServidorOnline)
+            ChannelFactory = New ChannelFactory(Of IWCFServicoOnline)(NetTcpBinding, URLServidorOnline)
             Dim ServidorOnline As IWCFServicoOnline = ChannelFactory.CreateChannel()
             If rbtLIBERA_UM_ACESSO.Checked Then
                 Retorno = ServidorOnline.LiberarAcesso(EquipamentoId)
@@ -204,6 +211,9 @@ Partial Public Class frmLIBERA_CATRACA
             ChannelFactory.Close()
 
         Catch ex As Exception
+            If ChannelFactory IsNot Nothing Then
+                ChannelFactory.Abort()
+            End If
             GravaErro(ex)
             Return False
         End Try
