@@ -240,13 +240,14 @@ Public Class frmMAN_DIGITAIS
                 Me.Invoke(New dlgCHAMA_ATUALIZA_DIGITAIS(AddressOf AtualizaListaDigitaisEquipamento), dtLISTA_EQUIP)
             End If
 
-fim:
-            AtivarBotoes(True)
-            Windows.Forms.Cursor.Current = Cursors.Default
-            MensagemProcesso(False)
         Catch ex As Exception
             GravaErro(ex)
         End Try
+
+fim:
+        AtivarBotoes(True)
+        Windows.Forms.Cursor.Current = Cursors.Default
+        MensagemProcesso(False)
     End Sub
     ''' <summary>
     ''' Runs through Invoke, so it can be called from worker threads. While buttons are disabled,
@@ -371,6 +372,7 @@ fim:
         AtivarBotoes(True)
         Windows.Forms.Cursor.Current = Cursors.Default
         MensagemProcesso(False)
+        btnCANCELAR.Enabled = True
     End Sub
     Private Sub dgvEQUIP_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvEQUIP.CellClick
         AgruparLista(dgvEQUIP, e.RowIndex)
