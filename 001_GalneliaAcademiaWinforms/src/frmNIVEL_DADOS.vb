@@ -282,6 +282,8 @@ Public Class frmNIVEL_DADOS
                 rgNIVELITENS.NivelID = xID_NIVEL
                 If dtITENS.Rows(I)("rota") IsNot Nothing AndAlso dtITENS.Rows(I)("rota").ToString <> "" Then
                     rgNIVELITENS.RotaOrdem = Integer.Parse(dtITENS.Rows(I)("rota").ToString)
+                Else
+                    rgNIVELITENS.RotaOrdem = 0
                 End If
 
                 Dim eStatusDois As NiveisItens.ResultadoGravacaoItensNivelDeAcesso
@@ -436,8 +438,9 @@ Public Class frmNIVEL_DADOS
             Next
             ' After a removal the route is renumbered 1..n. Orders 2,5,9 left after removing 1
             ' become 1,2,3, so manually entered gaps are lost.
-            For I As Integer = 0 To dtDADOS.Rows.Count - 1
-                dtDADOS.Rows(I)("ordem") = I + 1
+            Dim ordenadas As DataRow() = dtDADOS.Select("", "ordem ASC")
+            For I As Integer = 0 To ordenadas.Length - 1
+                ordenadas(I)("ordem") = I + 1
             Next
         End If
     End Sub
