@@ -45,7 +45,7 @@ Public Class frmPESSOAS_REJEITADAS
         Cursor = Cursors.WaitCursor
 
         Try
-            Dim swArquivo As IO.StreamWriter = New IO.StreamWriter(ofdAbrir.FileName)
+            Using swArquivo As IO.StreamWriter = New IO.StreamWriter(ofdAbrir.FileName)
 
             With dtREJEITADOS
                 For intIndex As Integer = 0 To .Rows.Count - 1
@@ -62,7 +62,9 @@ Public Class frmPESSOAS_REJEITADAS
 
             swArquivo.Close()
             swArquivo.Dispose()
+            End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         ofdAbrir.Dispose()
