@@ -110,7 +110,7 @@ Partial Public Class frmPESSOA_DADOS
         For J As Integer = 0 To dtEQUIPAMENTOS.Rows.Count - 1
             ' Stops at the first brand containing "Henry", since one match is enough to show
             ' chkMASTER.
-            If objMontadorEqp.RetornaMarca(CInt(dtEQUIPAMENTOS.Rows(J).Item(0)), False, False).Contains("Henry") Then
+            If objMontadorEqp.RetornaMarca(CInt(dtEQUIPAMENTOS.Rows(J).Item(0)), False, False).ToLower.Contains("henry") Then
                 chkMASTER.Visible = True
                 Exit For
             End If
