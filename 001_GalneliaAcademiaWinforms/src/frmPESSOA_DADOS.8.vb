@@ -499,6 +499,7 @@ Partial Public Class frmPESSOA_DADOS
                 If mudouFoto(i) Then
                     DadosPessoas.SalvaFoto(xID_PESSOA, dtFOTOS.Rows(i)("id"), bmp)
                 End If
+                If bmp IsNot Nothing Then bmp.Dispose()
 
             Next
         End If
