@@ -207,8 +207,8 @@ Partial Public Class frmPESSOA_DADOS
         mc.Left = 393
         mc.Top = 142
 
-        If IsDate(mskPROVISORIO_INICIO.Text) = True Then
-            mc.SetDate(mskPROVISORIO_INICIO.Text)
+        If IsDate(mskPROVISORIO_FIM.Text) = True Then
+            mc.SetDate(mskPROVISORIO_FIM.Text)
         End If
 
         mc.Visible = True
@@ -301,6 +301,8 @@ Partial Public Class frmPESSOA_DADOS
                     arrFOTOS(cboFOTOS.SelectedIndex) = imgFOTO.Image
                     mudouFoto(cboFOTOS.SelectedIndex) = True
                 End If
+
+                frm.Dispose()
             ElseIf File.Exists(DLLSessao.CaminhoApp & "CapturaFoto.exe") Then
                 Dim processo As New Process
 
@@ -316,6 +318,8 @@ Partial Public Class frmPESSOA_DADOS
 
                     System.Threading.Thread.Sleep(50)
                 End While
+
+                processo.Dispose()
 
                 ' CapturaFoto.exe is expected to leave foto.bmp in the application folder.
                 ' Deleting it after reading means a later run that captures nothing will not
