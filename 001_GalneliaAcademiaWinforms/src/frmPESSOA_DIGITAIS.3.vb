@@ -227,6 +227,13 @@ Partial Public Class frmPESSOA_DIGITAIS
         ' The panel is rebuilt from scratch each time. Each capture takes a 151-pixel band: for
         ' the third one (number 2), the label sits at y 308, the picture at 324 and the quality at
         ' 427.
+        For i As Integer = pnlDIG_CAPS.Controls.Count - 1 To 0 Step -1
+            Dim ctl As Control = pnlDIG_CAPS.Controls(i)
+            Dim fonte As Font = ctl.Font
+            ctl.Dispose()
+            If fonte IsNot pnlDIG_CAPS.Font Then fonte.Dispose()
+        Next
+
         pnlDIG_CAPS.Controls.Clear()
 
         For number = 0 To lstTEMPLATES.Count - 1
@@ -314,6 +321,13 @@ Partial Public Class frmPESSOA_DIGITAIS
 
         ' Removing the last capture goes through LimparDigitais, so the best template and the
         ' capture button are reset too.
+        melhor_template = Nothing
+        For Each t As TemplateScanner In lstTEMPLATES
+            If IsNothing(melhor_template) OrElse IsNothing(melhor_template.Template) OrElse Not (melhor_template.Qualidade > t.Qualidade) Then
+                melhor_template = t
+            End If
+        Next
+
         If lstTEMPLATES.Count = 0 Then LimparDigitais() Else ListaDigitais()
 
     End Sub
