@@ -165,8 +165,9 @@ Partial Public Class frmPESSOA_DIGITAIS
         End If
         Exit Sub
 digerror:
-        MsgBox("digitais")
+        MsgBox("digitais" & vbCrLf & Err.Description, MsgBoxStyle.Exclamation)
         Cursor.Current = Cursors.Default
+        Me.btnDIG_OK.Enabled = True
         Exit Sub
     End Sub
 
