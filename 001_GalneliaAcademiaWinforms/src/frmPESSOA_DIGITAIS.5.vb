@@ -28,6 +28,7 @@ Partial Public Class frmPESSOA_DIGITAIS
         Dim intCONT As Integer
         Dim arrayTEMPLATES() As String
         Dim retorno As stuRESPOSTA_OFFLINE
+        Dim errosCOMUNICACAO As String = ""
         Dim array As Integer() = CType(objARRAY, Integer())
         Dim tabela As New DataTableListaDigitais With {.minhaSESSAO = DLLSessao}
 
@@ -78,9 +79,10 @@ Partial Public Class frmPESSOA_DIGITAIS
 
                 'Se for Atualização encia as digitais, caso contrário apaga.
                 If optCOM_ATUALIZAR.Checked Then
-                    ' retorno is overwritten for each equipment, so the error check after the loop
-                    ' only sees the last equipment that was actually sent to or cleared.
+                    ' retorno is overwritten for each equipment, so its error message is collected
+                    ' right after each call.
                     retorno = objCOMUNICACAO.EnviaDigitais(array(intCONT), tabela)
+                    If retorno.ErroComunicacao Then errosCOMUNICACAO &= retorno.MensagemErro & vbCrLf
                 Else
                     ' Anviz equipment is never cleared from here. retorno is not assigned for it,
                     ' so it keeps the previous equipment's result.
@@ -98,6 +100,7 @@ Partial Public Class frmPESSOA_DIGITAIS
                         MsgBox(DLLSessao.TraduzPalavra("Para equipamentos " & tipo & ", utilize a tela de manutenção de biometrias para excluir a biometria"), MsgBoxStyle.Exclamation)
                     Else
                         retorno = objCOMUNICACAO.ApagarDigitais(array(intCONT), arrayTEMPLATES)
+                        If retorno.ErroComunicacao Then errosCOMUNICACAO &= retorno.MensagemErro & vbCrLf
                     End If
                 End If
 
@@ -107,8 +110,8 @@ Partial Public Class frmPESSOA_DIGITAIS
         Cursor.Current = Cursors.Default
 
         'Tratando o possível erro de comunicação
-        If retorno.ErroComunicacao Then
-            MsgBox(retorno.MensagemErro, MsgBoxStyle.Critical)
+        If errosCOMUNICACAO <> "" Then
+            MsgBox(errosCOMUNICACAO, MsgBoxStyle.Critical)
         End If
 
         Me.MensagemProcesso(False, "")
@@ -384,6 +387,7 @@ Partial Public Class frmPESSOA_DIGITAIS
         If TipoSelecionado = TiposBiometrias.HandKey Then
 
             Dim resultado As DataTable = Consulta.RetornaTabela("SELECT ID, CODIGO, descricao from equipamentos where tipo = 14 order by codigo")
+            Dim selecionarPrimeiro As Boolean = resultado.Rows.Count > 0
 
             With tabela_Equip
                 .Columns.Add("id", GetType(System.Int32))
@@ -399,7 +403,7 @@ Partial Public Class frmPESSOA_DIGITAIS
                 .DisplayMember = "nome"
                 .ValueMember = "id"
                 .DataSource = tabela_Equip
-                .SelectedIndex = 0
+                If selecionarPrimeiro Then .SelectedIndex = 0
             End With
 
             Me.cmbCAP_EQUIP.Enabled = True
