@@ -430,13 +430,13 @@ Public Class frmPESSOA_SERVICOS
     End Sub
 
     ''' <summary>
-    ''' Keeps the rightmost 10 characters to match MaxLength 10. A 12-character text loses its first
+    ''' Keeps the first 10 characters to match MaxLength 10. A 12-character text loses its last
     ''' 2 characters.
     ''' </summary>
     Private Sub txtVALOR_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVALOR.LostFocus
         txtVALOR.Text = AcertaSeparador(txtVALOR.Text)
         If txtVALOR.Text.Length > 10 Then
-            txtVALOR.Text = txtVALOR.Text.Substring(txtVALOR.Text.Length - 10, 10)
+            txtVALOR.Text = txtVALOR.Text.Substring(0, 10)
         End If
     End Sub
 
@@ -446,7 +446,7 @@ Public Class frmPESSOA_SERVICOS
     Private Sub txtDESCONTO_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDESCONTO.LostFocus
         txtDESCONTO.Text = AcertaSeparador(txtDESCONTO.Text)
         If txtDESCONTO.Text.Length > 10 Then
-            txtDESCONTO.Text = txtDESCONTO.Text.Substring(txtDESCONTO.Text.Length - 10, 10)
+            txtDESCONTO.Text = txtDESCONTO.Text.Substring(0, 10)
         End If
     End Sub
 
@@ -518,7 +518,7 @@ Public Class frmPESSOA_SERVICOS
             MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado", False, False), MsgBoxStyle.Critical)
         Else
             For Each REG As stuPESSOAS_SERVICOS In ListaEnvio
-                If SERVICOS.LocalizarServico(cboTIPO_SERVICO.SelectedValue, stServico) Then
+                If SERVICOS.LocalizarServico(REG.ServicoID, stServico) Then
                     Select Case PESSOAS_SERVICOS.IncluirPessoaServico(REG)
                         Case ResultadoGravacaoPessoasServicos.DataInicioVazia
                             MsgBox(DLLSessao.TraduzPalavra("Preencha o campo", False, False) & " " & DLLSessao.TraduzPalavra("Data Início", False, False), MsgBoxStyle.Exclamation)
