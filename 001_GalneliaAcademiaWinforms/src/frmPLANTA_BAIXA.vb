@@ -504,10 +504,12 @@ Public Class frmPLANTA_BAIXA
 
                     If sentidos_OK Then
                         'controla a ativação dos pisca pisca dos equips
-                        If Not lstIndiceEquipamento.Contains(k) Then lstIndiceEquipamento.Add(k)
+                        If Not lstIndiceEquipamento.Contains(k) Then
+                            lstIndiceEquipamento.Add(k)
 
-                        'carrega o último acesso
-                        liEQUIPS(k).ultimo_acesso_negado = tab.Rows(i).Item("negado")
+                            'carrega o último acesso
+                            liEQUIPS(k).ultimo_acesso_negado = tab.Rows(i).Item("negado")
+                        End If
 
                         'monta a string para exibição do id da seq, id da pessoa e hora
                         If liEQUIPS(k).config.QuantidadeExibirAcessos <> 0 Then
@@ -544,14 +546,14 @@ Public Class frmPLANTA_BAIXA
                     End If
                 Next k
 
-                Me.UltimoIDAcesso = tab.Rows(i).Item("id")
+                If CInt(tab.Rows(i).Item("id")) > Me.UltimoIDAcesso Then Me.UltimoIDAcesso = tab.Rows(i).Item("id")
             Next i
         End If
 
         'inicializa os threads de aviso dos leitores
         For i = 0 To lstIndiceEquipamento.Count - 1
             nova_thread = New Threading.Thread(New Threading.ParameterizedThreadStart(AddressOf GeraAvisoEquipamento))
-            nova_thread.Start(lstIndiceEquipamento(i))
+            nova_thread.Start(liEQUIPS(lstIndiceEquipamento(i)))
         Next i
 
         tmrPOOL.Enabled = True
@@ -564,19 +566,19 @@ Public Class frmPLANTA_BAIXA
     ''' </summary>
     Private Sub GeraAvisoEquipamento(ByVal IndiceEquipamento As Object)
         Dim i As Double
-        Dim index As Integer
+        Dim equip As sPL_EQUIP
         Dim imagem As Bitmap
 
-        index = CType(IndiceEquipamento, Integer)
+        equip = CType(IndiceEquipamento, sPL_EQUIP)
 
-        If liEQUIPS(index).ultimo_acesso_negado Then
-            If liEQUIPS(index).catraca Then
+        If equip.ultimo_acesso_negado Then
+            If equip.catraca Then
                 imagem = My.Resources.iCATRACA_NEGADO
             Else
                 imagem = My.Resources.iEQUIPS_NEGADO
             End If
         Else
-            If liEQUIPS(index).catraca Then
+            If equip.catraca Then
                 imagem = My.Resources.iCATRACA_ACESSO
             Else
                 imagem = My.Resources.iEQUIPS_ACESSO
@@ -584,8 +586,8 @@ Public Class frmPLANTA_BAIXA
         End If
 
         ' The warning form is created through Invoke so that it belongs to the UI thread.
-        If liEQUIPS(index).config.AvisoAcesso.Length <> 0 Then
-            Invoke(New dlgEXIBE_AVISO(AddressOf ExibeAviso), New Object() {liEQUIPS(index)})
+        If equip.config.AvisoAcesso.Length <> 0 Then
+            Invoke(New dlgEXIBE_AVISO(AddressOf ExibeAviso), New Object() {equip})
         End If
 
         While i <= 2
@@ -593,17 +595,18 @@ Public Class frmPLANTA_BAIXA
             ' Invoke.
             If fechar_tela Then Exit Sub
 
-            Invoke(New dlgTROCA_IMAGEM(AddressOf TrocaImagem), New Object() {liEQUIPS(index).controle, imagem})
+            Invoke(New dlgTROCA_IMAGEM(AddressOf TrocaImagem), New Object() {equip.controle, imagem})
             Threading.Thread.Sleep(500)
             i += 0.5
         End While
 
-        If liEQUIPS(index).catraca Then
+        If equip.catraca Then
             imagem = My.Resources.iCATRACA
         Else
             imagem = My.Resources.iEQUIPS
         End If
-        Invoke(New dlgTROCA_IMAGEM(AddressOf TrocaImagem), New Object() {liEQUIPS(index).controle, imagem})
+        If fechar_tela Then Exit Sub
+        Invoke(New dlgTROCA_IMAGEM(AddressOf TrocaImagem), New Object() {equip.controle, imagem})
     End Sub
 
 #Region " EVENTOS DO EQUIPAMENTO "
