@@ -396,7 +396,9 @@ Public Class frmPLANTA_BAIXA_DADOS
         objDIALOG.Filter = "Imagens|*.bmp;*.jpg;*.gif;*.png|Todos os arquivos|*.*"
         If objDIALOG.ShowDialog() = DialogResult.OK Then
             Try
-                Me.pnlPLANTA_FUNDO.BackgroundImage = Image.FromFile(objDIALOG.FileName)
+                Dim anterior As Image = Me.pnlPLANTA_FUNDO.BackgroundImage
+                Me.pnlPLANTA_FUNDO.BackgroundImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(objDIALOG.FileName)))
+                If anterior IsNot Nothing AndAlso anterior IsNot Me.pnlPLANTA.BackgroundImage Then anterior.Dispose()
                 Me.mudouImagem = True
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical)
@@ -606,10 +608,12 @@ Public Class frmPLANTA_BAIXA_DADOS
         End With
         ' The icon is recomputed because a turnstile and other equipment use different images.
         liEQUIPS(i).catraca = Comum.Equipamentos.ECatraca(DLLSessao, liEQUIPS(i).config.EquipamentoID)
-        If liEQUIPS(i).catraca Then
-            liEQUIPS(i).controle.BackgroundImage = My.Resources.iCATRACA
-        Else
-            liEQUIPS(i).controle.BackgroundImage = My.Resources.iEQUIPS
+        If liEQUIPS(i).controle IsNot Nothing Then
+            If liEQUIPS(i).catraca Then
+                liEQUIPS(i).controle.BackgroundImage = My.Resources.iCATRACA
+            Else
+                liEQUIPS(i).controle.BackgroundImage = My.Resources.iEQUIPS
+            End If
         End If
 
         Me.pnlEQUIP_CONFIG.Visible = False
