@@ -314,7 +314,7 @@ Partial Public Class frmPROCESSOS_DADOS
 
         ' The chain always runs from connector 1 of one node to connector 0 of the next. The new
         ' node is spliced in between the previous node and the stop ellipse.
-        Me.dgmFLUXOGRAMA.Document.AddLink(CType(Rect, NodeElement).Connectors(0), LastRect.Connectors(1))
+        Me.dgmFLUXOGRAMA.Document.AddLink(LastRect.Connectors(1), CType(Rect, NodeElement).Connectors(0))
         Me.dgmFLUXOGRAMA.Document.AddLink(CType(Rect, NodeElement).Connectors(1), CType(LastElipse, NodeElement).Connectors(0))
 
         Me.CorrigeLinks()
