@@ -86,7 +86,7 @@ Public Class frmPRODUTOS
             Beep()
         Else
             If dgvGRADE.SelectedRows.Count = 1 Then
-                msg = DLLSessao.TraduzPalavra("Deseja excluir", False, False) + " '" + dgvGRADE.CurrentRow.Cells("descricao").Value.ToString + "' ?"
+                msg = DLLSessao.TraduzPalavra("Deseja excluir", False, False) + " '" + dgvGRADE.SelectedRows(0).Cells("descricao").Value.ToString + "' ?"
             Else
                 msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
             End If
@@ -149,7 +149,7 @@ Public Class frmPRODUTOS
 
     Private Sub dgvGRADE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvGRADE.KeyDown
         ' The Delete key goes through the same password check and confirmation as the button.
-        If e.KeyCode = Keys.Delete Then btnEXCLUIR_Click(Nothing, Nothing)
+        If e.KeyCode = Keys.Delete AndAlso Me.btnEXCLUIR.Enabled Then btnEXCLUIR_Click(Nothing, Nothing)
     End Sub
 
     Private Sub txtPESQUISA_RAPIDA_Pesquisa(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPESQUISA_RAPIDA.Pesquisa
@@ -159,11 +159,11 @@ Public Class frmPRODUTOS
     Private Sub AplicaFiltro()
         Dim dt As DataTable = CType(Me.dgvGRADE.DataSource, DataTable)
 
-        ' The box text is replaced by its corrected form before it is embedded in quotes, so the
-        ' user sees exactly the text the filter uses.
-        Me.txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(Me.txtPESQUISA_RAPIDA.Text)
+        ' The corrected form of the box text is embedded in quotes, and the box keeps the text as
+        ' typed.
+        Dim textoPesquisa As String = CorrigeCharsRowFilter(Me.txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(Me.txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
 
             Dim filtro As New Text.StringBuilder
 
@@ -172,7 +172,7 @@ Public Class frmPRODUTOS
             For Each column As DataColumn In dt.Columns
                 If column.DataType Is GetType(String) Then
                     If filtro.Length > 0 Then filtro.Append(" or ")
-                    filtro.Append(column.ColumnName + " like '%" + Me.txtPESQUISA_RAPIDA.Text + "%'")
+                    filtro.Append(column.ColumnName + " like '%" + textoPesquisa + "%'")
                 End If
             Next
 
