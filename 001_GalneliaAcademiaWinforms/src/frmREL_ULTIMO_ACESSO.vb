@@ -356,7 +356,7 @@ Public Class frmREL_ULTIMO_ACESSO
                                        operadorUltimoAcesso,
                                        quantidadeUltimoAcesso,
                                        unidadeUltimoAcesso,
-                                       Sub(ar) stuRET = xCall.EndInvoke(ar),
+                                       Nothing,
                                        Nothing)
         'Espera os dados do relatório serem gerados
         Do While Not xResultado.IsCompleted
@@ -367,6 +367,8 @@ Public Class frmREL_ULTIMO_ACESSO
             Application.DoEvents()
             System.Threading.Thread.Sleep(50)
         Loop
+
+        stuRET = xCall.EndInvoke(xResultado)
 
         pnlPROCESSANDO.Visible = False
 
