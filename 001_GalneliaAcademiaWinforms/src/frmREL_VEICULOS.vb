@@ -201,9 +201,9 @@ Public Class frmREL_VEICULOS
                 REL.Dispose()
                 REL = Nothing
             End If
+            Me.btnOK.Enabled = True
         End Try
 
-        Me.btnOK.Enabled = True
     End Sub
 
 #End Region
