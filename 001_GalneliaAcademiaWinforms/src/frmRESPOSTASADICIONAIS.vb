@@ -79,7 +79,7 @@ Public Class frmRESPOSTASADICIONAIS
 
         Dim Contador As Integer
 
-        Contador = lblGRUPO.Count + 1
+        Contador = lblNOME_CAMPO.Count + 1
 
         Panel1.SuspendLayout()
 
