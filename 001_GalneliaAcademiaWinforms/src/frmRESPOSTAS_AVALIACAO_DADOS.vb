@@ -154,6 +154,7 @@ Public Class frmRESPOSTAS_AVALIACAO_DADOS
         ' measuring. _maiorLabelLargura only ever grows.
         Dim gr As Graphics = Graphics.FromHwnd(lbl.Handle)
         Dim newWidth As Integer = gr.MeasureString(lbl.Text, lbl.Font).ToSize().Width
+        gr.Dispose()
 
         If newWidth > _maiorLabelLargura Then
             _maiorLabelLargura = newWidth
