@@ -1,11 +1,28 @@
 Public Class frmSOBRE
+    Private imagemFundo As System.Drawing.Image
+    Private imagemLogo As System.Drawing.Image
+
+    Private Sub frmSOBRE_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If imagemFundo IsNot Nothing Then
+            If Me.BackgroundImage Is imagemFundo Then Me.BackgroundImage = Nothing
+            imagemFundo.Dispose()
+            imagemFundo = Nothing
+        End If
+        If imagemLogo IsNot Nothing Then
+            If imgLOGO.Image Is imagemLogo Then imgLOGO.Image = Nothing
+            imagemLogo.Dispose()
+            imagemLogo = Nothing
+        End If
+    End Sub
+
     Private Sub frmSOBRE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Must run first: it formats lblVERSAO, which is copied into the window title below.
         Call Ajusta_Tela()
         If System.IO.File.Exists(DLLSessao.CaminhoApp & "jcm.sob") Then
 
-            Me.BackgroundImage = System.Drawing.Image.FromFile(DLLSessao.CaminhoApp & "jcm.sob")
+            imagemFundo = System.Drawing.Image.FromFile(DLLSessao.CaminhoApp & "jcm.sob")
+            Me.BackgroundImage = imagemFundo
 
             lblSEU_CANAL.Visible = False
             lblSUPORTE_NOME.Visible = False
@@ -34,7 +51,8 @@ Public Class frmSOBRE
 
         ' The logo swap runs either way, but the logo is hidden when jcm.sob exists.
         If System.IO.File.Exists(DLLSessao.CaminhoApp & "jcm.lgt") Then
-            imgLOGO.Image = System.Drawing.Image.FromFile(DLLSessao.CaminhoApp & "jcm.lgt")
+            imagemLogo = System.Drawing.Image.FromFile(DLLSessao.CaminhoApp & "jcm.lgt")
+            imgLOGO.Image = imagemLogo
         End If
 
 
