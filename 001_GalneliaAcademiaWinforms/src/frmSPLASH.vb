@@ -3,12 +3,15 @@ Public NotInheritable Class frmSPLASH
 
     Private Delegate Sub dlgCLOSE()
 
+    Private imgSplash As Image
+
     Private Sub frmSPLASH_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim temSplash As Boolean
         If DLLSessao.TipoSistema = Comum.TiposSistema.ModuloConsumo Then
             ' CaminhoApp is joined without a separator, so it must end with one.
             If System.IO.File.Exists(DLLSessao.CaminhoApp + "jcm.splc") Then
-                Me.BackgroundImage = Image.FromFile(DLLSessao.CaminhoApp + "jcm.splc")
+                imgSplash = Image.FromFile(DLLSessao.CaminhoApp + "jcm.splc")
+                Me.BackgroundImage = imgSplash
                 temSplash = True
             Else
                 Me.BackgroundImage = My.Resources.imgSPLASH_CONSUMO
@@ -16,7 +19,8 @@ Public NotInheritable Class frmSPLASH
             Me.Refresh()
         Else
             If System.IO.File.Exists(DLLSessao.CaminhoApp + "jcm.spl") Then
-                Me.BackgroundImage = Image.FromFile(DLLSessao.CaminhoApp + "jcm.spl")
+                imgSplash = Image.FromFile(DLLSessao.CaminhoApp + "jcm.spl")
+                Me.BackgroundImage = imgSplash
                 Me.Refresh()
                 temSplash = True
             End If
@@ -51,6 +55,14 @@ Public NotInheritable Class frmSPLASH
         Me.Refresh()
         System.Windows.Forms.Application.DoEvents()
         Thread.Sleep(100)
+    End Sub
+
+    Private Sub frmSPLASH_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If imgSplash IsNot Nothing Then
+            Me.BackgroundImage = Nothing
+            imgSplash.Dispose()
+            imgSplash = Nothing
+        End If
     End Sub
 
 End Class
