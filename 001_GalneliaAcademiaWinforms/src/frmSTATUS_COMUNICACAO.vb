@@ -46,6 +46,8 @@ Public Class frmSTATUS_COMUNICACAO
     ''' </summary>
     Private Function ConsultaStatus(ByRef dt As DataTable) As Boolean
 
+        Dim ChannelFactory As ChannelFactory(Of IWCFServicoOnline) = Nothing
+
         Try
 
             Dim binding As NetTcpBinding = New NetTcpBinding()
@@ -54,7 +56,7 @@ Public Class frmSTATUS_COMUNICACAO
             binding.SendTimeout = binding.OpenTimeout
             binding.ReceiveTimeout = binding.OpenTimeout
 
-            Dim ChannelFactory As ChannelFactory(Of IWCFServicoOnline) = New ChannelFactory(Of IWCFServicoOnline)(binding, "net.tcp://" & ip_servidor & ":" & porta)
+            ChannelFactory = New ChannelFactory(Of IWCFServicoOnline)(binding, "net.tcp://" & ip_servidor & ":" & porta)
             Dim canal As IWCFServicoOnline = ChannelFactory.CreateChannel()
 
             Dim stsComunicacao As Boolean
@@ -80,6 +82,10 @@ Public Class frmSTATUS_COMUNICACAO
             Return True
         Catch ex As Exception
             MsgBox("Houve um erro ao tentar conectar ao servidor para verificar o status da comunicação. Verifique se o Serviço Online está em execução no servidor.", MsgBoxStyle.Exclamation)
+        Finally
+            If ChannelFactory IsNot Nothing AndAlso ChannelFactory.State <> CommunicationState.Closed Then
+                ChannelFactory.Abort()
+            End If
         End Try
 
         ' Reached only when the server could not be reached: statuses are blanked rather than left
