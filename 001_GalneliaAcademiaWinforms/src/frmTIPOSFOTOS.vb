@@ -34,8 +34,8 @@ Public Class frmTIPOSFOTOS
         Dim sql As New Text.StringBuilder
         sql.Append("SELECT ID, descricao ")
         sql.Append("FROM FOTOS_CADASTRO ")
-        ' Sorting by ordem makes grid row positions follow the stored order, which the up and down
-        ' buttons rely on.
+        ' Sorting by ordem makes the loaded table's row positions follow the stored order, which the
+        ' up and down buttons rely on.
         sql.Append("ORDER BY ordem")
 
         With Me.dgvGRADE
@@ -69,8 +69,8 @@ Public Class frmTIPOSFOTOS
             Exit Sub
 
         ElseIf Me.dgvGRADE.SelectedRows.Count = 1 Then
-            ' With one row selected, the message names the current row's description.
-            exc_msg = "Deseja excluir o '" & Me.dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+            ' With one row selected, the message names the selected row's description.
+            exc_msg = "Deseja excluir o '" & Me.dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
 
         Else
             exc_msg = "Deseja excluir todos os registros selecionados?"
@@ -134,12 +134,14 @@ Public Class frmTIPOSFOTOS
 
         With Me.dgvGRADE
             If .CurrentRow Is Nothing Then
-            ElseIf .CurrentRow.Index > 0 Then
-                ' Grid indexes are used as 1-based ordem values. For the row at index 3, it gets
+            ElseIf PosicaoNaTabela(.CurrentRow) > 0 Then
+                ' Positions in the loaded table (stored order, whatever the grid filter or sort) are
+                ' used as 1-based ordem values. For the row at index 3, it gets
                 ' ordem 3 and the row above gets 4, swapping the two. The first row (index 0)
                 ' cannot move up.
-                tipos_fotos.ConfigurarOrdem(CInt(.CurrentRow.Cells(0).Value), .CurrentRow.Index)
-                tipos_fotos.ConfigurarOrdem(CInt(.Item(0, .CurrentRow.Index - 1).Value), .CurrentRow.Index + 1)
+                Dim pos As Integer = PosicaoNaTabela(.CurrentRow)
+                tipos_fotos.ConfigurarOrdem(CInt(.CurrentRow.Cells(0).Value), pos)
+                tipos_fotos.ConfigurarOrdem(CInt(CType(.DataSource, DataTable).Rows(pos - 1)(0)), pos + 1)
 
 
                 Me.Atualiza_Grade()
@@ -156,15 +158,21 @@ Public Class frmTIPOSFOTOS
             Else
                 ' For the row at index 2, it gets ordem 4 and the next row gets 3. On the last row
                 ' nothing is saved, but the grid is still reloaded.
-                If .CurrentRow.Index < (.Rows.Count - 1) Then
-                    tipos_fotos.ConfigurarOrdem(CInt(.CurrentRow.Cells(0).Value), .CurrentRow.Index + 2)
-                    tipos_fotos.ConfigurarOrdem(CInt(.Item(0, .CurrentRow.Index + 1).Value), .CurrentRow.Index + 1)
+                If PosicaoNaTabela(.CurrentRow) < (CType(.DataSource, DataTable).Rows.Count - 1) Then
+                    Dim pos As Integer = PosicaoNaTabela(.CurrentRow)
+                    tipos_fotos.ConfigurarOrdem(CInt(.CurrentRow.Cells(0).Value), pos + 2)
+                    tipos_fotos.ConfigurarOrdem(CInt(CType(.DataSource, DataTable).Rows(pos + 1)(0)), pos + 1)
                 End If
 
                 Me.Atualiza_Grade()
             End If
         End With
     End Sub
+
+    Private Function PosicaoNaTabela(ByVal lin As DataGridViewRow) As Integer
+        Dim dt As DataTable = CType(Me.dgvGRADE.DataSource, DataTable)
+        Return dt.Rows.IndexOf(CType(lin.DataBoundItem, DataRowView).Row)
+    End Function
 
     Private Sub btnFECHAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFECHAR.Click
             Me.Close()
@@ -188,11 +196,10 @@ Public Class frmTIPOSFOTOS
 
     Private Sub AplicaFiltro()
         Dim dt As DataTable = Me.dgvGRADE.DataSource
-        ' The cleaned text is written back to the box, so the user sees exactly what is being
-        ' matched.
-        Me.txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(Me.txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the cleaned text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(Me.txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(Me.txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim strRowFilter As New Text.StringBuilder
             Dim recolocarAspas As Boolean
 
@@ -205,7 +212,7 @@ Public Class frmTIPOSFOTOS
                         strRowFilter.Append(" or ")
                     End If
 
-                    strRowFilter.Append(col.ColumnName & " like '%" & Me.txtPESQUISA_RAPIDA.Text & "%'")
+                    strRowFilter.Append(col.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
