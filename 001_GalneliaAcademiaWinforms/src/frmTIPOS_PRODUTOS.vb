@@ -92,7 +92,7 @@ Public Class frmTIPOS_PRODUTOS
         Else
 
             If dgvGRADE.SelectedRows.Count = 1 Then
-                celula = DLLSessao.TraduzPalavra("Deseja excluir", False, False) & " '" & dgvGRADE.CurrentRow.Cells("descricao").Value.ToString & "' ?"
+                celula = DLLSessao.TraduzPalavra("Deseja excluir", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells("descricao").Value.ToString & "' ?"
             Else
                 celula = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
             End If
@@ -171,7 +171,7 @@ Public Class frmTIPOS_PRODUTOS
     End Sub
 
     Private Sub dgvGRADE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvGRADE.KeyDown
-        If (e.KeyCode = Windows.Forms.Keys.Delete) Then
+        If (e.KeyCode = Windows.Forms.Keys.Delete) AndAlso btnEXCLUIR.Enabled Then
             ' Delete goes through the same handler as the button, so the password and the
             ' confirmation are asked for here too.
             btnEXCLUIR_Click(Nothing, Nothing)
@@ -188,10 +188,10 @@ Public Class frmTIPOS_PRODUTOS
 
         Dim tabela As DataTable = CType(dgvGRADE.DataSource, DataTable)
 
-        ' The box's own text is replaced, so the text shown is the text used in the filter.
-        txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
 
             Dim cmd As New System.Text.StringBuilder
 
@@ -200,7 +200,7 @@ Public Class frmTIPOS_PRODUTOS
             For Each c As DataColumn In tabela.Columns
                 If c.DataType Is GetType(String) Then
                     If cmd.Length > 0 Then cmd.Append(" or ")
-                    cmd.Append(c.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    cmd.Append(c.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
