@@ -69,8 +69,8 @@ Public Class frmTIPOS_SERVICOS
             Beep()
         Else
             If (dgvGRADE.SelectedRows.Count = 1) Then
-                ' With a single selection, the prompt names the current row's description.
-                sMsg = DLLSessao.TraduzPalavra("Deseja excluir", False, False) & " '" & dgvGRADE.CurrentRow.Cells("descricao").Value.ToString() & "' ?"
+                ' With a single selection, the prompt names the selected row's description.
+                sMsg = DLLSessao.TraduzPalavra("Deseja excluir", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells("descricao").Value.ToString() & "' ?"
             Else
                 sMsg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
             End If
@@ -138,18 +138,18 @@ Public Class frmTIPOS_SERVICOS
 
     Private Sub AplicaFiltro()
         Dim oDT As DataTable = CType(dgvGRADE.DataSource, DataTable)
-        ' The search text is cleaned before it goes into RowFilter, and the cleaned text is
-        ' written back to the box.
-        txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The search text is cleaned before it goes into RowFilter, and the box keeps the text as
+        ' typed.
+        Dim textoPesquisa As String = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If (Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text)) Then
+        If (Not String.IsNullOrEmpty(textoPesquisa)) Then
             Dim sFiltro As New System.Text.StringBuilder()
 
             ' Only string columns are searched, each with a "like '%text%'" test joined by "or".
             For Each coluna As DataColumn In oDT.Columns
                 If (coluna.DataType Is GetType(String)) Then
                     If (sFiltro.Length > 0) Then sFiltro.Append(" or ")
-                    sFiltro.Append(coluna.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sFiltro.Append(coluna.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
