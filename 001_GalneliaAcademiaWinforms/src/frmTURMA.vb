@@ -54,7 +54,7 @@ Public Class frmTURMA
         If dgvGRADE.SelectedRows.Count = 0 Then Beep() : Exit Sub
 
         If dgvGRADE.SelectedRows.Count = 1 Then
-            Msg = DLLSessao.TraduzPalavra("Deseja excluir a turma") + " '" + dgvGRADE.CurrentRow.Cells("nome").Value.ToString() + "'?"
+            Msg = DLLSessao.TraduzPalavra("Deseja excluir a turma") + " '" + dgvGRADE.SelectedRows(0).Cells("nome").Value.ToString() + "'?"
         Else
             Msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?")
         End If
@@ -127,9 +127,9 @@ Public Class frmTURMA
     Private Sub AplicaFiltro()
         Dim dtbGrade As DataTable = CType(dgvGRADE.DataSource, DataTable)
 
-        txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        Dim strFiltro As String = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(strFiltro) Then
             Dim sbFiltro As New Text.StringBuilder
 
             For Each dtcColuna As DataColumn In dtbGrade.Columns
@@ -138,7 +138,7 @@ Public Class frmTURMA
                     If sbFiltro.Length > 0 Then
                         sbFiltro.Append(" or ")
                     End If
-                    sbFiltro.Append(dtcColuna.ColumnName + " like '%" + txtPESQUISA_RAPIDA.Text + "%'")
+                    sbFiltro.Append(dtcColuna.ColumnName + " like '%" + strFiltro + "%'")
                 End If
             Next
 
