@@ -116,7 +116,7 @@ Partial Public Class frmUSUARIOS
             Exit Sub
         Else
             If dgvGRADE.SelectedRows.Count = 1 Then
-                xMsg = "Deseja excluir o '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+                xMsg = "Deseja excluir o '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
             Else
                 xMsg = "Deseja excluir todos os registros selecionados?"
             End If
@@ -188,10 +188,10 @@ Partial Public Class frmUSUARIOS
     Private Sub AplicaFiltro()
         Dim dt As DataTable = dgvGRADE.DataSource
 
-        ' The corrected text is written back, so the box shows exactly what is filtered.
-        txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim sb As New System.Text.StringBuilder
 
             Dim coluna As DataColumn
@@ -200,7 +200,7 @@ Partial Public Class frmUSUARIOS
             For Each coluna In dt.Columns
                 If coluna.DataType Is GetType(String) Then
                     If sb.Length > 0 Then sb.Append(" or ")
-                    sb.Append(coluna.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sb.Append(coluna.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
