@@ -216,7 +216,7 @@ Module modPRINCIPAL
         ' Trimmed values are compared, and the first matching row index is returned, or -1.
         For i As Integer = 0 To xDT.Rows.Count - 1
 
-            If CStr(xDT.Rows(i).Item(xCOLUNA)).Trim = xVALOR.Trim Then
+            If Not IsDBNull(xDT.Rows(i).Item(xCOLUNA)) AndAlso CStr(xDT.Rows(i).Item(xCOLUNA)).Trim = xVALOR.Trim Then
                 identificador = i
                 Exit For
             End If
