@@ -145,7 +145,7 @@ Public Class frmAGENTE
         Try
             ' The service name is placed inside quotes in the WMI path, so it must not contain a
             ' single quote.
-            Dim mServiceManagementObject As New ManagementObject("Win32_Service.Name='" & mServiceController.ServiceName & "'")
+            Using mServiceManagementObject As New ManagementObject("Win32_Service.Name='" & mServiceController.ServiceName & "'")
             ' StartMode reports "Auto", while ChangeStartMode below expects "Automatic". Any other
             ' mode leaves the selection unchanged.
             Select Case mServiceManagementObject.Properties("StartMode").Value.ToString
@@ -154,7 +154,7 @@ Public Class frmAGENTE
                 Case "Manual"
                     cmbINICIAR.SelectedIndex = 1
             End Select
-            mServiceManagementObject.Dispose()
+            End Using
         Catch ex As Exception
             MsgBox("Houve um erro ao carregar informações do serviço", vbCritical)
         End Try
@@ -169,7 +169,7 @@ Public Class frmAGENTE
         btnCONFIG_FECHAR.Enabled = False
 
         Try
-            Dim mServiceManagementObject As New ManagementObject("Win32_Service.Name='" & mServiceController.ServiceName & "'")
+            Using mServiceManagementObject As New ManagementObject("Win32_Service.Name='" & mServiceController.ServiceName & "'")
             Dim parameters(0) As Object
             Select Case cmbINICIAR.SelectedIndex
                 Case 0
@@ -178,9 +178,11 @@ Public Class frmAGENTE
                 Case Else
                     parameters(0) = "Manual"
             End Select
-            mServiceManagementObject.InvokeMethod("ChangeStartMode", parameters)
+            If Convert.ToInt64(mServiceManagementObject.InvokeMethod("ChangeStartMode", parameters)) <> 0 Then
+                MsgBox("Houve um erro ao configurar o serviço", vbCritical)
+            End If
             mServiceManagementObject.Put()
-            mServiceManagementObject.Dispose()
+            End Using
         Catch ex As Exception
             MsgBox("Houve um erro ao configurar o serviço", vbCritical)
         End Try
