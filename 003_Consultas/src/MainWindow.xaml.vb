@@ -20,6 +20,8 @@ Partial Public Class MainWindow
 
     Private Delegate Sub CapturaDigitalDelegate()
 
+    Private Declare Function DeleteObject Lib "gdi32.dll" (ByVal hObject As IntPtr) As Boolean
+
 #Region "CAPTURA BIOMETRIA"
 
     Private Sub CapturaDigital()
@@ -70,6 +72,7 @@ Partial Public Class MainWindow
     Private Sub TrataTemplate(ByVal Template As Galnelia.Comum.ScannersDigitais.TemplateScanner)
 
         Dim ip As String = ""
+        Dim FactoryObj As ServiceModel.ChannelFactory(Of Galnelia.Comum.IWCFServicoOnline) = Nothing
 
         With Template
             If .Falha Then
@@ -96,7 +99,7 @@ Partial Public Class MainWindow
                     NetBnd.ReceiveTimeout = NetBnd.OpenTimeout
 
                     'Cria Factory
-                    Dim FactoryObj As New ServiceModel.ChannelFactory(Of Galnelia.Comum.IWCFServicoOnline)(NetBnd, "net.tcp://" & ip & ":" & porta)
+                    FactoryObj = New ServiceModel.ChannelFactory(Of Galnelia.Comum.IWCFServicoOnline)(NetBnd, "net.tcp://" & ip & ":" & porta)
 
                     'Cria canal
                     Dim CanalObj As Galnelia.Comum.IWCFServicoOnline = FactoryObj.CreateChannel
@@ -137,6 +140,8 @@ Partial Public Class MainWindow
                     Return
 
                 Finally
+
+                    If FactoryObj IsNot Nothing AndAlso FactoryObj.State <> CommunicationState.Closed Then FactoryObj.Abort()
 
                 End Try
 
@@ -262,6 +267,10 @@ Partial Public Class MainWindow
                 Dim imgFile As Windows.Media.Imaging.BitmapSource = Interop.Imaging.CreateBitmapSourceFromHBitmap(hBitmap, IntPtr.Zero, Int32Rect.Empty, Media.Imaging.BitmapSizeOptions.FromEmptyOptions())
 
                 imgFOTO.Source = imgFile
+
+                DeleteObject(hBitmap)
+                bmp.Dispose()
+                img.Dispose()
 
             End If
 
@@ -654,7 +663,9 @@ Partial Public Class MainWindow
         ' GetTempFileName only supplies a unique base name. The extension comes from the stored
         ' file name so the player can recognise the format, e.g. tmp1A2B.tmp with "supino.mp4"
         ' gives <temp>\tmp1A2B.mp4.
-        _caminhoArquivoEmExecucao = System.IO.Path.GetTempPath() & Path.GetFileNameWithoutExtension(Path.GetTempFileName()) & Path.GetExtension(lstIMAGENS.SelectedItem.NOME)
+        Dim arquivoTmp As String = Path.GetTempFileName()
+        _caminhoArquivoEmExecucao = System.IO.Path.GetTempPath() & Path.GetFileNameWithoutExtension(arquivoTmp) & Path.GetExtension(lstIMAGENS.SelectedItem.NOME)
+        IO.File.Delete(arquivoTmp)
 
         Using fs As New FileStream(_caminhoArquivoEmExecucao, FileMode.Create, FileAccess.ReadWrite)
 
