@@ -124,7 +124,7 @@ Partial Public Class winVISU_ACESSOS
             My.Settings.TamanhoJanela = "Max"
         Else
             ' Order Height;Width;Left;Top, matching the indexes AjustaTela reads.
-            My.Settings.TamanhoJanela = Me.Height.ToString + ";" + Me.Width.ToString + ";" + Me.Left.ToString + ";" + Me.Top.ToString
+            My.Settings.TamanhoJanela = CInt(Me.Height).ToString + ";" + CInt(Me.Width).ToString + ";" + CInt(Me.Left).ToString + ";" + CInt(Me.Top).ToString
         End If
 
         My.Settings.NaoLimparDados = Me.chkNaoLimpar.IsChecked
@@ -226,16 +226,16 @@ Partial Public Class winVISU_ACESSOS
     Private Sub AjustaTela()
         Me.LimpaCampos()
 
-        ' "Max" in any casing skips restoring. Any other value must hold four integers separated
-        ' by ';' in the order written at close (Height;Width;Left;Top), or Integer.Parse throws
-        ' from the constructor.
+        ' "Max" in any casing skips restoring. Any other value must hold four numbers separated
+        ' by ';' in the order written at close (Height;Width;Left;Top), or CInt throws from the
+        ' constructor. A fractional value saved by an older version is rounded.
         If My.Settings.TamanhoJanela.ToUpper <> "MAX" Then
             Me.WindowState = Windows.WindowState.Normal
             Dim vDADOS() As String = My.Settings.TamanhoJanela.Split(";"c)
-            Me.Height = Integer.Parse(vDADOS(0))
-            Me.Width = Integer.Parse(vDADOS(1))
-            Me.Left = Integer.Parse(vDADOS(2))
-            Me.Top = Integer.Parse(vDADOS(3))
+            Me.Height = CInt(vDADOS(0))
+            Me.Width = CInt(vDADOS(1))
+            Me.Left = CInt(vDADOS(2))
+            Me.Top = CInt(vDADOS(3))
         End If
     End Sub
 
@@ -313,9 +313,15 @@ Partial Public Class winVISU_ACESSOS
     End Sub
 
     Private Sub TestaAcessos()
-        Me.VerificaEventosAcessos()
-        Me.VerificaEventosRegistros()
-        Me.tmrACESSOS.Start()
+        Try
+            Me.VerificaEventosAcessos()
+            Me.VerificaEventosRegistros()
+        Catch ex As Exception
+            ' A failed poll is retried on the next tick.
+            Diagnostics.Debug.WriteLine(ex.Message)
+        Finally
+            Me.tmrACESSOS.Start()
+        End Try
     End Sub
 
     Private Sub SetaTextoNIdentificador(texto As String)
@@ -335,6 +341,7 @@ Partial Public Class winVISU_ACESSOS
 
     Private Sub txtN_IDENTIFICADOR_KeyDown(sender As Object, e As Windows.Input.KeyEventArgs) Handles txtN_IDENTIFICADOR.KeyDown
         If e.Key = Windows.Input.Key.Enter Then
+            Dim pipeFactory As System.ServiceModel.ChannelFactory(Of IWCFServicoOnline) = Nothing
             Try
                 Dim ip As String = ""
                 Dim porta As String = ""
@@ -351,7 +358,7 @@ Partial Public Class winVISU_ACESSOS
                 binding.SendTimeout = binding.OpenTimeout
                 binding.ReceiveTimeout = binding.OpenTimeout
 
-                Dim pipeFactory As New System.ServiceModel.ChannelFactory(Of IWCFServicoOnline)(binding, "net.tcp://" + ip + ":" + porta)
+                pipeFactory = New System.ServiceModel.ChannelFactory(Of IWCFServicoOnline)(binding, "net.tcp://" + ip + ":" + porta)
                 Dim servico As IWCFServicoOnline = pipeFactory.CreateChannel()
                 Dim resposta As stuRESPOSTA_ONLINE
 
@@ -381,6 +388,8 @@ Partial Public Class winVISU_ACESSOS
                 MsgBox(Me.DLLSessao.TraduzPalavra("Não foi possível conectar com o servidor online", False, False), MsgBoxStyle.Exclamation)
             Catch ex As Exception
                 MsgBox(Me.DLLSessao.TraduzPalavra("Houve um erro ao comunicar com o servidor", False, False) + vbCrLf + vbCrLf + ex.Message, MsgBoxStyle.Critical)
+            Finally
+                If pipeFactory IsNot Nothing Then pipeFactory.Abort()
             End Try
         End If
     End Sub
@@ -583,9 +592,11 @@ Partial Public Class winVISU_ACESSOS
             Dim stm As New IO.MemoryStream
             Dim bmp As Windows.Media.Imaging.BitmapImage
 
-            ' The System.Drawing image is re-encoded as GIF into memory so WPF can decode it as a
+            ' The System.Drawing image is re-encoded as PNG into memory so WPF can decode it as a
             ' BitmapImage.
-            foto.Save(stm, Drawing.Imaging.ImageFormat.Gif)
+            foto.Save(stm, Drawing.Imaging.ImageFormat.Png)
+            foto.Dispose()
+            stm.Position = 0
             bmp = New Windows.Media.Imaging.BitmapImage
             bmp.BeginInit()
             bmp.StreamSource = stm
