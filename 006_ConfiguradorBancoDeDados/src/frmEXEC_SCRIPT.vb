@@ -92,6 +92,7 @@ Public Class frmEXEC_SCRIPT
         Dim caminhoSQL As String = ""
 
         ocorreu_erro_criacao = False
+        ocorreu_erro = False
 
         btnVER_RESULTADOS.Image = My.Resources.iJUST
 
@@ -124,6 +125,7 @@ Public Class frmEXEC_SCRIPT
         ' A missing script closes the dialog; the message box is skipped in silent mode.
         If Not Exists(caminhoSQL) Then
             If Not silencioso Then MsgBox(mSessao.TraduzPalavra("Arquivo de script não encontrado", False, False), MsgBoxStyle.Critical, Nothing)
+            If oper = TAcao.CriarBanco Then ocorreu_erro_criacao = True
             Me.Close()
             Exit Sub
         End If
@@ -157,7 +159,7 @@ Public Class frmEXEC_SCRIPT
             oper = TAcao.AtualizarBanco
             FazExecucao()
         End If
-        If Not primeira_acao_silenciosa And Not silencioso And Not IniciarExecucaoAutomatica Then
+        If Not primeira_acao_silenciosa And Not silencioso And Not IniciarExecucaoAutomatica And Not ocorreu_erro Then
             MsgBox(mSessao.TraduzPalavra("Processo concluído com êxito", False, False), MsgBoxStyle.Information, Nothing)
         Else
             primeira_acao_silenciosa = False
@@ -172,7 +174,7 @@ Public Class frmEXEC_SCRIPT
 
     Private Sub btnCANCELAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCANCELAR.Click
         btnCANCELAR.Enabled = False
-        btnINICIAR.Enabled = True
+        ocorreu_erro = True
         objConsultas.CancelaExecucaoScript()
         btnVER_RESULTADOS.Image = My.Resources.erro
         Application.DoEvents()
@@ -194,6 +196,7 @@ Public Class frmEXEC_SCRIPT
         FazExecucao()
         prbPROGRESSO.Style = ProgressBarStyle.Blocks
         prbPROGRESSO.MarqueeAnimationSpeed = 0
+        If Not btnCANCELAR.Enabled Then btnINICIAR.Enabled = True
         btnCANCELAR.Enabled = False
         btnVER_RESULTADOS.Enabled = True
     End Sub
