@@ -63,6 +63,7 @@ Public Class GerTarefas
     Private WithEvents objCOMU As ComunicacaoOffline
     Private WithEvents objDOWNLOAD As New Download
     Private servico_online As ServicosOnline
+    Private ReadOnly travaErro As New Object 'Serializa a gravação dos logs entre as threads
     ''' <summary>
     ''' These fields hold the values of the latest check so that the completion events, raised after
     ''' the task code has moved on, can log them.
@@ -101,8 +102,14 @@ Public Class GerTarefas
                 Next
 
             Catch ex As Exception
-                ' Exceptions restart the loop immediately, without the 10-second wait.
+                ' Exceptions restart the loop after the same 10-second wait.
                 GravaErro(ex)
+                For intI = 1 To 10
+                    Thread.Sleep(1000)
+                    If (fechando = True) Then
+                        Exit Sub
+                    End If
+                Next
             End Try
         End While
 
@@ -221,27 +228,31 @@ Public Class GerTarefas
         linha.AppendLine(ex.Source)
         linha.AppendLine(ex.StackTrace)
 
-        Dim Arquivo As StreamWriter
-        Arquivo = New StreamWriter(My.Application.Info.DirectoryPath & "\Log-Erros.txt", True)
-        Arquivo.WriteLine(linha)
+        SyncLock travaErro
+            Dim Arquivo As StreamWriter
+            Arquivo = New StreamWriter(My.Application.Info.DirectoryPath & "\Log-Erros.txt", True)
+            Arquivo.WriteLine(linha)
 
-        Arquivo.Close()
-        Arquivo.Dispose()
+            Arquivo.Close()
+            Arquivo.Dispose()
+        End SyncLock
     End Sub
 
     ''' <summary>
     ''' Appends one timestamped line to Log-tarefas.txt, opening and closing the file each time.
     ''' </summary>
     Private Sub GravaLog(ByVal texto As String)
-        Dim Arquivo As StreamWriter
-        Arquivo = New StreamWriter(My.Application.Info.DirectoryPath & "\Log-tarefas.txt", True)
+        SyncLock travaErro
+            Dim Arquivo As StreamWriter
+            Arquivo = New StreamWriter(My.Application.Info.DirectoryPath & "\Log-tarefas.txt", True)
 
-        Arquivo.Write(Now.ToString)
-        Arquivo.Write(" - ")
-        Arquivo.WriteLine(texto)
+            Arquivo.Write(Now.ToString)
+            Arquivo.Write(" - ")
+            Arquivo.WriteLine(texto)
 
-        Arquivo.Close()
-        Arquivo.Dispose()
+            Arquivo.Close()
+            Arquivo.Dispose()
+        End SyncLock
     End Sub
 
     'Tenta conexão com o banco 10 vezes, esperando 5 segundos entre cada uma
@@ -715,12 +726,12 @@ Public Class GerTarefas
 
                             Try
                                 ContasReceber.GerarContas()
+                                GravaLog("    Geração de Contas a Receber concluída com êxito.")
                             Catch ex As Exception
                                 ' Only the message goes to Log-tarefas.txt, not to Log-Erros.txt,
                                 ' and the pass continues with the next task.
                                 GravaLog(ex.Message)
                             End Try
-                            GravaLog("    Geração de Contas a Receber concluída com êxito.")
 
                         ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = 4) Then
                             Dim retorno As String = String.Empty
@@ -819,9 +830,19 @@ Public Class GerTarefas
                     End If
                 Next
             Catch ex As Exception
-                ' Any exception ends the current pass. The loop starts the next pass at once,
-                ' without the 30-second pause.
+                ' Any exception ends the current pass. The loop starts the next pass after the
+                ' same 30-second pause.
                 GravaErro(ex)
+                If (Not objCOMU Is Nothing) Then
+                    objCOMU.Dispose()
+                    objCOMU = Nothing
+                End If
+                For intI = 1 To 30
+                    Thread.Sleep(1000)
+                    If (fechando = True) Then
+                        Exit Sub
+                    End If
+                Next
             End Try
         End While
     End Sub
