@@ -151,6 +151,7 @@ Public Class Acessos
                 Else
                     Call Database.Insere_Campo("funcao_equipamento_id", DadosAcesso.FuncaoEquipID, 1)
                 End If
+                Call Database.Insere_Campo("periferico", CInt(DadosAcesso.Periferico), 1)
                 Call Database.Insere_Where("id", AcessoID, 1, "=")
                 Call Database.Atualiza()
                 If mSEMGERALOG = False Then
@@ -349,7 +350,7 @@ Final:
 
         ' Runs only after every check has passed. Example: a 60-character description with two
         ' leading spaces is trimmed to 58 characters and then cut to its first 50.
-        DadosAcesso.Descricao = DadosAcesso.Descricao.Trim
+        DadosAcesso.Descricao = If(DadosAcesso.Descricao, "").Trim
         If DadosAcesso.Descricao.Length > 50 Then
             DadosAcesso.Descricao = DadosAcesso.Descricao.Substring(0, 50)
         End If
