@@ -76,8 +76,9 @@ Public Class AvisosEmail
 
   ''' <summary>
   ''' Trims the texts in place through ByRef, so the caller gets trimmed values even when an error
-  ''' is returned. A text of only spaces counts as empty. A reminder is checked only when it is
-  ''' turned on, and the first failing check is returned.
+  ''' is returned. A text of only spaces counts as empty. Any text holding the "|" separator is
+  ''' rejected. The other checks of a reminder run only when it is turned on, and the first failing
+  ''' check is returned.
   ''' </summary>
   Public Function ChecaDados(ByRef cfg As stConfigAvisosEmail) As ResultadoGravacaoConfigs
     Dim db As DBA.IDBConnection = Comum.modPUBLICO.Cria_Database(_sessao)
@@ -85,6 +86,10 @@ Public Class AvisosEmail
     If Not String.IsNullOrEmpty(cfg.AtrasoPagtoTexto) Then cfg.AtrasoPagtoTexto = cfg.AtrasoPagtoTexto.Trim()
     If Not String.IsNullOrEmpty(cfg.SemAcessoAssunto) Then cfg.SemAcessoAssunto = cfg.SemAcessoAssunto.Trim()
     If Not String.IsNullOrEmpty(cfg.SemAcessoTexto) Then cfg.SemAcessoTexto = cfg.SemAcessoTexto.Trim()
+    If cfg.AtrasoPagtoAssunto IsNot Nothing AndAlso cfg.AtrasoPagtoAssunto.Contains("|") Then Return ResultadoGravacaoConfigs.AtrasoPagtoAssuntoCaracsInvalidos
+    If cfg.AtrasoPagtoTexto IsNot Nothing AndAlso cfg.AtrasoPagtoTexto.Contains("|") Then Return ResultadoGravacaoConfigs.AtrasoPagtoTextoCaracsInvalidos
+    If cfg.SemAcessoAssunto IsNot Nothing AndAlso cfg.SemAcessoAssunto.Contains("|") Then Return ResultadoGravacaoConfigs.SemAcessoAssuntoCaracsInvalidos
+    If cfg.SemAcessoTexto IsNot Nothing AndAlso cfg.SemAcessoTexto.Contains("|") Then Return ResultadoGravacaoConfigs.SemAcessoTextoCaracsInvalidos
     If cfg.EnviarAtrasoPagto Then
       If String.IsNullOrEmpty(cfg.AtrasoPagtoAssunto) Then Return ResultadoGravacaoConfigs.AtrasoPagtoAssuntoVazio
       If db.AntiSQLIn(cfg.AtrasoPagtoAssunto) Then Return ResultadoGravacaoConfigs.AtrasoPagtoAssuntoCaracsInvalidos
