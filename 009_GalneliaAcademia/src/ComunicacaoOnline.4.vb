@@ -313,7 +313,7 @@ Partial Public Class ComunicacaoOnline
         ' window and the pair is entry then exit, or exit then entry. Other pairs skip the
         ' test.
         If stHorarioItem.TMinimoSentido <> HorariosItens.TSentidoTempoMinimo.QualquerSentido And RestParaTeste = True Then
-            If HoraSegundos(stAcesso.Hora) >= stHorarioItem.Inicio And HoraSegundos(stAcesso.Hora) <= stHorarioItem.Fim Then
+            If xHoraBase >= stHorarioItem.Inicio And xHoraBase <= stHorarioItem.Fim Then
                 RestString = True
             Else
                 RestString = False
