@@ -174,9 +174,11 @@ Partial Public Class ComunicacaoOnline
         ' The timer stays off while templates load, so a slow load cannot overlap the next tick.
         tmrDIGITAIS.Enabled = False
 
-        CarregarDigitais()
-
-        tmrDIGITAIS.Enabled = True
+        Try
+            CarregarDigitais()
+        Finally
+            tmrDIGITAIS.Enabled = True
+        End Try
     End Sub
 
     Private Sub tmrTESTA_CONEXAO_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles tmrTESTA_CONEXAO.Elapsed
@@ -402,7 +404,7 @@ Partial Public Class ComunicacaoOnline
             objWHamster = New Kernel7x.HamsterClass
 
             rsTmp = cConsultas.RetornaTabela("SELECT d.matricula_digital, d.template, d.master, d.id " & _
-                                        strTmp.ToString & " and d.ID > " & CStr(Dig_UltimoID), 0, False)
+                                        strTmp.ToString & " and d.ID > " & CStr(Dig_UltimoID) & " order by d.id", 0, False)
             Dim byteTemplate() As Byte
             Dim x, y As Integer
             For x = 0 To rsTmp.Rows.Count - 1
