@@ -207,6 +207,7 @@ Partial Public Class ComunicacaoOnline
         Dim id_kernel As Galnelia.Comum.Henry7x = Nothing
         Dim classONLOFF As ComunicacaoOffline = Nothing
         Dim intFULL As Integer
+        Dim intINDPARADO As Integer = -1
 
         Try
             id_kernel = New Galnelia.Comum.Henry7x(minhaSESSAO)
@@ -228,6 +229,7 @@ Partial Public Class ComunicacaoOnline
 
                 ' para a comunicacao online antes de abrir canal offline
                 Call Me.Finalizar(lstEQUIPAMENTOS(intINDICE).ID)
+                intINDPARADO = intINDICE
 
                 ' ##############################################################
                 ' ################### COLETA REGISTROS OFFLINE #################
@@ -252,9 +254,17 @@ Partial Public Class ComunicacaoOnline
 
             id_kernel = Nothing
 
+            intINDPARADO = -1
             Call Me.Iniciar(lstEQUIPAMENTOS(intINDICE).ID)
         Catch ex As Exception
             RaiseEvent GerouException(ex)
+            If intINDPARADO >= 0 Then
+                Try
+                    Call Me.Iniciar(lstEQUIPAMENTOS(intINDPARADO).ID)
+                Catch ex2 As Exception
+                    RaiseEvent GerouException(ex2)
+                End Try
+            End If
         End Try
     End Sub
 
