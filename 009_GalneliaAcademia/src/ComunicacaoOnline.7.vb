@@ -876,7 +876,9 @@ Pule_Processamento:
 
             Next
 
-            ' A position past the end of arrCONFIGS has no stored state to update.
+            ' An ID missing from the equipment list, or a position past the end of arrCONFIGS, has
+            ' no stored state to update.
+            If i = lstEQUIPAMENTOS.Count Then Exit Sub
             If minhaPosicao >= arrCONFIGS.Length Then Exit Sub
 
             arrCONFIGS(minhaPosicao).Conectado = Conectado
