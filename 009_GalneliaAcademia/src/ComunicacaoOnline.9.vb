@@ -88,7 +88,7 @@ Partial Public Class ComunicacaoOnline
     ''' disconnecting.
     ''' </summary>
     Private Sub objPRIMME_MudouEstadoOnline(Conectado As Boolean, EquipamentoID As Integer)
-        Dim indice As Integer
+        Dim indice As Integer = -1
         Dim sStatus As String
 
         Try
@@ -111,7 +111,7 @@ Partial Public Class ComunicacaoOnline
             Next
 
             'Não achou o Equipamento
-            If indice >= arrCONFIGS.Length Then Exit Sub
+            If indice = -1 OrElse indice >= arrCONFIGS.Length Then Exit Sub
 
             arrCONFIGS(indice).Conectado = Conectado
             Dim cPROC As New Processos(minhaSESSAO)
@@ -200,7 +200,7 @@ Partial Public Class ComunicacaoOnline
     ''' </summary>
     Private Sub objPROVEU_MudouEstadoOnline(ByVal Conectado As Boolean, EquipamentoId As Integer) Handles objPROVEU.MudouEstadoOnline
         Dim sStatus As String
-        Dim indiceEquip As Integer
+        Dim indiceEquip As Integer = -1
 
         Try
             If Conectado Then
@@ -217,8 +217,8 @@ Partial Public Class ComunicacaoOnline
                 End If
             Next
 
-            ' This guard only rejects a position beyond the end of arrCONFIGS.
-            If indiceEquip >= arrCONFIGS.Length Then Exit Sub
+            ' This guard rejects an equipment that was not found and a position beyond the end of arrCONFIGS.
+            If indiceEquip = -1 OrElse indiceEquip >= arrCONFIGS.Length Then Exit Sub
             arrCONFIGS(indiceEquip).Conectado = Conectado
 
             Dim cPROC As New Processos(minhaSESSAO)
@@ -245,7 +245,7 @@ Partial Public Class ComunicacaoOnline
     ''' </summary>
     Private Sub objPROVEU_RegistroOnline(indiceProveu As Integer, idEquipamento As Integer, numeroCracha As String, periferico As TiposPerifericos, operacao As ProveuAcesso.TipoSentidoProveu, dataHora As String, crachaMestre As String) Handles objPROVEU.RegistroOnline
         Dim clResultado As ProveuAcesso.TipoAcaoAcesso
-        Dim indiceEquip As Integer
+        Dim indiceEquip As Integer = -1
         Dim crpRES As stuRESPOSTA_ONLINE
 
         ' The fallback answer is set before the Try block, so the device still gets "Sem resposta
@@ -266,7 +266,7 @@ Partial Public Class ComunicacaoOnline
             Next
 
             'Não achou o Equipamento
-            If indiceEquip >= lstEQUIPAMENTOS.Count Then
+            If indiceEquip = -1 Then
                 Exit Sub
             End If
 
