@@ -10,11 +10,14 @@ Partial Public Class ComunicacaoOnline
     ''' </summary>
     Private Sub objHENRY6x_ExistemRegistrosOff(ByVal DadosEquip As stuEQUIPAMENTO)
 
+        Dim parado As Boolean = False
+
         Try
 
             Dim coffline As New ComunicacaoOffline(minhaSESSAO)
             ' halt em coleta online 
             Finalizar(DadosEquip.ID)
+            parado = True
 
             log_comu.SalvarLinha(TipoPacoteRegistro.Evento, $"{minhaSESSAO.TraduzPalavra("Inicia coleta registros offline")} - {minhaSESSAO.TraduzPalavra("Equipamento")} ID:{DadosEquip.ID.ToString("00000")}")
 
@@ -30,9 +33,11 @@ Partial Public Class ComunicacaoOnline
 
             ' libera para coleta online
             Iniciar(DadosEquip.ID)
+            parado = False
 
         Catch ex As Exception
             RaiseEvent GerouException(ex)
+            If parado Then Iniciar(DadosEquip.ID)
         End Try
 
     End Sub
@@ -42,7 +47,7 @@ Partial Public Class ComunicacaoOnline
     ''' </summary>
     Private Sub objHENRY6x_MudouEstado(ByVal Equip As stuEQUIPAMENTO, ByVal Conectado As Boolean)
 
-        Dim IndexCONFIG As Integer
+        Dim IndexCONFIG As Integer = -1
         Dim X As Integer
         Dim msgStatusComunicacao As String
         Dim p As Processos
@@ -67,7 +72,7 @@ Partial Public Class ComunicacaoOnline
 
             ' arrCONFIGS follows lstEQUIPAMENTOS order and can be rebuilt, so an index past its
             ' end ends the handler.
-            If IndexCONFIG >= arrCONFIGS.Length Then Exit Sub
+            If IndexCONFIG < 0 OrElse IndexCONFIG >= arrCONFIGS.Length Then Exit Sub
             '-------------------------------------------------------------
             arrCONFIGS(IndexCONFIG).Conectado = Conectado
 
