@@ -37,7 +37,7 @@ Partial Public Class ComunicacaoOnline
     Private Sub objTEC_MudouEstadoComunicacao(ByVal Conectado As Boolean, ByVal IDEquipamento As Integer)
 
         Dim CB As Integer
-        Dim IndexCONFIG As Integer
+        Dim IndexCONFIG As Integer = -1
         Dim X As Integer
         Dim strConec As String
         Dim p As Processos
@@ -58,7 +58,7 @@ Partial Public Class ComunicacaoOnline
 
             ' arrCONFIGS follows lstEQUIPAMENTOS order and can be rebuilt, so an index past its
             ' end ends the handler.
-            If IndexCONFIG >= arrCONFIGS.Length Then Exit Sub
+            If IndexCONFIG < 0 OrElse IndexCONFIG >= arrCONFIGS.Length Then Exit Sub
             '-------------------------------------------------------------
 
             For CB = 0 To objTEC.Count - 1
@@ -108,6 +108,7 @@ Partial Public Class ComunicacaoOnline
                 ' Marks the equipment as busy for the monitor while offline records are being
                 ' collected.
                 arrCONFIGS(IndexCONFIG).Processando = True
+                Try
 
                 coffline.NaoAlterarComunicacaoOnline(True)
 
@@ -130,7 +131,9 @@ Partial Public Class ComunicacaoOnline
                 End With
 
 
-                arrCONFIGS(IndexCONFIG).Processando = False
+                Finally
+                    arrCONFIGS(IndexCONFIG).Processando = False
+                End Try
             End If
             '--------------------------------------------------------------------------------------
 
