@@ -117,16 +117,16 @@ Partial Public Class ComunicacaoOnline
         ' 255 is the same function value written to the log line above.
         respOnline = ProcessaAcessoOnline(DadosRecebidos.Matricula, DadosRecebidos.Equipamento_id, DadosRecebidos.EhSaida, 255, False, Nothing, DadosRecebidos.Periferico, False)
 
-        ' Replies using the device code, not the equipment ID used for the decision.
-        Me.objTRIX.EnviarRespostaOnline(respOnline, CByte(DadosRecebidos.Equipamento_codigo))
-
-        ' The default of 3 is applied after the reply was sent, so it only affects the log line
-        ' and the device receives the original value.
+        ' The default of 3 is applied before the reply is sent, so the device and the log line
+        ' receive the same value.
         If respOnline.TempoMensagem = 0 Then
             respOnline.TempoMensagem = 3
         End If
 
-        strMsgLog = String.Format($"{minhaSESSAO.TraduzPalavra("Equipamento")} ID:{DadosRecebidos.Equipamento_codigo} {respOnline.Mensagem} {respOnline.TempoMensagem}")
+        ' Replies using the device code, not the equipment ID used for the decision.
+        Me.objTRIX.EnviarRespostaOnline(respOnline, CByte(DadosRecebidos.Equipamento_codigo))
+
+        strMsgLog = $"{minhaSESSAO.TraduzPalavra("Equipamento")} ID:{DadosRecebidos.Equipamento_codigo} {respOnline.Mensagem} {respOnline.TempoMensagem}"
 
 
         log_comu.SalvarLinha(TipoPacoteRegistro.Enviados, strMsgLog)
