@@ -159,7 +159,7 @@ Partial Public Class ComunicacaoOnline
         cOFF.objTOPDATA_ONLINE = objTOPDATA
         cOFF.objHENRY7X_ONLINE = RetornaInstanciaHenry7xComunicacaoServidor(IDEquipamento)
         cOFF.objPROVEU_ONLINE = objPROVEU
-        Return cOFF.EnviarPessoas(IDEquipamento, SomenteSemDigital, IgnorarBloqueados, True)
+        Return cOFF.EnviarPessoas(IDEquipamento, SomenteSemDigital, IgnorarBloqueados, True, SomenteMasters)
     End Function
 
     Public Function RecebeDigitais(ByVal IDEquipamento As Integer, ByRef Lista As Comum.DataTableListaDigitais) As Comum.stuRESPOSTA_OFFLINE Implements Galnelia.Comum.IWCFServicoOnline.RecebeDigitais
@@ -287,13 +287,15 @@ Partial Public Class ComunicacaoOnline
                             If .Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                                 ' Exit For right after RemoveAt keeps the shifted indexes from
                                 ' being visited. At most one entry per ID is removed.
-                                For i As Integer = 0 To objPRIMME.Count - 1
-                                    If objPRIMME(i).DadosEquipamentoOnline.ID = .ID Then
-                                        objPRIMME(i).FinalizaOnline()
-                                        objPRIMME.RemoveAt(i)
-                                        Exit For
-                                    End If
-                                Next
+                                SyncLock objPRIMME
+                                    For i As Integer = 0 To objPRIMME.Count - 1
+                                        If objPRIMME(i).DadosEquipamentoOnline.ID = .ID Then
+                                            objPRIMME(i).FinalizaOnline()
+                                            objPRIMME.RemoveAt(i)
+                                            Exit For
+                                        End If
+                                    Next
+                                End SyncLock
                                 arrCONFIGS(instancia_thread).Conectado = False
                                 arrCONFIGS(instancia_thread).TentouConectar = False
                             ElseIf .VersaoEpron = 7 Then
@@ -322,13 +324,15 @@ Partial Public Class ComunicacaoOnline
                                 arrCONFIGS(instancia_thread).Conectado = False
                                 arrCONFIGS(instancia_thread).TentouConectar = False
                             ElseIf .VersaoEpron = 6 Then
-                                For i As Integer = 0 To objHENRY6x.Count - 1
-                                    If objHENRY6x(i).EquipamentoID = .ID Then
-                                        objHENRY6x(i).PararPoolingOnline()
-                                        objHENRY6x.RemoveAt(i)
-                                        Exit For
-                                    End If
-                                Next
+                                SyncLock objHENRY6x
+                                    For i As Integer = 0 To objHENRY6x.Count - 1
+                                        If objHENRY6x(i).EquipamentoID = .ID Then
+                                            objHENRY6x(i).PararPoolingOnline()
+                                            objHENRY6x.RemoveAt(i)
+                                            Exit For
+                                        End If
+                                    Next
+                                End SyncLock
                                 arrCONFIGS(instancia_thread).Conectado = False
                                 arrCONFIGS(instancia_thread).TentouConectar = False
                             End If
@@ -343,23 +347,27 @@ Partial Public Class ComunicacaoOnline
                             arrCONFIGS(instancia_thread).Conectado = False
                             arrCONFIGS(instancia_thread).TentouConectar = False
                         ElseIf marca.ToUpper = "DIGICON" Then
-                            For i As Integer = 0 To objMCANET.Count - 1
-                                If objMCANET(i).EquipamentoID = .ID Then
-                                    objMCANET(i).FinalizaOnline()
-                                    objMCANET.RemoveAt(i)
-                                    Exit For
-                                End If
-                            Next
+                            SyncLock objMCANET
+                                For i As Integer = 0 To objMCANET.Count - 1
+                                    If objMCANET(i).EquipamentoID = .ID Then
+                                        objMCANET(i).FinalizaOnline()
+                                        objMCANET.RemoveAt(i)
+                                        Exit For
+                                    End If
+                                Next
+                            End SyncLock
                             arrCONFIGS(instancia_thread).Conectado = False
                             arrCONFIGS(instancia_thread).TentouConectar = False
                         ElseIf marca.ToUpper = "TECNIBRA" Then
-                            For i As Integer = 0 To objTEC.Count - 1
-                                If objTEC(i).EquipamentoID = .ID Then
-                                    objTEC(i).Desconectar()
-                                    objTEC.RemoveAt(i)
-                                    Exit For
-                                End If
-                            Next
+                            SyncLock objTEC
+                                For i As Integer = 0 To objTEC.Count - 1
+                                    If objTEC(i).EquipamentoID = .ID Then
+                                        objTEC(i).Desconectar()
+                                        objTEC.RemoveAt(i)
+                                        Exit For
+                                    End If
+                                Next
+                            End SyncLock
 
                         ElseIf marca.ToUpper = "TRIX" Then
                             arrCONFIGS(instancia_thread).Conectado = False
@@ -374,24 +382,28 @@ Partial Public Class ComunicacaoOnline
                         ElseIf marca.ToUpper = "IR/Schlage".ToUpper Then
                             arrCONFIGS(instancia_thread).Conectado = False
                             arrCONFIGS(instancia_thread).TentouConectar = False
-                            For i As Integer = 0 To objIR.Count - 1
-                                If objIR(i).EquipamentoID = .ID Then
-                                    objIR(i).PararPooling()
-                                    objIR(i).Dispose()
-                                    objIR.RemoveAt(i)
-                                    Exit For
-                                End If
-                            Next
+                            SyncLock objIR
+                                For i As Integer = 0 To objIR.Count - 1
+                                    If objIR(i).EquipamentoID = .ID Then
+                                        objIR(i).PararPooling()
+                                        objIR(i).Dispose()
+                                        objIR.RemoveAt(i)
+                                        Exit For
+                                    End If
+                                Next
+                            End SyncLock
                         ElseIf marca.ToUpper = "MAXTEL" Then
                             arrCONFIGS(instancia_thread).Conectado = False
                             arrCONFIGS(instancia_thread).TentouConectar = False
-                            For i As Integer = 0 To objMAXTEL.Count - 1
-                                If objMAXTEL(i).EquipamentoID = .ID Then
-                                    objMAXTEL(i).PararOnline()
-                                    objMAXTEL.RemoveAt(i)
-                                    Exit For
-                                End If
-                            Next
+                            SyncLock objMAXTEL
+                                For i As Integer = 0 To objMAXTEL.Count - 1
+                                    If objMAXTEL(i).EquipamentoID = .ID Then
+                                        objMAXTEL(i).PararOnline()
+                                        objMAXTEL.RemoveAt(i)
+                                        Exit For
+                                    End If
+                                Next
+                            End SyncLock
 
                         ElseIf marca.ToUpper = "PROVEU" Then
                             'OS EQUIPAMENTOS SÃO FECHADOS PELO OBJETO GENÉRICO
