@@ -626,7 +626,7 @@ Public Class ConfigEtiquetas
               Case TCampoEtiqueta.TextoFixo
                 ' The fixed text is built into the expression at design time. It is shown only
                 ' on rows where nao_vazio is True.
-                Etiqueta.Text = "{IIf(datatable.nao_vazio, """ & Item.Texto & """, Nothing)}"
+                Etiqueta.Text = "{IIf(datatable.nao_vazio, """ & If(Item.Texto, "").Replace("""", """""") & """, Nothing)}"
               Case TCampoEtiqueta.Endereco
                 Etiqueta.Text = "{datatable.endereco}"
               Case TCampoEtiqueta.Bairro
@@ -805,7 +805,7 @@ Public Class ConfigEtiquetas
     If Item.TipoCampo = ConfigEtiquetas.TCampoEtiqueta.CodigoDeBarras Then
       Item.QuantidadeDigitos = CByte(Config)
     Else
-      Dim PartesConfig As String() = Config.Split("|"c)
+      Dim PartesConfig As String() = Config.Split(New Char() {"|"c}, 8)
       Item.CorFonte = Color.FromArgb(CInt(PartesConfig(0)))
       Dim Estilos As FontStyle = FontStyle.Regular
       ' Boolean.ToString writes True or False, so the comparison is made on upper case.
