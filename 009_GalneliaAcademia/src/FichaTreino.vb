@@ -327,7 +327,7 @@ Public Class FichaTreino
         If xDB.AntiSQLIn(Dados.Observacoes) Then Return ResultadoGravacaoFichaTreino.ObservacaoCaracteresInvalidos
 
         '----- Ficha já existe para a pessoa, data e ciclo
-        If xDB.TemRegistros("select id from fichas_treino where data = " & xDB.DataSQL(Dados.Data) & " and ciclo = '" & Dados.Ciclo.ToString.Replace("'", "''") & "' and pessoa_id = " & Dados.PessoaID.ToString & " and id <> " & Dados.ID.ToString) Then
+        If xDB.TemRegistros("select id from fichas_treino where data = " & xDB.DataSQL(Dados.Data) & " and ciclo = '" & If(Dados.Ciclo, "").Replace("'", "''") & "' and pessoa_id = " & Dados.PessoaID.ToString & " and id <> " & Dados.ID.ToString) Then
             Return ResultadoGravacaoFichaTreino.DataJaExiste
         End If
 
