@@ -280,7 +280,8 @@ Public Class ImportacaoPessoas
         Loop
 
         ' This rewinds for the import pass, which starts again at the first line.
-        ArquivoReader.BaseStream.Seek(0, SeekOrigin.Begin)
+        ArquivoReader.Close()
+        ArquivoReader = New StreamReader(NomeArquivo)
 
         'Importa as linhas comvertendo para o formato Pessoas.stuPESSOA-----
         linha_contador = 0
@@ -296,6 +297,7 @@ Public Class ImportacaoPessoas
                     RaiseEvent Processo(0, 1, minhaSESSAO.TraduzPalavra("Cancelado", False, False))
                     Resposta.Rejeitados = Nothing
                     Resposta.Resposta = TipoResposta.ImportacaoCancelada
+                    ArquivoReader.Close()
                     Return Resposta
                 End If
                 'LÊ LINHA -----
@@ -601,7 +603,9 @@ Public Class ImportacaoPessoas
                                 ' A path that does not exist is skipped silently. A file that
                                 ' exists but is not a valid image throws and aborts the import.
                                 If File.Exists(Importa_Foto) Then
-                                    iPessoa.SalvaFoto(lPessoaResp.ID, 1, Image.FromFile(Importa_Foto))
+                                    Using imgFoto As Image = Image.FromFile(Importa_Foto)
+                                        iPessoa.SalvaFoto(lPessoaResp.ID, 1, imgFoto)
+                                    End Using
                                 End If
                             End If
                     End Select
@@ -619,11 +623,12 @@ Public Class ImportacaoPessoas
             ' Nothing, so the reasons collected so far are dropped.
             GravaErro(minhaSESSAO, ex)
             Resposta.Resposta = TipoResposta.ErroinesperadoDuranteImportacao
+            ArquivoReader.Close()
             Resposta.Rejeitados = Nothing
             Return Resposta
         End Try
 
-        ' The reader and layout table are released here only on normal completion.
+        ' The layout table is released here only on normal completion; the reader is also closed on cancellation and error.
         ArquivoReader.Close()
         ArquivoReader.Dispose()
         campos.Dispose()
@@ -758,7 +763,10 @@ Public Class ImportacaoPessoas
         ClassificacaoPreenchimento = Nothing
         Resposta = 0
         If ClassificacaoNome = "" Then
-            Using dttClassificacoes As DataTable = seleciona.RetornaTabela("select id from classificacoes where descricao = '(Desconhecida)'", 0, False)
+            Dim dbClassif As IDBConnection = Galnelia.Comum.Cria_Database(minhaSESSAO)
+            dbClassif.PreparaSelectComando("select id from classificacoes where descricao = @descricao", 0)
+            dbClassif.Insere_Parametro("@descricao", "(" & minhaSESSAO.TraduzPalavra("Desconhecida", False, False) & ")", TiposCampos.Texto)
+            Using dttClassificacoes As DataTable = dbClassif.RetornaSelectComando()
                 If dttClassificacoes.Rows.Count > 0 Then
                     Resposta = dttClassificacoes.Rows(0).Item("id")
                 Else
