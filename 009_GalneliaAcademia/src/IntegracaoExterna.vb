@@ -364,7 +364,9 @@ Public Class IntegracaoExterna
                     ' The foto column holds a file path, read on the machine running this import.
                     ' A path that does not exist is skipped without recording any error.
                     If System.IO.File.Exists(dr("foto").ToString) Then
-                        bll.SalvaFoto(reg.ID, 1, System.Drawing.Image.FromFile(dr("foto").ToString))
+                        Using imgFoto As System.Drawing.Image = System.Drawing.Image.FromFile(dr("foto").ToString)
+                            bll.SalvaFoto(reg.ID, 1, imgFoto)
+                        End Using
                     End If
                 End If
         End Select
