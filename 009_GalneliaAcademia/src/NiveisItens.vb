@@ -60,7 +60,7 @@ Public Class NiveisItens
             End If
 
             If rsp = ResultadoGravacaoItensNivelDeAcesso.OK Then
-                xDB.Inicia_Insert("niveis_itens")
+                xDB.Inicia_Update("niveis_itens")
                 xDB.Insere_Campo("nivel_id", DadosItensNiveis.NivelID, TiposCampos.INTEIRO)
                 xDB.Insere_Campo("equipamento_id", DadosItensNiveis.EquipamentoID, TiposCampos.INTEIRO)
                 If DadosItensNiveis.HorarioID = 0 Then
