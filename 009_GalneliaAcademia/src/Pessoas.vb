@@ -997,7 +997,11 @@ Public Class Pessoas
         End If
         xDB.Inicia_Update("pessoas")
         xDB.Insere_Where("id", idPessoa, TiposCampos.Inteiro)
-        xDB.Insere_Campo("ult_ficha_treino_impressa", idFichaTreino, TiposCampos.Inteiro)
+        If idFichaTreino = 0 Then
+            xDB.Insere_Campo("ult_ficha_treino_impressa", DBNull.Value, TiposCampos.Inteiro)
+        Else
+            xDB.Insere_Campo("ult_ficha_treino_impressa", idFichaTreino, TiposCampos.Inteiro)
+        End If
         xDB.Atualiza()
     End Sub
     ' ====================================================================================================
@@ -1007,6 +1011,7 @@ Public Class Pessoas
         Dim xDB As IDBConnection = Cria_Database(minhaSESSAO)
         Dim dtt As DataTable = xDB.RetornaTabela("SELECT id, ciclo FROM fichas_treino WHERE pessoa_id = " & idPessoa & " and vencida = " & xDB.BooleanSQL(False) & " order by ciclo")
         Dim i As Integer
+        If dtt.Rows.Count = 0 Then Return 0
         If Ciclo = "" Then
             Return CInt(dtt.Rows(0)("id"))
         End If
@@ -1173,6 +1178,7 @@ Public Class Pessoas
                 End If
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     ' ====================================================================================================
@@ -1222,7 +1228,9 @@ Public Class Pessoas
                 RetorneiCode = ResultadoGravacaoPessoa.PerigoDigitaisCadastradas
             End If
 
-            If NovoNumero <> "" Then
+            If NovoNumero <> "" And Tipo = TiposNumero.NFolha Then
+                If ExisteValorPessoa(xDB, "n_folha", NovoNumero, PessoaID) = True Then RetorneiCode = ResultadoGravacaoPessoa.NFolhaJaExistente
+            ElseIf NovoNumero <> "" Then
                 If ExisteValorPessoa(xDB, "n_identificador", NovoNumero, PessoaID) = True Then
                     ' ---------------------------------------
                     ' Erro de Duplicidade
@@ -1381,7 +1389,7 @@ Public Class Pessoas
         xDB.Insere_Campo("horario_id", HorarioID, TiposCampos.Inteiro)
         xDB.Insere_Campo("funcao_id", FuncaoID, TiposCampos.Inteiro)
         Retorno = xDB.Atualiza()
-        If Retorno = 0 Then RetorneiOK = True
+        If Retorno <> 0 Then RetorneiOK = True
         ' ---------------------------------------
         Return RetorneiOK
     End Function
@@ -1394,7 +1402,7 @@ Public Class Pessoas
         xDB.Inicia_Delete("pessoas_hor_funcoes")
         xDB.Insere_Where("pessoa_id", PessoaID, TiposCampos.Inteiro)
         Retorno = xDB.Atualiza()
-        If Retorno = 0 Then RetorneiOK = True
+        If Retorno <> 0 Then RetorneiOK = True
         ' ---------------------------------------
         Return RetorneiOK
     End Function
@@ -1407,7 +1415,7 @@ Public Class Pessoas
         xDB.Insere_Where("pessoa_id", PessoaID, TiposCampos.Inteiro)
         xDB.Insere_Where("funcao_id", FuncaoID, TiposCampos.Inteiro)
         Retorno = xDB.Atualiza
-        If Retorno = 0 Then RetorneiOK = True
+        If Retorno <> 0 Then RetorneiOK = True
         ' ---------------------------------------
         Return RetorneiOK
     End Function
