@@ -479,9 +479,9 @@ Public Class Processos
         DB.Insere_Campo("topo", DadoItem.Topo, TiposCampos.Inteiro)
         intAfetados = DB.Atualiza()
 
-        If intAfetados = 0 Then Return True
+        If intAfetados = 0 Then Return False
 
-        Return False
+        Return True
 
     End Function
 
@@ -928,6 +928,8 @@ Public Class Processos
                             Try : IO.File.Delete(arq(0)) : Catch ex As Exception : End Try
 
                         End If
+
+                        If Not img Is Nothing Then img.Dispose()
 
                     Case TiposAcoes.AcionarRele
 
