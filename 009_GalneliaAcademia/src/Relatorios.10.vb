@@ -151,20 +151,14 @@ Partial Public Class Relatorios
                 wh.Append(tb.DataSQL(DateTime.Parse(Dados.validade_fim)))
             End If
 
-            ' Day and month are compared separately. For example, 10/03 to 20/05 keeps only days
-            ' 10 to 20 of months 3 to 5.
+            ' Day and month are compared together as month * 100 + day. For example, 10/03 to
+            ' 20/05 keeps every birthday from 10 March through 20 May.
             If Dados.aniversario_ini <> "__/__" And Dados.aniversario_fim <> "__/__" Then
-                wh.Append(" and day(p.nascimento) >= ")
-                wh.Append(CInt(Val(Dados.aniversario_ini.Substring(0, 2))))
+                wh.Append(" and month(p.nascimento) * 100 + day(p.nascimento) >= ")
+                wh.Append(CInt(Val(Dados.aniversario_ini.Substring(3, 2))) * 100 + CInt(Val(Dados.aniversario_ini.Substring(0, 2))))
 
-                wh.Append(" and month(p.nascimento) >= ")
-                wh.Append(CInt(Val(Dados.aniversario_ini.Substring(3, 2))))
-
-                wh.Append(" and day(p.nascimento) <= ")
-                wh.Append(CInt(Val(Dados.aniversario_fim.Substring(0, 2))))
-
-                wh.Append(" and month(p.nascimento) <= ")
-                wh.Append(CInt(Val(Dados.aniversario_fim.Substring(3, 2))))
+                wh.Append(" and month(p.nascimento) * 100 + day(p.nascimento) <= ")
+                wh.Append(CInt(Val(Dados.aniversario_fim.Substring(3, 2))) * 100 + CInt(Val(Dados.aniversario_fim.Substring(0, 2))))
             End If
 
             If Dados.inclusao_inicio <> "__/__/____" And Dados.inclusao_fim <> "__/__/____" Then
