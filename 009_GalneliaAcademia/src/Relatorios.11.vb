@@ -179,7 +179,7 @@ Partial Public Class Relatorios
         DadosRelatorio.Subtitulo = subTitulo.ToString
 
         ' The balance of the last row processed is returned through the ByRef parameter.
-        UltimoSaldo = saldo
+        UltimoSaldo = CDbl(dt.Rows(dt.Rows.Count - 1).Item("saldo"))
 
         Return DadosRelatorio
     End Function
@@ -194,10 +194,10 @@ Partial Public Class Relatorios
         dados.DT.Columns.Remove("saida")
 
         ' Fills each calendar day without its own row with the balance of the nearest earlier row,
-        ' so the chart gets one point per day. The day equal to DataFim is not covered by this
-        ' loop. Example: rows for the 1st (500) and the 4th (700) give inserted rows for the 2nd
+        ' so the chart gets one point per day. The day equal to DataFim is covered by this
+        ' loop too. Example: rows for the 1st (500) and the 4th (700) give inserted rows for the 2nd
         ' and 3rd, both 500.
-        For i As Integer = 0 To DataFim.Subtract(DataIni).Days - 1
+        For i As Integer = 0 To DataFim.Subtract(DataIni).Days
             idx = -1
             saldo = 0
             For j As Integer = 0 To dados.DT.Rows.Count - 1
@@ -531,14 +531,15 @@ Partial Public Class Relatorios
         End Select
 
         strSQL.Append("select pessoas.nome, pessoas.email, pessoas.nascimento as nasc, pessoas.empresa_id ")
-        strSQL.Append("from pessoas, classificacoes, empresas, horarios, niveis ")
-        If (Dados.placa.Trim.Length > 0) Then
-            strSQL.Append(", veiculos, pessoas_veiculos ")
-        End If
+        strSQL.Append("from pessoas ")
         If Dados.TurmaID > 0 Then
             strSQL.Append("inner join pessoas_turmas on pessoas_turmas.pessoa_id = pessoas.id ")
             strSQL.Append(" and pessoas_turmas.turma_id = ")
             strSQL.Append(Dados.TurmaID.ToString)
+        End If
+        strSQL.Append(", classificacoes, empresas, horarios, niveis ")
+        If (Dados.placa.Trim.Length > 0) Then
+            strSQL.Append(", veiculos, pessoas_veiculos ")
         End If
         strSQL.Append(" WHERE pessoas.classificacao_id = classificacoes.id AND pessoas.empresa_id = empresas.id ")
         ' People in state Desligado are always excluded, so asking for that situation returns
