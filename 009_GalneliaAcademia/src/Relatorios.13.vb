@@ -295,9 +295,11 @@ Partial Public Class Relatorios
             End If
 
             ' Every condition was added with a leading " AND " (5 characters); Substring(5) drops
-            ' the first one, e.g. " AND p.id = 7" becomes "p.id = 7". At least one filter is
-            ' expected, since Substring(5) on an empty string throws.
-            .Append(" WHERE " + Where.ToString().Substring(5))
+            ' the first one, e.g. " AND p.id = 7" becomes "p.id = 7". With no filter set, no
+            ' WHERE clause is added and every cheque is listed.
+            If Where.Length > 0 Then
+                .Append(" WHERE " + Where.ToString().Substring(5))
+            End If
         End With
 
         Retorno.DT = Consulta.RetornaTabela(SQL.ToString(), 0, False)
