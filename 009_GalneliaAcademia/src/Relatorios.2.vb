@@ -17,6 +17,8 @@ Partial Public Class Relatorios
         ' An idPessoa of 0 skips the alternate-print update for the member.
         If idPessoa <> 0 Then
             minhaPESSOA.AlteraFichasTreinoImpressaoAlternado(idPessoa, IDFichaTreino)
+            ' A person with no unexpired sheet has nothing to print.
+            If IDFichaTreino = 0 Then Exit Sub
         End If
 
         dadosRel = relatorio.DtRelFichaTreino(IDFichaTreino)
@@ -95,6 +97,7 @@ Partial Public Class Relatorios
 
                         RawPrinterHelper.EndDocPrinter(hPrinter)
                     End If
+                    RawPrinterHelper.ClosePrinter(hPrinter)
                 End If
             Next
 
@@ -116,14 +119,15 @@ Partial Public Class Relatorios
         sql.Append(" e.nome as empresa_nome, e.id as empresa_id,")
         sql.Append(" ex.nome as exercicio")
         sql.Append(" FROM fichas_treino ft")
-        sql.Append(" INNER JOIN fichas_treino_itens fti on fti.ficha_treino_id = ft.id")
+        sql.Append(" LEFT JOIN fichas_treino_itens fti on fti.ficha_treino_id = ft.id")
         sql.Append(" INNER JOIN pessoas aluno on aluno.id = ft.pessoa_id")
-        ' LEFT JOIN keeps sheets without an instructor, with instrutor left null. The inner joins
-        ' drop items whose exercise, member or company row is missing.
+        ' LEFT JOIN keeps sheets without an instructor, with instrutor left null. Items whose
+        ' exercise, member or company row is missing are dropped.
         sql.Append(" LEFT JOIN pessoas instrutor on instrutor.id = ft.instrutor_id")
         sql.Append(" INNER JOIN empresas e on e.id = aluno.empresa_id")
-        sql.Append(" INNER JOIN exercicios ex on ex.id = fti.exercicio_id")
+        sql.Append(" LEFT JOIN exercicios ex on ex.id = fti.exercicio_id")
         sql.Append(" WHERE ft.id = " + FichaTreinoID.ToString)
+        sql.Append(" AND (fti.ficha_treino_id IS NULL OR ex.id IS NOT NULL)")
         ' The receipt groups rows by type in the order given here, so this sort must stay.
         sql.Append(" ORDER BY tipo_treino ASC, ordem ASC")
 
@@ -134,6 +138,7 @@ Partial Public Class Relatorios
         For Each Linha As DataRow In Relatorio_Est.DT.Rows
             ' A tipo_treino outside 0 to 2 leaves the description empty, and the receipt then
             ' prints it as a blank group header.
+            If IsDBNull(Linha("tipo_treino")) Then Continue For
             Select Case CInt(Linha("tipo_treino"))
                 Case 0
                     Linha("tipo_treino_descricao") = minhaSESSAO.TraduzPalavra("Pré-treino", False, False)
