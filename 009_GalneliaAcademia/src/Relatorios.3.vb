@@ -336,7 +336,7 @@ Partial Public Class Relatorios
                             addRegANT.Item("tipo_acesso") = DTPESSOAS.Rows(rCont).Item("tipo_acesso")
 
                             addRegANT.Item("id") = 0
-                            DT.Rows.InsertAt(addRegANT, rCont + dCont)
+                            DT.Rows.Add(addRegANT)
 
                         End If
 
@@ -347,6 +347,14 @@ Partial Public Class Relatorios
             Next
 
             DiasEmBranco.Dispose()
+
+            DT.DefaultView.RowFilter = ""
+            If SomentePrimeiraEUltima Then
+                DT.DefaultView.Sort = "pessoa_id, data, hora"
+            Else
+                DT.DefaultView.Sort = "data, hora"
+            End If
+            DT = DT.DefaultView.ToTable
 
         End If
 
@@ -462,8 +470,8 @@ Partial Public Class Relatorios
     End Function
 
     ''' <summary>
-    ''' This runs DtAcessosPessoal with the same arguments and reshapes its table. It needs
-    ''' CamposAdicionais True for the name and document columns.
+    ''' This runs DtAcessosPessoal with the same arguments and reshapes its table. It always
+    ''' asks for the name and document columns, which the reshaping reads, whatever CamposAdicionais says.
     ''' </summary>
     Public Function DtAcessosPessoalRelPresenca(ByVal DataInicio As Date,
                              ByVal DataFim As Date,
@@ -487,7 +495,7 @@ Partial Public Class Relatorios
                     Optional ByVal MostrarEmBranco As Boolean = False) As stuRELATORIO
 
         Return DtAcessosPessoalRelPresenca(DtAcessosPessoal(DataInicio, DataFim, PessoaID, HoraInicio, HoraFim,
-                                                            FiltroTipoAcesso, FiltroSentido, Equipamentos, CamposAdicionais,
+                                                            FiltroTipoAcesso, FiltroSentido, Equipamentos, True,
                                                             EmpresaID, ClassificacaoID, Filtro1ID, Filtro2ID, Filtro3ID, Filtro4ID, Filtro5ID, FuncaoID,
                                                             SomentePrimeiraEUltima, Periferico, MostrarEmBranco))
 
