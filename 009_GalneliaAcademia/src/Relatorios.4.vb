@@ -531,18 +531,17 @@ Partial Public Class Relatorios
             SBWHERE.Append(cons.DataSQL(Date.Parse(DADOS.validade_fim)))
         End If
         If DADOS.aniversario_ini <> "__/__" And DADOS.aniversario_fim <> "__/__" Then
-            ' Day and month are bounded separately, not as one date range. For example, 10/03 to
-            ' 20/04 keeps only days 10 to 20 of March and April, so 25/03 is left out. Both values
-            ' are read as dd/MM, with the day at position 0 and the month at position 3.
-            SBWHERE.Append(" AND DAY(pessoas.nascimento) >= ")
-            SBWHERE.Append(Integer.Parse(DADOS.aniversario_ini.Substring(0, 2)).ToString())
-            SBWHERE.Append(" AND MONTH(pessoas.nascimento) >= ")
-            SBWHERE.Append(Integer.Parse(DADOS.aniversario_ini.Substring(3, 2)).ToString())
-
-            SBWHERE.Append(" AND DAY(pessoas.nascimento) <= ")
-            SBWHERE.Append(Integer.Parse(DADOS.aniversario_fim.Substring(0, 2)).ToString())
-            SBWHERE.Append(" AND MONTH(pessoas.nascimento) <= ")
-            SBWHERE.Append(Integer.Parse(DADOS.aniversario_fim.Substring(3, 2)).ToString())
+            ' Day and month are combined as MONTH * 100 + DAY and compared as one range. For
+            ' example, 10/03 to 20/04 keeps 25/03.
+            ' Both values are read as dd/MM, with the day at position 0 and the month at position 3.
+            Dim AnivIni As Integer = Integer.Parse(DADOS.aniversario_ini.Substring(3, 2)) * 100 + Integer.Parse(DADOS.aniversario_ini.Substring(0, 2))
+            Dim AnivFim As Integer = Integer.Parse(DADOS.aniversario_fim.Substring(3, 2)) * 100 + Integer.Parse(DADOS.aniversario_fim.Substring(0, 2))
+            SBWHERE.Append(" AND (MONTH(pessoas.nascimento) * 100 + DAY(pessoas.nascimento) >= ")
+            SBWHERE.Append(AnivIni.ToString())
+            SBWHERE.Append(" AND ")
+            SBWHERE.Append("MONTH(pessoas.nascimento) * 100 + DAY(pessoas.nascimento) <= ")
+            SBWHERE.Append(AnivFim.ToString())
+            SBWHERE.Append(")")
         End If
         ' Like validity, the inclusion range needs both ends filled and is parsed with the current
         ' culture.
