@@ -87,7 +87,8 @@ Partial Public Class Relatorios
     dtPessoas.Columns.Add("tempo_total", GetType(String))
 
     ' From here on, EmpresaID is the first listed person's company, or 1 when nobody matched. It
-    ' picks the logo and also narrows the no-access query below to that company.
+    ' picks the logo; the no-access query below uses the company passed in.
+    Dim EmpresaFiltroID As Integer = EmpresaID
     If dtPessoas.Rows.Count > 0 Then EmpresaID = dtPessoas.Rows(0)("empresa_id") Else EmpresaID = 1
 
     Dim ids As New System.Text.StringBuilder
@@ -123,6 +124,7 @@ Partial Public Class Relatorios
         Comando.Remove(0, Comando.Length)
         Comando.Append("SELECT eventos_acessos.data, eventos_acessos.hora, eventos_acessos.negado ")
         Comando.Append("FROM eventos_acessos WHERE eventos_acessos.pessoa_id = " & drPessoas("id").ToString)
+        Comando.Append(" AND eventos_acessos.confirmado = " & cm.BooleanSQL(True))
         If DataInicio <> Nothing And DataFim <> Nothing Then
           With Comando
             .Append(" AND eventos_acessos.data BETWEEN ")
@@ -223,8 +225,8 @@ Partial Public Class Relatorios
           Comando.Append(" and classificacao_id in " & RestricoesClassificacao)
         End If
       End If
-      If EmpresaID > 0 Then
-        Comando.Append(" and empresa_id = " & EmpresaID)
+      If EmpresaFiltroID > 0 Then
+        Comando.Append(" and empresa_id = " & EmpresaFiltroID)
       Else
         RestricoesClassificacao = user.RetornaRestricoesEmpresas(minhaSESSAO.DadosUsuario.ID)
         If RestricoesClassificacao.Length <> 0 Then
@@ -318,18 +320,24 @@ Partial Public Class Relatorios
       subtitulo.Append("Somente vencidos. ")
     ElseIf DataIni <> Nothing Or DataFim <> Nothing Then
       If TipoValidade = 0 Then
-        cmd.Append(" and provisorio_inicio between ")
+        cmd.Append(" and provisorio_inicio ")
         subtitulo.Append("Validade Inicial: ")
       Else
-        cmd.Append(" and provisorio_fim between ")
+        cmd.Append(" and provisorio_fim ")
         subtitulo.Append("Validade Final: ")
       End If
-      cmd.Append(cm.DataSQL(DataIni))
-      cmd.Append(" and ")
-      cmd.Append(cm.DataSQL(DataFim))
-      subtitulo.Append(DataIni.ToString("dd/MM/yyyy"))
-      subtitulo.Append(" até ")
-      subtitulo.Append(DataFim.ToString("dd/MM/yyyy"))
+      If DataFim = Nothing Then
+        cmd.Append(">= " & cm.DataSQL(DataIni))
+        subtitulo.Append("a partir de " & DataIni.ToString("dd/MM/yyyy"))
+      Else
+        cmd.Append("between ")
+        cmd.Append(cm.DataSQL(DataIni))
+        cmd.Append(" and ")
+        cmd.Append(cm.DataSQL(DataFim))
+        subtitulo.Append(DataIni.ToString("dd/MM/yyyy"))
+        subtitulo.Append(" até ")
+        subtitulo.Append(DataFim.ToString("dd/MM/yyyy"))
+      End If
       subtitulo.Append(". ")
     End If
 
