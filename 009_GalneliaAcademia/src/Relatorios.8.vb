@@ -689,8 +689,9 @@ Partial Public Class Relatorios
       End If
 
       If TipoServicoID > 0 Then
-         cmdTxtFiltros.Append(" and s.tipo_servico_id = ")
+         cmdTxtFiltros.Append(" and cr.servico_id in (select id from servicos where tipo_servico_id = ")
          cmdTxtFiltros.Append(TipoServicoID.ToString)
+         cmdTxtFiltros.Append(") ")
          sbSubtitulo.Append(minhaSESSAO.TraduzPalavra("Tipo de Serviço"))
          sbSubtitulo.Append(": ")
          sbSubtitulo.Append(TipoServicoNome)
