@@ -133,7 +133,7 @@ Partial Public Class Relatorios
     End If
 
     If ProdutoID > 0 Then
-      sqlW.Append(" and cr.servico_id = ")
+      sqlW.Append(" and cr.produto_id = ")
       sqlW.Append(ProdutoID.ToString)
       sqlSUBTITULO.Append(minhaSESSAO.TraduzPalavra("Serviço"))
       sqlSUBTITULO.Append(": ")
@@ -241,6 +241,7 @@ Partial Public Class Relatorios
       Case TipoOrdenacaoContasReceber.Pessoa : sql.Append("p.nome")
       Case TipoOrdenacaoContasReceber.Matricula : sql.Append("p.n_folha")
       Case TipoOrdenacaoContasReceber.Produto : sql.Append("pr.descricao")
+      Case TipoOrdenacaoContasReceber.Servico : sql.Append("pr.descricao")
       Case TipoOrdenacaoContasReceber.NConta : sql.Append("cr.id")
       Case TipoOrdenacaoContasReceber.ValorPrevisto : sql.Append("cr.valor")
       Case TipoOrdenacaoContasReceber.ValorRealizado : sql.Append("crp.pagto_valor")
@@ -381,7 +382,7 @@ Partial Public Class Relatorios
     End If
 
     If ProdutoID > 0 Then
-      sqlW.Append(" and pr.produto_id = ")
+      sqlW.Append(" and cr.produto_id = ")
       sqlW.Append(ProdutoID.ToString)
       sqlSUBTITULO.Append(minhaSESSAO.TraduzPalavra("Produto"))
       sqlSUBTITULO.Append(": ")
@@ -406,8 +407,8 @@ Partial Public Class Relatorios
 
 
     If TipoProdutoID > 0 Then
-      sqlW.Append(" and pr.tipo_produto_id = ")
-      sqlW.Append(TipoProdutoID.ToString)
+      sqlW.Append(" and cr.produto_id in (select tp.id from produtos tp where tp.tipo_produto_id = ")
+      sqlW.Append(TipoProdutoID.ToString & ")")
       sqlSUBTITULO.Append(minhaSESSAO.TraduzPalavra("Tipo de Produto"))
       sqlSUBTITULO.Append(": ")
       sqlSUBTITULO.Append(TipoProdutoNome)
@@ -590,17 +591,13 @@ Partial Public Class Relatorios
       sqlW.Append(Consultas.DataSQL(Date.Parse(Dados.validade_fim)))
     End If
 
-    ' Expects "dd/MM". Day and month are compared separately. For example, 10/03 to 20/05 keeps
-    ' only days 10 to 20 within months 3 to 5.
+    ' Expects "dd/MM". Day and month are compared together as month * 100 + day. For example,
+    ' 10/03 to 20/05 keeps every birthday from 10 March through 20 May.
     If Dados.aniversario_ini <> "__/__" And Dados.aniversario_fim <> "__/__" Then
-      sqlW.Append(" and day(p.nascimento) >= ")
-      sqlW.Append(Dados.aniversario_ini.Substring(0, 2))
-      sqlW.Append(" and month(p.nascimento) >= ")
-      sqlW.Append(Dados.aniversario_ini.Substring(3, 2))
-      sqlW.Append(" and day(p.nascimento) <= ")
-      sqlW.Append(Dados.aniversario_fim.Substring(0, 2))
-      sqlW.Append(" and month(p.nascimento) <= ")
-      sqlW.Append(Dados.aniversario_fim.Substring(3, 2))
+      sqlW.Append(" and month(p.nascimento) * 100 + day(p.nascimento) >= ")
+      sqlW.Append(CInt(Dados.aniversario_ini.Substring(3, 2)) * 100 + CInt(Dados.aniversario_ini.Substring(0, 2)))
+      sqlW.Append(" and month(p.nascimento) * 100 + day(p.nascimento) <= ")
+      sqlW.Append(CInt(Dados.aniversario_fim.Substring(3, 2)) * 100 + CInt(Dados.aniversario_fim.Substring(0, 2)))
     End If
 
     If (Dados.inclusao_inicio <> "__/__/____") And (Dados.inclusao_fim <> "__/__/____") Then
