@@ -175,8 +175,8 @@ Partial Public Class Relatorios
             DtEntrada.Rows.Add(DataRowE)
         Next
 
-        ' Partial payments are summed over every open overdue receivable of the person; the
-        ' service, product, class and classification filters above are not applied to this sum.
+        ' Partial payments are summed over the open overdue receivables of the person that pass
+        ' the service and product filters above; class and classification filters act on the person.
         strQuery.Length = 0
         strQuery.Append("select cr.pessoa_id, sum(crp.pagto_valor) total_pago ")
         strQuery.Append("from contas_receber cr, contas_receber_pagtos crp ")
@@ -184,6 +184,18 @@ Partial Public Class Relatorios
         strQuery.Append(DBABase.DataSQL(Now.Date))
         strQuery.Append(" and quitado = ")
         strQuery.Append(DBABase.BooleanSQL(False))
+        If stuFILTRO.TipoServicoID > 0 Then
+            strQuery.Append(" and cr.servico_id in (select id from servicos where tipo_servico_id = " + stuFILTRO.TipoServicoID.ToString + ")")
+        End If
+        If stuFILTRO.TipoProdutoID > 0 Then
+            strQuery.Append(" and cr.produto_id in (select id from produtos where tipo_produto_id = " + stuFILTRO.TipoProdutoID.ToString + ")")
+        End If
+        If stuFILTRO.Servico > 0 Then
+            strQuery.Append(" and cr.servico_id = " + stuFILTRO.Servico.ToString)
+        End If
+        If stuFILTRO.ProdutoID > 0 Then
+            strQuery.Append(" and cr.produto_id = " + stuFILTRO.ProdutoID.ToString)
+        End If
         strQuery.Append(" and crp.conta_receber_id = cr.id ")
         strQuery.Append(" group by cr.pessoa_id ")
         Dim DtPagtos As DataTable = CONSULTAS.RetornaTabela(strQuery.ToString, 0, False)
@@ -301,9 +313,9 @@ Partial Public Class Relatorios
             Arr(6) = Dados.NomeAluno
         End If
 
-        ' In ModoContasPagar the creditor fields are printed, but whether each part appears is
-        ' still decided by the matching non-creditor field.
-        If Dados.CnpjCPF.Trim.Length > 0 Then
+        ' In ModoContasPagar the creditor fields are printed, and whether each part appears is
+        ' decided by the creditor field itself.
+        If (Not ModoContasPagar AndAlso Dados.CnpjCPF.Trim.Length > 0) OrElse (ModoContasPagar AndAlso Dados.CnpjCredor.Trim.Length > 0) Then
             If Not ModoContasPagar Then
                 Arr(7) = Dados.CnpjCPF + Chr(13) + Chr(10)
             Else
@@ -311,7 +323,7 @@ Partial Public Class Relatorios
             End If
         End If
 
-        If Dados.Endereco.Trim.Length > 0 Then
+        If (Not ModoContasPagar AndAlso Dados.Endereco.Trim.Length > 0) OrElse (ModoContasPagar AndAlso Dados.EnderecoCredor.Trim.Length > 0) Then
             If Not ModoContasPagar Then
                 Arr(7) = Arr(7) + Dados.Endereco + Chr(13) + Chr(10)
             Else
@@ -319,7 +331,7 @@ Partial Public Class Relatorios
             End If
         End If
 
-        If Dados.Fone.Trim.Length > 0 Then
+        If (Not ModoContasPagar AndAlso Dados.Fone.Trim.Length > 0) OrElse (ModoContasPagar AndAlso Dados.FoneCredor.Trim.Length > 0) Then
             If Not ModoContasPagar Then
                 Arr(7) = Arr(7) + Dados.Fone
                 If Dados.Cidade.Trim.Length > 0 Then
@@ -517,12 +529,12 @@ Partial Public Class Relatorios
             Texto = Texto + FormataTexto(minhaSESSAO.TraduzPalavra("Vencimento", False, False), 10, False)
             Saida.AppendLine(FormataTexto(Texto, LarguraLinha, False))
 
-            ' Columns: description 19, date 11, value right-aligned in 11. Only values that parse
+            ' Columns: description 18, date 11, value right-aligned in 11. Only values that parse
             ' as numbers are added to the total; others are printed as they are. Example: "30.00"
             ' and "20.00" give 50.00.
             For k = 1 To Dados.ServicoVectoValor.Length - 1
                 strFiltro = " " + Dados.ServicoVectoValor(k).Descricao.ToString + StrDup(19, " "c)
-                Texto = strFiltro.Substring(0, 19)
+                Texto = strFiltro.Substring(0, 18)
                 If IsDate(Dados.ServicoVectoValor(k).Vencimento.ToString) = True Then
                     Texto = Texto + " " + CType(Dados.ServicoVectoValor(k).Vencimento.ToString, Date).ToString("dd/MM/yyyy")
                 Else
