@@ -113,7 +113,7 @@ Partial Public Class Relatorios
         End If
 
 
-        sqlAcessos.Append("order by eventos_acessos.data, eventos_acessos.hora")
+        sqlAcessos.Append(" order by eventos_acessos.data, eventos_acessos.hora")
         DtAcessos = Consultas.RetornaTabela(sqlAcessos.ToString, 0)
 
         'adicionando o campo com a hora convertida de segundos para horas e minutos 
@@ -397,7 +397,7 @@ Partial Public Class Relatorios
 
             ' In this mode hora_inicial = -1 marks "no unpaired event pending". Each event toggles
             ' between storing its time and clearing it.
-            If SomenteIncompletos And .DefaultView.Count <> 0 Then
+            If SomenteIncompletos Then
                 hora_inicial = -1
             End If
 
@@ -413,6 +413,7 @@ Partial Public Class Relatorios
                         ' duration.
                         DtTemp.Rows(I1).Item("total") = HoraSegundos(hora_inicial)
                         DtTemp.Rows(I1).Item("n_identificador") = N_identificador
+                        hora_inicial = -1
                     End If
                     PessoaIDATUAL = .DefaultView(i)("pessoa_id")
                     NOME = .DefaultView(i)("nome")
