@@ -383,7 +383,9 @@ Public Class ImportarBancos
                 End If
 
                 xDATA_EXTERNO2 = xDB_EXTERNO.RetornaTabela("select nome from empresas where id = " & CStr(xROW("empresa_id")), 0)
-                xPESSOA.EmpresaID = xEMPRESAS.RetornaID(CStr(xDATA_EXTERNO2.Rows(0).Item(0)))
+                If xDATA_EXTERNO2.Rows.Count <> 0 Then
+                    xPESSOA.EmpresaID = xEMPRESAS.RetornaID(CStr(xDATA_EXTERNO2.Rows(0).Item(0)))
+                End If
                 xDATA_EXTERNO2.Dispose()
 
                 xPESSOA.HorarioID = 1
@@ -395,7 +397,9 @@ Public Class ImportarBancos
                 End If
 
                 xDATA_EXTERNO2 = xDB_EXTERNO.RetornaTabela("select descricao from departamentos where id = " & CStr(xROW("departamento_id")), 0)
-                xPESSOA.ClassificacaoID = xCLASSIFICACOES.RetornaID(CStr(xDATA_EXTERNO2.Rows(0).Item(0)))
+                If xDATA_EXTERNO2.Rows.Count <> 0 Then
+                    xPESSOA.ClassificacaoID = xCLASSIFICACOES.RetornaID(CStr(xDATA_EXTERNO2.Rows(0).Item(0)))
+                End If
                 xDATA_EXTERNO2.Dispose()
 
                 If Not IsDBNull(xROW("obs")) Then
