@@ -241,7 +241,7 @@ Public Class AgendaComunicacao
         Dim mRetorno As Integer = mDB.Atualiza()
 
 
-        If mRetorno = 0 Then
+        If mRetorno <> 0 Then
             Return True
         Else
             Return False
@@ -258,7 +258,7 @@ Public Class AgendaComunicacao
 
         Dim mRetorno As Integer = mDB.Atualiza()
 
-        If mRetorno = 0 Then
+        If mRetorno <> 0 Then
             Return True
         Else
             Return False
@@ -277,7 +277,7 @@ Public Class AgendaComunicacao
 
         Dim mRetorno As Integer = mDB.Atualiza()
 
-        If mRetorno = 0 Then
+        If mRetorno <> 0 Then
             Return True
         Else
             Return False
