@@ -119,6 +119,7 @@ Public Class AlphaDigi
     Private s As IWCFAlfaDigi
     Private fechandoMonitoramento As Boolean
     Private netbinding As New System.ServiceModel.NetTcpBinding
+    Private ReadOnly travaCanal As New Object
 
     Public Sub New(ByRef SessaoAtual As Sessao)
         minhaSESSAO = SessaoAtual
@@ -148,6 +149,7 @@ Public Class AlphaDigi
         Dim Retorno As Image = Nothing
         Dim FoiCriadoNaChamada As Boolean = False
 
+        SyncLock travaCanal
         Try
             AbrePrograma()
             ' The channel is opened and closed inside this call only when none is already open.
@@ -189,6 +191,7 @@ Public Class AlphaDigi
                 FechaCanal()
             End If
         End Try
+        End SyncLock
 
         Return Retorno
     End Function
@@ -210,13 +213,13 @@ Public Class AlphaDigi
         Else
             Dim ODATA As Galnelia.DBA.IDBConnection = modPUBLICO.Cria_Database(minhaSESSAO)
 
-            ' The first field flagged by AntiSQLIn decides the result, in the order Servidor,
-            ' Usuario, Senha, Camera.
+            ' The first field flagged by AntiSQLIn, or a Usuario or Senha holding the "|" separator,
+            ' decides the result, in the order Servidor, Usuario, Senha, Camera.
             If ODATA.AntiSQLIn(Configs.Servidor) Then
                 Return ResultadoGravacaoConfigs.ServidorCaracteresInvalidos
-            ElseIf ODATA.AntiSQLIn(Configs.Usuario) Then
+            ElseIf ODATA.AntiSQLIn(Configs.Usuario) OrElse InStr(Configs.Usuario, "|") > 0 Then
                 Return ResultadoGravacaoConfigs.UsuarioCaracteresInvalidos
-            ElseIf ODATA.AntiSQLIn(Configs.Senha) Then
+            ElseIf ODATA.AntiSQLIn(Configs.Senha) OrElse InStr(Configs.Senha, "|") > 0 Then
                 Return ResultadoGravacaoConfigs.SenhaCaracteresInvalidos
             ElseIf ODATA.AntiSQLIn(Configs.Camera) Then
                 Return ResultadoGravacaoConfigs.CameraCaracteresInvalidos
@@ -258,6 +261,7 @@ Public Class AlphaDigi
         Return s
     End Function
     Public Function TestaConexao() As Boolean
+        SyncLock travaCanal
         Try
             AbrePrograma()
             AbreCanal()
@@ -276,6 +280,7 @@ Public Class AlphaDigi
         Finally
             FechaCanal()
         End Try
+        End SyncLock
     End Function
 
     Private Sub AbreCanal()
@@ -358,7 +363,9 @@ Public Class AlphaDigi
         Catch ex As Exception
             modPUBLICO.GravaErro(minhaSESSAO, ex)
         Finally
-            FechaCanal()
+            SyncLock travaCanal
+                FechaCanal()
+            End SyncLock
         End Try
     End Sub
 
