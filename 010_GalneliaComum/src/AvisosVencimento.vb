@@ -113,7 +113,20 @@ Public Class AvisosVencimento
          Try
             ' Bills not yet generated are appended after the date-ordered query rows, so they are
             ' checked last. That is why the loop tests the dates again.
-            TestaContasNaoGeradas(PessoaID, 0, Dt1)
+            Dim MaiorTolerancia As Integer = 0
+            Sql.Length = 0
+            Sql.Append("select max(t.tolerancia) as maior_tolerancia from (select s.bloquear_tolerancia as tolerancia from servicos s union all select ps.bloquear_tolerancia from pessoas_servicos ps) t")
+            Dim DtTol As DataTable = contas.RetornaTabela(Sql.ToString, 0, False)
+            Try
+               If DtTol.Rows.Count > 0 AndAlso DtTol.Rows(0).Item("maior_tolerancia") IsNot DBNull.Value Then
+                  MaiorTolerancia = CInt(DtTol.Rows(0).Item("maior_tolerancia"))
+               End If
+            Finally
+               If DtTol IsNot Nothing Then
+                  DtTol.Dispose()
+               End If
+            End Try
+            TestaContasNaoGeradas(PessoaID, -MaiorTolerancia, Dt1)
             Dim Row As DataRow
             For Each Row In Dt1.Rows
                ' Rows come in due-date order, so the earliest unpaid overdue bill that blocks
