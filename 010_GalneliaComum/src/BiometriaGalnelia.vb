@@ -91,8 +91,6 @@ Public Class BiometriaGalnelia
     Private _capturandoTemplate As Boolean
     Private _cancelaCapturaTemplate As Boolean
 
-    Private _pessoaId As Integer
-
     Public Structure ConfiguracaoGeral
         Dim QualidadeMinima As QualidadeBiometria
         Dim MinimoCapturaDigitais As Byte
@@ -579,6 +577,7 @@ Public Class BiometriaGalnelia
                                           End If
                                       Next
 
+                                      Try
                                       CarregarTemplates()
                                       ' First reload after 10 s, then every 10 s.
                                       _timerRecarregarDigitais = New System.Threading.Timer(AddressOf _timerRecarregarDigitais_Tick, Nothing, 10000, 10000)
@@ -599,7 +598,8 @@ Public Class BiometriaGalnelia
                                           System.Windows.Forms.Application.DoEvents()
                                       Loop
 
-                                      _timerRecarregarDigitais.Dispose()
+                                      Finally
+                                      If _timerRecarregarDigitais IsNot Nothing Then _timerRecarregarDigitais.Dispose()
 
                                       For i As Integer = 0 To _listaEquipsOnline.Count - 1
                                           If _listaEquipsConfigs(i).TipoCatraca <> TipoCatraca.Desativado Then
@@ -608,6 +608,7 @@ Public Class BiometriaGalnelia
                                               End If
                                           End If
                                       Next
+                                      End Try
                                   End Sub
 
         ' The whole online session runs inside FazerAlgoGriaule, so the SDK stays initialised and
@@ -789,14 +790,16 @@ Public Class BiometriaGalnelia
         End If
 
         'faz algo!
-        If acao IsNot Nothing Then acao.Invoke()
+        Try
+            If acao IsNot Nothing Then acao.Invoke()
+        Finally
+            If iniciarCaptura Then
+                'finaliza a captura
+                _griauleCore.CaptureFinalize()
+            End If
 
-        If iniciarCaptura Then
-            'finaliza a captura
-            _griauleCore.CaptureFinalize()
-        End If
-
-        _griauleCore.Finalizer()
+            _griauleCore.Finalizer()
+        End Try
     End Sub
 
     Private Sub ProcessaAcessoOnline(scanner As String, template As FingerprintTemplate)
@@ -885,8 +888,10 @@ Public Class BiometriaGalnelia
     ''' them. The search is split across one thread per processor only above 200 templates.
     ''' </summary>
     Private Function Match(ByVal template As FingerprintTemplate, digitalIdIgnorar As Integer) As Integer
+        Dim lista As List(Of DadosTemplateOnline) = _listaTemplates
+        Dim encontrado As Integer = 0
         Dim dividir As Integer = 1
-        If _listaTemplates.Count > 200 Then
+        If lista.Count > 200 Then
             dividir = Environment.ProcessorCount
         End If
 
@@ -902,20 +907,20 @@ Public Class BiometriaGalnelia
                                                            ' last slice is clamped to 999. With 210 templates
                                                            ' and 32 cores, a = 7, so slice 30 starts at 210,
                                                            ' gets final = 209 and runs no iterations.
-                                                           Dim a As Integer = CInt(Math.Ceiling(_listaTemplates.Count / dividir))
+                                                           Dim a As Integer = CInt(Math.Ceiling(lista.Count / dividir))
                                                            Dim inicio As Integer = a * idx
-                                                           Dim final As Integer = If(inicio + a >= _listaTemplates.Count, _listaTemplates.Count - 1, inicio + a - 1)
+                                                           Dim final As Integer = If(inicio + a >= lista.Count, lista.Count - 1, inicio + a - 1)
 
                                                            For i As Integer = inicio To final
                                                                ' All slices stop as soon as any thread has stored a
                                                                ' person, so the result is whichever match was found
                                                                ' first, not the best score.
-                                                               If _pessoaId > 0 Then Exit For
-                                                               If _listaTemplates(i).DigitalId = digitalIdIgnorar Then Continue For
+                                                               If encontrado > 0 Then Exit For
+                                                               If lista(i).DigitalId = digitalIdIgnorar Then Continue For
 
                                                                Dim score As Integer
-                                                               If _griauleCore.Verify(_listaTemplates(i).Template, template, score) = 1 Then
-                                                                   _pessoaId = _listaTemplates(i).PessoaId
+                                                               If _griauleCore.Verify(lista(i).Template, template, score) = 1 Then
+                                                                   encontrado = lista(i).PessoaId
                                                                End If
                                                            Next
                                                        Catch exc As Exception
@@ -928,7 +933,7 @@ Public Class BiometriaGalnelia
 
         ' The shared result is reset only after every thread is built and before any is started.
         ' The Join loop below blocks until all slices finish.
-        _pessoaId = 0
+        encontrado = 0
         For Each t As Thread In threads
             t.Start()
         Next
@@ -939,7 +944,7 @@ Public Class BiometriaGalnelia
             End If
         Next
 
-        Return _pessoaId
+        Return encontrado
     End Function
 
     ''' <summary>
@@ -950,7 +955,7 @@ Public Class BiometriaGalnelia
     Private Sub CarregarTemplates()
         Dim cons As New Consultas(_sessao)
 
-        _listaTemplates.Clear()
+        Dim novaLista As New List(Of DadosTemplateOnline)
         Dim t As DataTable = cons.RetornaTabela("select id, pessoa_id, template, template_qualidade from pessoas_digitais where tipo_biometria = " & CStr(7) & " order by id", 0, False)
         Try
             _ultQuantidadeDigitais = t.Rows.Count
@@ -965,8 +970,9 @@ Public Class BiometriaGalnelia
                 template.Buffer = CType(dr("template"), Byte())
                 template.Size = template.Buffer.Length
                 template.Quality = CInt(dr("template_qualidade"))
-                _listaTemplates.Add(New DadosTemplateOnline(CInt(dr("id")), CInt(dr("pessoa_id")), template))
+                novaLista.Add(New DadosTemplateOnline(CInt(dr("id")), CInt(dr("pessoa_id")), template))
             Next
+            _listaTemplates = novaLista
         Finally
             If t IsNot Nothing Then
                 t.Dispose()
@@ -1004,13 +1010,15 @@ Public Class BiometriaGalnelia
                 _ultQuantidadeDigitais += t1.Rows.Count
                 _ultIdDigitais = CInt(t1.Rows(t1.Rows.Count - 1)("id"))
 
+                Dim novaLista As New List(Of DadosTemplateOnline)(_listaTemplates)
                 For Each dr As DataRow In t1.Rows
                     Dim template As New FingerprintTemplate()
                     template.Buffer = CType(dr("template"), Byte())
                     template.Size = template.Buffer.Length
                     template.Quality = CInt(dr("template_qualidade"))
-                    _listaTemplates.Add(New DadosTemplateOnline(CInt(dr("id")), CInt(dr("pessoa_id")), template))
+                    novaLista.Add(New DadosTemplateOnline(CInt(dr("id")), CInt(dr("pessoa_id")), template))
                 Next
+                _listaTemplates = novaLista
             End If
         Finally
             If t1 IsNot Nothing Then
