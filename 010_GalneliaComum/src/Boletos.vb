@@ -483,6 +483,8 @@ Public Class Boletos
     End Function
 
     Public Function GeraArquivo(ContaCorrenteID As Integer, Caminho As String) As RespostaGeracaoBoleto
+        cancelou = False
+        resultado = RespostaGeracaoBoleto.OK
         Dim banco As IDBConnection = Cria_Database(minhaSESSAO)
 
         Dim nome_layout As String = ""
@@ -547,14 +549,17 @@ Public Class Boletos
 
         If DrBOLETOS.Rows.Count > 0 And DTLayout2.Rows.Count > 0 Then
             result.AppendLine(FazLinha(DTLayout2, DrBOLETOS.Rows(0), cont))
+            If resultado <> RespostaGeracaoBoleto.OK Then
+                Return resultado
+            End If
         End If
 
         Try
             ' Overwrites any existing file and uses the system ANSI code page, not the ASCII
             ' encoding used for the history copy.
-            Dim sw As New IO.StreamWriter(Caminho, False, System.Text.Encoding.Default)
-            sw.Write(result.ToString)
-            sw.Close()
+            Using sw As New IO.StreamWriter(Caminho, False, System.Text.Encoding.Default)
+                sw.Write(result.ToString)
+            End Using
         Catch ex As Exception
             Return RespostaGeracaoBoleto.FalhaSalvarArquivo
         End Try
