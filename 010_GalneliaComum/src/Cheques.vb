@@ -423,11 +423,11 @@ Public Class Cheques
         End If
 
         ' Also compares against cheques held in listaTemporaria and not yet saved. Each row's
-        ' "cheque" column must hold a stuCHEQUE, and rows where it is Nothing are skipped.
+        ' "cheque" column must hold a stuCHEQUE, and rows where it is empty (database null) are skipped.
         If Not IsNothing(listaTemporaria) Then
             Dim itemCheque As stuCHEQUE
             For Each linha As System.Data.DataRow In listaTemporaria.Rows
-                If linha.Item("cheque") IsNot Nothing Then
+                If Not IsDBNull(linha.Item("cheque")) Then
 
                     itemCheque = linha.Item("cheque")
 
