@@ -405,7 +405,7 @@ Public Class CommboxMIO
                 Dim spTempo As TimeSpan = (DateAndTime.Now).Subtract(dtComeco)
                 ' After a timeout IsConnected is still False. GetStream then throws because
                 ' the client is not connected, and the Catch returns False and sets the state
-                ' to Conectar.
+                ' to Conectar, unless a disconnect was requested.
                 If spTempo.TotalMilliseconds >= MEU_TIMEOUT Then Exit While
 
             End While
@@ -422,7 +422,7 @@ Public Class CommboxMIO
             BlnRetorno = False
 
             '-> Volta ao estado inicial
-            EstadoAtualMaquina = EstadoMaquina.Conectar
+            If EstadoAtualMaquina <> EstadoMaquina.Desconectar Then EstadoAtualMaquina = EstadoMaquina.Conectar
 
         End Try
 
@@ -464,7 +464,8 @@ Public Class CommboxMIO
     Private Function SendData() As Boolean
 
         ' Any exception in here, including a Nothing stream or a closed socket, sets the state
-        ' to Conectar, and the next pass reconnects. Both callers ignore the Boolean result.
+        ' to Conectar unless a disconnect was requested, and the next pass reconnects. Both
+        ' callers ignore the Boolean result.
         Try
             '-> Verica se é possivel escrever
             If mySTREAM.CanWrite Then
@@ -492,17 +493,17 @@ Public Class CommboxMIO
                     ReDim xResposta(myCLIENT.ReceiveBufferSize)
 
                     '-> Lê do stream
-                    mySTREAM.Read(xResposta, 0, xResposta.Length)
+                    Dim intLidos As Integer = mySTREAM.Read(xResposta, 0, xResposta.Length)
 
                     '-> Avalia se é uma resposta de comando de reles
-                    If EstadoAtualMaquina <> EstadoMaquina.EnviarReles Then
+                    If EstadoAtualMaquina <> EstadoMaquina.EnviarReles AndAlso intLidos > &H3A Then
                         '-> Chama procedimento que trata estado do INPUT e gera evento caso haja mudança
                         MontaEstruturaReles()
                     End If
 
                     ' ReDim takes an upper bound, so the buffer holds ReceiveBufferSize + 1
-                    ' bytes, all zero. The count returned by Read is not used, so positions a
-                    ' short reply did not reach read as 0. When the state is EnviarReles, the
+                    ' bytes, all zero. A reply shorter than 59 bytes, the last input position
+                    ' plus one, is not parsed as input state. When the state is EnviarReles, the
                     ' reply is not parsed as input state and xEstadoAtualInput is left
                     ' unchanged.
                     Return True
@@ -513,9 +514,9 @@ Public Class CommboxMIO
 
         Catch err As Exception
             '-> Volta ao estado inicial
-            EstadoAtualMaquina = EstadoMaquina.Conectar
+            If EstadoAtualMaquina <> EstadoMaquina.Desconectar Then EstadoAtualMaquina = EstadoMaquina.Conectar
 
-            ' False here also means the state is now Conectar.
+            ' False here also means the state is now Conectar, unless a disconnect was requested.
             Return False
 
         End Try
@@ -618,7 +619,7 @@ Public Class CommboxMIO
                     '-> Tenta conexão TCP
                     If TentaConexao() Then
                         '-> Muda estado
-                        EstadoAtualMaquina = EstadoMaquina.Pooling
+                        If EstadoAtualMaquina <> EstadoMaquina.Desconectar Then EstadoAtualMaquina = EstadoMaquina.Pooling
                     Else
                         '-> INdo em pooling
                         '-> REPEAT
@@ -631,7 +632,7 @@ Public Class CommboxMIO
                     '-> Envia
                     Envia_Reles()
                     '-> Modifica estado
-                    EstadoAtualMaquina = EstadoMaquina.Pooling
+                    If EstadoAtualMaquina <> EstadoMaquina.Desconectar Then EstadoAtualMaquina = EstadoMaquina.Pooling
 
                 ' This is the only exit from the loop. The state is left as Desconectar.
                 Case EstadoMaquina.Desconectar
@@ -794,6 +795,7 @@ Public Class CommboxMIO
             xDadoEnviar(49) = &H0
 
             '-> Nesse ponto, não esperamos o retorno do device, o retorno sera processado pela thread do input
+            If EstadoAtualMaquina = EstadoMaquina.Desconectar Then Exit For
             EstadoAtualMaquina = EstadoMaquina.EnviarReles
 
             '-> Enviamos os dados, relés não faz conta de vez ja que já acionamos
