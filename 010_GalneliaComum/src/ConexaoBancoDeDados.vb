@@ -30,8 +30,9 @@ Public Class ConexaoBancoDeDados
         Retorno.SQLServerAutenticacaoWindows = True
 
         If File.Exists(NomeArquivo) Then
+            Dim xArq As StreamReader = Nothing
             Try
-                Dim xArq As New StreamReader(NomeArquivo)
+                xArq = New StreamReader(NomeArquivo)
                 Dim xLinha As String
                 Dim xCampos() As String
                 Dim xContCampos As Integer
@@ -81,6 +82,8 @@ Public Class ConexaoBancoDeDados
                 GC.Collect()
             Catch ex As Exception
 
+            Finally
+                If xArq IsNot Nothing Then xArq.Dispose()
             End Try
         End If
 
@@ -96,8 +99,9 @@ Public Class ConexaoBancoDeDados
 
 #Region "Função Antiga para Gravar as Configurações no arquivo SECDB.Sec"
     Public Sub SalvaArquivo(ByVal DadosArquivo As stuCONFIG_BANCO, ByVal NomeArquivo As String)
+        Dim xArq As StreamWriter = Nothing
         Try
-            Dim xArq As New StreamWriter(NomeArquivo)
+            xArq = New StreamWriter(NomeArquivo)
 
             Select Case DadosArquivo.TipoBancoDados
                 Case TiposBancoDeDados.SQLServer
@@ -129,7 +133,9 @@ Public Class ConexaoBancoDeDados
             xArq = Nothing
             GC.Collect()
         Catch ex As Exception
-
+            Throw
+        Finally
+            If xArq IsNot Nothing Then xArq.Dispose()
         End Try
     End Sub
 #End Region
@@ -150,7 +156,7 @@ Public Class ConexaoBancoDeDados
             xRetorno.Append(";User=")
             xRetorno.Append(DadosConfig.Usuario)
             xRetorno.Append(";Password=")
-            xRetorno.Append(DadosConfig.Senha)
+            xRetorno.Append(FormataValorConexao(DadosConfig.Senha))
             xRetorno.Append(";Charset=WIN1252")
         Else
             xRetorno.Append("Data Source=")
@@ -164,7 +170,7 @@ Public Class ConexaoBancoDeDados
                 xRetorno.Append(";User ID=")
                 xRetorno.Append(DadosConfig.Usuario)
                 xRetorno.Append(";Password=")
-                xRetorno.Append(DadosConfig.Senha)
+                xRetorno.Append(FormataValorConexao(DadosConfig.Senha))
             End If
 
             If Not SemBancoDefinido And (DadosConfig.TipoBancoDados <> TiposBancoDeDados.SQLServerCE) Then
@@ -176,6 +182,11 @@ Public Class ConexaoBancoDeDados
         Return xRetorno.ToString
     End Function
 
+
+    Private Function FormataValorConexao(ByVal xValor As String) As String
+        If xValor Is Nothing OrElse xValor.IndexOfAny(New Char() {";"c, "="c, """"c, "'"c}) < 0 Then Return xValor
+        Return """" & xValor.Replace("""", """""") & """"
+    End Function
 
     Public Sub New(ByVal xSessao As Sessao)
         mSessao = xSessao
