@@ -329,9 +329,9 @@ Partial Public Class frmCONTAS_RECEBER
 
         With txtJUROS_TAXA
             .Text = AcertaSeparador(.Text)
-            ' Setting Text in code skips MaxLength, so this keeps the rightmost characters. For
-            ' example, "123,456" with MaxLength 5 becomes "3,456".
-            If .Text.Length > .MaxLength Then .Text = .Text.Substring(.Text.Length - .MaxLength)
+            ' Setting Text in code skips MaxLength, so this keeps the leftmost characters. For
+            ' example, "123,00" with MaxLength 5 becomes "123,0".
+            If .Text.Length > .MaxLength Then .Text = .Text.Substring(0, .MaxLength)
         End With
 
     End Sub
