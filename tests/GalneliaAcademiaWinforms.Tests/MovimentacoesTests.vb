@@ -227,6 +227,33 @@ Public Class MovimentacoesTestes
     End Sub
 
     <Fact>
+    Public Sub AgendaAtrasadasSoDentroDoPeriodo()
+        ' Agenda > status "Atrasadas" with the default period (a month either side of today): an overdue item
+        ' from three months ago stays out of the grid.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Dim ag As New Agenda(s)
+        Assert.Equal(Agenda.ResultadoGravacaoAgenda.OK, ag.IncluirAgenda(New Agenda.stuAgenda With {.Data = Today.AddMonths(-3), .Hora = 600, .Assunto = "ANTIGA", .Texto = ""}))
+        Dim id As Integer = CInt(b.Valor("select max(id) from agenda"))
+        Try
+            Dim tela As New Galnelia.AcademiaWinforms.frmAGENDA
+            BancoSessao.AbreNaJanelaPrincipal(s, tela)
+            CType(tela.Controls.Find("cboSTATUS_AGENDA", True)(0), Windows.Forms.ComboBox).SelectedValue = 2
+            Clica(tela, "btnATUALIZAR")
+            Dim grade As Windows.Forms.DataGridView = CType(tela.Controls.Find("dgvGRADE", True)(0), Windows.Forms.DataGridView)
+            Dim ids As New List(Of Integer)
+            For Each linha As Windows.Forms.DataGridViewRow In grade.Rows
+                ids.Add(CInt(linha.Cells("id").Value))
+            Next
+            tela.Close()
+            Assert.DoesNotContain(id, ids)
+        Finally
+            ag.ExcluirAgenda(id)
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ConsumoVendaAVistaBaixaEstoqueERelatorio()
         Dim cfg As New ConfigConsumo(s)
         Assert.True(cfg.SalvaConfigs(New ConfigConsumo.stuConfigs With {.PerguntarAPrazoAvista = True, .FormaPagamento = ConfigConsumo.TFormaPagamento.APrazo}))
