@@ -88,7 +88,7 @@ Public Class frmBANCOS
         End If
 
         If dgvGRADE.SelectedRows.Count = 1 Then
-            msg = DLLSessao.TraduzPalavra("Deseja excluir") & " '" & dgvGRADE.CurrentRow.Cells("descricao").Value.ToString & "' ?"
+            msg = DLLSessao.TraduzPalavra("Deseja excluir") & " '" & dgvGRADE.SelectedRows(0).Cells("descricao").Value.ToString & "' ?"
         Else
             msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?")
         End If
