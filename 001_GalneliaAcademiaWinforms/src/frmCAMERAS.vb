@@ -70,7 +70,7 @@ Public Class frmCAMERAS
             Beep()
         Else
             If dgvGRADE.SelectedRows.Count = 1 Then
-                Mensagem = "Deseja excluir o '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+                Mensagem = "Deseja excluir o '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
             Else
                 Mensagem = "Deseja excluir todos os registros selecionados?"
             End If
