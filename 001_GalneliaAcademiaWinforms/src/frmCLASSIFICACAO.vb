@@ -84,7 +84,7 @@ Public Class frmCLASSIFICACAO
       Beep()
       Exit Sub
     ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-      msg = DLLSessao.TraduzPalavra("Deseja excluir o") & " '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+      msg = DLLSessao.TraduzPalavra("Deseja excluir o") & " '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
     Else
       msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?")
     End If
