@@ -101,7 +101,7 @@ Public Class frmCONTAS_CORRENTES
             Beep()
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-            mensagem = DLLSessao.TraduzPalavra("Deseja excluir") + " '" + dgvGRADE.CurrentRow.Cells("descricao").Value.ToString + "' ?"
+            mensagem = DLLSessao.TraduzPalavra("Deseja excluir") + " '" + dgvGRADE.SelectedRows(0).Cells("descricao").Value.ToString + "' ?"
         Else
             mensagem = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?")
         End If
