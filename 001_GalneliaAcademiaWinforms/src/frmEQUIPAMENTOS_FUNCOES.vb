@@ -68,7 +68,7 @@ Public Class frmEQUIPAMENTOS_FUNCOES
 
         Dim msg As String = ""
         If dgvGRADE.SelectedRows.Count = 1 Then
-            msg = "Deseja excluir o '" & dgvGRADE.CurrentRow.Cells(2).Value.ToString & "' ? "
+            msg = "Deseja excluir o '" & dgvGRADE.SelectedRows(0).Cells(2).Value.ToString & "' ? "
         Else
             msg = "Deseja excluir todos os registros selecionados?"
         End If
