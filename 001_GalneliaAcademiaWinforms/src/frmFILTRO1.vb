@@ -87,7 +87,7 @@ Public Class frmFILTRO1
         Else
 
             If dgvGRADE.SelectedRows.Count = 1 Then
-                NOM_OBJETO = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+                NOM_OBJETO = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
             Else
                 NOM_OBJETO = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
             End If
