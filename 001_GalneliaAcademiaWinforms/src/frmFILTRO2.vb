@@ -76,7 +76,7 @@ Public Class frmFILTRO2
         End If
 
         If dgvGRADE.SelectedRows.Count = 1 Then
-            sMensagem = DLLSessao.TraduzPalavra("Deseja excluir o") & " '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+            sMensagem = DLLSessao.TraduzPalavra("Deseja excluir o") & " '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
         Else
             sMensagem = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?")
         End If
