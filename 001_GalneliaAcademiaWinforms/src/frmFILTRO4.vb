@@ -102,7 +102,7 @@ Public Class frmFILTRO4
          Beep()
          Exit Sub
       ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-         vMsg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) + " '" + dgvGRADE.CurrentRow.Cells(1).Value.ToString() + "' ? "
+         vMsg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) + " '" + dgvGRADE.SelectedRows(0).Cells(1).Value.ToString() + "' ? "
       Else
          vMsg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
       End If
