@@ -87,7 +87,7 @@ Public Class frmLIBERACAOEXTRA
             Beep()
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-            Msg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) + " '" + dgvGRADE.CurrentRow.Cells(1).Value.ToString + "' ? "
+            Msg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) + " '" + dgvGRADE.SelectedRows(0).Cells(1).Value.ToString + "' ? "
         Else
             Msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
         End If
