@@ -72,7 +72,7 @@ Public Class frmNUMEROSESPECIAIS
             Beep()
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-            Msg = "Deseja excluir o '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+            Msg = "Deseja excluir o '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
         Else
             Msg = "Deseja excluir todos os registros selecionados?"
         End If
