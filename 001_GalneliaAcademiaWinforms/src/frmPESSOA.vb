@@ -162,7 +162,7 @@ Public Class frmPESSOA
             Beep()
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-            msg = DLLSessao.TraduzPalavra("Deseja excluir", False, False) & " '" & dgvGRADE.CurrentRow.Cells(2).Value.ToString & "' ? "
+            msg = DLLSessao.TraduzPalavra("Deseja excluir", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells(2).Value.ToString & "' ? "
         Else
             msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
         End If
