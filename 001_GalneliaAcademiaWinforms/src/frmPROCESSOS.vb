@@ -74,7 +74,7 @@ Public Class frmPROCESSOS
             Beep()
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-            msg = "Deseja excluir o '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+            msg = "Deseja excluir o '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
         Else
             msg = "Deseja excluir todos os registros selecionados?"
         End If
