@@ -74,7 +74,7 @@ Public Class frmSERVICOS
             Beep()
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-            quest = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "' ? "
+            quest = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "' ? "
         Else
             quest = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
         End If
