@@ -75,7 +75,7 @@ Public Class frmVEICULOS
         If dgvGRADE.SelectedRows.Count = 0 Then
             Exit Sub
         ElseIf dgvGRADE.SelectedRows.Count = 1 Then
-            msg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.CurrentRow.Cells(1).Value.ToString & "'?"
+            msg = DLLSessao.TraduzPalavra("Deseja excluir o", False, False) & " '" & dgvGRADE.SelectedRows(0).Cells(1).Value.ToString & "'?"
         Else
             msg = DLLSessao.TraduzPalavra("Deseja excluir todos os registros selecionados?", False, False)
         End If
