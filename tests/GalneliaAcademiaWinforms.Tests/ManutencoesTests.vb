@@ -162,6 +162,26 @@ Public Class ManutencoesCadastrosTestes
     End Sub
 
     <Fact>
+    Public Sub TipoDeFotoSobeComPesquisaSemRepetirOrdem()
+        Dim f As New TiposFotos(s)
+        For Each d As String In {"FRENTE A", "PERFIL", "FRENTE B"}
+            Assert.Equal(TiposFotos.ResultadoGravacaoTiposFotos.OK, f.IncluirTipoFoto(New TiposFotos.stuFOTO With {.Descricao = d, .Ordem = CInt(b.Valor("select max(ordem) from fotos_cadastro")) + 1}))
+        Next
+        ' Manutenções > Tipos de Fotos: a quick search for "FRENTE" hides PERFIL, FRENTE B is picked and moved up.
+        Dim tela As New Galnelia.AcademiaWinforms.frmTIPOSFOTOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        CType(tela.Controls.Find("txtPESQUISA_RAPIDA", True)(0), Windows.Forms.Control).Text = "FRENTE"
+        tela.GetType().GetMethod("AplicaFiltro", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela, Nothing)
+        Dim grade As Windows.Forms.DataGridView = CType(tela.Controls.Find("dgvGRADE", True)(0), Windows.Forms.DataGridView)
+        Assert.Equal(2, grade.Rows.Count)
+        grade.CurrentCell = grade.Rows(1).Cells(1)
+        CType(tela.Controls.Find("btnCIMA", True)(0), Windows.Forms.Button).PerformClick()
+        tela.Close()
+        ' Every type keeps an order of its own.
+        Assert.Equal(CInt(b.Valor("select count(*) from fotos_cadastro")), CInt(b.Valor("select count(distinct ordem) from fotos_cadastro")))
+    End Sub
+
+    <Fact>
     Public Sub FichasDeAnamneseEAvaliacaoEFichaDeInscricao()
         Dim a As New FichaAnamnese(s)
         Assert.Equal(FichaAnamnese.ResultadoGravacaoFichaAnamneseQuestao.OK, a.IncluirFichaAnamneseQuestao(New FichaAnamnese.stFichaAnamneseQuestao With {.Descricao = "FUMA?"}))
