@@ -193,7 +193,7 @@ Public Class ComunicacaoOffline
 
     End Function
 
-    Public Function EnviarPessoas(ByVal IDEquipamento As Integer, ByVal SomenteSemDigital As Boolean, ByVal IgnorarBloqueados As Boolean, Optional ByVal ComunicandoServidor As Boolean = False) As stuRESPOSTA_OFFLINE
+    Public Function EnviarPessoas(ByVal IDEquipamento As Integer, ByVal SomenteSemDigital As Boolean, ByVal IgnorarBloqueados As Boolean, Optional ByVal ComunicandoServidor As Boolean = False, Optional ByVal SomenteMasters As Boolean = False) As stuRESPOSTA_OFFLINE
         Dim objEquip As New Equipamentos(minhaSESSAO)
         Dim stEQUIP As New Equipamentos.stuEQUIPAMENTO
 
@@ -224,7 +224,7 @@ Public Class ComunicacaoOffline
                 enderecoNetTcp.ReceiveTimeout = TimeSpan.MaxValue
                 Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
                 objProxy = channelFac.CreateChannel()
-                stRESP = objProxy.EnviarPessoas(IDEquipamento, SomenteSemDigital, IgnorarBloqueados, False)
+                stRESP = objProxy.EnviarPessoas(IDEquipamento, SomenteSemDigital, IgnorarBloqueados, SomenteMasters)
                 channelFac.Close()
             Catch exPnf As EndpointNotFoundException
                 stRESP.ErroComunicacao = True
@@ -239,11 +239,11 @@ Public Class ComunicacaoOffline
                 Case "HENRY"
                     If stEQUIP.Tipo = 17 Then
                         objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
-                        stRESP = objPRIMME.EnviarPessoasHorarios(stEQUIP, SomenteSemDigital, IgnorarBloqueados, False)
+                        stRESP = objPRIMME.EnviarPessoasHorarios(stEQUIP, SomenteSemDigital, IgnorarBloqueados, SomenteMasters)
                         objPRIMME = Nothing
                     ElseIf stEQUIP.VersaoEpron = 6 Then
                         objHENRY6x = New Henry6x(minhaSESSAO)
-                        stRESP = objHENRY6x.EnviaListaAcesso(stEQUIP, SomenteSemDigital, IgnorarBloqueados, False)
+                        stRESP = objHENRY6x.EnviaListaAcesso(stEQUIP, SomenteSemDigital, IgnorarBloqueados, SomenteMasters)
                         objHENRY6x = Nothing
                     Else
                         If objHENRY7X_ONLINE IsNot Nothing Then
@@ -252,7 +252,7 @@ Public Class ComunicacaoOffline
                         End If
 
                         If objHENRY7x Is Nothing Then objHENRY7x = New Henry7x(minhaSESSAO)
-                        stRESP = objHENRY7x.EnviarPessoasHorarios(stEQUIP, SomenteSemDigital, IgnorarBloqueados, False)
+                        stRESP = objHENRY7x.EnviarPessoasHorarios(stEQUIP, SomenteSemDigital, IgnorarBloqueados, SomenteMasters)
                     End If
 
                 Case "TOPDATA"
@@ -293,7 +293,7 @@ Public Class ComunicacaoOffline
                     Else
                         objPROVEU = New ProveuAcesso(minhaSESSAO)
                     End If
-                    stRESP = objPROVEU.EnviarPessoasConfiguracoes(stEQUIP, SomenteSemDigital, IgnorarBloqueados, False)
+                    stRESP = objPROVEU.EnviarPessoasConfiguracoes(stEQUIP, SomenteSemDigital, IgnorarBloqueados, SomenteMasters)
                     objPROVEU.Desconectar()
 
                 Case "ANVIZ"
