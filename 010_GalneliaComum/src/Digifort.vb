@@ -183,8 +183,8 @@ Public Class Digifort
         Dim dbDATABASE As IDBConnection = Cria_Database(minhaSESSAO)
 
         If dbDATABASE.AntiSQLIn(Configs.Servidor) Then Return ResultadoGravacaoConfigs.ServidorCaracteresInvalidos
-        If dbDATABASE.AntiSQLIn(Configs.Usuario) Then Return ResultadoGravacaoConfigs.UsuarioCaracteresInvalidos
-        If dbDATABASE.AntiSQLIn(Configs.Senha) Then Return ResultadoGravacaoConfigs.SenhaCaracteresInvalidos
+        If dbDATABASE.AntiSQLIn(Configs.Usuario) OrElse InStr(Configs.Usuario, "|") > 0 Then Return ResultadoGravacaoConfigs.UsuarioCaracteresInvalidos
+        If dbDATABASE.AntiSQLIn(Configs.Senha) OrElse InStr(Configs.Senha, "|") > 0 Then Return ResultadoGravacaoConfigs.SenhaCaracteresInvalidos
         If dbDATABASE.AntiSQLIn(Configs.Camera) Then Return ResultadoGravacaoConfigs.CameraCaracteresInvalidos
 
         dbDATABASE.Inicia_Update("cameras")
