@@ -148,9 +148,9 @@ Public Class Seventh
         If ConexaoDB.AntiSQLIn(Configs.Servidor) Then
             ' A field flagged by AntiSQLIn rejects the whole save before anything is written.
             Return ResultadoGravacaoConfigs.ServidorCaracteresInvalidos
-        ElseIf ConexaoDB.AntiSQLIn(Configs.Usuario) Then
+        ElseIf ConexaoDB.AntiSQLIn(Configs.Usuario) OrElse InStr(Configs.Usuario, "|") > 0 Then
             Return ResultadoGravacaoConfigs.UsuarioCaracteresInvalidos
-        ElseIf ConexaoDB.AntiSQLIn(Configs.Senha) Then
+        ElseIf ConexaoDB.AntiSQLIn(Configs.Senha) OrElse InStr(Configs.Senha, "|") > 0 Then
             Return ResultadoGravacaoConfigs.SenhaCaracteresInvalidos
         ElseIf ConexaoDB.AntiSQLIn(Configs.Camera) Then
             Return ResultadoGravacaoConfigs.CameraCaracteresInvalidos
