@@ -65,4 +65,20 @@ Public Class ConexaoBancoDeDadosTestes
         Assert.Equal("Data Source=/opt/academia\academia.sdf", Conexao.RetornaStringConexao(Dados))
     End Sub
 
+    <Fact>
+    Public Sub StringConexaoComSenhaComPontoEVirgula()
+        Dim Conexao As New ConexaoBancoDeDados(New Sessao)
+        Dim Dados As New ConexaoBancoDeDados.stuCONFIG_BANCO
+        Dados.TipoBancoDados = TiposBancoDeDados.FirebirdServer
+        Dados.NomeServidor = "localhost"
+        Dados.Usuario = "SYSDBA"
+        Dados.Senha = "ab;c=d"
+        Dados.NomeBanco = "/var/lib/firebird/3.0/data/academia.fdb"
+
+        Dim Lida As New System.Data.Common.DbConnectionStringBuilder()
+        Lida.ConnectionString = Conexao.RetornaStringConexao(Dados)
+        Assert.Equal("ab;c=d", CStr(Lida("Password")))
+        Assert.Equal("WIN1252", CStr(Lida("Charset")))
+    End Sub
+
 End Class
