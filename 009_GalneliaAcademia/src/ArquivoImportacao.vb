@@ -266,6 +266,7 @@ Public Class ArquivoImportacao
 
       If DT_Equipamentos.Rows.Count = 0 Then
         resp.Resposta = TipoResposta.TabelaEquipamentosVazia
+        leitor.Close()
         Return resp
       End If
 
@@ -288,8 +289,9 @@ Public Class ArquivoImportacao
         TotalLinhas += 1
       Loop
 
-      ' Rewinds so that the second pass reads from the first line again.
-      leitor.BaseStream.Seek(0, IO.SeekOrigin.Begin)
+      ' Reopens so that the second pass reads from the first line again.
+      leitor.Close()
+      leitor = New IO.StreamReader(NomeArquivo)
       TotalLidas = 0
 
       Do While leitor.EndOfStream = False
@@ -464,6 +466,7 @@ Public Class ArquivoImportacao
       ' Any error while reading discards every line parsed so far. Nothing is saved and nothing is
       ' renamed.
       resp.Resposta = TipoResposta.ErroinesperadoDuranteImportacao
+      leitor.Close()
       Return resp
     End Try
 
