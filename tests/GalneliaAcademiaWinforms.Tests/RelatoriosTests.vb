@@ -184,4 +184,13 @@ Public Class RelatoriosTestes
         Assert.StartsWith("04:00", dt.Rows(1)("total_final").ToString)
     End Sub
 
+    ''' <summary>Resumo de Acessos counts confirmed passages only: the unconfirmed noon passage is no visit.</summary>
+    <Fact>
+    Public Sub ResumoDeAcessosContaSoPassagensConfirmadas()
+        Dim tempo As Integer
+        Dim dt As DataTable = r.DtRelResumoDeAcessos(Dia, Dia, 0, 0, 0, 0, tempo, 1, False).DT
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.All(dt.Rows.Cast(Of DataRow), Sub(l) Assert.Equal(2, CInt(l("n_acessos"))))
+    End Sub
+
 End Class
