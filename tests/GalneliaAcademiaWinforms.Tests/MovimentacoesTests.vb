@@ -67,6 +67,18 @@ Public Class MovimentacoesTestes
     End Sub
 
     <Fact>
+    Public Sub ContasReceberValorDigitadoGuardaTodosOsDigitos()
+        ' frmCONTAS_RECEBER: the amount box formats what was typed (MaxLength 10) as it loses focus, keeping every digit.
+        BancoSessao.DefineSessao(s)
+        Using tela As New Galnelia.AcademiaWinforms.frmCONTAS_RECEBER
+            Dim valor As Windows.Forms.Control = tela.Controls.Find("txtVALOR", True)(0)
+            valor.Text = "1234567890"
+            tela.GetType().GetMethod("txtVALOR_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela, {valor, EventArgs.Empty})
+            Assert.Equal(1234567890.0, CDbl(valor.Text))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ContasReceberPagamentoComChequeQuitaAConta()
         Dim id As Integer = NovaConta(10, 150, New Date(2031, 1, 10))
         Dim p As New ContasReceberPagamento(s)
