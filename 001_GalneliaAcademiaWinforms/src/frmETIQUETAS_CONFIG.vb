@@ -941,43 +941,43 @@ Partial Public Class frmETIQUETAS_CONFIG
     Private Sub txtFOLHA_ALTURA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFOLHA_ALTURA.LostFocus
         With Me.txtFOLHA_ALTURA
             .Text = Comum.modPUBLICO.AcertaSeparador(.Text)
-            ' Keeps only the rightmost five characters, so "123456" becomes "23456".
-            If .Text.Length > 5 Then .Text = .Text.Substring(.Text.Length - 5, 5)
+            ' Keeps only the first five characters, so "123456" becomes "12345".
+            If .Text.Length > 5 Then .Text = .Text.Substring(0, 5)
         End With
     End Sub
 
     Private Sub txtFOLHA_LARGURA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFOLHA_LARGURA.LostFocus
         With Me.txtFOLHA_LARGURA
             .Text = Comum.modPUBLICO.AcertaSeparador(.Text)
-            If .Text.Length > 5 Then .Text = .Text.Substring(.Text.Length - 5, 5)
+            If .Text.Length > 5 Then .Text = .Text.Substring(0, 5)
         End With
     End Sub
 
     Private Sub txtMARGEM_SUPERIOR_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMARGEM_SUPERIOR.LostFocus
         With Me.txtMARGEM_SUPERIOR
             .Text = Comum.modPUBLICO.AcertaSeparador(.Text)
-            If .Text.Length > 5 Then .Text = .Text.Substring(.Text.Length - 5, 5)
+            If .Text.Length > 5 Then .Text = .Text.Substring(0, 5)
         End With
     End Sub
 
     Private Sub txtMARGEM_ESQUERDA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMARGEM_ESQUERDA.LostFocus
         With Me.txtMARGEM_ESQUERDA
             .Text = Comum.modPUBLICO.AcertaSeparador(.Text)
-            If .Text.Length > 5 Then .Text = .Text.Substring(.Text.Length - 5, 5)
+            If .Text.Length > 5 Then .Text = .Text.Substring(0, 5)
         End With
     End Sub
 
     Private Sub txtALTURA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtALTURA.LostFocus
         With Me.txtALTURA
             .Text = Comum.modPUBLICO.AcertaSeparador(.Text)
-            If .Text.Length > 5 Then .Text = .Text.Substring(.Text.Length - 5, 5)
+            If .Text.Length > 5 Then .Text = .Text.Substring(0, 5)
         End With
     End Sub
 
     Private Sub txtLARGURA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLARGURA.LostFocus
         With Me.txtLARGURA
             .Text = Comum.modPUBLICO.AcertaSeparador(.Text)
-            If .Text.Length > 5 Then .Text = .Text.Substring(.Text.Length - 5, 5)
+            If .Text.Length > 5 Then .Text = .Text.Substring(0, 5)
         End With
     End Sub
 
