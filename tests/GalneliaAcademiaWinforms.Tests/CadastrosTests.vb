@@ -260,6 +260,32 @@ Public Class ControleAcessoTestes
     End Sub
 
     <Fact>
+    Public Sub GrupoDeLiberacoesRecusadoMantemAsLiberacoes()
+        Dim p As New Pessoas(s)
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, p.IncluirPessoa(New Pessoas.stuPESSOA With {.Nome = "ELISA GRUPO", .NIdentificador = "501", .EmpresaID = 1, .HorarioID = 1, .ClassificacaoID = 1, .NivelID = 1, .EstadoCivilID = Integer.MinValue}))
+        Dim pessoa As Integer = p.RetornaID(Pessoas.CamposPesquisa.NIdentificador, "501")
+        Dim g As New LiberacoesExtrasGrupo(s)
+        Assert.Equal(LiberacoesExtrasGrupo.ResultadoGravacaoGrupoLibExtra.OK, g.IncluirGrupoLibExtra(New LiberacoesExtrasGrupo.stuLIBEXTRAGRUPO With {.Descricao = "FERIAS"}))
+        Dim grupo As Integer = g.RetornaID("FERIAS")
+        Assert.Equal(LiberacoesExtras.ResultadoGravacaoLibExtras.OK, New LiberacoesExtras(s).IncluirLiberacaoExtra(New LiberacoesExtras.stuLIBEXTRA With {.PessoaID = pessoa, .DataInicio = #1/10/2031#, .DataFim = #1/12/2031#, .HoraInicio = "08:00", .HoraFim = "18:00", .GrupoExtraID = grupo}))
+
+        ' Cadastros > Liberações Extras, the group opened for editing, an end date before the start date, Concluir.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Dim tela As New Galnelia.AcademiaWinforms.frmLIBERACAOEXTRA_DADOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        tela.Carrega_dados(grupo)
+        CType(tela.Controls.Find("mskDATA_FIM", True)(0), Windows.Forms.MaskedTextBox).Text = "01/01/2030"
+        ' The refusal's message box is closed, so the test ends instead of waiting on it.
+        Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
+            AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(f) f.Modal)?.Close()
+            CType(tela.Controls.Find("btnCONCLUIR", True)(0), Windows.Forms.Button).PerformClick()
+        End Using
+        Threading.Thread.CurrentThread.CurrentCulture = cultura
+        Assert.Equal(1, CInt(New Consultas(s).RetornaTabela("select count(*) from liberacoes_extras where grupo_extra_id = " & grupo, 0, False).Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub CadastroDeAmbientes()
         Dim a As New Ambientes(s)
         Assert.Equal(Ambientes.ResultadoGravacaoAmbientes.OK, a.IncluirAmbiente(New Ambientes.stuAMBIENTE With {.Descricao = "PISCINA", .LotacaoMaxima = 30}))
