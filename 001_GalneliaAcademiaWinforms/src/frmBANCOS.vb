@@ -166,11 +166,10 @@ Public Class frmBANCOS
 
         dtPRODUTOS = CType(dgvGRADE.DataSource, DataTable)
 
-        ' The corrected text is written back into the box, so the user sees exactly what is being
-        ' searched for.
-        txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
 
             Dim sqlWHERE As New StringBuilder
             ' Only string columns are matched, so the hidden integer id never matches. For the
@@ -178,7 +177,7 @@ Public Class frmBANCOS
             For Each dcItem As DataColumn In dtPRODUTOS.Columns
                 If dcItem.DataType Is GetType(String) Then
                     If sqlWHERE.Length > 0 Then sqlWHERE.Append(" or ")
-                    sqlWHERE.Append(dcItem.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sqlWHERE.Append(dcItem.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
