@@ -155,11 +155,10 @@ Public Class frmCAMERAS
         ' DefaultView, so the rows are filtered without a new query.
         Dim Dt As DataTable = dgvGRADE.DataSource
 
-        ' The search box text is rewritten in place by CorrigeCharsRowFilter before it goes inside
-        ' the quoted LIKE pattern, so the user sees the corrected text.
-        txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim Filtro As New Text.StringBuilder
 
             ' Only String columns are searched, joined with "or". Columns of any other type are
@@ -170,7 +169,7 @@ Public Class frmCAMERAS
                         Filtro.Append(" or ")
                     End If
 
-                    Filtro.Append(Coluna.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    Filtro.Append(Coluna.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
