@@ -169,11 +169,10 @@ Public Class frmCLASSIFICACAO
   Private Sub AplicaFiltro()
     Dim Tabela = CType(dgvGRADE.DataSource, DataTable)
 
-    ' The box text is replaced with the corrected value, so what the user typed can change on
-    ' screen.
-    txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+    ' The filter is built from the corrected text, and the box keeps the text as typed.
+    Dim textoPesquisa As String = CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-    If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+    If Not String.IsNullOrEmpty(textoPesquisa) Then
       Dim sbFiltro As New System.Text.StringBuilder
 
       ' Only string columns are searched, so the ID never matches. For example, "ana" gives
@@ -182,7 +181,7 @@ Public Class frmCLASSIFICACAO
         If col.DataType Is GetType(String) Then
           If sbFiltro.Length > 0 Then sbFiltro.Append(" or ")
 
-          sbFiltro.Append(col.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+          sbFiltro.Append(col.ColumnName & " like '%" & textoPesquisa & "%'")
         End If
       Next
 
