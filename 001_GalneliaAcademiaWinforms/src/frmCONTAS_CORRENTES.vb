@@ -207,11 +207,10 @@ Public Class frmCONTAS_CORRENTES
         ' The grid's DataSource is always a DataTable from AtualizaGrade; the cast fails if that
         ' ever changes.
         Dim dtb As DataTable = DirectCast(Me.dgvGRADE.DataSource, DataTable)
-        ' The search box is rewritten with the corrected text before use, so the user sees exactly
-        ' what the filter was built from.
-        Me.txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(Me.txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = CorrigeCharsRowFilter(Me.txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(Me.txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim sb As New StringBuilder
 
             ' Only String columns join the filter, ORed together, so each search term matches any
@@ -219,7 +218,7 @@ Public Class frmCONTAS_CORRENTES
             For Each col As DataColumn In dtb.Columns
                 If col.DataType Is GetType(String) Then
                     If sb.Length > 0 Then sb.Append(" or ")
-                    sb.Append(col.ColumnName + " like '%" + Me.txtPESQUISA_RAPIDA.Text + "%'")
+                    sb.Append(col.ColumnName + " like '%" + textoPesquisa + "%'")
                 End If
             Next
 
