@@ -149,10 +149,10 @@ Public Class frmEQUIPAMENTOS_FUNCOES
     Private Sub AplicaFiltro()
         Dim tabela As DataTable = CType(dgvGRADE.DataSource, DataTable)
 
-        ' The box is rewritten with the corrected text, so the user sees exactly what is filtered.
-        Me.txtPESQUISA_RAPIDA.Text = CorrigeCharsRowFilter(Me.txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = CorrigeCharsRowFilter(Me.txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(Me.txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim rowFilter As New System.Text.StringBuilder
 
             For Each coluna As DataColumn In tabela.Columns
@@ -165,7 +165,7 @@ Public Class frmEQUIPAMENTOS_FUNCOES
 
                     ' For the text "ab" with two string columns, this builds "codigo like '%ab%'
                     ' or descricao like '%ab%'".
-                    rowFilter.Append(coluna.ColumnName & " like '%" & Me.txtPESQUISA_RAPIDA.Text & "%'")
+                    rowFilter.Append(coluna.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
