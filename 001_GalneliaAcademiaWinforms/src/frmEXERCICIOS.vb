@@ -109,10 +109,10 @@ Public Class frmEXERCICIOS
 
     Private Sub AplicaFiltro()
         Dim Tabela As DataTable = CType(dgvGRADE.DataSource, DataTable)
-        ' The corrected text is written back into the search box, so the user sees it.
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim sfiltro As New Text.StringBuilder
 
             For Each col As DataColumn In Tabela.Columns
@@ -120,7 +120,7 @@ Public Class frmEXERCICIOS
                 ' the text "sup" gives "nome like '%sup%'".
                 If col.DataType Is GetType(String) Then
                     If sfiltro.Length > 0 Then sfiltro.Append(" or ")
-                    sfiltro.Append(col.ColumnName + " like '%" + txtPESQUISA_RAPIDA.Text + "%'")
+                    sfiltro.Append(col.ColumnName + " like '%" + textoPesquisa + "%'")
                 End If
             Next
 
