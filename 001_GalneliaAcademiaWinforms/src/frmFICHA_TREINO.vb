@@ -214,15 +214,15 @@ Public Class frmFICHA_TREINO
 	Private Sub AplicaFiltro()
 		' This relies on AtualizaGrade having bound a DataTable.
 		Dim tb As DataTable = CType(dgvGRADE.DataSource, DataTable)
-		txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
-		If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+		Dim textoPesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+		If Not String.IsNullOrEmpty(textoPesquisa) Then
 			Dim RowFilter As New System.Text.StringBuilder
 			' Only text columns are searched. For example, "abc" with text columns x and y gives
 			' "x like '%abc%' or y like '%abc%'".
 			For Each Col As DataColumn In tb.Columns
 				If Col.DataType Is GetType(System.String) Then
 					If RowFilter.Length > 0 Then RowFilter.Append(" or ")
-					RowFilter.Append(Col.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+					RowFilter.Append(Col.ColumnName & " like '%" & textoPesquisa & "%'")
 				End If
 			Next
 			tb.DefaultView.RowFilter = RowFilter.ToString
