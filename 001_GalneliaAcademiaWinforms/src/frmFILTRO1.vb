@@ -179,9 +179,9 @@ Public Class frmFILTRO1
         Dim dt As DataTable = CType(dgvGRADE.DataSource, DataTable)
 
         ' The text goes into a RowFilter expression, so it passes through CorrigeCharsRowFilter
-        ' first, and the result is written back to the box.
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        ' first; the box keeps the text as typed.
+        Dim textoPesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
 
             Dim sb As New System.Text.StringBuilder
             ' Only string columns are searched. For example, if descricao is the only string
@@ -191,7 +191,7 @@ Public Class frmFILTRO1
                     If sb.Length > 0 Then
                         sb.Append(" or ")
                     End If
-                    sb.Append(col.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sb.Append(col.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
             dt.DefaultView.RowFilter = sb.ToString
