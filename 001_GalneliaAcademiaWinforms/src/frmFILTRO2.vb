@@ -148,11 +148,10 @@ Public Class frmFILTRO2
 
     Private Sub AplicaFiltro()
         Dim dt As DataTable = DirectCast(dgvGRADE.DataSource, DataTable)
-        ' The corrected text is written back into the box, so the user sees what was actually
-        ' filtered.
-        txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not [String].IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not [String].IsNullOrEmpty(textoPesquisa) Then
             Dim sFiltro As Text.StringBuilder = New Text.StringBuilder()
 
             ' Only string columns get a LIKE clause. With search "abc" and descricao as the only
@@ -162,7 +161,7 @@ Public Class frmFILTRO2
                     If sFiltro.Length > 0 Then
                         sFiltro.Append(" or ")
                     End If
-                    sFiltro.Append(oColuna.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sFiltro.Append(oColuna.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
