@@ -202,11 +202,10 @@ Public Class frmFILTRO4
    Private Sub AplicaFiltro()
 
       Dim tbGrid As DataTable = dgvGRADE.DataSource
-      ' The cleaned text is written back into the box, so the user sees what was actually
-      ' searched.
-      txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+      ' The filter is built from the corrected text, and the box keeps the text as typed.
+      Dim textoPesquisa As String = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-      If (Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text)) Then
+      If (Not String.IsNullOrEmpty(textoPesquisa)) Then
 
          Dim sFiltro As New Text.StringBuilder
 
@@ -215,7 +214,7 @@ Public Class frmFILTRO4
          For Each coluna As DataColumn In tbGrid.Columns
             If (coluna.DataType Is GetType(System.String)) Then
                If (sFiltro.Length > 0) Then sFiltro.Append(" or ")
-               sFiltro.Append(coluna.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+               sFiltro.Append(coluna.ColumnName & " like '%" & textoPesquisa & "%'")
             End If
          Next
 
