@@ -166,10 +166,10 @@ Public Class frmLIBERACAOEXTRA
 
         Dim DT As DataTable = CType(dgvGRADE.DataSource, DataTable)
 
-        ' The corrected text is written back to the box, and the filter uses that version.
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
 
             Dim RowFilter As New System.Text.StringBuilder
 
@@ -178,7 +178,7 @@ Public Class frmLIBERACAOEXTRA
                 ' from the description alone.
                 If Coluna.DataType Is GetType(System.String) Then
                     If RowFilter.Length > 0 Then RowFilter.Append(" or ")
-                    RowFilter.Append(Coluna.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    RowFilter.Append(Coluna.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
