@@ -236,11 +236,10 @@ Public Class frmMENSAGENS_ESPECIFICAS
     Private Sub AplicaFiltro()
         Dim dtGrid As DataTable = dgvGRADE.DataSource
 
-        ' The cleaned text is written back into the box, so the user sees what was actually
-        ' searched.
-        Me.txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(Me.txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(Me.txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim sql As New System.Text.StringBuilder
 
             ' Only string columns take part. For "ana" the filter becomes "pessoa like '%ana%' or
@@ -251,7 +250,7 @@ Public Class frmMENSAGENS_ESPECIFICAS
                         sql.Append(" or ")
                     End If
 
-                    sql.Append(coluna.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sql.Append(coluna.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next coluna
 
