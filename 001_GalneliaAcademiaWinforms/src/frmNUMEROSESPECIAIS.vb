@@ -136,11 +136,10 @@ Public Class frmNUMEROSESPECIAIS
         ' Assumes Atualiza_Grade has already bound a DataTable. The filter acts on its
         ' DefaultView, so rows stay loaded and are only hidden.
         Dim dt As DataTable = dgvGRADE.DataSource
-        ' The corrected text is written back into the box, so what the user sees is what gets
-        ' filtered.
-        txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             'Cria o Filtro
             Dim sqlExpression As New System.Text.StringBuilder()
 
@@ -149,7 +148,7 @@ Public Class frmNUMEROSESPECIAIS
             For Each cln As DataColumn In dt.Columns
                 If cln.DataType Is GetType(String) Then
                     If sqlExpression.Length > 0 Then sqlExpression.Append(" or ")
-                    sqlExpression.Append(cln.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sqlExpression.Append(cln.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
