@@ -330,11 +330,10 @@ Public Class frmPERGUNTASADICIONAIS
         ' This assumes the grid is bound directly to a DataTable, as AtualizaGrade does.
         Dim dttRESULTADO As DataTable = dgvGRADE.DataSource
 
-        ' The cleaned text is written back into the box, so the user sees what was actually
-        ' searched.
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim strBUSCA As New System.Text.StringBuilder
 
             For Each dtcCOLUNA As DataColumn In dttRESULTADO.Columns
@@ -342,7 +341,7 @@ Public Class frmPERGUNTASADICIONAIS
                 If dtcCOLUNA.DataType Is GetType(System.String) Then
                     If strBUSCA.Length > 0 Then strBUSCA.Append(" or ")
 
-                    strBUSCA.Append(dtcCOLUNA.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    strBUSCA.Append(dtcCOLUNA.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
