@@ -240,15 +240,15 @@ Public Class frmPESSOA
 
     Private Sub AplicaFiltro()
         Dim dtLista As DataTable = CType(dgvGRADE.DataSource, DataTable)
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        Dim textoPesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim sb As New System.Text.StringBuilder
 
             For Each dc As DataColumn In dtLista.Columns
                 If dc.DataType Is GetType(String) Then
                     If sb.Length > 0 Then sb.Append(" or ")
-                    sb.Append(dc.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sb.Append(dc.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
