@@ -183,17 +183,17 @@ Public Class frmPROCESSOS
 
     Private Sub AplicaFiltro()
         Dim tab = DirectCast(dgvGRADE.DataSource, DataTable)
-        ' The corrected text is written back to the box and used in the filter.
-        txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        ' The filter is built from the corrected text, and the box keeps the text as typed.
+        Dim textoPesquisa As String = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim rowFilter As New System.Text.StringBuilder
             For Each col As DataColumn In tab.Columns
                 ' Only string columns are searched, so the id never matches. Example: "ana" gives
                 ' "descricao like '%ana%'".
                 If col.DataType Is GetType(String) Then
                     If rowFilter.Length > 0 Then rowFilter.Append(" or ")
-                    rowFilter.Append(col.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    rowFilter.Append(col.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
 
