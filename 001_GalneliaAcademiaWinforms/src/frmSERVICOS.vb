@@ -144,15 +144,15 @@ Public Class frmSERVICOS
     Private Sub AplicaFiltro()
         Dim fonte As DataTable = DirectCast(dgvGRADE.DataSource, DataTable)
 
-        txtPESQUISA_RAPIDA.Text = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        Dim textoPesquisa As String = Comum.modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) = False Then
+        If String.IsNullOrEmpty(textoPesquisa) = False Then
             Dim filtro As New Text.StringBuilder
 
             For Each coluna As DataColumn In fonte.Columns
                 If coluna.DataType Is GetType(String) Then
                     If filtro.Length > 0 Then filtro.Append(" or ")
-                    filtro.Append(coluna.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    filtro.Append(coluna.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
             fonte.DefaultView.RowFilter = filtro.ToString
