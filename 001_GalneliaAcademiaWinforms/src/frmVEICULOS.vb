@@ -136,20 +136,20 @@ Public Class frmVEICULOS
     End Sub
 
     ''' <summary>
-    ''' Only string columns join the OR filter, so the hidden integer id is never searched. The box
-    ''' text is rewritten in place by CorrigeCharsRowFilter first, so the user sees the corrected
-    ''' text. Empty text clears the filter.
+    ''' Only string columns join the OR filter, so the hidden integer id is never searched. The filter
+    ''' uses the text corrected by CorrigeCharsRowFilter, and the box keeps the text as typed.
+    ''' Empty text clears the filter.
     ''' </summary>
     Private Sub AplicaFiltro()
         Dim dt As DataTable = CType(dgvGRADE.DataSource, DataTable)
-        txtPESQUISA_RAPIDA.Text = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
+        Dim textoPesquisa As String = modPUBLICO.CorrigeCharsRowFilter(txtPESQUISA_RAPIDA.Text)
 
-        If Not String.IsNullOrEmpty(txtPESQUISA_RAPIDA.Text) Then
+        If Not String.IsNullOrEmpty(textoPesquisa) Then
             Dim sb As New StringBuilder()
             For Each column As DataColumn In dt.Columns
                 If column.DataType Is GetType(String) Then
                     If sb.Length > 0 Then sb.Append(" or ")
-                    sb.Append(column.ColumnName & " like '%" & txtPESQUISA_RAPIDA.Text & "%'")
+                    sb.Append(column.ColumnName & " like '%" & textoPesquisa & "%'")
                 End If
             Next
             dt.DefaultView.RowFilter = sb.ToString()
