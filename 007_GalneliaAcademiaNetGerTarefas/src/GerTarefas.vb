@@ -90,27 +90,20 @@ Public Class GerTarefas
                 End If
 
                 integracao.TestaIntegracaoExterna()
-
-                'A chamada da procedure de verificacao da integração é executada a cada 10 segundos
-                'a verificacao de 1 em 1 segundo é para que a rotina seja parada em menos de 1 segundo
-                'caso o processo seja parado
-                For intI = 1 To 10
-                    Thread.Sleep(1000)
-                    If (fechando = True) Then
-                        Exit Sub
-                    End If
-                Next
-
             Catch ex As Exception
                 ' Exceptions restart the loop after the same 10-second wait.
                 GravaErro(ex)
-                For intI = 1 To 10
-                    Thread.Sleep(1000)
-                    If (fechando = True) Then
-                        Exit Sub
-                    End If
-                Next
             End Try
+
+            'A chamada da procedure de verificacao da integração é executada a cada 10 segundos
+            'a verificacao de 1 em 1 segundo é para que a rotina seja parada em menos de 1 segundo
+            'caso o processo seja parado
+            For intI = 1 To 10
+                Thread.Sleep(1000)
+                If (fechando = True) Then
+                    Exit Sub
+                End If
+            Next
         End While
 
     End Sub
@@ -822,13 +815,6 @@ Public Class GerTarefas
                 Next
                 ObjTabelaDiaDados.Dispose()
 
-                'Suspende por 30 segundos
-                For intI = 1 To 30
-                    Thread.Sleep(1000)
-                    If (fechando = True) Then
-                        Exit Sub
-                    End If
-                Next
             Catch ex As Exception
                 ' Any exception ends the current pass. The loop starts the next pass after the
                 ' same 30-second pause.
@@ -837,13 +823,15 @@ Public Class GerTarefas
                     objCOMU.Dispose()
                     objCOMU = Nothing
                 End If
-                For intI = 1 To 30
-                    Thread.Sleep(1000)
-                    If (fechando = True) Then
-                        Exit Sub
-                    End If
-                Next
             End Try
+
+            'Suspende por 30 segundos
+            For intI = 1 To 30
+                Thread.Sleep(1000)
+                If (fechando = True) Then
+                    Exit Sub
+                End If
+            Next
         End While
     End Sub
 
