@@ -763,19 +763,14 @@ Public Class ImportacaoPessoas
         ClassificacaoPreenchimento = Nothing
         Resposta = 0
         If ClassificacaoNome = "" Then
-            Dim dbClassif As IDBConnection = Galnelia.Comum.Cria_Database(minhaSESSAO)
-            dbClassif.PreparaSelectComando("select id from classificacoes where descricao = @descricao", 0)
-            dbClassif.Insere_Parametro("@descricao", "(" & minhaSESSAO.TraduzPalavra("Desconhecida", False, False) & ")", TiposCampos.Texto)
-            Using dttClassificacoes As DataTable = dbClassif.RetornaSelectComando()
-                If dttClassificacoes.Rows.Count > 0 Then
-                    Resposta = dttClassificacoes.Rows(0).Item("id")
-                Else
-                    'NAO HÁ -----
-                    ClassificacaoPreenchimento.Descricao = "(" & minhaSESSAO.TraduzPalavra("Desconhecida", False, False) & ")"
-                    classificacao_controle.IncluirClassificacao(ClassificacaoPreenchimento)
-                    Resposta = classificacao_controle.RetornaID("(" & minhaSESSAO.TraduzPalavra("Desconhecida", False, False) & ")")
-                End If
-            End Using
+            Dim descricaoDesconhecida As String = "(" & minhaSESSAO.TraduzPalavra("Desconhecida", False, False) & ")"
+            Resposta = classificacao_controle.RetornaID(descricaoDesconhecida)
+            If Resposta = 0 Then
+                'NAO HÁ -----
+                ClassificacaoPreenchimento.Descricao = descricaoDesconhecida
+                classificacao_controle.IncluirClassificacao(ClassificacaoPreenchimento)
+                Resposta = classificacao_controle.RetornaID(descricaoDesconhecida)
+            End If
         Else
             'BUSCA CLASSIFICACAO CASO NÃO SEJA ENCONTRADO -----
             Using dttClassificacoes As DataTable = seleciona.RetornaTabela("select id from classificacoes where descricao = '" & ClassificacaoNome.Replace("'", "''") & "'", 0, False)
