@@ -258,13 +258,7 @@ Partial Public Class ComunicacaoOnline
             Call Me.Iniciar(lstEQUIPAMENTOS(intINDICE).ID)
         Catch ex As Exception
             RaiseEvent GerouException(ex)
-            If intINDPARADO >= 0 Then
-                Try
-                    Call Me.Iniciar(lstEQUIPAMENTOS(intINDPARADO).ID)
-                Catch ex2 As Exception
-                    RaiseEvent GerouException(ex2)
-                End Try
-            End If
+            If intINDPARADO >= 0 Then Call Me.Iniciar(lstEQUIPAMENTOS(intINDPARADO).ID)
         End Try
     End Sub
 

@@ -931,9 +931,7 @@ Public Class BiometriaGalnelia
             threads.Add(threadMatch)
         Next
 
-        ' The shared result is reset only after every thread is built and before any is started.
         ' The Join loop below blocks until all slices finish.
-        encontrado = 0
         For Each t As Thread In threads
             t.Start()
         Next
