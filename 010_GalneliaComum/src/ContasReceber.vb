@@ -253,8 +253,8 @@ Public Class ContasReceber
         End Using
 
         ' The last-generation date is saved only after a complete, uncancelled run over all
-        ' persons. ChecaDataGeracaoContasReceber reads it back with CDate, so this format and that
-        ' parse must stay compatible.
+        ' persons. ChecaDataGeracaoContasReceber reads it back with this day-first format, so this
+        ' format and that parse must stay compatible.
         If Cancelou = False And PessoaID <= 0 Then
             minhaSESSAO.SalvarConfig("Data_Ult_Geracao_Contas_Receber", Now.Date.ToString("dd/MM/yyyy"))
         End If
@@ -371,8 +371,9 @@ Public Class ContasReceber
                     Vencimento = DataInicial.AddMonths(intCount)
 
                     ' Verifica se o dia do vencimento passou do dia limite
-                    If DadosServico.DiaVencimento > Date.DaysInMonth(Vencimento.Year, Vencimento.Month) Then
-                        DadosServico.DiaVencimento = Date.DaysInMonth(Vencimento.Year, Vencimento.Month)
+                    Dim DiaVenc As Integer = DadosServico.DiaVencimento
+                    If DiaVenc > Date.DaysInMonth(Vencimento.Year, Vencimento.Month) Then
+                        DiaVenc = Date.DaysInMonth(Vencimento.Year, Vencimento.Month)
                     End If
 
                     ' A due day of 0, or a service generated on inclusion, keeps the day taken
@@ -381,7 +382,7 @@ Public Class ContasReceber
                     If DadosServico.DiaVencimento = 0 Or (PessoaID > Integer.MinValue And DadosServico.Geracao = Servicos.TipoGeracao.AoIncluirNaPessoa) Then
                         Vencimento = New Date(Vencimento.Year, Vencimento.Month, Vencimento.Day)
                     Else
-                        Vencimento = New Date(Vencimento.Year, Vencimento.Month, DadosServico.DiaVencimento)
+                        Vencimento = New Date(Vencimento.Year, Vencimento.Month, DiaVenc)
                     End If
 
 
@@ -426,8 +427,9 @@ Public Class ContasReceber
                         ' month, hence the -1. Example with interval 3, start on day 20 and due
                         ' day 10: one month after the start month gives 0 and four months after
                         ' gives 3, so both are generated. Two months after gives 1 and is skipped.
-                        Dim Meses As Integer = NumeroMeses(PessoaServ.DataInicio.Date, New Date(DataInicial.AddMonths(intCount).Year, DataInicial.AddMonths(intCount).Month, DadosServico.DiaVencimento))
-                        If DadosServico.DiaVencimento < PessoaServ.DataInicio.Date.Day Then
+                        ' A due day of 0 stands for DataInicial's day here too.
+                        Dim Meses As Integer = NumeroMeses(PessoaServ.DataInicio.Date, New Date(DataInicial.AddMonths(intCount).Year, DataInicial.AddMonths(intCount).Month, If(DiaVenc = 0, DataInicial.AddMonths(intCount).Day, DiaVenc)))
+                        If If(DiaVenc = 0, DataInicial.AddMonths(intCount).Day, DadosServico.DiaVencimento) < PessoaServ.DataInicio.Date.Day Then
                             Meses -= 1
                         End If
                         ' A Meses of 0 is always generated; any other value only when it is a
@@ -447,9 +449,9 @@ Public Class ContasReceber
                     itemGerar.GerarBoleto = False
                     ' A non-null gera_boletos means the left join found the slip account, so
                     ' conta_boleto_id is also set. A slip is made when that account generates
-                    ' slips and either the person has gerar_boleto_auto or PessoaID is positive.
+                    ' slips and either the person has gerar_boleto_auto or GerarAoIncluirNaPessoa is set.
                     If Not DRP("gera_boletos") Is DBNull.Value AndAlso CBool(DRP("gera_boletos")) Then
-                        If CBool(DRP("gerar_boleto_auto")) Or PessoaID > 0 Then
+                        If CBool(DRP("gerar_boleto_auto")) Or GerarAoIncluirNaPessoa Then
                             itemGerar.ContaBoletoID = CInt(DRP("conta_boleto_id"))
                             itemGerar.GerarBoleto = True
                         End If
@@ -824,7 +826,7 @@ Public Class ContasReceber
                         End If
                     End If
 
-                    If SalvarEmContasExcluidas = True Then
+                    If SalvarEmContasExcluidas = True AndAlso Not Tabela.Rows(0)("servico_id") Is DBNull.Value Then
                         ' Skips the insert when the same person, service and date are already
                         ' recorded, keeping one row per key.
                         If BD.TemRegistros("select pessoa_id from contas_excluidas where pessoa_id = " & CInt(Tabela.Rows(0)("pessoa_id").ToString) &
@@ -939,7 +941,7 @@ Public Class ContasReceber
             Else
                 ' Example: a last full generation on day 15 with Meses 2 gives True from day 15
                 ' two months later.
-                If Now.Date >= CDate(strDataUltimaGeracao).AddMonths(DadosBD.Meses) Then
+                If Now.Date >= Date.ParseExact(strDataUltimaGeracao, New String() {"dd/MM/yyyy", "dd'/'MM'/'yyyy"}, System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None).AddMonths(DadosBD.Meses) Then
                     Return True
                 End If
             End If

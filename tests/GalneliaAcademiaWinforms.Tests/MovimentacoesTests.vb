@@ -130,6 +130,32 @@ Public Class MovimentacoesTestes
     End Sub
 
     <Fact>
+    Public Sub GerarContasSemBoletoParaQuemNaoPediu()
+        ' A person whose slip account issues slips, with "gerar boleto automático" off: the charge comes without a slip.
+        b.Executa("insert into pessoas (id, nome, classificacao_id, empresa_id, estado, gerar_boleto_auto, conta_boleto_id) values (12, 'CARLA', 2, 1, 0, 0, 1)",
+                  "insert into pessoas_servicos (pessoa_id, servico_id, data_inicio, usa_valores_especiais) values (12, 1, '2000-01-01', 0)")
+        Try
+            Assert.True(New ContasReceber(s).GerarContas())
+            Assert.Equal(1, CInt(b.Valor("select count(*) from contas_receber where pessoa_id = 12")))
+            Assert.True(IsDBNull(b.Valor("select boleto_id from contas_receber where pessoa_id = 12")))
+        Finally
+            b.Executa("delete from boletos where id in (select boleto_id from contas_receber where pessoa_id = 12)",
+                      "delete from contas_receber where pessoa_id = 12", "delete from pessoas_servicos where pessoa_id = 12", "delete from pessoas where id = 12")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExcluirContaDeProdutoGuardandoExcluidas()
+        ' frmCONTAS_RECEBER's instalments delete the selected charge keeping it in contas_excluidas; a product charge has no service.
+        Dim cr As New ContasReceber(s)
+        Assert.Equal(ContasReceber.ResultadoGravacaoContaReceber.OK, cr.IncluirContaReceber(New ContasReceber.stuCONTA_RECEBER With {
+            .PessoaID = 11, .ProdutoID = 1, .ValorUnitario = 2.5, .Quantidade = 2, .Valor = 5, .Vencimento = New Date(2034, 3, 1), .Observacao = ""}))
+        Dim id As Integer = CInt(b.Valor("select max(id) from contas_receber"))
+        Assert.Equal(ContasReceber.ResultadoExclusaoContaReceber.OK, cr.ExcluirContaReceber(id, True))
+        Assert.Equal(0, CInt(b.Valor("select count(*) from contas_receber where id = " & id)))
+    End Sub
+
+    <Fact>
     Public Sub GerarContasAgendarSalvaATarefaNaAgenda()
         ' Gerar Contas a Receber > Agendar opens the task schedule on its task, then Incluir and Concluir.
         Dim tela As New Galnelia.AcademiaWinforms.frmGERAR_CONTAS_RECEBER
