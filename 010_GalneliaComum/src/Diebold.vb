@@ -467,9 +467,11 @@ Public Class Diebold
             Next
             ' The same array is reused for every band. byteBuf is reset for each slot, so
             ' every data byte is rewritten before the band is sent.
-            Escrever(arrBuf)
+            Dim stErro As String = Escrever(arrBuf)
+            If stErro.Length <> 0 Then Return stErro
             ' This sequence follows every band, including the last one.
-            Escrever(ESC & "J" & Chr(0))
+            stErro = Escrever(ESC & "J" & Chr(0))
+            If stErro.Length <> 0 Then Return stErro
         Next
 
         Return ""
