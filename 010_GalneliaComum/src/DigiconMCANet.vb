@@ -188,6 +188,7 @@ Partial Public Class DigiconMCANet
     '
     Dim myCLIENT As TcpClient
     Dim mySTREAM As NetworkStream
+    Dim lockSTREAM As New Object
     Dim IsConnected As Boolean
     '
     Dim ultimo_estado_conectado As Boolean
@@ -707,7 +708,9 @@ Partial Public Class DigiconMCANet
             DADOS(i + 2) = Asc(Mensagem.Chars(i))
         Next
         '
-        Call EnviaRecebePacote(McaNetComandos.ResponderOnline, DADOS, RESP)
+        SyncLock lockSTREAM
+            Call EnviaRecebePacote(McaNetComandos.ResponderOnline, DADOS, RESP)
+        End SyncLock
         '
         'RETORNO
         '
@@ -880,8 +883,8 @@ Partial Public Class DigiconMCANet
                 'SE NÃO POSSUI MAIS NENHUM
                 '
                 If i = 0 Then Exit Do
-                ' Example: a count of 3 needs at least 41 bytes here.
-                If DADOS.Length < CInt(i) * 10 + 11 Then
+                ' Example: a count of 3 needs at least 31 bytes here.
+                If DADOS.Length < CInt(i) * 10 + 1 Then
                     RESP.ErroComunicacao = True
                     RESP.MensagemErro = minhaSESSAO.TraduzPalavra("Erro ao receber dados restantes do equipamento", False, False)
                     Exit Do
@@ -1668,7 +1671,7 @@ Partial Public Class DigiconMCANet
         ' Runs SagemCaptura.exe from the application folder and reads its result files there.
         ' erro.txt holds the failure text on its first line in code page 1252, digital.bin the
         ' template and digital.bmp the image.
-        Dim P As Process
+        Dim P As Process = Nothing
         Dim RESP As New ScannersDigitais.TemplateScanner
         '
         Try
@@ -1719,6 +1722,7 @@ Partial Public Class DigiconMCANet
             RESP.Falha = True
             RESP.MensagemFalha = minhaSESSAO.TraduzPalavra("Houve um erro inesperado", False, False) & " " & minhaSESSAO.TraduzPalavra("ao comunicar com o scanner", False, False)
         Finally
+            If P IsNot Nothing Then P.Dispose()
             ' The result files are removed every time so a later capture cannot pick up old
             ' output. File.Delete does not throw for a missing file.
             File.Delete(minhaSESSAO.CaminhoApp & "erro.txt")
@@ -1834,7 +1838,7 @@ Partial Public Class DigiconMCANet
                     'LE O CABEÇALHO
                     '
                     Try
-                        mySTREAM.Read(CABECALHO, 0, 10)
+                        LeBytes(CABECALHO, 10)
                     Catch ex As Exception
                         Resposta.ErroComunicacao = True
                         Resposta.MensagemErro = minhaSESSAO.TraduzPalavra("Erro ao receber cabeçalho de dados do equipamento", False, False)
@@ -1880,7 +1884,7 @@ Partial Public Class DigiconMCANet
                         ' A declared length of 0 gives an empty RETORNO.
                         ReDim RETORNO(i - 1)
                         Try
-                            mySTREAM.Read(RETORNO, 0, i)
+                            LeBytes(RETORNO, i)
                         Catch ex As Exception
                             Resposta.ErroComunicacao = True
                             Resposta.MensagemErro = minhaSESSAO.TraduzPalavra("Erro ao receber dados restantes do equipamento", False, False)
@@ -1972,6 +1976,7 @@ LIMPA_BUFFER:
         Do
             Try
                 Thread.Sleep(50)
+                SyncLock lockSTREAM
                 '
                 'VERIFICA SE PEDIRAM PARA FECHAR O LOOP
                 '
@@ -2046,7 +2051,7 @@ LIMPA_BUFFER:
                         '
                         'LE OS DADOS
                         '
-                        mySTREAM.Read(DADOS_RECEBIDOS, 0, 10)
+                        LeBytes(DADOS_RECEBIDOS, 10)
                         ' Incoming frames use the same 10-byte header and checksum as
                         ' EnviaRecebePacote. A wrong constant, a failed read or a checksum
                         ' mismatch drops the frame by draining the buffer.
@@ -2057,7 +2062,7 @@ LIMPA_BUFFER:
                         ReDim DADOS(QTD - 1)
                         If QTD > 0 Then
                             Try
-                                mySTREAM.Read(DADOS, 0, QTD)
+                                LeBytes(DADOS, QTD)
                             Catch ex As Exception
                                 GoTo LIMPA_BUFFER
                             End Try
@@ -2114,8 +2119,8 @@ LIMPA_BUFFER:
                             i += 1
                             Reg.NIdentificador = STRREGS.ToString()
                             ' DataHora defaults to the local receive time. It is replaced only
-                            ' when the day/month/year text built below converts to a date under
-                            ' the current culture.
+                            ' when the day/month/year text built below converts to a valid
+                            ' date.
                             Reg.DataHora = Now
                             Try
                                 NOME.Length = 0
@@ -2125,7 +2130,7 @@ LIMPA_BUFFER:
                                 NOME.Append(DADOS(i)) : NOME.Append(":") : i += 1
                                 NOME.Append(DADOS(i)) : NOME.Append(":") : i += 1
                                 NOME.Append(DADOS(i)) : i += 1
-                                Reg.DataHora = NOME.ToString()
+                                Reg.DataHora = Date.ParseExact(NOME.ToString(), "d/M/yyyy H:m:s", Globalization.CultureInfo.InvariantCulture)
                             Catch ex As Exception
                             End Try
                             '
@@ -2164,6 +2169,7 @@ LIMPA_BUFFER:
                         Thread.Sleep(10)
                     Loop
                 End If
+                End SyncLock
             Catch ex As Exception
                 ' The exception is reported and the loop goes on at the next 50 ms pass.
                 RaiseEvent GerouException(ex)
@@ -2351,6 +2357,16 @@ LIMPA_BUFFER:
         qtd = BytesToInt(DADOS(0), DADOS(1), DADOS(2), DADOS(3))
         Return RESP
     End Function
+
+    Private Sub LeBytes(ByVal Buffer() As Byte, ByVal Quantidade As Integer)
+        Dim Lidos As Integer = 0
+        Dim N As Integer
+        Do While Lidos < Quantidade
+            N = mySTREAM.Read(Buffer, Lidos, Quantidade - Lidos)
+            If N = 0 Then Throw New IOException("Conexão encerrada")
+            Lidos += N
+        Loop
+    End Sub
 
     ''' <summary>
     ''' Big-endian, so bytes 0, 0, 1, 4 give 260.

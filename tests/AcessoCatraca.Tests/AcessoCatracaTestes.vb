@@ -168,6 +168,61 @@ Public Class AcessoCatracaTestes
         Assert.Equal(mca.RetornaString(cfg), eqp.Config)
     End Sub
 
+    ''' <summary>
+    ''' Receber lista de digitais: the terminal answers a page of one entry (count, 4-byte ID, day, month, year - 2000,
+    ''' hour, minute, second) and then an empty page, each in two TCP segments; the entry is listed.
+    ''' </summary>
+    <Fact>
+    Public Sub ListaDeDigitaisDoTerminalERecebida()
+        Dim conexao As String = BancoTeste.CriaBanco("digitais")
+        Dim sessao As New Sessao()
+        sessao.TipoSistema = TiposSistema.AcademiaNet
+        sessao.CaminhoApp = AppDomain.CurrentDomain.BaseDirectory
+        sessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer
+        sessao.ConexaoBancoDeDados = conexao
+        Dim mca As New DigiconMCANet(sessao)
+        Dim porta As Integer = 3000
+        Do Until PortaLivre(porta)
+            porta += 1
+        Loop
+        Dim cfg As DigiconMCANet.McaNetConfig = mca.RetornaConfigEquipamento("")
+        cfg.PortaCom = CShort(porta)
+        cfg.SenhaTecnica = "" : cfg.TcpIPSubRede = "" : cfg.TcpIPGateway = ""
+        Dim eqp As New Equipamentos.stuEQUIPAMENTO With {.Codigo = "1", .IP = "127.0.0.1", .Config = mca.RetornaString(cfg)}
+        Dim lista As New DataTableListaDigitais With {.minhaSESSAO = sessao}
+
+        Dim ouvinte As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, porta)
+        ouvinte.Start()
+        Dim terminal As Task = Task.Run(Sub()
+                                            Using cliente As Net.Sockets.TcpClient = ouvinte.AcceptTcpClient()
+                                                Dim s As Net.Sockets.NetworkStream = cliente.GetStream()
+                                                Dim leitor As New IO.BinaryReader(s)
+                                                For Each pagina As Byte() In {New Byte() {1, 0, 0, 4, 210, 15, 3, 24, 10, 20, 30}, New Byte() {0}}
+                                                    Dim cab() As Byte = leitor.ReadBytes(10)
+                                                    leitor.ReadBytes(cab(7) * 256 + cab(8))
+                                                    Dim quadro As New List(Of Byte) From {9, 8, 2, 1, 0, 1, 176, 0, CByte(pagina.Length)}
+                                                    quadro.AddRange(pagina)
+                                                    quadro.Insert(9, CByte(quadro.Sum(Function(b) CInt(b)) Mod 256))
+                                                    ' Each answer comes in two TCP segments, the second 200 ms after the first.
+                                                    s.Write(quadro.ToArray(), 0, 4)
+                                                    s.Flush()
+                                                    Threading.Thread.Sleep(200)
+                                                    s.Write(quadro.ToArray(), 4, quadro.Count - 4)
+                                                Next
+                                            End Using
+                                        End Sub)
+        Try
+            Dim resp As stuRESPOSTA_OFFLINE = mca.RecebeListaDigitais(eqp, lista)
+            Assert.False(resp.ErroComunicacao, resp.MensagemErro)
+            Assert.Single(lista.Rows)
+            Assert.Equal("1234", CStr(lista.Rows(0)("n_identificador")))
+            Assert.Equal(New Date(2024, 3, 15, 10, 20, 30), CDate(lista.Rows(0)("data_cadastro")))
+        Finally
+            ouvinte.Stop()
+            BancoTeste.ApagaBanco(conexao)
+        End Try
+    End Sub
+
     ''' <summary>frmONLINE shows the passage through the UI thread: it is served while the terminal waits for the answer.</summary>
     Private Function Passa(ByVal terminal As SimuladorMcaNet, ByVal Cartao As String) As SimuladorMcaNet.Resposta
         Dim passagem As Task(Of SimuladorMcaNet.Resposta) = Task.Run(Function() terminal.PassaCartao(Cartao))
