@@ -85,6 +85,7 @@ Public Class Digifort
     Public Sub IniciaMonitoramento() Implements IntegracaoDVR.IniciaMonitoramento
         If thrMONITORAMENTO Is Nothing Then
             thrMONITORAMENTO = New Threading.Thread(AddressOf ThreadMonitoramento)
+            thrMONITORAMENTO.IsBackground = True
             thrMONITORAMENTO.Start()
         End If
     End Sub
@@ -120,7 +121,7 @@ Public Class Digifort
 
         Try
             For intTENTATIVAS As Integer = 1 To 3
-                Dim memSTREAM As New MemoryStream(FazRequest("Cameras/GetSnapshot", "&Camera=" & Camera))
+                Dim memSTREAM As New MemoryStream(FazRequest("Cameras/GetSnapshot", "&Camera=" & Uri.EscapeDataString(If(Camera, ""))))
                 Try
                     imagem = Image.FromStream(memSTREAM)
                 Catch ex As Exception
@@ -242,8 +243,8 @@ Public Class Digifort
     Private Function FazRequest(pagina As String, Parametros As String) As Byte()
         Dim strURL As String = "http://" & IP & ":" & Porta.ToString & "/Interface/" & pagina & "?ResponseFormat=Text"
 
-        If Not String.IsNullOrEmpty(Usuario) Then strURL &= "&AuthUser=" & Usuario
-        If Not String.IsNullOrEmpty(Senha) Then strURL &= "&AuthPass=" & Senha
+        If Not String.IsNullOrEmpty(Usuario) Then strURL &= "&AuthUser=" & Uri.EscapeDataString(Usuario)
+        If Not String.IsNullOrEmpty(Senha) Then strURL &= "&AuthPass=" & Uri.EscapeDataString(Senha)
         If Not String.IsNullOrEmpty(Parametros) Then strURL &= Parametros
 
         Dim intREAD As Integer
@@ -252,7 +253,7 @@ Public Class Digifort
         Dim request As HttpWebRequest = WebRequest.Create(strURL)
         request.Method = "GET"
         request.KeepAlive = True
-        Dim response As HttpWebResponse = request.GetResponse
+        Using response As HttpWebResponse = request.GetResponse
 
         Dim StrResponse As Stream = response.GetResponseStream
         Dim memDADOS As New MemoryStream
@@ -273,6 +274,7 @@ Public Class Digifort
         StrResponse.Dispose()
 
         response.Close()
+        End Using
 
         Return retorno
     End Function

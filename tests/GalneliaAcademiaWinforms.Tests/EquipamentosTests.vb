@@ -140,6 +140,32 @@ Public Class EquipamentosTestes
     End Sub
 
     <Fact>
+    Public Sub DigifortRecebeASenhaComoDigitada()
+        ' frmCONFIG_DIGIFORT's password as typed; the Digifort server is a local HTTP server on a free port.
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim porta As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim servidor As New Net.HttpListener
+        servidor.Prefixes.Add("http://127.0.0.1:" & porta & "/")
+        servidor.Start()
+        Dim senhaRecebida As String = Nothing
+        Threading.Tasks.Task.Run(Sub()
+                                     Dim ctx As Net.HttpListenerContext = servidor.GetContext()
+                                     senhaRecebida = ctx.Request.QueryString("AuthPass")
+                                     Using foto As New Drawing.Bitmap(4, 4), ms As New IO.MemoryStream
+                                         foto.Save(ms, Drawing.Imaging.ImageFormat.Png)
+                                         ctx.Response.OutputStream.Write(ms.ToArray, 0, CInt(ms.Length))
+                                     End Using
+                                     ctx.Response.Close()
+                                 End Sub)
+        Dim dvr As New Digifort(s) With {.IP = "127.0.0.1", .Porta = porta, .Usuario = "adm", .Senha = "a&b+c", .Camera = "1"}
+        Assert.NotNull(dvr.RetornaUnicaImagem())
+        servidor.Stop()
+        Assert.Equal("a&b+c", senhaRecebida)
+    End Sub
+
+    <Fact>
     Public Sub CadastroDeEquipamentosEspeciais()
         Dim ee As New EquipamentosEspeciais(s)
         Dim d As New EquipamentosEspeciais.stuEQUIPESP With {.Codigo = "1", .Descricao = "CONTROLADORA SALA", .Tipo = 2, .TipoComunicacao = TipoComunicacao.TcpIP, .IP = "127.0.0.9", .Config = ""}
