@@ -151,10 +151,13 @@ Public Class Download
 
         Case Else
           TestaArquivoExiste(AcaoArquivoExiste, EnderecoFTP)
+          upload_caminho = EnderecoFTP
 
       End Select
     Catch ex As Exception
-      RaiseEvent TerminouTodaListagem(RespostaListaArquivos.Erro, Nothing, ex)
+      _ultimo_erro = ex
+      RaiseEvent TerminouTodoUpload(RespostaUploadArquivo.Erro)
+      Exit Sub
     End Try
 
     Dim uri_remoto As Uri = New Uri(EnderecoFTP)
@@ -168,7 +171,8 @@ Public Class Download
     Try
       wc.UploadFileAsync(uri_remoto, "STOR", ArquivoLocal)
     Catch ex As Exception
-      RaiseEvent TerminouTodaListagem(RespostaListaArquivos.Erro, Nothing, ex)
+      _ultimo_erro = ex
+      RaiseEvent TerminouTodoUpload(RespostaUploadArquivo.Erro)
     End Try
   End Sub
 
@@ -296,30 +300,35 @@ Public Class Download
     requerimento.Method = WebRequestMethods.Ftp.ListDirectoryDetails
 
     Dim resposta As FtpWebResponse = requerimento.GetResponse
-    Dim streamResposta As Stream = resposta.GetResponseStream
+    Dim streamResposta As Stream = Nothing
     ' A VB array bound of 1024 gives 1025 bytes.
     Dim buffer As Byte() = New Byte(1024) {}
     Dim listas As New List(Of Byte)
-    While True
-      Dim read As Integer = streamResposta.Read(buffer, 0, buffer.Length)
+    Try
+      streamResposta = resposta.GetResponseStream
+      While True
+        Dim read As Integer = streamResposta.Read(buffer, 0, buffer.Length)
 
-      If read > 0 Then
-        For i As Integer = 0 To read - 1
-          listas.Add(buffer(i))
-        Next
-      Else
-        Exit While
+        If read > 0 Then
+          For i As Integer = 0 To read - 1
+            listas.Add(buffer(i))
+          Next
+        Else
+          Exit While
+        End If
+      End While
+    Finally
+      ' Close the FTPResponse and FTPStreamResponse objects.
+      If streamResposta IsNot Nothing Then
+        streamResposta.Close()
+        streamResposta.Dispose()
       End If
-    End While
-
-    ' Close the FTPResponse and FTPStreamResponse objects.
-    streamResposta.Close()
-    streamResposta.Dispose()
-    resposta.Close()
+      resposta.Close()
+    End Try
 
     ' Line feeds are dropped so that splitting on carriage return yields one entry per listing
     ' line.
-    Dim resultadoString As String = Text.Encoding.UTF7.GetString(listas.ToArray).Replace(vbLf, "")
+    Dim resultadoString As String = Text.Encoding.UTF8.GetString(listas.ToArray).Replace(vbLf, "")
 
     Dim linhas() As String = resultadoString.Split(New Char() {vbCr})
 
@@ -365,9 +374,12 @@ Public Class Download
 
           ' Pega tamanho
           tamanho_texto = linha.Substring(20, 18).Trim
-          info_arquivo.QtdMbytes = CType(tamanho_texto, Long)
-
-          info_arquivo.Nome = linha.Substring(39)
+          ' A directory ("<DIR>") keeps no name, as in the "-" layout below, so it is never
+          ' counted or deleted as a file.
+          If IsNumeric(tamanho_texto) Then
+            info_arquivo.QtdMbytes = CType(tamanho_texto, Long)
+            info_arquivo.Nome = linha.Substring(39)
+          End If
 
         ElseIf (linha.Substring(0, 1) = "-") Then
           ' count_espacos counts completed fields. For "-rw-r--r--   1 root     root      2426720
@@ -465,7 +477,9 @@ Public Class Download
     '-rw-r--r--   1 root     root      2426720 jul  1  1999 adagio.doc
     Dim lista_arquivos_ftp() As stuINFO_ARQUIVO = FtpGetFileInfo(diretorio)
     For Each arq_ftp As stuINFO_ARQUIVO In lista_arquivos_ftp
-      DTListaArquivos.Rows.Add(arq_ftp.Nome, arq_ftp.DataAlteracao, arq_ftp.QtdMbytes)
+      If Not String.IsNullOrEmpty(arq_ftp.Nome) Then
+        DTListaArquivos.Rows.Add(arq_ftp.Nome, arq_ftp.DataAlteracao, arq_ftp.QtdMbytes)
+      End If
     Next
 
     ' Ascending by date puts the oldest files first, so they are the ones deleted.
@@ -588,7 +602,7 @@ Public Class Download
     Dim resp As Boolean = False
 
     For Each arq As stuINFO_ARQUIVO In lista_arqs
-      If arq.Nome.ToUpper = arquivo_proc.ToUpper Then
+      If arq.Nome IsNot Nothing AndAlso arq.Nome.ToUpper = arquivo_proc.ToUpper Then
         resp = True
         Exit For
       End If
