@@ -41,7 +41,7 @@ Public Class Emails
                 End If
             Next
             If ArquivosAnexos.Length > 0 AndAlso TypeOf ArquivosAnexos(0) Is String Then
-                Dim LISTA As String() = ArquivosAnexos
+                Dim LISTA As String() = TryCast(ArquivosAnexos, String())
             End If
         End If
 
@@ -61,7 +61,11 @@ Public Class Emails
         End If
 
         SMTP.Credentials = New System.Net.NetworkCredential(UsuarioSMTP, SenhaSMTP)
-        SMTP.Send(Correio)
-        Correio.Dispose()
+        Try
+            SMTP.Send(Correio)
+        Finally
+            Correio.Dispose()
+            SMTP.Dispose()
+        End Try
     End Sub
 End Class
