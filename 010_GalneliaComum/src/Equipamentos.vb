@@ -1105,7 +1105,7 @@ Public Class Equipamentos
         With xDT
             If .Rows.Count <> 0 Then
                 ' Reached only when the device exists; a missing ID returns False.
-                Retorno = RequerDesconectar(.Rows(0).Item(0), .Rows(0).Item(1), .Rows(0).Item(2))
+                Retorno = RequerDesconectar(.Rows(0).Item(0), If(IsDBNull(.Rows(0).Item(1)), 0, CInt(.Rows(0).Item(1))), .Rows(0).Item(2))
             End If
         End With
 
