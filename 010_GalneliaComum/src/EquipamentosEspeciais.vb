@@ -78,7 +78,7 @@ Public Class EquipamentosEspeciais
     Public Function IncluirEquipEsp(ByVal DadosEquipamento As stuEQUIPESP) As ResultadoGravacaoEquipEsp
 
         Try
-            If (New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.EquipamentosEspeciais, RestricoesCadastros.TiposAcao.Incluir)) Then Return ResultadoGravacaoEquipEsp.OK
+            If (New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.EquipamentosEspeciais, RestricoesCadastros.TiposAcao.Incluir)) Then Return ResultadoGravacaoEquipEsp.AcaoNaoPermitida
 
             Dim DB As IDBConnection = Cria_Database(minhaSESSAO)
 
@@ -135,7 +135,7 @@ Public Class EquipamentosEspeciais
     Public Function AlterarEquipEsp(ByVal EquipEspID As Integer, ByVal DadosEquipamento As stuEQUIPESP) As ResultadoGravacaoEquipEsp
 
         Try
-            If (New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.EquipamentosEspeciais, RestricoesCadastros.TiposAcao.Alterar)) Then Return ResultadoGravacaoEquipEsp.OK
+            If (New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.EquipamentosEspeciais, RestricoesCadastros.TiposAcao.Alterar)) Then Return ResultadoGravacaoEquipEsp.AcaoNaoPermitida
 
             Dim DB As IDBConnection = Cria_Database(minhaSESSAO)
 
@@ -203,7 +203,7 @@ Public Class EquipamentosEspeciais
     Public Function ExcluirEquipEsp(ByVal EquipEspID As Integer) As ResultadoExclusaoEquipEsp
 
         Try
-            If (New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.EquipamentosEspeciais, RestricoesCadastros.TiposAcao.Excluir)) Then Return ResultadoExclusaoEquipEsp.OK
+            If (New RestricoesCadastros(minhaSESSAO).VerificaRestricaoCadastro(minhaSESSAO.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.EquipamentosEspeciais, RestricoesCadastros.TiposAcao.Excluir)) Then Return ResultadoExclusaoEquipEsp.AcaoNaoPermitida
 
             Dim DB As IDBConnection = Cria_Database(minhaSESSAO)
             If minhaSESSAO.DadosUsuario.ID = 0 Then Return ResultadoExclusaoEquipEsp.UsuarioNaoEncontrado
@@ -384,6 +384,7 @@ Public Class EquipamentosEspeciais
         OK
         RegistroNaoEncontrado
         UsuarioNaoEncontrado
+        AcaoNaoPermitida
     End Enum
 
     Public Enum ResultadoGravacaoEquipEsp As Byte
@@ -401,6 +402,7 @@ Public Class EquipamentosEspeciais
         VelocidadeVazia
         RegistroNaoEncontrado
         UsuarioNaoEncontrado
+        AcaoNaoPermitida
     End Enum
 
     Private Sub LoadData(ByRef xDT As DataTable, ByRef Data As stuEQUIPESP)

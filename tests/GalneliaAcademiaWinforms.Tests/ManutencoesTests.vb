@@ -58,6 +58,17 @@ Public Class ManutencoesUsuariosBancoTestes
         Assert.False(r.VerificaRestricaoCadastro(id, RestricoesCadastros.TiposTelasCadastro.NumerosEspeciais, RestricoesCadastros.TiposAcao.Incluir))
     End Sub
 
+    ''' <summary>A user barred from adding special equipment (frmRESTRI_CADASTRO): the screen is not told the save went through.</summary>
+    <Fact>
+    Public Sub EquipamentoEspecialComInclusaoRestrita()
+        Dim so As New Sessao With {.TipoSistema = s.TipoSistema, .CaminhoApp = s.CaminhoApp, .TipoBancoDeDados = s.TipoBancoDeDados, .ConexaoBancoDeDados = s.ConexaoBancoDeDados}
+        so.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 99}
+        Call New RestricoesCadastros(s).IncluirRestricao(99, RestricoesCadastros.TiposTelasCadastro.EquipamentosEspeciais, RestricoesCadastros.TiposAcao.Incluir)
+        Dim d As New EquipamentosEspeciais.stuEQUIPESP With {.Codigo = "7", .Descricao = "CONTROLADORA RESTRITA", .Tipo = 2, .Config = ""}
+        Assert.Equal(EquipamentosEspeciais.ResultadoGravacaoEquipEsp.AcaoNaoPermitida, New EquipamentosEspeciais(so).IncluirEquipEsp(d))
+        Assert.Equal(0, CInt(b.Valor("select count(*) from equips_especiais where descricao = 'CONTROLADORA RESTRITA'")))
+    End Sub
+
     <Fact>
     Public Sub LogDeInformacoesMostraAcaoEDataEExcluiAteUmaData()
         GeraLog(s, 227, "ID 99")
