@@ -245,14 +245,16 @@ Public Class EventosImagens
             Data.FimData = CDate(.Rows(0).Item("fim_data"))
             Data.FimHora = CInt(.Rows(0).Item("fim_hora"))
 
-            ' When camera_id or pessoa_id is NULL, the field keeps whatever value the caller's
-            ' struct already held.
+            ' When camera_id is NULL, the field keeps whatever value the caller's
+            ' struct already held. A NULL pessoa_id gives a PessoaID of 0.
             If Not IsDBNull(.Rows(0).Item("camera_id")) Then
                 Data.CameraID = CInt(.Rows(0).Item("camera_id"))
             End If
 
             If Not IsDBNull(.Rows(0).Item("pessoa_id")) Then
                 Data.PessoaID = CInt(.Rows(0).Item("pessoa_id"))
+            Else
+                Data.PessoaID = 0
             End If
 
             Dim bytes() As Byte = CType(.Rows(0).Item("imagem"), Byte())
