@@ -335,42 +335,42 @@ Public Class Feriados
         Dim wFERIADO As stuFERIADO
         wFERIADO = New stuFERIADO
 
-        ' CDate parses with the current culture. These day-first strings need a culture that reads
-        ' dd/MM. For example, "21/04/2024" is 21 April.
-        wFERIADO.Data = CDate("01/01/" & Ano)
+        ' The dates are built from year, month and day, so they do not depend on the current
+        ' culture. For example, New Date(2024, 4, 21) is 21 April.
+        wFERIADO.Data = New Date(Ano, 1, 1)
         ' Only New Year and Christmas are seeded for every language, with translated names. The
         ' Brazilian national dates below are added only in Portuguese.
         wFERIADO.Descricao = minhaSESSAO.TraduzPalavra("Confraternização Universal", False, False)
         IncluirFeriado(wFERIADO)
 
         If minhaSESSAO.Idioma = Idiomas.Portugues Then
-            wFERIADO.Data = CDate("21/04/" & Ano)
+            wFERIADO.Data = New Date(Ano, 4, 21)
             wFERIADO.Descricao = "Tiradentes"
             IncluirFeriado(wFERIADO)
 
-            wFERIADO.Data = CDate("01/05/" & Ano)
+            wFERIADO.Data = New Date(Ano, 5, 1)
             wFERIADO.Descricao = "Dia do Trabalho"
             IncluirFeriado(wFERIADO)
 
-            wFERIADO.Data = CDate("07/09/" & Ano)
+            wFERIADO.Data = New Date(Ano, 9, 7)
             wFERIADO.Descricao = "Independência"
             IncluirFeriado(wFERIADO)
 
-            wFERIADO.Data = CDate("12/10/" & Ano)
+            wFERIADO.Data = New Date(Ano, 10, 12)
             wFERIADO.Descricao = "Nossa Senhora de Aparecida"
             IncluirFeriado(wFERIADO)
 
-            wFERIADO.Data = CDate("02/11/" & Ano)
+            wFERIADO.Data = New Date(Ano, 11, 2)
             wFERIADO.Descricao = "Finados"
             IncluirFeriado(wFERIADO)
 
-            wFERIADO.Data = CDate("15/11/" & Ano)
+            wFERIADO.Data = New Date(Ano, 11, 15)
             wFERIADO.Descricao = "Proclamação da República"
             IncluirFeriado(wFERIADO)
 
         End If
 
-        wFERIADO.Data = CDate("25/12/" & Ano)
+        wFERIADO.Data = New Date(Ano, 12, 25)
         wFERIADO.Descricao = minhaSESSAO.TraduzPalavra("Natal", False, False)
         IncluirFeriado(wFERIADO)
     End Sub
