@@ -58,6 +58,9 @@ Public Class FichaInscricao
 
                 TextoRTF.Dispose()
             Catch ex
+                If Not TextoRTF Is Nothing Then
+                    TextoRTF.Dispose()
+                End If
                 Return False
             End Try
         End If
