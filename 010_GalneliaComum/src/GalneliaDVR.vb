@@ -98,25 +98,28 @@ Public Class GalneliaDVR
 #Region "Métodos Públicos Obrigatórios"
     Public Sub CancelarMonitoramento() Implements IntegracaoDVR.CancelarMonitoramento
         Dim nWait As Integer
-        ' This waits at most 10 × 500 ms = 5 s for the loop to end. If the loop is still
+        ' This waits at most 5 s plus the TimeOut pause for the loop to end. If the loop is still
         ' running, it returns without closing the connection.
         cancelou = True
         Do While em_execucao = True
             nWait += 1
             Thread.Sleep(500)
-            If nWait = 10 Then Exit Sub
+            If nWait >= 10 + Me.TimeOut \ 500 Then Exit Sub
         Loop
         FecharConexao()
     End Sub
 
     Public Sub IniciaMonitoramento() Implements IntegracaoDVR.IniciaMonitoramento
         Dim oTHREAD As Thread
+        cancelou = False
+        apenas_uma_imagem = False
         AbrirConexao()
 
         ' If the connection failed, no thread starts and no event is ever raised.
         If conectado = False Then Exit Sub
 
         oTHREAD = New Thread(New ThreadStart(AddressOf ThreadMonitor))
+        oTHREAD.IsBackground = True
         oTHREAD.Start()
     End Sub
 #End Region
@@ -126,7 +129,9 @@ Public Class GalneliaDVR
         Dim data_inicio As DateTime
         imagem_unica = Nothing
         apenas_uma_imagem = True
+        cancelou = False
         Me.AbrirConexao()
+        If conectado = False Then Return Nothing
         data_inicio = Date.Now
         ' Single-image mode retries for up to 5 seconds and returns Nothing if no frame
         ' arrives.
@@ -146,7 +151,6 @@ Public Class GalneliaDVR
         Dim oThread As Thread
 
         em_execucao = True
-        cancelou = False
         ' Each run starts by asking for frame 0, whatever was received before.
         ultimo_frame = 0
 
@@ -188,7 +192,7 @@ Public Class GalneliaDVR
                 oSTREAM.Flush()
                 ' The reply has 9 bytes: a status byte, then the frame number and the image
                 ' size, each as 4 bytes with the low byte first.
-                oSTREAM.Read(bResposta, 0, 9)
+                If LerBytes(bResposta, 9) < 9 Then bResposta(0) = 255
 
             Catch e As Exception
                 ' Status 255 matches no branch below, so a failed write or read raises no
@@ -210,12 +214,14 @@ Public Class GalneliaDVR
 
                     'Dá um tempo para o buffer aumentar de tamanho
                     Thread.Sleep(20)
-                    oSTREAM.Read(imageBytes, 0, tamanho_imagem)
+                    LerBytes(imageBytes, tamanho_imagem)
 
                     ms = New MemoryStream(imageBytes)
 
                     Try
-                        imagem = System.Drawing.Image.FromStream(ms)
+                        Using imagem_lida As Image = System.Drawing.Image.FromStream(ms)
+                            imagem = New Bitmap(imagem_lida)
+                        End Using
                     Catch ex As Exception
                         imagem = Nothing
                     End Try
@@ -296,6 +302,7 @@ Public Class GalneliaDVR
 
             conectado = True
         Catch ex As Exception
+            conectado = False
         End Try
     End Sub
 
@@ -314,6 +321,17 @@ Public Class GalneliaDVR
         GC.Collect()
 
     End Sub
+
+    Private Function LerBytes(ByVal buffer() As Byte, ByVal quantidade As Integer) As Integer
+        Dim total As Integer = 0
+        Dim lidos As Integer
+        Do While total < quantidade
+            lidos = oSTREAM.Read(buffer, total, quantidade - total)
+            If lidos = 0 Then Exit Do
+            total += lidos
+        Loop
+        Return total
+    End Function
 
     Private Function BytesToInteger(ByVal Byte0 As Byte, ByVal Byte1 As Byte, ByVal Byte2 As Byte, ByVal Byte3 As Byte) As Integer
         Try

@@ -199,4 +199,15 @@ Public Class EquipamentosTestes
         IO.File.Delete(nome)
     End Sub
 
+    <Fact>
+    Public Sub GalneliaDVRDesligadoNaoDaImagem()
+        ' A Galnelia DVR camera whose recorder is switched off: nothing listens on its port.
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim porta As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim dvr As New GalneliaDVR With {.IP = "127.0.0.1", .Porta = porta, .Camera = "1"}
+        Assert.Null(dvr.RetornaUnicaImagem())
+    End Sub
+
 End Class
