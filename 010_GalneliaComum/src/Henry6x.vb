@@ -452,7 +452,7 @@ Fim:
                 Comando = RetornaComandoHenry6x(&H9BS, Nothing, 1, 0)
 
                 Resp = Envia(Comando)
-                If Resp.ErroComunicacao Then Return Resp
+                If Resp.ErroComunicacao Then GoTo Fim
                 Resp = Recebe(Comando)
 
                 If Not Resp.ErroComunicacao Then
@@ -478,7 +478,7 @@ Fim:
                 Comando = RetornaComandoHenry6x(&H91S, Nothing, 50, 0)
 
                 Resp = Envia(Comando)
-                If Resp.ErroComunicacao Then Return Resp
+                If Resp.ErroComunicacao Then GoTo Fim
                 Resp = Recebe(Comando)
 
                 If Not Resp.ErroComunicacao Then
@@ -825,6 +825,7 @@ Fim:
                         If CInt(tblNIVEIS_ITENS.DefaultView(0).Item("horario_id")) = 1 Then
                             Estado = TipoEstadoPessoa.Livre
                         Else
+                            Estado = CType(rowPESSOAS.Item("estado"), TipoEstadoPessoa)
                             For Each VirtualHorario As DataRow In tblHORARIOS_ITENS.Rows
                                 If CInt(tblNIVEIS_ITENS.DefaultView(0).Item("horario_id")) = CInt(VirtualHorario.Item("id")) Then
                                     horario_id = CInt(VirtualHorario.Item("id"))
@@ -924,7 +925,7 @@ Fim:
                 ' A 500 ms pause separates consecutive commands, as elsewhere in this class.
                 Thread.Sleep(500)
 
-                Comando = RetornaComandoHenry6x(&H84S, horarios.ToArray, 144, MaxHorariosLista)
+                Comando = RetornaComandoHenry6x(&H84S, horarios.ToArray, 145, MaxHorariosLista)
 
                 RaiseEvent Mensagem(minhaSESSAO.TraduzPalavra("Enviando horários...", False, False))
 
@@ -1158,8 +1159,8 @@ Fim:
         Dim Resp As New stuRESPOSTA_OFFLINE
 
         Try
-            DadosEquipamento = DadosEquip
             FecharComunicacao()
+            DadosEquipamento = DadosEquip
             Dim configs As stuConfig = StringParaConfiguracoes(DadosEquip.Config)
 
             Select Case DadosEquip.TipoComunicacao
