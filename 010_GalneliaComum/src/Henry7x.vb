@@ -1414,6 +1414,9 @@ Partial Public Class Henry7x
                 Tentativas += 1
                 mKernel.RecebeConfigDSP(H7xThread, pConfigBio.NivelSeguranca, pConfigBio.Velocidade, pConfigBio.Sensibilidade, pConfigBio.QualidadeImagem, pConfigBio.CondicaoIluminacao, pConfigBio.Status)
                 If _cancelar_op Then
+                    If Me.ComunicandoServidor = False Then
+                        Desconectar()
+                    End If
                     Return False
                 End If
             Loop
@@ -1423,6 +1426,9 @@ Partial Public Class Henry7x
             End If
             Return True
         Catch ex As Exception
+            If Me.ComunicandoServidor = False Then
+                Desconectar()
+            End If
             Return False
         End Try
     End Function
@@ -1447,7 +1453,7 @@ Partial Public Class Henry7x
             If Me.ComunicandoServidor = False Then
                 Desconectar()
             End If
-            Return True
+            Return blnRet
         Catch ex As Exception
             Return False
         End Try
@@ -2320,6 +2326,7 @@ Saida:
             If stuEQUIP.TipoComunicacao = TipoComunicacao.USB Then
                 stuRET.ErroComunicacao = True
                 stuRET.MensagemErro = minhaSESSAO.TraduzPalavra("Não é possível manipular digitais via USB")
+                Desconectar()
                 Return stuRET
             End If
 
@@ -2391,6 +2398,7 @@ Saida:
             If stuEQUIP.TipoComunicacao = TipoComunicacao.USB Then
                 stuRET.ErroComunicacao = True
                 stuRET.MensagemErro = minhaSESSAO.TraduzPalavra("Não é possível manipular digitais via USB")
+                Desconectar()
                 Return stuRET
             End If
 
@@ -2445,6 +2453,7 @@ Saida:
             If stuEQUIP.TipoComunicacao = TipoComunicacao.USB Then
                 stuRET.ErroComunicacao = True
                 stuRET.MensagemErro = minhaSESSAO.TraduzPalavra("Não é possível manipular digitais via USB")
+                Desconectar()
                 Return stuRET
             End If
 
@@ -2518,6 +2527,7 @@ Saida:
             If stuEQUIP.TipoComunicacao = TipoComunicacao.USB Then
                 stuRET.ErroComunicacao = True
                 stuRET.MensagemErro = minhaSESSAO.TraduzPalavra("Não é possível manipular digitais via USB")
+                Desconectar()
                 Return stuRET
             End If
 
@@ -2636,6 +2646,7 @@ Saida:
             If stuEQUIP.TipoComunicacao = TipoComunicacao.USB Then
                 stuRET.ErroComunicacao = True
                 stuRET.MensagemErro = minhaSESSAO.TraduzPalavra("Não é possível manipular digitais via USB")
+                Desconectar()
                 Return stuRET
             End If
 
@@ -2852,6 +2863,7 @@ Saida:
                 trdCAPTURA_CONTINUA.Start()
                 Return True
             End If
+            manSuprema.Uninit()
         Catch ex As Exception
             'Nada, apenas falhou ao comunicar com o scanner
             Try
@@ -2893,6 +2905,7 @@ Saida:
     Public Function RetornaCaminhoKernel7x(Optional SomenteDiretorio As Boolean = False) As String
         Dim TypeLib As Microsoft.Win32.RegistryKey
         Dim SubKey, SubKey2 As Microsoft.Win32.RegistryKey
+        Dim SubKeyAnterior As Microsoft.Win32.RegistryKey
         Dim Chave As String
         Dim Chave2 As String
         Dim Arquivo As Object
@@ -2904,9 +2917,13 @@ Saida:
             SubKey = TypeLib.OpenSubKey(Chave)
             For Each Chave2 In SubKey.GetSubKeyNames
                 SubKey2 = SubKey.OpenSubKey(Chave2)
+                SubKeyAnterior = SubKey2
                 SubKey2 = SubKey2.OpenSubKey("0")
+                SubKeyAnterior.Close()
                 If SubKey2 Is Nothing Then GoTo proximo
+                SubKeyAnterior = SubKey2
                 SubKey2 = SubKey2.OpenSubKey("win32")
+                SubKeyAnterior.Close()
                 If SubKey2 Is Nothing Then GoTo proximo
                 Arquivo = SubKey2.GetValue("")
                 If Not Arquivo Is Nothing Then
@@ -2916,6 +2933,9 @@ Saida:
                             ' backslash: "C:\app\h7x\Kernel7x.dll" becomes "C:\app\h7x\".
                             Arquivo = Arquivo.ToString.Substring(0, Arquivo.ToString.Length - 12)
                         End If
+                        SubKey2.Close()
+                        SubKey.Close()
+                        TypeLib.Close()
                         Return Arquivo.ToString
                     End If
                 End If
@@ -2933,6 +2953,7 @@ proximo:
         ' Starts License.exe from the kernel's folder and returns True. When the file is not
         ' there, Return Nothing gives False.
         Dim Caminho = RetornaCaminhoKernel7x(True)
+        If Caminho Is Nothing Then Return False
         If Not Caminho.EndsWith("\") Then
             Caminho = Caminho & "\"
         End If
@@ -3024,8 +3045,8 @@ proximo:
                                 DataMsgEpec = Nothing
                                 ResultadoMsgEspec = True
                             End If
-                            mKernel.Add_MsgEspec(H7xThread, Kernel7x.SMsgEstilo.mePadraoTecnosistemas, 5, LinhaMsg("mensagem").ToString.Substring(0, 16),
-                                                 LinhaMsg("mensagem").ToString.Substring(16), CpfPessoa.PadLeft(20, "0"c),
+                            mKernel.Add_MsgEspec(H7xThread, Kernel7x.SMsgEstilo.mePadraoTecnosistemas, 5, LinhaMsg("mensagem").ToString.PadRight(16).Substring(0, 16),
+                                                 LinhaMsg("mensagem").ToString.PadRight(16).Substring(16), CpfPessoa.PadLeft(20, "0"c),
                                                  DataMsgEpec, ResultadoMsgEspec)
                         End If
 
