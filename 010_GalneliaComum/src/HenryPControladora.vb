@@ -103,6 +103,7 @@ Public Class HenryPControladora
     End Property
 
     Private mySTATE_MACHINE As HPCTipoEstadoMaquina
+    Private ReadOnly myLOCK As New Object
     Public ReadOnly Property EstadoComunicacao() As HPCTipoEstadoMaquina
         Get
             Return mySTATE_MACHINE
@@ -149,7 +150,9 @@ Public Class HenryPControladora
     Public Sub Desconectar()
         ' This only signals the worker, which closes the socket on its next pass. The sensor
         ' states are cleared without raising any event.
-        mySTATE_MACHINE = HPCTipoEstadoMaquina.Desconectar
+        SyncLock myLOCK
+            If mySTATE_MACHINE <> HPCTipoEstadoMaquina.Parado Then mySTATE_MACHINE = HPCTipoEstadoMaquina.Desconectar
+        End SyncLock
         mySENSOR1_STATE = False
         mySENSOR2_STATE = False
         mySENSOR3_STATE = False
@@ -243,12 +246,12 @@ Public Class HenryPControladora
             Select Case mySTATE_MACHINE
                 Case HPCTipoEstadoMaquina.Conectar
                     If TentaConexao() Then
-                        mySTATE_MACHINE = HPCTipoEstadoMaquina.Configurar
+                        MudaEstado(HPCTipoEstadoMaquina.Configurar)
                     End If
 
                 Case HPCTipoEstadoMaquina.Configurar
                     If EnviaConfiguracao() Then
-                        mySTATE_MACHINE = HPCTipoEstadoMaquina.Pooling
+                        MudaEstado(HPCTipoEstadoMaquina.Pooling)
                     End If
 
                 Case HPCTipoEstadoMaquina.Pooling
@@ -256,13 +259,15 @@ Public Class HenryPControladora
 
                 Case HPCTipoEstadoMaquina.EnviarReles
                     SendData(arrCMD_RELE)
-                    mySTATE_MACHINE = HPCTipoEstadoMaquina.Pooling
+                    MudaEstado(HPCTipoEstadoMaquina.Pooling)
 
                 Case HPCTipoEstadoMaquina.Desconectar
-                    ' Parado is set before the socket is closed, which lets Conectar start a new
+                    ' Parado is set after the socket is closed, which lets Conectar start a new
                     ' thread again.
-                    mySTATE_MACHINE = HPCTipoEstadoMaquina.Parado
                     FazDesconexao()
+                    SyncLock myLOCK
+                        mySTATE_MACHINE = HPCTipoEstadoMaquina.Parado
+                    End SyncLock
                     Exit While
             End Select
 
@@ -270,6 +275,12 @@ Public Class HenryPControladora
             ' 500 ms between passes.
             Thread.Sleep(CInt(1000 * myPOOL_TIME))
         End While
+    End Sub
+
+    Private Sub MudaEstado(ByVal novo As HPCTipoEstadoMaquina)
+        SyncLock myLOCK
+            If mySTATE_MACHINE <> HPCTipoEstadoMaquina.Desconectar Then mySTATE_MACHINE = novo
+        End SyncLock
     End Sub
 
     Private Function EnviaConfiguracao() As Boolean
@@ -284,7 +295,7 @@ Public Class HenryPControladora
 
     Private Function TentaConexao() As Boolean
         Dim retorno As Boolean = False
-        If myREMOTE_IP.Trim.Length = 0 Then Return False
+        If IsNothing(myREMOTE_IP) OrElse myREMOTE_IP.Trim.Length = 0 Then Return False
         If myREMOTE_PORT = 0 Then Return False
         If Not myCLIENT Is Nothing Then FazDesconexao()
         myCLIENT = New TcpClient()
@@ -309,7 +320,7 @@ Public Class HenryPControladora
             mySTREAM = myCLIENT.GetStream()
         Catch ex As Exception
             retorno = False
-            mySTATE_MACHINE = HPCTipoEstadoMaquina.Conectar
+            MudaEstado(HPCTipoEstadoMaquina.Conectar)
         End Try
 
         Return retorno
@@ -348,7 +359,12 @@ Public Class HenryPControladora
                 If mySTREAM.DataAvailable Then
                     ' TimeoutConexao is in seconds, so 3 becomes 3000 ms.
                     mySTREAM.ReadTimeout = CInt(myTIMEOUT * 1000)
-                    mySTREAM.Read(arrRESPOSTA, 0, arrRESPOSTA.Length)
+                    Dim lidos As Integer = 0
+                    While lidos < arrRESPOSTA.Length
+                        Dim n As Integer = mySTREAM.Read(arrRESPOSTA, lidos, arrRESPOSTA.Length - lidos)
+                        If n = 0 Then Throw New System.IO.IOException()
+                        lidos += n
+                    End While
 
                     ed1 = Not (mySENSOR1_STATE = (arrRESPOSTA(5) = 0))
                     mySENSOR1_STATE = (arrRESPOSTA(5) = 0)
@@ -361,12 +377,12 @@ Public Class HenryPControladora
                     conectado = True
                 Else
                     conectado = False
-                    mySTATE_MACHINE = HPCTipoEstadoMaquina.Conectar
+                    MudaEstado(HPCTipoEstadoMaquina.Conectar)
                 End If
             End If
         Catch ex As Exception
             conectado = False
-            mySTATE_MACHINE = HPCTipoEstadoMaquina.Conectar
+            MudaEstado(HPCTipoEstadoMaquina.Conectar)
         End Try
 
         ' Events are raised after the try block on the worker thread, so Windows Forms handlers
