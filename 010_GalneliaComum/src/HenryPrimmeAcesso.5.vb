@@ -120,12 +120,15 @@ Partial Public Class HenryPrimmeAcesso
 
                 ' Pages through the terminal's list starting at the current count. Example: with
                 ' 120 stored and a batch of 50, the offsets are 0, 50 and 100 and the sizes are
-                ' 50, 50 and 20. The loop ends only once the list has grown to the reported count.
+                ' 50, 50 and 20. The loop ends once the list has grown to the reported count, or
+                ' with an error when a page adds nobody.
                 Do While lCodNumerico > listaPessoasEquip.Count
 
                     lValor = If(listaPessoasEquip.Count = 0, "0", listaPessoasEquip.Count.ToString())
 
                     intQtdeDePessoasNoEquip = If(listaPessoasEquip.Count + lDivisaoPacoteEnvio > lCodNumerico, lCodNumerico - listaPessoasEquip.Count, lDivisaoPacoteEnvio)
+
+                    Dim lQtdeAntes As Integer = listaPessoasEquip.Count
 
                     If lDadosConfigs.Modelo = TiposModelo.ARGOS Then
                         Resposta = RecebeCartoes(listaPessoasEquip, intQtdeDePessoasNoEquip, lValor)
@@ -134,6 +137,14 @@ Partial Public Class HenryPrimmeAcesso
                     End If
 
                     If Resposta.ErroComunicacao Then
+                        Return Resposta
+                    End If
+
+                    ' A page that adds nobody before the reported count is reached is an invalid
+                    ' reply; asking again would repeat the same request forever.
+                    If listaPessoasEquip.Count = lQtdeAntes Then
+                        Resposta.ErroComunicacao = True
+                        Resposta.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.RespostaNaComunicacaoInvalida)
                         Return Resposta
                     End If
 
@@ -297,9 +308,9 @@ Partial Public Class HenryPrimmeAcesso
             Resposta.ErroComunicacao = True
             Resposta.MensagemErro = _sessao.TraduzPalavra("Houve um erro inesperado", False, False) & " " & ex.Message
             GravaErro(_sessao, ex)
+        Finally
+            Desconectar()
         End Try
-
-        Desconectar()
 
         Return Resposta
     End Function
