@@ -664,7 +664,7 @@ Partial Public Class HenryPrimmeAcesso
 
             rLista.ForEach(
                           Sub(valor2 As String)
-                              If valor2 <> "2" Then '2=OpOk
+                              If valor2 <> "2" AndAlso iContador < pessoas.Length Then '2=OpOk
                                   ' The message names only the failed people, each with their
                                   ' PIS.
                                   sRetorno &= pessoas(iContador).Nome.ToString & " (PIS: " & pessoas(iContador).Indice & "), "
