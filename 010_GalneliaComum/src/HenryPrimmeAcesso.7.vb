@@ -141,10 +141,10 @@ Partial Public Class HenryPrimmeAcesso
                     For i = 0 To vetorTelas.Length - 1
 
                         vetorDados = vetorTelas(i).Split("[")
+                        ' Records with fewer than two fields are skipped. This also discards
+                        ' an empty reply or an empty piece after a trailing "]".
+                        If vetorDados.Length < 2 Then Continue For
                         dadosUsuario = New sDadosUsuario()
-                        ' There is no field-count check here. A record with fewer than two
-                        ' fields throws, and the Catch below turns that into
-                        ' ResultadoIncorreto.
                         dadosUsuario.Indice = TiraZerosEsquerda(vetorDados(1))
                         dadosUsuario.Nome = vetorDados(1)
 
