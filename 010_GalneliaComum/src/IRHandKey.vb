@@ -48,6 +48,11 @@ Public Class IRHandKey
 
         Me.DadosEquip = equip
 
+        ' Objects left by an earlier connection are released before new ones are built.
+        Me.Dispose(True)
+        Me.disposedValue = False
+        Me.parar_pooling = False
+
         Try
             Select Case equip.TipoComunicacao
                 Case TipoComunicacao.Serial
@@ -110,14 +115,14 @@ Public Class IRHandKey
 
     ''' <summary>
     ''' The reader keeps the year as an offset from 2000 and counts day and month from 1. Example:
-    ''' day 15, month 3, year 24 starting from 0001-01-01 gives 0001-01-15, then 0001-03-15, then
+    ''' day 15, month 3, year 24 starting from 0001-01-01 gives 2024-01-01, then 2024-03-01, then
     ''' 2024-03-15.
     ''' </summary>
     Private Function RsiTimeDateToDate(ByVal rsi_timedate As RSI_TIME_DATE) As Date
         Dim vDate As New Date
-        vDate = vDate.AddDays(rsi_timedate.day - 1)
-        vDate = vDate.AddMonths(rsi_timedate.month - 1)
         vDate = vDate.AddYears(rsi_timedate.year + 2000 - 1)
+        vDate = vDate.AddMonths(rsi_timedate.month - 1)
+        vDate = vDate.AddDays(rsi_timedate.day - 1)
         vDate = vDate.AddHours(rsi_timedate.hour)
         vDate = vDate.AddMinutes(rsi_timedate.minute)
         vDate = vDate.AddSeconds(rsi_timedate.second)
@@ -190,8 +195,8 @@ Public Class IRHandKey
             End If
 
             If Me.myReader.CmdGetStatus(status) = 1 Then
-                ' A failed record read sets the error but does not end the loop. Only dlog_rdy
-                ' reaching 0 or a failed status refresh ends it.
+                ' A failed record read sets the error and ends the loop, as do dlog_rdy
+                ' reaching 0 and a failed status refresh.
                 While status.dlog_rdy <> 0
 
                     If Me.myReader.CmdGetDatalog(datalog) = 1 Then
@@ -209,6 +214,7 @@ Public Class IRHandKey
                     If erro Then
                         resp.ErroComunicacao = True
                         resp.MensagemErro = "Não foi possível receber registros do equipamento"
+                        Exit While
                     ElseIf datalog.format = CType(7, RSI_DATALOG_FORMAT) Then
                         resp.RegistrosProcessados += 1
                         dadosOff = New stuDADOSOFFLINE
@@ -365,9 +371,9 @@ Public Class IRHandKey
                             If dadosCapturados(indiceByte) <> 255 And dadosCapturados(indiceByte + 1) <> 255 And dadosCapturados(indiceByte + 2) <> 255 And _
                                 dadosCapturados(indiceByte + 3) <> 255 And dadosCapturados(indiceByte + 4) <> 255 Then
 
-                                Dim nidentificadorHex As String = Hex(dadosCapturados(indiceByte)) & Hex(dadosCapturados(indiceByte + 1)) & _
-                                    Hex(dadosCapturados(indiceByte + 2)) & Hex(dadosCapturados(indiceByte + 3)) & _
-                                    Hex(dadosCapturados(indiceByte + 4))
+                                Dim nidentificadorHex As String = dadosCapturados(indiceByte).ToString("X2") & dadosCapturados(indiceByte + 1).ToString("X2") & _
+                                    dadosCapturados(indiceByte + 2).ToString("X2") & dadosCapturados(indiceByte + 3).ToString("X2") & _
+                                    dadosCapturados(indiceByte + 4).ToString("X2")
                                 lista.IncluirLinha(nidentificadorHex, "", False, False, nidentificadorHex, ScannersDigitais.TiposBiometrias.HandKey)
                             End If
                             ' Together with the For step of 1, this advances 16 bytes per record.
@@ -515,6 +521,8 @@ Public Class IRHandKey
                 StatusFalha = Stt_Status.cmd_bsy
                 falha = Stt_Status.failed_cmd
                 Dim TimeoutInicio As Date = Now
+                retorno.Falha = True
+                retorno.MensagemFalha = "Falha ao capturar biometria"
 
                 ' Polls every 700 ms while the command was accepted, the reader reports busy and
                 ' no failure. It leaves once busy clears or a failure is flagged.
@@ -621,6 +629,7 @@ Public Class IRHandKey
 
                 If Me.myIP IsNot Nothing Then
                     Me.myIP.Disconnect()
+                    Me.myIP.Dispose()
                     Me.myIP = Nothing
                 End If
 
