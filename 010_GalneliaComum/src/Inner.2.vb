@@ -315,6 +315,9 @@ Partial Public Class Inner
         If ret <> 0 Then
             msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("configurações", False, False).ToLower()
             msgError.ErroComunicacao = True
+            If Not NaoConectar Then
+                Desconectar()
+            End If
             Return msgError
         End If
 
@@ -405,6 +408,7 @@ Partial Public Class Inner
             If ret <> 0 Then
                 msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("mensagens", False, False).ToLower() + " " + mSessao.TraduzPalavra("offline", False, False).ToLower()
                 msgError.ErroComunicacao = True
+                Desconectar()
                 Return msgError
             End If
         End If
@@ -435,17 +439,18 @@ Partial Public Class Inner
             Return msgError
         End If
 
-        Dia = Convert.ToByte(Date.Now.Day)
-        Mes = Convert.ToByte(Date.Now.Month)
+        Dim Agora As Date = Date.Now
+        Dia = Convert.ToByte(Agora.Day)
+        Mes = Convert.ToByte(Agora.Month)
 
         ' "yy" gives the two-digit year, so 2031 becomes 31. "HH" gives the 24-hour hour, 0 to 23,
         ' so both values fit in a Byte.
-        Ano = Convert.ToByte(Date.Now.ToString("yy"))
-        Hora = Convert.ToByte(Date.Now.ToString("HH"))
+        Ano = Convert.ToByte(Agora.ToString("yy"))
+        Hora = Convert.ToByte(Agora.ToString("HH"))
 
-        Minuto = Convert.ToByte(Date.Now.Minute)
+        Minuto = Convert.ToByte(Agora.Minute)
 
-        Segundo = Convert.ToByte(Date.Now.Second)
+        Segundo = Convert.ToByte(Agora.Second)
 
         ' Enviar Data e Hora
         ret = EnviarRelogio(Convert.ToInt32(DadosEquip.Codigo), Dia, Mes, Ano, Hora, Minuto, Segundo)
@@ -453,6 +458,7 @@ Partial Public Class Inner
         If ret <> 0 Then
             msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar data e hora", False, False)
             msgError.ErroComunicacao = True
+            Desconectar()
             Return msgError
         End If
 
@@ -506,6 +512,7 @@ Partial Public Class Inner
         If ret <> 0 Then
             msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("horários", False, False).ToLower
             msgError.ErroComunicacao = True
+            Desconectar()
             Return msgError
         End If
         RaiseEvent Mensagem(mSessao.TraduzPalavra("concluído", False, False).ToLower())
@@ -534,6 +541,7 @@ Partial Public Class Inner
         If ret <> 0 Then
             msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("lista de acesso", False, False).ToLower
             msgError.ErroComunicacao = True
+            Desconectar()
             Return msgError
         End If
 
@@ -550,6 +558,7 @@ Partial Public Class Inner
             If dtSemDigital.Rows.Count > 250 Then
                 msgError.MensagemErro = mSessao.TraduzPalavra("Não é possível enviar mais do que 250 pessoas com a opção 'Não verificar biometria' marcada ao equipamento", False, False)
                 msgError.ErroComunicacao = True
+                Desconectar()
                 Return msgError
             End If
 
@@ -566,6 +575,7 @@ Partial Public Class Inner
             If ret <> 0 Then
                 msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("lista de usuários sem digital", False, False)
                 msgError.ErroComunicacao = True
+                Desconectar()
                 Return msgError
             End If
 
