@@ -53,10 +53,10 @@ Partial Public Class Inner
                 QtdRecebidos += 1
                 ' Substring throws if the returned frame holds fewer than 16 characters.
                 DadosOffline.Matricula = resp_frame.ToString.Substring(0, 16)
-                ' CDate parses this "MM/dd/yy" text with the current culture, so the day and
-                ' month order depends on the machine. For example, Mes 3, Dia 7 and Ano 24
-                ' give "03/07/24".
-                DadosOffline.Data = CDate(Mes.ToString("00") & "/" & Dia.ToString("00") & "/" & Ano.ToString("00")).Date
+                ' ColetarBilhete fills its Dia argument into Mes and its Mes argument into Dia, so
+                ' Mes holds the day and Dia the month, whatever the machine's culture. For example,
+                ' Mes 3, Dia 7 and Ano 24 give 3 July 2024.
+                DadosOffline.Data = New Date(2000 + Ano, Dia, Mes)
                 DadosOffline.Hora = Hora.ToString("00") & ":" & Min.ToString("00")
                 DadosOffline.EquipamentoID = DadosEquip.ID
                 DadosOffline.EquipamentoCodigo = DadosEquip.Codigo
@@ -92,7 +92,7 @@ Partial Public Class Inner
                 ' RegistrosOffline grows across calls until ApagaListaDadosOffline clears it.
                 RegistrosOffline.Add(DadosOffline)
             End If
-        Loop While ResFunc = 0 Or (Now() - InicioMetodo).Seconds <= TempoLimite
+        Loop While ResFunc = 0 Or Int((Now() - InicioMetodo).TotalSeconds) <= TempoLimite
 
         ' The punch file is written once, after the loop. An exception while reading leaves
         ' this batch unsaved, even though its records are already in RegistrosOffline.
@@ -346,8 +346,13 @@ Partial Public Class Inner
             RaiseEvent Mensagem(mSessao.TraduzPalavra("Enviando", False, False) & " " & contador_op.ToString & " " & mSessao.TraduzPalavra("de", False, False) & " " & Lista.Rows.Count.ToString)
             Dim template As Byte()
             Using dttemplate As DataTable = SQL.RetornaTabela("select template from pessoas_digitais where template_codigo = '" & linha_digital.Item("template_codigo").ToString.Replace("'", "''") & "'", 0, False)
-                ' Rows(0) throws when no local template exists for this template_codigo, so
-                ' the upload ends with an exception instead of an error response.
+                ' When no local template exists for this template_codigo, the upload ends
+                ' with an error response.
+                If dttemplate.Rows.Count = 0 Then
+                    Resposta.ErroComunicacao = True
+                    Resposta.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) & " " & mSessao.TraduzPalavra("a", False, False).ToLower & " " & mSessao.TraduzPalavra("digital", False, False).ToLower
+                    Exit For
+                End If
                 template = dttemplate.Rows(0).Item("template")
             End Using
 
@@ -615,7 +620,7 @@ Partial Public Class Inner
             ' This blocks the caller for up to 20 × 250 ms = 5 s while waiting for
             ' nao_comunicar to be set. It returns after that even if the flag is never set.
             For j = 1 To 20
-                If variaveis_on(index).nao_comunicar Then
+                If variaveis_on IsNot Nothing AndAlso variaveis_on(index).nao_comunicar Then
                     Exit For
                 End If
 
