@@ -364,7 +364,7 @@ Partial Public Class Inner
 
                 horaio_id_anteiror = Convert.ToInt32(linha("horario_id"))
 
-                count = count + 1
+                If faixa <> 0 OrElse count = 0 Then count = count + 1
                 total_horarios = total_horarios + 1
 
                 faixa = 0
