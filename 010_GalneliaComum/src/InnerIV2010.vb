@@ -28,6 +28,7 @@ Partial Public Class Inner
         Dim config_inner As ConfigInner
         Dim ultima_comunicacao() As DateTime
         Dim CONTADOR_PING() As Byte
+        Dim TENTATIVAS_DISP() As Integer
         Dim flag_bio_master As Boolean = False
 
         ' The Clear resets every state to its default value, because Resize alone keeps
@@ -37,6 +38,7 @@ Partial Public Class Inner
 
         ReDim ultima_comunicacao(ListaInnersOnline.Count - 1)
         ReDim CONTADOR_PING(ListaInnersOnline.Count - 1)
+        ReDim TENTATIVAS_DISP(ListaInnersOnline.Count - 1)
 
         ' Per-device session data is cleared so a restarted loop begins with no pending
         ' function, master, card or side.
@@ -72,6 +74,7 @@ Partial Public Class Inner
                 ' Config string take effect on the next cycle.
                 config_inner = RetornaConfig(ListaInnersOnline(c).Config)
                 Dim ID = Convert.ToInt32(ListaInnersOnline(c).Codigo)
+                nTENTATIVAS = TENTATIVAS_DISP(c)
 
                 ' Session timeout. tempo is counted in seconds from inicio, and zero means no
                 ' timer is running. Example: TempoMsg 3 gives tempo 8, so a function selection
@@ -141,8 +144,8 @@ Partial Public Class Inner
 
                                 End If
 
-                                ' nTENTATIVAS is a single counter for all devices, and every
-                                ' successful step resets it.
+                                ' nTENTATIVAS holds this device's count, kept per device in
+                                ' TENTATIVAS_DISP, and every successful step resets it.
                                 nTENTATIVAS = 0
 
                             Else
@@ -697,7 +700,7 @@ Partial Public Class Inner
 
                                                     ' Key first in Manual mode: the side is stored, a
                                                     ' card is asked for and the timeout starts.
-                                                    If String.IsNullOrEmpty(variaveis_on(c).lado_prox) Then
+                                                    If String.IsNullOrEmpty(variaveis_on(c).lado_prox) Or variaveis_on(c).lado_prox = "E" Or variaveis_on(c).lado_prox = "S" Then
 
                                                         If sentido = 66 Then
                                                             variaveis_on(c).lado_prox = "E"
@@ -995,6 +998,7 @@ Partial Public Class Inner
 
                                             RaiseEvent MudouEstado(ListaInnersOnline(c).Codigo, EstadoOnline.Conectar)
                                             lstESTADOS(c) = EstadoOnline.Conectar
+                                            CONTADOR_PING(c) = 0
                                         Else
 
                                             CONTADOR_PING(c) += 1
@@ -1015,6 +1019,8 @@ Partial Public Class Inner
                     End Select
 
                 End If
+
+                TENTATIVAS_DISP(c) = nTENTATIVAS
 
                 ' Each device adds 50 ms to a pass. Example: four devices make a full pass
                 ' take at least 200 ms.
