@@ -22,6 +22,12 @@ Public Class LayoutAcessoPessoal
                 Return retorno
             End If
 
+            xDB.PreparaSelectComando("SELECT ordem FROM Layout_Acesso_Pessoal WHERE ordem = @ordem", 0)
+            xDB.Insere_Parametro("@ordem", DadosLayout.Ordem, 1)
+            If xDB.RetornaSelectComando().Rows.Count <> 0 Then
+                Return LayoutAcessoPessoal.ResultadoGravacaoLayout.OrdemJaExistente
+            End If
+
             xDB.Inicia_Insert("Layout_Acesso_Pessoal")
             xDB.Insere_Campo("Ordem", DadosLayout.Ordem, 1)
             xDB.Insere_Campo("Campo", DadosLayout.Campo, 1)
@@ -325,7 +331,7 @@ Public Class LayoutAcessoPessoal
         With xDT
             Data.Ordem = .Rows(0)("ordem")
             Data.Campo = .Rows(0)("campo")
-            Data.Valor = .Rows(0)("valor")
+            Data.Valor = If(IsDBNull(.Rows(0)("valor")), Nothing, CStr(.Rows(0)("valor")))
         End With
     End Sub
 
