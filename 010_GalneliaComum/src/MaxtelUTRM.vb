@@ -42,6 +42,7 @@ Partial Public Class MaxtelUTRM
     Private grupo_incendio As Byte
     Private oArquivo As ArquivoDeBatidas
     Private coletando_off As Boolean = False
+    Private ReadOnly trava_coleta As New Object
     Private datahoracoletaoff As DateTime = Nothing
     Private online_ligado As Boolean = False
     Private last_error As TipoErro
@@ -2282,8 +2283,10 @@ Partial Public Class MaxtelUTRM
         Loop
         ' coletando_off is cleared before the file is saved and released, so TestaDados stops
         ' passing new records to TrataRegistroOff first.
-        datahoracoletaoff = Nothing
-        coletando_off = False
+        SyncLock trava_coleta
+            datahoracoletaoff = Nothing
+            coletando_off = False
+        End SyncLock
         'Salva as batidas
         oArquivo.SalvarArquivo()
 
@@ -2354,7 +2357,9 @@ Partial Public Class MaxtelUTRM
                             ' Stored records are handled only while IniciaColetaOff holds
                             ' coletando_off. Card reads below are handled only after IniciarOnline
                             ' has set online_ligado.
-                            If coletando_off AndAlso dados.Length > 17 Then TrataRegistroOff(dados)
+                            SyncLock trava_coleta
+                                If coletando_off AndAlso dados.Length > 17 Then TrataRegistroOff(dados)
+                            End SyncLock
                         Case &H88
                             If dados.Length > 11 Then TrataRTC(dados)
                         Case &H89
