@@ -84,7 +84,7 @@ Public Class PessoasDigitais
             If xDB.TemRegistros("SELECT ID FROM pessoas_digitais WHERE " & _
                             "matricula_digital = '" & DadosDigital.MatriculaDigital & _
                             "' AND dedo = " & CType(DadosDigital.Dedo, Byte) & _
-                            " and tipo_biometria = " & CType(DadosDigital.TipoBiometria, Short), 0) Then Return ResultadoGravacaoDigital.DigitalJaExiste
+                            " and tipo_biometria" & If(DadosDigital.TipoBiometria = ScannersDigitais.TiposBiometrias.NaoInformado, " is null", " = " & CType(DadosDigital.TipoBiometria, Short)), 0) Then Return ResultadoGravacaoDigital.DigitalJaExiste
 
             xDB.Inicia_Insert("pessoas_digitais")
 
@@ -155,7 +155,7 @@ Public Class PessoasDigitais
                                 "ID <> " & DigitalID & " AND " & _
                                 "matricula_digital = '" & DadosDigital.MatriculaDigital & _
                                 "' AND dedo = " & CType(DadosDigital.Dedo, Byte) & _
-                                " and tipo_biometria = " & CType(DadosDigital.TipoBiometria, Short), 0) Then
+                                " and tipo_biometria" & If(DadosDigital.TipoBiometria = ScannersDigitais.TiposBiometrias.NaoInformado, " is null", " = " & CType(DadosDigital.TipoBiometria, Short)), 0) Then
                     TestarResultado = ResultadoGravacaoDigital.DigitalJaExiste
                 End If
             End If
@@ -731,7 +731,11 @@ Public Class PessoasDigitais
             Data.MatriculaDigital = CStr(.Item("matricula_digital"))
             Data.Template = CType(.Item("template"), Byte())
             Data.Dedo = CType(CInt(.Item("dedo")), TiposDeDedos)
-            Data.TemplateQualidade = CInt(.Item("template_qualidade"))
+            If Not IsDBNull(.Item("template_qualidade")) Then
+                Data.TemplateQualidade = CInt(.Item("template_qualidade"))
+            Else
+                Data.TemplateQualidade = Integer.MinValue
+            End If
             Data.Master = CBool(.Item("master"))
             Data.Panico = CBool(.Item("panico"))
 
