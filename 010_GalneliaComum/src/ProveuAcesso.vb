@@ -343,7 +343,8 @@ Public Class ProveuAcesso
 
         Try
             With objPROVEU.ListaEquipamentos(prvINDICE)
-                ret = .AjustarDataHora(Now.Day, Now.Month, Now.Year, Now.Hour, Now.Minute, Now.Second)
+                Dim agora As Date = Now
+                ret = .AjustarDataHora(agora.Day, agora.Month, agora.Year, agora.Hour, agora.Minute, agora.Second)
             End With
         Catch ex As Exception
             GravaErro(minhaSESSAO, ex)
@@ -491,9 +492,9 @@ finaliza:
             Return retOffline
         End If
 
-        SalvaArquivoConfiguracoes()
-
         Try
+            SalvaArquivoConfiguracoes()
+
             Using streamUsuarios As New StreamWriter(minhaSESSAO.CaminhoApp & "Usuarios.prv", False, ANSI)
                 If lista.Count = 0 Then
                     lista.Add(CStr(9).PadLeft(16, "9"c).Substring(0, 16) & ";" &
@@ -519,15 +520,15 @@ finaliza:
         ret = Conectar(DadosEquip)
         If Not ret = TipoErroFuncoes.RETORNO_OK Then GoTo finaliza
 
-        If Not sMConfig.SenhaNovaEquipamento = "" Then
-            LimparSenhaNova()
-        End If
-
         Try
             ret = objPROVEU.ListaEquipamentos(prvINDICE).AtualizarEquipamento(minhaSESSAO.CaminhoApp, False)
 
             If ret = TipoErroFuncoes.SEM_ATUALIZACAO_EQUIPAMENTO Then
                 ret = TipoErroFuncoes.RETORNO_OK
+            End If
+
+            If ret = TipoErroFuncoes.RETORNO_OK And Not sMConfig.SenhaNovaEquipamento = "" Then
+                LimparSenhaNova()
             End If
         Catch ex As Exception
             GravaErro(minhaSESSAO, ex)
@@ -732,7 +733,7 @@ finaliza:
                                                   False, Registro.Negado, Registro.Confirmado, _
                                                   Registro.TipoPeriferico)
 
-                        Dim indice As Integer
+                        Dim indice As Integer = -1
                         For i As Integer = 0 To listaOnline.Count - 1
                             Dim tmp As stuLISTA_EQUIPS = listaOnline.Item(i)
                             If tmp.stEquip.ID = DadosEquip.ID Then
@@ -741,7 +742,7 @@ finaliza:
                             End If
                         Next
 
-                        If indice = -1 Then
+                        If indice = -1 AndAlso listaOnline.Count > 0 Then
                             retOffline.ErroComunicacao = True
                             retOffline.MensagemErro = minhaSESSAO.TraduzPalavra("Equipamento") & " " & minhaSESSAO.TraduzPalavra("não encontrado")
                             Return retOffline
@@ -885,7 +886,8 @@ finaliza:
             Dim novoIndice As String = stEquip.Codigo.PadLeft(4, "0")
             Dim equipOnline As stuLISTA_EQUIPS = listaOnline.Item(listaOnline.Count - 1)
 
-            objPROVEU.ListaEquipamentos.AdicionarEquipamento(novoIndice, equipOnline.stEquip.IP, equipOnline.stConfig.PortaTCPIP, listaOnline.Item(listaOnline.Count - 1).Indice)
+            objPROVEU.ListaEquipamentos.AdicionarEquipamento(novoIndice, equipOnline.stEquip.IP, equipOnline.stConfig.PortaTCPIP, equipOnline.Indice)
+            listaOnline.Item(listaOnline.Count - 1) = equipOnline
 
             If objPROVEU.ListaEquipamentos.Item(equipOnline.Indice).Conectar(equipOnline.stConfig.SenhaEquipamento) = TipoErroFuncoes.RETORNO_OK Then
                 estaOnline = True
@@ -953,6 +955,7 @@ finaliza:
 
             objPROVEU.ListaEquipamentos.Item(indiceProveu).ResponderSolicitacaoAcesso(acaoAcesso, exigeBiometria, textolinha1, textolinha2, tempoLiberacao)
         Catch ex As Exception
+            GravaErro(minhaSESSAO, ex)
         End Try
     End Sub
 
@@ -1194,7 +1197,7 @@ finaliza:
                 arquivoConfig.Close()
             End Using
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -1204,7 +1207,7 @@ finaliza:
         ElseIf t = TipoAcaoLeitor.EntradaSaida Then
             Return "ENTRADASAIDA"
         ElseIf t = TipoAcaoLeitor.Entrada Then
-            Return "ENTRADASAIDA"
+            Return "ENTRADA"
         ElseIf t = TipoAcaoLeitor.Saida Then
             Return "SAIDA"
         ElseIf t = TipoAcaoLeitor.SaidaEntrada Then
@@ -1261,13 +1264,16 @@ finaliza:
         Dim monitor As New Threading.Thread(Sub()
                                                 RaiseEvent MudouEstadoOnline(False, listaOnline.Item(idLista).stEquip.ID)
 
-                                                If estaOnline Then
-                                                    estaOnline = False
-
-                                                    While estaOnline = False
-                                                        ReconectaOnline(indiceEquipamento)
-                                                    End While
-                                                End If
+                                                Dim pos As Integer = RetornaEquipOnlinePorIndice(indiceEquipamento)
+                                                Do While pos <> -1
+                                                    SyncLock listaOnline
+                                                        estaOnline = False
+                                                        ReconectaOnline(pos)
+                                                        If estaOnline Then Exit Do
+                                                    End SyncLock
+                                                    Threading.Thread.Sleep(4000)
+                                                    pos = RetornaEquipOnlinePorIndice(indiceEquipamento)
+                                                Loop
                                             End Sub)
 
         monitor.Start()
