@@ -71,7 +71,7 @@ Public Class ReservasRefeicoes
     ' once the local row is saved.
     Try
       Dim configIntegra = minhaSESSAO.DadosIntegracao
-      Select Case configIntegra.BancoTipo
+      Select Case Dados.BancoTipo
         Case Galnelia.Comum.TiposBancoDeDados.SQLServer
           dbaMabore = New Galnelia.DBA.clsSQLSERVER(RetornaConectionString)
         Case Else
@@ -174,7 +174,7 @@ Public Class ReservasRefeicoes
       Dim configReservas = minhaSESSAO.DadosReservaRefeicoes
       If configReservas.Ativar Then
         Dim configIntegra = minhaSESSAO.DadosIntegracao
-        Select Case configIntegra.BancoTipo
+        Select Case configReservas.BancoTipo
           Case Galnelia.Comum.TiposBancoDeDados.SQLServer
             db = New Galnelia.DBA.clsSQLSERVER(RetornaConectionString)
           Case Else
@@ -392,7 +392,7 @@ Public Class ReservasRefeicoes
 
   Private Function EhBatidaValida(ByVal campo As Object) As Boolean
     If Not IsDBNull(campo) Then
-      If Char.IsNumber(CStr(campo).Chars(0)) Then Return True
+      If CStr(campo).Length > 0 AndAlso Char.IsNumber(CStr(campo).Chars(0)) Then Return True
     End If
     Return False
   End Function
