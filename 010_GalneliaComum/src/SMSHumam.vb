@@ -49,7 +49,7 @@ Public Class SMSHumam
 
         ' The gateway's status code is the first three characters; "000" and "990" are the only
         ' codes given their own text.
-        code = resposta.Substring(0, 3)
+        code = If(resposta IsNot Nothing AndAlso resposta.Length >= 3, resposta.Substring(0, 3), "")
 
         'Resultado
         Select Case code
