@@ -67,6 +67,7 @@ Public Class ScannersDigitais
             Me.EnviaComandoDescontectar(IDSecBio)
         End If
 
+        Try
         If TipoScanner = TiposBiometrias.Henry7x Then
             If IsNothing(objHENRY7X) Then objHENRY7X = New Henry7x(minhaSESSAO)
             retorno = objHENRY7X.CapturaScannerSuprema(TemplateComparar)
@@ -95,6 +96,7 @@ Public Class ScannersDigitais
                     Return retorno
                 End If
 
+                Try
                 If objEQUIP.Online Then
                     EnviaComandoDescontectar(EquipamentoID)
                 End If
@@ -104,11 +106,13 @@ Public Class ScannersDigitais
                 retorno = objIHM.CapturaTemplateEquipamento()
                 objIHM.Desconectar()
 
+                Finally
                 If objEQUIP.Online Then
                     EnviaComandoConectar(EquipamentoID)
                 End If
 
                 objCL_EQ.MarcaComunicando(EquipamentoID, False)
+                End Try
             End If
 
         ElseIf TipoScanner = TiposBiometrias.PrimmeArgos Then
@@ -129,9 +133,11 @@ Public Class ScannersDigitais
             retorno = objAnviz.CapturaScanner(TemplateComparar)
         End If
 
+        Finally
         If TipoScanner <> TiposBiometrias.Galnelia And IDSecBio > 0 Then
             EnviaComandoConectar(IDSecBio)
         End If
+        End Try
 
         Return retorno
     End Function
@@ -173,8 +179,9 @@ Public Class ScannersDigitais
         If ServicoRodando() = False Then
             Return True
         End If
+        Dim canal As ChannelFactory(Of IWCFServicoOnline) = Nothing
         Try
-            Dim canal = CriaCanalComunicacaoOnline()
+            canal = CriaCanalComunicacaoOnline()
             canal.Open()
 
             Dim canalCliente = canal.CreateChannel()
@@ -183,6 +190,8 @@ Public Class ScannersDigitais
             canal.Close()
             Return retorno
         Catch ex As Exception
+            GravaErro(minhaSESSAO, ex)
+            If canal IsNot Nothing Then canal.Abort()
             Return False
         End Try
     End Function
@@ -194,8 +203,9 @@ Public Class ScannersDigitais
         If ServicoRodando() = False Then
             Return True
         End If
+        Dim canal As ChannelFactory(Of IWCFServicoOnline) = Nothing
         Try
-            Dim canal = CriaCanalComunicacaoOnline()
+            canal = CriaCanalComunicacaoOnline()
             canal.Open()
 
             Dim canalCliente = canal.CreateChannel()
@@ -204,6 +214,7 @@ Public Class ScannersDigitais
             canal.Close()
             Return retorno
         Catch ex As Exception
+            If canal IsNot Nothing Then canal.Abort()
             Return False
         End Try
     End Function
@@ -233,8 +244,9 @@ Public Class ScannersDigitais
         End If
 
         Dim retorno = False
+        Dim canal As ChannelFactory(Of IWCFServicoOnline) = Nothing
         Try
-            Dim canal = CriaCanalComunicacaoOnline()
+            canal = CriaCanalComunicacaoOnline()
             canal.Open()
 
             Dim canalCliente = canal.CreateChannel()
@@ -243,6 +255,7 @@ Public Class ScannersDigitais
             canal.Close()
         Catch ex As Exception
             GravaErro(minhaSESSAO, ex)
+            If canal IsNot Nothing Then canal.Abort()
         End Try
 
         Return retorno
@@ -250,6 +263,7 @@ Public Class ScannersDigitais
 
     Private Function CapturaDigitalSecBio(templateComparar() As Byte) As TemplateScanner
         Dim retorno As New TemplateScanner
+        Dim canal As ChannelFactory(Of IWCFServicoOnline) = Nothing
         Try
             Dim canalCliente As IWCFServicoOnline
 
@@ -259,21 +273,29 @@ Public Class ScannersDigitais
                 Return retorno
             End If
 
-            Dim canal = CriaCanalComunicacaoOnline()
+            canal = CriaCanalComunicacaoOnline()
             Dim finalizado As Boolean = False
+            Dim erroCaptura As Exception = Nothing
             canal.Open()
             canalCliente = canal.CreateChannel()
 
             canalCliente.BeginCapturarUmaDigital(TiposBiometrias.Galnelia, templateComparar,
                 Sub(ar As IAsyncResult)
-                    retorno = canalCliente.EndCapturarUmaDigital(ar)
-                    finalizado = True
+                    Try
+                        retorno = canalCliente.EndCapturarUmaDigital(ar)
+                    Catch exCaptura As Exception
+                        erroCaptura = exCaptura
+                    Finally
+                        finalizado = True
+                    End Try
                 End Sub, Nothing)
 
             While Not finalizado
                 Threading.Thread.Sleep(50)
                 System.Windows.Forms.Application.DoEvents()
             End While
+
+            If erroCaptura IsNot Nothing Then Throw erroCaptura
 
             'Pelo tcp não está preenchendo a imagem pois dava erro... Converte para imagem aqui
             If retorno.BytesImagem Is Nothing = False Then
@@ -289,11 +311,14 @@ Public Class ScannersDigitais
             GravaErro(minhaSESSAO, ex)
             retorno.Falha = True
             retorno.MensagemFalha = minhaSESSAO.TraduzPalavra("Houve um erro ao comunicar com o servidor", False, False)
+        Finally
+            If canal IsNot Nothing Then canal.Abort()
         End Try
         Return retorno
     End Function
 
     Private Sub CancelaCapturaSecBio()
+        Dim canal As ChannelFactory(Of IWCFServicoOnline) = Nothing
         Try
             If ServicoRodando() = False Then
                 Return
@@ -301,7 +326,7 @@ Public Class ScannersDigitais
 
             Dim canalCliente As IWCFServicoOnline
 
-            Dim canal = CriaCanalComunicacaoOnline()
+            canal = CriaCanalComunicacaoOnline()
             canal.Open()
             canalCliente = canal.CreateChannel()
             canalCliente.CancelaCapturarUmaDigital(TiposBiometrias.Galnelia)
@@ -309,6 +334,8 @@ Public Class ScannersDigitais
         Catch ex As EndpointNotFoundException
         Catch ex As Exception
             GravaErro(minhaSESSAO, ex)
+        Finally
+            If canal IsNot Nothing Then canal.Abort()
         End Try
     End Sub
 
