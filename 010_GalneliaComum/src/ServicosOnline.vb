@@ -208,7 +208,7 @@ Public Class ServicosOnline
         Dim chave As String = Now.ToString(FORMATO_CHAVE)
 
         Try
-            WEB = WebClient.DownloadString(URL_SITE_GALNELIA & "GravaServicoLog.aspx?Chave=" & chave & "&ServicoID=" & ServicoID & "&Inicio=" & inicio.ToString("ddMMyyyyHHmmss") & "&Fim=" & Fim.ToString("ddMMyyyyHHmmss") & "&Obs=" & obs)
+            WEB = WebClient.DownloadString(URL_SITE_GALNELIA & "GravaServicoLog.aspx?Chave=" & chave & "&ServicoID=" & ServicoID & "&Inicio=" & inicio.ToString("ddMMyyyyHHmmss") & "&Fim=" & Fim.ToString("ddMMyyyyHHmmss") & "&Obs=" & Uri.EscapeDataString(If(obs, "")))
         Catch ex As Exception
             WEB = ""
         End Try
@@ -347,7 +347,7 @@ Public Class ServicosOnline
         Dim pd As New StringBuilder
         Dim valor As Integer
         While xTEXTO.Length >= 3
-            valor = CInt(xTEXTO.Substring(0, 3))
+            If Not Integer.TryParse(xTEXTO.Substring(0, 3), valor) Then Return ""
             valor = valor - 43
             pd.Append(Chr(valor))
             xTEXTO = xTEXTO.Substring(3)
