@@ -153,7 +153,7 @@ Friend Class TecnibraIHMSocket
         If myTestes >= 10 Then
           Dim ConectoNetwork As Boolean = My.Computer.Network.Ping(_ip)
 
-          If Not ConectoNetwork Then
+          If Not ConectoNetwork AndAlso Me.myESTADO_MAQUINA <> IHMSockTipoEstadoMaquina.Desconectar Then
             Me.myESTADO_MAQUINA = IHMSockTipoEstadoMaquina.Conectar
             GeraEventoMudouEstadoComunicacao(False)
           End If
@@ -165,8 +165,10 @@ Friend Class TecnibraIHMSocket
       Select Case Me.myESTADO_MAQUINA
         Case IHMSockTipoEstadoMaquina.Conectar
           If TentaConexao() Then
-            myESTADO_MAQUINA = IHMSockTipoEstadoMaquina.Pooling
-            GeraEventoMudouEstadoComunicacao(True)
+            If myESTADO_MAQUINA = IHMSockTipoEstadoMaquina.Conectar Then
+              myESTADO_MAQUINA = IHMSockTipoEstadoMaquina.Pooling
+              GeraEventoMudouEstadoComunicacao(True)
+            End If
           End If
         Case IHMSockTipoEstadoMaquina.Desconectar
           FazDesconexao()
@@ -257,12 +259,12 @@ Friend Class TecnibraIHMSocket
                   myReadByte = -1
                   Try
                     myReadByte = Me.mySTREAM.ReadByte()
-                    while_contador = 0
                   Catch ex As Exception
                   End Try
 
                   If myReadByte <> -1 Then
                     myBuffer.Append(Chr(myReadByte))
+                    while_contador = 0
                   Else
                     while_contador += 1
                     If while_contador = 5 Then
@@ -277,7 +279,7 @@ Friend Class TecnibraIHMSocket
               If myBuffer.Length <> 0 Then
                 ' The handler runs on its own thread so it cannot stall the state machine.
                 Dim thr_eventodados As New Threading.Thread(AddressOf CriaEventoDadosRecebidos)
-                thr_eventodados.Start(myBuffer)
+                thr_eventodados.Start(myBuffer.ToString())
               End If
             End If
           End If
@@ -291,10 +293,14 @@ Friend Class TecnibraIHMSocket
               Me._strComando_enviado = Me._dados_enviar.Substring(0, 6)
             End If
             Me._dados_enviar = ""
-            Me.myESTADO_MAQUINA = IHMSockTipoEstadoMaquina.Pooling
+            If Me.myESTADO_MAQUINA = IHMSockTipoEstadoMaquina.EnviarComando Then
+              Me.myESTADO_MAQUINA = IHMSockTipoEstadoMaquina.Pooling
+            End If
           Catch ex As Exception
-            Me.myESTADO_MAQUINA = IHMSockTipoEstadoMaquina.Conectar
-            GeraEventoMudouEstadoComunicacao(False)
+            If Me.myESTADO_MAQUINA = IHMSockTipoEstadoMaquina.EnviarComando Then
+              Me.myESTADO_MAQUINA = IHMSockTipoEstadoMaquina.Conectar
+              GeraEventoMudouEstadoComunicacao(False)
+            End If
           End Try
       End Select
 
