@@ -251,7 +251,7 @@ Public Class TecnibraTCAIHM
 
     ''' <summary>
     ''' Parses the backslash-separated string written by RetornaStringConfig. A block of fields is
-    ''' read only when the string is long enough for it (18, 19, 24 or 25 fields). Shorter strings
+    ''' read only when the string is long enough for it (18, 19, 24, 25 or 31 fields). Shorter strings
     ''' keep the defaults set below for the later fields. Enum and Boolean fields hold numbers, so
     ''' "1" becomes Habilitado or True.
     ''' </summary>
@@ -330,7 +330,7 @@ Public Class TecnibraTCAIHM
             Byte.TryParse(sConfig(24), biometriaOnline)
             Configuracoes.BiometriaOnline = CType(biometriaOnline, tBiometriaOnline)
         End If
-        If sConfig.Length >= 26 Then
+        If sConfig.Length >= 31 Then
             Configuracoes.HabCofreBurro = CType(sConfig(25), Boolean)
             Configuracoes.TempoAguardoResposta = CType(sConfig(26), Byte)
             Configuracoes.ManterBracoLiberado = CType(sConfig(27), tBracoLiberado)
@@ -406,16 +406,13 @@ Public Class TecnibraTCAIHM
     End Function
 
     Public Sub Desconectar()
-        If _Equip.TipoComunicacao = Galnelia.Comum.TipoComunicacao.TcpIP Then
-            If Not IsNothing(objTCP) Then
-                objTCP.FechaComunicacao()
-                objTCP = Nothing
-            End If
-        Else
-            If Not IsNothing(objPortaCOM) Then
-                objPortaCOM.Close()
-                objPortaCOM = Nothing
-            End If
+        If Not IsNothing(objTCP) Then
+            objTCP.FechaComunicacao()
+            objTCP = Nothing
+        End If
+        If Not IsNothing(objPortaCOM) Then
+            objPortaCOM.Close()
+            objPortaCOM = Nothing
         End If
         System.GC.Collect()
     End Sub
@@ -1240,7 +1237,7 @@ Public Class TecnibraTCAIHM
                 retorno.Template = template
             End If
 
-            If mostrarMensagemCapturado Then
+            If mostrarMensagemCapturado AndAlso Not retorno.Falha Then
                 ' Uses the blocked command only to put text on the display for 3 seconds.
                 EnviaAcessoNegado("Digital", "Capturada", 3)
             End If
@@ -1407,6 +1404,8 @@ Public Class TecnibraTCAIHM
 
             Return True
         Catch ex As Exception
+            GravaErro(minhaSessao, ex)
+            mObjSuprema = Nothing
             Return False
         End Try
     End Function
