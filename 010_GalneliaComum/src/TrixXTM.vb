@@ -332,7 +332,7 @@ Partial Public Class TrixXTM
       System.IO.File.Delete(minhaSessao.CaminhoApp & "Trix\Config.ini")
     End If
 
-    Dim TextList = New System.IO.StreamWriter(minhaSessao.CaminhoApp & "Trix\Config.ini", True)
+    Using TextList = New System.IO.StreamWriter(minhaSessao.CaminhoApp & "Trix\Config.ini", True)
 
     Dim Sensor1 As Integer = config.Sensor1
     Dim Sensor2 As Integer = config.Sensor2
@@ -438,7 +438,7 @@ Partial Public Class TrixXTM
     TextList.WriteLine("SENHATECNICA    " & Space(16 - Len(senhaTecnica)) & senhaTecnica)
     ' Codigo is right-aligned in 16 characters and must be at most 16 characters long.
     TextList.WriteLine("NUMEROEQUIP     " & StrDup(16 - DadosEquip.Codigo.Length, " "c) & DadosEquip.Codigo)
-    TextList.Close()
+    End Using
 
     Dim Format = New CONVFILEFORMAT()
 
@@ -1432,6 +1432,7 @@ SaidaErro:
 
     Try
       Do While Not fechar
+       Try
         SyncLock _listaLockOnline.Item(indiceEquipamento)
           If Not _listaEstadoPooling.Item(indiceEquipamento) Then
             Continue Do
@@ -1533,7 +1534,7 @@ SaidaErro:
                       ' Collects through the channel that is already open, then stops polling and
                       ' closes it. The next failed wait reopens it through the reconnect branch
                       ' above.
-                      Dim reOffline = RecebeRegistrosOffline(xEQUIPS_ONLINE.Item(indiceEquipamento), True)
+                      Dim reOffline = RecebeRegistrosOffline(eq, True)
 
                       XPnetmPollStop(_listaCanaisOnline.Item(indiceEquipamento))
                       XPnetmClose(_listaCanaisOnline.Item(indiceEquipamento))
@@ -1543,7 +1544,8 @@ SaidaErro:
                       Else
                         ' ColetouOff is raised only when collection worked; a failure is logged
                         ' instead.
-                        Dim t3 As New Thread(Sub() RaiseEvent ColetouOff(xEQUIPS_ONLINE.Item(indiceEquipamento).ID))
+                        Dim idColetado As Integer = eq.ID
+                        Dim t3 As New Thread(Sub() RaiseEvent ColetouOff(idColetado))
                         t3.Start()
                       End If
                     Else
@@ -1583,6 +1585,11 @@ SaidaErro:
 
           Thread.Sleep(20)
         End SyncLock
+       Catch ex As ThreadAbortException
+        Throw
+       Catch ex As Exception
+        GravaErro(minhaSessao, ex)
+       End Try
       Loop
     Catch ex As ThreadAbortException
     Catch ex As Exception
