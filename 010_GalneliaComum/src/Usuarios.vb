@@ -353,7 +353,7 @@ Public Class Usuarios
 
         Catch ex As Exception
             'NÃO PERMITE EXCLUSÃO
-            Return ResultadoExclusaoUsuario.RegistrosRelacionados
+            Throw
         End Try
     End Function
 
@@ -1121,7 +1121,7 @@ Public Class Usuarios
         mEncryptor = mCriptograph.CreateEncryptor
 
         mEncoder = New System.Text.ASCIIEncoding
-        bytes = System.Text.Encoding.ASCII.GetBytes(xDATA)
+        bytes = System.Text.Encoding.UTF8.GetBytes(xDATA)
         Return Convert.ToBase64String(mEncryptor.TransformFinalBlock(bytes, 0, bytes.Length))
     End Function
 
@@ -1140,7 +1140,7 @@ Public Class Usuarios
         mDecriptor = mCriptograph.CreateDecryptor
 
         bytes = Convert.FromBase64String(xDATA)
-        Return System.Text.Encoding.ASCII.GetString(mDecriptor.TransformFinalBlock(bytes, 0, bytes.Length))
+        Return System.Text.Encoding.UTF8.GetString(mDecriptor.TransformFinalBlock(bytes, 0, bytes.Length))
     End Function
 
 #End Region
