@@ -426,7 +426,7 @@ Public Module modPUBLICO
         Acentos(6) = "Ä"
         Acentos(7) = "Ç"
         Acentos(8) = "É"
-        Acentos(9) = "I"
+        Acentos(9) = "Í"
         Acentos(10) = "Ñ"
         Acentos(11) = "Ì"
         Acentos(12) = "Ó"
@@ -532,12 +532,13 @@ Public Module modPUBLICO
         Dim vb As Double = "8.7"
         If vb > 10 Then sp = "," Else sp = "."
         Dim temp As String = valor.ToString()
+        Dim ultimo As Integer = temp.LastIndexOfAny(New Char() {"."c, ","c})
         Dim i As Integer
         For i = 0 To temp.Length - 1
-            ' Every '.' or ',' becomes the separator, so "3.5" under a comma culture becomes
-            ' "3,5", which parses to 3.5 and is returned as "3,50".
+            ' The last '.' or ',' becomes the separator and earlier ones are dropped, so "3.5"
+            ' under a comma culture becomes "3,5", which parses to 3.5 and is returned as "3,50".
             If (temp.Chars(i) = "." Or temp.Chars(i) = ",") Then
-                Sai.Append(sp)
+                If i = ultimo Then Sai.Append(sp)
             ElseIf Char.IsNumber(temp.Chars(i)) Then
                 Sai.Append(temp.Chars(i))
             ElseIf temp.Chars(i) = "-" Then

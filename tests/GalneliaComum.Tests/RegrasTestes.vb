@@ -23,6 +23,19 @@ Public Class RegrasTestes
         Assert.Equal("cinquenta centavos", e.NumeroParaExtenso(0.5D))
     End Sub
 
+    ''' <summary>An amount typed with the thousands point in the payment and cheque screens (Brazilian culture).</summary>
+    <Fact>
+    Public Sub AcertaSeparadorComPontoDeMilhar()
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Try
+            Assert.Equal("1234,56", modPUBLICO.AcertaSeparador("1.234,56"))
+            Assert.Equal("3,50", modPUBLICO.AcertaSeparador("3.5"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
     ''' <summary>The disk serial the registration screen shows: without kernel32's call, the failed lookup's zeros.</summary>
     <Fact>
     Public Sub SerialHDSemAChamadaDoWindows()
