@@ -46,6 +46,7 @@ Public Class Seventh
         ' thrMONITORAMENTO is set.
         If thrMONITORAMENTO Is Nothing Then
             thrMONITORAMENTO = New Thread(AddressOf ThreadMonitoramento)
+            thrMONITORAMENTO.IsBackground = True
             thrMONITORAMENTO.Start()
         End If
     End Sub
@@ -239,6 +240,7 @@ Public Class Seventh
         RETORNO.Method = "GET"
         RETORNO.KeepAlive = True
         RETORNO.Headers.Add("Authorization", "Basic " & authinfo)
+        RETORNO.CookieContainer = New CookieContainer()
         If cokSESSAO IsNot Nothing Then
             RETORNO.CookieContainer.Add(cokSESSAO)
         End If
@@ -252,6 +254,7 @@ Public Class Seventh
 
         Dim req = CriaRequest("http://" & IP & ":" & Porta.ToString & "/" & cgi)
         Dim resp As HttpWebResponse = req.GetResponse
+        Try
         ' Replaced after every response and becomes Nothing when the response carries no SessaoId
         ' cookie.
         Me.cokSESSAO = resp.Cookies("SessaoId")
@@ -278,7 +281,9 @@ Public Class Seventh
         myResponseStream.Close()
         myResponseStream.Dispose()
 
-        resp.Close()
+        Finally
+            resp.Close()
+        End Try
 
         Return RETORNO
     End Function
