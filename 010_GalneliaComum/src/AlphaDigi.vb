@@ -129,6 +129,7 @@ Public Class AlphaDigi
         ' Only one monitoring thread runs at a time; a second call while one exists does nothing.
         If thrMONITORAMENTO Is Nothing Then
             thrMONITORAMENTO = New System.Threading.Thread(AddressOf ThreadMonitoramento)
+            thrMONITORAMENTO.IsBackground = True
             thrMONITORAMENTO.Start()
         End If
     End Sub
