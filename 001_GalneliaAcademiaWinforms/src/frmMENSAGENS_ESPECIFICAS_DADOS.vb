@@ -25,10 +25,10 @@ Public Class frmMENSAGENS_ESPECIFICAS_DADOS
                 mskDATA.Text = stuMsg.Data.ToString("dd/MM/yyyy")
             End If
 
-            ' Stored text holds line one in characters 0-15 and line two from 16 on. It assumes at
-            ' least 16 characters; shorter text would throw here.
-            txtMENSAGEM1.Text = stuMsg.Mensagem.Substring(0, 16)
-            txtMENSAGEM2.Text = stuMsg.Mensagem.Substring(16)
+            ' Stored text holds line one in characters 0-15 and line two from 16 on; shorter text is
+            ' padded first.
+            txtMENSAGEM1.Text = stuMsg.Mensagem.PadRight(16).Substring(0, 16)
+            txtMENSAGEM2.Text = stuMsg.Mensagem.PadRight(16).Substring(16)
             ' The popup text is set before the box is checked. The handler clears it only when
             ' unchecked, so the text survives.
             txtMENSAGEM_POPUP.Text = stuMsg.MensagemPopup
