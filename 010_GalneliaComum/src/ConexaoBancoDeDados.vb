@@ -206,7 +206,7 @@ Public Class ConexaoBancoDeDados
         Dim encrypter As ICryptoTransform = cryptoServ.CreateEncryptor
 
         Dim ssn As New ASCIIEncoding
-        Dim plaintext() As Byte = Encoding.ASCII.GetBytes(xDATA)
+        Dim plaintext() As Byte = Encoding.UTF8.GetBytes(xDATA)
 
         Dim ciphertext() As Byte = encrypter.TransformFinalBlock(plaintext, 0, plaintext.Length)
 
@@ -231,7 +231,7 @@ Public Class ConexaoBancoDeDados
         Dim ciphertext() As Byte = Convert.FromBase64String(xDATA)
         Dim plaintext() As Byte = decrypter.TransformFinalBlock(ciphertext, 0, ciphertext.Length)
 
-        Return Encoding.ASCII.GetString(plaintext)
+        Return Encoding.UTF8.GetString(plaintext)
 
     End Function
 
