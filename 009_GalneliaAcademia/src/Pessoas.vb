@@ -1937,7 +1937,7 @@ Public Class Pessoas
         DES.Key = md5.ComputeHash(ASCII.GetBytes(minhaChave))
         DES.Mode = CipherMode.ECB
         Encryptor = DES.CreateEncryptor
-        b = System.Text.Encoding.ASCII.GetBytes(xDATA)
+        b = System.Text.Encoding.UTF8.GetBytes(xDATA)
         Return Convert.ToBase64String(Encryptor.TransformFinalBlock(b, 0, b.Length))
     End Function
     ' ====================================================================================================
@@ -1953,7 +1953,7 @@ Public Class Pessoas
         DES.Mode = CipherMode.ECB
         Decryptor = DES.CreateDecryptor
         b = Convert.FromBase64String(xDATA)
-        Return System.Text.Encoding.ASCII.GetString(Decryptor.TransformFinalBlock(b, 0, b.Length))
+        Return System.Text.Encoding.UTF8.GetString(Decryptor.TransformFinalBlock(b, 0, b.Length))
     End Function
 #End Region
     ' ====================================================================================================
