@@ -77,6 +77,7 @@ Public Class ComunicacaoOffline
         End If
 
         If stEQUIP.ComunicarServidor And Not ComunicandoServidor Then
+            Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
             Try
                 Dim objProxy As IWCFServicoOnline, enderecoNetTcp As NetTcpBinding = New NetTcpBinding
                 enderecoNetTcp.Security.Mode = System.ServiceModel.SecurityMode.None
@@ -84,15 +85,17 @@ Public Class ComunicacaoOffline
                 enderecoNetTcp.SendTimeout = TimeSpan.MaxValue
                 enderecoNetTcp.ReceiveTimeout = TimeSpan.MaxValue
 
-                Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+                channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
                 objProxy = channelFac.CreateChannel()
                 stRESP = objProxy.EnviarDataHora(IDEquipamento)
                 channelFac.Close()
 
             Catch exPnf As EndpointNotFoundException
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
@@ -216,20 +219,23 @@ Public Class ComunicacaoOffline
         End If
 
         If stEQUIP.ComunicarServidor And Not ComunicandoServidor Then
+            Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
             Try
                 Dim objProxy As IWCFServicoOnline, enderecoNetTcp As NetTcpBinding = New NetTcpBinding
                 enderecoNetTcp.Security.Mode = System.ServiceModel.SecurityMode.None
                 enderecoNetTcp.OpenTimeout = New TimeSpan(0, 0, 3)
                 enderecoNetTcp.SendTimeout = TimeSpan.MaxValue
                 enderecoNetTcp.ReceiveTimeout = TimeSpan.MaxValue
-                Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+                channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
                 objProxy = channelFac.CreateChannel()
                 stRESP = objProxy.EnviarPessoas(IDEquipamento, SomenteSemDigital, IgnorarBloqueados, SomenteMasters)
                 channelFac.Close()
             Catch exPnf As EndpointNotFoundException
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
@@ -335,6 +341,7 @@ Public Class ComunicacaoOffline
         End If
 
         If stEQUIP.ComunicarServidor And Not ComunicandoServidor Then
+            Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
             Try
                 Dim objProxy As IWCFServicoOnline, enderecoNetTcp As NetTcpBinding = New NetTcpBinding
                 enderecoNetTcp.Security.Mode = System.ServiceModel.SecurityMode.None
@@ -342,14 +349,16 @@ Public Class ComunicacaoOffline
                 enderecoNetTcp.SendTimeout = TimeSpan.MaxValue
                 enderecoNetTcp.ReceiveTimeout = TimeSpan.MaxValue
 
-                Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+                channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
                 objProxy = channelFac.CreateChannel()
                 stRESP = objProxy.RecebeRegistros(IDEquipamento, dtREJEITADOS)
                 channelFac.Close()
             Catch exPnf As EndpointNotFoundException
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
@@ -856,21 +865,24 @@ Public Class ComunicacaoOffline
         End If
 
         If stEQUIP.ComunicarServidor And Not ComunicandoServidor Then
+            Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
             Try
                 Dim objProxy As IWCFServicoOnline, enderecoNetTcp As NetTcpBinding = New NetTcpBinding
                 enderecoNetTcp.Security.Mode = System.ServiceModel.SecurityMode.None
                 enderecoNetTcp.OpenTimeout = New TimeSpan(0, 0, 3)
                 enderecoNetTcp.SendTimeout = TimeSpan.MaxValue
                 enderecoNetTcp.ReceiveTimeout = TimeSpan.MaxValue
-                Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+                channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
                 objProxy = channelFac.CreateChannel()
                 stRESP = objProxy.RecebeListaDigitais(IDEquipamento, Lista)
                 channelFac.Close()
 
             Catch exPnf As EndpointNotFoundException
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
@@ -969,21 +981,24 @@ Public Class ComunicacaoOffline
         End If
 
         If stEQUIP.ComunicarServidor And Not ComunicandoServidor Then
+            Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
             Try
                 Dim objProxy As IWCFServicoOnline, enderecoNetTcp As NetTcpBinding = New NetTcpBinding
                 enderecoNetTcp.Security.Mode = System.ServiceModel.SecurityMode.None
                 enderecoNetTcp.OpenTimeout = New TimeSpan(0, 0, 3)
                 enderecoNetTcp.SendTimeout = TimeSpan.MaxValue
                 enderecoNetTcp.ReceiveTimeout = TimeSpan.MaxValue
-                Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+                channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
                 objProxy = channelFac.CreateChannel()
                 stRESP = objProxy.ApagarDigitaisTodas(IDEquipamento)
                 channelFac.Close()
 
             Catch exPnf As EndpointNotFoundException
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
@@ -1091,21 +1106,24 @@ Public Class ComunicacaoOffline
         End If
 
         If stEQUIP.ComunicarServidor And Not ComunicandoServidor Then
+            Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
             Try
                 Dim objProxy As IWCFServicoOnline, enderecoNetTcp As NetTcpBinding = New NetTcpBinding
                 enderecoNetTcp.Security.Mode = System.ServiceModel.SecurityMode.None
                 enderecoNetTcp.OpenTimeout = New TimeSpan(0, 0, 3)
                 enderecoNetTcp.SendTimeout = TimeSpan.MaxValue
                 enderecoNetTcp.ReceiveTimeout = TimeSpan.MaxValue
-                Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+                channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
                 objProxy = channelFac.CreateChannel()
                 stRESP = objProxy.ApagarDigitais(IDEquipamento, ArrayDigitais)
                 channelFac.Close()
 
             Catch exPnf As EndpointNotFoundException
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
@@ -1209,20 +1227,23 @@ Public Class ComunicacaoOffline
         End If
 
         If stEQUIP.ComunicarServidor And Not ComunicandoServidor Then
+            Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
             Try
                 Dim objProxy As IWCFServicoOnline, enderecoNetTcp As NetTcpBinding = New NetTcpBinding
                 enderecoNetTcp.Security.Mode = System.ServiceModel.SecurityMode.None
                 enderecoNetTcp.OpenTimeout = New TimeSpan(0, 0, 3)
                 enderecoNetTcp.SendTimeout = TimeSpan.MaxValue
                 enderecoNetTcp.ReceiveTimeout = TimeSpan.MaxValue
-                Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+                channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
                 objProxy = channelFac.CreateChannel()
                 stRESP = objProxy.RecebeDigitais(IDEquipamento, Lista)
                 channelFac.Close()
             Catch exPnf As EndpointNotFoundException
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
@@ -1328,6 +1349,7 @@ Public Class ComunicacaoOffline
                 End If
 
                 If stEQUIP.ComunicarServidor And Not ComunicandoServidor Then
+                    Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
                     Try
 
                         Dim objProxy As IWCFServicoOnline, enderecoNetTcp As NetTcpBinding = New NetTcpBinding
@@ -1335,15 +1357,17 @@ Public Class ComunicacaoOffline
                         enderecoNetTcp.OpenTimeout = New TimeSpan(0, 0, 3)
                         enderecoNetTcp.SendTimeout = TimeSpan.MaxValue
                         enderecoNetTcp.ReceiveTimeout = TimeSpan.MaxValue
-                        Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+                        channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
                         objProxy = channelFac.CreateChannel()
                         stRESP = objProxy.EnviaDigitais(IDEquipamento, Lista)
                         channelFac.Close()
 
                     Catch exPnf As EndpointNotFoundException
+                        If channelFac IsNot Nothing Then channelFac.Abort()
                         stRESP.ErroComunicacao = True
                         stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
                     Catch ex As Exception
+                        If channelFac IsNot Nothing Then channelFac.Abort()
                         Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                         stRESP.ErroComunicacao = True
                         stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
@@ -1436,6 +1460,7 @@ Public Class ComunicacaoOffline
         If mNAO_ALTERAR_ONLINE Then Return False
         If EhHenry7xComunicarServidor(IDEquipamento) Then Return False
 
+        Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
         Try
             Dim objProxy As IWCFServicoOnline
             Dim enderecoNetTcp As NetTcpBinding = New NetTcpBinding
@@ -1447,7 +1472,7 @@ Public Class ComunicacaoOffline
             enderecoNetTcp.ReceiveTimeout = tsTimeout
             enderecoNetTcp.SendTimeout = tsTimeout
 
-            Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+            channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
             channelFac.Open(tsTimeout)
             objProxy = channelFac.CreateChannel()
             aux = objProxy.PararEquipamentoServidor(IDEquipamento)
@@ -1455,6 +1480,8 @@ Public Class ComunicacaoOffline
             channelFac.Close()
             Return aux
         Catch ex As Exception
+            Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
+            If channelFac IsNot Nothing Then channelFac.Abort()
             Return False
         End Try
     End Function
@@ -1464,6 +1491,7 @@ Public Class ComunicacaoOffline
         If mNAO_ALTERAR_ONLINE Then Return False
         If EhHenry7xComunicarServidor(IDEquipamento) Then Return False
 
+        Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
         Try
             Dim objProxy As IWCFServicoOnline
             Dim enderecoNetTcp As NetTcpBinding = New NetTcpBinding
@@ -1475,7 +1503,7 @@ Public Class ComunicacaoOffline
             enderecoNetTcp.ReceiveTimeout = tsTimeout
             enderecoNetTcp.SendTimeout = tsTimeout
 
-            Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+            channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
             channelFac.Open(tsTimeout)
             objProxy = channelFac.CreateChannel()
             aux = objProxy.ConectarOnlineEquipamentoServidor(IDEquipamento)
@@ -1484,6 +1512,7 @@ Public Class ComunicacaoOffline
 
             Return aux
         Catch ex As Exception
+            If channelFac IsNot Nothing Then channelFac.Abort()
             Return False
         End Try
     End Function
@@ -1923,21 +1952,24 @@ FIM_ROTINA:
         End If
 
         If stEQUIP.ComunicarServidor And Not ComunicandoServidor Then
+            Dim channelFac As ChannelFactory(Of IWCFServicoOnline) = Nothing
             Try
                 Dim objProxy As IWCFServicoOnline, enderecoNetTcp As NetTcpBinding = New NetTcpBinding
                 enderecoNetTcp.Security.Mode = System.ServiceModel.SecurityMode.None
                 enderecoNetTcp.OpenTimeout = New TimeSpan(0, 0, 3)
                 enderecoNetTcp.SendTimeout = TimeSpan.MaxValue
                 enderecoNetTcp.ReceiveTimeout = TimeSpan.MaxValue
-                Dim channelFac As New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
+                channelFac = New ChannelFactory(Of IWCFServicoOnline)(enderecoNetTcp, "net.tcp://" & ip_servidor & ":" & porta)
                 objProxy = channelFac.CreateChannel()
                 stRESP = objProxy.EnviaMensagensEspeficicas(id_equip)
                 channelFac.Close()
 
             Catch exPnf As EndpointNotFoundException
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o servidor")
             Catch ex As Exception
+                If channelFac IsNot Nothing Then channelFac.Abort()
                 Comum.modPUBLICO.GravaErro(minhaSESSAO, ex)
                 stRESP.ErroComunicacao = True
                 stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Houve um erro ao conectar com o servidor")
