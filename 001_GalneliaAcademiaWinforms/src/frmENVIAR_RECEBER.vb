@@ -559,7 +559,7 @@ Public Class frmENVIAR_RECEBER
         Dim tipo As Integer = linhaATIVA.Cells("T").Value
         Try
             btnDESCONECTAR.Visible = oEq.RequerDesconectar(tipo,
-                                                    CInt(linhaATIVA.Cells("versao_epron").Value),
+                                                    If(IsDBNull(linhaATIVA.Cells("versao_epron").Value), 0, CInt(linhaATIVA.Cells("versao_epron").Value)),
                                                     CInt(linhaATIVA.Cells("tipo_com").Value))
         Catch ex As Exception
             'nada                    
