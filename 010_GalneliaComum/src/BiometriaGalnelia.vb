@@ -967,7 +967,7 @@ Public Class BiometriaGalnelia
                 Dim template As New FingerprintTemplate()
                 template.Buffer = CType(dr("template"), Byte())
                 template.Size = template.Buffer.Length
-                template.Quality = CInt(dr("template_qualidade"))
+                template.Quality = If(IsDBNull(dr("template_qualidade")), Integer.MinValue, CInt(dr("template_qualidade")))
                 novaLista.Add(New DadosTemplateOnline(CInt(dr("id")), CInt(dr("pessoa_id")), template))
             Next
             _listaTemplates = novaLista
@@ -1013,7 +1013,7 @@ Public Class BiometriaGalnelia
                     Dim template As New FingerprintTemplate()
                     template.Buffer = CType(dr("template"), Byte())
                     template.Size = template.Buffer.Length
-                    template.Quality = CInt(dr("template_qualidade"))
+                    template.Quality = If(IsDBNull(dr("template_qualidade")), Integer.MinValue, CInt(dr("template_qualidade")))
                     novaLista.Add(New DadosTemplateOnline(CInt(dr("id")), CInt(dr("pessoa_id")), template))
                 Next
                 _listaTemplates = novaLista
