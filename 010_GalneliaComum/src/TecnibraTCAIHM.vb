@@ -622,8 +622,8 @@ Public Class TecnibraTCAIHM
                     ' characters is ignored.
                     Do While Dados.Length >= 30
                         .Matricula = Dados.Substring(0, 16)
-                        ' CDate reads the three parts in the current culture's date order.
-                        .Data = CDate(Dados.Substring(16, 2) & "/" & Dados.Substring(18, 2) & "/" & Dados.Substring(20, 2))
+                        ' The three parts are read as day, month and year, whatever the machine's culture.
+                        .Data = New Date(2000 + CInt(Dados.Substring(20, 2)), CInt(Dados.Substring(18, 2)), CInt(Dados.Substring(16, 2)))
                         .Hora = Dados.Substring(22, 2) & ":" & Dados.Substring(24, 2) & ":" & Dados.Substring(26, 2)
                         If Dados(29) = "S"c Then
                             .TipoRegistro = TiposRegistroAcesso.Saida
