@@ -400,6 +400,7 @@ Partial Public Class HenryPrimmeAcesso
                     Catch ex As Exception
                         RespostaOffline.ErroComunicacao = True
                         RespostaOffline.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.HouveErroDecodificar)
+                        Desconectar()
                         Return RespostaOffline
                     End Try
 
