@@ -109,6 +109,7 @@ Partial Public Class HenryPrimmeAcesso
                     Catch ex As Exception
                         RetornoProtocolo.ErroComunicacao = True
                         RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.HouveErroDecodificar)
+                        Desconectar()
                         Return RetornoProtocolo
                     End Try
 
@@ -118,6 +119,7 @@ Partial Public Class HenryPrimmeAcesso
             Catch ex As Exception
                 RetornoProtocolo.ErroComunicacao = True
                 RetornoProtocolo.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.FalhaAoReceberDados) & " " & ex.Message
+                Desconectar()
                 Return RetornoProtocolo
             End Try
         End If
