@@ -318,6 +318,8 @@ Partial Public Class HenryPrimmeAcesso
                 If resp.ErroComunicacao Then
                     resp.MensagemErro = RetornaMensagemErro(ResultadosComunicacao.NaoConectado)
 
+                    If Not NaoConectar Then Desconectar()
+
                     Return resp
                 ElseIf msgStatus = "0" Then
                     ' A count of "0" skips the read loop, but it still goes on to disconnect,
