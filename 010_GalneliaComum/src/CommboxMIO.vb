@@ -13,8 +13,7 @@ Public Class CommboxMIO
     Enum EstadoMaquina
         ''' <summary>
         ''' Conectar starts the thread only from Parado, and ExecutaMaquina has no Case for it.
-        ''' After a disconnect the state stays Desconectar, so a later Conectar call returns
-        ''' False.
+        ''' The thread sets it again once it has disconnected, so a later Conectar starts anew.
         ''' </summary>
         Parado
         Conectar
@@ -634,10 +633,12 @@ Public Class CommboxMIO
                     '-> Modifica estado
                     If EstadoAtualMaquina <> EstadoMaquina.Desconectar Then EstadoAtualMaquina = EstadoMaquina.Pooling
 
-                ' This is the only exit from the loop. The state is left as Desconectar.
+                ' This is the only exit from the loop. Parado is set after the socket is closed,
+                ' which lets Conectar start a new thread again.
                 Case EstadoMaquina.Desconectar
                     '-> Executa desconexão TCP
                     FazDesconexao()
+                    EstadoAtualMaquina = EstadoMaquina.Parado
 
                     '-> Finaliza método
                     Exit While
@@ -1271,8 +1272,8 @@ Public Class CommboxMIO
     '-> Nome: Desconectar
     '-> Dimensão: Apenas modifica o estado e deixa a máquina cuidar do resto
     Public Sub Desconectar()
-        '-> Fazemos
-        EstadoAtualMaquina = EstadoMaquina.Desconectar
+        '-> Fazemos; parada fica Parado, pois não há thread que trate o estado
+        If EstadoAtualMaquina <> EstadoMaquina.Parado Then EstadoAtualMaquina = EstadoMaquina.Desconectar
     End Sub
 
 End Class
