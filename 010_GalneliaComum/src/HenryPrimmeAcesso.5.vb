@@ -465,7 +465,13 @@ Partial Public Class HenryPrimmeAcesso
                 End If
             Loop
 
-            mySTREAM.Read(xCabecalho, 0, xCabecalho.Length)
+            ' A resposta pode chegar em mais de um segmento TCP: lê até completar cabeçalho e corpo.
+            i2 = 0
+            Do While i2 < xCabecalho.Length
+                intNumBytes = mySTREAM.Read(xCabecalho, i2, xCabecalho.Length - i2)
+                If intNumBytes = 0 Then Throw New IO.IOException()
+                i2 += intNumBytes
+            Loop
 
             ' Bytes 1–2 of the header hold the body length, low byte first. The array sized by
             ' ReDim holds length + 2 bytes: the body, the checksum and the end byte. Example: a
@@ -476,9 +482,10 @@ Partial Public Class HenryPrimmeAcesso
 
                 ReDim bytes(qtd_bytes)
 
-                Do While mySTREAM.DataAvailable
+                Do While leituraAtual <= qtd_bytes
 
                     i2 = mySTREAM.Read(numeros, 0, intTamanhoBuffer)
+                    If i2 = 0 Then Throw New IO.IOException()
 
                     For i = 0 To i2 - 1
 
