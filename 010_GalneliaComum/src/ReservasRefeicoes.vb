@@ -70,7 +70,6 @@ Public Class ReservasRefeicoes
     ' Errors while writing the flag to the external configs table are ignored. The result is OK
     ' once the local row is saved.
     Try
-      Dim configIntegra = minhaSESSAO.DadosIntegracao
       Select Case Dados.BancoTipo
         Case Galnelia.Comum.TiposBancoDeDados.SQLServer
           dbaMabore = New Galnelia.DBA.clsSQLSERVER(RetornaConectionString)
@@ -173,7 +172,6 @@ Public Class ReservasRefeicoes
     Try
       Dim configReservas = minhaSESSAO.DadosReservaRefeicoes
       If configReservas.Ativar Then
-        Dim configIntegra = minhaSESSAO.DadosIntegracao
         Select Case configReservas.BancoTipo
           Case Galnelia.Comum.TiposBancoDeDados.SQLServer
             db = New Galnelia.DBA.clsSQLSERVER(RetornaConectionString)
