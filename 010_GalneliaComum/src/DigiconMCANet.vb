@@ -1838,7 +1838,7 @@ Partial Public Class DigiconMCANet
                     'LE O CABEÇALHO
                     '
                     Try
-                        LeBytes(CABECALHO, 10)
+                        LeBytes(mySTREAM, CABECALHO, 10)
                     Catch ex As Exception
                         Resposta.ErroComunicacao = True
                         Resposta.MensagemErro = minhaSESSAO.TraduzPalavra("Erro ao receber cabeçalho de dados do equipamento", False, False)
@@ -1884,7 +1884,7 @@ Partial Public Class DigiconMCANet
                         ' A declared length of 0 gives an empty RETORNO.
                         ReDim RETORNO(i - 1)
                         Try
-                            LeBytes(RETORNO, i)
+                            LeBytes(mySTREAM, RETORNO, i)
                         Catch ex As Exception
                             Resposta.ErroComunicacao = True
                             Resposta.MensagemErro = minhaSESSAO.TraduzPalavra("Erro ao receber dados restantes do equipamento", False, False)
@@ -2051,7 +2051,7 @@ LIMPA_BUFFER:
                         '
                         'LE OS DADOS
                         '
-                        LeBytes(DADOS_RECEBIDOS, 10)
+                        LeBytes(mySTREAM, DADOS_RECEBIDOS, 10)
                         ' Incoming frames use the same 10-byte header and checksum as
                         ' EnviaRecebePacote. A wrong constant, a failed read or a checksum
                         ' mismatch drops the frame by draining the buffer.
@@ -2062,7 +2062,7 @@ LIMPA_BUFFER:
                         ReDim DADOS(QTD - 1)
                         If QTD > 0 Then
                             Try
-                                LeBytes(DADOS, QTD)
+                                LeBytes(mySTREAM, DADOS, QTD)
                             Catch ex As Exception
                                 GoTo LIMPA_BUFFER
                             End Try
@@ -2357,16 +2357,6 @@ LIMPA_BUFFER:
         qtd = BytesToInt(DADOS(0), DADOS(1), DADOS(2), DADOS(3))
         Return RESP
     End Function
-
-    Private Sub LeBytes(ByVal Buffer() As Byte, ByVal Quantidade As Integer)
-        Dim Lidos As Integer = 0
-        Dim N As Integer
-        Do While Lidos < Quantidade
-            N = mySTREAM.Read(Buffer, Lidos, Quantidade - Lidos)
-            If N = 0 Then Throw New IOException("Conexão encerrada")
-            Lidos += N
-        Loop
-    End Sub
 
     ''' <summary>
     ''' Big-endian, so bytes 0, 0, 1, 4 give 260.

@@ -359,12 +359,7 @@ Public Class HenryPControladora
                 If mySTREAM.DataAvailable Then
                     ' TimeoutConexao is in seconds, so 3 becomes 3000 ms.
                     mySTREAM.ReadTimeout = CInt(myTIMEOUT * 1000)
-                    Dim lidos As Integer = 0
-                    While lidos < arrRESPOSTA.Length
-                        Dim n As Integer = mySTREAM.Read(arrRESPOSTA, lidos, arrRESPOSTA.Length - lidos)
-                        If n = 0 Then Throw New System.IO.IOException()
-                        lidos += n
-                    End While
+                    LeBytes(mySTREAM, arrRESPOSTA, arrRESPOSTA.Length)
 
                     ed1 = Not (mySENSOR1_STATE = (arrRESPOSTA(5) = 0))
                     mySENSOR1_STATE = (arrRESPOSTA(5) = 0)

@@ -466,12 +466,7 @@ Partial Public Class HenryPrimmeAcesso
             Loop
 
             ' A resposta pode chegar em mais de um segmento TCP: lê até completar cabeçalho e corpo.
-            i2 = 0
-            Do While i2 < xCabecalho.Length
-                intNumBytes = mySTREAM.Read(xCabecalho, i2, xCabecalho.Length - i2)
-                If intNumBytes = 0 Then Throw New IO.IOException()
-                i2 += intNumBytes
-            Loop
+            LeBytes(mySTREAM, xCabecalho, xCabecalho.Length)
 
             ' Bytes 1–2 of the header hold the body length, low byte first. The array sized by
             ' ReDim holds length + 2 bytes: the body, the checksum and the end byte. Example: a

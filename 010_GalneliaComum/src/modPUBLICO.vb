@@ -750,6 +750,20 @@ Public Module modPUBLICO
     End Function
 
     ''' <summary>
+    ''' Reads from the stream until Buffer holds Quantidade bytes, since a TCP reply may arrive in
+    ''' more than one segment. Throws an IOException when the connection closes first.
+    ''' </summary>
+    Public Sub LeBytes(ByVal Stream As System.IO.Stream, ByVal Buffer() As Byte, ByVal Quantidade As Integer)
+        Dim Lidos As Integer = 0
+        Dim N As Integer
+        Do While Lidos < Quantidade
+            N = Stream.Read(Buffer, Lidos, Quantidade - Lidos)
+            If N = 0 Then Throw New System.IO.IOException("Conexão encerrada")
+            Lidos += N
+        Loop
+    End Sub
+
+    ''' <summary>
     ''' Returns Nothing for an unknown database type, so callers that use the result directly fail
     ''' on such a session.
     ''' </summary>
