@@ -1,5 +1,5 @@
 ' Stand-in for the "vhc" licence/registration component (not available). Only the members that
-' 010 RegistroSistema.vb calls. It accepts no key and always reports the system as not registered;
+' GalneliaComum's RegistroSistema.vb calls. It accepts no key and always reports the system as not registered;
 ' what it is given (configs, key rows) is kept as plain data.
 Namespace vhc
 

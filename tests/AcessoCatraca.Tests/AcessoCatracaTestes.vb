@@ -7,7 +7,7 @@ Imports Xunit
 ''' <summary>
 ''' A Digicon MCA Net turnstile online at 127.0.0.1, saved as the equipment register saves it, with the
 ''' terminal stand-in listening on the port of its configuration; online communication started as the
-''' Online service starts it (ComunicacaoOnline.Iniciar(0)) and through 001's "Ligar Online".
+''' Online service starts it (ComunicacaoOnline.Iniciar(0)) and through the main program's "Ligar Online".
 ''' </summary>
 Public Class AcessoCatracaTestes
 
@@ -89,7 +89,7 @@ Public Class AcessoCatracaTestes
     End Sub
 
     ''' <summary>
-    ''' 001's Movimentações > Controle de Acesso > Ligar Online: without the Online service's agent beside the
+    ''' the main program's Movimentações > Controle de Acesso > Ligar Online: without the Online service's agent beside the
     ''' program, frmONLINE starts the communication and shows each passage.
     ''' </summary>
     <Fact>

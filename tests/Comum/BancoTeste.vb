@@ -19,10 +19,10 @@ Public Module BancoTeste
 
     Public Function PastaScripts() As String
         Dim d As New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until d Is Nothing OrElse IO.Directory.Exists(IO.Path.Combine(d.FullName, "006_ConfiguradorBancoDeDados"))
+        Do Until d Is Nothing OrElse IO.Directory.Exists(IO.Path.Combine(d.FullName, "ConfiguradorBancoDeDados"))
             d = d.Parent
         Loop
-        Return IO.Path.Combine(d.FullName, "006_ConfiguradorBancoDeDados", "src", "scripts", "Firebird")
+        Return IO.Path.Combine(d.FullName, "ConfiguradorBancoDeDados", "src", "scripts", "Firebird")
     End Function
 
     ''' <summary>Creates a new database from both scripts and returns its connection string; any script error fails.</summary>

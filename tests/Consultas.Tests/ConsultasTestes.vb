@@ -39,7 +39,7 @@ Public Class BancoConsultas
 End Class
 
 ''' <summary>
-''' The start of 003 (modPRINCIPAL.IniciarPrograma) and what MainWindow calls in the libraries,
+''' The start of Consultas (modPRINCIPAL.IniciarPrograma) and what MainWindow calls in the libraries,
 ''' with the same arguments: finding the person, the sheets not expired, the sheet and its items,
 ''' and the exercise's media.
 ''' </summary>

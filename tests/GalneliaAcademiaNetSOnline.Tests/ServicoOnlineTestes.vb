@@ -4,7 +4,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The Online service running under mono-service: OnStart (registry, database, login, system registration,
-''' ComunicacaoOnline.Iniciar) hosts IWCFServicoOnline at IPServidorOnline, which answers as 001's
+''' ComunicacaoOnline.Iniciar) hosts IWCFServicoOnline at IPServidorOnline, which answers as the main program's
 ''' "Status da Comunicação" calls it; the TERM runs OnStop, which does the logout.
 ''' </summary>
 Public Class ServicoOnlineTestes

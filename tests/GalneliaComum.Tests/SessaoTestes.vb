@@ -1,7 +1,7 @@
 Imports Galnelia.Comum
 Imports Xunit
 
-''' <summary>Sessao and the 010 classes on a Firebird database made from the configurator's scripts.</summary>
+''' <summary>Sessao and the GalneliaComum classes on a Firebird database made from the configurator's scripts.</summary>
 Public Class SessaoTestes
     Implements IClassFixture(Of SessaoTestes.Banco)
 

@@ -56,7 +56,7 @@ Public Class ScriptsFirebirdTestes
         Assert.Empty(Faltam.Distinct())
     End Sub
 
-    ''' <summary>The procedures the Firebird branch of 009 Acessos calls, with the parameters it passes.</summary>
+    ''' <summary>The procedures the Firebird branch of GalneliaAcademia's Acessos calls, with the parameters it passes.</summary>
     <Fact>
     Public Sub ProcedimentosDeAcessosGravamEConfirmamOEvento()
         db.Inicia_StoredProcedure("spo_incluir_acessos")
