@@ -33,7 +33,7 @@ Partial Public Class frmETIQUETAS
     Private Sub AjustaTela()
         Me.Location = New Point(10, 10)
 
-        DLLSessao.TraduzTela(DirectCast(Me, Form), ToolTip1, False, False)
+        DLLSessao.TraduzTela(Me, ToolTip1, False, False)
 
         dtPESSOAS = New DataTable()
 

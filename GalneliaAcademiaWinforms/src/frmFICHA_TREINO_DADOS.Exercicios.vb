@@ -32,10 +32,10 @@ Partial Public Class frmFICHA_TREINO_DADOS
         Date.TryParse(mskREAVALIACAO.Text, Ficha.Reavaliacao)
 
         ' With no instructor picked, Tag is Nothing and the instructor is sent as 0.
-        If DirectCast(txtINSTRUTOR, Control).Tag Is Nothing Then
+        If txtINSTRUTOR.Tag Is Nothing Then
             Ficha.InstrutorID = 0
         Else
-            Ficha.InstrutorID = CType(DirectCast(txtINSTRUTOR, Control).Tag, Integer)
+            Ficha.InstrutorID = CType(txtINSTRUTOR.Tag, Integer)
         End If
 
         ' This runs before any insert or update, so a sheet with no exercises in any list is never
