@@ -247,13 +247,13 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
             Case 0, 1, 3, 4, 7, 9, 10
                 tipos.AddRange({TipoComunicacao.Serial, TipoComunicacao.TcpIP})
                 If versao = "7x" Then tipos.AddRange({TipoComunicacao.Modem, TipoComunicacao.USB, TipoComunicacao.GPRS})
-            Case 13
+            Case Equipamento.HenryClock
                 tipos.AddRange({TipoComunicacao.Serial, TipoComunicacao.TcpIP, TipoComunicacao.USB})
             Case 5, 12
                 tipos.AddRange({TipoComunicacao.Serial, TipoComunicacao.TcpIP})
             Case 14
                 tipos.AddRange({TipoComunicacao.Serial, TipoComunicacao.TcpIP, TipoComunicacao.Modem})
-            Case 19
+            Case Equipamento.ControleAcesso
                 tipos.Add(TipoComunicacao.Nenhum)
             Case 8, 11, 15, 16, 17, 18, 20
                 tipos.Add(TipoComunicacao.TcpIP)

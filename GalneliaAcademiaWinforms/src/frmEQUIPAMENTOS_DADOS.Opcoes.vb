@@ -344,7 +344,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
                         frmH7XRelogio.AbreConfiguracoes(xID_EQUIPAMENTOS)
                         frmH7XRelogio.ShowDialog()
                     End Using
-                ElseIf CInt(cboMODELO.SelectedValue) = 17 Then
+                ElseIf CInt(cboMODELO.SelectedValue) = Equipamento.Galnelia_Primme Then
                     Using frmConfigPrimmeacess As New frmCONFIG_PRIMMEACESSO
                         frmConfigPrimmeacess.AbreConfiguracoes(xID_EQUIPAMENTOS)
                         frmConfigPrimmeacess.ShowDialog()
@@ -489,7 +489,7 @@ Partial Public Class frmEQUIPAMENTOS_DADOS
         End If
 
         ' Model 19 maintains fingerprints in the system only and needs no device.
-        If CInt(cboMODELO.SelectedValue) = 19 Then 'Manutenção Biometrica
+        If CInt(cboMODELO.SelectedValue) = Equipamento.ControleAcesso Then 'Manutenção Biometrica
             Dim frmOffLine = New frmMAN_DIGITAIS_SOMENTE_SISTEMA()
             frmOffLine.InformaTipoBiometria(ScannersDigitais.TiposBiometrias.Galnelia)
             Abre_Form(frmOffLine)
