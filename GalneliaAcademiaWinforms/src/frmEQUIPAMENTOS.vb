@@ -80,7 +80,7 @@ Public Class frmEQUIPAMENTOS
 
     Public Sub Atualiza_Grade()
         Dim objComandos As Comum.Consultas = New Comum.Consultas(DLLSessao)
-        Dim str_select_MySql As StringBuilder = New StringBuilder
+        Dim sqlSelect As StringBuilder = New StringBuilder
         Dim objListaEquipamentos As Comum.ListaEquipamentosDisponiveis = New Comum.ListaEquipamentosDisponiveis(DLLSessao, False)
         Dim Tabela_Grid As DataTable = New DataTable
         Dim Tabela_Equipamentos As DataTable = New DataTable
@@ -97,11 +97,11 @@ Public Class frmEQUIPAMENTOS
 
         Tabela_Equipamentos = objListaEquipamentos.RetornaLista(True)
 
-        str_select_MySql.Append("SELECT ID, codigo, descricao,tipo as T, on_line, Catraca")
-        str_select_MySql.Append(" FROM equipamentos")
-        str_select_MySql.Append(RestricoesEquipamentosUsuario)
-        str_select_MySql.Append(" ORDER BY CODIGO")
-        Tabela_Grid = objComandos.RetornaTabela(str_select_MySql.ToString(), 0, False)
+        sqlSelect.Append("SELECT ID, codigo, descricao,tipo as T, on_line, Catraca")
+        sqlSelect.Append(" FROM equipamentos")
+        sqlSelect.Append(RestricoesEquipamentosUsuario)
+        sqlSelect.Append(" ORDER BY CODIGO")
+        Tabela_Grid = objComandos.RetornaTabela(sqlSelect.ToString(), 0, False)
 
         Tabela_Grid.Columns.Add("Tipo", Type.GetType("System.String"))
 

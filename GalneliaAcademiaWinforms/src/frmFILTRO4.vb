@@ -58,15 +58,15 @@ Public Class frmFILTRO4
    Public Sub Atualiza_Grade()
 
       Dim objConsulta As New Consultas(DLLSessao)
-      Dim cMySQL As New Text.StringBuilder
+      Dim sqlSelect As New Text.StringBuilder
 
       dgvGRADE.DataSource = Nothing
 
-      cMySQL.Append("SELECT ID, descricao ")
-      cMySQL.Append("FROM filtro4 ")
-      cMySQL.Append("ORDER BY descricao")
+      sqlSelect.Append("SELECT ID, descricao ")
+      sqlSelect.Append("FROM filtro4 ")
+      sqlSelect.Append("ORDER BY descricao")
 
-      dgvGRADE.DataSource = objConsulta.RetornaTabela(cMySQL.ToString(), 0, False)
+      dgvGRADE.DataSource = objConsulta.RetornaTabela(sqlSelect.ToString(), 0, False)
 
       ' Column 0 is the ID. It stays bound but hidden because opening and deleting read the key
       ' from Cells(0), and the delete prompt reads the description from Cells(1).
