@@ -86,8 +86,8 @@ Partial Public Class frmH7XCONFIG
     Public Sub AbreConfiguracoes(ByVal IDEquipamento As Integer)
         Enche_combos()
         ExibeGuias()
-        Dim odlg As New Galnelia.Comum.Equipamentos(DLLSessao)
-        odlg.LocalizarEquipamento(IDEquipamento, Config)
+        Dim objEQUIP As New Galnelia.Comum.Equipamentos(DLLSessao)
+        objEQUIP.LocalizarEquipamento(IDEquipamento, Config)
         CarregaDados()
     End Sub
 End Class
