@@ -313,10 +313,10 @@ Partial Public Class frmHORARIO_DADOS
 
       ' An index outside 0 to 3, such as -1, leaves TipoLimite at 0.
       Select Case cboLIMITE.SelectedIndex
-        Case 0 : stuItem.TipoLimite = 0
-        Case 1 : stuItem.TipoLimite = 1
-        Case 2 : stuItem.TipoLimite = 2
-        Case 3 : stuItem.TipoLimite = 3
+        Case 0 : stuItem.TipoLimite = Galnelia.Comum.TipoLimiteItemHorario.Diario
+        Case 1 : stuItem.TipoLimite = Galnelia.Comum.TipoLimiteItemHorario.Semanal
+        Case 2 : stuItem.TipoLimite = Galnelia.Comum.TipoLimiteItemHorario.Mensal
+        Case 3 : stuItem.TipoLimite = Galnelia.Comum.TipoLimiteItemHorario.PorDiaSemana
       End Select
 
       ' Repetições
