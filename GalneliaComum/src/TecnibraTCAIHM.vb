@@ -303,15 +303,15 @@ Public Class TecnibraTCAIHM
             Configuracoes.Leitor_Teclado = CType(sConfig(5), tHabilita)
             Configuracoes.Padrao_Codigo_Barras = CType(sConfig(6), tCodigo_Barras)
             Configuracoes.Quantidade_Digitos = CType(sConfig(7), Byte)
-            Configuracoes.Senha_Equipamento = CType(sConfig(8), String)
+            Configuracoes.Senha_Equipamento = sConfig(8)
             Configuracoes.Sentido_Barras = CType(sConfig(9), tSentido)
             Configuracoes.Sentido_Biometrico = CType(sConfig(10), tSentido)
             Configuracoes.Sentido_Giro_Entrada = CType(sConfig(11), tSentido_Giro_Entrada)
             Configuracoes.Sentido_Proximidade = CType(sConfig(12), tSentido)
             Configuracoes.Sentido_Teclado = CType(sConfig(13), tSentido)
             Configuracoes.Tempo_Acesso_Sem_Conexao = CType(sConfig(14), Byte)
-            Configuracoes.MensagemVirada1 = CType(sConfig(15), String)
-            Configuracoes.MensagemVirada2 = CType(sConfig(16), String)
+            Configuracoes.MensagemVirada1 = sConfig(15)
+            Configuracoes.MensagemVirada2 = sConfig(16)
             Configuracoes.Usa_Urna = CType(sConfig(17), Boolean)
         End If
         If sConfig.Length >= 19 Then
@@ -335,7 +335,7 @@ Public Class TecnibraTCAIHM
             Configuracoes.TempoAguardoResposta = CType(sConfig(26), Byte)
             Configuracoes.ManterBracoLiberado = CType(sConfig(27), tBracoLiberado)
             Configuracoes.HabLeitorProximidade2 = CType(sConfig(28), Boolean)
-            Configuracoes.SentidoLeitorProximidade2 = CType(sConfig(29), String)
+            Configuracoes.SentidoLeitorProximidade2 = sConfig(29)
             Configuracoes.HabSensorCofre = CType(sConfig(30), Boolean)
         End If
         Return Configuracoes
