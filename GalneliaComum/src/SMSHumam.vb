@@ -69,9 +69,7 @@ Public Class SMSHumam
         Dim account As String = SessaoAtual.LerConfig("HumamSMSConta")
         Dim password As String = SessaoAtual.LerConfig("HumamSMSSenha")
 
-        Dim resposta As String = GetPage("http://system.human.com.br/GatewayIntegration/msgSms.do", "dispatch=listReceived&account=" & CodificaValor(account) & "&code=" & CodificaValor(password))
-
-        Return resposta
+        Return GetPage("http://system.human.com.br/GatewayIntegration/msgSms.do", "dispatch=listReceived&account=" & CodificaValor(account) & "&code=" & CodificaValor(password))
     End Function
 
     Private Shared Function CodificaValor(ByVal valor As String) As String

@@ -63,8 +63,7 @@ Public Class Seventh
     Public Function RetornaCamerasDisponiveis() As String()
 
         ' Camera names come back separated by '&'; an empty body yields a single empty element.
-        Dim MeuArray As String() = Text.Encoding.UTF8.GetString(FazRequest("camerasnomes.cgi")).Split(New Char() {"&"c})
-        Return MeuArray
+        Return Text.Encoding.UTF8.GetString(FazRequest("camerasnomes.cgi")).Split(New Char() {"&"c})
 
     End Function
 

@@ -572,7 +572,6 @@ Public Class TecnibraTCAIHM
     ''' </summary>
     Public Function EnviarDataHora() As Boolean
         Dim strEnviar As String = ""
-        Dim retorno As Boolean
 
         'envia data/hora
         strEnviar = CInt(_Equip.Codigo).ToString("00") &
@@ -591,9 +590,7 @@ Public Class TecnibraTCAIHM
             ";00;" &
             CInt(Now.DayOfWeek + 1).ToString("00") &
             ";"
-        retorno = Me.EnviaDadosCatraca(strEnviar, False)
-
-        Return retorno
+        Return Me.EnviaDadosCatraca(strEnviar, False)
     End Function
 
     Public Function RecebeRegistrosOffline() As Boolean

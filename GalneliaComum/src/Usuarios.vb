@@ -179,11 +179,9 @@ Public Class Usuarios
                 mDB.Atualiza()
 
 
-                Dim retorno As ResultadoGravacaoUsuario = ResultadoGravacaoUsuario.OK
-
                 GeraLog(minhaSESSAO, TiposLog.UsuariosInclusao, "ID " & RetornaID(DadosUsuario.Nome))
 
-                Return retorno
+                Return ResultadoGravacaoUsuario.OK
             End If
         Catch ex As Exception
             Throw

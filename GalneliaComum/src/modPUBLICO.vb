@@ -499,7 +499,6 @@ Public Module modPUBLICO
     ''' gives Nothing.
     ''' </summary>
     Public Function AbrirImagem(ByVal Caminho As String) As Bitmap
-        Dim Saida As Bitmap
         If Not System.IO.File.Exists(Caminho) Then
             Return Nothing
         Else
@@ -512,8 +511,7 @@ Public Module modPUBLICO
                 SourceStream.Read(ByteBuffer, 0, SourceStream.Length)
                 SourceStream.Close()
                 MemoryStream = New System.IO.MemoryStream(ByteBuffer)
-                Saida = New System.Drawing.Bitmap(MemoryStream)
-                Return Saida
+                Return New System.Drawing.Bitmap(MemoryStream)
             Catch ex As Exception
                 Return Nothing
             End Try
