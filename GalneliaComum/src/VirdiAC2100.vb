@@ -1106,7 +1106,6 @@ Partial Public Class VirdiAC2100
     Private Sub RetornaHorariosFaixas(ByRef horarios As SortedList(Of Integer, String()),
                                       ByRef faixas As List(Of Faixa))
         Dim consulta As New Consultas(minhaSessao)
-        Dim sql As New StringBuilder
         Dim codigos As String() = New String(System.Enum.GetValues(GetType(DiaSemana)).Length) {}
 
         Using tabela As DataTable = consulta.RetornaTabela("select id from horarios where id > 1")

@@ -1073,7 +1073,6 @@ Public Module modPUBLICO
     ''' </summary>
     Public Function RetornaInteiroDecimal(ByVal Valor As Double, ByVal Inteiro As Boolean) As Integer
         If Inteiro Then Return Math.Floor(Valor)
-        Dim D As Double = Valor Mod 1
         Dim Str As String = Valor.ToString("0.00").Replace(","c, "."c)
         Dim i As Integer
         For i = 0 To Valor.ToString().Trim().Length - 1
@@ -1126,7 +1125,6 @@ Public Module modPUBLICO
     ''' </summary>
     Public Function ValidaPIS(ByVal NPis As String) As Boolean
         Dim PisCalculado, PisAtual As Integer
-        Dim Retorno As Boolean = True
         Dim TempPis As String = TiraZerosEsquerda(Somente_Numeros(NPis))
         If TempPis.Length < 12 Then
             TempPis = TempPis.PadLeft(12, "0")
