@@ -2552,7 +2552,7 @@ Partial Public Class MaxtelUTRM
         If registro_valido Then
             ' The direction passed to the file is True only for Saida, so Registro records are
             ' filed with the same flag as Entrada.
-            oArquivo.InsereRegistro(registro.Matricula, registro.Data, registro.Hora, registro.TipoRegistro = TiposRegistroAcesso.Saida, CType(registro.EquipamentoCodigo, Integer), CType(registro.Funcao, Byte), False, registro.Negado, registro.Confirmado, CType(0, TiposPerifericos))
+            oArquivo.InsereRegistro(registro.Matricula, registro.Data, registro.Hora, registro.TipoRegistro = TiposRegistroAcesso.Saida, CType(registro.EquipamentoCodigo, Integer), CType(registro.Funcao, Byte), False, registro.Negado, registro.Confirmado, TiposPerifericos.NaoInformado)
             ListaOff.Add(registro)
         End If
 

@@ -1074,7 +1074,7 @@ Partial Public Class TrixXTM
                 reg.TipoRegistro = TiposRegistroAcesso.Registro
             End Select
 
-            auD.InsereRegistro(reg.Matricula, reg.Data, reg.Hora, reg.TipoRegistro = TiposRegistroAcesso.Saida, CType(DadosEquip.Codigo, Integer), 255, False, reg.Negado, reg.Confirmado, CType(1, TiposPerifericos))
+            auD.InsereRegistro(reg.Matricula, reg.Data, reg.Hora, reg.TipoRegistro = TiposRegistroAcesso.Saida, CType(DadosEquip.Codigo, Integer), 255, False, reg.Negado, reg.Confirmado, TiposPerifericos.Teclado)
             If NaoConectar Then
               _listaDadosOff(canalIndex).Add(reg)
             Else
@@ -1232,7 +1232,7 @@ SaidaFunc:
       If NumeroEquipamento = CInt(xEQUIPS_ONLINE.Item(i).Codigo) Then
         totSended = XPnetmTxMsg(_listaCanaisOnline(i), NumeroEquipamento, _strBuilder.ToString, _strBuilder.Length)
         If totSended <> 0 Then
-          RaiseEvent SalvarLog(CType(2, TipoPacoteRegistro), "Erro ao enviar. Equipamento: " & NumeroEquipamento.ToString & ". Código de retorno: " & totSended.ToString & ".")
+          RaiseEvent SalvarLog(TipoPacoteRegistro.Evento, "Erro ao enviar. Equipamento: " & NumeroEquipamento.ToString & ". Código de retorno: " & totSended.ToString & ".")
         End If
         Exit For
       End If
