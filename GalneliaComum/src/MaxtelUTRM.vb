@@ -1249,17 +1249,17 @@ Partial Public Class MaxtelUTRM
         ' cmd(17) holds the permission bits from Visitante (&H80) down to PermiteSabado (&H1).
         ' cmd(18) holds BloqueioGeral (&H2) and CartaoMestre (&H1). Example: a visitor master card
         ' under general block gives &H80 and &H03.
-        If Controle.Visitante Then operacao = CByte(operacao Or BIT7)
-        If Controle.BloqueioEntradaLeitora1 Then operacao = CByte(operacao Or BIT6)
-        If Controle.BloqueioSaidaLeitora2 Then operacao = CByte(operacao Or BIT5)
-        If Controle.HabilitaInterTravamento Then operacao = CByte(operacao Or BIT4)
-        If Controle.PermiteForaTurno Then operacao = CByte(operacao Or BIT3)
-        If Controle.PermiteFeriado Then operacao = CByte(operacao Or BIT2)
-        If Controle.PermiteDomingo Then operacao = CByte(operacao Or BIT1)
-        If Controle.PermiteSabado Then operacao = CByte(operacao Or BIT0)
+        If Controle.Visitante Then operacao = operacao Or BIT7
+        If Controle.BloqueioEntradaLeitora1 Then operacao = operacao Or BIT6
+        If Controle.BloqueioSaidaLeitora2 Then operacao = operacao Or BIT5
+        If Controle.HabilitaInterTravamento Then operacao = operacao Or BIT4
+        If Controle.PermiteForaTurno Then operacao = operacao Or BIT3
+        If Controle.PermiteFeriado Then operacao = operacao Or BIT2
+        If Controle.PermiteDomingo Then operacao = operacao Or BIT1
+        If Controle.PermiteSabado Then operacao = operacao Or BIT0
 
-        If Controle.BloqueioGeral Then bloqueio = CByte(bloqueio Or BIT1)
-        If Controle.CartaoMestre Then bloqueio = CByte(bloqueio Or BIT0)
+        If Controle.BloqueioGeral Then bloqueio = bloqueio Or BIT1
+        If Controle.CartaoMestre Then bloqueio = bloqueio Or BIT0
 
         For i As Integer = 0 To 7
             cmd(i + 9) = Convert.ToByte(Cartao.Substring(i * 2, 2), 16)
