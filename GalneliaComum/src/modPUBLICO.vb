@@ -589,21 +589,21 @@ Public Module modPUBLICO
     ''' </summary>
     Public Function ConverteBaseGalnelia(ByVal valor As Integer) As String
         Dim cociente As Integer
-        Dim ZRd As Integer
+        Dim resto As Integer
         Dim S As New System.Text.StringBuilder()
         While (valor <> 0)
             cociente = valor \ 34
-            ZRd = valor - (cociente * 34)
-            If ZRd >= 0 And ZRd <= 9 Then
-                S.Insert(0, ZRd.ToString())
+            resto = valor - (cociente * 34)
+            If resto >= 0 And resto <= 9 Then
+                S.Insert(0, resto.ToString())
             Else
-                ZRd = ZRd + 55
-                If ZRd = 76 Then
+                resto = resto + 55
+                If resto = 76 Then
                     S.Insert(0, "Y")
-                ElseIf ZRd = 79 Then
+                ElseIf resto = 79 Then
                     S.Insert(0, "Z")
                 Else
-                    S.Insert(0, Chr(ZRd))
+                    S.Insert(0, Chr(resto))
                 End If
             End If
             valor = cociente
