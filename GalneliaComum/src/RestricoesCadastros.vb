@@ -143,7 +143,7 @@ Public Class RestricoesCadastros
     ''' ADD_CLASSIFICACAO; pass the enum to check a screen.
     ''' </summary>
     Public Function VerificaRestricaoCadastro(UsuarioID As Integer, ClassificacaoID As Integer, Acao As TiposAcao) As Boolean
-        Return _VerificaRestricaoCadastro(UsuarioID, CInt(ClassificacaoID) + ADD_CLASSIFICACAO, Acao)
+        Return _VerificaRestricaoCadastro(UsuarioID, ClassificacaoID + ADD_CLASSIFICACAO, Acao)
     End Function
 
     ''' <summary>
@@ -171,7 +171,7 @@ Public Class RestricoesCadastros
     ''' ClassificacaoID + ADD_CLASSIFICACAO.
     ''' </summary>
     Public Sub IncluirRestricao(UsuarioID As Integer, ClassificacaoID As Integer, Acao As TiposAcao)
-        _IncluirRestricao(UsuarioID, CInt(ClassificacaoID) + ADD_CLASSIFICACAO, Acao)
+        _IncluirRestricao(UsuarioID, ClassificacaoID + ADD_CLASSIFICACAO, Acao)
     End Sub
 
     ''' <summary>
