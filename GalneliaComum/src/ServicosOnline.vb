@@ -107,7 +107,7 @@ Public Class ServicosOnline
             Dim dados_temp As String() = WEB.Split("{")
             For t As Integer = 0 To dados_temp.Length - 1
                 Dim reg() As String = dados_temp(t).Split("}")
-                DLLSessao.dtPropagandas.Rows.Add(CInt(reg(0)), CInt(reg(1)), CStr(reg(2)), CInt(reg(3)), CStr(reg(4)), CStr(reg(5)))
+                DLLSessao.dtPropagandas.Rows.Add(CInt(reg(0)), CInt(reg(1)), reg(2), CInt(reg(3)), reg(4), reg(5))
             Next
         Catch ex As Exception
 
