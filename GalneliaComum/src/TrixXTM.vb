@@ -1197,7 +1197,7 @@ SaidaFunc:
 
   Public Sub EnviarRespostaOnline(ByVal ESData As stuRESPOSTA_ONLINE, ByVal NumeroEquipamento As Byte)
     Dim _strBuilder As New StringBuilder
-    Dim totSended As Int32
+    Dim codigoRetorno As Int32
 
     ' The message is forced to exactly 32 characters: "Bem vindo" gets 23 spaces, and a longer
     ' text is cut.
@@ -1230,9 +1230,9 @@ SaidaFunc:
     ' nothing and logs nothing.
     For i As Int32 = 0 To xEQUIPS_ONLINE.Count - 1
       If NumeroEquipamento = CInt(xEQUIPS_ONLINE.Item(i).Codigo) Then
-        totSended = XPnetmTxMsg(_listaCanaisOnline(i), NumeroEquipamento, _strBuilder.ToString, _strBuilder.Length)
-        If totSended <> 0 Then
-          RaiseEvent SalvarLog(TipoPacoteRegistro.Evento, "Erro ao enviar. Equipamento: " & NumeroEquipamento.ToString & ". Código de retorno: " & totSended.ToString & ".")
+        codigoRetorno = XPnetmTxMsg(_listaCanaisOnline(i), NumeroEquipamento, _strBuilder.ToString, _strBuilder.Length)
+        If codigoRetorno <> 0 Then
+          RaiseEvent SalvarLog(TipoPacoteRegistro.Evento, "Erro ao enviar. Equipamento: " & NumeroEquipamento.ToString & ". Código de retorno: " & codigoRetorno.ToString & ".")
         End If
         Exit For
       End If
