@@ -330,19 +330,19 @@ Public Class GerTarefas
                     ' Tarefa 0 checks only the time, so it fires on any day the row is returned. 1
                     ' compares the weekday of the stored data and 2 its day of month. Any other
                     ' value never fires.
-                    If (intTarefaAgendada = 0) Then
+                    If (intTarefaAgendada = TipoAgendamentoCom.Diariamente) Then
                         ' The time must equal the stored hora text exactly as HH:mm. For hora
                         ' "07:05" only passes that start between 07:05:00 and 07:05:59 fire. A
                         ' pass must begin inside that minute, so the work before it plus the
                         ' 30-second pause decides whether the minute is reached.
                         blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
 
-                    ElseIf (intTarefaAgendada = 1) Then
+                    ElseIf (intTarefaAgendada = TipoAgendamentoCom.Semanalmente) Then
                         'Semanal
                         If (Now.DayOfWeek = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).DayOfWeek) Then
                             blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
                         End If
-                    ElseIf (intTarefaAgendada = 2) Then
+                    ElseIf (intTarefaAgendada = TipoAgendamentoCom.Mensalmente) Then
                         'Mensal
                         If (Now.Day = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).Day) Then
                             blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
@@ -459,7 +459,7 @@ Public Class GerTarefas
 
                                     If (objEquipamentosDisponiveis.PermiteEnvioRecebimentoDigitais(CInt(clsEquip.Tipo))) Then
                                         'Apagar
-                                        apagar_digitais = (CType(ObjTabelaDiaDados.Rows(intI)("digitais_tipo_acao"), Byte) = 0)
+                                        apagar_digitais = (CType(ObjTabelaDiaDados.Rows(intI)("digitais_tipo_acao"), Byte) = AgendaComunicacao.stuAGENDACOM.TipoTransferenciaDigital.APAGAR_TODAS_E_ENVIAR_TODAS)
                                         TipoBio = clsEquipamento.RetornaTipoBiometria(intCodigoEquipamento)
                                         ObjTabelaDigitais = clsPessoasDig.RetornaListaManutencaoDigitais(intCodigoEquipamento, _
                                                                                                          TipoBio, _
@@ -529,15 +529,15 @@ Public Class GerTarefas
 
                     ' Same schedule rules as the communications above, read from tipo_momento
                     ' instead of Tarefa.
-                    If (intTarefaAgendada = 0) Then
+                    If (intTarefaAgendada = AgendaTarefas.TipoMomento.Diariamente) Then
                         blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
 
-                    ElseIf (intTarefaAgendada = 1) Then
+                    ElseIf (intTarefaAgendada = AgendaTarefas.TipoMomento.Semanalmente) Then
                         'Semanal
                         If (Now.DayOfWeek = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).DayOfWeek) Then
                             blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
                         End If
-                    ElseIf (intTarefaAgendada = 2) Then
+                    ElseIf (intTarefaAgendada = AgendaTarefas.TipoMomento.Mensalmente) Then
                         'Mensal
                         If (Now.Day = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).Day) Then
                             blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
@@ -561,7 +561,7 @@ Public Class GerTarefas
                         ' tipo_tarefa 0 imports people, 1 backup, 2 database cleanup, 3
                         ' receivables, 4 automatic update, 5 e-mail notices. Other values only log
                         ' their start and end.
-                        If (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = 0) Then
+                        If (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = AgendaTarefas.TipoTarefa.ImportarPessoas) Then
                             'IMPORTAÇÃO DE PESSOAS *********************************
                             strRetorno = ""
                             RespostasEnvioPessoas = clsImportaPessoas.ImportarArquivo(DLLSessao.LerConfig("ImpPesArquivo"))
@@ -582,7 +582,7 @@ Public Class GerTarefas
                             End Select
 
                             GravaLog("   Importar pessoas: " & strRetorno)
-                        ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = 1) Then
+                        ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = AgendaTarefas.TipoTarefa.GerarBackup) Then
                             Dim ArquivoBackup As String
                             Dim arquivoRemoto As String = String.Empty
                             Dim idEmpresa As Integer = 0
@@ -703,7 +703,7 @@ Public Class GerTarefas
                                 DLLSessao.SalvarConfig("BackupErro", "True")
                             End If
 
-                        ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = 2) Then
+                        ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = AgendaTarefas.TipoTarefa.LimpezaDeBanco) Then
                             Dim limpeza As LimpezaBanco
                             limpeza = New LimpezaBanco(DLLSessao)
 
@@ -713,7 +713,7 @@ Public Class GerTarefas
                             Else
                                 GravaLog("    Erro ao executar limpeza do banco de dados: " & retorno)
                             End If
-                        ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = 3) Then
+                        ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = AgendaTarefas.TipoTarefa.GerarContasReceber) Then
                             'Gera contas a receber
                             Dim ContasReceber As New ContasReceber(DLLSessao)
 
@@ -726,7 +726,7 @@ Public Class GerTarefas
                                 GravaLog(ex.Message)
                             End Try
 
-                        ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = 4) Then
+                        ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = AgendaTarefas.TipoTarefa.AtualizacaoAutomatica) Then
                             Dim retorno As String = String.Empty
                             Dim Cnpj As String = String.Empty
                             Dim StringVerificacao As String = String.Empty
@@ -784,7 +784,7 @@ Public Class GerTarefas
                                 GravaLog("Fim atualização automática.")
                             End If
 
-                        ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = 5) Then
+                        ElseIf (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer) = AgendaTarefas.TipoTarefa.EnvioAvisosEmail) Then
                             Dim AvisosEmail As New AvisosEmail(DLLSessao)
                             Dim total As Integer = 0
                             Dim retorno As Boolean
@@ -805,7 +805,7 @@ Public Class GerTarefas
 
                         ' Type 4 leaves its closing lines to objDOWNLOAD_TerminouTodoDownload.
                         ' When no download starts, no "Fim da tarefa" line is written for it.
-                        If (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer)) <> 4 Then
+                        If (CType(ObjTabelaDiaDados.Rows(intI)("tipo_tarefa"), Integer)) <> AgendaTarefas.TipoTarefa.AtualizacaoAutomatica Then
                             GravaLog("Fim da tarefa")
                             GravaLog("")
                         End If
