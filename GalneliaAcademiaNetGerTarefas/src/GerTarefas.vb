@@ -283,7 +283,7 @@ Public Class GerTarefas
         Dim ObjTabelaDigitais As DataTable
         Dim ObjRegistros As DataTableRejeitados
         Dim intI As Integer
-        Dim blnTemDigitais As Boolean
+        Dim blnExecutar As Boolean
         Dim intCodigoEquipamento As Integer
         Dim RespostasEnvioPessoas As ImportacaoPessoas.stuRESPOSTA_IMPORTACAO
         Dim strRetorno As String
@@ -324,7 +324,7 @@ Public Class GerTarefas
                 ObjTabelaDiaDados = clsAGEN.RetornaComunicacoesAgendadas(Now.Date)
 
                 For intI = 0 To ObjTabelaDiaDados.Rows.Count - 1
-                    blnTemDigitais = False
+                    blnExecutar = False
                     intTarefaAgendada = CType(ObjTabelaDiaDados.Rows(intI)("Tarefa"), Integer)
 
                     ' Tarefa 0 checks only the time, so it fires on any day the row is returned. 1
@@ -335,17 +335,17 @@ Public Class GerTarefas
                         ' "07:05" only passes that start between 07:05:00 and 07:05:59 fire. A
                         ' pass must begin inside that minute, so the work before it plus the
                         ' 30-second pause decides whether the minute is reached.
-                        blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                        blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
 
                     ElseIf (intTarefaAgendada = TipoAgendamentoCom.Semanalmente) Then
                         'Semanal
                         If (Now.DayOfWeek = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).DayOfWeek) Then
-                            blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                            blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
                         End If
                     ElseIf (intTarefaAgendada = TipoAgendamentoCom.Mensalmente) Then
                         'Mensal
                         If (Now.Day = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).Day) Then
-                            blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                            blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
                         End If
 
                     End If
@@ -356,11 +356,11 @@ Public Class GerTarefas
                         ' recorded at 23:50 does not block one at 00:10 the next day, and a second
                         ' match later the same day is refused. When ultima_execucao is null the
                         ' time match alone decides.
-                        blnTemDigitais = blnTemDigitais And _
+                        blnExecutar = blnExecutar And _
                                     (CType(ObjTabelaDiaDados.Rows(intI)("ultima_execucao"), Date).ToString("dd/MM/yyyy") <> Now.ToString("dd/MM/yyyy"))
                     End If
 
-                    If (blnTemDigitais = True) Then
+                    If (blnExecutar = True) Then
 
                         ' objCOMU is WithEvents, so this assignment routes MensagemEquipamento to
                         ' the task log. ReceberBiometrias relies on it being set.
@@ -524,35 +524,35 @@ Public Class GerTarefas
                 ObjTabelaDiaDados = clsTAREFAS.RetornaTarefasAgendadas(Now.Date)
 
                 For intI = 0 To ObjTabelaDiaDados.Rows.Count - 1
-                    blnTemDigitais = False
+                    blnExecutar = False
                     intTarefaAgendada = CType(ObjTabelaDiaDados.Rows(intI)("tipo_momento"), Integer)
 
                     ' Same schedule rules as the communications above, read from tipo_momento
                     ' instead of Tarefa.
                     If (intTarefaAgendada = AgendaTarefas.TipoMomento.Diariamente) Then
-                        blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                        blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
 
                     ElseIf (intTarefaAgendada = AgendaTarefas.TipoMomento.Semanalmente) Then
                         'Semanal
                         If (Now.DayOfWeek = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).DayOfWeek) Then
-                            blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                            blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
                         End If
                     ElseIf (intTarefaAgendada = AgendaTarefas.TipoMomento.Mensalmente) Then
                         'Mensal
                         If (Now.Day = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).Day) Then
-                            blnTemDigitais = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                            blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
                         End If
 
                     End If
 
                     'Verifica se nao foi executada nas ultimas 24h
                     If Not (IsDBNull(ObjTabelaDiaDados.Rows(intI)("ultima_execucao"))) Then
-                        blnTemDigitais = blnTemDigitais And _
+                        blnExecutar = blnExecutar And _
                                     (CType(ObjTabelaDiaDados.Rows(intI)("ultima_execucao"), Date).ToString("dd/MM/yyyy") <> _
                                      Now.ToString("dd/MM/yyyy"))
                     End If
 
-                    If (blnTemDigitais = True) Then
+                    If (blnExecutar = True) Then
 
                         GravaLog("Iniciando tarefa " & Now.ToString)
                         'Atualiza hora ultima execucao
