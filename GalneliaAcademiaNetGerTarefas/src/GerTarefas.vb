@@ -251,16 +251,13 @@ Public Class GerTarefas
     'Tenta conexão com o banco 10 vezes, esperando 5 segundos entre cada uma
     Private Sub TestaConexaoBanco()
         Dim intJ As Integer
-        Dim erroTM As Exception
-        Dim strTM As String
         Dim clsCLASSIF As Classificacoes
 
         clsCLASSIF = New Classificacoes(DLLSessao)
-        erroTM = New Exception
 
         For intJ = 1 To 10
             Try
-                strTM = clsCLASSIF.RetornaDescricao(1)
+                clsCLASSIF.RetornaDescricao(1)
                 Exit Sub
             Catch ex As Exception
                 If (intJ = 10) Then

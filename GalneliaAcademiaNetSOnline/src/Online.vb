@@ -215,12 +215,10 @@ Public Class Online
         Dim Classificacoes As New Comum.Classificacoes(DLLSessao)
 
         For i As Integer = 1 To 10
-            Dim ex As New Exception
-
             Try
-                Dim strRes As String = Classificacoes.RetornaDescricao(1)
+                Classificacoes.RetornaDescricao(1)
                 Exit For
-            Catch ex
+            Catch ex As Exception
                 ' Only the tenth failure propagates, so the original exception reaches GravaErro.
                 If i < 10 Then
                     System.Threading.Thread.Sleep(5000)
