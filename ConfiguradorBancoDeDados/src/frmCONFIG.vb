@@ -153,7 +153,7 @@ Public Class frmCONFIG
             dadosArquivo.TipoBancoDados = TiposBancoDeDados.FirebirdServer
         ElseIf cboTIPO_DB.SelectedIndex = 3 Then
             ' For SQL Server CE the file name is stored in NomeServidor. CarregaArquivo reverses
-            ' this at 884, so saving and loading must keep the same mapping.
+            ' this, so saving and loading must keep the same mapping.
             dadosArquivo.NomeServidor = dadosArquivo.NomeBanco
             dadosArquivo.TipoBancoDados = TiposBancoDeDados.SQLServerCE
         End If
@@ -285,14 +285,14 @@ Public Class frmCONFIG
 
         ' A new Sessao is created on every call, and only the path, system name, database type and
         ' connection string are set on it. Any form that receives mSessao must get it after this
-        ' call, which is why 1163 runs before 1164.
+        ' call.
         mSessao = New Galnelia.Comum.Sessao
         mSessao.CaminhoApp = CaminhoApp
         mSessao.NomeSistema = mSessao.TraduzPalavra("Configurador do Banco de Dados", False, False)
         mSessao.TipoBancoDeDados = dadosArquivo.TipoBancoDados
 
         Dim oC As New Galnelia.Comum.ConexaoBancoDeDados(mSessao)
-        ' Creating a database (1149, and the load at 899) uses the default True. Testing,
+        ' Creating a database and CarregaArquivo use the default True. Testing,
         ' updating, silent updating and running scripts pass False.
         mSessao.ConexaoBancoDeDados = oC.RetornaStringConexao(dadosArquivo, SemBancoDefinido)
 
@@ -488,7 +488,7 @@ Public Class frmCONFIG
             If OD.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 Try
                     ' Encoding.Default is the system ANSI code page, the same encoding used when
-                    ' saving at 1136.
+                    ' saving a script.
                     Using sr As New System.IO.StreamReader(OD.FileName, System.Text.Encoding.Default)
                         txtSCRIPT.Text = sr.ReadToEnd()
                         sr.Close()
