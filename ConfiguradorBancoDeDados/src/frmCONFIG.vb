@@ -166,12 +166,11 @@ Public Class frmCONFIG
         If TestarConexao Then
             CarregaVariavelConexao(False)
             Try
-                Dim Res As DataTable
                 DB = Galnelia.Comum.modPUBLICO.Cria_Database(mSessao)
 
                 ' Querying the configs table checks that the system's tables exist, not just that
                 ' the server answers.
-                Res = DB.RetornaTabela("select valor from configs", 1)
+                DB.RetornaTabela("select valor from configs", 1)
 
                 MsgBox(mSessao.TraduzPalavra("Teste de conexão realizado com êxito", False, False), MsgBoxStyle.Information)
                 ConexaoOk = True
