@@ -9,7 +9,7 @@ Public Class frmEXEC_SCRIPT
     End Enum
     Private silencioso As Boolean = False
     Private WithEvents objConsultas As Consultas
-    Private j As New frmRESULTADOS
+    Private janelaResultados As New frmRESULTADOS
     Private oper As TAcao
     Private conexao As ConexaoBancoDeDados.stuCONFIG_BANCO
     Private CaminhoAPP As String
@@ -73,7 +73,7 @@ Public Class frmEXEC_SCRIPT
         End If
     End Sub
     Private Sub objConsultas_Mensagem(ByVal Comando As String, ByVal Descricao As String, ByVal Erro As Boolean) Handles objConsultas.Mensagem
-        j.AdicionaLinha(Comando, Descricao)
+        janelaResultados.AdicionaLinha(Comando, Descricao)
         If Erro Then
             ocorreu_erro = True
             ' An error counts as a creation failure during creation, after a cancel (the button is
@@ -100,7 +100,7 @@ Public Class frmEXEC_SCRIPT
 
         ' The log is cleared only at the start of a top-level run, not in the chained update.
         If Not primeira_acao_silenciosa Then
-            j.LimpaDT()
+            janelaResultados.LimpaDT()
         End If
         If oper = TAcao.CriarBanco Then
             Select Case conexao.TipoBancoDados
@@ -184,7 +184,7 @@ Public Class frmEXEC_SCRIPT
         Me.Close()
     End Sub
     Private Sub btnVER_RESULTADOS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVER_RESULTADOS.Click
-        j.ShowDialog()
+        janelaResultados.ShowDialog()
     End Sub
     Public Sub cmdEXECUTA(ByVal sender As System.Object, ByVal e As System.EventArgs, Optional ByVal silent As Boolean = False) Handles btnINICIAR.Click
         silencioso = silent
@@ -216,7 +216,7 @@ Public Class frmEXEC_SCRIPT
     ''' The results window lives as long as this form; it goes with it.
     ''' </summary>
     Private Sub frmEXEC_SCRIPT_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        j.Dispose()
+        janelaResultados.Dispose()
     End Sub
 
     Private Sub frmEXEC_SCRIPT_Load(sender As Object, e As EventArgs) Handles MyBase.Load
