@@ -219,15 +219,15 @@ Public Class frmASSISTENTE
     End Sub
 
     Private Sub cboAUTENTICACAO_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAUTENTICACAO.SelectedIndexChanged
-        Dim usaWindows As Boolean = False
+        Dim Desabilitar As Boolean = False
 
         ' Credentials are dropped for SQL Server in Windows mode and always for the compact type,
         ' so none are carried into the settings.
         If ((cboAUTENTICACAO.SelectedIndex = 0 And cboTIPO_DB.SelectedIndex = 0) Or cboTIPO_DB.SelectedIndex = 3) Then
-            usaWindows = True
+            Desabilitar = True
         End If
 
-        If usaWindows = True Then
+        If Desabilitar = True Then
             txtSENHA.Enabled = False
             txtSENHA.Text = ""
             txtUSUARIO.Enabled = False
