@@ -22,7 +22,7 @@ Public Class frmLISTA_DB
         End If
 
     End Sub
-    Private Delegate Sub dlgCONTROLE_Enabled(ByVal Controle As Control, ByVal Visivel As Boolean)
+    Private Delegate Sub dlgCONTROLE_Enabled(ByVal Controle As Control, ByVal Habilitado As Boolean)
     Private Sub CONTROLE_Visible(ByVal Controle As Control, ByVal acao As Boolean)
 
         If Controle.InvokeRequired Then
