@@ -418,11 +418,11 @@ Partial Public Class MainWindow
             ' which becomes an empty string below, so those rows form a group with no heading.
             For Each dr In dt.Rows
                 Select Case CInt(dr("tipo_treino"))
-                    Case 0
+                    Case FichaTreino.TipoTreino.PreTreino
                         dr("Treino") = _sessao.TraduzPalavra("Pré-treino", False, False)
-                    Case 1
+                    Case FichaTreino.TipoTreino.Treino
                         dr("Treino") = _sessao.TraduzPalavra("Treino", False, False)
-                    Case 2
+                    Case FichaTreino.TipoTreino.PosTreino
                         dr("Treino") = _sessao.TraduzPalavra("Pós-Treino", False, False)
                 End Select
             Next
