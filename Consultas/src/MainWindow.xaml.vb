@@ -300,10 +300,10 @@ Partial Public Class MainWindow
 
         ' These ids are passed to LocalizaPessoa as Pessoas.CamposPesquisa, so they must match
         ' that enum's values. Id 1 is not offered.
-        tabela.Rows.Add(0, NomeNIdentificadores)
-        tabela.Rows.Add(2, NomeNFichas)
-        tabela.Rows.Add(3, _sessao.TraduzPalavra("RG", False, False))
-        tabela.Rows.Add(4, _sessao.TraduzPalavra("CPF", False, False))
+        tabela.Rows.Add(CInt(Pessoas.CamposPesquisa.NIdentificador), NomeNIdentificadores)
+        tabela.Rows.Add(CInt(Pessoas.CamposPesquisa.NFolha), NomeNFichas)
+        tabela.Rows.Add(CInt(Pessoas.CamposPesquisa.RG), _sessao.TraduzPalavra("RG", False, False))
+        tabela.Rows.Add(CInt(Pessoas.CamposPesquisa.CPF), _sessao.TraduzPalavra("CPF", False, False))
 
         cboTIPO_BUSCA.DataContext = tabela
         cboTIPO_BUSCA.SelectedIndex = 0
