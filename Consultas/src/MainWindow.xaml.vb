@@ -552,15 +552,15 @@ Partial Public Class MainWindow
     ''' </summary>
     Private Sub AjustaTabelaExercicio()
 
-        Dim colunaBorda As ColunasTabela = 0
+        Dim coluna As ColunasTabela = 0
 
         dtgEXERCICIOS.UpdateLayout()
 
         For Each col As DataGridColumn In dtgEXERCICIOS.Columns
 
-            colunaBorda = col.DisplayIndex
+            coluna = col.DisplayIndex
 
-            Select Case colunaBorda
+            Select Case coluna
 
                 Case ColunasTabela.ExercicioID, ColunasTabela.Ordem, ColunasTabela.TipoTreino
                     col.Visibility = Windows.Visibility.Collapsed
