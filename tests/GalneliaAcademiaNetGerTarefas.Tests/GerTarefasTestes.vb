@@ -22,7 +22,7 @@ Public Class GerTarefasTestes
             db.Insere_Campo("nome", "SEM ACESSOS", TiposCampos.Texto)
             db.Insere_Campo("estado", TipoEstadoPessoa.Ativo, TiposCampos.Inteiro)
             db.Atualiza()
-            Dim pessoaID As Integer = CInt(db.RetornaUltimoID("pessoas", "id"))
+            Dim pessoaID As Integer = db.RetornaUltimoID("pessoas", "id")
 
             ' The task is due when its time (HH:mm) is now: the service has to pass in this minute.
             If Now.Second > 40 Then Threading.Thread.Sleep((61 - Now.Second) * 1000)
