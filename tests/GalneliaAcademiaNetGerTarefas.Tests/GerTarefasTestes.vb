@@ -27,8 +27,8 @@ Public Class GerTarefasTestes
             ' The task is due when its time (HH:mm) is now: the service has to pass in this minute.
             If Now.Second > 40 Then Threading.Thread.Sleep((61 - Now.Second) * 1000)
             db.Inicia_Insert("agenda_tarefas")
-            db.Insere_Campo("tipo_tarefa", 2, TiposCampos.Inteiro)
-            db.Insere_Campo("tipo_momento", 0, TiposCampos.Inteiro)
+            db.Insere_Campo("tipo_tarefa", CInt(AgendaTarefas.TipoTarefa.LimpezaDeBanco), TiposCampos.Inteiro)
+            db.Insere_Campo("tipo_momento", CInt(AgendaTarefas.TipoMomento.Diariamente), TiposCampos.Inteiro)
             db.Insere_Campo("data", Now.Date, TiposCampos.Data)
             db.Insere_Campo("hora", Now.ToString("HH:mm"), TiposCampos.Texto)
             db.Insere_Campo("backup_remoto", False, TiposCampos.Logico)
