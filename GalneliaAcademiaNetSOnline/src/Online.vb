@@ -137,8 +137,7 @@ Public Class Online
 
             If Not IsNothing(DLLSessao) Then
                 'verifica se está logado. se sim, faz o logout
-                Dim stuUsuario As Comum.Usuarios.stuUSUARIOS = DLLSessao.DadosUsuario
-                If stuUsuario.ID <> 0 Then
+                If DLLSessao.DadosUsuario.ID <> 0 Then
                     DLLSessao.FazerLogout()
                 End If
                 DLLSessao = Nothing
