@@ -167,8 +167,8 @@ Public Class frmEXEC_SCRIPT
     End Sub
 
     Private Sub executar_script(ByVal objeto As Object)
-        Dim sql As String = DirectCast(objeto, String())(0).ToString
-        Dim NomeBanco As String = DirectCast(objeto, String())(1).ToString
+        Dim sql As String = DirectCast(objeto, String())(0)
+        Dim NomeBanco As String = DirectCast(objeto, String())(1)
         objConsultas.ExecutaScripts(sql, NomeBanco)
     End Sub
 
