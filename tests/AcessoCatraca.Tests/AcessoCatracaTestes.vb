@@ -93,7 +93,7 @@ Public Class AcessoCatracaTestes
     ''' program, frmONLINE starts the communication and shows each passage.
     ''' </summary>
     <Fact>
-    Public Sub LigarOnlineDo001AbreAComunicacaoEMostraOAcesso()
+    Public Sub LigarOnlineDoProgramaPrincipalAbreAComunicacaoEMostraOAcesso()
         Dim conexao As String = Nothing, porta, equipamentoID As Integer, pessoas() As Integer = Nothing
         Dim sessao As Sessao = Prepara(conexao, porta, equipamentoID, pessoas)
         ' Without the main window open, the form cannot be its MDI child: Abre_Form opens it on its own, as outside SistemaPrincipal.
