@@ -31,8 +31,7 @@ Partial Public Class ComunicacaoOnline
         End Try
     End Function
     Public Function PararEquipamentoServidor(ByVal IDEquipamento As Integer) As Boolean Implements IWCFServicoOnline.PararEquipamentoServidor
-        Dim resposta As Boolean = Finalizar(IDEquipamento)
-        Return resposta
+        Return Finalizar(IDEquipamento)
     End Function
     Public Function ConectarOnlineEquipamentoServidor(ByVal IDEquipamento As Integer) As Boolean Implements IWCFServicoOnline.ConectarOnlineEquipamentoServidor
         Return Iniciar(IDEquipamento)

@@ -463,15 +463,13 @@ Partial Public Class Relatorios
     End Function
 
     Public Function AcompanhamentosTestaMostraAviso(ByVal acesso_id As Integer) As Integer
-        Dim oConsultas As New Consultas(minhaSESSAO), mensagemID As Integer
+        Dim oConsultas As New Consultas(minhaSESSAO)
 
         ' Expects acesso_id to exist with a person and a piece of equipment set, since row 0 is
         ' read without checks.
         Using tabelaAcesso As DataTable = oConsultas.RetornaTabela("select pessoa_id, equipamento_id from eventos_acessos where id = " & acesso_id.ToString, 0, False)
             Dim mensagemEspecifica As New Comum.MensagensEspecificas(minhaSESSAO)
-            mensagemID = mensagemEspecifica.RetornaID(CInt(tabelaAcesso.Rows(0)("pessoa_id")), CInt(tabelaAcesso.Rows(0)("equipamento_id")), True)
-
-            Return mensagemID
+            Return mensagemEspecifica.RetornaID(CInt(tabelaAcesso.Rows(0)("pessoa_id")), CInt(tabelaAcesso.Rows(0)("equipamento_id")), True)
         End Using
     End Function
 
