@@ -291,9 +291,9 @@ Partial Public Class ComunicacaoOnline
             ElseIf operacao = ProveuAcesso.TipoSentidoProveu.Automatico Then 'Nao Girou
                 clResultado = ProveuAcesso.TipoAcaoAcesso.Bloquear
             Else
-                If crpRES.Liberacao = 1 Then 'entrada liberada
+                If crpRES.Liberacao = TiposRespostaOnline.Entrada Then 'entrada liberada
                     clResultado = ProveuAcesso.TipoAcaoAcesso.LiberarEntrada
-                ElseIf crpRES.Liberacao = 2 Then 'saida liberada
+                ElseIf crpRES.Liberacao = TiposRespostaOnline.Saida Then 'saida liberada
                     clResultado = ProveuAcesso.TipoAcaoAcesso.LiberarSaida
                 ElseIf crpRES.Liberacao = 3 Then 'acesso negado
                     clResultado = ProveuAcesso.TipoAcaoAcesso.Bloquear

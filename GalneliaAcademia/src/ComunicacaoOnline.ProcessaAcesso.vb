@@ -21,7 +21,7 @@ Partial Public Class ComunicacaoOnline
                                             Funcao As Byte,
                                             Master As Boolean,
                                             Optional DataHora As Date = Nothing,
-                                            Optional TipoPeriferico As TiposPerifericos = 0,
+                                            Optional TipoPeriferico As TiposPerifericos = TiposPerifericos.NaoInformado,
                                             Optional ViaVisualizador As Boolean = False) As stuRESPOSTA_ONLINE
 
         Dim RetOnline As New stuRESPOSTA_ONLINE()
@@ -109,7 +109,7 @@ Partial Public Class ComunicacaoOnline
             Dim ControleAntiPassBack As Integer
 
             If Not objEqp.LocalizarEquipamento(IDEquipamento, stuEqp) Then
-                RetOnline.Liberacao = 0
+                RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                 dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Equip_N_Existe'"
                 RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
@@ -176,10 +176,10 @@ Partial Public Class ComunicacaoOnline
                     For i As Integer = 0 To Me.lstSENHAS.Count - 1
                         If IDEquipamento = Me.lstSENHAS.Item(i).IDEquipamento Then
                             If Matricula = Me.lstSENHAS.Item(i).Senha Then
-                                RetOnline.Liberacao = 0
+                                RetOnline.Liberacao = TiposRespostaOnline.Negado
                                 RetOnline.Mensagem = "liberado"
                             Else
-                                RetOnline.Liberacao = 0
+                                RetOnline.Liberacao = TiposRespostaOnline.Negado
                                 dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Senha_Incorreta'"
                                 RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                             End If
@@ -216,7 +216,7 @@ Partial Public Class ComunicacaoOnline
                     availablePessoa = objConsult.RetornaSelectComando()
 
                     If availablePessoa.Rows.Count = 0 Then
-                        RetOnline.Liberacao = 0
+                        RetOnline.Liberacao = TiposRespostaOnline.Negado
                         RetOnline.NaoEncontrado = True
 
                         dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Nao_encontrado'"
@@ -388,21 +388,21 @@ Partial Public Class ComunicacaoOnline
                 ' estado 1 and 3 deny with their own messages. Only estado 0 reaches the
                 ' validity, schedule, class, direction and financial block below; any other
                 ' estado skips all of it.
-                If CByte(availablePessoa.Rows(0).Item("estado")) = 1 Then
+                If CByte(availablePessoa.Rows(0).Item("estado")) = TipoEstadoPessoa.Bloqueado Then
                     RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Pessoa_Bloq'"
                     RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                 End If
 
-                If CByte(availablePessoa.Rows(0).Item("estado")) = 3 Then
+                If CByte(availablePessoa.Rows(0).Item("estado")) = TipoEstadoPessoa.Desligado Then
                     RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Pessoa_Deslig'"
                     RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                 End If
 
-                If CByte(availablePessoa.Rows(0).Item("estado")) = 2 Then
+                If CByte(availablePessoa.Rows(0).Item("estado")) = TipoEstadoPessoa.Livre Then
                     Igual_Caso_Opcao = True
                 End If
 
@@ -493,7 +493,7 @@ Partial Public Class ComunicacaoOnline
                 ' Validity is inclusive, to the minute. Example: validade_data_fim today with
                 ' validade_hora_fim 18:00 allows a read at 18:00 and refuses one at 18:01.
                 ' This block is skipped when an earlier step already denied.
-                If CByte(availablePessoa.Rows(0).Item("estado")) = 0 And Not RetOnline.Liberacao = TiposRespostaOnline.Negado Then
+                If CByte(availablePessoa.Rows(0).Item("estado")) = TipoEstadoPessoa.Ativo And Not RetOnline.Liberacao = TiposRespostaOnline.Negado Then
                     If Not IsDBNull(availablePessoa.Rows(0).Item("validade_data_ini")) Then
                         If CDate(availablePessoa.Rows(0).Item("validade_data_ini")) > DataHora.Date Then
                             RetOnline.Liberacao = TiposRespostaOnline.Negado
@@ -663,11 +663,11 @@ Partial Public Class ComunicacaoOnline
                                             If dtAcesso.Rows.Count = 0 Then
                                                 ' SE EQUIPAMENTO ATUAL DA ROTA NAO EH O PRIMEIRO ENTAO NAO LIBERA
                                                 If CInt(dtAcessoNivel.Rows(0).Item("rota_ordem")) <> 1 Then
-                                                    RetOnline.Liberacao = 0
+                                                    RetOnline.Liberacao = TiposRespostaOnline.Negado
                                                 Else
                                                     ' SE EQUIPAMENTO EH O PRIMEIRO DA ROTA ENTAO NAO PODE TER SAIDA
                                                     If EhSaida Then
-                                                        RetOnline.Liberacao = 0
+                                                        RetOnline.Liberacao = TiposRespostaOnline.Negado
                                                     End If
                                                 End If
                                             Else
@@ -690,12 +690,12 @@ Partial Public Class ComunicacaoOnline
                                                             If CByte(dtAcesso.Rows(0).Item("tipo_acesso")) = TiposRegistroAcesso.Entrada Then
                                                                 ' equipamento sendo testado deve ter a rota_ordem igual ao ultimo acesso pois deve ter uma saida antes da nova entrada
                                                                 If CInt(Dt_Verificar_Acesso_Rota.Rows(0).Item("rota_ordem")) <> CInt(dtAcessoNivel.Rows(0).Item("rota_ordem")) Then
-                                                                    RetOnline.Liberacao = 0
+                                                                    RetOnline.Liberacao = TiposRespostaOnline.Negado
                                                                 End If
                                                             Else
                                                                 ' um registro de ENTRADA deve ter sido feito no equipamento anterior entao as rota_ordem devem ser sequenciais
                                                                 If CInt(Dt_Verificar_Acesso_Rota.Rows(0).Item("rota_ordem")) - 1 <> CInt(dtAcessoNivel.Rows(0).Item("rota_ordem")) Then
-                                                                    RetOnline.Liberacao = 0
+                                                                    RetOnline.Liberacao = TiposRespostaOnline.Negado
                                                                 End If
                                                             End If
                                                         Else
@@ -703,12 +703,12 @@ Partial Public Class ComunicacaoOnline
                                                             If CByte(dtAcesso.Rows(0).Item("tipo_acesso")) = TiposRegistroAcesso.Saida Then
                                                                 ' equipamento sendo testado deve ter a rota_ordem igual ao ultimo acesso pois deve ter uma ENTRADA antes da nova SAIDA
                                                                 If CInt(Dt_Verificar_Acesso_Rota.Rows(0).Item("rota_ordem")) <> CInt(dtAcessoNivel.Rows(0).Item("rota_ordem")) Then
-                                                                    RetOnline.Liberacao = 0
+                                                                    RetOnline.Liberacao = TiposRespostaOnline.Negado
                                                                 End If
                                                             Else
                                                                 ' um registro de SAIDA deve ter sido feito no equipamento anterior entao as rota_ordem devem ser sequenciais
                                                                 If CInt(Dt_Verificar_Acesso_Rota.Rows(0).Item("rota_ordem")) + 1 <> CInt(dtAcessoNivel.Rows(0).Item("rota_ordem")) Then
-                                                                    RetOnline.Liberacao = 0
+                                                                    RetOnline.Liberacao = TiposRespostaOnline.Negado
                                                                 End If
                                                             End If
                                                         End If
@@ -729,7 +729,7 @@ Partial Public Class ComunicacaoOnline
 
                                                     If Data_Fecha_Rota < DataHora Then
                                                         GravaErro(minhaSESSAO, New Exception("6"))
-                                                        RetOnline.Liberacao = 0
+                                                        RetOnline.Liberacao = TiposRespostaOnline.Negado
                                                         dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Tempo_esgotado'"
                                                         RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                                                     End If
@@ -896,7 +896,7 @@ Partial Public Class ComunicacaoOnline
                             ' 50 with 49 inside allows the entry and stores 50; the next entry
                             ' is refused. Exits only decrement a count that is not zero.
                             If (IsDBNull(dtEqpAmbiente.Rows(0).Item("lotacao_maxima"))) OrElse (IntervaloEntreRegistros >= CInt(dtEqpAmbiente.Rows(0).Item("lotacao_maxima"))) Then
-                                RetOnline.Liberacao = 0
+                                RetOnline.Liberacao = TiposRespostaOnline.Negado
                                 dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Amb_Lotado'"
                                 RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                             Else
