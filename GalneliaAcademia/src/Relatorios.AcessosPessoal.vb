@@ -26,7 +26,7 @@ Partial Public Class Relatorios
                            Optional ByVal Filtro5ID As Integer = 0, _
                            Optional ByVal FuncaoID As Integer = 0, _
                            Optional ByVal SomentePrimeiraEUltima As Boolean = False, _
-                           Optional ByVal Periferico As TiposPerifericos = 255, _
+                           Optional ByVal Periferico As TiposPerifericos = TiposPerifericos.Todos, _
                                       Optional ByVal MostrarDiasEmBranco As Boolean = False) As stuRELATORIO
 
         ' FiltroTipoAcesso - 0=Todos 1=somente acesso negado 2=somente acesso não negado
@@ -147,7 +147,7 @@ Partial Public Class Relatorios
         End Select
 
         ' The value 255 means no peripheral filter.
-        If Periferico <> 255 Then
+        If Periferico <> TiposPerifericos.Todos Then
             SQL.Append(" and eventos_acessos.periferico = " & CByte(Periferico).ToString)
         End If
 
@@ -491,7 +491,7 @@ Partial Public Class Relatorios
                     Optional ByVal Filtro5ID As Integer = 0,
                     Optional ByVal FuncaoID As Integer = 0,
                     Optional ByVal SomentePrimeiraEUltima As Boolean = False,
-                    Optional ByVal Periferico As TiposPerifericos = 255,
+                    Optional ByVal Periferico As TiposPerifericos = TiposPerifericos.Todos,
                     Optional ByVal MostrarEmBranco As Boolean = False) As stuRELATORIO
 
         Return DtAcessosPessoalRelPresenca(DtAcessosPessoal(DataInicio, DataFim, PessoaID, HoraInicio, HoraFim,

@@ -201,7 +201,7 @@ Partial Public Class Relatorios
             .Append(" AND pessoas.classificacao_id = classificacoes.id ")
             .Append(" AND pessoas.id = eventos_acessos.pessoa_id ")
             .Append(" and pessoas.estado <> ")
-            .Append(CStr(3))
+            .Append(CStr(TipoEstadoPessoa.Desligado))
             .Append(" AND (eventos_acessos.data between ")
             .Append(cons.DataSQL(DataInicio))
             .Append(" AND ")
@@ -639,7 +639,7 @@ Partial Public Class Relatorios
         ' any rewrite of the situacao clause must keep that exact text.
         If SBWHERE.ToString.Contains("pessoas.estado =") = False Then
             SBSQL.Append(" and pessoas.estado <> ")
-            SBSQL.Append(CStr(3))
+            SBSQL.Append(CStr(TipoEstadoPessoa.Desligado))
         End If
 
         SBSQL.Append(SBWHERE.ToString)

@@ -439,13 +439,13 @@ Partial Public Class Relatorios
     For i As Integer = dt.Rows.Count - 1 To 0 Step -1
       ' estado 2 or nivel_id above 1 puts a person in the fixed group, kept only when HorarioID is
       ' below 2. The DBNull checks come before AndAlso so a null never reaches CInt.
-      If CInt(dt.Rows(i)("estado")) = 2 Or (dt.Rows(i)("nivel_id") IsNot DBNull.Value AndAlso CInt(dt.Rows(i)("nivel_id")) > 1) Then
+      If CInt(dt.Rows(i)("estado")) = TipoEstadoPessoa.Livre Or (dt.Rows(i)("nivel_id") IsNot DBNull.Value AndAlso CInt(dt.Rows(i)("nivel_id")) > 1) Then
         If HorarioID < 2 Then
           dt.Rows(i)("horario") = "(Níveis de Acesso e Livres)"
         Else
           dt.Rows.RemoveAt(i)
         End If
-      ElseIf CInt(dt.Rows(i)("estado")) = 0 And dt.Rows(i)("horario_id") IsNot DBNull.Value AndAlso CInt(dt.Rows(i)("horario_id")) > 2 Then
+      ElseIf CInt(dt.Rows(i)("estado")) = TipoEstadoPessoa.Ativo And dt.Rows(i)("horario_id") IsNot DBNull.Value AndAlso CInt(dt.Rows(i)("horario_id")) > 2 Then
         If HorarioID = 0 Or CInt(dt.Rows(i)("horario_id")) = HorarioID Then
           dt.Rows(i)("horario") = horarios.RetornaNome(CInt(dt.Rows(i)("horario_id")))
         Else

@@ -263,7 +263,7 @@ Partial Public Class Relatorios
 
             ' Any value other than 255 restricts to a single peripheral. CByte requires the value
             ' to fit in 0 to 255.
-            If Not Periferico = 255 Then
+            If Not Periferico = TiposPerifericos.Todos Then
                 sqlAcessos.Append(" and eventos_acessos.periferico = ")
                 sqlAcessos.Append(CByte(Periferico).ToString)
             End If
