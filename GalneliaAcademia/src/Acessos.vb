@@ -228,7 +228,7 @@ Final:
     ''' only when the equipment has no events. It does not validate the data, check the user or
     ''' write a log.
     ''' </summary>
-    Public Function ConfirmarAcesso(ByVal EquipamentoID As Integer, ByVal Confirmar As Boolean, Optional ByVal Descricao As String = "", Optional ByVal Tipo As TiposRegistroAcesso = 0) As Boolean
+    Public Function ConfirmarAcesso(ByVal EquipamentoID As Integer, ByVal Confirmar As Boolean, Optional ByVal Descricao As String = "", Optional ByVal Tipo As TiposRegistroAcesso = TiposRegistroAcesso.Registro) As Boolean
         Dim DB As Galnelia.DBA.IDBConnection
         Dim DT As DataTable
         Dim AceID As Integer

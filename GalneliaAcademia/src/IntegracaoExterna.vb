@@ -141,7 +141,7 @@ Public Class IntegracaoExterna
 
         ' Default state for a new person when the row has no estado. For an existing person,
         ' LocalizarPessoa runs afterwards with the same structure.
-        reg.Estado = 1
+        reg.Estado = Comum.TipoEstadoPessoa.Bloqueado
         reg.NFolha = dr("n_folha").ToString
         ' An ID of 0 is treated from here on as a person to be inserted.
         reg.ID = bll.RetornaID(Pessoas.CamposPesquisa.NFolha, reg.NFolha)
