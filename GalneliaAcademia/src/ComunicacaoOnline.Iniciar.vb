@@ -307,17 +307,17 @@ Partial Public Class ComunicacaoOnline
         With arrCONFIGS(indice).H7xConfig
             Select Case stuEQP.TipoComunicacao
                 Case TipoComunicacao.TcpIP
-                    H7xIndice = mKernel.AdicionaCardTcpIp(stuEQP.IP, "", .PortaTCPIP, CBool(stuEQP.Catraca), modo)
+                    H7xIndice = mKernel.AdicionaCardTcpIp(stuEQP.IP, "", .PortaTCPIP, stuEQP.Catraca, modo)
                 Case TipoComunicacao.Serial
                     If .Serial485 Then
-                        H7xIndice = mKernel.AdicionaCardSerial485(CByte(stuEQP.Codigo), "COM" & CInt(stuEQP.PortaCOM).ToString, Velocidade, CBool(stuEQP.Catraca), modo)
+                        H7xIndice = mKernel.AdicionaCardSerial485(CByte(stuEQP.Codigo), "COM" & CInt(stuEQP.PortaCOM).ToString, Velocidade, stuEQP.Catraca, modo)
                     Else
-                        H7xIndice = mKernel.AdicionaCardSerial(CByte(stuEQP.Codigo), "COM" & CInt(stuEQP.PortaCOM).ToString, Velocidade, CBool(stuEQP.Catraca), modo)
+                        H7xIndice = mKernel.AdicionaCardSerial(CByte(stuEQP.Codigo), "COM" & CInt(stuEQP.PortaCOM).ToString, Velocidade, stuEQP.Catraca, modo)
                     End If
                 Case TipoComunicacao.USB
-                    H7xIndice = mKernel.AdicionaCardUsb(CBool(stuEQP.Catraca))
+                    H7xIndice = mKernel.AdicionaCardUsb(stuEQP.Catraca)
                 Case TipoComunicacao.GPRS
-                    H7xIndice = mKernel.AdicionaCardGPRS(CBool(stuEQP.Catraca), .PortaTCPIP, modo)
+                    H7xIndice = mKernel.AdicionaCardGPRS(stuEQP.Catraca, .PortaTCPIP, modo)
             End Select
 
             arrCONFIGS(indice).H7xIndice = H7xIndice
