@@ -1546,9 +1546,9 @@ Public Class ComunicacaoOffline
         Dim pos_dia As Integer
         Dim pos_mes As Integer
         Dim pos_ano As Integer
-        Dim time4 As Integer
-        Dim time5 As Integer
-        Dim time6 As Integer
+        Dim fim_dia As Integer
+        Dim fim_mes As Integer
+        Dim fim_ano As Integer
 
         Dim dtEQUIP_MODELO As DataTable
         Dim drEQUIP As DataRow
@@ -1657,13 +1657,13 @@ Public Class ComunicacaoOffline
                     Try
                         'dia/mes/ano
                         pos_dia = formato_data.IndexOf("d"c)
-                        time4 = formato_data.LastIndexOf("d"c)
+                        fim_dia = formato_data.LastIndexOf("d"c)
                         pos_mes = formato_data.IndexOf("m"c)
-                        time5 = formato_data.LastIndexOf("m"c)
+                        fim_mes = formato_data.LastIndexOf("m"c)
                         pos_ano = formato_data.IndexOf("a"c)
-                        time6 = formato_data.LastIndexOf("a"c)
+                        fim_ano = formato_data.LastIndexOf("a"c)
 
-                        strDataAux = strDataAux.Substring(pos_dia, time4 - pos_dia + 1) & "/" & strDataAux.Substring(pos_mes, time5 - pos_mes + 1) & "/" & strDataAux.Substring(pos_ano, time6 - pos_ano + 1)
+                        strDataAux = strDataAux.Substring(pos_dia, fim_dia - pos_dia + 1) & "/" & strDataAux.Substring(pos_mes, fim_mes - pos_mes + 1) & "/" & strDataAux.Substring(pos_ano, fim_ano - pos_ano + 1)
                     Catch ex As Exception
                     End Try
                 End If

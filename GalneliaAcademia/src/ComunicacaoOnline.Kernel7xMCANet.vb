@@ -60,9 +60,9 @@ Partial Public Class ComunicacaoOnline
 
         Dim blnAcessoRemoto As Boolean = False
 
-        Dim minhahHNCT As Henry7x
+        Dim objH7 As Henry7x
 
-        minhahHNCT = New Henry7x(minhaSESSAO)
+        objH7 = New Henry7x(minhaSESSAO)
 
         ' Default reply is a denial reading "Sem resposta / Tente novamente" for 3 seconds. It is
         ' sent whenever no later step replaces it.
@@ -104,9 +104,9 @@ Partial Public Class ComunicacaoOnline
 
                 kOnlineVersao6 = True
 
-                Dim EQIDuStr As Byte
+                Dim bytEquipamento As Byte
                 Dim numrel As Byte = 0
-                mKernel.RegistroOnExt(intKIndex, EQIDuStr, bytTeclado, strCred, datHora, Permissao, Giro, Digital, slcFonteEntrada, Biometria, CrcCfg, XTipoCracha, bytConfigGeral, numrel)
+                mKernel.RegistroOnExt(intKIndex, bytEquipamento, bytTeclado, strCred, datHora, Permissao, Giro, Digital, slcFonteEntrada, Biometria, CrcCfg, XTipoCracha, bytConfigGeral, numrel)
 
                 Dim whereEqid As Byte = 0
 
@@ -521,7 +521,7 @@ Pule_Processamento:
 
                 If Not (blnNaoEncontrado) Then
 
-                    respOnlineB = minhahHNCT.RetornaConfig7xControladora(lstEQUIPAMENTOS.Item(i).Config)
+                    respOnlineB = objH7.RetornaConfig7xControladora(lstEQUIPAMENTOS.Item(i).Config)
 
                 End If
 

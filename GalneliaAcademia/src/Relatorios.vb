@@ -542,9 +542,9 @@ Partial Public Class Relatorios
                     Texto = Texto + Dados.ServicoVectoValor(k).Vencimento.ToString
                 End If
 
-                Dim teste1 As String = Dados.ServicoVectoValor(k).ValorPago
+                Dim valorPagoTexto As String = Dados.ServicoVectoValor(k).ValorPago
                 Dim numero1 As Double
-                If Double.TryParse(teste1, numero1) Then
+                If Double.TryParse(valorPagoTexto, numero1) Then
                     strFiltro = StrDup(11, " "c) + CType(Dados.ServicoVectoValor(k).ValorPago, Double).ToString("0.00")
                     ValorTotal = ValorTotal + CType(Dados.ServicoVectoValor(k).ValorPago, Double)
                 Else
