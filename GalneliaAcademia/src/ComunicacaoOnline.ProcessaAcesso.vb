@@ -43,7 +43,7 @@ Partial Public Class ComunicacaoOnline
         Dim objAviso As AvisosVencimento
         Dim dr As DataRow
         Dim dt As DataTable
-        Dim availablePessoa As DataTable
+        Dim dtPESSOA As DataTable
         Dim dtNIVEL As DataTable
         Dim dtLibExtra As DataTable
         Dim dtEqpAmbiente As DataTable
@@ -207,15 +207,15 @@ Partial Public Class ComunicacaoOnline
                 objConsult.PreparaSelectComando(StrSQL.ToString() & " AND n_identificador = @matricula")
                 objConsult.Insere_Parametro("@matricula", Matricula, TiposCampos.Texto)
 
-                availablePessoa = objConsult.RetornaSelectComando()
+                dtPESSOA = objConsult.RetornaSelectComando()
 
-                If availablePessoa.Rows.Count = 0 Then
+                If dtPESSOA.Rows.Count = 0 Then
                     objConsult.PreparaSelectComando(StrSQL.ToString() & " AND n_provisorio = @matricula")
                     objConsult.Insere_Parametro("@matricula", Matricula, TiposCampos.Texto)
 
-                    availablePessoa = objConsult.RetornaSelectComando()
+                    dtPESSOA = objConsult.RetornaSelectComando()
 
-                    If availablePessoa.Rows.Count = 0 Then
+                    If dtPESSOA.Rows.Count = 0 Then
                         RetOnline.Liberacao = TiposRespostaOnline.Negado
                         RetOnline.NaoEncontrado = True
 
@@ -229,27 +229,27 @@ Partial Public Class ComunicacaoOnline
                 End If
 
                 If xUSA_NFOLHA_MENSAGEM Then
-                    RetOnline.Mensagem = FormataNFolhaDisplay(availablePessoa.Rows(0).Item("n_folha"))
+                    RetOnline.Mensagem = FormataNFolhaDisplay(dtPESSOA.Rows(0).Item("n_folha"))
                 Else
-                    RetOnline.Mensagem = availablePessoa.Rows(0).Item("nome").ToString
+                    RetOnline.Mensagem = dtPESSOA.Rows(0).Item("nome").ToString
                 End If
 
-                processoliberadoLivreOLD = availablePessoa.Rows(0).Item("processo_id_liberado")
-                processonegadoLivreOLD = availablePessoa.Rows(0).Item("processo_id_negado")
+                processoliberadoLivreOLD = dtPESSOA.Rows(0).Item("processo_id_liberado")
+                processonegadoLivreOLD = dtPESSOA.Rows(0).Item("processo_id_negado")
 
-                filtro1 = availablePessoa.Rows(0).Item("filtro1_id")
-                filtro2 = availablePessoa.Rows(0).Item("filtro2_id")
-                filtro3 = availablePessoa.Rows(0).Item("filtro3_id")
-                filtro4 = availablePessoa.Rows(0).Item("filtro4_id")
-                filtro5 = availablePessoa.Rows(0).Item("filtro5_id")
+                filtro1 = dtPESSOA.Rows(0).Item("filtro1_id")
+                filtro2 = dtPESSOA.Rows(0).Item("filtro2_id")
+                filtro3 = dtPESSOA.Rows(0).Item("filtro3_id")
+                filtro4 = dtPESSOA.Rows(0).Item("filtro4_id")
+                filtro5 = dtPESSOA.Rows(0).Item("filtro5_id")
 
                 ' iTurmaUsuario holds pessoas.id. It is passed on as the person id for levels,
                 ' specific messages, expiry warnings and VerificaProcesso.
-                iTurmaUsuario = availablePessoa.Rows(0).Item("id")
+                iTurmaUsuario = dtPESSOA.Rows(0).Item("id")
 
                 ' Any classification whose description contains "visitante", in any letter
                 ' case, marks a visitor. This drives ControlarUrna and visitor badge clearing.
-                RetOnline.EhVisitante = CStr(availablePessoa.Rows(0).Item("classif")).ToLower.IndexOf("visitante") <> -1
+                RetOnline.EhVisitante = CStr(dtPESSOA.Rows(0).Item("classif")).ToLower.IndexOf("visitante") <> -1
 
                 With StrSQL
                     .Length = 0
@@ -259,7 +259,7 @@ Partial Public Class ComunicacaoOnline
                 End With
 
                 objConsult.PreparaSelectComando(StrSQL.ToString)
-                objConsult.Insere_Parametro("@nivel_id", availablePessoa.Rows(0).Item("nivel_id"), TiposCampos.Inteiro)
+                objConsult.Insere_Parametro("@nivel_id", dtPESSOA.Rows(0).Item("nivel_id"), TiposCampos.Inteiro)
 
                 dtNIVEL = objConsult.RetornaSelectComando()
 
@@ -293,7 +293,7 @@ Partial Public Class ComunicacaoOnline
                         StrSQL.Append(" and confirmado = ")
                         StrSQL.Append(objConsult.BooleanSQL(True))
                         StrSQL.Append(" and pessoa_id = ")
-                        StrSQL.Append(availablePessoa.Rows(0).Item("id"))
+                        StrSQL.Append(dtPESSOA.Rows(0).Item("id"))
                         StrSQL.Append(" and equipamento_id IN ")
                         StrSQL.Append(equips_consistencia)
 
@@ -332,7 +332,7 @@ Partial Public Class ComunicacaoOnline
 
                         dt.Dispose()
                     Else
-                        If CBool(availablePessoa.Rows(0).Item("ultimo_acesso_entrada")) Then
+                        If CBool(dtPESSOA.Rows(0).Item("ultimo_acesso_entrada")) Then
                             EhSaida = True
                         Else
                             EhSaida = False
@@ -359,8 +359,8 @@ Partial Public Class ComunicacaoOnline
                 ' A provisional number is valid only from provisorio_inicio to provisorio_fim,
                 ' compared by date with both ends inclusive. A null end leaves that side open.
                 If EhProvisorio = True Then
-                    If Not IsDBNull(availablePessoa.Rows(0).Item("provisorio_inicio")) Then
-                        If CDate(availablePessoa.Rows(0).Item("provisorio_inicio")) > DataHora.Date Then
+                    If Not IsDBNull(dtPESSOA.Rows(0).Item("provisorio_inicio")) Then
+                        If CDate(dtPESSOA.Rows(0).Item("provisorio_inicio")) > DataHora.Date Then
                             RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                             dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_N_Prov_Bloq'"
@@ -368,8 +368,8 @@ Partial Public Class ComunicacaoOnline
                         End If
                     End If
 
-                    If Not IsDBNull(availablePessoa.Rows(0).Item("provisorio_fim")) Then
-                        If CDate(availablePessoa.Rows(0).Item("provisorio_fim")) < DataHora.Date Then
+                    If Not IsDBNull(dtPESSOA.Rows(0).Item("provisorio_fim")) Then
+                        If CDate(dtPESSOA.Rows(0).Item("provisorio_fim")) < DataHora.Date Then
                             RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                             dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_N_Prov_Bloq'"
@@ -380,29 +380,29 @@ Partial Public Class ComunicacaoOnline
                     ' A read by the main badge clears the provisional number when
                     ' Desativar_Provisorio reads exactly "True", even if this read is later
                     ' denied.
-                    If Not IsDBNull(availablePessoa.Rows(0).Item("n_provisorio")) And DesativarPeriodoProvisorio Then
-                        objPes.AlterarNumero(availablePessoa.Rows(0).Item("id"), TiposNumero.NProvisorio, "")
+                    If Not IsDBNull(dtPESSOA.Rows(0).Item("n_provisorio")) And DesativarPeriodoProvisorio Then
+                        objPes.AlterarNumero(dtPESSOA.Rows(0).Item("id"), TiposNumero.NProvisorio, "")
                     End If
                 End If
 
                 ' estado 1 and 3 deny with their own messages. Only estado 0 reaches the
                 ' validity, schedule, class, direction and financial block below; any other
                 ' estado skips all of it.
-                If CByte(availablePessoa.Rows(0).Item("estado")) = TipoEstadoPessoa.Bloqueado Then
+                If CByte(dtPESSOA.Rows(0).Item("estado")) = TipoEstadoPessoa.Bloqueado Then
                     RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Pessoa_Bloq'"
                     RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                 End If
 
-                If CByte(availablePessoa.Rows(0).Item("estado")) = TipoEstadoPessoa.Desligado Then
+                If CByte(dtPESSOA.Rows(0).Item("estado")) = TipoEstadoPessoa.Desligado Then
                     RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Pessoa_Deslig'"
                     RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                 End If
 
-                If CByte(availablePessoa.Rows(0).Item("estado")) = TipoEstadoPessoa.Livre Then
+                If CByte(dtPESSOA.Rows(0).Item("estado")) = TipoEstadoPessoa.Livre Then
                     Igual_Caso_Opcao = True
                 End If
 
@@ -412,7 +412,7 @@ Partial Public Class ComunicacaoOnline
                 ' is null, denies. The list is compared as comma-split text, so an ID matches
                 ' only when written without surrounding spaces.
                 StrSQL.Append("select equipamentos, hora_inicio, hora_fim, msg_display, obs from bloqueios_extras where pessoa_id = ")
-                StrSQL.Append(availablePessoa.Rows(0).Item("id").ToString())
+                StrSQL.Append(dtPESSOA.Rows(0).Item("id").ToString())
                 StrSQL.Append(" and data_inicio <= ")
                 StrSQL.Append(objConsult.DataSQL(DataHora.Date))
                 StrSQL.Append(" and data_fim >= ")
@@ -455,7 +455,7 @@ Partial Public Class ComunicacaoOnline
                     ' days they apply at any hour. They also deny and set ehBloqueioExtra, so
                     ' the record gets the extra-block description.
                     StrSQL.Append("select equipamentos, data_inicio, hora_inicio, msg_display, obs from bloqueios_extras where pessoa_id = ")
-                    StrSQL.Append(availablePessoa.Rows(0).Item("id").ToString())
+                    StrSQL.Append(dtPESSOA.Rows(0).Item("id").ToString())
                     StrSQL.Append(" and data_inicio <= ")
                     StrSQL.Append(objConsult.DataSQL(DataHora.Date))
                     StrSQL.Append(" and tipo = ")
@@ -493,18 +493,18 @@ Partial Public Class ComunicacaoOnline
                 ' Validity is inclusive, to the minute. Example: validade_data_fim today with
                 ' validade_hora_fim 18:00 allows a read at 18:00 and refuses one at 18:01.
                 ' This block is skipped when an earlier step already denied.
-                If CByte(availablePessoa.Rows(0).Item("estado")) = TipoEstadoPessoa.Ativo And Not RetOnline.Liberacao = TiposRespostaOnline.Negado Then
-                    If Not IsDBNull(availablePessoa.Rows(0).Item("validade_data_ini")) Then
-                        If CDate(availablePessoa.Rows(0).Item("validade_data_ini")) > DataHora.Date Then
+                If CByte(dtPESSOA.Rows(0).Item("estado")) = TipoEstadoPessoa.Ativo And Not RetOnline.Liberacao = TiposRespostaOnline.Negado Then
+                    If Not IsDBNull(dtPESSOA.Rows(0).Item("validade_data_ini")) Then
+                        If CDate(dtPESSOA.Rows(0).Item("validade_data_ini")) > DataHora.Date Then
                             RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                             dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Fora_Validade'"
                             RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                         End If
 
-                        If CDate(availablePessoa.Rows(0).Item("validade_data_ini")) = DataHora.Date Then
-                            If Not IsDBNull(availablePessoa.Rows(0).Item("validade_hora_ini")) Then
-                                If Comum.modPUBLICO.Minutos(CStr(availablePessoa.Rows(0).Item("validade_hora_ini"))) > Comum.modPUBLICO.Minutos(DataHora.ToString("HH:mm")) Then
+                        If CDate(dtPESSOA.Rows(0).Item("validade_data_ini")) = DataHora.Date Then
+                            If Not IsDBNull(dtPESSOA.Rows(0).Item("validade_hora_ini")) Then
+                                If Comum.modPUBLICO.Minutos(CStr(dtPESSOA.Rows(0).Item("validade_hora_ini"))) > Comum.modPUBLICO.Minutos(DataHora.ToString("HH:mm")) Then
                                     RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Fora_Validade'"
@@ -514,17 +514,17 @@ Partial Public Class ComunicacaoOnline
                         End If
                     End If
 
-                    If Not IsDBNull(availablePessoa.Rows(0).Item("validade_data_fim")) Then
-                        If CDate(availablePessoa.Rows(0).Item("validade_data_fim")) < DataHora.Date Then
+                    If Not IsDBNull(dtPESSOA.Rows(0).Item("validade_data_fim")) Then
+                        If CDate(dtPESSOA.Rows(0).Item("validade_data_fim")) < DataHora.Date Then
                             RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                             dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Fora_Validade'"
                             RetOnline.Mensagem = dtMSG_ONLINE.DefaultView.Item(0).Item("valor").ToString()
                         End If
 
-                        If CDate(availablePessoa.Rows(0).Item("validade_data_fim")) = DataHora.Date Then
-                            If Not IsDBNull(availablePessoa.Rows(0).Item("validade_hora_fim")) Then
-                                If Comum.modPUBLICO.Minutos(CStr(availablePessoa.Rows(0).Item("validade_hora_fim"))) < Comum.modPUBLICO.Minutos(DataHora.ToString("HH:mm")) Then
+                        If CDate(dtPESSOA.Rows(0).Item("validade_data_fim")) = DataHora.Date Then
+                            If Not IsDBNull(dtPESSOA.Rows(0).Item("validade_hora_fim")) Then
+                                If Comum.modPUBLICO.Minutos(CStr(dtPESSOA.Rows(0).Item("validade_hora_fim"))) < Comum.modPUBLICO.Minutos(DataHora.ToString("HH:mm")) Then
                                     RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                                     dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Fora_Validade'"
@@ -538,9 +538,9 @@ Partial Public Class ComunicacaoOnline
                         ' A horario_id above 1 is tested directly, exactly 1 means access
                         ' comes from the person's levels, and 0 or less applies no schedule
                         ' here.
-                        If CInt(availablePessoa.Rows(0).Item("horario_id")) > 1 Then
-                            TestaHorario(availablePessoa.Rows(0).Item("horario_id"), availablePessoa.Rows(0).Item("id"), DataHora, IDEquipamento, Funcao, EhSaida, RetOnline)
-                        ElseIf CInt(availablePessoa.Rows(0).Item("horario_id")) = 1 Then
+                        If CInt(dtPESSOA.Rows(0).Item("horario_id")) > 1 Then
+                            TestaHorario(dtPESSOA.Rows(0).Item("horario_id"), dtPESSOA.Rows(0).Item("id"), DataHora, IDEquipamento, Funcao, EhSaida, RetOnline)
+                        ElseIf CInt(dtPESSOA.Rows(0).Item("horario_id")) = 1 Then
 
                             ' VERIFICAR SE TEM ALGUM NIVEL ASSOCIADO A ESTA PESSOA E EQUIPAMENTO
                             Acessos_Nivel = RetornaListaNiveisPessoaEquipamento(iTurmaUsuario, IDEquipamento)
@@ -580,7 +580,7 @@ Partial Public Class ComunicacaoOnline
                                 If CInt(dtAcessoNivel.Rows(0).Item("horario_id")) = 1 Then
                                     Igual_Caso_Opcao = True
                                 Else
-                                    TestaHorario(dtAcessoNivel.Rows(0).Item("horario_id"), availablePessoa.Rows(0).Item("id"), DataHora, IDEquipamento, Funcao, EhSaida, RetOnline)
+                                    TestaHorario(dtAcessoNivel.Rows(0).Item("horario_id"), dtPESSOA.Rows(0).Item("id"), DataHora, IDEquipamento, Funcao, EhSaida, RetOnline)
                                 End If
 
                                 ' Route order applies only without UsaMiniAcesso, and only to
@@ -627,7 +627,7 @@ Partial Public Class ComunicacaoOnline
                                             StrSQL.Append(" and negado = ")
                                             StrSQL.Append(objConsult.BooleanSQL(False))
                                             StrSQL.Append(" and pessoa_id = ")
-                                            StrSQL.Append(availablePessoa.Rows(0).Item("id"))
+                                            StrSQL.Append(dtPESSOA.Rows(0).Item("id"))
 
                                             ' Unlike the automatic-side query, this assumes the
                                             ' level row exists.
@@ -762,7 +762,7 @@ Partial Public Class ComunicacaoOnline
                         'TERA QUE TESTAR SE ESTA EM ALGUMA TURMA DE ESTUDANTES/ALUNOS
 
                         StrSQL.Length = 0
-                        StrSQL.Append(objTurma.RetornaTurmasPessoa(availablePessoa.Rows(0).Item("id")))
+                        StrSQL.Append(objTurma.RetornaTurmasPessoa(dtPESSOA.Rows(0).Item("id")))
 
                         If StrSQL.Length > 0 Then
                             dt = objConsult.RetornaTabela("select horario_id, equipamentos from turmas where id in " & StrSQL.ToString, 0)
@@ -781,7 +781,7 @@ Partial Public Class ComunicacaoOnline
                                     End If
                                     If Alt_Eqp = True Then
                                         If Not dr.Item("horario_id") Is DBNull.Value Then
-                                            TestaHorario(dr.Item("horario_id"), availablePessoa.Rows(0).Item("id"),
+                                            TestaHorario(dr.Item("horario_id"), dtPESSOA.Rows(0).Item("id"),
                                                                DataHora, IDEquipamento, Funcao, EhSaida, RetOnline)
                                         End If
                                     End If
@@ -812,7 +812,7 @@ Partial Public Class ComunicacaoOnline
                         StrSQL.Append(" and confirmado = ")
                         StrSQL.Append(objConsult.BooleanSQL(True))
                         StrSQL.Append(" and pessoa_id = ")
-                        StrSQL.Append(availablePessoa.Rows(0).Item("id"))
+                        StrSQL.Append(dtPESSOA.Rows(0).Item("id"))
                         StrSQL.Append(" and equipamento_id IN ")
                         StrSQL.Append(equips_consistencia)
                         StrSQL.Append(" order by data desc, hora desc, id desc")
@@ -844,7 +844,7 @@ Partial Public Class ComunicacaoOnline
 
                     ' The financial check runs whenever estado is 0, even after a denial, and
                     ' its message then replaces the earlier one.
-                    If objCR.ConsultarAcesso(availablePessoa.Rows(0).Item("id")) = False Then
+                    If objCR.ConsultarAcesso(dtPESSOA.Rows(0).Item("id")) = False Then
                         RetOnline.Liberacao = TiposRespostaOnline.Negado
 
                         dtMSG_ONLINE.DefaultView.RowFilter = "nome = 'MSG_Consultar_Finan'"
@@ -914,10 +914,10 @@ Partial Public Class ComunicacaoOnline
                 ' is cleared at once. A DBNull in that column throws and ends in the
                 ' server-failure reply. Master is ByVal, so setting it only affects the
                 ' description recorded here.
-                If (RetOnline.Liberacao = TiposRespostaOnline.Negado) AndAlso availablePessoa.Rows(0).Item("liberacao_imediata") Then
+                If (RetOnline.Liberacao = TiposRespostaOnline.Negado) AndAlso dtPESSOA.Rows(0).Item("liberacao_imediata") Then
                     Master = True
                     RetOnline.Liberacao = TiposRespostaOnline.AmbosOsLados
-                    objPes.SalvaLiberacaoImediata(availablePessoa.Rows(0).Item("id"), False, True)
+                    objPes.SalvaLiberacaoImediata(dtPESSOA.Rows(0).Item("id"), False, True)
                 Else
                     If Master Then
                         RetOnline.Liberacao = TiposRespostaOnline.AmbosOsLados
@@ -932,7 +932,7 @@ Partial Public Class ComunicacaoOnline
                 If RetOnline.Liberacao = TiposRespostaOnline.Negado Then
                     StrSQL.Remove(0, StrSQL.Length)
                     StrSQL.Append("SELECT equipamentos, hora_inicio, hora_fim  FROM Liberacoes_Extras WHERE pessoa_id = ")
-                    StrSQL.Append(availablePessoa.Rows(0).Item("id"))
+                    StrSQL.Append(dtPESSOA.Rows(0).Item("id"))
                     StrSQL.Append(" AND data_inicio <= ")
                     StrSQL.Append(objConsult.DataSQL(DataHora.Date))
                     StrSQL.Append(" AND DATA_FIM >= ")
@@ -987,9 +987,9 @@ Partial Public Class ComunicacaoOnline
                     End If
 
                     If xUSA_NFOLHA_MENSAGEM Then
-                        DtMsgLcd = FormataNFolhaDisplay(availablePessoa.Rows(0).Item("n_folha"))
+                        DtMsgLcd = FormataNFolhaDisplay(dtPESSOA.Rows(0).Item("n_folha"))
                     Else
-                        DtMsgLcd = CStr(availablePessoa.Rows(0).Item("NOME"))
+                        DtMsgLcd = CStr(dtPESSOA.Rows(0).Item("NOME"))
                     End If
 
                     If Not minhaSESSAO.EhSistemaRegistrado() Then
@@ -1017,8 +1017,8 @@ Partial Public Class ComunicacaoOnline
 
                         If String.IsNullOrEmpty(RetOnline.Mensagem) Then
                             'Se deve exibir os aniversariantes
-                            If _exibirAniversarios AndAlso availablePessoa.Rows(0).Item("nascimento") IsNot DBNull.Value Then
-                                AniversarioPessoa = availablePessoa.Rows(0).Item("nascimento")
+                            If _exibirAniversarios AndAlso dtPESSOA.Rows(0).Item("nascimento") IsNot DBNull.Value Then
+                                AniversarioPessoa = dtPESSOA.Rows(0).Item("nascimento")
 
                                 ' Compared with the server date, so a 29 February birthday
                                 ' only matches in leap years.
@@ -1056,7 +1056,7 @@ Partial Public Class ComunicacaoOnline
             ' Hora is whole seconds of the day. Example: 14:30:15.8 gives 52215.
             stuAcesso.Hora = Fix(DataHora.TimeOfDay.TotalSeconds)
             stuAcesso.Negado = (RetOnline.Liberacao = TiposRespostaOnline.Negado)
-            stuAcesso.PessoaID = availablePessoa.Rows(0).Item("id")
+            stuAcesso.PessoaID = dtPESSOA.Rows(0).Item("id")
 
             If EhSaida Then
                 stuAcesso.TipoAcesso = TiposRegistroAcesso.Saida
@@ -1077,7 +1077,7 @@ Partial Public Class ComunicacaoOnline
                         ' Gravar_Aviso_Bloq_Extra must read exactly "True" for the matched
                         ' block's obs text to be written to the person.
                         If (minhaSESSAO.LerConfig("Gravar_Aviso_Bloq_Extra").Equals("True") And Not String.IsNullOrEmpty(obsBloqExtra)) Then
-                            objPes.GravarAvisoEmObs(availablePessoa.Rows(0).Item("id"), obsBloqExtra)
+                            objPes.GravarAvisoEmObs(dtPESSOA.Rows(0).Item("id"), obsBloqExtra)
                         End If
                     Else
                         stuAcesso.Descricao = ""
@@ -1105,7 +1105,7 @@ Partial Public Class ComunicacaoOnline
             If (RetOnline.Liberacao <> TiposRespostaOnline.Negado) And (ControleAntiPassBack <> 0) Then
                 StrSQL.Remove(0, StrSQL.Length)
                 StrSQL.Append("SELECT id FROM eventos_ACESSOS WHERE PESSOA_ID = ")
-                StrSQL.Append(availablePessoa.Rows(0).Item("id"))
+                StrSQL.Append(dtPESSOA.Rows(0).Item("id"))
                 StrSQL.Append(" AND DATA = ")
                 StrSQL.Append(objConsult.DataSQL(DataHora.Date))
                 StrSQL.Append(" AND NEGADO = ")
@@ -1152,8 +1152,8 @@ Partial Public Class ComunicacaoOnline
             'Apaga o registro/Nunca salva
             If (RetOnline.Liberacao = TiposRespostaOnline.Saida) And (stuEqp.DesativarVisitantes) And Not (stuEqp.ControlarGiro) Then
                 If (RetOnline.EhVisitante) Then
-                    If Not IsDBNull(availablePessoa.Rows(0).Item("validade_data_fim")) Then
-                        If CDate(availablePessoa.Rows(0).Item("validade_data_fim")) > Now.Date Then
+                    If Not IsDBNull(dtPESSOA.Rows(0).Item("validade_data_fim")) Then
+                        If CDate(dtPESSOA.Rows(0).Item("validade_data_fim")) > Now.Date Then
                             stuEqp.DesativarVisitantes = False
                         End If
                     Else
@@ -1161,7 +1161,7 @@ Partial Public Class ComunicacaoOnline
                     End If
 
                     If (stuEqp.DesativarVisitantes = True) Then
-                        objPes.AlterarNumero(availablePessoa.Rows(0).Item("id"), TiposNumero.NIdentificador, "")
+                        objPes.AlterarNumero(dtPESSOA.Rows(0).Item("id"), TiposNumero.NIdentificador, "")
                     End If
                 End If
             End If
@@ -1174,7 +1174,7 @@ Partial Public Class ComunicacaoOnline
             ' The flag read by the next automatic-side decision is saved here only without
             ' ControlarGiro.
             If (RetOnline.Liberacao <> TiposRespostaOnline.Negado) And (stuEqp.LadoAutomatico) And Not (stuEqp.ControlarGiro) Then
-                objPes.SalvaUltimoAcessoEntrada(availablePessoa.Rows(0).Item("id"), Not EhSaida) 'o metodo salva o contrário, por isso esta negação
+                objPes.SalvaUltimoAcessoEntrada(dtPESSOA.Rows(0).Item("id"), Not EhSaida) 'o metodo salva o contrário, por isso esta negação
             End If
 
             If ExibirDadosOnline Then
@@ -1182,24 +1182,24 @@ Partial Public Class ComunicacaoOnline
                 infoAcessoOnline.EquipamentoId = IDEquipamento
                 infoAcessoOnline.EquipamentoCodigo = stuEqp.Codigo
                 infoAcessoOnline.EquipamentoDescricao = stuEqp.Descricao
-                infoAcessoOnline.PessoaID = availablePessoa.Rows(0).Item("id")
+                infoAcessoOnline.PessoaID = dtPESSOA.Rows(0).Item("id")
 
-                If IsDBNull(availablePessoa.Rows(0).Item("n_identificador")) Then
+                If IsDBNull(dtPESSOA.Rows(0).Item("n_identificador")) Then
                     infoAcessoOnline.PessoaNIdentificador = ""
                 Else
-                    infoAcessoOnline.PessoaNIdentificador = availablePessoa.Rows(0).Item("n_identificador")
+                    infoAcessoOnline.PessoaNIdentificador = dtPESSOA.Rows(0).Item("n_identificador")
                 End If
 
-                infoAcessoOnline.PessoaNome = availablePessoa.Rows(0).Item("nome")
-                infoAcessoOnline.PessoaClassificacao = availablePessoa.Rows(0).Item("classif")
+                infoAcessoOnline.PessoaNome = dtPESSOA.Rows(0).Item("nome")
+                infoAcessoOnline.PessoaClassificacao = dtPESSOA.Rows(0).Item("classif")
 
-                If IsDBNull(availablePessoa.Rows(0).Item("rg")) Then
+                If IsDBNull(dtPESSOA.Rows(0).Item("rg")) Then
                     infoAcessoOnline.PessoaRG = ""
                 Else
-                    infoAcessoOnline.PessoaRG = availablePessoa.Rows(0).Item("rg")
+                    infoAcessoOnline.PessoaRG = dtPESSOA.Rows(0).Item("rg")
                 End If
 
-                infoAcessoOnline.PessoaFoto = objPes.AbreFoto(availablePessoa.Rows(0).Item("id"), 1)
+                infoAcessoOnline.PessoaFoto = objPes.AbreFoto(dtPESSOA.Rows(0).Item("id"), 1)
                 infoAcessoOnline.Mensagem = RetOnline.Mensagem
                 infoAcessoOnline.Resposta = RetOnline.Liberacao
 
@@ -1207,11 +1207,11 @@ Partial Public Class ComunicacaoOnline
             End If
 
             If RetOnline.Liberacao <> TiposRespostaOnline.Negado Then
-                If stCONFIGIMPRESSAO.AtivarImpressao AndAlso ValidarImpressaoFichaTreino(availablePessoa.Rows(0).Item("id"), IDEquipamento, RetOnline.Liberacao, objConsult) Then
+                If stCONFIGIMPRESSAO.AtivarImpressao AndAlso ValidarImpressaoFichaTreino(dtPESSOA.Rows(0).Item("id"), IDEquipamento, RetOnline.Liberacao, objConsult) Then
                     ' Printing runs on its own thread so the reply does not wait for it. A new
                     ' Thread is a foreground thread by default.
                     Dim imprimirTreino As Thread = New Thread(AddressOf ImprimirFichaTreino)
-                    imprimirTreino.Start(availablePessoa.Rows(0).Item("id"))
+                    imprimirTreino.Start(dtPESSOA.Rows(0).Item("id"))
                 End If
             End If
 
@@ -1228,7 +1228,7 @@ Partial Public Class ComunicacaoOnline
             End If
 
             dtNIVEL.Dispose()
-            availablePessoa.Dispose()
+            dtPESSOA.Dispose()
         Catch ex As Exception
             ' Any exception denies with a fixed two-line server-failure text, and no access is
             ' recorded for that read.
