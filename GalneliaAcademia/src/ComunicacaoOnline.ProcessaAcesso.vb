@@ -307,11 +307,11 @@ Partial Public Class ComunicacaoOnline
                             ' Uses the server clock, not DataHora.
                             If (Comum.modPUBLICO.Segundos(Now.ToString("HH:mm:ss")) >= CInt(dtNIVEL.Rows(0).Item("fechamento_rota"))) Then
                                 StrSQL.Append(" and data = " & objConsult.DataSQL(Now.Date))
-                                StrSQL.Append(" and hora >= " & CStr(dtNIVEL.Rows(0).Item("fechamento_rota").ToString))
+                                StrSQL.Append(" and hora >= " & dtNIVEL.Rows(0).Item("fechamento_rota").ToString)
                             Else
                                 StrSQL.Append(" and (data = " & objConsult.DataSQL(Now.Date))
                                 StrSQL.Append(" or (data = " & objConsult.DataSQL(Now.Date.AddDays(-1)))
-                                StrSQL.Append(" and hora >= " & CStr(dtNIVEL.Rows(0).Item("fechamento_rota").ToString))
+                                StrSQL.Append(" and hora >= " & dtNIVEL.Rows(0).Item("fechamento_rota").ToString)
                                 StrSQL.Append("))")
                             End If
                         End If
@@ -635,11 +635,11 @@ Partial Public Class ComunicacaoOnline
 
                                                 If (Comum.modPUBLICO.Segundos(Now.ToString("HH:mm:ss")) >= CInt(dtNIVEL.Rows(0).Item("fechamento_rota"))) Then
                                                     StrSQL.Append(" and data = " & objConsult.DataSQL(Now.Date))
-                                                    StrSQL.Append(" and hora >= " & CStr(dtNIVEL.Rows(0).Item("fechamento_rota").ToString))
+                                                    StrSQL.Append(" and hora >= " & dtNIVEL.Rows(0).Item("fechamento_rota").ToString)
                                                 Else
                                                     StrSQL.Append(" and (data = " & objConsult.DataSQL(Now.Date))
                                                     StrSQL.Append(" or (data = " & objConsult.DataSQL(Now.Date.AddDays(-1)))
-                                                    StrSQL.Append(" and hora >= " & CStr(dtNIVEL.Rows(0).Item("fechamento_rota").ToString))
+                                                    StrSQL.Append(" and hora >= " & dtNIVEL.Rows(0).Item("fechamento_rota").ToString)
                                                     StrSQL.Append("))")
                                                 End If
                                             End If
