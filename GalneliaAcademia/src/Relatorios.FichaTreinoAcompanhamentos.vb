@@ -140,11 +140,11 @@ Partial Public Class Relatorios
             ' prints it as a blank group header.
             If IsDBNull(Linha("tipo_treino")) Then Continue For
             Select Case CInt(Linha("tipo_treino"))
-                Case 0
+                Case FichaTreino.TipoTreino.PreTreino
                     Linha("tipo_treino_descricao") = minhaSESSAO.TraduzPalavra("Pré-treino", False, False)
-                Case 1
+                Case FichaTreino.TipoTreino.Treino
                     Linha("tipo_treino_descricao") = minhaSESSAO.TraduzPalavra("Treino", False, False)
-                Case 2
+                Case FichaTreino.TipoTreino.PosTreino
                     Linha("tipo_treino_descricao") = minhaSESSAO.TraduzPalavra("Pós-treino", False, False)
             End Select
         Next

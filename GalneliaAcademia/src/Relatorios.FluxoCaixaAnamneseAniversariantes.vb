@@ -276,17 +276,17 @@ Partial Public Class Relatorios
                 End If
 
                 Select Case CInt(dr("tipo_campo"))
-                    Case 0
+                    Case FichaAnamnese.TipoCampo.TextBox
                         If dr("alternativa") Is DBNull.Value Then
                             resposta.Append(Alternativas)
                         Else
                             resposta.Append(String.Format("{0}     {1}", dr("alternativa").ToString, Alternativas))
                         End If
-                    Case 1 'Caixa de Seleção
+                    Case FichaAnamnese.TipoCampo.CheckBox 'Caixa de Seleção
                         ' Only the exact stored string "True" marks the box. Any other answer,
                         ' including an empty one, shows it unchecked.
                         resposta.Append(String.Format("[{0}] {1}", IIf(Alternativas.Equals("True"), "X", " "), dr("alternativa").ToString))
-                    Case 2 'Radio Buttom
+                    Case FichaAnamnese.TipoCampo.OptionBox 'Radio Buttom
                         resposta.Append(String.Format("({0}) {1}", IIf(Alternativas.Equals("True"), "X", " "), dr("alternativa").ToString))
                 End Select
 
