@@ -1855,7 +1855,7 @@ FIM_ROTINA:
                 nivel = 0
 
                 Select Case CByte(dtPES.Rows(ii).Item("estado"))
-                    Case 0
+                    Case TipoEstadoPessoa.Ativo
                         If CInt(dtPES.Rows(ii).Item("horario_id")) = 1 Then
                             'Neutro
                             jj = Comum.modPUBLICO.RetornaNivelIDPorPessoaEquipamento(dtPES.Rows(ii).Item("id"), stEQUIP.ID, minhaSESSAO)
@@ -1872,10 +1872,10 @@ FIM_ROTINA:
                             nivel = dtPES.Rows(ii).Item("horario_id")
                         End If
 
-                    Case 2
+                    Case TipoEstadoPessoa.Livre
                         nivel = 999 'LIBERADO
 
-                    Case 1
+                    Case TipoEstadoPessoa.Bloqueado
                         nivel = 998 'BLOQUEADO
 
                     Case Else

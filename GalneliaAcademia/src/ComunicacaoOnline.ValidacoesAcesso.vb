@@ -153,9 +153,9 @@ Partial Public Class ComunicacaoOnline
                     ' A null or zero limite_acessos means no limit for this item.
                     If CompEquipamento AndAlso Not IsDBNull(dtITENS.Rows(j).Item("limite_acessos")) AndAlso CInt(dtITENS.Rows(j).Item("limite_acessos")) <> 0 Then
                         Select Case CInt(dtITENS.Rows(j).Item("tipo_limite"))
-                            Case 0 'Diário
+                            Case TipoLimiteItemHorario.Diario 'Diário
                                 xSQL = "SELECT count(id) FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and data = " & xQUERY.DataSQL(DataHora.Date) & " and hora >= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes
-                            Case 1 'Semanal
+                            Case TipoLimiteItemHorario.Semanal 'Semanal
                                 ' Weeks start on Monday. A Wednesday (Weekday 4) goes back 2
                                 ' days, and a Sunday (Weekday 1) goes back 6 days, to the same
                                 ' Monday.
@@ -166,12 +166,12 @@ Partial Public Class ComunicacaoOnline
                                 End If
 
                                 xSQL = "SELECT count(id) FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and (data BETWEEN " & xQUERY.DataSQL(DataJusta.Date) & " AND " & xQUERY.DataSQL(DataHora.Date) & ")" & " and hora >= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes
-                            Case 2 'Mensal
+                            Case TipoLimiteItemHorario.Mensal 'Mensal
                                 ' First day of the month: on day 17 this goes back 16 days.
                                 DataJusta = DataHora.Date.AddDays(-1 * DataHora.Day + 1)
                                 xSQL = "SELECT count(id) FROM eventos_acessos where confirmado = " & xQUERY.BooleanSQL(True) & " AND negado = " & xQUERY.BooleanSQL(False) & " and pessoa_id = " & IDPessoa & " and (data BETWEEN " & xQUERY.DataSQL(DataJusta.Date) & " AND " & xQUERY.DataSQL(DataHora.Date) & ")" & " and hora >= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("inicio")) & " and hora <= " & Comum.modPUBLICO.Segundos(dtITENS.Rows(j).Item("fim")) & xLigacoes
 
-                            Case 3 'Por dia
+                            Case TipoLimiteItemHorario.PorDiaSemana 'Por dia
                                 xSQL = ""
                                 If Weekday(DataHora, FirstDayOfWeek.Sunday) = 1 Then
                                     DataJusta = DataHora.Date.AddDays(-6)
