@@ -344,14 +344,14 @@ Partial Public Class frmACESSOPESSOAL
 
             ' 255 stands for all readers because 0 is already taken by "Não informado". The id
             ' column is Byte, so values stay within 0 to 255.
-            dtPERIFERICOS.Rows.Add(CByte(255), DLLSessao.TraduzPalavra("Todos", False, False))
-            dtPERIFERICOS.Rows.Add(CByte(0), "(" & DLLSessao.TraduzPalavra("Não informado", False, False) & ")")
-            dtPERIFERICOS.Rows.Add(CByte(1), DLLSessao.TraduzPalavra("Teclado", False, False))
-            dtPERIFERICOS.Rows.Add(CByte(2), DLLSessao.TraduzPalavra("Barras", False, False))
-            dtPERIFERICOS.Rows.Add(CByte(3), DLLSessao.TraduzPalavra("Proximidade", False, False))
-            dtPERIFERICOS.Rows.Add(CByte(4), DLLSessao.TraduzPalavra("Mifare", False, False))
-            dtPERIFERICOS.Rows.Add(CByte(5), DLLSessao.TraduzPalavra("Biometria", False, False))
-            dtPERIFERICOS.Rows.Add(CByte(6), DLLSessao.TraduzPalavra("Outros", False, False))
+            dtPERIFERICOS.Rows.Add(CByte(TiposPerifericos.Todos), DLLSessao.TraduzPalavra("Todos", False, False))
+            dtPERIFERICOS.Rows.Add(CByte(TiposPerifericos.NaoInformado), "(" & DLLSessao.TraduzPalavra("Não informado", False, False) & ")")
+            dtPERIFERICOS.Rows.Add(CByte(TiposPerifericos.Teclado), DLLSessao.TraduzPalavra("Teclado", False, False))
+            dtPERIFERICOS.Rows.Add(CByte(TiposPerifericos.Barras), DLLSessao.TraduzPalavra("Barras", False, False))
+            dtPERIFERICOS.Rows.Add(CByte(TiposPerifericos.Proximidade), DLLSessao.TraduzPalavra("Proximidade", False, False))
+            dtPERIFERICOS.Rows.Add(CByte(TiposPerifericos.Mifare), DLLSessao.TraduzPalavra("Mifare", False, False))
+            dtPERIFERICOS.Rows.Add(CByte(TiposPerifericos.Biometria), DLLSessao.TraduzPalavra("Biometria", False, False))
+            dtPERIFERICOS.Rows.Add(CByte(TiposPerifericos.Outros), DLLSessao.TraduzPalavra("Outros", False, False))
 
             .DataSource = dtPERIFERICOS
             .DisplayMember = "descricao"

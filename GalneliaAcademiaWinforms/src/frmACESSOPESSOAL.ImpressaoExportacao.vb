@@ -56,13 +56,13 @@ Partial Public Class frmACESSOPESSOAL
 
         ' Only periférico values 0 to 6 are named in the subtitle; any other value adds no text.
         Select Case CByte(Me.cboPERIFERICO.SelectedValue)
-            Case 0 : sbSUBTITULO.Append(" - Periférico: (Não informado)")
-            Case 1 : sbSUBTITULO.Append(" - Periférico: Teclado")
-            Case 2 : sbSUBTITULO.Append(" - Periférico: Barras")
-            Case 3 : sbSUBTITULO.Append(" - Periférico: Proximidade")
-            Case 4 : sbSUBTITULO.Append(" - Periférico: Mifare")
-            Case 5 : sbSUBTITULO.Append(" - Periférico: Biometria")
-            Case 6 : sbSUBTITULO.Append(" - Periférico: Outros")
+            Case TiposPerifericos.NaoInformado : sbSUBTITULO.Append(" - Periférico: (Não informado)")
+            Case TiposPerifericos.Teclado : sbSUBTITULO.Append(" - Periférico: Teclado")
+            Case TiposPerifericos.Barras : sbSUBTITULO.Append(" - Periférico: Barras")
+            Case TiposPerifericos.Proximidade : sbSUBTITULO.Append(" - Periférico: Proximidade")
+            Case TiposPerifericos.Mifare : sbSUBTITULO.Append(" - Periférico: Mifare")
+            Case TiposPerifericos.Biometria : sbSUBTITULO.Append(" - Periférico: Biometria")
+            Case TiposPerifericos.Outros : sbSUBTITULO.Append(" - Periférico: Outros")
         End Select
 
         ' Index 0 counts as no selection for these filters and is left out of the subtitle.
