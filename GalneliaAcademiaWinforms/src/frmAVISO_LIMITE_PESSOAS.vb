@@ -6,7 +6,7 @@ Public Class frmAVISO_LIMITE_PESSOAS
         Me.Close()
     End Sub
 
-    Private Sub frmAVISO_ERRO_BACKUP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAVISO_LIMITE_PESSOAS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The whole screen is translated before lblFrase is set from separately translated pieces.
         AjustaTela()

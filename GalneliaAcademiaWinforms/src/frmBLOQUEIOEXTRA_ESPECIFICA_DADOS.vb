@@ -83,11 +83,11 @@ Public Class frmBLOQUEIOEXTRA_ESPECIFICA_DADOS
 
     End Sub
 
-    Private Sub frmBLOQUEIOEXTRA_ESPECIFICA_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmBLOQUEIOEXTRA_ESPECIFICA_DADOS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         GC.Collect()
     End Sub
 
-    Private Sub frmBLOQUEIOEXTRA_ESPECIFICA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBLOQUEIOEXTRA_ESPECIFICA_DADOS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Ajusta_tela()
         EncheCombos()
     End Sub

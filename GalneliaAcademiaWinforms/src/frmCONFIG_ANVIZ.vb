@@ -50,7 +50,7 @@ Public Class frmCONFIG_ANVIZ
 #End Region
 
 #Region "GERAL"
-    Private Sub frmCONFIG_PROVEU_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCONFIG_ANVIZ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AjustaTela()
     End Sub
 

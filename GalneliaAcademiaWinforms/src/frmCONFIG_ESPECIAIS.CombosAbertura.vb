@@ -289,7 +289,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         Me.objH7X = Nothing
     End Sub
 
-    Private Sub frmRECEPCAO_CONFIG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCONFIG_ESPECIAIS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Posiciona painéis
         Me.pnlPASTAS_SISTEMA.Location = New Point(168, 12)

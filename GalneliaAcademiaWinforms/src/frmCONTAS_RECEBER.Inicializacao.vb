@@ -14,7 +14,7 @@ Imports Galnelia.Academia.Diarias
 Partial Public Class frmCONTAS_RECEBER
    Inherits System.Windows.Forms.Form
 
-   Private Sub frmACESSOPESSOAL_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+   Private Sub frmCONTAS_RECEBER_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
       mskDATA_INI.Focus()
    End Sub
 
