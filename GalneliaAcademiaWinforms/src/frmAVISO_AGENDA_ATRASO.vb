@@ -39,7 +39,7 @@ Public Class frmAVISO_AGENDA_ATRASO
         Me.Close()
     End Sub
 
-    Private Sub btnIMPRIMIR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAGENDA.Click
+    Private Sub btnAGENDA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAGENDA.Click
         Dim form_agenda As New frmAGENDA
         form_agenda.ListarAtrasados = True
         Abre_Form(form_agenda)

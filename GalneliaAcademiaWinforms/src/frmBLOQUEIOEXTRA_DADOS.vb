@@ -31,7 +31,7 @@ Public Class frmBLOQUEIOEXTRA_DADOS
         tela = Nothing
     End Sub
 
-    Private Sub btnDESMARCAR_Click(sender As System.Object, e As System.EventArgs) Handles btnREMOVER.Click
+    Private Sub btnREMOVER_Click(sender As System.Object, e As System.EventArgs) Handles btnREMOVER.Click
         If dgvGRADE.CurrentRow IsNot Nothing Then
             dgvGRADE.Rows.Remove(dgvGRADE.CurrentRow)
         End If

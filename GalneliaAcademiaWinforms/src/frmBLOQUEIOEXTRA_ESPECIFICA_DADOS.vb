@@ -406,7 +406,7 @@ Public Class frmBLOQUEIOEXTRA_ESPECIFICA_DADOS
         mc.Tag = "fim"
     End Sub
 
-    Private Sub lnkEQUIPAMENTOS_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkEQUIPAMENTOS.LinkClicked
+    Private Sub lnkEQUIPAMENTOS_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkEQUIPAMENTOS.LinkClicked
         pnlCOLETORES.BringToFront()
         pnlCOLETORES.Visible = True
     End Sub

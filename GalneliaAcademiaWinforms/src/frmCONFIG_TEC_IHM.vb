@@ -559,11 +559,11 @@ Public Class frmCONFIG_TEC_IHM
         _alterou = True
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMODELO_FECHADURA.SelectedIndexChanged
+    Private Sub cboMODELO_FECHADURA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMODELO_FECHADURA.SelectedIndexChanged
         _alterou = True
     End Sub
 
-    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTEMPO_FECHADURA_ABERTA.ValueChanged
+    Private Sub nudTEMPO_FECHADURA_ABERTA_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudTEMPO_FECHADURA_ABERTA.ValueChanged
         _alterou = True
     End Sub
 
