@@ -122,7 +122,7 @@ Partial Public Class frmACESSOPESSOAL
                     cboFILTRO5.SelectedIndex > 0
 
         'conta quantas pessoas existem que sejam usuarios de acesso
-        vDataTable = vConsultas.RetornaTabela("select count(id) c from pessoas where estado <> " & (3).ToString, 0, False)
+        vDataTable = vConsultas.RetornaTabela("select count(id) c from pessoas where estado <> " & CInt(TipoEstadoPessoa.Desligado).ToString, 0, False)
         ' With 600 or fewer people (estado other than 3) the list is always loaded. Above that, it
         ' is loaded only when a filter is chosen, so a large list is never filled unfiltered. An
         ' empty count result does not force loading.
@@ -138,7 +138,7 @@ Partial Public Class frmACESSOPESSOAL
             iID_ATUAL = cboNOME.SelectedValue
 
             sComandoSQL.Append("Select id,nome from pessoas where estado <> ")
-            sComandoSQL.Append((3).ToString)
+            sComandoSQL.Append(CInt(TipoEstadoPessoa.Desligado).ToString)
 
             objUsuarios = New Comum.Usuarios(DLLSessao)
 

@@ -332,7 +332,7 @@ Partial Public Class frmAGENDA
 
         ' People with estado 3 are left out. With more than 600 people, or if the count returns
         ' nothing, the combo is not filled and the person must be picked with the search button.
-        DTP = DLLC.RetornaTabela("select count(id) c from pessoas where estado <> " & 3.ToString, 0, False)
+        DTP = DLLC.RetornaTabela("select count(id) c from pessoas where estado <> " & CInt(TipoEstadoPessoa.Desligado).ToString, 0, False)
 
         If DTP.Rows.Count = 0 OrElse CInt(DTP.Rows(0).Item(0)) > 600 Then
             buscar = False
@@ -346,7 +346,7 @@ Partial Public Class frmAGENDA
             Dim STR As System.Text.StringBuilder
 
             STR = New System.Text.StringBuilder("select id, nome from pessoas where estado <> ")
-            STR.Append(3.ToString())
+            STR.Append(CInt(TipoEstadoPessoa.Desligado).ToString())
             STR.Append(" order by nome")
 
             dtPESSOAS = DLLC.RetornaTabela(STR.ToString(), 0, False)

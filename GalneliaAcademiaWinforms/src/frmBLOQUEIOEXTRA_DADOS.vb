@@ -394,7 +394,7 @@ Public Class frmBLOQUEIOEXTRA_DADOS
         ' The filter is appended after the WHERE conditions, so it must start with "and". Persons
         ' whose estado is 3 are never listed.
         Dim tabela As DataTable = consulta.RetornaTabela("Select pessoas.id, pessoas.n_identificador, pessoas.nome ,classificacoes.descricao " _
-                                                         & "from pessoas, classificacoes where pessoas.classificacao_id =  classificacoes.id and pessoas.estado <> " & (3).ToString _
+                                                         & "from pessoas, classificacoes where pessoas.classificacao_id =  classificacoes.id and pessoas.estado <> " & CInt(TipoEstadoPessoa.Desligado).ToString _
                                                          & " " & filtro & " order by pessoas.nome", 0, False)
 
         Dim Keys(0) As DataColumn

@@ -255,7 +255,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
 
             ' Horario and nivel are read from the combos only when Estado equals 0 and an item is
             ' selected; otherwise both are saved as 1.
-            If mPadrao.Estado = 0 Then
+            If mPadrao.Estado = Comum.TipoEstadoPessoa.Ativo Then
                 If cboHORARIO.SelectedIndex <> -1 Then mIDHorario = CInt(cboHORARIO.SelectedValue)
                 If cboNIVEL.SelectedIndex <> -1 Then mIDNivel = CInt(cboNIVEL.SelectedValue)
             End If

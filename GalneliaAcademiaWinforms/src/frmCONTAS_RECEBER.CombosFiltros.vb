@@ -377,7 +377,7 @@ Partial Public Class frmCONTAS_RECEBER
 
         End If
 
-        CodigoEstado = 3
+        CodigoEstado = Galnelia.Comum.TipoEstadoPessoa.Desligado
         dt = outConsultas.RetornaTabela("select count(id) c from pessoas where estado <> " & CodigoEstado.ToString, 0, False)
         If Not (dt.Rows.Count = 0 OrElse CInt(dt.Rows(0)(0)) > 600) Then
             ListaPreenchida = True
@@ -395,7 +395,7 @@ Partial Public Class frmCONTAS_RECEBER
             NomeSelecionado = CInt(cboNOME.SelectedValue)
 
             objSQL.Append("select id, nome from pessoas where estado <> ")
-            CodigoEstado = 3
+            CodigoEstado = Galnelia.Comum.TipoEstadoPessoa.Desligado
             objSQL.Append(CodigoEstado.ToString)
 
             If cboCLASSIF.SelectedIndex <> 0 Then
