@@ -273,15 +273,15 @@ Partial Public Class frmAGENDA
         lblATRASO_NUM.Text = "0"
         lblTOTAL_NUM.Text = "0"
 
-        Dim Zxy As DataRow
+        Dim linha As DataRow
 
-        For Each Zxy In xDT.Rows
-            If Zxy("concluido") Is DBNull.Value Then
+        For Each linha In xDT.Rows
+            If linha("concluido") Is DBNull.Value Then
                 Dim ATRASO As Integer
 
                 ' In VB, And binds tighter than Or, so this reads: before today, or (today and
                 ' earlier than now). An item due in the current minute is not counted as overdue.
-                If CDate(Zxy("data")) < Now.Date Or CDate(Zxy("data")) = Now.Date And CInt(Zxy("hora")) < Minutos(Now.Hour.ToString("00") & ":" & Now.Minute.ToString("00")) Then
+                If CDate(linha("data")) < Now.Date Or CDate(linha("data")) = Now.Date And CInt(linha("hora")) < Minutos(Now.Hour.ToString("00") & ":" & Now.Minute.ToString("00")) Then
                     ATRASO = 1
                 Else
                     ATRASO = 0
