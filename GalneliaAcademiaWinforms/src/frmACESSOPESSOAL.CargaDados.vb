@@ -208,9 +208,8 @@ Partial Public Class frmACESSOPESSOAL
 
     Private Sub Enche_combos()
 
-        Dim strFILTRO As String
         Dim strTEXTO As String
-        Dim i, intFILTRO As Integer
+        Dim i As Integer
         Dim dt As DataTable
         Dim dr As DataRow
 

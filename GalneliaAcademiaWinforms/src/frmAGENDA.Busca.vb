@@ -93,8 +93,6 @@ Partial Public Class frmAGENDA
 
         cmdSQL.Append("select agenda.* from agenda ")
 
-        Dim jwhere As Boolean = True
-
         If (cboEMPRESA.SelectedIndex > 0) Or _
             (cboCLASSIF.SelectedIndex > 0) Or _
             (cboFILTRO1.SelectedIndex > 0) Or _
@@ -111,7 +109,6 @@ Partial Public Class frmAGENDA
             ' The join conditions open the where clause, so every filter after them starts with "
             ' and ".
             StrWhere.Append("where ap.pessoa_id = p.id and ap.agenda_id = agenda.id ")
-            jwhere = False
 
             If cboFILTRO1.SelectedIndex > 0 Then
                 StrWhere.Append(" and ")

@@ -67,7 +67,6 @@ Partial Public Class frmCONFIG_ESPECIAIS
     Private Sub cboTIPO_MSG_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTIPO_MSG.SelectedIndexChanged
         ' An empty combo is skipped; otherwise the selected value is used as the config key.
         If cboTIPO_MSG.Items.Count > 0 Then
-            Dim mscg = DLLSessao.LerConfig(cboTIPO_MSG.SelectedValue.ToString)
             txtMENSAGEM.Text = DLLSessao.LerConfig(cboTIPO_MSG.SelectedValue.ToString)
         End If
     End Sub
