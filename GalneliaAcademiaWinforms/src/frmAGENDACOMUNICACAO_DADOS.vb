@@ -43,7 +43,7 @@ Public Class frmAGENDACOMUNICACAO_DADOS
             chkRECEBER.Checked = xDADOS.ReceberRegistros
             chkENVIAR_DIGITAIS.Checked = xDADOS.EnviarDigitais
             ' Any nonzero type loads as "send only new or changed".
-            If xDADOS.TipoEnvioDigital = 0 Then
+            If xDADOS.TipoEnvioDigital = Galnelia.Comum.AgendaComunicacao.stuAGENDACOM.TipoTransferenciaDigital.APAGAR_TODAS_E_ENVIAR_TODAS Then
                 optENV_DIG_TODAS.Checked = True
             Else
                 optENV_DIG_NOVAS.Checked = True
