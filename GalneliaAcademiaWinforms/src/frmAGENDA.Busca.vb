@@ -153,7 +153,7 @@ Partial Public Class frmAGENDA
             End If
         End If
 
-        If CInt(cboSTATUS_AGENDA.SelectedValue) <> 0 Then
+        If CInt(cboSTATUS_AGENDA.SelectedValue) <> StatusAgenda.Todas Then
             If StrWhere.Length = 0 Then
                 StrWhere.Append(" where ")
             Else

@@ -152,14 +152,14 @@ Partial Public Class frmAGENDA
         DT.Columns.Add("nome", GetType(String))
         ' The status ids 0 to 3 are the values read back through SelectedValue, so their order and
         ' numbers matter more than the translated text.
-        DT.Rows.Add(0, DLLSessao.TraduzPalavra("Todas", False, False))
-        DT.Rows.Add(1, DLLSessao.TraduzPalavra("A vencer", False, False))
-        DT.Rows.Add(2, DLLSessao.TraduzPalavra("Atrasadas", False, False))
-        DT.Rows.Add(3, DLLSessao.TraduzPalavra("Concluídas", False, False))
+        DT.Rows.Add(CInt(StatusAgenda.Todas), DLLSessao.TraduzPalavra("Todas", False, False))
+        DT.Rows.Add(CInt(StatusAgenda.AVencer), DLLSessao.TraduzPalavra("A vencer", False, False))
+        DT.Rows.Add(CInt(StatusAgenda.EmAtraso), DLLSessao.TraduzPalavra("Atrasadas", False, False))
+        DT.Rows.Add(CInt(StatusAgenda.Concluido), DLLSessao.TraduzPalavra("Concluídas", False, False))
         cboSTATUS_AGENDA.DataSource = DT
         cboSTATUS_AGENDA.DisplayMember = "nome"
         cboSTATUS_AGENDA.ValueMember = "id"
-        cboSTATUS_AGENDA.SelectedValue = 0
+        cboSTATUS_AGENDA.SelectedValue = CInt(StatusAgenda.Todas)
 
         ' The filter table is queried only when its label is configured. Otherwise the combo stays
         ' unbound and hidden.
