@@ -13,14 +13,14 @@ Partial Public Class frmCONFIG_COMMBOX
         mID_EQUIP = IDEquipamento
 
         Dim StrCfg As String
-        Dim ct As New Galnelia.Comum.EquipamentosEspeciais(DLLSessao)
-        StrCfg = ct.RetornaConfig(IDEquipamento)
-        Dim mCFG2 As Galnelia.Comum.CommboxMIO
+        Dim oEQUIP_ESPECIAIS As New Galnelia.Comum.EquipamentosEspeciais(DLLSessao)
+        StrCfg = oEQUIP_ESPECIAIS.RetornaConfig(IDEquipamento)
+        Dim oCommbox As Galnelia.Comum.CommboxMIO
         Dim mCFG As Galnelia.Comum.CommboxMIO.stuConfiguracoes
-        mCFG2 = New Galnelia.Comum.CommboxMIO
+        oCommbox = New Galnelia.Comum.CommboxMIO
         ' The struct's numbers are used directly as list positions below, so the item order in
         ' each cboESTADOnn and in cboModelo must match the stored numbering.
-        mCFG = mCFG2.RetornaEstruturaConfig(StrCfg)
+        mCFG = oCommbox.RetornaEstruturaConfig(StrCfg)
 
         'Estados Normais
         cboESTADO01.SelectedIndex = mCFG.Sensor1_EstadoNormal
