@@ -429,10 +429,10 @@ Partial Public Class frmESTATISTICAS
         End If
     End Sub
 
-    Private Sub frmACESSOCOLETOR_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmESTATISTICAS_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         mskDATA_INI.Focus()
     End Sub
-    Private Sub frmACESSOEQUIP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmESTATISTICAS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Cursor.Current = Cursors.WaitCursor
 
         ' Ajusta_Tela must run first, because Enche_combos only loads the filters whose labels it

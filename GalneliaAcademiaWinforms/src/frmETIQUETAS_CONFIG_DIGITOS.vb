@@ -13,11 +13,11 @@ Public Class frmETIQUETAS_CONFIG_DIGITOS
         Me.DigitosAtual = d
     End Sub
 
-    Private Sub frmCONFIG_ETIQUETA_DIGITOS_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmETIQUETAS_CONFIG_DIGITOS_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.txtDIGITOS.Focus()
     End Sub
 
-    Private Sub frmCONFIG_ETIQUETA_DIGITOS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmETIQUETAS_CONFIG_DIGITOS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DLLSessao.TraduzTela(Me, Nothing, False, False)
         Me.txtDIGITOS.Text = Me.DigitosAtual.ToString()
     End Sub

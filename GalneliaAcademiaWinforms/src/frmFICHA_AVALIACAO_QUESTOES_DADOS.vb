@@ -31,15 +31,15 @@ Public Class frmFICHA_AVALIACAO_QUESTOES_DADOS
 
     End Sub
 
-    Private Sub frmFICHA_ANAMNESE_QUESTOES_DADOS_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmFICHA_AVALIACAO_QUESTOES_DADOS_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         GC.Collect()
     End Sub
 
-    Private Sub frmFICHA_ANAMNESE_QUESTOES_DADOS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFICHA_AVALIACAO_QUESTOES_DADOS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.AjustaTela()
     End Sub
 
-    Private Sub frmFICHA_ANAMNESE_QUESTOES_DADOS_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmFICHA_AVALIACAO_QUESTOES_DADOS_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Focus is set again here because a control can only take focus once the form is visible.
         txtDESCRICAO.Focus()
     End Sub

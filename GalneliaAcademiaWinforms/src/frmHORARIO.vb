@@ -1,9 +1,9 @@
 Public Class frmHORARIO
-    Private Sub frmFERIADO_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmHORARIO_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         GC.Collect()
     End Sub
 
-    Private Sub frmFERIADO_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmHORARIO_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
         Ajusta_Tela()
         Atualiza_Grade()

@@ -69,11 +69,11 @@ Public Class frmLIBERACAOEXTRA_ESPECIFICA_DADOS
 
     End Sub
 
-    Private Sub frmLIBERACAOEXTRA_ESPECIFICA_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmLIBERACAOEXTRA_ESPECIFICA_DADOS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         GC.Collect()
     End Sub
 
-    Private Sub frmLIBERACAOEXTRA_ESPECIFICA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLIBERACAOEXTRA_ESPECIFICA_DADOS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Ajusta_tela()
         EncheCombos()
     End Sub
