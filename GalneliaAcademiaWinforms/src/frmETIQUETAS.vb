@@ -196,7 +196,7 @@ Partial Public Class frmETIQUETAS
         End If
     End Sub
 
-    Private Sub optEMPRESA_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optTURMA.CheckedChanged
+    Private Sub optTURMA_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles optTURMA.CheckedChanged
         If optTURMA.Checked Then
             btnBUSCA.Enabled = False
             btnPESSOA_LIMPAR.Enabled = False

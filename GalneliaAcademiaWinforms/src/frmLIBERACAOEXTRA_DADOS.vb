@@ -35,7 +35,7 @@ Public Class frmLIBERACAOEXTRA_DADOS
 
     End Sub
 
-    Private Sub btnDESMARCAR_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnREMOVER.Click
+    Private Sub btnREMOVER_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnREMOVER.Click
         If Not dgvGRADE.CurrentRow Is Nothing Then
             dgvGRADE.Rows.Remove(dgvGRADE.CurrentRow)
         End If
