@@ -450,9 +450,8 @@ fim:
         End If
     End Sub
     Private Sub ProcessaApagarEquip()
-        Dim indice, erro, i As Integer
+        Dim indice, i As Integer
         Dim listaIDS As New List(Of String)
-        Dim listaVLR As String()
         Dim retApi As Galnelia.Comum.stuRESPOSTA_OFFLINE
         Dim dtLISTA_EQUIP As DataTableListaDigitais
 
