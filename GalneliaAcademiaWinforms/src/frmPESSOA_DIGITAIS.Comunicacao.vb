@@ -231,7 +231,6 @@ Partial Public Class frmPESSOA_DIGITAIS
 
         'Essa solução não foi muito legal, mas foi a mais fácil encontrada.
         'Caso determine que deve ser mandado para todos ao invés de utilizar o .IncludeAll, tive que passar uma por uma.
-        'Issue 7864
         If todosEquip Then
             ' Every real equipment from index 2 onward is added by ID. This branch and the level
             ' branch never both add, so no ID is listed twice.

@@ -224,7 +224,7 @@ Partial Public Class frmPRINCIPAL
             personalizado = True
         End If
 
-        'Adicionar o nome dos campos nos menu Tela de pessoas (SC-3996)
+        'Adicionar o nome dos campos nos menu Tela de pessoas
         DLLSessao.TraduzTela(Me, Nothing, False, False)
 
         mnu2REL_NUMEROS_PROVISORIOS.Text = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NProvisorio", "Números Provisórios")
