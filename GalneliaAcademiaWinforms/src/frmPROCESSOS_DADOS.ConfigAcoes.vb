@@ -27,7 +27,7 @@ Partial Public Class frmPROCESSOS_DADOS
                 ' Only links still present in the document are followed.
                 If dgmFLUXOGRAMA.Document.Elements.Contains(reta) Then
                     'Se o sourceconnector for igual ao bloco passado, adicionar o targetConnector pois se trata do próximo item
-                    If CType(CType(reta, Dalssoft.DiagramNet.BaseLinkElement).Connector1.ParentElement.Connectors(0), Dalssoft.DiagramNet.RectangleElement).Label.Text = CType(element.Connectors(0), Dalssoft.DiagramNet.RectangleElement).Label.Text Then
+                    If CType(reta.Connector1.ParentElement.Connectors(0), Dalssoft.DiagramNet.RectangleElement).Label.Text = CType(element.Connectors(0), Dalssoft.DiagramNet.RectangleElement).Label.Text Then
                         lstBloco.Add(reta.Connector2.ParentElement)
                     Else
                         lstBloco.Add(reta.Connector1.ParentElement)
@@ -64,9 +64,9 @@ Partial Public Class frmPROCESSOS_DADOS
         If lstBloco.Count = iniciaEm And lstBloco.Count <> 0 Then
             ' An ellipse's label is recorded but not recursed into, which is what ends the walk.
             If TypeOf lstBloco(existeReta) Is Dalssoft.DiagramNet.ElipseNode Then
-                lstOrdem.Add(CType(CType(lstBloco(existeReta), Dalssoft.DiagramNet.NodeElement).Connectors(0), Dalssoft.DiagramNet.RectangleElement).Label.Text)
+                lstOrdem.Add(CType(lstBloco(existeReta).Connectors(0), Dalssoft.DiagramNet.RectangleElement).Label.Text)
             ElseIf TypeOf lstBloco(existeReta) Is Dalssoft.DiagramNet.RectangleNode Then
-                lstOrdem.Add(CType(CType(lstBloco(existeReta), Dalssoft.DiagramNet.NodeElement).Connectors(0), Dalssoft.DiagramNet.RectangleElement).Label.Text)
+                lstOrdem.Add(CType(lstBloco(existeReta).Connectors(0), Dalssoft.DiagramNet.RectangleElement).Label.Text)
                 ProcuraOrdem(lstBloco(existeReta))
             End If
         Else

@@ -525,7 +525,7 @@ Partial Public Class frmPROCESSOS_DADOS
                 Else
                     ' A wait step's config is a plain number saved as text, while every other type
                     ' is serialized by RetornaStringConfig.
-                    If CType(objRect.Label.Text, String) <> palavra_aguardar_segundos Then
+                    If objRect.Label.Text <> palavra_aguardar_segundos Then
                         stuItem.Config = objPRc.RetornaStringConfig(lstConfigs(intIndice).EstruturaConfig)
                     Else
                         stuItem.Config = lstConfigs(intIndice).EstruturaConfig.ToString
@@ -534,7 +534,7 @@ Partial Public Class frmPROCESSOS_DADOS
 
                 ' The step type comes only from the label text, so a label must equal one of the
                 ' palavra_ words exactly.
-                Select Case CType(objRect.Label.Text, String)
+                Select Case objRect.Label.Text
                     Case palavra_acionar_rele
                         stuItem.Tipo = Processos.TiposAcoes.AcionarRele
                     Case palavra_aguardar_segundos
