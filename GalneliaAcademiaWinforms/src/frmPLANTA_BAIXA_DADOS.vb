@@ -122,7 +122,7 @@ Public Class frmPLANTA_BAIXA_DADOS
 
             liITENS = objPLANTA.RetornaItensPlantaBaixa(dadosPLANTA.ID)
             For cont = 0 To liITENS.Length - 1
-                If liITENS(cont).Tipo = 0 Then
+                If liITENS(cont).Tipo = Comum.PlantasBaixas.TipoItemPlantaBaixa.EquipamentoAcesso Then
                     AdicionaEquipamento(liITENS(cont).Localizacao)
                     ' AdicionaEquipamento appends, so the new entry is always the last one.
                     Dim i As Integer = liEQUIPS.Length - 1
@@ -133,7 +133,7 @@ Public Class frmPLANTA_BAIXA_DADOS
                     Else
                         liEQUIPS(i).controle.BackgroundImage = My.Resources.iEQUIPS
                     End If
-                ElseIf liITENS(cont).Tipo = 1 Then
+                ElseIf liITENS(cont).Tipo = Comum.PlantasBaixas.TipoItemPlantaBaixa.Camera Then
                     AdicionaCamera(liITENS(cont).Localizacao)
                     Dim i As Integer = liCAMERAS.Length - 1
                     liCAMERAS(i).config = objPLANTA.RetornaConfigCamera(liITENS(cont).Config)
