@@ -59,10 +59,10 @@ Partial Public Class frmPESSOA_DIGITAIS
     ''' </summary>
     Private Sub frmPESSOA_DIGITAIS_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Me.pnlDIGITAL.Visible = True Then
-            MsgBox(DLLSessao.TraduzPalavra("Você deve terminar a tarefa atual antes de fechar a janela"), 48)
+            MsgBox(DLLSessao.TraduzPalavra("Você deve terminar a tarefa atual antes de fechar a janela"), MsgBoxStyle.Exclamation)
             e.Cancel = True
         ElseIf Me.pnlPROCESSANDO.Visible And Me.btnCANCELAR.Enabled = True Then
-            MsgBox(DLLSessao.TraduzPalavra("Você deve terminar a tarefa atual antes de fechar a janela"), 48)
+            MsgBox(DLLSessao.TraduzPalavra("Você deve terminar a tarefa atual antes de fechar a janela"), MsgBoxStyle.Exclamation)
             e.Cancel = True
         Else
 
@@ -321,7 +321,7 @@ Partial Public Class frmPESSOA_DIGITAIS
         ' A new enrollment is refused while the capture panel is still open.
         If Me.pnlDIGITAL.Visible = True Then
 
-            MsgBox(DLLSessao.TraduzPalavra("Você deve terminar a tarefa atual antes de incluir uma nova digital"), 48)
+            MsgBox(DLLSessao.TraduzPalavra("Você deve terminar a tarefa atual antes de incluir uma nova digital"), MsgBoxStyle.Exclamation)
 
         Else
 
