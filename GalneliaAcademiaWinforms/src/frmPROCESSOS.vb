@@ -98,12 +98,12 @@ Public Class frmPROCESSOS
                 ' Result codes from ExcluirProcesso: 3 to 10 each name a kind of linked record
                 ' that blocks the delete. Any other value leaves msg empty, and the loop goes on
                 ' to the next row.
-                If resultadoExclusao = 4 Then
+                If resultadoExclusao = Academia.Processos.ResultadoExclusaoProcessos.RegistroEmEquipamentos Then
                     msg = "Não foi possível excluir este processo pois existem equipamentos utilizando ele."
-                ElseIf resultadoExclusao = 3 Then
+                ElseIf resultadoExclusao = Academia.Processos.ResultadoExclusaoProcessos.RegistroEmPessoas Then
                     msg = "Não foi possível excluir este processo pois existem pessoas utilizando ele."
 
-                ElseIf resultadoExclusao = 5 Then
+                ElseIf resultadoExclusao = Academia.Processos.ResultadoExclusaoProcessos.RegistroEmFiltro1 Then
                     ' Uses the configured plural name for this filter and falls back to a generic
                     ' label when the setting is empty.
                     msg = DLLSessao.LerConfig("Nome_Filtro1_Plural")
@@ -111,31 +111,31 @@ Public Class frmPROCESSOS
                         msg = "Filtros 1"
                     End If
                     msg = "Não foi possível excluir este processo pois existem " & msg & " utilizando ele."
-                ElseIf resultadoExclusao = 6 Then
+                ElseIf resultadoExclusao = Academia.Processos.ResultadoExclusaoProcessos.RegistroEmFiltro2 Then
                     msg = DLLSessao.LerConfig("Nome_Filtro2_Plural")
                     If msg.Length = 0 Then
                         msg = "Filtros 2"
                     End If
                     msg = "Não foi possível excluir este processo pois existem " & msg & " utilizando ele."
-                ElseIf resultadoExclusao = 7 Then
+                ElseIf resultadoExclusao = Academia.Processos.ResultadoExclusaoProcessos.RegistroEmFiltro3 Then
                     msg = DLLSessao.LerConfig("Nome_Filtro3_Plural")
                     If msg.Length = 0 Then
                         msg = "Filtros 3"
                     End If
                     msg = "Não foi possível excluir este processo pois existem " & msg & " utilizando ele."
-                ElseIf resultadoExclusao = 8 Then
+                ElseIf resultadoExclusao = Academia.Processos.ResultadoExclusaoProcessos.RegistroEmFiltro4 Then
                     msg = DLLSessao.LerConfig("Nome_Filtro4_Plural")
                     If msg.Length = 0 Then
                         msg = "Filtros 4"
                     End If
                     msg = "Não foi possível excluir este processo pois existem " & msg & " utilizando ele."
-                ElseIf resultadoExclusao = 9 Then
+                ElseIf resultadoExclusao = Academia.Processos.ResultadoExclusaoProcessos.RegistroEmFiltro5 Then
                     msg = DLLSessao.LerConfig("Nome_Filtro5_Plural")
                     If msg.Length = 0 Then
                         msg = "Filtros 5"
                     End If
                     msg = "Não foi possível excluir este processo pois existem " & msg & " utilizando ele."
-                ElseIf resultadoExclusao = 10 Then
+                ElseIf resultadoExclusao = Academia.Processos.ResultadoExclusaoProcessos.RegistroEmAvisos Then
                     msg = "Não foi possível excluir este processo pois existem avisos de processos ligados à ele."
                 End If
 
