@@ -457,70 +457,70 @@ Public Class frmREL_PESSOAS
         ' through to the final reset.
         Select Case intCodResult
 
-            Case 5
+            Case ResultadoListagemPessoas.AniversarioFimInvalido
                 Cursor.Current = Cursors.Default
                 MsgBox("A data final é inválida", MsgBoxStyle.Exclamation)
                 btnOK.Enabled = True
                 mskANIVERSARIO_FIM.Focus()
                 Exit Sub
 
-            Case 4
+            Case ResultadoListagemPessoas.AniversarioIniInvalido
                 Cursor.Current = Cursors.Default
                 MsgBox("A data inicial é inválida", MsgBoxStyle.Exclamation)
                 btnOK.Enabled = True
                 mskANIVERSARIO_INI.Focus()
                 Exit Sub
 
-            Case 6
+            Case ResultadoListagemPessoas.AniversarioIniMaiorFim
                 Cursor.Current = Cursors.Default
                 MsgBox("A data final deve ser maior que a data inicial", MsgBoxStyle.Exclamation)
                 btnOK.Enabled = True
                 mskANIVERSARIO_FIM.Focus()
                 Exit Sub
 
-            Case 8
+            Case ResultadoListagemPessoas.InclusaoFimInvalido
                 Cursor.Current = Cursors.Default
                 MsgBox("A data final é inválida", MsgBoxStyle.Exclamation)
                 btnOK.Enabled = True
                 mskINCLUSAO_FIM.Focus()
                 Exit Sub
 
-            Case 7
+            Case ResultadoListagemPessoas.InclusaoIniInvalido
                 Cursor.Current = Cursors.Default
                 MsgBox("A data inicial é inválida", MsgBoxStyle.Exclamation)
                 btnOK.Enabled = True
                 mskINCLUSAO_INI.Focus()
                 Exit Sub
 
-            Case 9
+            Case ResultadoListagemPessoas.InclusaoIniMaiorFim
                 Cursor.Current = Cursors.Default
                 MsgBox("A data final deve ser maior que a data inicial", MsgBoxStyle.Exclamation)
                 btnOK.Enabled = True
                 mskINCLUSAO_FIM.Focus()
                 Exit Sub
 
-            Case 2
+            Case ResultadoListagemPessoas.ValidosFimInvalido
                 Cursor.Current = Cursors.Default
                 MsgBox("A data final é inválida", MsgBoxStyle.Exclamation)
                 btnOK.Enabled = True
                 mskVALIDOS_FIM.Focus()
                 Exit Sub
 
-            Case 1
+            Case ResultadoListagemPessoas.ValidosIniInvalido
                 Cursor.Current = Cursors.Default
                 MsgBox("A data inicial é inválida", MsgBoxStyle.Exclamation)
                 btnOK.Enabled = True
                 mskVALIDOS_INI.Focus()
                 Exit Sub
 
-            Case 3
+            Case ResultadoListagemPessoas.ValidosIniMaiorFim
                 Cursor.Current = Cursors.Default
                 MsgBox("A data final deve ser maior que a data inicial", MsgBoxStyle.Exclamation)
                 btnOK.Enabled = True
                 mskVALIDOS_FIM.Focus()
                 Exit Sub
 
-            Case 0
+            Case ResultadoListagemPessoas.OK
 
                 Dim bas As New Stimulsoft.Report.StiReport
 
@@ -590,7 +590,7 @@ Public Class frmREL_PESSOAS
 
                 End With
 
-            Case 10
+            Case ResultadoListagemPessoas.FalhaAoAcessarRTF
 
                 Cursor.Current = Cursors.Default
                 MsgBox("Houve um erro ao abrir o arquivo. Certifique-se de que o mesmo seja um arquivo válido no formato RTF e não esteja sendo usado", MsgBoxStyle.Exclamation)
