@@ -104,10 +104,10 @@ Public Class frmRESPOSTAS_ANAMNESE
             ' before it stay deleted. Any other return value is ignored.
             For Each Linha As DataGridViewRow In dgvGRADE.SelectedRows
                 Select Case _fichaAnamnese.ExcluirFichaAnamnese(Linha.Cells("id").Value)
-                    Case 1
+                    Case FichaAnamnese.ResultadoExclusaoFichaAnamnese.RegistroNaoEncontrado
                         MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), MsgBoxStyle.Exclamation)
                         Exit For
-                    Case 2
+                    Case FichaAnamnese.ResultadoExclusaoFichaAnamnese.UsuarioNaoEncontrado
                         MsgBox(DLLSessao.TraduzPalavra("Usuário não encontrado"), MsgBoxStyle.Exclamation)
                         Exit For
                     Case Else
