@@ -455,7 +455,7 @@ Partial Public Class frmPESSOA_DADOS
 
         ' Zero is the only success code. Any other result returns here before photos, vehicles,
         ' levels, schedules or classes are touched.
-        If resultadoEnvio <> 0 Then Return False
+        If resultadoEnvio <> ResultadoGravacaoPessoa.OK Then Return False
 
         'Seta id da Pessoa
         If txtMATRICULA.ReadOnly And txtMATRICULA.Text = "(" + DLLSessao.TraduzPalavra("Automático") + ")" Then
