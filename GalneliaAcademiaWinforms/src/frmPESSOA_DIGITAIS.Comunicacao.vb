@@ -53,7 +53,7 @@ Partial Public Class frmPESSOA_DIGITAIS
                 'Comunicação para atualizar
                 If optCOM_ATUALIZAR.Checked Then
                     ' -1 stands for an empty tipo_biometria cell.
-                    Dim tipo_bio As Comum.ScannersDigitais.TiposBiometrias = -1
+                    Dim tipo_bio As Comum.ScannersDigitais.TiposBiometrias = Comum.ScannersDigitais.TiposBiometrias.NaoInformado
                     If .Rows(intCONT).Cells("tipo_biometria").Value.ToString() <> String.Empty Then
                         tipo_bio = CType(.Rows(intCONT).Cells("tipo_biometria").Value.ToString(), Short)
                     End If

@@ -427,7 +427,7 @@ digerror:
 
             EncheCombos()
             ' -1 matches the "Não Informado" entry and is kept when the row has no type.
-            Me.tipo_biometria_selecionada = -1
+            Me.tipo_biometria_selecionada = ScannersDigitais.TiposBiometrias.NaoInformado
             If String.IsNullOrEmpty(dr.Cells("tipo_biometria").Value.ToString) = False Then
                 cboTIPO_BIOMETRIA.Enabled = False
                 Me.tipo_biometria_selecionada = CType(dr.Cells("tipo_biometria").Value.ToString, Galnelia.Comum.ScannersDigitais.TiposBiometrias)

@@ -47,7 +47,7 @@ Partial Public Class frmPESSOA_DIGITAIS
     ''' This starts at -1 instead of the enum's zero default, so the initial value is kept apart
     ''' from a member whose value is 0.
     ''' </summary>
-    Private tipo_biometria_selecionada As TiposBiometrias = CType(-1, TiposBiometrias)
+    Private tipo_biometria_selecionada As TiposBiometrias = TiposBiometrias.NaoInformado
     Private tmp_antes() As Byte = Nothing
     Private imagens_antes As New List(Of System.Drawing.Image)
     Private comunicando As Boolean
