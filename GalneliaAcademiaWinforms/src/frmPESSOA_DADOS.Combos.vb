@@ -13,7 +13,7 @@ Partial Public Class frmPESSOA_DADOS
         Dim xEST_CIVIL As String
         Dim xNIVEL As String
         Dim xADD_OUTRO_NIVEL As String
-        Dim xORDEM As String
+        Dim xHORARIO As String
         Dim xFILTRO1 As String
         Dim xFILTRO2 As String
         Dim xFILTRO3 As String
@@ -27,7 +27,7 @@ Partial Public Class frmPESSOA_DADOS
         Dim xEMPRESA As String
         Dim xRestricoesEmpresas As String
 
-        Dim xSql As String
+        Dim xFOTOS As String
 
         Dim oConsultas As New Comum.Consultas(DLLSessao)
 
@@ -139,7 +139,7 @@ Partial Public Class frmPESSOA_DADOS
 
         '23/03/2015
         With cboHORARIO
-            xORDEM = .Text
+            xHORARIO = .Text
             ' The two rows inserted below take ids 1 and 2. The query skips those ids so they do
             ' not appear twice.
             tabTEMPO = oConsultas.RetornaTabela("SELECT ID, nome FROM horarios where id > 2 ORDER BY nome", 0, False)
@@ -159,9 +159,9 @@ Partial Public Class frmPESSOA_DADOS
             .DataSource = tabTEMPO
             .DisplayMember = "NOME"
             .ValueMember = "ID"
-            .SelectedIndex = .FindStringExact(xORDEM)
+            .SelectedIndex = .FindStringExact(xHORARIO)
             If .SelectedIndex = -1 Then
-                .Text = xORDEM
+                .Text = xHORARIO
             End If
         End With
 
@@ -190,7 +190,7 @@ Partial Public Class frmPESSOA_DADOS
         End With
 
         With cboFOTOS
-            xSql = .Text
+            xFOTOS = .Text
 
             Dim xTab As New DataTable
             xTab = oConsultas.RetornaTabela("SELECT ID, DESCRICAO, TIPO_CAPTURA, CAMERA_id FROM FOTOS_CADASTRO ORDER BY ordem", 0, False)
@@ -211,7 +211,7 @@ Partial Public Class frmPESSOA_DADOS
             If arrFOTOS Is Nothing Then Array.Resize(arrFOTOS, cboFOTOS.Items.Count)
             If mudouFoto Is Nothing Then Array.Resize(mudouFoto, cboFOTOS.Items.Count)
 
-            .SelectedIndex = .FindStringExact(xSql)
+            .SelectedIndex = .FindStringExact(xFOTOS)
             ' Falls back to the first slot when nothing matches. This needs at least one
             ' FOTOS_CADASTRO row, since SelectedIndex = 0 on an empty list is out of range.
             If .SelectedIndex = -1 Then .SelectedIndex = 0
