@@ -287,7 +287,7 @@ Partial Public Class frmPESSOA_DADOS
             Dim linha As DataRowView = CType(cboFOTOS.SelectedItem, DataRowView)
 
             ' A null tipo_captura counts as not 1 and falls through to the other capture paths.
-            Dim capturaDVR As Boolean = linha("tipo_captura") IsNot DBNull.Value AndAlso CByte(linha("tipo_captura")) = 1
+            Dim capturaDVR As Boolean = linha("tipo_captura") IsNot DBNull.Value AndAlso CByte(linha("tipo_captura")) = TiposFotos.TipoCaptura.CameraDVR
 
             If capturaDVR Then
                 Dim frm As frmDVR_CAPTURAR = New frmDVR_CAPTURAR()
