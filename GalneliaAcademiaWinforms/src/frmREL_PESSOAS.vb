@@ -605,17 +605,17 @@ Public Class frmREL_PESSOAS
     End Sub
 
     Private Sub Ajusta_tela()
-        Dim free2 As Integer
+        Dim filtrosOcultos As Integer
 
         Location = New System.Drawing.Point(10, 10)
 
         'Verifica quais filtros estao ativos
-        free2 = 0
+        filtrosOcultos = 0
         'Daqui pra baixo praticamente o mesmo codigo somente trocando 
         'os numeros dos filtros
         lblN_IDENTIFICADOR.Text = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório")
 
-        ' When a filter has no configured name, its combo is hidden and free2 counts it. Every
+        ' When a filter has no configured name, its combo is hidden and filtrosOcultos counts it. Every
         ' later visible filter then moves up 27 pixels per hidden one before it, which matches the
         ' 27-pixel row spacing in the designer. For example, with filters 1 and 3 empty, filter 4
         ' moves up 54, from 133 to 79. Filter 1 never moves. The label of a hidden filter stays
@@ -623,47 +623,47 @@ Public Class frmREL_PESSOAS
         lblFILTRO1.Text = DLLSessao.LerConfig("Nome_Filtro1")
         If lblFILTRO1.Text = "" Then
             cboFILTRO1.Visible = False
-            free2 = free2 + 1
+            filtrosOcultos = filtrosOcultos + 1
         End If
 
         lblFILTRO2.Text = DLLSessao.LerConfig("Nome_Filtro2")
         If lblFILTRO2.Text = "" Then
             cboFILTRO2.Visible = False
-            free2 = free2 + 1
+            filtrosOcultos = filtrosOcultos + 1
         Else
-            lblFILTRO2.Top = lblFILTRO2.Top - (free2 * 27)
-            cboFILTRO2.Top = cboFILTRO2.Top - (free2 * 27)
+            lblFILTRO2.Top = lblFILTRO2.Top - (filtrosOcultos * 27)
+            cboFILTRO2.Top = cboFILTRO2.Top - (filtrosOcultos * 27)
         End If
 
         lblFILTRO3.Text = DLLSessao.LerConfig("Nome_Filtro3")
         If lblFILTRO3.Text = "" Then
             cboFILTRO3.Visible = False
-            free2 = free2 + 1
+            filtrosOcultos = filtrosOcultos + 1
         Else
-            lblFILTRO3.Top = lblFILTRO3.Top - (free2 * 27)
-            cboFILTRO3.Top = cboFILTRO3.Top - (free2 * 27)
+            lblFILTRO3.Top = lblFILTRO3.Top - (filtrosOcultos * 27)
+            cboFILTRO3.Top = cboFILTRO3.Top - (filtrosOcultos * 27)
         End If
 
         lblFILTRO4.Text = DLLSessao.LerConfig("Nome_Filtro4")
         If lblFILTRO4.Text = "" Then
             cboFILTRO4.Visible = False
-            free2 = free2 + 1
+            filtrosOcultos = filtrosOcultos + 1
         Else
-            lblFILTRO4.Top = lblFILTRO4.Top - (free2 * 27)
-            cboFILTRO4.Top = cboFILTRO4.Top - (free2 * 27)
+            lblFILTRO4.Top = lblFILTRO4.Top - (filtrosOcultos * 27)
+            cboFILTRO4.Top = cboFILTRO4.Top - (filtrosOcultos * 27)
         End If
 
         lblFILTRO5.Text = DLLSessao.LerConfig("Nome_Filtro5")
         If lblFILTRO5.Text = "" Then
             cboFILTRO5.Visible = False
-            free2 = free2 + 1
+            filtrosOcultos = filtrosOcultos + 1
         Else
-            lblFILTRO5.Top = lblFILTRO5.Top - (free2 * 27)
-            cboFILTRO5.Top = cboFILTRO5.Top - (free2 * 27)
+            lblFILTRO5.Top = lblFILTRO5.Top - (filtrosOcultos * 27)
+            cboFILTRO5.Top = cboFILTRO5.Top - (filtrosOcultos * 27)
         End If
 
         ' The panel shrinks by one row per hidden filter. With all five hidden, 225 becomes 90.
-        pnlFILTROS.Height = pnlFILTROS.Height - (free2 * 27)
+        pnlFILTROS.Height = pnlFILTROS.Height - (filtrosOcultos * 27)
 
         ' The link to the extra filters appears only if at least one filter has a name; the
         ' designer starts it hidden.
