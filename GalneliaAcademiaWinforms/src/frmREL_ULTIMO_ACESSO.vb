@@ -88,7 +88,7 @@ Public Class frmREL_ULTIMO_ACESSO
     Private Sub EncheCombos()
         Dim cAuxiliar As New Consultas(DLLSessao)
         Dim drAuxiliar As DataRow
-        Dim danDados As DataTable
+        Dim dtDados As DataTable
         Dim strTodos, strTodas As String
         Dim cUsuarios As New Usuarios(DLLSessao)
         Dim strRestricao As String
@@ -108,16 +108,16 @@ Public Class frmREL_ULTIMO_ACESSO
             strSQL.Append(strRestricao)
         End If
         strSQL.Append(" order by nome")
-        danDados = cAuxiliar.RetornaTabela(strSQL.ToString)
+        dtDados = cAuxiliar.RetornaTabela(strSQL.ToString)
         'Inclui Todas
-        drAuxiliar = danDados.NewRow
+        drAuxiliar = dtDados.NewRow
         ' Id 0 is the "all" row and is placed first, so SelectedIndex 0 means no company
         ' restriction.
         drAuxiliar("id") = 0
         drAuxiliar("nome") = strTodas
-        danDados.Rows.InsertAt(drAuxiliar, 0)
+        dtDados.Rows.InsertAt(drAuxiliar, 0)
         With cboEMPRESA
-            .DataSource = danDados
+            .DataSource = dtDados
             .DisplayMember = "nome"
             .ValueMember = "id"
             .SelectedIndex = 0
@@ -132,14 +132,14 @@ Public Class frmREL_ULTIMO_ACESSO
             strSQL.Append(strRestricao)
         End If
         strSQL.Append(" order by descricao")
-        danDados = cAuxiliar.RetornaTabela(strSQL.ToString)
+        dtDados = cAuxiliar.RetornaTabela(strSQL.ToString)
         'Inclui Todas
-        drAuxiliar = danDados.NewRow
+        drAuxiliar = dtDados.NewRow
         drAuxiliar("id") = 0
         drAuxiliar("descricao") = strTodas
-        danDados.Rows.InsertAt(drAuxiliar, 0)
+        dtDados.Rows.InsertAt(drAuxiliar, 0)
         With Me.cboCLASSIFICACAO
-            .DataSource = danDados
+            .DataSource = dtDados
             .DisplayMember = "descricao"
             .ValueMember = "id"
             .SelectedIndex = 0
@@ -148,14 +148,14 @@ Public Class frmREL_ULTIMO_ACESSO
         ' Filter combos are only bound when their configured name is present, matching what
         ' AjustaTela hid.
         If Not String.IsNullOrEmpty(lblFILTRO1.Text) Then
-            danDados = cAuxiliar.RetornaTabela("select id, descricao from filtro1 order by descricao")
+            dtDados = cAuxiliar.RetornaTabela("select id, descricao from filtro1 order by descricao")
             'Inclui Todos
-            drAuxiliar = danDados.NewRow
+            drAuxiliar = dtDados.NewRow
             drAuxiliar("id") = 0
             drAuxiliar("descricao") = strTodos
-            danDados.Rows.InsertAt(drAuxiliar, 0)
+            dtDados.Rows.InsertAt(drAuxiliar, 0)
             With Me.cboFILTRO1
-                .DataSource = danDados
+                .DataSource = dtDados
                 .DisplayMember = "descricao"
                 .ValueMember = "id"
                 .SelectedIndex = 0
@@ -163,14 +163,14 @@ Public Class frmREL_ULTIMO_ACESSO
         End If
 
         If Not String.IsNullOrEmpty(lblFILTRO2.Text) Then
-            danDados = cAuxiliar.RetornaTabela("select id, descricao from filtro2 order by descricao")
+            dtDados = cAuxiliar.RetornaTabela("select id, descricao from filtro2 order by descricao")
             'Inclui Todos
-            drAuxiliar = danDados.NewRow
+            drAuxiliar = dtDados.NewRow
             drAuxiliar("id") = 0
             drAuxiliar("descricao") = strTodos
-            danDados.Rows.InsertAt(drAuxiliar, 0)
+            dtDados.Rows.InsertAt(drAuxiliar, 0)
             With Me.cboFILTRO2
-                .DataSource = danDados
+                .DataSource = dtDados
                 .DisplayMember = "descricao"
                 .ValueMember = "id"
                 .SelectedIndex = 0
@@ -178,14 +178,14 @@ Public Class frmREL_ULTIMO_ACESSO
         End If
 
         If Not String.IsNullOrEmpty(lblFILTRO3.Text) Then
-            danDados = cAuxiliar.RetornaTabela("select id, descricao from filtro3 order by descricao")
+            dtDados = cAuxiliar.RetornaTabela("select id, descricao from filtro3 order by descricao")
             'Inclui Todos
-            drAuxiliar = danDados.NewRow
+            drAuxiliar = dtDados.NewRow
             drAuxiliar("id") = 0
             drAuxiliar("descricao") = strTodos
-            danDados.Rows.InsertAt(drAuxiliar, 0)
+            dtDados.Rows.InsertAt(drAuxiliar, 0)
             With Me.cboFILTRO3
-                .DataSource = danDados
+                .DataSource = dtDados
                 .DisplayMember = "descricao"
                 .ValueMember = "id"
                 .SelectedIndex = 0
@@ -193,14 +193,14 @@ Public Class frmREL_ULTIMO_ACESSO
         End If
 
         If Not String.IsNullOrEmpty(lblFILTRO4.Text) Then
-            danDados = cAuxiliar.RetornaTabela("select id, descricao from filtro4 order by descricao")
+            dtDados = cAuxiliar.RetornaTabela("select id, descricao from filtro4 order by descricao")
             'Inclui Todos
-            drAuxiliar = danDados.NewRow
+            drAuxiliar = dtDados.NewRow
             drAuxiliar("id") = 0
             drAuxiliar("descricao") = strTodos
-            danDados.Rows.InsertAt(drAuxiliar, 0)
+            dtDados.Rows.InsertAt(drAuxiliar, 0)
             With Me.cboFILTRO4
-                .DataSource = danDados
+                .DataSource = dtDados
                 .DisplayMember = "descricao"
                 .ValueMember = "id"
                 .SelectedIndex = 0
@@ -208,29 +208,29 @@ Public Class frmREL_ULTIMO_ACESSO
         End If
 
         If Not String.IsNullOrEmpty(lblFILTRO5.Text) Then
-            danDados = cAuxiliar.RetornaTabela("select id, descricao from filtro5 order by descricao")
+            dtDados = cAuxiliar.RetornaTabela("select id, descricao from filtro5 order by descricao")
             'Inclui Todos
-            drAuxiliar = danDados.NewRow
+            drAuxiliar = dtDados.NewRow
             drAuxiliar("id") = 0
             drAuxiliar("descricao") = strTodos
-            danDados.Rows.InsertAt(drAuxiliar, 0)
+            dtDados.Rows.InsertAt(drAuxiliar, 0)
             With Me.cboFILTRO5
-                .DataSource = danDados
+                .DataSource = dtDados
                 .DisplayMember = "descricao"
                 .ValueMember = "id"
                 .SelectedIndex = 0
             End With
         End If
 
-        danDados = New DataTable
-        danDados.Columns.Add("id", GetType(Integer))
-        danDados.Columns.Add("descricao", GetType(String))
+        dtDados = New DataTable
+        dtDados.Columns.Add("id", GetType(Integer))
+        dtDados.Columns.Add("descricao", GetType(String))
 
         ' Operator ids are -1 for no time filter, 0 for "greater than" and 1 for "less than". The
         ' -1 value is what disables the quantity and unit fields.
-        danDados.Rows.Add(-1, DLLSessao.TraduzPalavra("Todos"))
-        danDados.Rows.Add(0, DLLSessao.TraduzPalavra("Maior que"))
-        danDados.Rows.Add(1, DLLSessao.TraduzPalavra("Menor que"))
+        dtDados.Rows.Add(-1, DLLSessao.TraduzPalavra("Todos"))
+        dtDados.Rows.Add(0, DLLSessao.TraduzPalavra("Maior que"))
+        dtDados.Rows.Add(1, DLLSessao.TraduzPalavra("Menor que"))
 
         ' DisplayMember and ValueMember are set before DataSource here. Setting DataSource raises
         ' SelectedIndexChanged, and that handler does CInt(SelectedValue). It only works once
@@ -238,21 +238,21 @@ Public Class frmREL_ULTIMO_ACESSO
         With cboOPERADOR_ULTIMO_ACESSO
             .DisplayMember = "descricao"
             .ValueMember = "id"
-            .DataSource = danDados
+            .DataSource = dtDados
             .SelectedIndex = 0
         End With
 
-        danDados = New DataTable
-        danDados.Columns.Add("id", GetType(Integer))
-        danDados.Columns.Add("descricao", GetType(String))
+        dtDados = New DataTable
+        dtDados.Columns.Add("id", GetType(Integer))
+        dtDados.Columns.Add("descricao", GetType(String))
 
         ' Unit ids are 0 for days, 1 for hours and 2 for minutes.
-        danDados.Rows.Add(0, DLLSessao.TraduzPalavra("Dias", True))
-        danDados.Rows.Add(1, DLLSessao.TraduzPalavra("Horas", True))
-        danDados.Rows.Add(2, DLLSessao.TraduzPalavra("Minutos", True))
+        dtDados.Rows.Add(0, DLLSessao.TraduzPalavra("Dias", True))
+        dtDados.Rows.Add(1, DLLSessao.TraduzPalavra("Horas", True))
+        dtDados.Rows.Add(2, DLLSessao.TraduzPalavra("Minutos", True))
 
         With cboUNIDADE_ULTIMO_ACESSO
-            .DataSource = danDados
+            .DataSource = dtDados
             .DisplayMember = "descricao"
             .ValueMember = "id"
             .SelectedIndex = 0
