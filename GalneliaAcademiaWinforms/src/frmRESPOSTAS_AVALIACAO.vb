@@ -296,12 +296,12 @@ Public Class frmRESPOSTAS_AVALIACAO
         Next
 
         'Adiciona à lista
-        Dim droudro As DataRow
+        Dim novaLinha As DataRow
 
-        droudro = tbAVALIACOES.NewRow
-        droudro.Item("id") = ID
-        droudro.Item("data") = Data
-        tbAVALIACOES.Rows.Add(droudro)
+        novaLinha = tbAVALIACOES.NewRow
+        novaLinha.Item("id") = ID
+        novaLinha.Item("data") = Data
+        tbAVALIACOES.Rows.Add(novaLinha)
 
         Dim dtv As New DataView(tbAVALIACOES)
         dtv.Sort = "data asc"
