@@ -287,7 +287,7 @@ Partial Public Class frmPRINCIPAL
             Exit Sub
         End If
 
-        id = Procura_Item_Datatable(DLLSessao.dtPropagandas, "tela", 0)
+        id = Procura_Item_Datatable(DLLSessao.dtPropagandas, "tela", Propagandas.Tela.Principal)
 
         If id <> -1 Then 'Se existir propaganda
             dr = DLLSessao.dtPropagandas.Rows(id)
