@@ -48,7 +48,7 @@ Module modPRINCIPAL
             frmSPLASH.Show()
 
             ' Three 500 ms pauses, about 1.5 seconds, with DoEvents so the splash can paint.
-            For na_splash As Integer = 1 To 3
+            For pausa As Integer = 1 To 3
                 Application.DoEvents()
                 Threading.Thread.Sleep(500)
             Next
@@ -129,7 +129,7 @@ Module modPRINCIPAL
         ' Writing is attempted up to 10 times, 500 ms apart, so a locked log file can stall the
         ' caller for about 5 seconds. If all 10 attempts fail, the error is dropped without
         ' notice.
-        For na_result As Integer = 1 To 10
+        For tentativa As Integer = 1 To 10
 
             Try
                 Dim escrever As New System.IO.StreamWriter(Application.StartupPath & "\Log-Erros.txt", True)
