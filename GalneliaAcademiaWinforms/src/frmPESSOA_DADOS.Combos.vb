@@ -25,7 +25,7 @@ Partial Public Class frmPESSOA_DADOS
         Dim xCONTA_BOLETO As String
         Dim xCLASSIF As String
         Dim xEMPRESA As String
-        Dim xRestricoesEmpresas As String
+        Dim xRestricoes As String
 
         Dim xFOTOS As String
 
@@ -51,9 +51,9 @@ Partial Public Class frmPESSOA_DADOS
 
             ' The restriction text is appended right after "in", so it must already be a bracketed
             ' id list such as (3,5). An empty string means no restriction.
-            xRestricoesEmpresas = oUsuarios.RetornaRestricoesClassif(DLLSessao.DadosUsuario.ID)
+            xRestricoes = oUsuarios.RetornaRestricoesClassif(DLLSessao.DadosUsuario.ID)
 
-            If xRestricoesEmpresas <> "" Then
+            If xRestricoes <> "" Then
                 ' The only "where" the builder can hold at this point comes from the xClassifID
                 ' branch. That decides between joining with "and" and starting the clause.
                 If SQL.ToString.ToLower.Contains("where") Then
@@ -62,7 +62,7 @@ Partial Public Class frmPESSOA_DADOS
                     SQL.Append(" where id in ")
                 End If
 
-                SQL.Append(xRestricoesEmpresas)
+                SQL.Append(xRestricoes)
             End If
 
             SQL.Append(" ORDER BY DESCRICAO")
@@ -84,11 +84,11 @@ Partial Public Class frmPESSOA_DADOS
             SQL.Remove(0, SQL.Length)
             SQL.Append("SELECT ID, NOME FROM empresas")
 
-            xRestricoesEmpresas = oUsuarios.RetornaRestricoesEmpresas(DLLSessao.DadosUsuario.ID)
+            xRestricoes = oUsuarios.RetornaRestricoesEmpresas(DLLSessao.DadosUsuario.ID)
 
-            If xRestricoesEmpresas <> "" Then
+            If xRestricoes <> "" Then
                 SQL.Append(" where id in ")
-                SQL.Append(xRestricoesEmpresas)
+                SQL.Append(xRestricoes)
             End If
 
             SQL.Append(" ORDER BY NOME")
