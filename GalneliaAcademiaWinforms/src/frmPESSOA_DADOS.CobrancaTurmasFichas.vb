@@ -379,16 +379,16 @@ Partial Public Class frmPESSOA_DADOS
     ''' because the birthday has not come yet this year.
     ''' </summary>
     Private Sub CalculaIdade()
-        Dim txt_data_nasc As DateTime
+        Dim data_nasc As DateTime
         Dim idade As Integer
 
         ' A text that does not parse as a date leaves idade at 0, which clears the label below.
         ' Parsing follows the current culture.
         If IsDate(mskNASCIMENTO.Text) Then
-            txt_data_nasc = CType(mskNASCIMENTO.Text, Date)
-            idade = (Now.Year - txt_data_nasc.Year)
+            data_nasc = CType(mskNASCIMENTO.Text, Date)
+            idade = (Now.Year - data_nasc.Year)
 
-            If Now.Month < txt_data_nasc.Month Or (Now.Month = txt_data_nasc.Month And Now.Day < txt_data_nasc.Day) Then
+            If Now.Month < data_nasc.Month Or (Now.Month = data_nasc.Month And Now.Day < data_nasc.Day) Then
                 idade -= 1
             End If
         End If
