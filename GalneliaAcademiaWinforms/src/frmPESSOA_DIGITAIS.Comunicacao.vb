@@ -162,7 +162,7 @@ Partial Public Class frmPESSOA_DIGITAIS
         For intCONT = 0 To resultado.Rows.Count - 1
             ' Only types that use fingerprints are listed, and type 19 is left out even when it
             ' does.
-            If listaEquipamentos.UsaDigital(CType(resultado.Rows(intCONT)("tipo"), Integer)) And CType(resultado.Rows(intCONT)("tipo"), Integer) <> 19 Then
+            If listaEquipamentos.UsaDigital(CType(resultado.Rows(intCONT)("tipo"), Integer)) And CType(resultado.Rows(intCONT)("tipo"), Integer) <> Comum.Equipamentos.Equipamento.ControleAcesso Then
                 tabela.Rows.Add(resultado.Rows(intCONT)("id"), CType(resultado.Rows(intCONT)("codigo"), String) & " - " & CType(resultado.Rows(intCONT)("descricao"), String))
             End If
         Next intCONT
