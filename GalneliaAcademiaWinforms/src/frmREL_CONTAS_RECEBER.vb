@@ -337,7 +337,7 @@ Public Class frmREL_CONTAS_RECEBER
 
         Dim objDAC As New Relatorios(DLLSessao)
         Dim stuRELATORIO As Relatorios.stuRELATORIO = Nothing
-        Dim reportCrystal As New Stimulsoft.Report.StiReport()
+        Dim report As New Stimulsoft.Report.StiReport()
 
 
         Try
@@ -361,7 +361,7 @@ Public Class frmREL_CONTAS_RECEBER
                                                (Me.cboTIPO_CONTA_USU.SelectedIndex = 1), Me.cboTIPO_PAGAMENTO.SelectedIndex, _
                                                Me.cboTIPO_PAGAMENTO.Text, Me.chkPessoasDesligadas.Checked)
 
-                reportCrystal.Load(My.Resources.rel_contas_receber_resumo)
+                report.Load(My.Resources.rel_contas_receber_resumo)
 
             ElseIf Me.cboTIPO_REL.SelectedIndex = 1 Then ' por pessoa completo
 
@@ -380,11 +380,11 @@ Public Class frmREL_CONTAS_RECEBER
                            Me.cboUSUARIO.SelectedValue, Me.cboTIPO_CONTA_USU.SelectedIndex = 1, _
                            Me.cboTIPO_PAGAMENTO.SelectedIndex, Me.cboTIPO_PAGAMENTO.Text, Me.chkPessoasDesligadas.Checked)
 
-                reportCrystal.Load(My.Resources.rel_contas_receber)
+                report.Load(My.Resources.rel_contas_receber)
 
                 ' Only the per-person full layout receives NomeNIdentificador, set to the
                 ' configured field label in upper case.
-                reportCrystal.Dictionary.Variables("NomeNIdentificador").ValueObject = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório").ToUpper
+                report.Dictionary.Variables("NomeNIdentificador").ValueObject = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NIdentificador", "Nº Provisório").ToUpper
 
             ElseIf Me.cboTIPO_REL.SelectedIndex = 2 Then 'por serviço completo
                 stuRELATORIO = objDAC.DtRelContasReceberServicoCompleto( _
@@ -408,7 +408,7 @@ Public Class frmREL_CONTAS_RECEBER
                     Me.chkORDEM_DESC.Checked,
                     Me.chkPessoasDesligadas.Checked)
 
-                reportCrystal.Load(My.Resources.rel_contas_receber_servico_completo)
+                report.Load(My.Resources.rel_contas_receber_servico_completo)
 
             ElseIf Me.cboTIPO_REL.SelectedIndex = 3 Then 'por serviço resumido
                 stuRELATORIO = objDAC.DtRelContasReceberServicoResumido( _
@@ -432,7 +432,7 @@ Public Class frmREL_CONTAS_RECEBER
                     Me.chkORDEM_DESC.Checked,
                     Me.chkPessoasDesligadas.Checked)
 
-                reportCrystal.Load(My.Resources.rel_contas_receber_servico_resumido)
+                report.Load(My.Resources.rel_contas_receber_servico_resumido)
 
             ElseIf Me.cboTIPO_REL.SelectedIndex = 4 Then 'por produto completo
                 stuRELATORIO = objDAC.DtRelContasReceberProdutoCompleto( _
@@ -454,7 +454,7 @@ Public Class frmREL_CONTAS_RECEBER
                     Me.chkORDEM_DESC.Checked,
                     Me.chkPessoasDesligadas.Checked)
 
-                reportCrystal.Load(My.Resources.rel_contas_receber_produto_completo)
+                report.Load(My.Resources.rel_contas_receber_produto_completo)
 
             ElseIf Me.cboTIPO_REL.SelectedIndex = 5 Then 'por produto resumido
                 stuRELATORIO = objDAC.DtRelContasReceberProdutoResumido( _
@@ -476,32 +476,32 @@ Public Class frmREL_CONTAS_RECEBER
                     Me.chkORDEM_DESC.Checked,
                     Me.chkPessoasDesligadas.Checked)
 
-                reportCrystal.Load(My.Resources.rel_contas_receber_produto_resumido)
+                report.Load(My.Resources.rel_contas_receber_produto_resumido)
             End If
-            reportCrystal.RegData("datatable", stuRELATORIO.DT)
-            reportCrystal.Dictionary.Variables("SubTitulo").Value = stuRELATORIO.Subtitulo
+            report.RegData("datatable", stuRELATORIO.DT)
+            report.Dictionary.Variables("SubTitulo").Value = stuRELATORIO.Subtitulo
 
             ' Indexes 3 and 5 are the service and product summaries, and their layouts get no
             ' NomeNFolha value. Every other layout does, so a new report type must be added to
             ' this check or to the excluded set.
             If Me.cboTIPO_REL.SelectedIndex <> 3 And Me.cboTIPO_REL.SelectedIndex <> 5 Then
-                reportCrystal.Dictionary.Variables("NomeNFolha").ValueObject = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NFolha", "Nº Provisório").ToUpper
+                report.Dictionary.Variables("NomeNFolha").ValueObject = DLLSessao.RetornaNomeCampo("CONFIG_Nome_Pessoas_NFolha", "Nº Provisório").ToUpper
             End If
 
             ' Atualizar os itens do dicionário 
-            reportCrystal.Dictionary.Synchronize()
+            report.Dictionary.Synchronize()
 
-            ConfiguraRelatorio(reportCrystal, stuRELATORIO.Logo, DLLSessao.CaminhoApp,
+            ConfiguraRelatorio(report, stuRELATORIO.Logo, DLLSessao.CaminhoApp,
                                  NomePrograma, Not DLLSessao.EhSistemaRegistrado)
 
             ' Exibir o relatório
             MsgTestaSistemaRegistrado()
             ' Show(True) opens the viewer as a dialog. Because of that, the Finally block disposes
             ' the report only after the viewer is closed.
-            reportCrystal.Show(True)
+            report.Show(True)
         Finally
-            If reportCrystal IsNot Nothing Then
-                reportCrystal.Dispose()
+            If report IsNot Nothing Then
+                report.Dispose()
             End If
         End Try
 
