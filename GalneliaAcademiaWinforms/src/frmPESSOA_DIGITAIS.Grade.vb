@@ -274,9 +274,9 @@ Partial Public Class frmPESSOA_DIGITAIS
 
             .Columns(9).Visible = False
 
-            If DLLSessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Or
+            If DLLSessao.TipoBancoDeDados = TiposBancoDeDados.NativeOracle10 Or
                DLLSessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Or
-               DLLSessao.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer Then
+               DLLSessao.TipoBancoDeDados = TiposBancoDeDados.SQLServer Then
                 ' Each checkbox column copies header, width, position and alignment from the bound
                 ' column of the same name, so those must be set before this block. The bound
                 ' column is then hidden.
