@@ -85,7 +85,7 @@ Public Class frmFICHA_TREINO
 			'de Byte que sempre era gerado.
 
 			.Columns("vencida").Width = 80
-			If DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Or DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Or DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Then
+			If DLLSessao.TipoBancoDeDados = Comum.TiposBancoDeDados.SQLServer Then
 				' The new column copies header, width, position and alignment from the generated
 				' column, so those must be set above before this block runs.
 				Dim colCheck As New DataGridViewCheckBoxColumn()
