@@ -133,7 +133,7 @@ Partial Public Class ComunicacaoOnline
             top_ult_estado_conectado = arrCONFIGS(intIND).Conectado
 
             ' grava log na comunicacao
-            If Estado = Inner.EstadoOnline.Conectar Or Estado = Inner.EstadoOnline.Conectar Or Estado = Inner.EstadoOnline.Conectar Or Estado = Inner.EstadoOnline.Conectar Then
+            If Estado = Inner.EstadoOnline.Conectar Then
                 log_comu.SalvarLinha(TipoPacoteRegistro.Evento, minhaSESSAO.TraduzPalavra("Equipamento") & " ID:" & lstEQUIPAMENTOS(intIND).ID.ToString("00000") & " - Status " & Estado.ToString)
             End If
 
