@@ -2818,7 +2818,7 @@ Saida:
                     Template.Falha = True
                     Template.MensagemFalha = minhaSESSAO.TraduzPalavra("Houve um erro ao capturar a digital")
                 ElseIf Not IsNothing(TemplateComparar) Then 'Faz a comparação dos templates
-                    mMatcher.Verify(TemplateComparar, CInt(TemplateComparar.Length), Template.Template, CInt(Template.Template.Length), Retorno)
+                    mMatcher.Verify(TemplateComparar, TemplateComparar.Length, Template.Template, Template.Template.Length, Retorno)
                     If Retorno = False Then
                         Template.Falha = True
                         Template.MensagemFalha = minhaSESSAO.TraduzPalavra("Digital não é semelhante à última informada")
