@@ -229,7 +229,6 @@ Partial Public Class HenryPrimmeAcesso
     ''' </summary>
     Private Function ResponderLeituraOffline(ByVal listaRegistrosColetados As List(Of Long)) As stuRESPOSTA_OFFLINE
 
-        Dim oResposta As stuRESPOSTA_OFFLINE = Nothing
         Dim sComando As New System.Text.StringBuilder
         Dim oDados As sDadosLeitura = Nothing
 
@@ -246,9 +245,7 @@ Partial Public Class HenryPrimmeAcesso
             sComando.Remove(sComando.Length - 1, 1)
         End If
 
-        oResposta = Me.EnviaComandoPadrao(Nothing, sComando.ToString, PC_CMD_ENVIAR_REGISTROS_COLETADOS, oDados, False, PC_ERRO_VAZIO)
-
-        Return oResposta
+        Return Me.EnviaComandoPadrao(Nothing, sComando.ToString, PC_CMD_ENVIAR_REGISTROS_COLETADOS, oDados, False, PC_ERRO_VAZIO)
     End Function
 
 #End Region
@@ -362,12 +359,9 @@ Partial Public Class HenryPrimmeAcesso
     Private Function LimparLista(ByVal INDICE_MENSAGEM As String) As stuRESPOSTA_OFFLINE
 
         Dim oDados As sDadosLeitura = Nothing
-        Dim oRetorno As stuRESPOSTA_OFFLINE = Nothing
 
         ' Sends "1+L" under the given command code and with the empty error field.
-        oRetorno = EnviaComandoPadrao(Nothing, "1+L", INDICE_MENSAGEM, oDados, False, PC_ERRO_VAZIO)
-
-        Return oRetorno
+        Return EnviaComandoPadrao(Nothing, "1+L", INDICE_MENSAGEM, oDados, False, PC_ERRO_VAZIO)
     End Function
 
     ''' <summary>

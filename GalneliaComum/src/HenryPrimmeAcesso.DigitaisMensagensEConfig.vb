@@ -246,7 +246,6 @@ Partial Public Class HenryPrimmeAcesso
     ''' </summary>
     Public Function EnviaMensagensPadrao(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE
         Dim ConfigHenry As sDadosConfigs
-        Dim RetornoProtocolo As stuRESPOSTA_OFFLINE = Nothing
         Dim ComandoEnv As System.Text.StringBuilder = New System.Text.StringBuilder
         Dim DadosLeitura As sDadosLeitura = Nothing
 
@@ -274,9 +273,7 @@ Partial Public Class HenryPrimmeAcesso
         ComandoEnv.Append("[")
 
         DadosLeitura = Nothing
-        RetornoProtocolo = EnviaComandoPadrao(DadosEquip, ComandoEnv.ToString, PC_CMD_ENVIAR_MENSAGEM, DadosLeitura, True, PC_ERRO_VAZIO)
-
-        Return RetornoProtocolo
+        Return EnviaComandoPadrao(DadosEquip, ComandoEnv.ToString, PC_CMD_ENVIAR_MENSAGEM, DadosLeitura, True, PC_ERRO_VAZIO)
     End Function
 
     ''' <summary>
@@ -346,7 +343,6 @@ Partial Public Class HenryPrimmeAcesso
     ''' </summary>
     Public Function EnviaDataHora(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE Implements IEquipamentoOffline.EnviaDataHora
         Dim DadosData As New sDadosDataHora
-        Dim RetornoProtocolo As stuRESPOSTA_OFFLINE = Nothing
         Dim ComandoEnv As System.Text.StringBuilder
         Dim ConfigHenry As sDadosConfigs
         Dim DadosLeitura As sDadosLeitura = Nothing
@@ -378,9 +374,7 @@ Partial Public Class HenryPrimmeAcesso
         End If
 
         DadosLeitura = Nothing
-        RetornoProtocolo = EnviaComandoPadrao(DadosEquip, ComandoEnv.ToString, PC_CMD_ENVIAR_DATA_HORA, DadosLeitura, True, PC_ERRO_VAZIO)
-
-        Return RetornoProtocolo
+        Return EnviaComandoPadrao(DadosEquip, ComandoEnv.ToString, PC_CMD_ENVIAR_DATA_HORA, DadosLeitura, True, PC_ERRO_VAZIO)
     End Function
 #End Region
 

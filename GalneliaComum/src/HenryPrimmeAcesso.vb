@@ -418,13 +418,11 @@ Partial Public Class HenryPrimmeAcesso
     End Function
 
     Public Function ApagarDigitaisTodas(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO) As stuRESPOSTA_OFFLINE
-        Dim RespostaOffline As New stuRESPOSTA_OFFLINE
         Dim DadosLeitura As New sDadosLeitura
 
         ' A single "C" command. There is no Conectar/Desconectar around it here, unlike the other
         ' two methods.
-        RespostaOffline = EnviaComandoPadrao(DadosEquip, "C", PC_CMD_ENVIAR_BIOMETRIA, DadosLeitura, True, PC_ERRO_VAZIO)
-        Return RespostaOffline
+        Return EnviaComandoPadrao(DadosEquip, "C", PC_CMD_ENVIAR_BIOMETRIA, DadosLeitura, True, PC_ERRO_VAZIO)
     End Function
 
     Public Function ApagarDigitais(ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO, ByRef ArrayDigitais() As String) As stuRESPOSTA_OFFLINE
