@@ -337,7 +337,6 @@ Public Class Diebold
     End Function
 
     Public Function Escrever(Buffer As String, Estilo As TEstiloFonte) As String
-        Dim stRetorno As String
         Dim stInicio As String, stFim As String
 
         stInicio = ""
@@ -361,9 +360,7 @@ Public Class Diebold
         ' The same ESC "H" suffix follows the text for every style, Normal included.
         stFim = ESC & "H"
 
-        stRetorno = Escrever(stInicio & Buffer & stFim)
-
-        Return stRetorno
+        Return Escrever(stInicio & Buffer & stFim)
     End Function
 
     Public Function NovaLinha() As String

@@ -1049,7 +1049,6 @@ Public Class Equipamentos
     Public Function RetornaTabelaTempoEntreAcesso(ByVal EquipamentoID As Integer) As DataTable
 
         Dim Cons As New Consultas(minhaSESSAO)
-        Dim xDT As DataTable
         Dim sql As New StringBuilder
 
         With sql
@@ -1061,9 +1060,7 @@ Public Class Equipamentos
             .Append(" order by e.codigo, e.descricao")
         End With
 
-        xDT = Cons.RetornaTabela(sql.ToString)
-
-        Return xDT
+        Return Cons.RetornaTabela(sql.ToString)
 
     End Function
 

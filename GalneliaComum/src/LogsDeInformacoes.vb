@@ -86,10 +86,7 @@ Public Class LogsDeInformacoes
             ' The sort text is concatenated into the SQL, so it must pass ValidaOrdenacao first.
             CmdSQL.Append(ValidaOrdenacao(Ordenacao))
 
-            Dim DtbPROC As DataTable = database.RetornaTabela(CmdSQL.ToString, MaximoRegistros)
-
-
-            Return DtbPROC
+            Return database.RetornaTabela(CmdSQL.ToString, MaximoRegistros)
         Catch ex As Exception
             Throw
         End Try
