@@ -284,7 +284,7 @@ Partial Public Class HenryPrimmeAcesso
         If Not configEquip.DesativarICMP Then
             ' A failed ping returns before any TCP attempt. myCLIENT is left as a new,
             ' unconnected client.
-            If Not (FazPing(dadosEquipamento.IP, 3, PING_TIMEOUT)) Then
+            If Not (FazPing(dadosEquipamento.IP, PING_N_VEZES, PING_TIMEOUT)) Then
                 Return ResultadoConectar.FalhaAoConectar
             End If
         End If
@@ -527,7 +527,7 @@ Partial Public Class HenryPrimmeAcesso
 
                 'Verifica a comunicação a cada 3 segundos
                 If IsConnected AndAlso Not _online_equip_config.DesativarICMP AndAlso Now.Subtract(tempoUltimoICMP).TotalSeconds > 3 Then
-                    If Not FazPing(_online_equip.IP, 3, PING_TIMEOUT) Then IsConnected = False
+                    If Not FazPing(_online_equip.IP, PING_N_VEZES, PING_TIMEOUT) Then IsConnected = False
                     tempoUltimoICMP = Now
                 End If
 

@@ -69,7 +69,7 @@ Partial Public Class HenryPrimmeAcesso
                             ' finger code at 0, one char skipped, then 384 template bytes. A
                             ' reply of 772 chars yields two templates, the last one first. A
                             ' leading rest of 384 chars or fewer is never parsed.
-                            Do While ComandoResp.Length > 384
+                            Do While ComandoResp.Length > TAMANHO_TEMPLATE
                                 FingerNumber = 386
                                 BufferDigital = ComandoResp.ToString.Substring(ComandoResp.Length - FingerNumber, FingerNumber)
                                 ComandoResp = ComandoResp.Remove(ComandoResp.Length - FingerNumber, FingerNumber)

@@ -372,7 +372,7 @@ Partial Public Class HenryPrimmeAcesso
     ''' </summary>
     Private Function SendData(ByVal xDATA() As Byte) As Boolean
 
-        For intCont As Integer = 1 To 3
+        For intCont As Integer = 1 To N_TENTATIVAS
 
             Try
                 mySTREAM.Write(xDATA, 0, xDATA.Length)
