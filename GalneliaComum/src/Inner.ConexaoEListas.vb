@@ -209,7 +209,7 @@ Partial Public Class Inner
         End If
 
         ' FilePrivatePart is the fourth number of the file version. Anything below 20 is rejected.
-        If FileVersionInfo.GetVersionInfo(mSessao.CaminhoApp & "EasyInner.dll").FilePrivatePart < 20 Then
+        If FileVersionInfo.GetVersionInfo(mSessao.CaminhoApp & "EasyInner.dll").FilePrivatePart < VERSAO_DLL Then
 
             Throw New Exception(mSessao.TraduzPalavra("Versão da DLL incompatível"))
 
@@ -309,7 +309,7 @@ Partial Public Class Inner
         Dim dtHORARIOS As DataTable = Consulta.RetornaTabela("select count(id) as c from horarios_itens", 0)
 
         ' The division is floating point, so 200 items pass (100) but 201 fail (100.5 > 100).
-        If Convert.ToUInt32(dtHORARIOS.Rows(0).Item("c")) / 2 > 100 Then
+        If Convert.ToUInt32(dtHORARIOS.Rows(0).Item("c")) / 2 > LIMITE_HORARIOS Then
 
             Return False
 
