@@ -231,7 +231,7 @@ Partial Public Class Inner
 
         Dim res As Byte = DefinirTipoConexao(TipoConexao)
 
-        If res <> 0 Then
+        If res <> RET_COMANDO_OK Then
 
             Return False
 
@@ -242,7 +242,7 @@ Partial Public Class Inner
 
         res = AbrirPortaComunicacao(PortaSerial)
 
-        If res <> 0 Then
+        If res <> RET_COMANDO_OK Then
 
             Return False
 
@@ -259,9 +259,9 @@ Partial Public Class Inner
             Do
                 res = Ping(Convert.ToInt32(DadosEquip.Codigo))
                 dif = Now - inicio
-            Loop While dif.Seconds <= 20 And res <> 0
+            Loop While dif.Seconds <= 20 And res <> RET_COMANDO_OK
 
-            Return res = 0
+            Return res = RET_COMANDO_OK
 
         Else
 
@@ -728,7 +728,7 @@ Partial Public Class Inner
 
         ' A nonzero return flags a communication error. Otherwise the response is returned with
         ' its defaults.
-        If EnviarConfiguracoesMudancaAutomaticaOnLineOffLine(Convert.ToInt32(Equip.Codigo)) <> 0 Then
+        If EnviarConfiguracoesMudancaAutomaticaOnLineOffLine(Convert.ToInt32(Equip.Codigo)) <> RET_COMANDO_OK Then
 
             resp_offline.ErroComunicacao = True
             resp_offline.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar") & " " & mSessao.TraduzPalavra("configurações").ToLower & " " & mSessao.TraduzPalavra("da mudança online-offline")

@@ -312,7 +312,7 @@ Partial Public Class Inner
         Dim ret As Byte = EnviarConfiguracoes(Convert.ToInt32(DadosEquip.Codigo))
         ' Any non-zero result counts as failure. The on-line mode switch below runs only after
         ' this send succeeds.
-        If ret <> 0 Then
+        If ret <> RET_COMANDO_OK Then
             msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("configurações", False, False).ToLower()
             msgError.ErroComunicacao = True
             If Not NaoConectar Then
@@ -367,7 +367,7 @@ Partial Public Class Inner
         If NaoConectar Then
             ' Mensagens do leitor quando controle de acesso estiver on-line
             ret = EnviarMensagemPadraoOnLine(Convert.ToInt32(DadosEquip.Codigo), 1, "")
-            If ret <> 0 Then
+            If ret <> RET_COMANDO_OK Then
                 msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("mensagens", False, False).ToLower() + " " + mSessao.TraduzPalavra("online", False, False).ToLower()
                 msgError.ErroComunicacao = True
                 Return msgError
@@ -405,7 +405,7 @@ Partial Public Class Inner
             ' Mensagens do leitor quando controle de acesso estiver off-line - Saída
             ' Enviar mensagens offline
             ret = EnviarMensagensOffLine(Convert.ToInt32(DadosEquip.Codigo))
-            If ret <> 0 Then
+            If ret <> RET_COMANDO_OK Then
                 msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("mensagens", False, False).ToLower() + " " + mSessao.TraduzPalavra("offline", False, False).ToLower()
                 msgError.ErroComunicacao = True
                 Desconectar()
@@ -455,7 +455,7 @@ Partial Public Class Inner
         ' Enviar Data e Hora
         ret = EnviarRelogio(Convert.ToInt32(DadosEquip.Codigo), Dia, Mes, Ano, Hora, Minuto, Segundo)
         ' Any non-zero result from EnviarRelogio is reported as a communication error.
-        If ret <> 0 Then
+        If ret <> RET_COMANDO_OK Then
             msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar data e hora", False, False)
             msgError.ErroComunicacao = True
             Desconectar()
@@ -509,7 +509,7 @@ Partial Public Class Inner
         ' Schedules are sent before the access list, whose entries carry a schedule number taken
         ' from "horario".
         ret = EnviarHorariosAcesso(Convert.ToInt32(DadosEquip.Codigo))
-        If ret <> 0 Then
+        If ret <> RET_COMANDO_OK Then
             msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("horários", False, False).ToLower
             msgError.ErroComunicacao = True
             Desconectar()
@@ -538,7 +538,7 @@ Partial Public Class Inner
 
         ' Enviar dados de listas de acesso
         ret = EnviarListaAcesso(Convert.ToInt32(DadosEquip.Codigo))
-        If ret <> 0 Then
+        If ret <> RET_COMANDO_OK Then
             msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("lista de acesso", False, False).ToLower
             msgError.ErroComunicacao = True
             Desconectar()
@@ -572,7 +572,7 @@ Partial Public Class Inner
 
             ' Enviar lista de usuários sem digital
             ret = EnviarListaUsuariosSemDigitalBio(Convert.ToInt32(DadosEquip.Codigo))
-            If ret <> 0 Then
+            If ret <> RET_COMANDO_OK Then
                 msgError.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) + " " + mSessao.TraduzPalavra("lista de usuários sem digital", False, False)
                 msgError.ErroComunicacao = True
                 Desconectar()

@@ -49,7 +49,7 @@ Partial Public Class Inner
 
         Do
             ResFunc = ColetarBilhete(DadosEquip.Codigo, Fun, Mes, Dia, Ano, Hora, Min, resp_frame)
-            If ResFunc = 0 Then
+            If ResFunc = RET_COMANDO_OK Then
                 QtdRecebidos += 1
                 ' Substring throws if the returned frame holds fewer than 16 characters.
                 DadosOffline.Matricula = resp_frame.ToString.Substring(0, 16)
@@ -92,7 +92,7 @@ Partial Public Class Inner
                 ' RegistrosOffline grows across calls until ApagaListaDadosOffline clears it.
                 RegistrosOffline.Add(DadosOffline)
             End If
-        Loop While ResFunc = 0 Or Int((Now() - InicioMetodo).TotalSeconds) <= TempoLimite
+        Loop While ResFunc = RET_COMANDO_OK Or Int((Now() - InicioMetodo).TotalSeconds) <= TempoLimite
 
         ' The punch file is written once, after the loop. An exception while reading leaves
         ' this batch unsaved, even though its records are already in RegistrosOffline.
@@ -140,7 +140,7 @@ Partial Public Class Inner
         Do While TemProximoPacote() <> 0
             Dim ret_func As Integer
             ret_func = SolicitarListaUsuariosBio(cod_equip)
-            If ret_func = 0 Then
+            If ret_func = RET_COMANDO_OK Then
                 'Serve para pegar todos os usuarios de todos os pacotes sem que o inner pare de enviar os pacotes
                 Dim data_hora_limite As DateTime = DateTime.Now.AddSeconds(21)
 
@@ -148,14 +148,14 @@ Partial Public Class Inner
                     ret_func = ReceberPacoteListaUsuariosBio(cod_equip)
                     Do While TemProximoUsuario() <> 0
                         ret_func = ReceberUsuarioLista(cod_equip, mensagem)
-                        If ret_func = 0 Then
+                        If ret_func = RET_COMANDO_OK Then
                             ' The terminal identifier fills both the first and the fifth
                             ' column.
                             lista.IncluirLinha(mensagem.ToString, "", False, False, mensagem.ToString, ScannersDigitais.TiposBiometrias.Topdata)
                         End If
                     Loop
 
-                Loop While ret_func <> 0 And DateTime.Now <= data_hora_limite
+                Loop While ret_func <> RET_COMANDO_OK And DateTime.Now <= data_hora_limite
             Else
                 ' A refused list request ends the listing with no error in Resposta, and rows
                 ' gathered so far stay in lista.
@@ -210,9 +210,9 @@ Partial Public Class Inner
         ' leaves the remaining fingerprints on the terminal.
         For Each Digital In lst_emp
             ret_func = SolicitarExclusaoUsuario(cod_equip, Digital)
-            If ret_func = 0 Then
+            If ret_func = RET_COMANDO_OK Then
                 ret_func = UsuarioFoiExcluido(cod_equip, ctrl_usuario)
-                If ret_func <> 0 Then
+                If ret_func <> RET_COMANDO_OK Then
                     Resposta.ErroComunicacao = True
                     Resposta.MensagemErro = mSessao.TraduzPalavra("Não foi possível excluir as digitais", False, False)
                     Exit For
@@ -247,9 +247,9 @@ Partial Public Class Inner
         Dim ctrl_usuario As Byte
         For Each Digital In ListaDigitais
             ret_func = SolicitarExclusaoUsuario(cod_equip, Digital)
-            If ret_func = 0 Then
+            If ret_func = RET_COMANDO_OK Then
                 ret_func = UsuarioFoiExcluido(cod_equip, ctrl_usuario)
-                If ret_func <> 0 Then
+                If ret_func <> RET_COMANDO_OK Then
                     Resposta.ErroComunicacao = True
                     Resposta.MensagemErro = mSessao.TraduzPalavra("Não foi possível excluir as digitais", False, False)
                     Exit For
@@ -287,9 +287,9 @@ Partial Public Class Inner
             RaiseEvent Mensagem(mSessao.TraduzPalavra("Recebendo", False, False) & " " & contador_op.ToString & " " & mSessao.TraduzPalavra("de", False, False) & " " & Lista.Rows.Count.ToString)
             'se foi possivel solicitar o usuario, recebe o pacote
             ret_func = SolicitarUsuarioCadastradoBio(cod_equip, LinhaDoGrid.Item("n_identificador").ToString)
-            If ret_func = 0 Then
+            If ret_func = RET_COMANDO_OK Then
                 ret_func = ReceberUsuarioCadastradoBio(cod_equip, dedo, template_bio)
-                If ret_func = 0 Then
+                If ret_func = RET_COMANDO_OK Then
                     ''exclui a digital caso ela já exista
                     pessoas_digitais.ExcluirDigital(LinhaDoGrid.Item("template_codigo").ToString)
 
@@ -358,16 +358,16 @@ Partial Public Class Inner
 
             'exclui a digital do inner para evitar duplicacao
             ret_func = SolicitarExclusaoUsuario(cod_equip, linha_digital.Item("template_codigo").ToString)
-            If ret_func <> 0 Then
+            If ret_func <> RET_COMANDO_OK Then
                 Resposta.ErroComunicacao = True
                 Resposta.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) & " " & mSessao.TraduzPalavra("a", False, False).ToLower & " " & mSessao.TraduzPalavra("digital", False, False).ToLower
                 Exit For
             End If
 
             ret_func = EnviarUsuarioBio(cod_equip, template)
-            If ret_func = 0 Then
+            If ret_func = RET_COMANDO_OK Then
                 ret_func = UsuarioFoiEnviado(cod_equip, dedo)
-                If ret_func <> 0 Then
+                If ret_func <> RET_COMANDO_OK Then
                     Resposta.ErroComunicacao = True
                     Resposta.MensagemErro = mSessao.TraduzPalavra("Não foi possível enviar", False, False) & " " & mSessao.TraduzPalavra("a", False, False).ToLower & " " & mSessao.TraduzPalavra("digital", False, False).ToLower
                     Exit For

@@ -100,7 +100,7 @@ Partial Public Class Inner
                             ' A return of 0 means the device answered. Failures retry every
                             ' pass after 200 ms with no limit, so an unreachable device stays
                             ' in Conectar.
-                            If Ping(ID) = 0 Then
+                            If Ping(ID) = RET_COMANDO_OK Then
 
                                 RaiseEvent MudouEstado(ListaInnersOnline(c).Codigo, EstadoOnline.ConfigurarOff)
 
@@ -337,7 +337,7 @@ Partial Public Class Inner
                                        RetornaFormasEntradas(config_inner, forcar_leitora),
                                        10,
                                        17
-                                       ) = 0 Then
+                                       ) = RET_COMANDO_OK Then
 
                                     RaiseEvent MudouEstado(ListaInnersOnline(c).Codigo, EstadoOnline.VerificarDados)
                                     lstESTADOS(c) = EstadoOnline.VerificarDados
@@ -366,7 +366,7 @@ Partial Public Class Inner
                                            RetornaFormasEntradas(config_inner, TipoForcaLeitora.SomenteTeclado),
                                            10,
                                            17
-                                           ) = 0 Then
+                                           ) = RET_COMANDO_OK Then
 
                                     RaiseEvent MudouEstado(ListaInnersOnline(c).Codigo, EstadoOnline.VerificarDados)
                                     lstESTADOS(c) = EstadoOnline.VerificarDados
@@ -403,7 +403,7 @@ Partial Public Class Inner
                             ' A return of 0 means data arrived and origem, sentido and sCRACHA
                             ' are filled. Any other value means nothing was read and leads to
                             ' the ping check below.
-                            If ReceberDadosOnLine(ID, origem, sentido, sCRACHA, 0, 0, 0, 0, 0, 0) = 0 Then
+                            If ReceberDadosOnLine(ID, origem, sentido, sCRACHA, 0, 0, 0, 0, 0, 0) = RET_COMANDO_OK Then
 
                                 ' Any read counts as communication, so the ping timer and
                                 ' failure count both restart.
