@@ -287,13 +287,13 @@ Partial Public Class Henry6x
                 Thread.Sleep(500)
                 dados(0) = configs.LiberacaoCatraca
 
-                Comando = RetornaComandoHenry6x(&H8BS, dados, 1, 1)
+                Comando = RetornaComandoHenry6x(CMD_ENVIAR_TIPO_CATRACA, dados, 1, 1)
 
                 Resp = Envia(Comando)
                 If Resp.ErroComunicacao Then GoTo Fim
                 Resp = Recebe(Comando)
                 If Not Resp.ErroComunicacao Then
-                    retorno = TestaRetorno(&H8BS, Comando)
+                    retorno = TestaRetorno(CMD_ENVIAR_TIPO_CATRACA, Comando)
                     If Not String.IsNullOrEmpty(retorno) Then
                         Resp.ErroComunicacao = True
                         Resp.MensagemErro = retorno
@@ -404,14 +404,14 @@ Partial Public Class Henry6x
                     dados(X) = 0
                 Next
 
-                Comando = RetornaComandoHenry6x(&H81S, dados, 50, 1)
+                Comando = RetornaComandoHenry6x(CMD_ENVIAR_CONFIGURACOES, dados, 50, 1)
 
                 Resp = Envia(Comando)
                 If Resp.ErroComunicacao Then GoTo Fim
                 Resp = Recebe(Comando)
 
                 If Not Resp.ErroComunicacao Then
-                    retorno = TestaRetorno(&H81S, Comando)
+                    retorno = TestaRetorno(CMD_ENVIAR_CONFIGURACOES, Comando)
                     If Not String.IsNullOrEmpty(retorno) Then
                         Resp.ErroComunicacao = True
                         Resp.MensagemErro = retorno
@@ -449,14 +449,14 @@ Fim:
             If Not Resp.ErroComunicacao And DadosEquipamento.Catraca Then
                 '' Recebe liberação do braço da catraca
                 Thread.Sleep(500)
-                Comando = RetornaComandoHenry6x(&H9BS, Nothing, 1, 0)
+                Comando = RetornaComandoHenry6x(CMD_RECEBER_TIPO_CATRACA, Nothing, 1, 0)
 
                 Resp = Envia(Comando)
                 If Resp.ErroComunicacao Then GoTo Fim
                 Resp = Recebe(Comando)
 
                 If Not Resp.ErroComunicacao Then
-                    retorno = TestaRetorno(&H9BS, Comando)
+                    retorno = TestaRetorno(CMD_RECEBER_TIPO_CATRACA, Comando)
                     If Not String.IsNullOrEmpty(retorno) Then
                         Resp.ErroComunicacao = True
                         Resp.MensagemErro = retorno
@@ -475,14 +475,14 @@ Fim:
             If Not Resp.ErroComunicacao Then
                 '' Recebe Configurações
                 Thread.Sleep(500)
-                Comando = RetornaComandoHenry6x(&H91S, Nothing, 50, 0)
+                Comando = RetornaComandoHenry6x(CMD_RECEBER_CONFIGURACOES, Nothing, 50, 0)
 
                 Resp = Envia(Comando)
                 If Resp.ErroComunicacao Then GoTo Fim
                 Resp = Recebe(Comando)
 
                 If Not Resp.ErroComunicacao Then
-                    retorno = TestaRetorno(&H91S, Comando)
+                    retorno = TestaRetorno(CMD_RECEBER_CONFIGURACOES, Comando)
                     If Not String.IsNullOrEmpty(retorno) Then
                         Resp.ErroComunicacao = True
                         Resp.MensagemErro = retorno
@@ -594,14 +594,14 @@ Fim:
             Dim retorno As String
             ' The request carries no payload, and only the reply header and length are checked
             ' here.
-            Comando = RetornaComandoHenry6x(&H85S, Nothing, 0, 0)
+            Comando = RetornaComandoHenry6x(CMD_RECUPERAR_BATIDAS, Nothing, 0, 0)
 
             Resp = Envia(Comando)
             If Resp.ErroComunicacao Then GoTo Fim
             Resp = Recebe(Comando)
 
             If Not Resp.ErroComunicacao Then
-                retorno = TestaRetorno(&H85S, Comando)
+                retorno = TestaRetorno(CMD_RECUPERAR_BATIDAS, Comando)
                 If Not String.IsNullOrEmpty(retorno) Then
                     Resp.ErroComunicacao = True
                     Resp.MensagemErro = retorno
@@ -899,7 +899,7 @@ Fim:
 
             ' The record size is the identifier bytes plus the state byte. The count is the
             ' number of records actually added.
-            Comando = RetornaComandoHenry6x(&H83S, PISs.ToArray, bytes_pis + 1, qtd_pis)
+            Comando = RetornaComandoHenry6x(CMD_ENVIAR_LISTA_ACESSO, PISs.ToArray, bytes_pis + 1, qtd_pis)
 
             RaiseEvent Mensagem(minhaSESSAO.TraduzPalavra("Enviando pessoas...", False, False))
 
@@ -910,7 +910,7 @@ Fim:
             Resp = Recebe(Comando)
 
             If Not Resp.ErroComunicacao Then
-                retorno = TestaRetorno(&H83S, Comando)
+                retorno = TestaRetorno(CMD_ENVIAR_LISTA_ACESSO, Comando)
                 If Not String.IsNullOrEmpty(retorno) Then
                     Resp.ErroComunicacao = True
                     Resp.MensagemErro = retorno
@@ -925,7 +925,7 @@ Fim:
                 ' A 500 ms pause separates consecutive commands, as elsewhere in this class.
                 Thread.Sleep(500)
 
-                Comando = RetornaComandoHenry6x(&H84S, horarios.ToArray, 145, MaxHorariosLista)
+                Comando = RetornaComandoHenry6x(CMD_ENVIAR_HORARIOS, horarios.ToArray, 145, MaxHorariosLista)
 
                 RaiseEvent Mensagem(minhaSESSAO.TraduzPalavra("Enviando horários...", False, False))
 
@@ -934,7 +934,7 @@ Fim:
                 If Resp.ErroComunicacao Then GoTo Fim
                 Resp = Recebe(Comando)
                 If Not Resp.ErroComunicacao Then
-                    retorno = TestaRetorno(&H84S, Comando)
+                    retorno = TestaRetorno(CMD_ENVIAR_HORARIOS, Comando)
                     If Not String.IsNullOrEmpty(retorno) Then
                         Resp.ErroComunicacao = True
                         Resp.MensagemErro = retorno
@@ -1067,12 +1067,12 @@ Fim:
             Next
 
             '' Envia as mensagens 
-            Comando = RetornaComandoHenry6x(&H88S, Lista.ToArray, &H38S, Qtd)
+            Comando = RetornaComandoHenry6x(CMD_ENVIAR_MSG_ESPECIFICA, Lista.ToArray, &H38S, Qtd)
             Resp = Envia(Comando)
             If Resp.ErroComunicacao Then GoTo Fim
             Resp = Recebe(Comando)
             If Not Resp.ErroComunicacao Then
-                Dim retorno As String = TestaRetorno(&H88S, Comando)
+                Dim retorno As String = TestaRetorno(CMD_ENVIAR_MSG_ESPECIFICA, Comando)
                 If Not String.IsNullOrEmpty(retorno) Then
                     Resp.ErroComunicacao = True
                     Resp.MensagemErro = retorno
@@ -1264,12 +1264,12 @@ Fim:
             buf_data(12) = 0
             buf_data(13) = 0
 
-            Comando = RetornaComandoHenry6x(&H82S, buf_data, 14, 1)
+            Comando = RetornaComandoHenry6x(CMD_ENVIAR_DATA_HORA, buf_data, 14, 1)
             Resp = Envia(Comando)
             If Resp.ErroComunicacao Then Return Resp
             Resp = Recebe(Comando)
             If Not Resp.ErroComunicacao Then
-                retorno = TestaRetorno(&H82S, Comando)
+                retorno = TestaRetorno(CMD_ENVIAR_DATA_HORA, Comando)
                 If Not String.IsNullOrEmpty(retorno) Then
                     Resp.ErroComunicacao = True
                     Resp.MensagemErro = retorno
@@ -1352,12 +1352,12 @@ Fim:
             End If
             buf_data(98) = configs.TempoMsgSaida
 
-            Comando = RetornaComandoHenry6x(&H87S, buf_data, 33, 3)
+            Comando = RetornaComandoHenry6x(CMD_ENVIAR_MSG_PADRAO, buf_data, 33, 3)
             Resp = Envia(Comando)
             If Resp.ErroComunicacao Then Return Resp
             Resp = Recebe(Comando)
             If Not Resp.ErroComunicacao Then
-                retorno = TestaRetorno(&H87S, Comando)
+                retorno = TestaRetorno(CMD_ENVIAR_MSG_PADRAO, Comando)
                 If Not String.IsNullOrEmpty(retorno) Then
                     Resp.ErroComunicacao = True
                     Resp.MensagemErro = retorno
@@ -1385,13 +1385,13 @@ Fim:
             Dim retorno As String
             Dim i As Integer
 
-            Comando = RetornaComandoHenry6x(&H97S, Nothing, 33, 0)
+            Comando = RetornaComandoHenry6x(CMD_RECEBER_MSG_PADRAO, Nothing, 33, 0)
 
             Resp = Envia(Comando)
             If Resp.ErroComunicacao Then Return Resp
             Resp = Recebe(Comando)
             If Not Resp.ErroComunicacao Then
-                retorno = TestaRetorno(&H97S, Comando)
+                retorno = TestaRetorno(CMD_RECEBER_MSG_PADRAO, Comando)
                 If Not String.IsNullOrEmpty(retorno) Then
                     Resp.ErroComunicacao = True
                     Resp.MensagemErro = retorno
@@ -1476,7 +1476,7 @@ Fim:
         ' but TestaRetorno expects the reply to carry the plain code 5.
         Lista_Comando(0) = CByte(DadosEquipamento.Codigo) Xor 255
         Lista_Comando(1) = Comando
-        Lista_Comando(2) = &H65S ' versão firmware
+        Lista_Comando(2) = VERSAO_FIRMWARE
         Lista_Comando(3) = &H0S
         Lista_Comando(4) = Tamanho
 
