@@ -1080,7 +1080,7 @@ Public Class Equipamentos
         Marca = LEqs.RetornaMarca(Tipo)
 
         If Marca.Equals("henry", StringComparison.CurrentCultureIgnoreCase) Then
-            If VersaoEpron = 7 And TipoCom = 3 Then
+            If VersaoEpron = 7 And TipoCom = TipoComunicacao.USB Then
                 Retorno = True
             End If
         End If
