@@ -346,7 +346,7 @@ Partial Public Class HenryPrimmeAcesso
                     ElseIf Ident(0) = PC_CONFIG_TIPO_COM Then
                         ' Only the first character is checked, so any text after it is ignored. An
                         ' empty value makes Substring throw, which fails the whole read.
-                        Select Case Ident(1).Substring(0, 1).ToString
+                        Select Case Ident(1).Substring(0, 1)
                             Case "S"
                                 Configuracoes.TipoComunicacao = TiposComunicacao.Serial
                             Case "Q"
@@ -395,7 +395,7 @@ Partial Public Class HenryPrimmeAcesso
                     ElseIf Ident(0) = PC_CONFIG_LUMINOSIDADE Then
                         ' Same first-character rule as the communication type: an empty value
                         ' fails the whole read, and other letters keep the stored value.
-                        Select Case Ident(1).Substring(0, 1).ToString
+                        Select Case Ident(1).Substring(0, 1)
                             Case "I"
                                 Configuracoes.Luminosidade = TiposLuminosidade.Interna
                             Case "E"
@@ -434,7 +434,7 @@ Partial Public Class HenryPrimmeAcesso
                     ElseIf Ident(0) = PC_CONFIG_TAMPER_EXTERNO Then
                         ' Same first-character rule: an empty value fails the whole read, and
                         ' letters other than D, A, B and S keep the stored setting.
-                        Select Case Ident(1).Substring(0, 1).ToString
+                        Select Case Ident(1).Substring(0, 1)
                             Case "D"
                                 Configuracoes.TamperExterno = ConfiguracoesTamper.Desabilitado
                             Case "A"
