@@ -740,10 +740,10 @@ Public Class CommboxMIO
             Dim strMACID As String = Hex8(stEQUIP.ID)
             ' MacID is Hex8(ID) split into four bytes, most significant first. For example, ID
             ' 258 gives "00000102", which becomes 00 00 01 02.
-            xDadoEnviar(16) = "&H" & strMACID.ToString.Substring(0, 2)
-            xDadoEnviar(17) = "&H" & strMACID.ToString.Substring(2, 2)
-            xDadoEnviar(18) = "&H" & strMACID.ToString.Substring(4, 2)
-            xDadoEnviar(19) = "&H" & strMACID.ToString.Substring(6, 2)
+            xDadoEnviar(16) = "&H" & strMACID.Substring(0, 2)
+            xDadoEnviar(17) = "&H" & strMACID.Substring(2, 2)
+            xDadoEnviar(18) = "&H" & strMACID.Substring(4, 2)
+            xDadoEnviar(19) = "&H" & strMACID.Substring(6, 2)
 
             '-> IP DEst
             xDadoEnviar(20) = &H0
@@ -839,10 +839,10 @@ Public Class CommboxMIO
         '-> MacID
         Dim strMACID = Hex8(stEQUIP.ID)
         ' Same MacID encoding as the relay frame: Hex8(ID) split big-endian into bytes 16..19.
-        xDadoEnviar(16) = "&H" & strMACID.ToString.Substring(0, 2)
-        xDadoEnviar(17) = "&H" & strMACID.ToString.Substring(2, 2)
-        xDadoEnviar(18) = "&H" & strMACID.ToString.Substring(4, 2)
-        xDadoEnviar(19) = "&H" & strMACID.ToString.Substring(6, 2)
+        xDadoEnviar(16) = "&H" & strMACID.Substring(0, 2)
+        xDadoEnviar(17) = "&H" & strMACID.Substring(2, 2)
+        xDadoEnviar(18) = "&H" & strMACID.Substring(4, 2)
+        xDadoEnviar(19) = "&H" & strMACID.Substring(6, 2)
 
 
         '-> Desnecessario
