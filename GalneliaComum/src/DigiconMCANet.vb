@@ -2366,7 +2366,7 @@ LIMPA_BUFFER:
         I += CInt(Byte2) * &H10000
         I += CInt(Byte1) * &H100
         I += CInt(Byte0)
-        Return CInt(I)
+        Return I
     End Function
 
     ''' <summary>
@@ -2385,7 +2385,7 @@ LIMPA_BUFFER:
     Private Function BytesToShort(ByVal Byte1 As Byte, ByVal Byte0 As Byte) As Short
         Dim I As Short = CInt(Byte1) * &H100
         I += CInt(Byte0)
-        Return CShort(I)
+        Return I
     End Function
 
     ''' <summary>
