@@ -172,7 +172,7 @@ Public Class EstadosCivis
             xDB.Insere_Where("id", EstCivilID, TiposCampos.Inteiro, "=")
 
             ' Apaga
-            qtdeRegs = CInt(xDB.Atualiza)
+            qtdeRegs = xDB.Atualiza
 
             ' Atualiza's result is taken as the affected row count. Zero means no row had this ID,
             ' and no log entry is written.

@@ -188,7 +188,7 @@ Public Class EventosImagens
             xDB.Insere_Where("id", ImagemID, TiposCampos.Inteiro, "=")
 
             ' Apaga
-            qtdeRegs = CInt(xDB.Atualiza)
+            qtdeRegs = xDB.Atualiza
 
             ' Zero affected rows means the ID did not exist. In that case the log entry is
             ' skipped.
