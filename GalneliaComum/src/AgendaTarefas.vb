@@ -144,7 +144,6 @@ Public Class AgendaTarefas
                 End If
             End If
 
-            Dim Dados_Atuais As stuAGENDA
             Dim MeuDB As IDBConnection = Cria_Database(minhaSESSAO)
             Dim iResult As ResultadoGravacaoAgenda = Checa_Dados(DadosAgenda, MeuDB)
 

@@ -2475,7 +2475,6 @@ LIMPA_BUFFER:
         Dim Cons As New Consultas(minhaSESSAO)
         Dim HorarioNumero As Short
         Dim SQL As New Text.StringBuilder()
-        Dim Estado As TipoEstadoPessoa
         Dim TbDados As DataTable
         '
         'CONFIGURA DATATABLE DE PESSOAS

@@ -1799,7 +1799,6 @@ Partial Public Class Henry7x
         stuRET = Nothing
 
         stuEQUIP = DadosEquip
-        Dim Agendada As Boolean
 
         Dim Estilo As Kernel7x.SMsgEstilo
         Dim EntradaEstilo As Kernel7x.SMsgEstilo

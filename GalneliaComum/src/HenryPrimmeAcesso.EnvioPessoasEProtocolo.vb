@@ -437,7 +437,7 @@ Partial Public Class HenryPrimmeAcesso
         ' Dados lidos
         Dim leituraAtual As Integer ' Qtd de bytes lidos
         Dim bytes() As Byte ' Dados de resposta
-        Dim i, intNumBytes As Integer
+        Dim i As Integer
         Dim tentativas As Integer
         Dim intTentativas As Integer
 
@@ -650,7 +650,6 @@ Partial Public Class HenryPrimmeAcesso
     Private Function RecebeStatusInterno(ByRef PrecisaConectar As Boolean, ByRef DadosEquip As Equipamentos.stuEQUIPAMENTO, ByVal status As TiposStatus, ByRef valor As String) As stuRESPOSTA_OFFLINE
         Dim Comando As String = ""
         Dim DadosLeitura As New sDadosLeitura
-        Dim Temp As String
         Dim Resposta As stuRESPOSTA_OFFLINE = Nothing
         Dim buffer_retorno As New System.Text.StringBuilder
         Dim linha() As String
