@@ -94,7 +94,7 @@ Public Class Boletos
     Private Function Formata(Valor As String, Comando As BoletosLayouts.TCampoLayout, Maiusculo As Boolean, xDADOS As DataRow) As String
         Dim coluna As String = ""
         Dim retorno As String = ""
-        Dim valorNechar As Date
+        Dim valorData As Date
         Dim ehMoeda As Boolean = False
         Dim ehNumerico As Boolean = False
         Dim valorEndereco As Boolean = False
@@ -224,12 +224,12 @@ Public Class Boletos
             ' "dd/MM/yyyy".
             Valor = Valor.Replace("a", "y").Replace("A", "y")
             If Comando = BoletosLayouts.TCampoLayout.GeralDataHora Then
-                valorNechar = New DateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second, Now.Millisecond)
+                valorData = New DateTime(Now.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second, Now.Millisecond)
             Else
-                valorNechar = xDADOS(coluna)
+                valorData = xDADOS(coluna)
             End If
 
-            retorno = valorNechar.ToString(Valor)
+            retorno = valorData.ToString(Valor)
             ' Keeps the output at the length of the format pattern.
             retorno = retorno.Substring(0, Valor.Length)
 
