@@ -508,9 +508,9 @@ Public Class EquipamentosModelos
         If xResultado <> 0 Then Return ResultadoGravacaoModelo.MarcaVazia
         If xDB.AntiSQLIn(DadosModelos.Marca) Then Return ResultadoGravacaoModelo.MarcaCaracsInvalidos
 
-        Dim xUsuarioLogella As Usuarios.stuUSUARIOS = minhaSESSAO.DadosUsuario
+        Dim xUsuarioLogado As Usuarios.stuUSUARIOS = minhaSESSAO.DadosUsuario
         ' A session user with ID 0 is treated as no logged-in user.
-        If xUsuarioLogella.ID = 0 Then Return ResultadoGravacaoModelo.UsuarioNaoEncontrado
+        If xUsuarioLogado.ID = 0 Then Return ResultadoGravacaoModelo.UsuarioNaoEncontrado
 
         If xDB.AntiSQLIn(DadosModelos.PalavraSaida) Then Return ResultadoGravacaoModelo.PalavraSaidaCaracsInvalidos
         If xDB.AntiSQLIn(DadosModelos.DataFormato) Then Return ResultadoGravacaoModelo.FormatoDataCarcsInvalidos
