@@ -46,7 +46,7 @@ Public Class CartoesMifare
     ''' </summary>
     Public Function HMifareLerGravar(ByVal Acao As TipoAcaoHMifare, ByRef Valor As String) As stuRETORNO
 
-        Dim xTentativasRTetectar As Integer = 0
+        Dim xTentativas As Integer = 0
         Dim xConteudoGravacao As String = ""
 
         If Acao = TipoAcaoHMifare.Ler Then
@@ -75,7 +75,7 @@ Public Class CartoesMifare
             xHenry = New HMiFare.HMiFareImpClass
 
             'Detecta o equipamento
-            xTentativasRTetectar = 1
+            xTentativas = 1
 
             ' The counter starts at 1 and grows only after a failed attempt, because Exit For
             ' skips the increment. A value above TENTATIVAS_HENRY therefore means every try
@@ -87,15 +87,15 @@ Public Class CartoesMifare
                     Thread.Sleep(500)
                 End If
 
-                xTentativasRTetectar += 1
+                xTentativas += 1
             Next
 
-            If xTentativasRTetectar > TENTATIVAS_HENRY Then
+            If xTentativas > TENTATIVAS_HENRY Then
                 xRetornoFinal.Erro = ErroHMiFare.NaoFoiPossivelDetectarEquipamento
                 xRetornoFinal.Mensagem = minhaSESSAO.TraduzPalavra("Não foi possível conectar com o equipamento", False, False)
             Else
                 'Requested
-                xTentativasRTetectar = 1
+                xTentativas = 1
 
                 For i = 1 To TENTATIVAS_HENRY
                     If xHenry.request Then
@@ -104,23 +104,23 @@ Public Class CartoesMifare
                         Thread.Sleep(500)
                     End If
 
-                    xTentativasRTetectar += 1
+                    xTentativas += 1
                 Next
 
-                If xTentativasRTetectar > TENTATIVAS_HENRY Then
+                If xTentativas > TENTATIVAS_HENRY Then
                     xRetornoFinal.Erro = ErroHMiFare.NaoFoiPossivelAutenticar
                     xRetornoFinal.Mensagem = minhaSESSAO.TraduzPalavra("Não foi possível autenticar o cartão. Tente remover o cartão e insira novamente", False, False)
                 Else
                     'Operação
 
-                    Dim xRetornoLitura As String = ""
+                    Dim xRetornoLeitura As String = ""
 
-                    xTentativasRTetectar = 1
+                    xTentativas = 1
                     For i = 1 To TENTATIVAS_HENRY
                         If Acao = TipoAcaoHMifare.Ler Then
-                            xRetornoLitura = xHenry.read
-                            If xRetornoLitura.Length > 0 Then
-                                Valor = xRetornoLitura
+                            xRetornoLeitura = xHenry.read
+                            If xRetornoLeitura.Length > 0 Then
+                                Valor = xRetornoLeitura
                                 Exit For
                             Else
                                 ' An empty read with last error 0 is taken as success with an
@@ -140,10 +140,10 @@ Public Class CartoesMifare
                             End If
                         End If
 
-                        xTentativasRTetectar += 1
+                        xTentativas += 1
                     Next
 
-                    If xTentativasRTetectar > TENTATIVAS_HENRY Then
+                    If xTentativas > TENTATIVAS_HENRY Then
                         If Acao = TipoAcaoHMifare.Ler Then
                             xRetornoFinal.Erro = ErroHMiFare.NaoFoiPossivelLer
                             xRetornoFinal.Mensagem = minhaSESSAO.TraduzPalavra("Não foi possível ler informações do cartão", False, False)
@@ -158,7 +158,7 @@ Public Class CartoesMifare
 
             ' Halt is always attempted, even after an earlier stage failed. Its own failure is
             ' reported only when nothing failed before, so the first error is kept.
-            xTentativasRTetectar = 1
+            xTentativas = 1
             For i = 1 To TENTATIVAS_HENRY
                 If Not xHenry.halt Then
                     Thread.Sleep(500)
@@ -166,10 +166,10 @@ Public Class CartoesMifare
                     Exit For
                 End If
 
-                xTentativasRTetectar += 1
+                xTentativas += 1
             Next
 
-            If xTentativasRTetectar > TENTATIVAS_HENRY Then
+            If xTentativas > TENTATIVAS_HENRY Then
                 If xRetornoFinal.Erro = ErroHMiFare.OK Then
                     xRetornoFinal.Erro = ErroHMiFare.ErroAoFinalizarComunicacao
                     xRetornoFinal.Mensagem = minhaSESSAO.TraduzPalavra("Erro ao finalizar a comunicação", False, False)
