@@ -90,14 +90,12 @@ Partial Public Class Inner
                 retorno.HabilitarDigitais = Convert.ToBoolean(mvarConfig(6))
                 retorno.HabilitarDoisWiegand = Convert.ToBoolean(mvarConfig(7))
                 retorno.ExibirMsgLeitor2 = Convert.ToBoolean(mvarConfig(8))
-                Dim MyrRele1 As New ConfigRele
-                Rel = MyrRele1
+                Rel = New ConfigRele
                 Rel.Acionar = Convert.ToByte(mvarConfig(9))
 
                 Rel.Tempo = Convert.ToByte(mvarConfig(10))
                 retorno.Rele1 = Rel
-                Dim MyrRele2 As New ConfigRele
-                Rel = MyrRele2
+                Rel = New ConfigRele
                 Rel.Acionar = Convert.ToByte(mvarConfig(11))
 
                 Rel.Tempo = Convert.ToByte(mvarConfig(12))
@@ -120,8 +118,7 @@ Partial Public Class Inner
                 retorno.AvisarPassagemForcada = Convert.ToBoolean(mvarConfig(26))
                 retorno.AvisarMemoriaCheia = Convert.ToBoolean(mvarConfig(27))
                 'Mensagem Padrao
-                Dim MyrMsg As New ConfigMensagem
-                ConfigMsg = MyrMsg
+                ConfigMsg = New ConfigMensagem
                 ConfigMsg.MostrarData = Convert.ToBoolean(mvarConfig(28))
                 ' Accents are stripped on read as well as on write, so a string saved elsewhere
                 ' with accents is cleaned when loaded.
