@@ -405,7 +405,7 @@ Partial Public Class HenryPrimmeAcesso
         If buf.Length < 9 Then Return ResultadosComunicacao.DadosRecebidosForamInsuficientes
 
         For intIndice = 3 To buf.Length - 1
-            If buf(intIndice) = 43 Then
+            If buf(intIndice) = PC_SEPARADOR_BYTE Then
                 intIndiceInicio = intIndice + 1
                 Exit For
             End If
@@ -414,7 +414,7 @@ Partial Public Class HenryPrimmeAcesso
         myUltimoCodigoErro = ""
 
         For intIndice = intIndiceInicio To buf.Length - 3
-            If buf(intIndice) = 43 Then Exit For
+            If buf(intIndice) = PC_SEPARADOR_BYTE Then Exit For
             myUltimoCodigoErro = myUltimoCodigoErro & Chr(buf(intIndice))
         Next
 
@@ -537,11 +537,11 @@ Partial Public Class HenryPrimmeAcesso
             arr.Add(Asc(MensagemFixa(1)))
         End If
 
-        arr.Add(43)
+        arr.Add(PC_SEPARADOR_BYTE)
         For i As Integer = 0 To Comando.Length - 1
             arr.Add(Asc(Comando(i)))
         Next
-        arr.Add(43)
+        arr.Add(PC_SEPARADOR_BYTE)
         arr.Add(Asc(VersaoComando(0)))
         arr.Add(Asc(VersaoComando(1)))
 
@@ -561,8 +561,8 @@ Partial Public Class HenryPrimmeAcesso
         arr.Insert(0, CByte(NumBytes Mod 256))
         XCheckSum = CheckSum(arr.ToArray())
         arr.Add(XCheckSum)
-        arr.Insert(0, 2)
-        arr.Add(3)
+        arr.Insert(0, PC_STARTER_BYTE)
+        arr.Add(PC_ENDER_BYTE)
     End Sub
     Private Function BoolParaProtocolo(ByVal [bool] As Boolean) As String
 
