@@ -471,7 +471,7 @@ Partial Public Class HenryPrimmeAcesso
             ' Bytes 1–2 of the header hold the body length, low byte first. The array sized by
             ' ReDim holds length + 2 bytes: the body, the checksum and the end byte. Example: a
             ' header of 2, 9, 0 gives qtd_bytes 10 and an 11-byte array.
-            qtd_bytes = CType(xCabecalho(1) + xCabecalho(2) * 256 + 1, Integer)
+            qtd_bytes = xCabecalho(1) + xCabecalho(2) * 256 + 1
 
             If qtd_bytes <> 0 Then
 
