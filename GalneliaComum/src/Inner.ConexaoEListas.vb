@@ -345,7 +345,7 @@ Partial Public Class Inner
         Dim dtHORARIOS As DataTable = Consulta.RetornaTabela("select horario_id, inicio, fim, seg, ter, qua, qui, sex, sab, dom from horarios_itens order by horario_id", 0)
 
         Dim count As Integer = 0
-        Dim horaio_id_anteiror As Integer = 0
+        Dim horario_id_anterior As Integer = 0
         Dim hora As Integer = 0
         Dim min As Integer = 0
         Dim hora_fim As Integer = 0
@@ -360,9 +360,9 @@ Partial Public Class Inner
             ' A new horario_id opens a new numero and restarts at bands 1/2. Example: id 5 with
             ' three items gives numero 1 (bands 1/2), numero 1 (bands 3/4), numero 2 (bands 1/2).
             ' The next id then gets numero 3.
-            If Convert.ToInt32(linha("horario_id")) <> horaio_id_anteiror Then
+            If Convert.ToInt32(linha("horario_id")) <> horario_id_anterior Then
 
-                horaio_id_anteiror = Convert.ToInt32(linha("horario_id"))
+                horario_id_anterior = Convert.ToInt32(linha("horario_id"))
 
                 If faixa <> 0 OrElse count = 0 Then count = count + 1
                 total_horarios = total_horarios + 1
@@ -384,8 +384,8 @@ Partial Public Class Inner
 
                 ' Day 1 is Monday through 7 Sunday. Each day gets a start row (band 1 or 3) and an
                 ' end row (band 2 or 4).
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 1, 1 + faixa, hora, min)
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 1, 2 + faixa, hora_fim, min_fim)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 1, 1 + faixa, hora, min)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 1, 2 + faixa, hora_fim, min_fim)
 
             End If
 
@@ -393,8 +393,8 @@ Partial Public Class Inner
 
             If Convert.ToBoolean(linha("ter")) = True Then
 
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 2, 1 + faixa, hora, min)
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 2, 2 + faixa, hora_fim, min_fim)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 2, 1 + faixa, hora, min)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 2, 2 + faixa, hora_fim, min_fim)
 
             End If
 
@@ -402,8 +402,8 @@ Partial Public Class Inner
 
             If Convert.ToBoolean(linha("qua")) = True Then
 
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 3, 1 + faixa, hora, min)
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 3, 2 + faixa, hora_fim, min_fim)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 3, 1 + faixa, hora, min)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 3, 2 + faixa, hora_fim, min_fim)
 
             End If
 
@@ -411,8 +411,8 @@ Partial Public Class Inner
 
             If Convert.ToBoolean(linha("qui")) = True Then
 
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 4, 1 + faixa, hora, min)
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 4, 2 + faixa, hora_fim, min_fim)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 4, 1 + faixa, hora, min)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 4, 2 + faixa, hora_fim, min_fim)
 
             End If
 
@@ -420,8 +420,8 @@ Partial Public Class Inner
 
             If Convert.ToBoolean(linha("sex")) = True Then
 
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 5, 1 + faixa, hora, min)
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 5, 2 + faixa, hora_fim, min_fim)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 5, 1 + faixa, hora, min)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 5, 2 + faixa, hora_fim, min_fim)
 
             End If
 
@@ -429,8 +429,8 @@ Partial Public Class Inner
 
             If Convert.ToBoolean(linha("sab")) = True Then
 
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 6, 1 + faixa, hora, min)
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 6, 2 + faixa, hora_fim, min_fim)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 6, 1 + faixa, hora, min)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 6, 2 + faixa, hora_fim, min_fim)
 
             End If
 
@@ -438,8 +438,8 @@ Partial Public Class Inner
 
             If Convert.ToBoolean(linha("dom")) = True Then
 
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 7, 1 + faixa, hora, min)
-                dtHORARIOS_FULL.Rows.Add(horaio_id_anteiror, count, 7, 2 + faixa, hora_fim, min_fim)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 7, 1 + faixa, hora, min)
+                dtHORARIOS_FULL.Rows.Add(horario_id_anterior, count, 7, 2 + faixa, hora_fim, min_fim)
 
             End If
 
@@ -501,7 +501,7 @@ Partial Public Class Inner
 
         Dim dtPESSOAS As DataTable = Consulta.RetornaTabela(cmd.ToString)
 
-        Dim horario_id_anteior As UInteger = 0
+        Dim horario_numero_anterior As UInteger = 0
         Dim niveld_id As Integer
 
         ' Counts people read, not rows produced. One person can yield several rows or none.
@@ -541,7 +541,7 @@ Partial Public Class Inner
                             Else
 
                                 ' Reset so the first numero of each person is always added.
-                                horario_id_anteior = 0
+                                horario_numero_anterior = 0
 
                                 dtHORARIOS.DefaultView.RowFilter = "id = " & dtNIVEISITENS.DefaultView(0).Item("horario_id").ToString
 
@@ -549,11 +549,11 @@ Partial Public Class Inner
                                 ' of one numero consecutively.
                                 For x2 As Integer = 0 To dtHORARIOS.DefaultView.Count - 1
 
-                                    If horario_id_anteior <> Convert.ToUInt32(dtHORARIOS.DefaultView(x2).Item("numero")) Then
+                                    If horario_numero_anterior <> Convert.ToUInt32(dtHORARIOS.DefaultView(x2).Item("numero")) Then
 
-                                        horario_id_anteior = Convert.ToUInt32(dtHORARIOS.DefaultView(x2).Item("numero"))
+                                        horario_numero_anterior = Convert.ToUInt32(dtHORARIOS.DefaultView(x2).Item("numero"))
 
-                                        dtRET.Rows.Add(linha("n_identificador"), horario_id_anteior)
+                                        dtRET.Rows.Add(linha("n_identificador"), horario_numero_anterior)
 
                                     End If
 
@@ -565,17 +565,17 @@ Partial Public Class Inner
 
                     Else
 
-                        horario_id_anteior = 0
+                        horario_numero_anterior = 0
 
                         dtHORARIOS.DefaultView.RowFilter = "id = " & linha("horario_id").ToString
 
                         For x2 As Integer = 0 To dtHORARIOS.DefaultView.Count - 1
 
-                            If horario_id_anteior <> Convert.ToUInt32(dtHORARIOS.DefaultView(x2).Item("numero")) Then
+                            If horario_numero_anterior <> Convert.ToUInt32(dtHORARIOS.DefaultView(x2).Item("numero")) Then
 
-                                horario_id_anteior = Convert.ToUInt32(dtHORARIOS.DefaultView(x2).Item("numero"))
+                                horario_numero_anterior = Convert.ToUInt32(dtHORARIOS.DefaultView(x2).Item("numero"))
 
-                                dtRET.Rows.Add(linha("n_identificador"), horario_id_anteior)
+                                dtRET.Rows.Add(linha("n_identificador"), horario_numero_anterior)
 
                             End If
 
