@@ -205,7 +205,7 @@ Public Class LayoutAcessoPessoal
     ''' </summary>
     Public Function ExemploLayout() As String
         Dim resultado As New System.Text.StringBuilder
-        Dim as_exame As String
+        Dim valor As String
 
         Dim xDB As Galnelia.DBA.IDBConnection
         Dim xDT As DataTable
@@ -217,30 +217,30 @@ Public Class LayoutAcessoPessoal
 
         For index = 0 To xDT.Rows.Count - 1
             If IsDBNull(xDT.Rows(index)("valor")) = False Then
-                as_exame = xDT.Rows(index)("valor")
+                valor = xDT.Rows(index)("valor")
 
                 Select Case CInt(xDT.Rows(index)("campo"))
                     Case 2 'Cabeçalho
                         ' Only the length matters here. For example, "abc" gives "ccc".
-                        resultado.Append("c"c, as_exame.Length)
+                        resultado.Append("c"c, valor.Length)
 
                     Case 3 ' Rodapé
-                        resultado.Append(as_exame)
+                        resultado.Append(valor)
 
                     Case 4 ' Contador
                         ' A failed TryParse leaves numRegistro at 0, so a non-numeric valor
                         ' appends nothing.
-                        Integer.TryParse(as_exame, numRegistro)
+                        Integer.TryParse(valor, numRegistro)
                         resultado.Append(" "c, numRegistro)
 
                     Case 5 ' Texto Fixo
                         ' For a comma list the first two items are skipped. One "i" is added for
                         ' each later item that is a positive integer. For example, "13,10,65,66,0"
                         ' gives "ii".
-                        If as_exame.Contains(",") Then
+                        If valor.Contains(",") Then
                             Dim resultadoSplit() As String
                             Dim resultadoTexto As Integer = 0
-                            resultadoSplit = as_exame.Split(","c)
+                            resultadoSplit = valor.Split(","c)
                             resultadoTexto = 0
 
                             For indice As Integer = 2 To resultadoSplit.Length - 1 ' o 1º e o 2ª sempre serão o enter ou quebra de linha
@@ -253,18 +253,18 @@ Public Class LayoutAcessoPessoal
                         Else
                             ' Without a comma, a positive number n gives n characters. Any other
                             ' text gives one character per character of valor.
-                            If IsNumeric(as_exame) AndAlso CInt(as_exame) > 0 Then
-                                resultado.Append("i"c, CInt(as_exame))
+                            If IsNumeric(valor) AndAlso CInt(valor) > 0 Then
+                                resultado.Append("i"c, CInt(valor))
                             Else
-                                resultado.Append("i"c, as_exame.Length)
+                                resultado.Append("i"c, valor.Length)
                             End If
                         End If
 
                     Case 6 ' Espaços
-                        If as_exame.Contains(",") Then
+                        If valor.Contains(",") Then
                             Dim resultadoSplit() As String
                             Dim resultadoEspacos As Integer = 0
-                            resultadoSplit = as_exame.Split(","c)
+                            resultadoSplit = valor.Split(","c)
                             Dim qtdeEspcs As Integer
                             If Integer.TryParse(resultadoSplit(1), qtdeEspcs) Then
                                 resultadoEspacos = CInt(resultadoSplit(1))
@@ -280,38 +280,38 @@ Public Class LayoutAcessoPessoal
                             Next
                             resultado.Append("f"c, resultadoEspacos)
                         Else
-                            If IsNumeric(as_exame) AndAlso CInt(as_exame) > 0 Then
-                                resultado.Append("f"c, CInt(as_exame))
+                            If IsNumeric(valor) AndAlso CInt(valor) > 0 Then
+                                resultado.Append("f"c, CInt(valor))
                             Else
-                                resultado.Append("f"c, as_exame.Length)
+                                resultado.Append("f"c, valor.Length)
                             End If
                         End If
 
                     Case 7 ' Nº Identificador
-                        Integer.TryParse(as_exame, numRegistro)
+                        Integer.TryParse(valor, numRegistro)
                         resultado.Append("n"c, numRegistro)
 
                     Case 8 ' Nº Folha
-                        Integer.TryParse(as_exame, numRegistro)
+                        Integer.TryParse(valor, numRegistro)
                         resultado.Append("r"c, numRegistro)
 
                     Case 9 ' Nome
                         ' Nome, RG and Rodapé show their stored text as is instead of a filler.
-                        resultado.Append(as_exame)
+                        resultado.Append(valor)
 
                     Case 10 ' RG
-                        resultado.Append(as_exame)
+                        resultado.Append(valor)
 
                     Case 11 ' data
-                        Integer.TryParse(as_exame, numRegistro)
+                        Integer.TryParse(valor, numRegistro)
                         resultado.Append("e"c, numRegistro)
 
                     Case 12 ' Hora
-                        Integer.TryParse(as_exame, numRegistro)
+                        Integer.TryParse(valor, numRegistro)
                         resultado.Append("d"c, numRegistro)
 
                     Case 13 ' Descrição Equipamento
-                        Integer.TryParse(as_exame, numRegistro)
+                        Integer.TryParse(valor, numRegistro)
                         ' Descrição Equipamento uses the same "e" filler as Data.
                         resultado.Append("e"c, numRegistro)
 
