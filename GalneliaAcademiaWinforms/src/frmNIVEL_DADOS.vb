@@ -311,7 +311,7 @@ Public Class frmNIVEL_DADOS
         Me.Close()
     End Sub
 
-    Private Sub lnkEQUIPAMENTOS_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkROTAS.LinkClicked
+    Private Sub lnkROTAS_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkROTAS.LinkClicked
         Dim DTDADOS As New DataTable
         Dim rota As Integer = 0
 

@@ -283,7 +283,7 @@ Partial Public Class frmPESSOA_DADOS
         pnlFICHAS.Visible = False
     End Sub
 
-    Private Sub PictureBox5_Click(sender As Object, e As System.EventArgs) Handles pcbFICHASTREINO.Click
+    Private Sub pcbFICHASTREINO_Click(sender As Object, e As System.EventArgs) Handles pcbFICHASTREINO.Click
         Dim Continua As Boolean
 
         Continua = EnviaDados()

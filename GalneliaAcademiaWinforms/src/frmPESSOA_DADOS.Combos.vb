@@ -343,7 +343,7 @@ Partial Public Class frmPESSOA_DADOS
 
     End Sub
 
-    Private Sub frmPESSOAS_DADOS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmPESSOA_DADOS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' Detaching the image drops the picture box's reference before the forced collection. The
         ' images in arrFOTOS are still referenced by the form.

@@ -602,7 +602,7 @@ Partial Public Class frmPESSOA_DADOS
         btnREMOVER_NIVEL.Enabled = chkOUTROS_NIVEIS.Checked
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkBLOQUEIOS_EXTRAS.LinkClicked
+    Private Sub lnkBLOQUEIOS_EXTRAS_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkBLOQUEIOS_EXTRAS.LinkClicked
         If EnviaDados() = False Then Exit Sub
 
         Abre_Form(frmBLOQUEIOEXTRA_ESPECIFICA)

@@ -210,7 +210,7 @@ Public Class frmPLANTA_BAIXA_DADOS
         GC.Collect()
     End Sub
 
-    Private Sub frmMAPA_ACESSO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPLANTA_BAIXA_DADOS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim SQL As String
         Dim objCONSULTAS As Comum.Consultas
         Dim objUSUARIOS As Comum.Usuarios

@@ -123,7 +123,7 @@ Partial Public Class frmPRINCIPAL
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
     End Sub
 
-    Private Sub mnu2IMPORTAR_BANCOS_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu2IMPORTAR_BANCOS.Click
+    Private Sub mnu2IMPORTAR_BANCOS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu2IMPORTAR_BANCOS.Click
         Abre_Form(frmIMPORTAR_BANCOS)
     End Sub
 
@@ -151,7 +151,7 @@ Partial Public Class frmPRINCIPAL
         Abre_Form(frmIMPORTAR_PESSOAS)
     End Sub
 
-    Private Sub StatusDaComunicaçãoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu3STATUS_COMU.Click
+    Private Sub mnu3STATUS_COMU_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu3STATUS_COMU.Click
         Abre_Form(frmSTATUS_COMUNICACAO)
     End Sub
 

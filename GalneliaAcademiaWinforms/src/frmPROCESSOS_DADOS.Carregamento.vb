@@ -8,7 +8,7 @@ Partial Public Class frmPROCESSOS_DADOS
 
 #Region "Métodos Públicos"
 
-    Private Sub frmFLUXOGRAMA_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmPROCESSOS_DADOS_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         GC.Collect()
     End Sub
 
@@ -19,7 +19,7 @@ Partial Public Class frmPROCESSOS_DADOS
         mNaoAtualizarTelaCadastro = True
     End Sub
 
-    Private Sub frmFLUXOGRAMA_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub frmPROCESSOS_DADOS_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
 
         For Each el As BaseElement In dgmFLUXOGRAMA.Document.Elements
             If TypeOf el Is ElipseNode Then
@@ -37,7 +37,7 @@ Partial Public Class frmPROCESSOS_DADOS
 
     End Sub
 
-    Private Sub frmFLUXOGRAMA_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPROCESSOS_DADOS_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         AjustaTela()
         EncheCombos()
     End Sub

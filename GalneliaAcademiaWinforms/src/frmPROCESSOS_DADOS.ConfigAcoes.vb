@@ -89,7 +89,7 @@ Partial Public Class frmPROCESSOS_DADOS
         Me.Close()
     End Sub
 
-    Private Sub frmFLUXOGRAMA_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
+    Private Sub frmPROCESSOS_DADOS_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
         ' The configuration panels are floating overlays, so each one is recentred whenever the
         ' form resizes.
         CentralizaObjeto(pnlCONFIG_ACIONAR_RELE, Me)

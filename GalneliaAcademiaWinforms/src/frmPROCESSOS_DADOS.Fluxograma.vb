@@ -104,7 +104,7 @@ Partial Public Class frmPROCESSOS_DADOS
 
 #Region "Fluxograma"
 
-    Private Sub frmFLUXOGRAMA_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPROCESSOS_DADOS_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         'não deixa excluir o inicio e o elemento para parar processo
         Dim bParar As Boolean = False

@@ -186,7 +186,7 @@ Public Class frmPRODUTOS_DADOS
         txtBLOQUEAR_TOLERANCIA.Enabled = chkBLOQUEAR_ACESSO.Checked
     End Sub
 
-    Private Sub txtNUMERO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBLOQUEAR_TOLERANCIA.KeyPress
+    Private Sub txtBLOQUEAR_TOLERANCIA_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBLOQUEAR_TOLERANCIA.KeyPress
         If Not Char.IsDigit(e.KeyChar) And Not Char.IsControl(e.KeyChar) Then
             e.Handled = True
         End If

@@ -359,7 +359,7 @@ Public Class frmREL_CONTAS_REC_ATRASO
 
 #Region "Eventos"
 
-    Private Sub frmACESSOEQUIP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmREL_CONTAS_REC_ATRASO_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Cursor.Current = Cursors.WaitCursor
 

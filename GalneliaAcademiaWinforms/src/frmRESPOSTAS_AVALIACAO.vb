@@ -261,7 +261,7 @@ Public Class frmRESPOSTAS_AVALIACAO
 
     End Sub
 
-    Private Sub btnADD_TURMA_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnADD_AVALIACAO_OK.Click
+    Private Sub btnADD_AVALIACAO_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnADD_AVALIACAO_OK.Click
 
         If cboAVALIACAO.SelectedIndex = -1 Then
             MsgBox(DLLSessao.TraduzPalavra("Seleciona uma") & " '" & DLLSessao.TraduzPalavra("Avaliação") & "' " & DLLSessao.TraduzPalavra("corretamente").ToLower, MsgBoxStyle.Exclamation)

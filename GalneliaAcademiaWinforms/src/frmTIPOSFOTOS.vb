@@ -1,11 +1,11 @@
 Option Explicit On
 Public Class frmTIPOSFOTOS
 
-    Private Sub frmTIPOFOTO_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmTIPOSFOTOS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         GC.Collect()
     End Sub
 
-    Private Sub frmTIPOFOTO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmTIPOSFOTOS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Cursor.Current = Cursors.WaitCursor
 
         Ajusta_Tela()
@@ -128,7 +128,7 @@ Public Class frmTIPOSFOTOS
         dgvGRADE_CellDoubleClick(Nothing, Nothing)
     End Sub
 
-    Private Sub btnACIMA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCIMA.Click
+    Private Sub btnCIMA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCIMA.Click
         Dim tipos_fotos As New Comum.TiposFotos(DLLSessao)
         Dim resultado As New Comum.TiposFotos.ResultadoGravacaoTiposFotos
 
@@ -149,7 +149,7 @@ Public Class frmTIPOSFOTOS
         End With
     End Sub
 
-    Private Sub btnABAIXO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBAIXO.Click
+    Private Sub btnBAIXO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBAIXO.Click
         Dim tipos_fotos As New Comum.TiposFotos(DLLSessao)
         Dim resultado As New Comum.TiposFotos.ResultadoGravacaoTiposFotos
 
