@@ -22,7 +22,7 @@ Public Class frmREL_CONTAS_RECEBER
 
         Me.Location = New System.Drawing.Point(30, 30)
 
-        DLLSessao.TraduzTela(CType(Me, Form), Nothing, False, False)
+        DLLSessao.TraduzTela(Me, Nothing, False, False)
         ' This runs after TraduzTela because Label1 auto-sizes. Translated text can change its
         ' width, and the status label must sit 8 pixels after it.
         Me.lblSTATUS.Left = Me.Label1.Left + Me.Label1.Width + 8
