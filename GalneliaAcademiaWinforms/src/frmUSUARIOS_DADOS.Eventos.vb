@@ -213,7 +213,6 @@ Partial Public Class frmUSUARIOS_DADOS
     ''' </summary>
     Private Sub btnSalvar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSalvar.Click
         Dim xSenhaConfere As String = ""
-        Dim xContador As Integer
 
         Select Case cboTIPO_SENHA.SelectedIndex
             Case 0
@@ -389,7 +388,6 @@ Partial Public Class frmUSUARIOS_DADOS
     End Sub
     Private Sub btnALT_SENHA_OK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnALT_SENHA_OK.Click
         Dim xSenhaConfere As String = ""
-        Dim xContador As Integer
 
         ' The current-password and confirmation checks run only when chkSOLICITAR_SENHA is
         ' checked. Otherwise the new text is stored as typed, and an empty value is stored too.
