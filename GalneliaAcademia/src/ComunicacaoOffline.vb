@@ -103,11 +103,11 @@ Public Class ComunicacaoOffline
         Else
             Select Case achouMarca.RetornaMarca(stEQUIP.Tipo, , True).ToUpper
                 Case "HENRY"
-                    If stEQUIP.Tipo = 13 Then
+                    If stEQUIP.Tipo = Comum.Equipamentos.Equipamento.HenryClock Then
                         objSF = New HenrySF(minhaSESSAO)
                         stRESP = objSF.EnviaDataHora(stEQUIP)
                         objSF = Nothing
-                    ElseIf stEQUIP.Tipo = 17 Then
+                    ElseIf stEQUIP.Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                         objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
                         stRESP = objPRIMME.EnviaDataHora(stEQUIP)
                         objPRIMME = Nothing
@@ -243,7 +243,7 @@ Public Class ComunicacaoOffline
         Else
             Select Case achouMarca.RetornaMarca(stEQUIP.Tipo, , True).ToUpper
                 Case "HENRY"
-                    If stEQUIP.Tipo = 17 Then
+                    If stEQUIP.Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                         objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
                         stRESP = objPRIMME.EnviarPessoasHorarios(stEQUIP, SomenteSemDigital, IgnorarBloqueados, SomenteMasters)
                         objPRIMME = Nothing
@@ -368,7 +368,7 @@ Public Class ComunicacaoOffline
 
             Select Case achouMarca.RetornaMarca(stEQUIP.Tipo, , True).ToUpper
                 Case "HENRY"
-                    If stEQUIP.Tipo = 13 Then
+                    If stEQUIP.Tipo = Comum.Equipamentos.Equipamento.HenryClock Then
                         objSF = New HenrySF(minhaSESSAO)
 
                         stRESP = objSF.RecebeRegistrosOffline(stEQUIP, False)
@@ -377,7 +377,7 @@ Public Class ComunicacaoOffline
                             objSF.ApagaListaDadosOffline()
                         End If
                         objSF = Nothing
-                    ElseIf stEQUIP.Tipo = 17 Then
+                    ElseIf stEQUIP.Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                         objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
                         stRESP = objPRIMME.RecebeRegistrosOffline(stEQUIP, False)
                         If stRESP.RegistrosProcessados > 0 Then
@@ -735,7 +735,7 @@ Public Class ComunicacaoOffline
 
         Select Case achouMarca.RetornaMarca(stEquip.Tipo, , True).ToUpper
             Case "HENRY"
-                If stEquip.Tipo = 17 Then
+                If stEquip.Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                     objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
                     stRESP = objPRIMME.EnviaConfiguracoes(stEquip)
                     objPRIMME = Nothing
@@ -814,7 +814,7 @@ Public Class ComunicacaoOffline
 
         Select Case achouMarca.RetornaMarca(DadosEquip.Tipo, , ).ToUpper
             Case "HENRY"
-                If DadosEquip.Tipo = 17 Then
+                If DadosEquip.Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                     objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
                     stRESP = objPRIMME.EnviaConfiguracoes(DadosEquip)
                     objPRIMME = Nothing
@@ -891,7 +891,7 @@ Public Class ComunicacaoOffline
 
             Select Case achouMarca.RetornaMarca(stEQUIP.Tipo, , ).ToUpper
                 Case "HENRY"
-                    If stEQUIP.Tipo = 17 Then
+                    If stEQUIP.Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                         objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
                         stRESP = objPRIMME.RecebeListaDigitais(stEQUIP, Lista)
                         objPRIMME = Nothing
@@ -1006,7 +1006,7 @@ Public Class ComunicacaoOffline
         Else
             Select Case achouMarca.RetornaMarca(stEQUIP.Tipo, , ).ToUpper
                 Case "HENRY"
-                    If stEQUIP.Tipo = 17 Then
+                    If stEQUIP.Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                         objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
                         stRESP = objPRIMME.ApagarDigitaisTodas(stEQUIP)
                         objPRIMME = Nothing
@@ -1132,7 +1132,7 @@ Public Class ComunicacaoOffline
 
             Select Case achouMarca.RetornaMarca(stEQUIP.Tipo, , ).ToUpper
                 Case "HENRY"
-                    If stEQUIP.Tipo = 17 Then
+                    If stEQUIP.Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                         objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
                         stRESP = objPRIMME.ApagarDigitais(stEQUIP, ArrayDigitais)
                         objPRIMME = Nothing
@@ -1252,7 +1252,7 @@ Public Class ComunicacaoOffline
         Else
             Select Case achouMarca.RetornaMarca(stEQUIP.Tipo, , ).ToUpper
                 Case "HENRY"
-                    If stEQUIP.Tipo = 17 Then
+                    If stEQUIP.Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                         objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
                         stRESP = objPRIMME.RecebeDigitais(stEQUIP, Lista)
                         objPRIMME = Nothing
@@ -1376,7 +1376,7 @@ Public Class ComunicacaoOffline
 
                     Select Case achouMarca.RetornaMarca(stEQUIP.Tipo, , ).ToUpper
                         Case "HENRY"
-                            If stEQUIP.Tipo = 17 Then
+                            If stEQUIP.Tipo = Comum.Equipamentos.Equipamento.Galnelia_Primme Then
                                 objPRIMME = New HenryPrimmeAcesso(minhaSESSAO)
                                 stRESP = objPRIMME.EnviaDigitais(stEQUIP, listaDigitaisSemRots)
                                 objPRIMME = Nothing
