@@ -2075,13 +2075,13 @@ FIM_ROTINA:
     End Sub
 
     Private Function PreparaListaDigitaisEnvio(ByVal Lista As DataTableListaDigitais, ByVal Tipo As ScannersDigitais.TiposBiometrias) As DataTableListaDigitais
-        Dim tipoBioAtual As ScannersDigitais.TiposBiometrias = -1
+        Dim tipoBioAtual As ScannersDigitais.TiposBiometrias = ScannersDigitais.TiposBiometrias.NaoInformado
         Dim indexLista As Integer
         Dim listaSaida As DataTableListaDigitais = New DataTableListaDigitais With {.minhaSESSAO = minhaSESSAO}
 
         For indexLista = Lista.Rows.Count - 1 To 0 Step -1
             tipoBioAtual = CType(Lista.Rows(indexLista).Item("tipo_biometria"), Global.Galnelia.Comum.ScannersDigitais.TiposBiometrias)
-            If tipoBioAtual = Tipo Or tipoBioAtual = -1 Then
+            If tipoBioAtual = Tipo Or tipoBioAtual = ScannersDigitais.TiposBiometrias.NaoInformado Then
                 listaSaida.Rows.Add(Lista.Rows(indexLista).ItemArray)
             End If
         Next
