@@ -539,7 +539,7 @@ Public Class Usuarios
         mDB.Insere_Campo("classificacao_id", ClassifID, TiposCampos.Inteiro)
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -557,7 +557,7 @@ Public Class Usuarios
         mDB.Insere_Where("classificacao_id", ClassifID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -574,7 +574,7 @@ Public Class Usuarios
         mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -613,7 +613,7 @@ Public Class Usuarios
         mDB.Insere_Campo("empresa_id", EmpresaID, TiposCampos.Inteiro)
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -631,7 +631,7 @@ Public Class Usuarios
         mDB.Insere_Where("empresa_id", EmpresaID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -648,7 +648,7 @@ Public Class Usuarios
         mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -688,7 +688,7 @@ Public Class Usuarios
         mDB.Insere_Campo("nome_menu", NomeMenu, TiposCampos.Texto)
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -705,7 +705,7 @@ Public Class Usuarios
         mDB.Insere_Where("id", RestricaoID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -722,7 +722,7 @@ Public Class Usuarios
         mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -834,7 +834,7 @@ Public Class Usuarios
         mDB.Insere_Campo("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -852,7 +852,7 @@ Public Class Usuarios
         mDB.Insere_Where("equipamento_id", EquipID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False
@@ -869,7 +869,7 @@ Public Class Usuarios
         mDB.Insere_Where("usuario_id", UsuarioID, TiposCampos.Inteiro, "=")
         linhasAfetadas = mDB.Atualiza()
 
-        If (linhasAfetadas = 0) Then
+        If (linhasAfetadas <> 0) Then
             Return True
         Else
             Return False

@@ -46,10 +46,10 @@ Public Class ManutencoesUsuariosBancoTestes
         Dim id As Integer = CInt(b.Valor("select id from usuarios where nome = 'RECEPCAO'"))
 
         ' Menu restrictions (frmMENUS) and register restrictions (frmRESTRI_CADASTRO)
-        u.IncluiRestricaoMenu(id, "mnu2PROCESSOS")
+        Assert.True(u.IncluiRestricaoMenu(id, "mnu2PROCESSOS"))
         Assert.True(u.VerificaMenuRestrito(id, "mnu2PROCESSOS"))
         Assert.False(u.VerificaMenuRestrito(id, "mnu3LOG"))
-        u.ApagaRestricaoMenuTodos(id)
+        Assert.True(u.ApagaRestricaoMenuTodos(id))
         Assert.False(u.VerificaMenuRestrito(id, "mnu2PROCESSOS"))
 
         Dim r As New RestricoesCadastros(s)
