@@ -198,10 +198,16 @@ Partial Public Class frmAGENDA
         ' Tag must be set before OK is pressed. Equals on a Nothing tag throws.
         If Me.pnlAGENDA.Tag.Equals("1") Then
             resultado = daoage.IncluirAgenda(ses_stuAGENDA)
-            ' The new appointment's id is taken as the largest id in agenda. It is read whatever
-            ' resultado is, but it is used only on Gravou.
-            Dim dtAGENDA As DataTable = New Galnelia.Comum.Consultas(DLLSessao).RetornaTabela("select id from agenda order by id desc", 1, False)
-            objIdAgenda = CInt(dtAGENDA.Rows(0).Item(0).ToString)
+            ' The new appointment's id is taken as the largest id in agenda created by this user,
+            ' so one saved meanwhile by another user is not taken. It is read only on OK, when the
+            ' row was written.
+            If resultado = Galnelia.Comum.Agenda.ResultadoGravacaoAgenda.OK Then
+                Dim conAGENDA As New Galnelia.Comum.Consultas(DLLSessao)
+                conAGENDA.PreparaSelectComando("select id from agenda where criacao_usu_id = @usuario_id order by id desc", 1)
+                conAGENDA.Insere_Parametro("@usuario_id", DLLSessao.DadosUsuario.ID, Galnelia.DBA.TiposCampos.Inteiro)
+                Dim dtAGENDA As DataTable = conAGENDA.RetornaSelectComando()
+                objIdAgenda = CInt(dtAGENDA.Rows(0).Item(0).ToString)
+            End If
         Else
             ' The id comes from the grid selection at the moment OK is pressed, not from when
             ' editing began.

@@ -262,6 +262,29 @@ Public Class MovimentacoesTestes
         Assert.True(ag.LocalizarAgenda(id, lida))
         Assert.Equal("AVALIACAO", lida.Assunto)
         Assert.Equal(Agenda.ResultadoExclusaoAgenda.OK, ag.ExcluirAgenda(id))
+
+        ' frmAGENDA > Incluir with ANA involved, while another user's appointment has a higher id: ANA is linked
+        ' to the new appointment.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        b.Executa("insert into agenda (id, data, hora, assunto, criacao_usu_id, criacao_data) values (5000, CURRENT_DATE, 600, 'DE OUTRO USUARIO', 2, CURRENT_TIMESTAMP)")
+        Try
+            Dim tela As New Galnelia.AcademiaWinforms.frmAGENDA
+            BancoSessao.AbreNaJanelaPrincipal(s, tela)
+            tela.GetType().GetMethod("lnkINCLUIR_LinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela, {Nothing, Nothing})
+            tela.Controls.Find("mskDATA", True)(0).Text = Today.ToString("dd/MM/yyyy")
+            tela.Controls.Find("mskHORA", True)(0).Text = "09:00"
+            tela.Controls.Find("txtASSUNTO", True)(0).Text = "RETORNO"
+            CType(tela.GetType().GetField("dtRELAC", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(tela), DataTable).Rows.Add(10, "", "ANA", "")
+            Clica(tela, "btnAGENDA_OK")
+            tela.Close()
+            Assert.Equal("(10)", ag.RetornaPessoasAgenda(CInt(b.Valor("select id from agenda where assunto = 'RETORNO'"))))
+            Assert.Equal("", ag.RetornaPessoasAgenda(5000))
+        Finally
+            b.Executa("delete from agendas_pessoas where agenda_id in (select id from agenda where id = 5000 or assunto = 'RETORNO')",
+                      "delete from agenda where id = 5000 or assunto = 'RETORNO'")
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
     End Sub
 
     <Fact>
