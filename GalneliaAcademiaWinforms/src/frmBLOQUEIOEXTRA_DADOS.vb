@@ -202,15 +202,10 @@ Public Class frmBLOQUEIOEXTRA_DADOS
         Dim stuBlo As New BloqueiosExtras.stuBLOQEXTRAS
 
         Dim consulta As New Consultas(DLLSessao), tabela As New DataTable
-        ' Every per-person record of the group is deleted and then rebuilt from the grid. If an
-        ' insert below fails, the rows deleted here are not restored, and only the persons written
-        ' before the failing one remain.
+        ' Every per-person record of the group is rebuilt from the grid. The ids of the records
+        ' there now are read here and deleted only after all new ones were written, so a rejected
+        ' insert leaves the block with its persons.
         tabela = consulta.RetornaTabela("select id from bloqueios_extras where grupo_bloqueio_id = " + xID_BLOQUEIO.ToString, 0, False)
-
-        'comando no banco para excluir todos os registros
-        For Each row As DataRow In tabela.Rows
-            bloqueioextra.ExcluirBloqueioExtra(Convert.ToInt32(row(0)))
-        Next
 
         ' Date.MinValue marks a date that was left empty. Carrega_dados treats it as blank when
         ' reading it back.
@@ -322,6 +317,11 @@ Public Class frmBLOQUEIOEXTRA_DADOS
                 MsgBox(msg, MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
+        Next
+
+        'comando no banco para excluir todos os registros
+        For Each row As DataRow In tabela.Rows
+            bloqueioextra.ExcluirBloqueioExtra(Convert.ToInt32(row(0)))
         Next
 
         ' The list on the parent screen is refreshed so it shows the saved block.

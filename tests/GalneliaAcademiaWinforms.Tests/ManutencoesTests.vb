@@ -276,4 +276,55 @@ Public Class ManutencoesCadastrosTestes
             BancoTeste.ApagaBanco(origem)
         End Try
     End Sub
+
+    Private Shared Sub Clica(ByVal Tela As Windows.Forms.Form, ByVal Botao As String)
+        Tela.GetType().GetMethod(Botao & "_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, {Nothing, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Clicks the button and answers each message box it shows with OK, as a user reading it would.</summary>
+    Private Shared Sub ClicaRespondendo(ByVal Tela As Windows.Forms.Form, ByVal Botao As String)
+        Dim responde As EventHandler = Sub()
+                                           For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
+                                               If f.GetType().Name = "MessageBoxForm" Then f.Close()
+                                           Next
+                                       End Sub
+        AddHandler Windows.Forms.Application.Idle, responde
+        Try
+            Clica(Tela, Botao)
+        Finally
+            RemoveHandler Windows.Forms.Application.Idle, responde
+        End Try
+    End Sub
+
+    Private Function NovaPessoa(ByVal Nome As String, ByVal NIdentificador As String) As Integer
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, New Pessoas(s).IncluirPessoa(New Pessoas.stuPESSOA With {.Nome = Nome, .EmpresaID = 1, .ClassificacaoID = 1, .HorarioID = 1, .NivelID = 1, .EstadoCivilID = Integer.MinValue, .NIdentificador = NIdentificador}))
+        Return CInt(b.Valor("select id from pessoas where nome = '" & Nome & "'"))
+    End Function
+
+    <Fact>
+    Public Sub BloqueioExtraComHoraInvalidaMantemAsPessoas()
+        ' Cadastros > Bloqueios Extras > Alterar: a start time of 25:00 is refused and the block keeps its person.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Try
+            Dim pessoa As Integer = NovaPessoa("GIL BLOQUEADO", "888")
+            Dim g As New BloqueiosExtrasGrupo(s)
+            Assert.Equal(BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.OK, g.IncluirGrupoBloqueioExtra(New BloqueiosExtrasGrupo.stuBLOQEXTRASGRUPO With {.Descricao = "FERIAS"}))
+            Dim grupo As Integer = g.RetornaID("FERIAS")
+            Assert.Equal(BloqueiosExtras.ResultadoGravacaoBloqueioExtra.OK, New BloqueiosExtras(s).IncluirBloqueioExtra(New BloqueiosExtras.stuBLOQEXTRAS With {
+                .PessoaID = pessoa, .GrupoBloqueioID = grupo, .DataInicio = Today, .DataFim = Today.AddDays(5), .HoraInicio = "08:00", .HoraFim = "18:00",
+                .Obs = "FERIAS", .MsgDisplay = "EM FERIAS".PadRight(32)}))
+
+            Dim tela As New Galnelia.AcademiaWinforms.frmBLOQUEIOEXTRA_DADOS
+            BancoSessao.AbreNaJanelaPrincipal(s, tela)
+            tela.Carrega_dados(grupo)
+            Assert.Equal(1, CType(tela.Controls.Find("dgvGRADE", True)(0), Windows.Forms.DataGridView).RowCount)
+            tela.Controls.Find("mskHORA_INI", True)(0).Text = "25:00"
+            ClicaRespondendo(tela, "btnCONCLUIR")
+            tela.Close()
+            Assert.Equal(1, CInt(b.Valor("select count(*) from bloqueios_extras where grupo_bloqueio_id = " & grupo & " and pessoa_id = " & pessoa)))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
 End Class
