@@ -103,7 +103,8 @@ Partial Public Class frmHORARIO_DADOS
 
       If xID_HORARIO = 0 Then
         ' A new schedule is found again by its name, so the name must identify a single schedule.
-        xID_HORARIO = dllHorario.RetornaID(stuHorario.Nome)
+        ' IncluirHorario stores the name trimmed, so it is looked up trimmed.
+        xID_HORARIO = dllHorario.RetornaID(stuHorario.Nome.Trim)
       End If
       btnCONCLUIR.Enabled = False
 
@@ -159,6 +160,7 @@ Partial Public Class frmHORARIO_DADOS
 
           Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.HorarioIDVazio
             MessageBox.Show(DLLSessao.TraduzPalavra("Não foi possível salvar o registro", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            btnCONCLUIR.Enabled = True
             Exit Sub
 
           Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.InicioCaracsInvalidos
@@ -186,10 +188,12 @@ Partial Public Class frmHORARIO_DADOS
 
           Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.RegistroNaoEncontrado
             MessageBox.Show(DLLSessao.TraduzPalavra("Registro não Encontrado", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            btnCONCLUIR.Enabled = True
             Exit Sub
 
           Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.UsuarioNaoEncontrado
             MessageBox.Show(DLLSessao.TraduzPalavra("Usuário não Encontrado", False, False), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            btnCONCLUIR.Enabled = True
             Exit Sub
 
           Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.OK

@@ -327,4 +327,23 @@ Public Class ManutencoesCadastrosTestes
             Threading.Thread.CurrentThread.CurrentCulture = cultura
         End Try
     End Sub
+
+    <Fact>
+    Public Sub HorarioNovoComEspacoNoNomeGuardaAsFaixas()
+        ' Cadastros > Horários > Incluir: one time range, and the name typed with a leading space.
+        Dim tela As New Galnelia.AcademiaWinforms.frmHORARIO_DADOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        Clica(tela, "btnADICIONAR")
+        tela.Controls.Find("mskINICIO", True)(0).Text = "08:00"
+        tela.Controls.Find("mskFIM", True)(0).Text = "12:00"
+        Clica(tela, "btnOK")
+        tela.Controls.Find("txtNOME", True)(0).Text = " MANHA"
+        Dim concluir As Windows.Forms.Control = tela.Controls.Find("btnCONCLUIR", True)(0)
+        ClicaRespondendo(tela, "btnCONCLUIR")
+        ' Whatever the outcome, Concluir can be pressed again.
+        Assert.True(concluir.Enabled)
+        tela.Close()
+        Dim item As Object = b.Valor("select max(id) from horarios_itens where horario_id = (select id from horarios where nome = 'MANHA')")
+        Assert.False(IsDBNull(item))
+    End Sub
 End Class
