@@ -199,9 +199,11 @@ Partial Public Class frmHORARIO_DADOS
           Case Galnelia.Academia.HorariosItens.ResultadoGravacaoItensHorario.OK
             Dim strIDItem As String
 
-            ' Takes the highest id in horarios_itens as the item just inserted. This holds only
-            ' while no other item row is written between the insert and this query.
-            Dim intID As Integer = CType(dllConsel.RetornaTabela("select id from horarios_itens order by id desc", 1, False).Rows(0)("id"), Integer)
+            ' Takes the highest id among this schedule's items as the item just inserted, so an
+            ' item saved meanwhile for another schedule is not taken.
+            dllConsel.PreparaSelectComando("select id from horarios_itens where horario_id = @horario_id order by id desc", 1)
+            dllConsel.Insere_Parametro("@horario_id", xID_HORARIO, Galnelia.DBA.TiposCampos.Inteiro)
+            Dim intID As Integer = CType(dllConsel.RetornaSelectComando().Rows(0)("id"), Integer)
 
             Dim arrIDEquipamentos As String() = Nothing
 

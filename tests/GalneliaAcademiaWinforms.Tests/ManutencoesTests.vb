@@ -330,12 +330,23 @@ Public Class ManutencoesCadastrosTestes
 
     <Fact>
     Public Sub HorarioNovoComEspacoNoNomeGuardaAsFaixas()
-        ' Cadastros > Horários > Incluir: one time range, and the name typed with a leading space.
+        ' Cadastros > Horários > Incluir: one time range on equipment 900, and the name typed with a leading space,
+        ' while another schedule's item has a higher id.
+        Using c As New FirebirdSql.Data.FirebirdClient.FbConnection(b.Conexao)
+            c.Open()
+            For Each sql As String In {"insert into equipamentos (id, codigo, descricao) values (900, '900', 'CATRACA')",
+                                       "insert into horarios_itens (id, horario_id, inicio, fim, seg, ter, qua, qui, sex, sab, dom, fer, ciclo, t_minimo_fora_faixa, t_minimo_sentido) values (5000, 1, '08:00', '09:00', 1, 1, 1, 1, 1, 1, 1, 1, 0, 0, 0)"}
+                Using cmd As New FirebirdSql.Data.FirebirdClient.FbCommand(sql, c)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
         Dim tela As New Galnelia.AcademiaWinforms.frmHORARIO_DADOS
         BancoSessao.AbreNaJanelaPrincipal(s, tela)
         Clica(tela, "btnADICIONAR")
         tela.Controls.Find("mskINICIO", True)(0).Text = "08:00"
         tela.Controls.Find("mskFIM", True)(0).Text = "12:00"
+        CType(tela.Controls.Find("lstITENS_EQUIPAMENTOS", True)(0), Windows.Forms.CheckedListBox).SetItemChecked(0, True)
         Clica(tela, "btnOK")
         tela.Controls.Find("txtNOME", True)(0).Text = " MANHA"
         Dim concluir As Windows.Forms.Control = tela.Controls.Find("btnCONCLUIR", True)(0)
@@ -345,5 +356,7 @@ Public Class ManutencoesCadastrosTestes
         tela.Close()
         Dim item As Object = b.Valor("select max(id) from horarios_itens where horario_id = (select id from horarios where nome = 'MANHA')")
         Assert.False(IsDBNull(item))
+        Assert.Equal(900, CInt(b.Valor("select equipamento_id from horarios_itens_equips where horario_item_id = " & CInt(item))))
+        Assert.Equal(0, CInt(b.Valor("select count(*) from horarios_itens_equips where horario_item_id = 5000")))
     End Sub
 End Class
