@@ -157,7 +157,7 @@ Public Class frmRESPOSTASADICIONAIS
         Dim tabelaRespostas As New DataTable
         Dim campoVazio As String = ""
 
-        tabelaRespostas = xSQL.RetornaTabela("select pergunta_id, pessoa_id from pessoas_respostas where  pessoa_id = " & CStr(xID_pessoa), 0, False)
+        tabelaRespostas = xSQL.RetornaTabela("select pergunta_id, pessoa_id, resposta from pessoas_respostas where  pessoa_id = " & CStr(xID_pessoa), 0, False)
 
         Dim result As Comum.PessoasRespostas.ResultadoGravacaoResposta
 
@@ -201,9 +201,13 @@ Public Class frmRESPOSTASADICIONAIS
                         campoVazio = (DLLSessao.TraduzPalavra("Usuário não encontrado"))
                 End Select
 
-                ' Stops at the first failed answer and keeps the form open. The deletions above
-                ' and any answers already written stay as they are.
+                ' Stops at the first failed answer and keeps the form open. The answers already
+                ' written stay, and every other question gets its stored answer back; one already
+                ' answered again is refused as RespostaJaExiste and keeps the new answer.
                 If result <> Comum.PessoasRespostas.ResultadoGravacaoResposta.Ok Then
+                    For Each row As DataRow In tabelaRespostas.Rows
+                        objetos.IncluirResposta(New Comum.PessoasRespostas.stuRESPOSTA With {.PessoaID = CInt(row(1)), .PerguntaID = CInt(row(0)), .Resposta = row(2).ToString})
+                    Next
                     MessageBox.Show(campoVazio, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If

@@ -359,4 +359,27 @@ Public Class ManutencoesCadastrosTestes
         Assert.Equal(900, CInt(b.Valor("select equipamento_id from horarios_itens_equips where horario_item_id = " & CInt(item))))
         Assert.Equal(0, CInt(b.Valor("select count(*) from horarios_itens_equips where horario_item_id = 5000")))
     End Sub
+
+    <Fact>
+    Public Sub RespostasAdicionaisRecusadasNaoApagamAsGuardadas()
+        ' Respostas adicionais of a person: one answer changed to spaces only is refused, and the stored answers stay.
+        Call New PerguntasAdicionais(s).IncluirPadroes()
+        Dim pessoa As Integer = NovaPessoa("HELIO RESPOSTAS", "889")
+        Dim perguntas As DataTable = New Consultas(s).RetornaTabela("select id from perguntas_adicionais order by grupo, ordem", 0, False)
+        Dim q1 As Integer = CInt(perguntas.Rows(0)(0)), q2 As Integer = CInt(perguntas.Rows(1)(0))
+        Dim r As New PessoasRespostas(s)
+        Assert.Equal(PessoasRespostas.ResultadoGravacaoResposta.OK, r.IncluirResposta(New PessoasRespostas.stuRESPOSTA With {.PessoaID = pessoa, .PerguntaID = q1, .Resposta = "80"}))
+        Assert.Equal(PessoasRespostas.ResultadoGravacaoResposta.OK, r.IncluirResposta(New PessoasRespostas.stuRESPOSTA With {.PessoaID = pessoa, .PerguntaID = q2, .Resposta = "18"}))
+
+        Dim tela As New Galnelia.AcademiaWinforms.frmRESPOSTASADICIONAIS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        tela.Carrega_dados(pessoa)
+        For Each c As Windows.Forms.Control In tela.Controls.Find("Panel1", True)(0).Controls
+            If TypeOf c Is Windows.Forms.TextBox AndAlso c.Tag.ToString = q2.ToString Then c.Text = "  "
+        Next
+        ClicaRespondendo(tela, "btnCONCLUIR")
+        tela.Close()
+        Assert.Equal("80", b.Valor("select resposta from pessoas_respostas where pessoa_id = " & pessoa & " and pergunta_id = " & q1).ToString)
+        Assert.Equal("18", b.Valor("select resposta from pessoas_respostas where pessoa_id = " & pessoa & " and pergunta_id = " & q2).ToString)
+    End Sub
 End Class
