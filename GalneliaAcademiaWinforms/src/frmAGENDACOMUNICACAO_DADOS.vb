@@ -225,9 +225,11 @@ Public Class frmAGENDACOMUNICACAO_DADOS
         If xID_AGENDAMENTO = 0 Then
             Dim xCONSULTA As New Galnelia.Comum.Consultas(DLLSessao)
             Dim xREG As New DataTable
-            ' The new schedule's ID is read back as the highest ID in AGENDA_COMUNICACAO, which
-            ' holds only if the row just inserted has the largest ID.
-            xREG = xCONSULTA.RetornaTabela("SELECT ID FROM AGENDA_COMUNICACAO ORDER BY ID DESC", 1, False)
+            ' The new schedule's ID is read back as the highest ID in AGENDA_COMUNICACAO among
+            ' this user's rows, so one saved meanwhile by another user is not taken.
+            xCONSULTA.PreparaSelectComando("SELECT ID FROM AGENDA_COMUNICACAO WHERE CRIACAO_USU_ID = @usuario_id ORDER BY ID DESC", 1)
+            xCONSULTA.Insere_Parametro("@usuario_id", DLLSessao.DadosUsuario.ID, Galnelia.DBA.TiposCampos.Inteiro)
+            xREG = xCONSULTA.RetornaSelectComando()
             xID_AGENDAMENTO = CType(xREG.Rows(0).Item(0), Integer)
             xREG.Dispose()
         End If
