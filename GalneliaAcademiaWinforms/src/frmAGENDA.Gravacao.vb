@@ -36,6 +36,7 @@ Partial Public Class frmAGENDA
 
         Dim daousu As New Galnelia.Comum.Usuarios(DLLSessao)
         Dim dr As DataGridViewRow = Me.dgvGRADE.SelectedRows.Item(0)
+        id_agenda_alteracao = CInt(dr.Cells("id").Value)
 
         Me.mskDATA.Text = CDate(dr.Cells("data").Value).ToString("dd/MM/yyyy")
         Me.mskHORA.Text = dr.Cells("hora_s").Value.ToString
@@ -209,9 +210,8 @@ Partial Public Class frmAGENDA
                 objIdAgenda = CInt(dtAGENDA.Rows(0).Item(0).ToString)
             End If
         Else
-            ' The id comes from the grid selection at the moment OK is pressed, not from when
-            ' editing began.
-            objIdAgenda = CInt(Me.dgvGRADE.SelectedRows(0).Cells("id").Value)
+            ' The id is the one AlteraItem loaded, not the row selected when OK is pressed.
+            objIdAgenda = id_agenda_alteracao
             resultado = daoage.AlteraAgenda(objIdAgenda, ses_stuAGENDA)
         End If
 

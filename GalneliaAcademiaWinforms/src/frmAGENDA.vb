@@ -21,6 +21,11 @@ Partial Public Class frmAGENDA
     Dim lista_atrasados As Boolean = False
 
     ''' <summary>
+    ''' The id of the appointment AlteraItem loaded, which OK saves whatever row is selected then.
+    ''' </summary>
+    Dim id_agenda_alteracao As Integer
+
+    ''' <summary>
     ''' InitializeComponent must run before any control field is used; until then every WithEvents
     ''' field below is Nothing.
     ''' </summary>

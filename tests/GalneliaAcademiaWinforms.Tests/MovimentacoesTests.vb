@@ -277,12 +277,27 @@ Public Class MovimentacoesTestes
             tela.Controls.Find("txtASSUNTO", True)(0).Text = "RETORNO"
             CType(tela.GetType().GetField("dtRELAC", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(tela), DataTable).Rows.Add(10, "", "ANA", "")
             Clica(tela, "btnAGENDA_OK")
-            tela.Close()
-            Assert.Equal("(10)", ag.RetornaPessoasAgenda(CInt(b.Valor("select id from agenda where assunto = 'RETORNO'"))))
+            Dim retorno As Integer = CInt(b.Valor("select id from agenda where assunto = 'RETORNO'"))
+            Assert.Equal("(10)", ag.RetornaPessoasAgenda(retorno))
             Assert.Equal("", ag.RetornaPessoasAgenda(5000))
+
+            ' Alterar on RETORNO, then a click on the other row before OK: the change goes to RETORNO.
+            Dim grade As Windows.Forms.DataGridView = CType(tela.Controls.Find("dgvGRADE", True)(0), Windows.Forms.DataGridView)
+            Dim seleciona As Action(Of Integer) = Sub(agendaId As Integer)
+                                                      grade.ClearSelection()
+                                                      grade.Rows.Cast(Of Windows.Forms.DataGridViewRow).First(Function(l) CInt(l.Cells("id").Value) = agendaId).Selected = True
+                                                  End Sub
+            seleciona(retorno)
+            tela.GetType().GetMethod("AlteraItem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela, Nothing)
+            tela.Controls.Find("txtASSUNTO", True)(0).Text = "RETORNO ADIADO"
+            seleciona(5000)
+            Clica(tela, "btnAGENDA_OK")
+            tela.Close()
+            Assert.Equal("RETORNO ADIADO", b.Valor("select assunto from agenda where id = " & retorno).ToString)
+            Assert.Equal("DE OUTRO USUARIO", b.Valor("select assunto from agenda where id = 5000").ToString)
         Finally
-            b.Executa("delete from agendas_pessoas where agenda_id in (select id from agenda where id = 5000 or assunto = 'RETORNO')",
-                      "delete from agenda where id = 5000 or assunto = 'RETORNO'")
+            b.Executa("delete from agendas_pessoas where agenda_id in (select id from agenda where id = 5000 or assunto starting with 'RETORNO')",
+                      "delete from agenda where id = 5000 or assunto starting with 'RETORNO'")
             Threading.Thread.CurrentThread.CurrentCulture = cultura
         End Try
     End Sub
