@@ -678,14 +678,16 @@ Public Class frmCONFIG
             For Each dr In xDT.Rows
                 For i = 0 To lCOLS.Count - 1
                     ' Only the first 100 bytes are written after "0x". A 5,000-byte value is shown
-                    ' as "0x" followed by the hex of bytes 0 to 99.
-                    bArr = System.Text.Encoding.ASCII.GetBytes(System.Text.Encoding.ASCII.GetString(dr(lCOLS(i) & "_")))
+                    ' as "0x" followed by the hex of bytes 0 to 99, two digits a byte. A null value
+                    ' leaves the text copy null.
+                    If IsDBNull(dr(lCOLS(i) & "_")) Then Continue For
+                    bArr = CType(dr(lCOLS(i) & "_"), Byte())
                     ResBinary = "0x"
                     For j = 0 To bArr.Length - 1
                         If j >= 100 Then
                             Exit For
                         End If
-                        ResBinary += Hex(bArr(j))
+                        ResBinary += Hex(bArr(j)).PadLeft(2, "0"c)
                     Next
                     dr(lCOLS(i)) = ResBinary
                 Next

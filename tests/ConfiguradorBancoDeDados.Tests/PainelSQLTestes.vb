@@ -24,6 +24,15 @@ Public Class PainelSQLTestes
                 Assert.Contains("1 registro(s) retornado(s)", c("txtRESULTADO").Text)
                 Assert.True(c("dgvRESULTADO").Visible)
                 Assert.True(c("btnPESQUISAR").Enabled)
+
+                ' A binary column shows each byte as two hex digits; a null value stays empty.
+                Dim t As New DataTable
+                t.Columns.Add("dados", GetType(Byte()))
+                t.Rows.Add(New Byte() {&HFF, &HA})
+                t.Rows.Add(DBNull.Value)
+                GetType(frmCONFIG).GetMethod("MostraTabela", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {t})
+                Assert.Equal("0xFF0A", t.Rows(0)("dados"))
+                Assert.Equal(DBNull.Value, t.Rows(1)("dados"))
             Finally
                 FbConnection.ClearAllPools()
                 IO.File.Delete(Arquivo)
