@@ -569,7 +569,7 @@ Public Class ComunicacaoOffline
 
         For ii = 0 To ListaOff.Count - 1
             RaiseEvent Processo(ii + 1, ListaOff.Count, minhaSESSAO.TraduzPalavra("Importando") & " " & minhaSESSAO.TraduzPalavra("registros").ToLower())
-            dtEquip = objConsultas.RetornaTabela("SELECT ignorar_registro, Controlar_Refeitorio, ignorar_cobranca_ref from equipamentos where id = " & ListaOff(ii).EquipamentoID.ToString, 0)
+            dtEquip = objConsultas.RetornaTabela("SELECT ignorar_registro, Controlar_Refeitorio, ignorar_cobranca_ref, controlar_giro from equipamentos where id = " & ListaOff(ii).EquipamentoID.ToString, 0)
             registroProcessado = False
             registroSincronizadoNoDispositivo = False
             matric = Comum.modPUBLICO.TiraZerosEsquerda(ListaOff(ii).Matricula)
