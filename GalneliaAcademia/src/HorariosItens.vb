@@ -293,8 +293,8 @@ Public Class HorariosItens
         banco.Insere_Campo("horario_item_id", HorarioItemID, TiposCampos.Inteiro)
         banco.Insere_Campo("equipamento_id", EquipamentoID, TiposCampos.Inteiro)
         Dim Val As Integer = banco.Atualiza()
-        If Val = 0 Then Return True
-        Return False
+        If Val = 0 Then Return False
+        Return True
     End Function
 
     Function ApagaItensEquipamentos(ByVal HorarioItemID As Integer, ByVal EquipamentoID As Integer) As Boolean
@@ -305,8 +305,8 @@ Public Class HorariosItens
         banco.Insere_Where("equipamento_id", EquipamentoID, TiposCampos.Inteiro, "=")
         Dim Val As Integer = banco.Atualiza()
 
-        If Val = 0 Then Return True
-        Return False
+        If Val = 0 Then Return False
+        Return True
     End Function
 
     ''' <summary>
@@ -320,8 +320,8 @@ Public Class HorariosItens
         banco.Insere_Where("horario_item_id", HorarioItemID, TiposCampos.Inteiro, "=")
         Dim Val As Integer = banco.Atualiza()
 
-        If Val = 0 Then Return True
-        Return False
+        If Val = 0 Then Return False
+        Return True
     End Function
 
     ''' <summary>
