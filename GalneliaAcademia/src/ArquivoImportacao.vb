@@ -218,6 +218,7 @@ Public Class ArquivoImportacao
     Dim Layout As stuLAYOUT
     Dim rejeita As Boolean
     Dim resp As New stuRESPOSTA_IMPORTACAO
+    Dim CulturaData As Globalization.CultureInfo
 
     lstOffline = New List(Of stuDADOSOFFLINE)
     dados = Nothing
@@ -248,6 +249,17 @@ Public Class ArquivoImportacao
       Return resp
 
     End If
+
+    ' The dates are read in the order of day, month and year saved as DataFormato.
+    CulturaData = CType(Globalization.CultureInfo.CurrentCulture.Clone(), Globalization.CultureInfo)
+    Select Case Layout.DataFormato
+      Case TipoFormatoDataImportacao.MesDiaAno
+        CulturaData.DateTimeFormat.ShortDatePattern = "MM/dd/yyyy"
+      Case TipoFormatoDataImportacao.AnoMesDia
+        CulturaData.DateTimeFormat.ShortDatePattern = "yyyy/MM/dd"
+      Case Else
+        CulturaData.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+    End Select
 
     Dim leitor As IO.StreamReader
 
@@ -324,7 +336,7 @@ Public Class ArquivoImportacao
           vDataOff = vDataOff.Replace("-", "/")
 
           ' Dates without separators are split into 2/2/2 digits for 6 characters, or 2/2/4 digits
-          ' for 8 characters. Other lengths are passed on unchanged.
+          ' (4/2/2 when the year comes first) for 8 characters. Other lengths are passed on unchanged.
           If vDataOff.IndexOf("/") = -1 Then
 
             Select Case vDataOff.Length
@@ -332,14 +344,18 @@ Public Class ArquivoImportacao
               Case 6
                 vDataOff = vDataOff.Substring(0, 2) & "/" & vDataOff.Substring(2, 2) & "/" & vDataOff.Substring(4, 2)
               Case 8
-                vDataOff = vDataOff.Substring(0, 2) & "/" & vDataOff.Substring(2, 2) & "/" & vDataOff.Substring(4, 4)
+                If Layout.DataFormato = TipoFormatoDataImportacao.AnoMesDia Then
+                  vDataOff = vDataOff.Substring(0, 4) & "/" & vDataOff.Substring(4, 2) & "/" & vDataOff.Substring(6, 2)
+                Else
+                  vDataOff = vDataOff.Substring(0, 2) & "/" & vDataOff.Substring(2, 2) & "/" & vDataOff.Substring(4, 4)
+                End If
 
             End Select
           End If
 
 
-          ' Date.TryParse follows the current culture for the order of day and month.
-          If Date.TryParse(vDataOff, dados.Data) = False Then
+          ' Date.TryParse follows the layout's order of day, month and year.
+          If Date.TryParse(vDataOff, CulturaData, Globalization.DateTimeStyles.None, dados.Data) = False Then
             dados.Data = Nothing
             MotivoRejeicao = DataTableRejeitados.TiposMotivos.DataInvalida
             rejeita = True
