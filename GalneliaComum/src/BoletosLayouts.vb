@@ -622,7 +622,8 @@ Public Class BoletosLayouts
 	''' Reads a text file whose first line is the layout name and second line the uppercase flag.
 	''' Every later non-empty line is a section digit followed by "label=value", so "1Pessoa -
 	''' Nome=40" becomes a Detalhe row for PessoaNome with value "40". On any failure the error is
-	''' logged and False is returned. Nome is already set by then if the first line was read.
+	''' logged and False is returned. Nome is already set by then if the first line was read. The
+	''' stored rows are replaced only after every line was read, so a line that fails leaves them.
 	''' </summary>
 	Public Function ImportarArquivoLayout(ByVal CaminhoArquivo As String, ByRef Nome As String, ByRef TextosMaiusculo As Boolean) As Boolean
 		Try
@@ -633,6 +634,8 @@ Public Class BoletosLayouts
 			' Order counts from 1 across the whole file, not per section, and blank lines take no
 			' number. A file with lines for sections 0, 1, 0 gets orders 1, 2, 3.
 			Dim Ordem As Integer = 1
+			Dim xINS As IDBConnection
+			Dim Insercoes As New List(Of IDBConnection)
 
 			Using arq As New StreamReader(CaminhoArquivo)
 				' Lê o nome do layout
@@ -640,24 +643,21 @@ Public Class BoletosLayouts
 				' CBool accepts "True", "False" or a number here; anything else throws.
 				TextosMaiusculo = CBool(arq.ReadLine)
 
-				' Exclui todos os registros antigos referentes a este layout
-				xDB.Inicia_Delete("boletos_layouts")
-				xDB.Insere_Where("nome", Nome, TiposCampos.Texto, "=")
-				xDB.Atualiza()
-
 				While Not arq.EndOfStream
 					' Lê a linha do arquivo
 					Linha = arq.ReadLine
 
 					If Not String.IsNullOrEmpty(Linha) Then
-						' Inicia a inserção
-						xDB.Inicia_Insert("boletos_layouts")
-						xDB.Insere_Campo("nome", Nome, TiposCampos.Texto)
-						xDB.Insere_Campo("textos_maiusculo", TextosMaiusculo, TiposCampos.Logico)
+						' Inicia a inserção. It is only prepared here and runs once the whole file
+						' was read.
+						xINS = Cria_Database(minhaSESSAO)
+						xINS.Inicia_Insert("boletos_layouts")
+						xINS.Insere_Campo("nome", Nome, TiposCampos.Texto)
+						xINS.Insere_Campo("textos_maiusculo", TextosMaiusculo, TiposCampos.Logico)
 						' Only the first character is read as the section. A non-digit makes CByte
 						' throw and ends the import with False.
-						xDB.Insere_Campo("secao", CByte(Linha.Substring(0, 1)), TiposCampos.Inteiro)
-						xDB.Insere_Campo("ordem", Ordem, TiposCampos.Inteiro)
+						xINS.Insere_Campo("secao", CByte(Linha.Substring(0, 1)), TiposCampos.Inteiro)
+						xINS.Insere_Campo("ordem", Ordem, TiposCampos.Inteiro)
 
 						' Separa as duas partes da linha
 						Linha = Linha.Substring(1)
@@ -668,13 +668,23 @@ Public Class BoletosLayouts
 						' The label is translated first and then compared with the translated
 						' labels of CampoEnumToString, so the file must use label texts in the
 						' session's language. An unmatched label is stored as GeralTextoFixo.
-						xDB.Insere_Campo("comando", CInt(RetornaCampoPorNome(minhaSESSAO.TraduzPalavra(Partes(0), False, False))), TiposCampos.Inteiro)
-						xDB.Insere_Campo("valor", Partes(1), TiposCampos.Texto)
-						xDB.Atualiza()
+						xINS.Insere_Campo("comando", CInt(RetornaCampoPorNome(minhaSESSAO.TraduzPalavra(Partes(0), False, False))), TiposCampos.Inteiro)
+						xINS.Insere_Campo("valor", Partes(1), TiposCampos.Texto)
+						Insercoes.Add(xINS)
 
 						Ordem += 1
 					End If
 				End While
+
+				' Exclui todos os registros antigos referentes a este layout. This runs only after
+				' every line was read, so a line that fails leaves the stored layout as it was.
+				xDB.Inicia_Delete("boletos_layouts")
+				xDB.Insere_Where("nome", Nome, TiposCampos.Texto, "=")
+				xDB.Atualiza()
+
+				For Each xINS In Insercoes
+					xINS.Atualiza()
+				Next
 
 				arq.Close()
 			End Using

@@ -224,6 +224,14 @@ Public Class ManutencoesCadastrosTestes
         Assert.Equal(2, l.NovaOrdem("BANCO X"))
         Assert.NotEqual("", l.TestaNomeLayout("", "BANCO X"))
         l.AlteraNome("BANCO X", "BANCO Y")
+        ' A layout file that fails part way leaves the stored layout as it was.
+        Dim arquivo As String = IO.Path.Combine(b.Pasta, "layout.txt")
+        IO.File.WriteAllLines(arquivo, {"BANCO Y", "False", "1Pessoa - Nome=40", "1Pessoa - Nome"})
+        Assert.False(l.ImportarArquivoLayout(arquivo, "", False))
+        Assert.Equal("30", b.Valor("select list(valor) from boletos_layouts where nome = 'BANCO Y'").ToString)
+        IO.File.WriteAllLines(arquivo, {"BANCO Y", "False", "1Pessoa - Nome=40"})
+        Assert.True(l.ImportarArquivoLayout(arquivo, "", False))
+        Assert.Equal("40", b.Valor("select list(valor) from boletos_layouts where nome = 'BANCO Y'").ToString)
         Assert.Equal(BoletosLayouts.ResultadoExclusaoLayout.Ok, l.ExcluirLayout("BANCO Y"))
     End Sub
 
