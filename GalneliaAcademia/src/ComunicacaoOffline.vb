@@ -590,7 +590,7 @@ Public Class ComunicacaoOffline
                 End If
             Else
                 If Not IsDBNull(dtAux.Rows(0).Item("n_provisorio")) And provisorioVencido Then
-                    objPessoas.AlterarNumero(dtAux.Rows(0).Item("id"), TiposNumero.NIdentificador, "", Nothing, Nothing, False)
+                    objPessoas.AlterarNumero(dtAux.Rows(0).Item("id"), TiposNumero.NProvisorio, "", Nothing, Nothing, False)
                 End If
             End If
 
