@@ -1573,7 +1573,7 @@ Public Class ComunicacaoOffline
 
         dtEQUIP_MODELO = objConsultas.RetornaTabela("select * from equipamentos_modelos where id = " & stEQUIP.Tipo.ToString, 0)
         If dtEQUIP_MODELO.Rows.Count = 0 OrElse IsDBNull(dtEQUIP_MODELO.Rows(0).Item("prg_rec_dados")) OrElse IsDBNull(dtEQUIP_MODELO.Rows(0).Item("rec_nome_arquivo")) Then
-            stRESP.ErroComunicacao = False
+            stRESP.ErroComunicacao = True
             stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Falha na configuração do modelo")
             GoTo FIM_ROTINA
         End If
@@ -1760,7 +1760,7 @@ FIM_ROTINA:
         dtEQUIP_MODELO = objConsultas.RetornaTabela("select * from equipamentos_modelos where id = " & stEQUIP.Tipo.ToString, 0)
 
         If dtEQUIP_MODELO.Rows.Count = 0 OrElse IsDBNull(dtEQUIP_MODELO.Rows(0).Item("prg_env_dados")) Then
-            stRESP.ErroComunicacao = False
+            stRESP.ErroComunicacao = True
             stRESP.MensagemErro = minhaSESSAO.TraduzPalavra("Falha na configuração do modelo")
             GoTo FIM_ROTINA
         Else
