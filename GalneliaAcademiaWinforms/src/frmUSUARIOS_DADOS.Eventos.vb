@@ -98,13 +98,13 @@ Partial Public Class frmUSUARIOS_DADOS
             Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaCadastroCaracsInvalidos
                 MessageBox.Show("O campo 'Senha de Cadastramento' contém caracteres inválidos. " & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 pnlSENHAS.Visible = True
-                cboTIPO_SENHA.SelectedIndex = 2
+                cboTIPO_SENHA.SelectedIndex = 3
                 txtNOVA_SENHA.Focus()
                 Exit Sub
             Case Galnelia.Comum.Usuarios.ResultadoGravacaoUsuario.SenhaComunicacaoCaracsInvalidos
                 MessageBox.Show("O campo 'Senha de comunicação' contém caracteres inválidos. " & MsgCaracteresInvalidos(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 pnlSENHAS.Visible = True
-                cboTIPO_SENHA.SelectedIndex = 3
+                cboTIPO_SENHA.SelectedIndex = 2
                 txtNOVA_SENHA.Focus()
                 Exit Sub
             ' Entry password errors select index 0 so the hint, validity and date controls are

@@ -206,6 +206,23 @@ Public Class CadastrosGeraisTestes
         Dim f5 As New Filtro5(s)
         Assert.Equal(Filtro5.ResultadoGravacaoFiltro5.DescricaoVazia, f5.IncluirFiltro5(New Filtro5.stuFILTRO5 With {.Descricao = ""}))
     End Sub
+
+    <Fact>
+    Public Sub SenhaRecusadaAbreOTipoDaSenha()
+        ' Cadastros > Usuários, Incluir: the registration (Cadastramento) password holds characters the save refuses.
+        BancoSessao.DefineSessao(s)
+        Dim tela As New Galnelia.AcademiaWinforms.frmUSUARIOS_DADOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        tela.xDADOS.SenhaEntrada = "entra"
+        tela.xDADOS.SenhaCadastro = "cad--1"
+        tela.Controls.Find("txtNOME", True)(0).Text = "OPERADOR SENHAS"
+        Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
+            AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(x) x.Modal)?.Close()
+            CType(tela.Controls.Find("btnCONCLUIR", True)(0), Windows.Forms.Button).PerformClick()
+        End Using
+        Assert.Equal("Cadastramento", CType(tela.Controls.Find("cboTIPO_SENHA", True)(0), Windows.Forms.ComboBox).Text)
+        tela.Close()
+    End Sub
 End Class
 
 ''' <summary>Cadastros > Controle de Acesso: Horários, Níveis, Liberações Extras, Bloqueios Extras, Ambientes.</summary>
