@@ -59,10 +59,10 @@ Public Class frmEXERCICIOS_DADOS
                                             Me.chkALONGAMENTO.Checked = Dados.Alongamento
                                             Me.lblSTATUS.Text = DLLSessao.TraduzPalavra("Editar")
 
-                                            ' Concluir is disabled when the Incluir restriction
+                                            ' Concluir is disabled when the Alterar restriction
                                             ' check for Exercicios returns True for the current
                                             ' user.
-                                            If cadastroRestricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Exercicios, Comum.RestricoesCadastros.TiposAcao.Incluir) Then
+                                            If cadastroRestricao.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, Comum.RestricoesCadastros.TiposTelasCadastro.Exercicios, Comum.RestricoesCadastros.TiposAcao.Alterar) Then
                                                 Me.btnCONCLUIR.Enabled = False
                                             End If
                                         End Sub))

@@ -208,6 +208,36 @@ Public Class CadastrosGeraisTestes
     End Sub
 
     <Fact>
+    Public Sub ExercicioAbertoParaEditar()
+        Dim foto() As Byte
+        Using bmp As New Drawing.Bitmap(8, 8), ms As New IO.MemoryStream()
+            bmp.Save(ms, Drawing.Imaging.ImageFormat.Png)
+            foto = ms.ToArray()
+        End Using
+        Dim ex As New Exercicios(s)
+        Dim midia As New List(Of Exercicios.stMidia) From {New Exercicios.stMidia With {.Nome = "antiga.png", .Dados = foto, .Ordem = 1, .Tipo = Exercicios.TipoMidia.Foto, .Acao = Exercicios.AcaoArquivo.Incluir}}
+        Assert.Equal(Exercicios.ResultadoGravacaoExercicio.OK, ex.IncluirExercicio(New Exercicios.stExercicio With {.Nome = "REMADA", .Midia = midia, .ListaExcluir = New List(Of Integer)}))
+        Dim id As Integer = ex.RetornaId("REMADA")
+        Dim f As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+        ' Cadastros > Exercícios, Alterar: a user barred from changing exercises (not from adding them) gets no Concluir.
+        Dim r As New RestricoesCadastros(s)
+        r.IncluirRestricao(2, RestricoesCadastros.TiposTelasCadastro.Exercicios, RestricoesCadastros.TiposAcao.Alterar)
+        s.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 2}
+        Try
+            Dim restrita As New Galnelia.AcademiaWinforms.frmEXERCICIOS_DADOS
+            BancoSessao.AbreNaJanelaPrincipal(s, restrita)
+            restrita.CarregaDados(id)
+            Assert.False(restrita.Controls.Find("btnCONCLUIR", True)(0).Enabled)
+            restrita.Close()
+        Finally
+            s.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
+            r.ExcluirRestricoes(2)
+        End Try
+
+    End Sub
+
+    <Fact>
     Public Sub SenhaRecusadaAbreOTipoDaSenha()
         ' Cadastros > Usuários, Incluir: the registration (Cadastramento) password holds characters the save refuses.
         BancoSessao.DefineSessao(s)
