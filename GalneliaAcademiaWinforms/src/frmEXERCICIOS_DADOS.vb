@@ -631,8 +631,8 @@ Public Class frmEXERCICIOS_DADOS
 
             arq.Ordem = i + 1
             ' Every item is marked Incluir for a new exercise (_exercicioId = 0) and Alterar for
-            ' an existing one.
-            arq.Acao = If(Me._exercicioId = 0, Exercicios.AcaoArquivo.Incluir, Exercicios.AcaoArquivo.AlteraDados)
+            ' an existing one, except a file added since, which stays Incluir to be inserted.
+            arq.Acao = If(Me._exercicioId = 0 Or arq.Acao = Exercicios.AcaoArquivo.Incluir, Exercicios.AcaoArquivo.Incluir, Exercicios.AcaoArquivo.AlteraDados)
 
             ' The changed copy is written back so the change is kept even if stMidia is a value
             ' type.

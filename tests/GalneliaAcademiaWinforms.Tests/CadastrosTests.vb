@@ -235,6 +235,24 @@ Public Class CadastrosGeraisTestes
             r.ExcluirRestricoes(2)
         End Try
 
+        ' The same screen for a user free to change it: a new photo added, the old one removed (Sim), Concluir.
+        Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "nova_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".png")
+        IO.File.WriteAllBytes(arquivo, foto)
+        Dim tela As New Galnelia.AcademiaWinforms.frmEXERCICIOS_DADOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        tela.CarregaDados(id)
+        tela.GetType().GetMethod("AdicionaArquivo", f).Invoke(tela, {New String() {arquivo}, Exercicios.TipoMidia.Foto})
+        CType(tela.Controls.Find("lstIMAGENS", True)(0), Windows.Forms.ListView).Items(0).Selected = True
+        Using sim As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
+            AddHandler sim.Tick, Sub()
+                                     Dim caixa As Windows.Forms.Form = Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(x) x.Modal)
+                                     If caixa IsNot Nothing Then caixa.DialogResult = Windows.Forms.DialogResult.Yes
+                                 End Sub
+            tela.GetType().GetMethod("btnREM_Click", f).Invoke(tela, {Nothing, EventArgs.Empty})
+        End Using
+        CType(tela.Controls.Find("btnCONCLUIR", True)(0), Windows.Forms.Button).PerformClick()
+        IO.File.Delete(arquivo)
+        Assert.Equal(IO.Path.GetFileName(arquivo), b.Valor("select nome from exercicios_arquivos where exercicio_id = " & id).ToString)
     End Sub
 
     <Fact>
