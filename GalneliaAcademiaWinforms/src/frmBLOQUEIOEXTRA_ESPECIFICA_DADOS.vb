@@ -79,7 +79,7 @@ Public Class frmBLOQUEIOEXTRA_ESPECIFICA_DADOS
 
         Dim rest As Comum.RestricoesCadastros = New RestricoesCadastros(DLLSessao)
 
-        btnCONCLUIR.Enabled = Not (rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.BloqueiosExtras, RestricoesCadastros.TiposAcao.Alterar))
+        If rest.VerificaRestricaoCadastro(DLLSessao.DadosUsuario.ID, RestricoesCadastros.TiposTelasCadastro.BloqueiosExtras, RestricoesCadastros.TiposAcao.Alterar) Then btnCONCLUIR.Enabled = False
 
     End Sub
 

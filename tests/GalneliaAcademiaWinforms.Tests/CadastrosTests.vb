@@ -351,6 +351,25 @@ Public Class ControleAcessoTestes
     End Sub
 
     <Fact>
+    Public Sub BloqueioDeGrupoNaoSeAlteraPelaPessoa()
+        Assert.Equal(BloqueiosExtrasGrupo.ResultadoGravacaoGrupoBloqueioExtra.OK, New BloqueiosExtrasGrupo(s).IncluirGrupoBloqueioExtra(New BloqueiosExtrasGrupo.stuBLOQEXTRASGRUPO With {.Descricao = "INADIMPLENTES"}))
+        Dim grupo As Integer = New BloqueiosExtrasGrupo(s).RetornaID("INADIMPLENTES")
+        Dim bq As New BloqueiosExtras(s)
+        Assert.Equal(BloqueiosExtras.ResultadoGravacaoBloqueioExtra.OK, bq.IncluirBloqueioExtra(New BloqueiosExtras.stuBLOQEXTRAS With {.PessoaID = 1, .DataInicio = #3/1/2031#, .DataFim = #3/2/2031#, .HoraInicio = "00:00", .HoraFim = "23:59", .Obs = "GRUPO", .MsgDisplay = "PROCURE A RECEPCAO", .GrupoBloqueioID = grupo}))
+        Dim id As Integer = bq.RetornaUltimoID()
+
+        ' Pessoas > Bloqueios Extras, Alterar on a block of a group: the screen says so and offers no Concluir.
+        Dim tela As New Galnelia.AcademiaWinforms.frmBLOQUEIOEXTRA_ESPECIFICA_DADOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
+            AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(f) f.Modal)?.Close()
+            tela.CarregaDados(id)
+        End Using
+        Assert.False(tela.Controls.Find("btnCONCLUIR", True)(0).Enabled)
+        tela.Close()
+    End Sub
+
+    <Fact>
     Public Sub CadastroDeAmbientes()
         Dim a As New Ambientes(s)
         Assert.Equal(Ambientes.ResultadoGravacaoAmbientes.OK, a.IncluirAmbiente(New Ambientes.stuAMBIENTE With {.Descricao = "PISCINA", .LotacaoMaxima = 30}))
