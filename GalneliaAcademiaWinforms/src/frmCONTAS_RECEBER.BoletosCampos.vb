@@ -252,6 +252,7 @@ Partial Public Class frmCONTAS_RECEBER
         If (Not DLLSessao.DadosUsuario.Administrador And CInt(pnlCONTA.Tag) <> 0) Then
             If Not DLLSessao.DadosUsuario.PermiteAlterarContas Then
                 cboSERVICO.Enabled = False
+                cboPRODUTO.Enabled = False
                 mskDATA.ReadOnly = True
                 btnDATA.Enabled = False
                 txtVALOR.ReadOnly = True
@@ -299,7 +300,8 @@ Partial Public Class frmCONTAS_RECEBER
             txtOBS.BackColor = Color.FromName("Window")
         End If
 
-        cboTIPO_CONTA.Enabled = Habilitar
+        ' The type stays locked with the item, as switching it re-enables the service or product combo.
+        cboTIPO_CONTA.Enabled = Habilitar And Not ForaAdm
 
         ' Quantity and unit price apply only to product accounts; index 0 is a service account.
         If Not (cboTIPO_CONTA.SelectedIndex = 0) Then

@@ -468,4 +468,43 @@ Public Class FinanceiroCadastrosTestes
         Assert.Equal(TiposProdutos.ResultadoExclusaoTipoProduto.RegistrosEmProdutos, tp.ExcluirTipoProduto(tipo))
         Assert.Equal(Produtos.ResultadoExclusaoProduto.OK, p.ExcluirProduto(id))
     End Sub
+
+    <Fact>
+    Public Sub ContaDeProdutoSemDireitoDeAlterar()
+        Dim tp As New TiposProdutos(s)
+        tp.IncluirTipoProduto(New TiposProdutos.stuTIPO_PRODUTO With {.Descricao = "LOJA"})
+        Dim p As New Produtos(s)
+        Assert.Equal(Produtos.ResultadoGravacaoProduto.OK, p.IncluirProduto(New Produtos.stuPRODUTO With {.Codigo = "L1", .Descricao = "LUVA", .TipoProdutoID = tp.RetornaID("LOJA"), .Valor = 40, .EstoqueAtual = 5}))
+        Dim c As New Classificacoes(s)
+        c.IncluirClassificacao(New Classificacoes.stuCLASSIF With {.Descricao = "CLIENTES"})
+        Dim ps As New Pessoas(s)
+        Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, ps.IncluirPessoa(New Pessoas.stuPESSOA With {.Nome = "FABIO LOJA", .NIdentificador = "701", .EmpresaID = 1, .HorarioID = 1, .ClassificacaoID = c.RetornaID("CLIENTES"), .NivelID = 1, .EstadoCivilID = Integer.MinValue}))
+        Dim pessoa As Integer = ps.RetornaID(Pessoas.CamposPesquisa.NIdentificador, "701")
+        Assert.Equal(ContasReceber.ResultadoGravacaoContaReceber.OK, New ContasReceber(s).IncluirContaReceber(New ContasReceber.stuCONTA_RECEBER With {.PessoaID = pessoa, .ProdutoID = p.RetornaID("L1"), .Valor = 40, .ValorUnitario = 40, .Quantidade = 1, .Vencimento = Today, .Observacao = ""}))
+
+        ' Movimentações > Contas a Receber, a product bill opened by a user without the right to change bills:
+        ' neither the bill's type nor its product can be changed.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        s.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1}
+        Try
+            Dim tela As New Galnelia.AcademiaWinforms.frmCONTAS_RECEBER
+            BancoSessao.AbreNaJanelaPrincipal(s, tela)
+            Dim grade As Windows.Forms.DataGridView = CType(tela.Controls.Find("dgvGRADE", True)(0), Windows.Forms.DataGridView)
+            ' The notice of the unregistered mode is closed, so the test ends instead of waiting on it.
+            Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
+                AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(f) f.Modal)?.Close()
+                tela.InformaPessoa(pessoa)
+                grade.CurrentCell = grade.Rows(0).Cells.Cast(Of Windows.Forms.DataGridViewCell).First(Function(x) x.Visible)
+                tela.GetType().GetMethod("dgvGRADE_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela, {grade, New Windows.Forms.DataGridViewCellEventArgs(0, 0)})
+            End Using
+            Assert.Equal(1, CType(tela.Controls.Find("cboTIPO_CONTA", True)(0), Windows.Forms.ComboBox).SelectedIndex)
+            Assert.False(tela.Controls.Find("cboTIPO_CONTA", True)(0).Enabled)
+            Assert.False(tela.Controls.Find("cboPRODUTO", True)(0).Enabled)
+            tela.Close()
+        Finally
+            s.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 1, .Administrador = True}
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
 End Class
