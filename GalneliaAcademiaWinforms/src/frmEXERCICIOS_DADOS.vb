@@ -494,7 +494,7 @@ Public Class frmEXERCICIOS_DADOS
 
             ' Only saved files of an existing exercise become Alterar. A file marked Incluir stays
             ' Incluir.
-            If Me._exercicioId > 0 And Arquivo.Acao <> Exercicios.AcaoArquivo.Incluir Then Arquivo.Acao = Exercicios.AcaoArquivo.AlteraDados
+            If Me._exercicioId > 0 And Arquivo.Acao <> Exercicios.AcaoArquivo.Incluir Then Arquivo.Acao = Exercicios.AcaoArquivo.AlteraMeta
 
             _arquivos(indexMidia) = Arquivo
 
@@ -632,7 +632,7 @@ Public Class frmEXERCICIOS_DADOS
             arq.Ordem = i + 1
             ' Every item is marked Incluir for a new exercise (_exercicioId = 0) and Alterar for
             ' an existing one, except a file added since, which stays Incluir to be inserted.
-            arq.Acao = If(Me._exercicioId = 0 Or arq.Acao = Exercicios.AcaoArquivo.Incluir, Exercicios.AcaoArquivo.Incluir, Exercicios.AcaoArquivo.AlteraDados)
+            arq.Acao = If(Me._exercicioId = 0 Or arq.Acao = Exercicios.AcaoArquivo.Incluir, Exercicios.AcaoArquivo.Incluir, Exercicios.AcaoArquivo.AlteraMeta)
 
             ' The changed copy is written back so the change is kept even if stMidia is a value
             ' type.
@@ -673,8 +673,8 @@ Public Class frmEXERCICIOS_DADOS
         End If
 
         ' An item still marked Incluir keeps that mark so that it is inserted rather than updated.
-        If (Me._exercicioId > 0 And midia1.Acao <> Exercicios.AcaoArquivo.Incluir) Then midia1.Acao = Exercicios.AcaoArquivo.AlteraDados
-        If (Me._exercicioId > 0 And midia2.Acao <> Exercicios.AcaoArquivo.Incluir) Then midia2.Acao = Exercicios.AcaoArquivo.AlteraDados
+        If (Me._exercicioId > 0 And midia1.Acao <> Exercicios.AcaoArquivo.Incluir) Then midia1.Acao = Exercicios.AcaoArquivo.AlteraMeta
+        If (Me._exercicioId > 0 And midia2.Acao <> Exercicios.AcaoArquivo.Incluir) Then midia2.Acao = Exercicios.AcaoArquivo.AlteraMeta
 
         _arquivos(indice1 - 1) = midia2
         _arquivos(indice2 - 1) = midia1

@@ -215,7 +215,8 @@ Public Class CadastrosGeraisTestes
             foto = ms.ToArray()
         End Using
         Dim ex As New Exercicios(s)
-        Dim midia As New List(Of Exercicios.stMidia) From {New Exercicios.stMidia With {.Nome = "antiga.png", .Dados = foto, .Ordem = 1, .Tipo = Exercicios.TipoMidia.Foto, .Acao = Exercicios.AcaoArquivo.Incluir}}
+        Dim midia As New List(Of Exercicios.stMidia) From {New Exercicios.stMidia With {.Nome = "antiga.png", .Dados = foto, .Ordem = 1, .Tipo = Exercicios.TipoMidia.Foto, .Acao = Exercicios.AcaoArquivo.Incluir},
+                                                           New Exercicios.stMidia With {.Nome = "aula.avi", .Dados = {1, 2, 3}, .Ordem = 2, .Tipo = Exercicios.TipoMidia.Video, .Acao = Exercicios.AcaoArquivo.Incluir}}
         Assert.Equal(Exercicios.ResultadoGravacaoExercicio.OK, ex.IncluirExercicio(New Exercicios.stExercicio With {.Nome = "REMADA", .Midia = midia, .ListaExcluir = New List(Of Integer)}))
         Dim id As Integer = ex.RetornaId("REMADA")
         Dim f As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -252,7 +253,9 @@ Public Class CadastrosGeraisTestes
         End Using
         CType(tela.Controls.Find("btnCONCLUIR", True)(0), Windows.Forms.Button).PerformClick()
         IO.File.Delete(arquivo)
-        Assert.Equal(IO.Path.GetFileName(arquivo), b.Valor("select nome from exercicios_arquivos where exercicio_id = " & id).ToString)
+        Assert.Equal(IO.Path.GetFileName(arquivo), b.Valor("select nome from exercicios_arquivos where tipo = 0 and exercicio_id = " & id).ToString)
+        ' The video, now first, keeps its bytes.
+        Assert.Equal(1, CInt(b.Valor("select count(*) from exercicios_arquivos where ordem = 1 and arquivo is not null and nome = 'aula.avi' and exercicio_id = " & id)))
     End Sub
 
     <Fact>
