@@ -610,33 +610,33 @@ Partial Public Class frmCONFIG_PRIMMEACESSO
         Dim Config As HenryPrimmeAcesso.sDadosConfigs = primme.RetornaConfig(dadosEquipamento.Config)
         Dim Modelo_SP3 As Boolean = Config.Modelo = HenryPrimmeAcesso.TiposModelo.ARGOS
 
-        dtStatus.Rows.Clear()
+        Me.Invoke(New GenericCallBack(Sub() dtStatus.Rows.Clear()))
 
         ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.QtdeDigitais, Valor)
-        If Not ct.ErroComunicacao Then dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Quantidade de Digitais", False, False), Valor)
+        If Not ct.ErroComunicacao Then Me.Invoke(New GenericCallBack(Sub() dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Quantidade de Digitais", False, False), Valor)))
 
         ' Se o leitor foi configurado para SP3, não consulta quantidade de 
         ' usuários pois a SP3 não tem suporte a este comando
         If btnCANCELAR_OP.Enabled And Not Modelo_SP3 Then
             ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.QtdeUsuarios, Valor)
-            If Not ct.ErroComunicacao Then dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Quantidade de Usuários", False, False), Valor)
+            If Not ct.ErroComunicacao Then Me.Invoke(New GenericCallBack(Sub() dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Quantidade de Usuários", False, False), Valor)))
         End If
 
         If btnCANCELAR_OP.Enabled Then
             ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.QtdeRegistrosTotais, Valor)
-            If Not ct.ErroComunicacao Then dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Quantidade de Registros", False, False), Valor)
+            If Not ct.ErroComunicacao Then Me.Invoke(New GenericCallBack(Sub() dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Quantidade de Registros", False, False), Valor)))
         End If
 
         ' Se o leitor foi configurado para SP3, não consulta a quantidade
         ' de registros não coletados pois a SP3 não tem suporte a este comando
         If btnCANCELAR_OP.Enabled And Not Modelo_SP3 Then
             ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.QtdeRegistrosNaoColetados, Valor)
-            If Not ct.ErroComunicacao Then dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Registros não coletados", False, False), Valor)
+            If Not ct.ErroComunicacao Then Me.Invoke(New GenericCallBack(Sub() dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Registros não coletados", False, False), Valor)))
         End If
 
         If btnCANCELAR_OP.Enabled Then
             ct = primme.RecebeStatus(dadosEquipamento, HenryPrimmeAcesso.TiposStatus.QtdeCartoesCadastrados, Valor)
-            If Not ct.ErroComunicacao Then dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Quantidade de cartões", False, False), Valor)
+            If Not ct.ErroComunicacao Then Me.Invoke(New GenericCallBack(Sub() dtStatus.Rows.Add(DLLSessao.TraduzPalavra("Quantidade de cartões", False, False), Valor)))
         End If
 
         ' ct holds the result of the last query that ran, so only that one decides which message

@@ -210,4 +210,51 @@ Public Class EquipamentosTestes
         Assert.Null(dvr.RetornaUnicaImagem())
     End Sub
 
+    ''' <summary>Runs a screen's worker method on another thread, with cross-thread control access checked, while this thread pumps the screen's messages; returns what it threw.</summary>
+    Private Shared Function NaOutraThread(ByVal Tela As Object, ByVal Metodo As String) As Exception
+        Dim erro As Exception = Nothing
+        Dim t As New Threading.Thread(Sub()
+                                          Try
+                                              Tela.GetType().GetMethod(Metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+                                          Catch ex As Reflection.TargetInvocationException
+                                              erro = ex.InnerException
+                                          End Try
+                                      End Sub)
+        Windows.Forms.Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            t.Start()
+            While t.IsAlive
+                Windows.Forms.Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            End While
+        Finally
+            Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+        Return erro
+    End Function
+
+    <Fact>
+    Public Sub StatusDoPrimmeLidoDeNovoAtualizaAGradeNaTela()
+        ' Configuração do Primme > Status pressed again after a first read has filled the grid; the device
+        ' does not answer (the wait for it cut to nothing) and the user cancels, so no message box comes up.
+        Dim id As Integer = b.NovoEquipamento("17", "PRIMME STATUS", 17, "")
+        BancoSessao.DefineSessao(s)
+        Using tela As New Galnelia.AcademiaWinforms.frmCONFIG_PRIMMEACESSO
+            tela.AbreConfiguracoes(id)
+            tela.Show()
+            Dim f As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            CType(tela.GetType().GetField("dtStatus", f).GetValue(tela), DataTable).Rows.Add("Quantidade de Digitais", "12")
+            tela.GetType().GetMethod("AtualizaGradeStatus", f).Invoke(tela, Nothing)
+            CType(tela.GetType().GetField("primme", f).GetValue(tela), HenryPrimmeAcesso).TimeoutConexao = 0
+            tela.Controls.Find("btnCANCELAR_OP", True)(0).Enabled = False
+            Dim grade As Windows.Forms.DataGridView = CType(tela.Controls.Find("dgvGRADE", True)(0), Windows.Forms.DataGridView)
+            CType(tela.Controls.Find("tcCONFIGS", True)(0), Windows.Forms.TabControl).SelectedTab = CType(grade.Parent, Windows.Forms.TabPage)
+            Assert.Equal(1, grade.Rows.Count)
+
+            ' The read finds nothing: the grid empties with the table.
+            Assert.Null(NaOutraThread(tela, "ReceberStatus"))
+            Assert.Equal(0, grade.Rows.Count)
+        End Using
+    End Sub
+
 End Class
