@@ -291,17 +291,25 @@ Partial Public Class frmPRINCIPAL
 
         If id <> -1 Then 'Se existir propaganda
             dr = DLLSessao.dtPropagandas.Rows(id)
-            imgPROPAGANDA.Tag = CStr(dr("id")) & ";" & dr("link").ToString
+            Try
+                imgPROPAGANDA.Invoke(Sub()
+                                         imgPROPAGANDA.Tag = CStr(dr("id")) & ";" & dr("link").ToString
 
-            ToolTipPrincipal.SetToolTip(imgPROPAGANDA, dr("texto").ToString)
-            imgPROPAGANDA.Image = Nothing
+                                         ToolTipPrincipal.SetToolTip(imgPROPAGANDA, dr("texto").ToString)
+                                         imgPROPAGANDA.Image = Nothing
+                                     End Sub)
+            Catch ex2 As Exception
+
+            End Try
 
             pasta_imagem = DLLSessao.CaminhoApp & "sp.itm"
 
             If dr("imagem").ToString <> "" Then 'Se existir imagem
                 Try 'Baixa a imagem
                     wc.DownloadFile(dr("imagem").ToString, pasta_imagem)
-                    imgPROPAGANDA.Image = AbrirImagem(pasta_imagem)
+                    imgPROPAGANDA.Invoke(Sub()
+                                             imgPROPAGANDA.Image = AbrirImagem(pasta_imagem)
+                                         End Sub)
                 Catch ex As Exception
                 End Try
             End If
