@@ -220,8 +220,7 @@ Partial Public Class frmCONFIG_ESPECIAIS
         Me.cboCLASSIFICACAO_INCLUIR.ValueMember = "id"
 
         objSql.Length = 0
-        ' restricoes still holds the value last assigned for cboEMPRESA, so moving or reordering
-        ' the blocks above changes this equipment filter.
+        restricoes = objUsu.RetornaRestricoesEquipamentos(DLLSessao.DadosUsuario.ID)
         If restricoes <> "" Then
             objSql.Append(" where id in ")
             objSql.Append(restricoes)

@@ -257,4 +257,29 @@ Public Class EquipamentosTestes
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FichaDeTreinoListaOsEquipamentosDoUsuario()
+        ' Configurações Especiais > Ficha de Treino opened by a user restricted to company 1 and to one of two online devices.
+        Dim eq As New Equipamentos(s)
+        For Each c As String In {"31", "32"}
+            Assert.Equal(Equipamentos.ResultadoGravacaoEquipamento.OK, eq.IncluirEquipamento(New Equipamentos.stuEQUIPAMENTO With {.Codigo = c, .Descricao = "CATRACA FICHA " & c,
+                .Online = True, .TipoComunicacao = TipoComunicacao.TcpIP, .IP = "127.0.0." & c, .VersaoEpron = 6, .Config = ""}))
+        Next
+        Dim permitido As Integer = eq.RetornaID("CATRACA FICHA 32")
+        Dim u As New Usuarios(s)
+        u.IncluiUsuariosEmpresas(7, 1)
+        u.IncluiUsuariosEquipamentos(7, permitido)
+        BancoSessao.DefineSessao(New Sessao With {.TipoSistema = s.TipoSistema, .CaminhoApp = s.CaminhoApp, .TipoBancoDeDados = s.TipoBancoDeDados,
+                                                  .ConexaoBancoDeDados = s.ConexaoBancoDeDados, .DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 7}})
+        Try
+            Using tela As New Galnelia.AcademiaWinforms.frmCONFIG_ESPECIAIS
+                tela.GetType().GetMethod("EncheCombos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela, Nothing)
+                Dim lista As Windows.Forms.ListBox = CType(tela.Controls.Find("lstFICHA_EQUIPAMENTOS", True)(0), Windows.Forms.ListBox)
+                Assert.Equal({permitido}, lista.Items.Cast(Of DataRowView).Select(Function(l) CInt(l("id"))).ToArray())
+            End Using
+        Finally
+            BancoSessao.DefineSessao(s)
+        End Try
+    End Sub
+
 End Class
