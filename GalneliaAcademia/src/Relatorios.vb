@@ -118,16 +118,17 @@ Partial Public Class Relatorios
             strQuery.Append(stuFILTRO.TurmaID.ToString)
         End If
         strQuery.Append(") t")
-        ' A DiasAtraso of zero turns the filter off; Maior and Menor are inclusive.
+        ' A DiasAtraso of zero turns the filter off; Maior and Menor are strict, as "Maior que" and
+        ' "Menor que" say.
         If stuFILTRO.DiasAtraso > 0 Then
             strQuery.Append(" where dias ")
             Select Case stuFILTRO.TipoOperador
                 Case TOperadorContasReceber.Igual
                     strQuery.Append(" = ")
                 Case TOperadorContasReceber.Maior
-                    strQuery.Append(" >= ")
+                    strQuery.Append(" > ")
                 Case TOperadorContasReceber.Menor
-                    strQuery.Append(" <= ")
+                    strQuery.Append(" < ")
             End Select
             strQuery.Append(stuFILTRO.DiasAtraso.ToString)
         End If

@@ -193,4 +193,13 @@ Public Class RelatoriosTestes
         Assert.All(dt.Rows.Cast(Of DataRow), Sub(l) Assert.Equal(2, CInt(l("n_acessos"))))
     End Sub
 
+    ''' <summary>Contas a Receber em Atraso, "Maior que N dias" (also the overdue notice's report): a receivable exactly N days overdue is left out.</summary>
+    <Fact>
+    Public Sub ContasEmAtrasoMaiorQueDeixaForaAsDeNDias()
+        Dim filtro As New Relatorios.stuFILTRO_CONTA_RECEBER_ATRASO With {.TipoOperador = Relatorios.TOperadorContasReceber.Maior, .DiasAtraso = (Today - Dia).Days}
+        Assert.Equal(0, r.DtContasReceberEmAtraso(filtro).Rows.Count)
+        filtro.DiasAtraso -= 1
+        Assert.Equal(2, r.DtContasReceberEmAtraso(filtro).Rows.Count)
+    End Sub
+
 End Class
