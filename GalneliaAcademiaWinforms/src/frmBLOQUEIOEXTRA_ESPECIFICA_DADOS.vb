@@ -280,7 +280,7 @@ Public Class frmBLOQUEIOEXTRA_ESPECIFICA_DADOS
                 Me.lstEQUIPAMENTOS.Focus()
             Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraFimCaracsInvalidos
                 Msg = DLLSessao.TraduzPalavra("O campo", False, False) + "' " + DLLSessao.TraduzPalavra("Hora Fim", False, False) + "' " + DLLSessao.TraduzPalavra("possui caracteres inválidos", False, False) + Chr(13) + MsgCaracteresInvalidos()
-                mskHORA_INI.Focus()
+                mskHORA_FIM.Focus()
             Case BloqueiosExtras.ResultadoGravacaoBloqueioExtra.HoraFimVazia
                 Msg = DLLSessao.TraduzPalavra("Preencha o campo", False, False) + " " + DLLSessao.TraduzPalavra("Hora Fim", False, False) + " " + DLLSessao.TraduzPalavra("corretamente", False, False)
                 mskHORA_FIM.Focus()
