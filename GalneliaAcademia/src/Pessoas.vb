@@ -1366,7 +1366,11 @@ Public Class Pessoas
             If minhaSESSAO.TipoBancoDeDados = TiposBancoDeDados.SQLSERVER Then
                 RetorneiUltimoID = xDB.RetornaUltimoID("pessoas", "id")
             Else
-                dtt = xDB.RetornaTabela("SELECT id FROM Pessoas order by id desc", 1)
+                ' The highest id among the people this user created, so one saved meanwhile by
+                ' another user is not taken.
+                xDB.PreparaSelectComando("SELECT id FROM Pessoas WHERE criacao_usu_id = @usuario_id order by id desc", 1)
+                xDB.Insere_Parametro("@usuario_id", minhaSESSAO.DadosUsuario.ID, TiposCampos.Inteiro)
+                dtt = xDB.RetornaSelectComando()
                 If dtt.Rows.Count <> 0 Then RetorneiUltimoID = CInt(dtt.Rows(0).Item(0))
                 dtt.Dispose()
             End If
