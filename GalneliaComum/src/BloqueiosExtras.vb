@@ -249,7 +249,11 @@ Public Class BloqueiosExtras
         DBCx = Cria_Database(minhaSESSAO)
 
         RetornaUltimoID = 0
-        Using DTB As DataTable = DBCx.RetornaTabela("select id from bloqueios_extras order by id desc", 1)
+        ' The highest id among the blocks this user created, so one saved meanwhile by another user
+        ' is not taken.
+        DBCx.PreparaSelectComando("select id from bloqueios_extras where criacao_usu_id = @usuario_id order by id desc", 1)
+        DBCx.Insere_Parametro("@usuario_id", minhaSESSAO.DadosUsuario.ID, DBA.TiposCampos.Inteiro)
+        Using DTB As DataTable = DBCx.RetornaSelectComando()
             If DTB.Rows.Count > 0 Then
                 RetornaUltimoID = DTB.Rows(0).Item("id")
             End If
