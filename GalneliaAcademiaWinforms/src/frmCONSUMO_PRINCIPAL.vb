@@ -752,9 +752,12 @@ Public Class frmCONSUMO_PRINCIPAL
                         MsgBox(DLLSessao.TraduzPalavra("Registro não encontrado"), vbExclamation + vbOKOnly)
 
                     Case Comum.ContasReceber.ResultadoGravacaoContaReceber.OK
-                        ' The new receivable's id is taken as the highest id in contas_receber, on
-                        ' the assumption that the row just inserted is the newest.
-                        Using tab As DataTable = New Galnelia.Comum.Consultas(DLLSessao).RetornaTabela("select id from contas_receber order by id desc", 1)
+                        ' The new receivable's id is taken as the highest id among the receivables
+                        ' this user wrote, so one saved meanwhile by another user is not taken.
+                        Dim conCONTA As New Galnelia.Comum.Consultas(DLLSessao)
+                        conCONTA.PreparaSelectComando("select id from contas_receber where alteracao_usu_id = @usuario_id order by id desc", 1)
+                        conCONTA.Insere_Parametro("@usuario_id", DLLSessao.DadosUsuario.ID, Galnelia.DBA.TiposCampos.Inteiro)
+                        Using tab As DataTable = conCONTA.RetornaSelectComando()
                             ContaID = CInt(tab.Rows(0)("id"))
                         End Using
 
