@@ -122,9 +122,12 @@ Partial Public Class frmCONTAS_RECEBER
                     Case Comum.ContasReceber.ResultadoGravacaoContaReceber.OK
 
                         If pnlCONTA.Tag Is Nothing Then
-                            ' A new bill has no id yet. The highest id in contas_receber is taken
-                            ' as the id of the bill just inserted.
-                            Using dtID As DataTable = Consultas.RetornaTabela("select id from contas_receber order by id desc", 1)
+                            ' A new bill has no id yet. The highest id among the bills this user
+                            ' wrote is taken as the id of the bill just inserted, so one saved
+                            ' meanwhile by another user is not taken.
+                            Consultas.PreparaSelectComando("select id from contas_receber where alteracao_usu_id = @usuario_id order by id desc", 1)
+                            Consultas.Insere_Parametro("@usuario_id", DLLSessao.DadosUsuario.ID, Galnelia.DBA.TiposCampos.Inteiro)
+                            Using dtID As DataTable = Consultas.RetornaSelectComando()
                                 pnlCONTA.Tag = CInt(dtID.Rows(0)("id"))
                             End Using
                         End If
@@ -156,7 +159,9 @@ Partial Public Class frmCONTAS_RECEBER
                 ' A bill that was never saved is inserted above first, so the same highest-id
                 ' lookup is only a fallback here.
                 If pnlCONTA.Tag Is Nothing Then
-                    Using dtID As DataTable = Consultas.RetornaTabela("select id from contas_receber order by id desc", 1)
+                    Consultas.PreparaSelectComando("select id from contas_receber where alteracao_usu_id = @usuario_id order by id desc", 1)
+                    Consultas.Insere_Parametro("@usuario_id", DLLSessao.DadosUsuario.ID, Galnelia.DBA.TiposCampos.Inteiro)
+                    Using dtID As DataTable = Consultas.RetornaSelectComando()
                         pnlCONTA.Tag = CInt(dtID.Rows(0)("id"))
                     End Using
                 End If
