@@ -44,6 +44,19 @@ Public MustInherit Class BancoSessao
         Return principal
     End Function
 
+    ''' <summary>Clicks a screen's button through its Click handler, as a user's click runs it.</summary>
+    Public Shared Sub Clica(ByVal Tela As Windows.Forms.Form, ByVal Botao As String)
+        Tela.GetType().GetMethod(Botao & "_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, {Nothing, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Runs Acao while each modal box it opens (a message, a notice) is closed, so the test ends instead of waiting on it.</summary>
+    Public Shared Sub FechandoCaixas(ByVal Acao As Action)
+        Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
+            AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(f) f.Modal)?.Close()
+            Acao()
+        End Using
+    End Sub
+
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
         BancoTeste.ApagaBanco(Conexao)
     End Sub

@@ -98,10 +98,7 @@ Public Class CadastrosGeraisTestes
         CType(tela.Controls.Find("cboTIPO_SERVICO", True)(0), Windows.Forms.ComboBox).SelectedValue = sv.RetornaID("PILATES")
         clica("btnINC_VEI_OK")
         ' A message box (a refused save) is closed, so the test ends instead of waiting on it.
-        Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
-            AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(f) f.Modal)?.Close()
-            clica("btnCONCLUIR")
-        End Using
+        BancoSessao.FechandoCaixas(Sub() clica("btnCONCLUIR"))
         Threading.Thread.CurrentThread.CurrentCulture = cultura
         Assert.Equal(sv.RetornaID("PILATES"), CInt(b.Valor("select servico_id from pessoas_servicos where pessoa_id = " & id)))
         Assert.Equal(90D, CDec(b.Valor("select sum(valor) from contas_receber where pessoa_id = " & id)))
@@ -267,10 +264,7 @@ Public Class CadastrosGeraisTestes
         tela.xDADOS.SenhaEntrada = "entra"
         tela.xDADOS.SenhaCadastro = "cad--1"
         tela.Controls.Find("txtNOME", True)(0).Text = "OPERADOR SENHAS"
-        Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
-            AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(x) x.Modal)?.Close()
-            CType(tela.Controls.Find("btnCONCLUIR", True)(0), Windows.Forms.Button).PerformClick()
-        End Using
+        BancoSessao.FechandoCaixas(Sub() CType(tela.Controls.Find("btnCONCLUIR", True)(0), Windows.Forms.Button).PerformClick())
         Assert.Equal("Cadastramento", CType(tela.Controls.Find("cboTIPO_SENHA", True)(0), Windows.Forms.ComboBox).Text)
         tela.Close()
     End Sub
@@ -345,10 +339,7 @@ Public Class ControleAcessoTestes
         tela.Carrega_dados(grupo)
         CType(tela.Controls.Find("mskDATA_FIM", True)(0), Windows.Forms.MaskedTextBox).Text = "01/01/2030"
         ' The refusal's message box is closed, so the test ends instead of waiting on it.
-        Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
-            AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(f) f.Modal)?.Close()
-            CType(tela.Controls.Find("btnCONCLUIR", True)(0), Windows.Forms.Button).PerformClick()
-        End Using
+        BancoSessao.FechandoCaixas(Sub() CType(tela.Controls.Find("btnCONCLUIR", True)(0), Windows.Forms.Button).PerformClick())
         Threading.Thread.CurrentThread.CurrentCulture = cultura
         Assert.Equal(1, CInt(New Consultas(s).RetornaTabela("select count(*) from liberacoes_extras where grupo_extra_id = " & grupo, 0, False).Rows(0)(0)))
     End Sub
@@ -364,10 +355,7 @@ Public Class ControleAcessoTestes
         ' Pessoas > Bloqueios Extras, Alterar on a block of a group: the screen says so and offers no Concluir.
         Dim tela As New Galnelia.AcademiaWinforms.frmBLOQUEIOEXTRA_ESPECIFICA_DADOS
         BancoSessao.AbreNaJanelaPrincipal(s, tela)
-        Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
-            AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(f) f.Modal)?.Close()
-            tela.CarregaDados(id)
-        End Using
+        BancoSessao.FechandoCaixas(Sub() tela.CarregaDados(id))
         Assert.False(tela.Controls.Find("btnCONCLUIR", True)(0).Enabled)
         tela.Close()
     End Sub
@@ -495,12 +483,11 @@ Public Class FinanceiroCadastrosTestes
             BancoSessao.AbreNaJanelaPrincipal(s, tela)
             Dim grade As Windows.Forms.DataGridView = CType(tela.Controls.Find("dgvGRADE", True)(0), Windows.Forms.DataGridView)
             ' The notice of the unregistered mode is closed, so the test ends instead of waiting on it.
-            Using fecha As New Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
-                AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).LastOrDefault(Function(f) f.Modal)?.Close()
-                tela.InformaPessoa(pessoa)
-                grade.CurrentCell = grade.Rows(0).Cells.Cast(Of Windows.Forms.DataGridViewCell).First(Function(x) x.Visible)
-                tela.GetType().GetMethod("dgvGRADE_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela, {grade, New Windows.Forms.DataGridViewCellEventArgs(0, 0)})
-            End Using
+            BancoSessao.FechandoCaixas(Sub()
+                                           tela.InformaPessoa(pessoa)
+                                           grade.CurrentCell = grade.Rows(0).Cells.Cast(Of Windows.Forms.DataGridViewCell).First(Function(x) x.Visible)
+                                           tela.GetType().GetMethod("dgvGRADE_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela, {grade, New Windows.Forms.DataGridViewCellEventArgs(0, 0)})
+                                       End Sub)
             Assert.Equal(1, CType(tela.Controls.Find("cboTIPO_CONTA", True)(0), Windows.Forms.ComboBox).SelectedIndex)
             Assert.False(tela.Controls.Find("cboTIPO_CONTA", True)(0).Enabled)
             Assert.False(tela.Controls.Find("cboPRODUTO", True)(0).Enabled)

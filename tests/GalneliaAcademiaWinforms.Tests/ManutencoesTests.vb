@@ -285,25 +285,6 @@ Public Class ManutencoesCadastrosTestes
         End Try
     End Sub
 
-    Private Shared Sub Clica(ByVal Tela As Windows.Forms.Form, ByVal Botao As String)
-        Tela.GetType().GetMethod(Botao & "_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, {Nothing, EventArgs.Empty})
-    End Sub
-
-    ''' <summary>Clicks the button and answers each message box it shows with OK, as a user reading it would.</summary>
-    Private Shared Sub ClicaRespondendo(ByVal Tela As Windows.Forms.Form, ByVal Botao As String)
-        Dim responde As EventHandler = Sub()
-                                           For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
-                                               If f.GetType().Name = "MessageBoxForm" Then f.Close()
-                                           Next
-                                       End Sub
-        AddHandler Windows.Forms.Application.Idle, responde
-        Try
-            Clica(Tela, Botao)
-        Finally
-            RemoveHandler Windows.Forms.Application.Idle, responde
-        End Try
-    End Sub
-
     Private Function NovaPessoa(ByVal Nome As String, ByVal NIdentificador As String) As Integer
         Assert.Equal(Pessoas.ResultadoGravacaoPessoa.OK, New Pessoas(s).IncluirPessoa(New Pessoas.stuPESSOA With {.Nome = Nome, .EmpresaID = 1, .ClassificacaoID = 1, .HorarioID = 1, .NivelID = 1, .EstadoCivilID = Integer.MinValue, .NIdentificador = NIdentificador}))
         Return CInt(b.Valor("select id from pessoas where nome = '" & Nome & "'"))
@@ -328,7 +309,7 @@ Public Class ManutencoesCadastrosTestes
             tela.Carrega_dados(grupo)
             Assert.Equal(1, CType(tela.Controls.Find("dgvGRADE", True)(0), Windows.Forms.DataGridView).RowCount)
             tela.Controls.Find("mskHORA_INI", True)(0).Text = "25:00"
-            ClicaRespondendo(tela, "btnCONCLUIR")
+            BancoSessao.FechandoCaixas(Sub() BancoSessao.Clica(tela, "btnCONCLUIR"))
             tela.Close()
             Assert.Equal(1, CInt(b.Valor("select count(*) from bloqueios_extras where grupo_bloqueio_id = " & grupo & " and pessoa_id = " & pessoa)))
         Finally
@@ -351,14 +332,14 @@ Public Class ManutencoesCadastrosTestes
         End Using
         Dim tela As New Galnelia.AcademiaWinforms.frmHORARIO_DADOS
         BancoSessao.AbreNaJanelaPrincipal(s, tela)
-        Clica(tela, "btnADICIONAR")
+        BancoSessao.Clica(tela, "btnADICIONAR")
         tela.Controls.Find("mskINICIO", True)(0).Text = "08:00"
         tela.Controls.Find("mskFIM", True)(0).Text = "12:00"
         CType(tela.Controls.Find("lstITENS_EQUIPAMENTOS", True)(0), Windows.Forms.CheckedListBox).SetItemChecked(0, True)
-        Clica(tela, "btnOK")
+        BancoSessao.Clica(tela, "btnOK")
         tela.Controls.Find("txtNOME", True)(0).Text = " MANHA"
         Dim concluir As Windows.Forms.Control = tela.Controls.Find("btnCONCLUIR", True)(0)
-        ClicaRespondendo(tela, "btnCONCLUIR")
+        BancoSessao.FechandoCaixas(Sub() BancoSessao.Clica(tela, "btnCONCLUIR"))
         ' Whatever the outcome, Concluir can be pressed again.
         Assert.True(concluir.Enabled)
         tela.Close()
@@ -385,7 +366,7 @@ Public Class ManutencoesCadastrosTestes
         For Each c As Windows.Forms.Control In tela.Controls.Find("Panel1", True)(0).Controls
             If TypeOf c Is Windows.Forms.TextBox AndAlso c.Tag.ToString = q2.ToString Then c.Text = "  "
         Next
-        ClicaRespondendo(tela, "btnCONCLUIR")
+        BancoSessao.FechandoCaixas(Sub() BancoSessao.Clica(tela, "btnCONCLUIR"))
         tela.Close()
         Assert.Equal("80", b.Valor("select resposta from pessoas_respostas where pessoa_id = " & pessoa & " and pergunta_id = " & q1).ToString)
         Assert.Equal("18", b.Valor("select resposta from pessoas_respostas where pessoa_id = " & pessoa & " and pergunta_id = " & q2).ToString)

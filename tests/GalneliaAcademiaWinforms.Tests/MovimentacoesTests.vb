@@ -160,19 +160,15 @@ Public Class MovimentacoesTestes
         ' Gerar Contas a Receber > Agendar opens the task schedule on its task, then Incluir and Concluir.
         Dim tela As New Galnelia.AcademiaWinforms.frmGERAR_CONTAS_RECEBER
         BancoSessao.AbreNaJanelaPrincipal(s, tela)
-        Clica(tela, "btnAGENDAR")
+        BancoSessao.Clica(tela, "btnAGENDAR")
         Dim agenda As Windows.Forms.Form = Windows.Forms.Application.OpenForms("frmAGENDA_TAREFAS")
-        Clica(agenda, "btnINCLUIR")
+        BancoSessao.Clica(agenda, "btnINCLUIR")
         Dim dados As Windows.Forms.Form = Windows.Forms.Application.OpenForms("frmAGENDA_TAREFAS_DADOS")
         dados.Controls.Find("mskHORA", True)(0).Text = "07:00"
-        Clica(dados, "btnCONCLUIR")
+        BancoSessao.Clica(dados, "btnCONCLUIR")
         agenda.Close()
         tela.Close()
         Assert.Equal(CInt(AgendaTarefas.TipoTarefa.GerarContasReceber), CInt(b.Valor("select tipo_tarefa from agenda_tarefas where hora = '07:00'")))
-    End Sub
-
-    Private Shared Sub Clica(ByVal Tela As Windows.Forms.Form, ByVal Botao As String)
-        Tela.GetType().GetMethod(Botao & "_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, {Nothing, EventArgs.Empty})
     End Sub
 
     <Fact>
@@ -276,7 +272,7 @@ Public Class MovimentacoesTestes
             tela.Controls.Find("mskHORA", True)(0).Text = "09:00"
             tela.Controls.Find("txtASSUNTO", True)(0).Text = "RETORNO"
             CType(tela.GetType().GetField("dtRELAC", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(tela), DataTable).Rows.Add(10, "", "ANA", "")
-            Clica(tela, "btnAGENDA_OK")
+            BancoSessao.Clica(tela, "btnAGENDA_OK")
             Dim retorno As Integer = CInt(b.Valor("select id from agenda where assunto = 'RETORNO'"))
             Assert.Equal("(10)", ag.RetornaPessoasAgenda(retorno))
             Assert.Equal("", ag.RetornaPessoasAgenda(5000))
@@ -291,7 +287,7 @@ Public Class MovimentacoesTestes
             tela.GetType().GetMethod("AlteraItem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela, Nothing)
             tela.Controls.Find("txtASSUNTO", True)(0).Text = "RETORNO ADIADO"
             seleciona(5000)
-            Clica(tela, "btnAGENDA_OK")
+            BancoSessao.Clica(tela, "btnAGENDA_OK")
             tela.Close()
             Assert.Equal("RETORNO ADIADO", b.Valor("select assunto from agenda where id = " & retorno).ToString)
             Assert.Equal("DE OUTRO USUARIO", b.Valor("select assunto from agenda where id = 5000").ToString)
@@ -315,7 +311,7 @@ Public Class MovimentacoesTestes
             Dim tela As New Galnelia.AcademiaWinforms.frmAGENDA
             BancoSessao.AbreNaJanelaPrincipal(s, tela)
             CType(tela.Controls.Find("cboSTATUS_AGENDA", True)(0), Windows.Forms.ComboBox).SelectedValue = 2
-            Clica(tela, "btnATUALIZAR")
+            BancoSessao.Clica(tela, "btnATUALIZAR")
             Dim grade As Windows.Forms.DataGridView = CType(tela.Controls.Find("dgvGRADE", True)(0), Windows.Forms.DataGridView)
             Dim ids As New List(Of Integer)
             For Each linha As Windows.Forms.DataGridViewRow In grade.Rows
