@@ -440,7 +440,7 @@ Public Class PlantasBaixas
         xDB.Inicia_Delete("plantas_baixas_itens")
         xDB.Insere_Where("planta_baixa_id", PlantaBaixaID, TiposCampos.Inteiro, "=")
         Resultado = xDB.Atualiza()
-        If Resultado = 0 Then Return True Else Return False
+        If Resultado = 0 Then Return False Else Return True
     End Function
     Public Function IncluiItensPlantaBaixa(DadoItem As stuITEM_PLANTA) As Boolean
         Dim xDB As IDBConnection
@@ -461,7 +461,7 @@ Public Class PlantasBaixas
         xDB.Insere_Campo("config", DadoItem.Config, TiposCampos.Texto)
 
         Resultado = xDB.Atualiza()
-        If Resultado = 0 Then Return True Else Return False
+        If Resultado = 0 Then Return False Else Return True
     End Function
 
     ''' <summary>
