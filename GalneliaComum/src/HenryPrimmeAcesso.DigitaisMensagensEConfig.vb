@@ -205,9 +205,11 @@ Partial Public Class HenryPrimmeAcesso
                         Next
 
                         Try
-                            RetornoProtocolo = EnviaComandoPadrao(DadosEquip, ComandoEnv.ToString, PC_CMD_ENVIAR_BIOMETRIA, DadosLeitura, False, PC_ERRO_VAZIO)
+                            ' An earlier person's error is kept, so a later success does not hide it.
+                            Dim RetornoEnvio As stuRESPOSTA_OFFLINE = EnviaComandoPadrao(DadosEquip, ComandoEnv.ToString, PC_CMD_ENVIAR_BIOMETRIA, DadosLeitura, False, PC_ERRO_VAZIO)
+                            If Not RetornoProtocolo.ErroComunicacao Then RetornoProtocolo = RetornoEnvio
                             ' Exit For still reaches Desconectar.
-                            If RetornoProtocolo.ErroComunicacao Then Exit For
+                            If RetornoEnvio.ErroComunicacao Then Exit For
                         Catch ex As Exception
                             GravaErro(_sessao, ex)
                             RetornoProtocolo.ErroComunicacao = True

@@ -62,4 +62,71 @@ Public Class DispositivosTestes
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A Primme device on 127.0.0.1 that answers each framed command with status "00" (a card query
+    ''' with one person) and keeps each command's text, until the driver closes the link.
+    ''' </summary>
+    Private Shared Function PrimmeSimulado(ByVal Servidor As TcpListener, ByVal Comandos As List(Of String)) As Threading.Thread
+        Dim t As New Threading.Thread(
+            Sub()
+                Using Cliente As Socket = Servidor.AcceptSocket(), s As New NetworkStream(Cliente)
+                    Cliente.ReceiveTimeout = 30000
+                    Dim Cab(2) As Byte
+                    While s.Read(Cab, 0, 3) = 3
+                        Dim Corpo(Cab(1) + Cab(2) * 256 + 1) As Byte
+                        modPUBLICO.LeBytes(s, Corpo, Corpo.Length)
+                        Dim Partes As String() = Text.Encoding.GetEncoding(1252).GetString(Corpo, 0, Corpo.Length - 2).Split("+"c)
+                        Comandos.Add(String.Join("+", Partes, 1, Partes.Length - 1))
+                        Dim Resposta As String = "66+" & Partes(1) & "+00" & If(Partes(1) = "RCAR", "+1+X[1", "")
+                        Dim Quadro As New List(Of Byte)({2, CByte(Resposta.Length), 0})
+                        Quadro.AddRange(Text.Encoding.ASCII.GetBytes(Resposta))
+                        Quadro.AddRange({0, 3})
+                        s.Write(Quadro.ToArray(), 0, Quadro.Count)
+                    End While
+                End Using
+            End Sub)
+        t.Start()
+        Return t
+    End Function
+
+    Private Shared Function EquipamentoPrimme(ByVal Primme As HenryPrimmeAcesso, ByVal Servidor As TcpListener) As Equipamentos.stuEQUIPAMENTO
+        Dim Config As HenryPrimmeAcesso.sDadosConfigs = Primme.RetornaConfig("")
+        Config.PortaTCP = CType(Servidor.LocalEndpoint, IPEndPoint).Port
+        Config.DesativarICMP = True
+        Return New Equipamentos.stuEQUIPAMENTO With {.ID = 1, .Codigo = "01", .IP = "127.0.0.1", .Config = Primme.RetornaStringConfig(Config)}
+    End Function
+
+    ''' <summary>
+    ''' Sending fingerprints to a Primme on a PC set to Japanese: the first person's template (a "§" byte)
+    ''' makes the send throw, the second person's goes through; the failure is still returned.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimmeEnviaDigitaisMantemErroDeUmaPessoa()
+        Dim Conexao As String = BancoTeste.CriaBanco("primme_digitais")
+        Dim Sessao As New Sessao With {.CaminhoApp = IO.Path.GetTempPath(), .TipoBancoDeDados = TiposBancoDeDados.FirebirdServer, .ConexaoBancoDeDados = Conexao}
+        Dim Servidor As New TcpListener(IPAddress.Loopback, 0)
+        Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Servidor.Start()
+        Try
+            BancoTeste.Insere(Conexao, "insert into pessoas_digitais (matricula_digital, dedo, tipo_biometria, template) values ('1', 0, 6, x'A741') returning id")
+            BancoTeste.Insere(Conexao, "insert into pessoas_digitais (matricula_digital, dedo, tipo_biometria, template) values ('2', 0, 6, x'4142') returning id")
+            Dim Lista As New DataTableListaDigitais
+            Lista.Rows.Add("1")
+            Lista.Rows.Add("2")
+            Dim Primme As New HenryPrimmeAcesso(Sessao)
+            Dim Equip As Equipamentos.stuEQUIPAMENTO = EquipamentoPrimme(Primme, Servidor)
+            Dim Comandos As New List(Of String)
+            Dim Dispositivo As Threading.Thread = PrimmeSimulado(Servidor, Comandos)
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
+            Dim Resposta As stuRESPOSTA_OFFLINE = Primme.EnviaDigitais(Equip, Lista)
+            Assert.True(Dispositivo.Join(10000))
+            Assert.Equal("ED+00+D]2}1}0{AB", Comandos.Last())
+            Assert.True(Resposta.ErroComunicacao)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+            Servidor.Stop()
+            BancoTeste.ApagaBanco(Conexao)
+        End Try
+    End Sub
+
 End Class
