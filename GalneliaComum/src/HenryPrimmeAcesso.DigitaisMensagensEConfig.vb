@@ -357,22 +357,22 @@ Partial Public Class HenryPrimmeAcesso
 
         ComandoEnv = New System.Text.StringBuilder
         ComandoEnv.Length = 0
-        ' In a .NET custom format, "/" and ":" stand for the current culture's separators, so
-        ' this text follows the machine's regional settings.
-        ComandoEnv.Append(DadosData.DataHora.ToString("dd/MM/yy HH:mm:ss"))
+        ' In a .NET custom format, "/" and ":" stand for the culture's separators, so the
+        ' invariant culture keeps them as "/" and ":" whatever the machine's regional settings.
+        ComandoEnv.Append(DadosData.DataHora.ToString("dd/MM/yy HH:mm:ss", Globalization.CultureInfo.InvariantCulture))
         ComandoEnv.Append("]")
         ' An unset Date compares equal to #12:00:00 AM#. It is sent as the fixed text
         ' "00/01/01" instead of year 1 formatted as a date.
         If DadosData.VeraoInicio = #12:00:00 AM# Then
             ComandoEnv.Append("00/01/01")
         Else
-            ComandoEnv.Append(DadosData.VeraoInicio.ToString("dd/MM/yy"))
+            ComandoEnv.Append(DadosData.VeraoInicio.ToString("dd/MM/yy", Globalization.CultureInfo.InvariantCulture))
         End If
         ComandoEnv.Append("]")
         If DadosData.VeraoFim = #12:00:00 AM# Then
             ComandoEnv.Append("00/01/01")
         Else
-            ComandoEnv.Append(DadosData.VeraoFim.ToString("dd/MM/yy"))
+            ComandoEnv.Append(DadosData.VeraoFim.ToString("dd/MM/yy", Globalization.CultureInfo.InvariantCulture))
         End If
 
         DadosLeitura = Nothing

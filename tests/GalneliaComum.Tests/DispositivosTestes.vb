@@ -97,6 +97,30 @@ Public Class DispositivosTestes
     End Function
 
     ''' <summary>
+    ''' On a PC whose date separator is a dot, the clock is still sent to the Primme as "dd/MM/yy HH:mm:ss".
+    ''' </summary>
+    <Fact>
+    Public Sub PrimmeRecebeDataHoraComBarrasEmQualquerCultura()
+        Dim Sessao As New Sessao With {.CaminhoApp = IO.Path.GetTempPath()}
+        Dim Servidor As New TcpListener(IPAddress.Loopback, 0)
+        Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Servidor.Start()
+        Try
+            Dim Primme As New HenryPrimmeAcesso(Sessao)
+            Dim Equip As Equipamentos.stuEQUIPAMENTO = EquipamentoPrimme(Primme, Servidor)
+            Dim Comandos As New List(Of String)
+            Dim Dispositivo As Threading.Thread = PrimmeSimulado(Servidor, Comandos)
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Assert.False(Primme.EnviaDataHora(Equip).ErroComunicacao)
+            Assert.True(Dispositivo.Join(10000))
+            Assert.Matches("^EH\+00\+\d\d/\d\d/\d\d \d\d:\d\d:\d\d\]00/01/01\]00/01/01$", Comandos.Single())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+            Servidor.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Sending fingerprints to a Primme on a PC set to Japanese: the first person's template (a "§" byte)
     ''' makes the send throw, the second person's goes through; the failure is still returned.
     ''' </summary>
