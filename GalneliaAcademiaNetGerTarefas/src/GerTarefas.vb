@@ -232,6 +232,15 @@ Public Class GerTarefas
     End Sub
 
     ''' <summary>
+    ''' Whether a schedule's time Hora (HH:mm) has come since the minute HoraPassoAnterior at which the
+    ''' previous pass began, across midnight too, so a minute that went by during a long pass still counts.
+    ''' </summary>
+    Private Function HoraChegou(ByVal Hora As String, ByVal HoraPassoAnterior As String) As Boolean
+        Dim Agora As String = Now.ToString("HH:mm")
+        Return Hora <= Agora AndAlso (Hora >= HoraPassoAnterior OrElse HoraPassoAnterior > Agora)
+    End Function
+
+    ''' <summary>
     ''' Appends one timestamped line to Log-tarefas.txt, opening and closing the file each time.
     ''' </summary>
     Private Sub GravaLog(ByVal texto As String)
@@ -298,6 +307,9 @@ Public Class GerTarefas
         Dim TipoBio As ScannersDigitais.TiposBiometrias
         Dim clsAGEN As AgendaComunicacao
         Dim VersaoInfo As FileVersionInfo
+        ' Minute (HH:mm) at which the previous pass began, and that of this pass.
+        Dim strHoraPassoAnterior As String = Now.ToString("HH:mm")
+        Dim strHoraPasso As String = strHoraPassoAnterior
 
         strSql = New StringBuilder
         ConsultaSql = New Consultas(DLLSessao)
@@ -316,6 +328,7 @@ Public Class GerTarefas
                 If (fechando = True) Then
                     Exit While
                 End If
+                strHoraPasso = Now.ToString("HH:mm")
 
                 'AGENDAMENTO DE COMUNICAÇÕES ********************
                 ObjTabelaDiaDados = clsAGEN.RetornaComunicacoesAgendadas(Now.Date)
@@ -328,21 +341,21 @@ Public Class GerTarefas
                     ' compares the weekday of the stored data and 2 its day of month. Any other
                     ' value never fires.
                     If (intTarefaAgendada = TipoAgendamentoCom.Diariamente) Then
-                        ' The time must equal the stored hora text exactly as HH:mm. For hora
-                        ' "07:05" only passes that start between 07:05:00 and 07:05:59 fire. A
-                        ' pass must begin inside that minute, so the work before it plus the
-                        ' 30-second pause decides whether the minute is reached.
-                        blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                        ' The stored hora text (HH:mm) must have come since the previous pass
+                        ' began. For hora "07:05" a pass that begins at 07:05 fires, and so does
+                        ' the next one when a long pass let that minute go by; the date check
+                        ' below keeps it to one run a day.
+                        blnExecutar = HoraChegou(CStr(ObjTabelaDiaDados.Rows(intI)("hora")), strHoraPassoAnterior)
 
                     ElseIf (intTarefaAgendada = TipoAgendamentoCom.Semanalmente) Then
                         'Semanal
                         If (Now.DayOfWeek = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).DayOfWeek) Then
-                            blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                            blnExecutar = HoraChegou(CStr(ObjTabelaDiaDados.Rows(intI)("hora")), strHoraPassoAnterior)
                         End If
                     ElseIf (intTarefaAgendada = TipoAgendamentoCom.Mensalmente) Then
                         'Mensal
                         If (Now.Day = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).Day) Then
-                            blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                            blnExecutar = HoraChegou(CStr(ObjTabelaDiaDados.Rows(intI)("hora")), strHoraPassoAnterior)
                         End If
 
                     End If
@@ -527,17 +540,17 @@ Public Class GerTarefas
                     ' Same schedule rules as the communications above, read from tipo_momento
                     ' instead of Tarefa.
                     If (intTarefaAgendada = AgendaTarefas.TipoMomento.Diariamente) Then
-                        blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                        blnExecutar = HoraChegou(CStr(ObjTabelaDiaDados.Rows(intI)("hora")), strHoraPassoAnterior)
 
                     ElseIf (intTarefaAgendada = AgendaTarefas.TipoMomento.Semanalmente) Then
                         'Semanal
                         If (Now.DayOfWeek = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).DayOfWeek) Then
-                            blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                            blnExecutar = HoraChegou(CStr(ObjTabelaDiaDados.Rows(intI)("hora")), strHoraPassoAnterior)
                         End If
                     ElseIf (intTarefaAgendada = AgendaTarefas.TipoMomento.Mensalmente) Then
                         'Mensal
                         If (Now.Day = CType(ObjTabelaDiaDados.Rows(intI)("data"), Date).Day) Then
-                            blnExecutar = (Now.ToString("HH:mm") = CStr(ObjTabelaDiaDados.Rows(intI)("hora")))
+                            blnExecutar = HoraChegou(CStr(ObjTabelaDiaDados.Rows(intI)("hora")), strHoraPassoAnterior)
                         End If
 
                     End If
@@ -821,6 +834,7 @@ Public Class GerTarefas
                     objCOMU = Nothing
                 End If
             End Try
+            strHoraPassoAnterior = strHoraPasso
 
             'Suspende por 30 segundos
             For intI = 1 To 30

@@ -62,4 +62,39 @@ Public Class GerTarefasTestes
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ComunicacaoCujoMinutoPassouAntesDoPassoSeguinteEExecutada()
+        ' A cleanup due at minute M runs in the service's first pass; a communication due at M too is saved just
+        ' after it, and the next pass, 30 s later, begins in the minute after M. The communication still runs.
+        Dim conexao As String = BancoTeste.CriaBanco("gertarefas2")
+        Try
+            Dim consultas As New Consultas(New Sessao With {.TipoBancoDeDados = TiposBancoDeDados.FirebirdServer, .ConexaoBancoDeDados = conexao})
+            Dim executadas As Func(Of String, Integer) = Function(tabela) consultas.RetornaTabela("select id from " & tabela & " where ultima_execucao is not null", 0, False).Rows.Count
+            Do Until Now.Second > 30 AndAlso Now.Second < 41
+                Threading.Thread.Sleep(500)
+            Loop
+            Dim hora As String = Now.ToString("HH:mm")
+            BancoTeste.Insere(conexao, "insert into agenda_tarefas (tipo_tarefa, tipo_momento, data, hora, backup_remoto) values (" & CInt(AgendaTarefas.TipoTarefa.LimpezaDeBanco) & ", " & CInt(AgendaTarefas.TipoMomento.Diariamente) & ", current_date, '" & hora & "', 0) returning id")
+
+            ServicoMono.GaranteFormatoData()
+            Using servico As New ServicoMono("GalneliaAcademiaNetGerTarefas.exe", conexao)
+                servico.Inicia()
+                For i As Integer = 1 To 40
+                    If executadas("agenda_tarefas") = 1 Then Exit For
+                    Threading.Thread.Sleep(500)
+                Next
+                Assert.True(executadas("agenda_tarefas") = 1, "limpeza não executada. " & servico.Log("Log-Erros.txt"))
+                BancoTeste.Insere(conexao, "insert into agenda_comunicacao (tarefa, data, hora) values (" & CInt(TipoAgendamentoCom.Diariamente) & ", current_date, '" & hora & "') returning id")
+                For i As Integer = 1 To 100
+                    If executadas("agenda_comunicacao") = 1 Then Exit For
+                    Threading.Thread.Sleep(500)
+                Next
+                Assert.True(executadas("agenda_comunicacao") = 1, "comunicação não executada. " & servico.Log("Log-Erros.txt"))
+                Assert.True(servico.Para(30), "OnStop não terminou")
+            End Using
+        Finally
+            BancoTeste.ApagaBanco(conexao)
+        End Try
+    End Sub
+
 End Class
