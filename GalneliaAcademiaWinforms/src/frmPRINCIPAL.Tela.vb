@@ -8,7 +8,7 @@ Partial Public Class frmPRINCIPAL
         Dim existeFiltro As Boolean = False
 
         Dim Usu As New Usuarios(DLLSessao)
-        mnu2FILTROS.Visible = True
+        mnu2FILTROS.Visible = Not Usu.VerificaMenuRestrito(DLLSessao.DadosUsuario.ID, mnu2FILTROS.Name)
 
         If Not Usu.VerificaMenuRestrito(DLLSessao.DadosUsuario.ID, mnu3FILTRO1.Name) Then 'Se o menu '3FILTRO1' não estiver restrito
             Dim nomeFiltroPlural As String = DLLSessao.LerConfig("Nome_Filtro1_Plural")

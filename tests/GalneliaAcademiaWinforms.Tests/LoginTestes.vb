@@ -99,4 +99,24 @@ Public Class LoginTestes
         Assert.Equal(Usuarios.ResultadoLoginUsuario.ConsumoContaCorrenteDesativado, us.TentaLogin(PrimeiroUsuario, SenhaPrimeiroUsuario, dados))
     End Sub
 
+    <Fact>
+    Public Sub MenuDeFiltrosRestritoFicaOculto()
+        ' User 7 has the filters menu restricted, and a filter is configured.
+        Dim s As Sessao = banco.Sessao(TiposSistema.SistemaPrincipal)
+        s.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 7}
+        s.SalvarConfig("Nome_Filtro1_Plural", "Setores")
+        Assert.True(New Usuarios(s).IncluiRestricaoMenu(7, "mnu2FILTROS"))
+        BancoSessao.DefineSessao(s)
+        Using principal As New Galnelia.AcademiaWinforms.frmPRINCIPAL
+            principal.VerificaMenus()
+            principal.ArrumaMenusFiltros()
+            Assert.False(ItemDoCadastro(principal, "mnu2FILTROS").Available)
+        End Using
+    End Sub
+
+    ''' <summary>An item of the main window's Cadastro menu.</summary>
+    Private Shared Function ItemDoCadastro(ByVal Principal As Windows.Forms.Form, ByVal Nome As String) As Windows.Forms.ToolStripItem
+        Return CType(CType(Principal.Controls("MenuStrip"), Windows.Forms.MenuStrip).Items("mnu1CADASTRO"), Windows.Forms.ToolStripMenuItem).DropDownItems(Nome)
+    End Function
+
 End Class
