@@ -519,6 +519,10 @@ Partial Public Class frmPRINCIPAL
             mnu2EXERCICIOS.Visible = False
             mnu2FICHA_AVALIACAO_QUESTOES.Visible = False
             VerificaOpcoes()
+            'Aplica de novo as restrições aos menus que VerificaOpcoes mostra
+            VerificaMenu(mnu2TELAS_PESSOAS)
+            VerificaMenu(mnu2VEICULOS)
+            VerificaMenu(mnu2REL_VEICULOS)
         End If
     End Sub
 

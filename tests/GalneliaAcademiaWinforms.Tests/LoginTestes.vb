@@ -114,6 +114,28 @@ Public Class LoginTestes
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MiniAcessoMantemOcultoOMenuDeVeiculosRestrito()
+        ' User 8 has the vehicles menu restricted, with vehicle control on; the main window's Shown steps run in mini mode.
+        Dim s As Sessao = banco.Sessao(TiposSistema.SistemaPrincipal)
+        s.DadosUsuario = New Usuarios.stuUSUARIOS With {.ID = 8}
+        s.SalvarConfig("UsarControleVeiculos", "True")
+        Assert.True(New Usuarios(s).IncluiRestricaoMenu(8, "mnu2VEICULOS"))
+        BancoSessao.DefineSessao(s)
+        modPUBLICO.UsaMiniAcesso = True
+        Try
+            Using principal As New Galnelia.AcademiaWinforms.frmPRINCIPAL
+                principal.VerificaOpcoes()
+                principal.VerificaMenus()
+                principal.ArrumaMenusFiltros()
+                principal.GetType().GetMethod("ArrumaOpcoesMiniAcademia", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(principal, Nothing)
+                Assert.False(ItemDoCadastro(principal, "mnu2VEICULOS").Available)
+            End Using
+        Finally
+            modPUBLICO.UsaMiniAcesso = False
+        End Try
+    End Sub
+
     ''' <summary>An item of the main window's Cadastro menu.</summary>
     Private Shared Function ItemDoCadastro(ByVal Principal As Windows.Forms.Form, ByVal Nome As String) As Windows.Forms.ToolStripItem
         Return CType(CType(Principal.Controls("MenuStrip"), Windows.Forms.MenuStrip).Items("mnu1CADASTRO"), Windows.Forms.ToolStripMenuItem).DropDownItems(Nome)
