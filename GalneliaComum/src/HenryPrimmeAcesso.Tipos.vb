@@ -572,6 +572,7 @@ Partial Public Class HenryPrimmeAcesso
         If SendData(buffer_byte.ToArray()) = False Then
             r.ErroComunicacao = True
             r.MensagemErro = Me.RetornaMensagemErro(ResultadosComunicacao.FalhaAoEnviarDados)
+            If forcarConexao Then Me.Desconectar()
             Return r
         End If
 
@@ -579,6 +580,7 @@ Partial Public Class HenryPrimmeAcesso
         If dResposta.Erro Then
             r.ErroComunicacao = True
             r.MensagemErro = Me.RetornaMensagemErro(ResultadosComunicacao.FalhaAoReceberDados)
+            If forcarConexao Then Me.Desconectar()
             Return r
         End If
 
@@ -586,6 +588,7 @@ Partial Public Class HenryPrimmeAcesso
         If _resultado_ <> ResultadosComunicacao.OK Then
             r.ErroComunicacao = True
             r.MensagemErro = Me.RetornaMensagemErro(_resultado_)
+            If forcarConexao Then Me.Desconectar()
             Return r
         End If
 
