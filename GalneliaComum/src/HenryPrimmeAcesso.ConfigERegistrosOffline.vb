@@ -17,9 +17,9 @@ Partial Public Class HenryPrimmeAcesso
 
     Public Function RetornaStringConfig(Config As sDadosConfigs) As String
 
-        ' The 66 slots (0 to 65) must keep the same order as the indexes in RetornaConfig. A value
-        ' that contains a backslash splits into extra fields and shifts every later index on
-        ' reading.
+        ' The 66 slots (0 to 65) must keep the same order as the indexes in RetornaConfig. A
+        ' backslash in a value is written as a space, so that it cannot split into extra fields
+        ' and shift every later index on reading.
         Dim config_str(65) As String
         ' Must match the separator that RetornaConfig splits on.
         Dim config_separador As Char = "\"
@@ -93,7 +93,7 @@ Partial Public Class HenryPrimmeAcesso
         config_str(64) = Config.UltimoIndiceBatidas.ToString()
         config_str(65) = Config.DesativarICMP.ToString()
 
-        Return String.Join(config_separador, config_str)
+        Return String.Join(config_separador, Array.ConvertAll(config_str, Function(c) c?.Replace(config_separador, " "c)))
 
     End Function
 

@@ -279,6 +279,18 @@ Public Class EquipamentosTestes
     End Sub
 
     <Fact>
+    Public Sub MensagemDoPrimmeComBarraInvertidaNaoDesalinhaAConfiguracao()
+        ' Configuração do Primme: a display message typed with a backslash, saved and read back.
+        Dim p As New HenryPrimmeAcesso(s)
+        Dim cfg As HenryPrimmeAcesso.sDadosConfigs = p.RetornaConfig("")
+        cfg.MensagemDisplay = "ENTRADA\SAIDA"
+        cfg.PortaTCP = 3001
+        Dim lido As HenryPrimmeAcesso.sDadosConfigs = p.RetornaConfig(p.RetornaStringConfig(cfg))
+        Assert.Equal("ENTRADA SAIDA", lido.MensagemDisplay)
+        Assert.Equal(3001, lido.PortaTCP)
+    End Sub
+
+    <Fact>
     Public Sub FichaDeTreinoListaOsEquipamentosDoUsuario()
         ' Configurações Especiais > Ficha de Treino opened by a user restricted to company 1 and to one of two online devices.
         Dim eq As New Equipamentos(s)
