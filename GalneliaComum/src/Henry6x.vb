@@ -981,9 +981,9 @@ Fim:
             lines.Append("where p.n_identificador is not null ")
             lines.Append("and p.estado <> ")
             lines.Append("3")
-            lines.Append(" and (m.equipamentos like '%")
+            lines.Append(" and (m.equipamentos like '%;")
             lines.Append(DadosEquip.ID.ToString)
-            lines.Append("%' or m.equipamentos is null)")
+            lines.Append(";%' or m.equipamentos is null)")
 
             Dim tblMensagens As DataTable = MontaSQL.RetornaTabela(lines.ToString, 0, False)
 

@@ -291,6 +291,33 @@ Public Class EquipamentosTestes
     End Sub
 
     <Fact>
+    Public Sub MensagensEspecificasDoHenrySoParaOProprioEquipamento()
+        ' Sending the specific messages to equipment 1 while another message is meant for equipment 12.
+        Dim pessoa As Integer = BancoTeste.Insere(b.Conexao, "insert into pessoas (estado, n_identificador, nome) values (0, '123', 'CARLA') returning id")
+        Assert.Equal(MensagensEspecificas.ResultadoGravacaoMensagem.OK, New MensagensEspecificas(s).IncluirMensagem(New MensagensEspecificas.stuMensagemEspecifica With {
+            .PessoaID = pessoa, .Mensagem = "SO NA CATRACA 12", .Data = Today, .Equipamentos = New List(Of Integer) From {12}}))
+        Assert.Equal(MensagensEspecificas.ResultadoGravacaoMensagem.OK, New MensagensEspecificas(s).IncluirMensagem(New MensagensEspecificas.stuMensagemEspecifica With {
+            .PessoaID = pessoa, .Mensagem = "PASSE NA RECEPCAO", .Data = Today, .Equipamentos = New List(Of Integer) From {1}}))
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim h6 As New Henry6x(s)
+        Dim cfg As Henry6x.stuConfig = h6.StringParaConfiguracoes("")
+        cfg.PortaTCP = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        Dim recebido(4095) As Byte
+        Dim atende As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
+                                                                        Using relogio As Net.Sockets.Socket = l.AcceptSocket()
+                                                                            ReDim Preserve recebido(relogio.Receive(recebido) - 1)
+                                                                            relogio.Send(New Byte() {0})
+                                                                        End Using
+                                                                    End Sub)
+        h6.EnviaMensagensEspecificas(New Equipamentos.stuEQUIPAMENTO With {.ID = 1, .Codigo = "1", .IP = "127.0.0.1", .TipoComunicacao = TipoComunicacao.TcpIP, .Config = h6.ConfiguracoesParaString(cfg)})
+        atende.Wait()
+        l.Stop()
+        Assert.Contains("PASSE NA RECEPCAO", Text.Encoding.ASCII.GetString(recebido))
+        Assert.DoesNotContain("SO NA CATRACA 12", Text.Encoding.ASCII.GetString(recebido))
+    End Sub
+
+    <Fact>
     Public Sub FichaDeTreinoListaOsEquipamentosDoUsuario()
         ' Configurações Especiais > Ficha de Treino opened by a user restricted to company 1 and to one of two online devices.
         Dim eq As New Equipamentos(s)
