@@ -372,6 +372,7 @@ Public Class Exercicios
 
         Catch ex As Exception
             GravaErro(_sessao, ex)
+            Throw
         End Try
 
         Try
@@ -441,6 +442,7 @@ Public Class Exercicios
 
         Catch ex As Exception
             GravaErro(_sessao, ex)
+            Throw
         End Try
 
         Return ResultadoGravacaoExercicio.OK

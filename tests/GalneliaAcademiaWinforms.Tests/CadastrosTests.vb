@@ -256,6 +256,29 @@ Public Class CadastrosGeraisTestes
     End Sub
 
     <Fact>
+    Public Sub ExercicioRecusadoPeloBancoNaoFechaComoGravado()
+        ' Cadastros > Exercícios, Incluir: a description of 300 characters (the box takes 1024, the column 255), a photo, Concluir.
+        Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "longa_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".png")
+        Using bmp As New Drawing.Bitmap(8, 8)
+            bmp.Save(arquivo, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim tela As New Galnelia.AcademiaWinforms.frmEXERCICIOS_DADOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        tela.Controls.Find("txtNOME", True)(0).Text = "AGACHAMENTO"
+        tela.Controls.Find("txtDESCRICAO", True)(0).Text = New String("x"c, 300)
+        ' Adicionar, Foto, OK: the list the OK button makes before its file dialog, then the file picked in it.
+        Dim f As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        tela.GetType().GetField("_arquivos", f).SetValue(tela, New List(Of Exercicios.stMidia))
+        tela.GetType().GetMethod("AdicionaArquivo", f).Invoke(tela, {New String() {arquivo}, Exercicios.TipoMidia.Foto})
+        BancoSessao.Clica(tela, "btnCONCLUIR")
+        IO.File.Delete(arquivo)
+        ' The refused insert leaves the screen open and writes no photo row for exercise 0.
+        Assert.False(tela.IsDisposed)
+        Assert.Equal(0, CInt(b.Valor("select count(*) from exercicios_arquivos where exercicio_id = 0")))
+        tela.Close()
+    End Sub
+
+    <Fact>
     Public Sub SenhaRecusadaAbreOTipoDaSenha()
         ' Cadastros > Usuários, Incluir: the registration (Cadastramento) password holds characters the save refuses.
         BancoSessao.DefineSessao(s)
