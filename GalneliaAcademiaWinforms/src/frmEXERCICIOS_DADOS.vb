@@ -423,6 +423,7 @@ Public Class frmEXERCICIOS_DADOS
 
                 _arquivos.Add(objeto)
             End If
+            reader.Close()
         Next
 
         CarregaArquivos()

@@ -279,6 +279,24 @@ Public Class CadastrosGeraisTestes
     End Sub
 
     <Fact>
+    Public Sub ArquivoAdicionadoAoExercicioFicaLivre()
+        ' Cadastros > Exercícios, Incluir: a photo added to the list is read and let go, so it can be changed meanwhile.
+        Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "livre_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".png")
+        Using bmp As New Drawing.Bitmap(8, 8)
+            bmp.Save(arquivo, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim tela As New Galnelia.AcademiaWinforms.frmEXERCICIOS_DADOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        ' Adicionar, Foto, OK: the list the OK button makes before its file dialog, then the file picked in it.
+        Dim f As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        tela.GetType().GetField("_arquivos", f).SetValue(tela, New List(Of Exercicios.stMidia))
+        tela.GetType().GetMethod("AdicionaArquivo", f).Invoke(tela, {New String() {arquivo}, Exercicios.TipoMidia.Foto})
+        tela.Close()
+        IO.File.Open(arquivo, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Dispose()
+        IO.File.Delete(arquivo)
+    End Sub
+
+    <Fact>
     Public Sub SenhaRecusadaAbreOTipoDaSenha()
         ' Cadastros > Usuários, Incluir: the registration (Cadastramento) password holds characters the save refuses.
         BancoSessao.DefineSessao(s)
