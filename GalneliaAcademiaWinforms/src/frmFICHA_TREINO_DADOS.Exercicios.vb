@@ -425,9 +425,9 @@ Partial Public Class frmFICHA_TREINO_DADOS
 
         ' Every later item moves up one, which keeps ordem at 1..n with no gaps, so the next added
         ' item takes Count + 1 without hitting the key. Removing 2 from 1,2,3,4 gives 1,2,3.
-        For I As Integer = 0 To DtTreinoPre.Rows.Count - 1
-            If CInt(DtTreinoPre.Rows(I).Item("ordem")) > OrdemASerRemovido Then
-                DtTreinoPre.Rows(I).Item("ordem") = CInt(DtTreinoPre.Rows(I).Item("ordem")) - 1
+        For Each Linha As DataRow In DtTreinoPre.Select("", "ordem")
+            If CInt(Linha.Item("ordem")) > OrdemASerRemovido Then
+                Linha.Item("ordem") = CInt(Linha.Item("ordem")) - 1
             End If
         Next
 
@@ -441,9 +441,9 @@ Partial Public Class frmFICHA_TREINO_DADOS
 
         DtTreino.Rows.RemoveAt(DtTreino.Rows.IndexOf(DtTreino.Rows.Find(OrdemASerRemovido)))
 
-        For I As Integer = 0 To DtTreino.Rows.Count - 1
-            If CInt(DtTreino.Rows(I).Item("ordem")) > OrdemASerRemovido Then
-                DtTreino.Rows(I).Item("ordem") = CInt(DtTreino.Rows(I).Item("ordem")) - 1
+        For Each Linha As DataRow In DtTreino.Select("", "ordem")
+            If CInt(Linha.Item("ordem")) > OrdemASerRemovido Then
+                Linha.Item("ordem") = CInt(Linha.Item("ordem")) - 1
             End If
         Next
 
@@ -457,9 +457,9 @@ Partial Public Class frmFICHA_TREINO_DADOS
 
         DtTreinoPos.Rows.RemoveAt(DtTreinoPos.Rows.IndexOf(DtTreinoPos.Rows.Find(OrdemASerRemovido)))
 
-        For I As Integer = 0 To DtTreinoPos.Rows.Count - 1
-            If CInt(DtTreinoPos.Rows(I).Item("ordem")) > OrdemASerRemovido Then
-                DtTreinoPos.Rows(I).Item("ordem") = CInt(DtTreinoPos.Rows(I).Item("ordem")) - 1
+        For Each Linha As DataRow In DtTreinoPos.Select("", "ordem")
+            If CInt(Linha.Item("ordem")) > OrdemASerRemovido Then
+                Linha.Item("ordem") = CInt(Linha.Item("ordem")) - 1
             End If
         Next
 

@@ -297,6 +297,29 @@ Public Class CadastrosGeraisTestes
     End Sub
 
     <Fact>
+    Public Sub ItemDaFichaRemovidoDepoisDeReordenar()
+        Assert.Equal(Exercicios.ResultadoGravacaoExercicio.OK, New Exercicios(s).IncluirExercicio(New Exercicios.stExercicio With {.Nome = "ROSCA"}))
+        ' Pessoas > Ficha de treino, Incluir: three warm-up items, the third moved up, then the first removed.
+        BancoSessao.DefineSessao(s)
+        Dim tela As New Galnelia.AcademiaWinforms.frmFICHA_TREINO_DADOS
+        BancoSessao.AbreNaJanelaPrincipal(s, tela)
+        Dim grade As Windows.Forms.DataGridView = CType(tela.Controls.Find("dgvGRADEPRE", True)(0), Windows.Forms.DataGridView)
+        For Each serie As String In {"1", "2", "3"}
+            BancoSessao.Clica(tela, "btnADICIONARPRE")
+            tela.Controls.Find("txtSERIE", True)(0).Text = serie
+            BancoSessao.Clica(tela, "btnExercicioOk")
+        Next
+        grade.ClearSelection()
+        grade.Rows(2).Selected = True
+        BancoSessao.Clica(tela, "btnSUBIRORDEMPRE")
+        grade.ClearSelection()
+        grade.Rows(0).Selected = True
+        BancoSessao.Clica(tela, "btnREMOVERPRE")
+        Assert.Equal({"3", "2"}, grade.Rows.Cast(Of Windows.Forms.DataGridViewRow).Select(Function(r) r.Cells("serie").Value.ToString))
+        tela.Close()
+    End Sub
+
+    <Fact>
     Public Sub SenhaRecusadaAbreOTipoDaSenha()
         ' Cadastros > Usuários, Incluir: the registration (Cadastramento) password holds characters the save refuses.
         BancoSessao.DefineSessao(s)
