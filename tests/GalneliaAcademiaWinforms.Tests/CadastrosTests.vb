@@ -256,8 +256,8 @@ Public Class CadastrosGeraisTestes
     End Sub
 
     <Fact>
-    Public Sub ExercicioRecusadoPeloBancoNaoFechaComoGravado()
-        ' Cadastros > Exercícios, Incluir: a description of 300 characters (the box takes 1024, the column 255), a photo, Concluir.
+    Public Sub ExercicioComDescricaoLongaEGravado()
+        ' Cadastros > Exercícios, Incluir: a description of 300 characters (the box takes 1024), a photo, Concluir.
         Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "longa_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".png")
         Using bmp As New Drawing.Bitmap(8, 8)
             bmp.Save(arquivo, Drawing.Imaging.ImageFormat.Png)
@@ -272,10 +272,8 @@ Public Class CadastrosGeraisTestes
         tela.GetType().GetMethod("AdicionaArquivo", f).Invoke(tela, {New String() {arquivo}, Exercicios.TipoMidia.Foto})
         BancoSessao.Clica(tela, "btnCONCLUIR")
         IO.File.Delete(arquivo)
-        ' The refused insert leaves the screen open and writes no photo row for exercise 0.
-        Assert.False(tela.IsDisposed)
-        Assert.Equal(0, CInt(b.Valor("select count(*) from exercicios_arquivos where exercicio_id = 0")))
-        tela.Close()
+        Assert.True(tela.IsDisposed)
+        Assert.Equal(1, CInt(b.Valor("select count(*) from exercicios e join exercicios_arquivos a on a.exercicio_id = e.id where char_length(e.descricao) = 300")))
     End Sub
 
     <Fact>

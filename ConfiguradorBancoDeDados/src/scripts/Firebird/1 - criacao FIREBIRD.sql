@@ -522,7 +522,7 @@ CREATE TABLE exercicios (
   criacao_data TIMESTAMP,
   alteracao_usu_id INTEGER,
   alteracao_data TIMESTAMP,
-  descricao VARCHAR(255),
+  descricao VARCHAR(1024),
   nome VARCHAR(255),
   alongamento SMALLINT,
   tipo_execucao INTEGER
