@@ -256,7 +256,7 @@ Public Class CadastrosGeraisTestes
     End Sub
 
     <Fact>
-    Public Sub ExercicioComDescricaoLongaEGravado()
+    Public Sub ExercicioComFotoEDescricaoLongaEGravado()
         ' Cadastros > Exercícios, Incluir: a description of 300 characters (the box takes 1024), a photo, Concluir.
         Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "longa_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".png")
         Using bmp As New Drawing.Bitmap(8, 8)
@@ -270,28 +270,12 @@ Public Class CadastrosGeraisTestes
         Dim f As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         tela.GetType().GetField("_arquivos", f).SetValue(tela, New List(Of Exercicios.stMidia))
         tela.GetType().GetMethod("AdicionaArquivo", f).Invoke(tela, {New String() {arquivo}, Exercicios.TipoMidia.Foto})
+        ' The photo was read and let go, so it can be changed meanwhile.
+        IO.File.Open(arquivo, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Dispose()
         BancoSessao.Clica(tela, "btnCONCLUIR")
         IO.File.Delete(arquivo)
         Assert.True(tela.IsDisposed)
         Assert.Equal(1, CInt(b.Valor("select count(*) from exercicios e join exercicios_arquivos a on a.exercicio_id = e.id where char_length(e.descricao) = 300")))
-    End Sub
-
-    <Fact>
-    Public Sub ArquivoAdicionadoAoExercicioFicaLivre()
-        ' Cadastros > Exercícios, Incluir: a photo added to the list is read and let go, so it can be changed meanwhile.
-        Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "livre_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".png")
-        Using bmp As New Drawing.Bitmap(8, 8)
-            bmp.Save(arquivo, Drawing.Imaging.ImageFormat.Png)
-        End Using
-        Dim tela As New Galnelia.AcademiaWinforms.frmEXERCICIOS_DADOS
-        BancoSessao.AbreNaJanelaPrincipal(s, tela)
-        ' Adicionar, Foto, OK: the list the OK button makes before its file dialog, then the file picked in it.
-        Dim f As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        tela.GetType().GetField("_arquivos", f).SetValue(tela, New List(Of Exercicios.stMidia))
-        tela.GetType().GetMethod("AdicionaArquivo", f).Invoke(tela, {New String() {arquivo}, Exercicios.TipoMidia.Foto})
-        tela.Close()
-        IO.File.Open(arquivo, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Dispose()
-        IO.File.Delete(arquivo)
     End Sub
 
     <Fact>
