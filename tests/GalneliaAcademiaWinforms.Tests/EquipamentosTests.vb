@@ -258,27 +258,6 @@ Public Class EquipamentosTestes
     End Sub
 
     <Fact>
-    Public Sub StatusDoPrimmeComErroFechaAConexao()
-        ' Configuração do Primme > Status on a terminal that answers with an error code: the connection the read opened is closed.
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim p As New HenryPrimmeAcesso(s)
-        Dim cfg As HenryPrimmeAcesso.sDadosConfigs = p.RetornaConfig("")
-        cfg.PortaTCP = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        cfg.DesativarICMP = True
-        Dim terminal As Net.Sockets.Socket = Nothing
-        Dim atende As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
-                                                                        terminal = l.AcceptSocket()
-                                                                        terminal.Receive(New Byte(1023) {})
-                                                                        terminal.Send(New Byte() {2, 9, 0}.Concat(Text.Encoding.ASCII.GetBytes("01+RS+005")).Concat(New Byte() {0, 3}).ToArray())
-                                                                    End Sub)
-        Assert.True(p.RecebeStatus(New Equipamentos.stuEQUIPAMENTO With {.IP = "127.0.0.1", .Config = p.RetornaStringConfig(cfg)}, HenryPrimmeAcesso.TiposStatus.QtdeDigitais, "").ErroComunicacao)
-        atende.Wait()
-        Assert.True(terminal.Poll(2000000, Net.Sockets.SelectMode.SelectRead) AndAlso terminal.Receive(New Byte(0) {}) = 0)
-        l.Stop()
-    End Sub
-
-    <Fact>
     Public Sub MensagemDoPrimmeComBarraInvertidaNaoDesalinhaAConfiguracao()
         ' Configuração do Primme: a display message typed with a backslash, saved and read back.
         Dim p As New HenryPrimmeAcesso(s)

@@ -63,10 +63,10 @@ Public Class DispositivosTestes
     End Sub
 
     ''' <summary>
-    ''' A Primme device on 127.0.0.1 that answers each framed command with status "00" (a card query
-    ''' with one person) and keeps each command's text, until the driver closes the link.
+    ''' A Primme device on 127.0.0.1 that answers each framed command with Status, "00" unless given (a card
+    ''' query with one person), and keeps each command's text, until the driver closes the link.
     ''' </summary>
-    Private Shared Function PrimmeSimulado(ByVal Servidor As TcpListener, ByVal Comandos As List(Of String)) As Threading.Thread
+    Private Shared Function PrimmeSimulado(ByVal Servidor As TcpListener, ByVal Comandos As List(Of String), Optional ByVal Status As String = "00") As Threading.Thread
         Dim t As New Threading.Thread(
             Sub()
                 Using Cliente As Socket = Servidor.AcceptSocket(), s As New NetworkStream(Cliente)
@@ -77,7 +77,7 @@ Public Class DispositivosTestes
                         modPUBLICO.LeBytes(s, Corpo, Corpo.Length)
                         Dim Partes As String() = Text.Encoding.GetEncoding(1252).GetString(Corpo, 0, Corpo.Length - 2).Split("+"c)
                         Comandos.Add(String.Join("+", Partes, 1, Partes.Length - 1))
-                        Dim Resposta As String = "66+" & Partes(1) & "+00" & If(Partes(1) = "RCAR", "+1+X[1", "")
+                        Dim Resposta As String = "66+" & Partes(1) & "+" & Status & If(Partes(1) = "RCAR", "+1+X[1", "")
                         Dim Quadro As New List(Of Byte)({2, CByte(Resposta.Length), 0})
                         Quadro.AddRange(Text.Encoding.ASCII.GetBytes(Resposta))
                         Quadro.AddRange({0, 3})
@@ -150,6 +150,24 @@ Public Class DispositivosTestes
             Threading.Thread.CurrentThread.CurrentCulture = Cultura
             Servidor.Stop()
             BancoTeste.ApagaBanco(Conexao)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Configuração do Primme > Status on a terminal that answers with an error code: the connection the read opened is closed.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimmeComErroFechaAConexao()
+        Dim Servidor As New TcpListener(IPAddress.Loopback, 0)
+        Servidor.Start()
+        Try
+            Dim Primme As New HenryPrimmeAcesso(New Sessao With {.CaminhoApp = IO.Path.GetTempPath()})
+            Dim Equip As Equipamentos.stuEQUIPAMENTO = EquipamentoPrimme(Primme, Servidor)
+            Dim Dispositivo As Threading.Thread = PrimmeSimulado(Servidor, New List(Of String), "005")
+            Assert.True(Primme.RecebeStatus(Equip, HenryPrimmeAcesso.TiposStatus.QtdeDigitais, "").ErroComunicacao)
+            Assert.True(Dispositivo.Join(10000))
+        Finally
+            Servidor.Stop()
         End Try
     End Sub
 
